@@ -1,0 +1,51 @@
+Partial Class frmBazy
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Panel1 As Panel
+    Friend WithEvents optSpisA As RadioButton
+    Friend WithEvents Panel2 As Panel
+    Friend WithEvents optSpisB As RadioButton
+    Friend WithEvents cmdKopiujRekord As Button
+    Friend WithEvents cmdPrzeniesRekord As Button
+    Friend WithEvents cmdZmienRekord As Button
+    Friend WithEvents cmdPotwierdz As Button
+    Friend WithEvents cmdAnuluj As Button
+    Friend WithEvents cmdUtworzSpis As Button
+    Friend WithEvents cmdZmienSpis As Button
+    Friend WithEvents cmdUsunSpis As Button
+    Friend WithEvents cmdDrukujSpis As Button
+    Friend WithEvents cmdZamknij As Button
+    Friend WithEvents BindingNavigatorA As BindingNavigator
+    Friend WithEvents BindingNavigatorLastIndexA As ToolStripLabel
+    Friend WithEvents BindingNavigatorMoveFirstIndexA As ToolStripButton
+    Friend WithEvents BindingNavigatorMovePreviousIndexA As ToolStripButton
+    Friend WithEvents BindingNavigatorSeparator As ToolStripSeparator
+    Friend WithEvents BindingNavigatorCurrentIndexA As ToolStripTextBox
+    Friend WithEvents BindingNavigatorSeparator1 As ToolStripSeparator
+    Friend WithEvents BindingNavigatorMoveNextIndexA As ToolStripButton
+    Friend WithEvents BindingNavigatorMoveLastIndexA As ToolStripButton
+    Friend WithEvents BindingNavigatorSeparator2 As ToolStripSeparator
+    Friend WithEvents ToolStripSpisA As ToolStripComboBox
+    Friend WithEvents BindingNavigatorB As BindingNavigator
+    Friend WithEvents BindingNavigatorLastIndexB As ToolStripLabel
+    Friend WithEvents BindingNavigatorMoveFirstIndexB As ToolStripButton
+    Friend WithEvents BindingNavigatorMovePreviousIndexB As ToolStripButton
+    Friend WithEvents ToolStripSeparator1 As ToolStripSeparator
+    Friend WithEvents BindingNavigatorCurrentIndexB As ToolStripTextBox
+    Friend WithEvents ToolStripSeparator2 As ToolStripSeparator
+    Friend WithEvents BindingNavigatorMoveNextIndexB As ToolStripButton
+    Friend WithEvents BindingNavigatorMoveLastIndexB As ToolStripButton
+    Friend WithEvents ToolStripSeparator3 As ToolStripSeparator
+    Friend WithEvents ToolStripSpisB As ToolStripComboBox
+    Friend WithEvents panA As Panel
+    Friend WithEvents txtKomentarzA As RichTextBox
+    Friend WithEvents txtStrefaA As TextBox
+    Friend WithEvents txtDlugoscA As TextBox
+    Friend WithEvents txtPanstwoA As TextBox
+    Friend WithEvents txtMiastoA As TextBox
+    Friend WithEvents txtDataA As TextBox
+    Friend WithEvents txtPlecA As TextBox
+    Friend WithEvents txtNazwiskoA As TextBox
+    Friend WithEvents txtRecordA As TextBox
+    Friend WithEvents txtImieA As TextBox
+End Class

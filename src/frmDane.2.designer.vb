@@ -1,0 +1,54 @@
+Partial Class frmDane
+    Inherits System.Windows.Forms.Form
+
+    Public WithEvents optPolskie As System.Windows.Forms.RadioButton
+    Public WithEvents cmdWyjscie As System.Windows.Forms.Button
+    Public WithEvents cboTown As System.Windows.Forms.ComboBox
+    Public WithEvents txtPamiecC As System.Windows.Forms.Label
+    Public WithEvents txtPamiecA As System.Windows.Forms.Label
+    Public WithEvents lblSepDlugStopien As System.Windows.Forms.TextBox
+    Public WithEvents lblSepSzerMinuty As System.Windows.Forms.TextBox
+    Public WithEvents lblSepSzerStopien As System.Windows.Forms.TextBox
+    Public WithEvents lblSepDlugMinuty As System.Windows.Forms.TextBox
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents fraHarmoniczna As System.Windows.Forms.GroupBox
+    Friend WithEvents optPrzez As System.Windows.Forms.RadioButton
+    Friend WithEvents optRazy As System.Windows.Forms.RadioButton
+    Friend WithEvents txtHarmon1 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents txtHarmon2 As System.Windows.Forms.DomainUpDown
+    Friend WithEvents fraZakres As System.Windows.Forms.GroupBox
+    Friend WithEvents lblOrb As System.Windows.Forms.Label
+    Friend WithEvents lblMinuty As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblStopnie As System.Windows.Forms.NumericUpDown
+    Public WithEvents lblSepOrbMinuty As System.Windows.Forms.TextBox
+    Public WithEvents lblSepOrbStopien As System.Windows.Forms.TextBox
+    Friend WithEvents cmdDiagramHarm As System.Windows.Forms.Button
+    Friend WithEvents fraDomy As System.Windows.Forms.GroupBox
+    Friend WithEvents optMC As System.Windows.Forms.RadioButton
+    Friend WithEvents optAsc As System.Windows.Forms.RadioButton
+    Friend WithEvents optBez As System.Windows.Forms.RadioButton
+    Friend WithEvents panHarmoniczne As System.Windows.Forms.Panel
+    Friend WithEvents linHarmoniczne As System.Windows.Forms.Splitter
+    Friend WithEvents chkSort As System.Windows.Forms.CheckBox
+    Public WithEvents txtTablica As System.Windows.Forms.TextBox
+    Friend WithEvents fraKomunikat As System.Windows.Forms.GroupBox
+    Public WithEvents lblKomunikat As System.Windows.Forms.Label
+    Public WithEvents cboPanstwo As System.Windows.Forms.ComboBox
+    Friend WithEvents Data As System.Windows.Forms.DateTimePicker
+    Public WithEvents lblDzienTyg As System.Windows.Forms.Label
+    Public WithEvents txtImie As System.Windows.Forms.TextBox
+    Public WithEvents lblData As System.Windows.Forms.Label
+    Public WithEvents lblCzas As System.Windows.Forms.Label
+    Public WithEvents lblPlec As System.Windows.Forms.Label
+    Public WithEvents lblImie As System.Windows.Forms.Label
+    Public WithEvents lblNazwisko As System.Windows.Forms.Label
+    Public WithEvents txtNazwisko As System.Windows.Forms.TextBox
+    Public WithEvents txtPlec As System.Windows.Forms.TextBox
+    Public WithEvents cmdCzasNieokreślony As System.Windows.Forms.Button
+    Public WithEvents lblKomentarz As System.Windows.Forms.Label
+    Public WithEvents txtKomentarz As System.Windows.Forms.TextBox
+    Friend WithEvents chkKalendarz As System.Windows.Forms.CheckBox
+    Friend WithEvents chkZostaw As System.Windows.Forms.CheckBox
+    Public WithEvents cmdCzasZegarowy As System.Windows.Forms.Button
+    Public WithEvents cboDomy As System.Windows.Forms.ComboBox
+End Class

@@ -1,0 +1,257 @@
+Option Strict Off
+Option Explicit On
+Partial Friend Class frmDane
+	Inherits System.Windows.Forms.Form
+	
+	Private gmtek As Boolean
+	
+	Friend WithEvents txtDlugStopien As System.Windows.Forms.NumericUpDown
+	Friend WithEvents txtDlugMinuty As System.Windows.Forms.NumericUpDown
+	Friend WithEvents txtSzerStopien As System.Windows.Forms.NumericUpDown
+	Friend WithEvents txtSzerMinuty As System.Windows.Forms.NumericUpDown
+	Public WithEvents txtStrefa As System.Windows.Forms.TextBox
+	Public WithEvents txtNS As System.Windows.Forms.TextBox
+	Public WithEvents txtWE As System.Windows.Forms.TextBox
+	Public WithEvents txtPanstwo As System.Windows.Forms.TextBox
+	Public WithEvents txtMiasto As System.Windows.Forms.TextBox
+	
+	Private Sub dwa()
+		'±±±±± PORÓWNANIA USTĘPUJĄCE ±±±±±
+		If horoskop = "harmonpor" Then
+			lw = "h"
+			If razy = "n" Then
+				hw = "1"
+			Else
+				hw = "2"
+			End If
+			' Harmonic and orb are read and capped only when razy is not "n".
+			If hw = "2" Then
+				har = CShort(txtHarmon1.Value)
+				orb1 = CByte(lblStopnie.Value)
+				orb2 = CByte(lblMinuty.Value)
+				' The orb in decimal degrees, e.g. 2° 30' gives 2 + 30/60 = 2.5.
+				orb = orb1 + CSng(orb2 / 60)
+				' Harmonic 2 always gets 1° 30', and harmonic 20 and above always gets 0° 5',
+				' whatever was entered. The other harmonics are capped only when the entered orb
+				' is larger, e.g. harmonic 4 with 1° 10' (1.167 > 0.833) becomes 0° 50'.
+				If har = 2 Then
+					orb1 = 1 : orb2 = 30
+				ElseIf har = 3 And orb > 1 Then 
+					orb1 = 1 : orb2 = 0
+				ElseIf har = 4 And orb > (50 / 60) Then 
+					orb1 = 0 : orb2 = 50
+				ElseIf har = 5 And orb > (40 / 60) Then 
+					orb1 = 0 : orb2 = 40
+				ElseIf har = 6 And orb > (30 / 60) Then 
+					orb1 = 0 : orb2 = 30
+				ElseIf (har > 6) And (har < 11) And orb > (20 / 60) Then 
+					orb1 = 0 : orb2 = 20
+				ElseIf (har >= 11) And (har < 15) And orb > (1 / 4) Then 
+					orb1 = 0 : orb2 = 15
+				ElseIf (har >= 15) And (har < 20) And orb > (1 / 6) Then 
+					orb1 = 0 : orb2 = 10
+				ElseIf har >= 20 Then 
+					orb1 = 0 : orb2 = 5
+				End If
+				' The capped orb is written back so the form shows the value actually used.
+				lblStopnie.Value = orb1
+				lblMinuty.Value = orb2
+			End If
+			nieradix = "Porównanie harmoniczne"
+			frmAstrolog.menuHarmon.Visible = False
+			Me.Hide()
+			frmAstrolog.Hide()
+			ZrobHarmon()
+			wloz = True
+			frm1.Show()
+			'±±±±± PORÓWNANIA ROCZNIKÓW (podstawowe i programowe) ±±±±±
+		ElseIf horoskop = "partner" Then
+			nieradix = "Porównanie"
+			lw = "p" : zz = False
+			Me.Hide()
+			frmAstrolog.Hide()
+			' Interpretation is offered only when both charts are Radix and opisporow is set.
+			frmAstrolog.mnuInterpretuj.Visible = (nieradixA = "Radix") And (nieradixB = "Radix") And opisporow
+			wloz = True
+			frm1.Show()
+		ElseIf horoskop = "partnerProg" Then
+			nieradix = "Porównanie"
+			lw = "p" : aw = "2"
+			Me.Hide()
+			frmAstrolog.Hide()
+			frmAstrolog.mnuKrok.Visible = True
+			frmDMR.Show()
+		ElseIf Microsoft.VisualBasic.Left(horoskop, 7) = "kontakt" Then
+			' Prefix matches on the first 11 characters, so suffixes such as "Tra" still match. If
+			' nothing matches, bw keeps its previous value.
+			If Microsoft.VisualBasic.Left(horoskop, 11) = "kontaktKrot" Then
+				bw = "1"
+			ElseIf Microsoft.VisualBasic.Left(horoskop, 11) = "kontaktStar" Then 
+				bw = "2"
+			ElseIf Microsoft.VisualBasic.Left(horoskop, 11) = "kontaktMlod" Then 
+				bw = "3"
+			ElseIf horoskop = "kontaktTrzy" Then 
+				bw = "0"
+			End If
+			
+			lw = "k"
+			Me.Hide()
+			frmAstrolog.Hide()
+			
+			' A name ending in "Tra" takes the transit path with the date form instead of the
+			' plain contact.
+			If Microsoft.VisualBasic.Right(horoskop, 3) <> "Tra" Then 
+				nieradix = "Kontakt"
+				'±±±±± KONTAKT ZWYKŁY ±±±±±
+				frmMiasta.Show()
+			Else
+				'±±±±± TRANZYTY (W KONTAKCIE) ±±±±±
+				nieradix = "Tranzyty"
+				frmMiastaDMR.Show()
+			End If
+			frmAstrolog.Show()
+			wpiszPodtytuł()
+		ElseIf horoskop = "relacja" Then 
+			nieradix = "Relacja"
+			lw = "n" : typ = 1
+			Me.Hide()
+			frmAstrolog.Hide()
+			frmMiasta.Show()
+			wpiszPodtytuł()
+		ElseIf horoskop = "zestaw" Then 
+			Me.Hide()
+			frmAstrolog.Hide()
+			frmMiastaDMR.Show()
+			wpiszPodtytuł()
+		End If
+	End Sub
+	
+	Private Sub trzy()
+		nieradix = "Potrójny" : lw = "3"
+		If horoskop = "tranzytypor" Then
+			Me.Hide()
+			frmAstrolog.Hide()
+			wpiszPodtytuł()
+			frmMiastaDMR.Show()
+		Else
+			Me.Hide()
+			frmAstrolog.Hide()
+			wloz = True
+			frm1.Show()
+			wpiszTytuł()
+		End If
+	End Sub
+	
+	Public Sub MozliwoscWpisuMiast()
+		Akcept = True
+		'±±±±± WPROWADZANIE DANYCH MIEJSCOWOŚCI ±±±±±
+		If nieradixc <> "Projekt" Then 
+			If sc = "?" Then 
+				MsgBox(" Podana godzina jest niezdefiniowana ze względu na zmianę czasu", MsgBoxStyle.Exclamation, "WPROWADZANIE DANYCH Z FORMULARZA DANYCH")
+				Exit Sub
+			ElseIf txtMiasto.Text = vbNullString Then 
+				Akcept = False
+				MsgBox("Uzupełnij nazwę miejscowości", MsgBoxStyle.Exclamation, "NAZWA MIEJSCOWOŚCI")
+				txtMiasto.ReadOnly = False
+				txtMiasto.Focus()
+			ElseIf txtPanstwo.Text = vbNullString Then 
+				Akcept = False
+				MsgBox("Uzupełnij nazwę państwa", MsgBoxStyle.Exclamation, "NAZWA PAŃSTWA")
+				txtPanstwo.ReadOnly = False
+				txtPanstwo.Focus()
+			ElseIf (txtDlugStopien.Text = vbNullString) Or (txtDlugMinuty.Text = vbNullString) Or (txtWE.Text = vbNullString) Or (txtSzerStopien.Text = vbNullString) Or (txtSzerMinuty.Text = vbNullString) Or (txtNS.Text = vbNullString) Then 
+				Akcept = False
+				MsgBox("Uzupełnij współrzędne miejscowości", MsgBoxStyle.Exclamation, "WSPÓŁRZĘDNE MIEJSCOWOŚCI")
+				' Focus goes to the first empty field, in the same order as the test above.
+				If txtDlugStopien.Text = vbNullString Then
+					txtDlugStopien.ReadOnly = False
+					txtDlugStopien.Focus()
+				ElseIf txtDlugMinuty.Text = vbNullString Then 
+					txtDlugMinuty.ReadOnly = False
+					txtDlugMinuty.Focus()
+				ElseIf txtWE.Text = vbNullString Then 
+					txtWE.ReadOnly = False
+					txtWE.Focus()
+				ElseIf txtSzerStopien.Text = vbNullString Then 
+					txtSzerStopien.ReadOnly = False
+					txtSzerStopien.Focus()
+				ElseIf txtSzerMinuty.Text = vbNullString Then 
+					txtSzerMinuty.ReadOnly = False
+					txtSzerMinuty.Focus()
+				ElseIf txtNS.Text = vbNullString Then 
+					txtNS.ReadOnly = False
+					txtNS.Focus()
+				End If
+			ElseIf (txtStrefa.Text = vbNullString) And (nieradixc <> "Kontakt") And (Microsoft.VisualBasic.Left(txtImie.Text, 7) <> "Kontakt") Then 
+				Akcept = False
+				MsgBox("Brak określonej strefy czasowej", MsgBoxStyle.Exclamation, "STREFA CZASOWA")
+			ElseIf mpol = "p" Then 
+				'±±±±± METODA POLSKA ±±±±±
+				ZnajdzPanstwo()
+				' The coordinates are checked only when ZnajdzPanstwo leaves Akcept False. Only
+				' the first coordinate out of range is cleared and focused.
+				If Not Akcept Then
+					'±±±±±  Sprawdzenie wpisanych współrzędnych ±±±±±
+					If (lm < lmin) Or (lm > lmax) Then 
+						txtDlugStopien.ReadOnly = False
+						txtDlugMinuty.ReadOnly = False
+						txtDlugStopien.Text = vbNullString
+						txtDlugMinuty.Text = vbNullString
+						txtDlugStopien.Focus()
+					ElseIf (bm < bmin) Or (bm > bmax) Then 
+						txtSzerStopien.ReadOnly = False
+						txtSzerMinuty.ReadOnly = False
+						txtSzerStopien.Text = vbNullString
+						txtSzerMinuty.Text = vbNullString
+						txtSzerStopien.Focus()
+					End If
+				End If
+			ElseIf mpol = "z" Then 
+				'±±±±± METODA ZAGRANICZNA ±±±±±
+				ZnajdzPanstwo()
+				If Not Akcept Then
+					'±±±±±  Sprawdzenie wpisanych współrzędnych ±±±±±
+					If (lm < lmin) Or (lm > lmax) Then 
+						txtDlugStopien.ReadOnly = False
+						txtDlugMinuty.ReadOnly = False
+						' Unlike the Polish method, the hemisphere letters are cleared as well.
+						txtWE.ReadOnly = False
+						txtDlugStopien.Text = vbNullString
+						txtDlugMinuty.Text = vbNullString
+						txtWE.Text = vbNullString
+						txtDlugStopien.Focus()
+					ElseIf (bm < bmin) Or (bm > bmax) Then 
+						txtSzerStopien.ReadOnly = False
+						txtSzerMinuty.ReadOnly = False
+						txtNS.ReadOnly = False
+						txtSzerStopien.Text = vbNullString
+						txtSzerMinuty.Text = vbNullString
+						txtNS.Text = vbNullString
+						txtSzerStopien.Focus()
+					End If
+				End If
+			End If
+			' This runs after every branch above, including those that set Akcept to False.
+			If Val(txtTablica.Text) > 0 Then 
+				znajdzPoczatekTablicy()
+				' Local time "m" entered for a year after the table start is replaced by the zone
+				' from TabeleStref, but only when that lookup returns something.
+				If (y > ypocz) And (txtStrefa.Text = "m") Then 
+					TabeleStref()
+					If sc <> vbNullString Then 
+						txtStrefa.Text = sc
+						MsgBox("Dla wprowadzonego roku obowiązywał już czas strefowy.", MsgBoxStyle.Information, "STREFA CZASOWA")
+					End If
+				ElseIf (y < 1884) And (txtStrefa.Text <> "m") And Not (gmtek Or (tetetka = "n")) Then 
+					MsgBox("Dla wprowadzonego roku obowiązywał czas miejscowy.", MsgBoxStyle.Information, "STREFA CZASOWA")
+					sc = "m"
+					txtStrefa.Text = sc
+					zmiana = "0"
+				End If
+			Else
+				' Val gives 0 for empty or non-numeric text, so tetka is cleared then too.
+				tetka = vbNullString
+			End If
+		End If
+	End Sub
+End Class

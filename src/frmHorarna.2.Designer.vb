@@ -1,0 +1,46 @@
+Partial Class frmHorarna
+	Inherits System.Windows.Forms.Form
+	Public WithEvents cboHorarne As System.Windows.Forms.ComboBox
+    Public WithEvents fraDaneOsob As System.Windows.Forms.Panel
+	Public WithEvents cboDomy As System.Windows.Forms.ComboBox
+	Public WithEvents txtPytanie As System.Windows.Forms.TextBox
+	Public WithEvents cmdCzasZegarowy As System.Windows.Forms.Button
+    Public WithEvents lblDomy As System.Windows.Forms.Label
+    Public WithEvents lblPytanie As System.Windows.Forms.Label
+    Public WithEvents lblCzas As System.Windows.Forms.Label
+    Public WithEvents lblData As System.Windows.Forms.Label
+    Friend WithEvents Data As DateTimePicker
+    Friend WithEvents Czas As DateTimePicker
+    Friend WithEvents DzienTygodnia As DateTimePicker
+    Public WithEvents cmdWyjscie As Button
+    Public WithEvents cmdNoweMiasto As Button
+    Public WithEvents cmdUsunOsobe As Button
+    Public WithEvents cmdZapiszOsobe As Button
+    Public WithEvents cmdNowaOsoba As Button
+    Public WithEvents cmdWykreslHoroskop As Button
+    Public WithEvents fraMiasto As GroupBox
+    Public WithEvents optZagraniczne As RadioButton
+    Public WithEvents optPolskie As RadioButton
+    Public WithEvents fraDaneMiast As Panel
+    Friend WithEvents txtSzerMinuty As NumericUpDown
+    Friend WithEvents txtDlugStopien As NumericUpDown
+    Friend WithEvents txtSzerStopien As NumericUpDown
+    Friend WithEvents txtDlugMinuty As NumericUpDown
+    Public WithEvents txtStrefa As TextBox
+    Public WithEvents txtNS As TextBox
+    Public WithEvents txtWE As TextBox
+    Public WithEvents txtPanstwo As TextBox
+    Public WithEvents txtMiasto As TextBox
+    Public WithEvents txtCzasStrefowy As Label
+    Public WithEvents lblDlugGeogr As Label
+    Public WithEvents lblPanstwo As Label
+    Public WithEvents lblMiasto As Label
+    Public WithEvents lblStrefa As Label
+    Public WithEvents cboTown As ComboBox
+    Public WithEvents cboTowns As ComboBox
+    Public WithEvents cboMiasta As ComboBox
+    Public WithEvents fraWładztwo As GroupBox
+    Public WithEvents optTradycyjne As RadioButton
+    Public WithEvents optPodwojne As RadioButton
+    Public WithEvents optWłasne As RadioButton
+End Class

@@ -1,0 +1,50 @@
+Partial Class frmWładztwo
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lblZZ0 As System.Windows.Forms.Label
+    Friend WithEvents lblZZ1 As System.Windows.Forms.Label
+    Friend WithEvents lblZZ2 As System.Windows.Forms.Label
+    Friend WithEvents lblZZ3 As System.Windows.Forms.Label
+    Friend WithEvents lblZZ4 As System.Windows.Forms.Label
+    Friend WithEvents lblZZ5 As System.Windows.Forms.Label
+    Friend WithEvents lblZZ6 As System.Windows.Forms.Label
+    Friend WithEvents lblZZ7 As System.Windows.Forms.Label
+    Friend WithEvents lblZZ8 As System.Windows.Forms.Label
+    Friend WithEvents lblZZ9 As System.Windows.Forms.Label
+    Friend WithEvents lblZZ10 As System.Windows.Forms.Label
+    Friend WithEvents lblZZ11 As System.Windows.Forms.Label
+    Friend WithEvents cmdAnuluj As System.Windows.Forms.Button
+    Friend WithEvents cmdOK As System.Windows.Forms.Button
+    Friend WithEvents lblPlanWład As System.Windows.Forms.Label
+    Friend WithEvents lblPlanWyw As System.Windows.Forms.Label
+    Friend WithEvents lblZnakZod As System.Windows.Forms.Label
+    Friend WithEvents txtDS10 As System.Windows.Forms.TextBox
+    Friend WithEvents txtDS30 As System.Windows.Forms.TextBox
+    Friend WithEvents txtDS20 As System.Windows.Forms.TextBox
+    Friend WithEvents txtDS3a0 As System.Windows.Forms.TextBox
+    Friend WithEvents txtDS11 As System.Windows.Forms.TextBox
+    Friend WithEvents txtDS21 As System.Windows.Forms.TextBox
+    Friend WithEvents txtDS31 As System.Windows.Forms.TextBox
+    Friend WithEvents txtDS3a1 As System.Windows.Forms.TextBox
+    Friend WithEvents txtDS12 As System.Windows.Forms.TextBox
+    Friend WithEvents txtDS22 As System.Windows.Forms.TextBox
+    Friend WithEvents txtDS32 As System.Windows.Forms.TextBox
+    Friend WithEvents txtDS3a2 As System.Windows.Forms.TextBox
+    Friend WithEvents txtDS13 As System.Windows.Forms.TextBox
+    Friend WithEvents txtDS14 As System.Windows.Forms.TextBox
+    Friend WithEvents txtDS23 As System.Windows.Forms.TextBox
+    Friend WithEvents txtDS24 As System.Windows.Forms.TextBox
+    Friend WithEvents txtDS33 As System.Windows.Forms.TextBox
+    Friend WithEvents txtDS34 As System.Windows.Forms.TextBox
+    Friend WithEvents txtDS3a3 As System.Windows.Forms.TextBox
+    Friend WithEvents txtDS3a4 As System.Windows.Forms.TextBox
+    Friend WithEvents txtDS35 As System.Windows.Forms.TextBox
+    Friend WithEvents txtDS3a5 As System.Windows.Forms.TextBox
+    Friend WithEvents txtDS15 As System.Windows.Forms.TextBox
+    Friend WithEvents txtDS25 As System.Windows.Forms.TextBox
+    Friend WithEvents txtDS16 As System.Windows.Forms.TextBox
+    Friend WithEvents txtDS17 As System.Windows.Forms.TextBox
+    Friend WithEvents txtDS18 As System.Windows.Forms.TextBox
+    Friend WithEvents txtDS19 As System.Windows.Forms.TextBox
+    Friend WithEvents txtDS110 As System.Windows.Forms.TextBox
+End Class

@@ -1,0 +1,51 @@
+Partial Class frmPlanety
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents optDom7 As System.Windows.Forms.RadioButton
+    Friend WithEvents optDom6 As System.Windows.Forms.RadioButton
+    Friend WithEvents optDom5 As System.Windows.Forms.RadioButton
+    Friend WithEvents optDom4 As System.Windows.Forms.RadioButton
+    Friend WithEvents optDom3 As System.Windows.Forms.RadioButton
+    Friend WithEvents optDom2 As System.Windows.Forms.RadioButton
+    Friend WithEvents optDom1 As System.Windows.Forms.RadioButton
+    Friend WithEvents optDom0 As System.Windows.Forms.RadioButton
+    Friend WithEvents fraZodiak As System.Windows.Forms.GroupBox
+    Friend WithEvents optZnak11 As System.Windows.Forms.RadioButton
+    Friend WithEvents optZnak10 As System.Windows.Forms.RadioButton
+    Friend WithEvents optZnak9 As System.Windows.Forms.RadioButton
+    Friend WithEvents optZnak8 As System.Windows.Forms.RadioButton
+    Friend WithEvents optZnak7 As System.Windows.Forms.RadioButton
+    Friend WithEvents optZnak6 As System.Windows.Forms.RadioButton
+    Friend WithEvents optZnak5 As System.Windows.Forms.RadioButton
+    Friend WithEvents optZnak4 As System.Windows.Forms.RadioButton
+    Friend WithEvents optZnak3 As System.Windows.Forms.RadioButton
+    Friend WithEvents optZnak2 As System.Windows.Forms.RadioButton
+    Friend WithEvents optZnak1 As System.Windows.Forms.RadioButton
+    Friend WithEvents optZnak0 As System.Windows.Forms.RadioButton
+    Friend WithEvents fraPozycje As System.Windows.Forms.GroupBox
+    Friend WithEvents optHeliocentryczne As System.Windows.Forms.RadioButton
+    Friend WithEvents optGeocentryczne As System.Windows.Forms.RadioButton
+    Friend WithEvents fraAspektyGraficzne As System.Windows.Forms.GroupBox
+    Friend WithEvents chkPol As System.Windows.Forms.CheckBox
+    Friend WithEvents fraOkres As System.Windows.Forms.GroupBox
+    Friend WithEvents chkPolowa As System.Windows.Forms.CheckBox
+    Friend WithEvents fraPunktEkliptyki As System.Windows.Forms.GroupBox
+    Friend WithEvents cmdAnuluj As System.Windows.Forms.Button
+    Friend WithEvents cmdOk As System.Windows.Forms.Button
+    Friend WithEvents optPrezentacjaGraficzna As System.Windows.Forms.RadioButton
+    Friend WithEvents chkPlaneta12 As System.Windows.Forms.CheckBox
+    Friend WithEvents chkPlaneta13 As System.Windows.Forms.CheckBox
+    Public WithEvents lblStopien As System.Windows.Forms.Label
+    Public WithEvents lblMinuta As System.Windows.Forms.Label
+    Friend WithEvents optPlaneta12 As System.Windows.Forms.RadioButton
+    Friend WithEvents optPlaneta13 As System.Windows.Forms.RadioButton
+    Friend WithEvents txtMinuta As System.Windows.Forms.NumericUpDown
+    Friend WithEvents txtStopien As System.Windows.Forms.NumericUpDown
+    Friend WithEvents txtZnak As System.Windows.Forms.DomainUpDown
+    Friend WithEvents optWierszowa As System.Windows.Forms.RadioButton
+    Friend WithEvents optMinutowa As System.Windows.Forms.RadioButton
+    Friend WithEvents optKolumnowa As System.Windows.Forms.RadioButton
+    Friend WithEvents chkPlaneta0 As System.Windows.Forms.CheckBox
+    Friend WithEvents fraWektor As System.Windows.Forms.GroupBox
+    Friend WithEvents optIndywidualny As System.Windows.Forms.RadioButton
+End Class

@@ -1,0 +1,57 @@
+Partial Class frmProjekt
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lst130s As DomainUpDown
+    Friend WithEvents lst132z As DomainUpDown
+    Friend WithEvents lst132m As DomainUpDown
+    Friend WithEvents lst132s As DomainUpDown
+    Friend WithEvents lst131z As DomainUpDown
+    Friend WithEvents lst131m As DomainUpDown
+    Friend WithEvents lst131s As DomainUpDown
+    Friend WithEvents lst133z As DomainUpDown
+    Friend WithEvents lst133m As DomainUpDown
+    Friend WithEvents lst133s As DomainUpDown
+    Friend WithEvents lst134m As DomainUpDown
+    Friend WithEvents lst134s As DomainUpDown
+    Friend WithEvents lst134z As DomainUpDown
+    Friend WithEvents lst135s As DomainUpDown
+    Friend WithEvents lst135m As DomainUpDown
+    Friend WithEvents lst135z As DomainUpDown
+    Friend WithEvents lst137z As DomainUpDown
+    Friend WithEvents lst137m As DomainUpDown
+    Friend WithEvents lst137s As DomainUpDown
+    Friend WithEvents lst136z As DomainUpDown
+    Friend WithEvents lst136m As DomainUpDown
+    Friend WithEvents lst136s As DomainUpDown
+    Friend WithEvents lst172z As DomainUpDown
+    Friend WithEvents lst172m As DomainUpDown
+    Friend WithEvents lst172s As DomainUpDown
+    Friend WithEvents lst171z As DomainUpDown
+    Friend WithEvents lst171m As DomainUpDown
+    Friend WithEvents lst171s As DomainUpDown
+    Friend WithEvents txtGodzina As DomainUpDown
+    Friend WithEvents txtMinuty As DomainUpDown
+    Friend WithEvents txtMiesiac As DomainUpDown
+    Friend WithEvents txtDzien As DomainUpDown
+    Friend WithEvents lblSpistemat As Label
+    Public WithEvents lblSepDzien As TextBox
+    Public WithEvents lblSepMiesiac As TextBox
+    Public WithEvents lblSepGodzina As TextBox
+    Public WithEvents lbl12m As TextBox
+    Public WithEvents lbl11m As TextBox
+    Public WithEvents lbl10m As TextBox
+    Public WithEvents lbl9m As TextBox
+    Public WithEvents lbl8m As TextBox
+    Public WithEvents lbl7m As TextBox
+    Public WithEvents lbl6m As TextBox
+    Public WithEvents lbl5m As TextBox
+    Public WithEvents lbl4m As TextBox
+    Public WithEvents lbl3m As TextBox
+    Public WithEvents lbl2m As TextBox
+    Public WithEvents lbl1m As TextBox
+    Public WithEvents lbl12s As TextBox
+    Public WithEvents lbl11s As TextBox
+    Public WithEvents lbl10s As TextBox
+    Public WithEvents lbl9s As TextBox
+    Public WithEvents lbl8s As TextBox
+End Class

@@ -1,0 +1,55 @@
+Partial Class frmProjekt
+  Inherits System.Windows.Forms.Form
+
+  Friend WithEvents fraPlanety As System.Windows.Forms.GroupBox
+  Friend WithEvents fraDane As System.Windows.Forms.GroupBox
+  Friend WithEvents txtMiejscowosc As System.Windows.Forms.TextBox
+  Friend WithEvents txtImieNazwisko As System.Windows.Forms.TextBox
+  Friend WithEvents lblImieNazwisko As System.Windows.Forms.Label
+  Friend WithEvents lblMiejscowosc As System.Windows.Forms.Label
+  Public WithEvents cmdOK As System.Windows.Forms.Button
+  Public WithEvents cmdUsun As System.Windows.Forms.Button
+  Public WithEvents cmdZapisz As System.Windows.Forms.Button
+  Public WithEvents cmdNowy As System.Windows.Forms.Button
+  Public WithEvents cmdWyjscie As System.Windows.Forms.Button
+  Public WithEvents lblData As System.Windows.Forms.Label
+  Public WithEvents lblCzas As System.Windows.Forms.Label
+  Public WithEvents cboSpisy As System.Windows.Forms.ComboBox
+  Public WithEvents cboOsoby As System.Windows.Forms.ComboBox
+  Public WithEvents cboProjekt As System.Windows.Forms.ComboBox
+  Friend WithEvents lblPlaneta3 As System.Windows.Forms.Label
+  Friend WithEvents lblPlaneta8 As System.Windows.Forms.Label
+  Friend WithEvents lblPlaneta4 As System.Windows.Forms.Label
+  Friend WithEvents lblPlaneta7 As System.Windows.Forms.Label
+  Friend WithEvents lblPlaneta5 As System.Windows.Forms.Label
+  Friend WithEvents lblPlaneta2 As System.Windows.Forms.Label
+  Friend WithEvents lblPlaneta1 As System.Windows.Forms.Label
+  Friend WithEvents lblPlaneta11 As System.Windows.Forms.CheckBox
+  Friend WithEvents lblPlaneta10 As System.Windows.Forms.CheckBox
+  Friend WithEvents lblPlaneta9 As System.Windows.Forms.CheckBox
+  Friend WithEvents lblPlaneta12 As System.Windows.Forms.CheckBox
+  Friend WithEvents lblPlaneta6 As System.Windows.Forms.CheckBox
+  Friend WithEvents lbl172m As System.Windows.Forms.Label
+  Friend WithEvents txtRok As System.Windows.Forms.NumericUpDown
+  Friend WithEvents fraDomy As System.Windows.Forms.GroupBox
+  Friend WithEvents lbl4 As System.Windows.Forms.Label
+  Friend WithEvents lbl12 As System.Windows.Forms.Label
+  Friend WithEvents lbl10 As System.Windows.Forms.Label
+  Friend WithEvents lbl9 As System.Windows.Forms.Label
+  Friend WithEvents lbl8 As System.Windows.Forms.Label
+  Friend WithEvents lbl3 As System.Windows.Forms.Label
+  Friend WithEvents lbl7 As System.Windows.Forms.Label
+  Friend WithEvents lbl6 As System.Windows.Forms.Label
+  Friend WithEvents lbl11 As System.Windows.Forms.Label
+  Friend WithEvents lbl5 As System.Windows.Forms.Label
+  Friend WithEvents lbl2 As System.Windows.Forms.Label
+  Friend WithEvents lbl1 As System.Windows.Forms.Label
+  Friend WithEvents chkDomy As System.Windows.Forms.CheckBox
+  Friend WithEvents lst1s As System.Windows.Forms.DomainUpDown
+  Friend WithEvents lst1z As System.Windows.Forms.DomainUpDown
+  Friend WithEvents lst1m As System.Windows.Forms.DomainUpDown
+  Friend WithEvents lst2z As System.Windows.Forms.DomainUpDown
+  Friend WithEvents lst2m As System.Windows.Forms.DomainUpDown
+  Friend WithEvents lst2s As System.Windows.Forms.DomainUpDown
+  Friend WithEvents lst7s As System.Windows.Forms.DomainUpDown
+End Class

@@ -1,0 +1,51 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Friend Partial Class frmProjekt
+    Inherits System.Windows.Forms.Form
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    Friend WithEvents txtSekundy As System.Windows.Forms.DomainUpDown
+
+    ''' <summary>
+    ''' A Byte holds only 0 to 255. Unless integer overflow checks are switched off for the project,
+    ''' a result outside that range throws OverflowException.
+    ''' </summary>
+    Private projektWczyt As Byte
+    ''' <summary>
+    ''' A Short holds -32768 to 32767, so a record number above 32767 overflows.
+    ''' </summary>
+    Private comboRecord As Short
+    ''' <summary>
+    ''' da and de start as Nothing. They must be allocated with ReDim or assigned before any element
+    ''' is read or written, or a NullReferenceException follows.
+    ''' </summary>
+    Private da() As Short
+    Private de() As Short
+    ''' <summary>
+    ''' In VB.NET one As clause types every name in its list. k1 and obecnyRecord are both Short,
+    ''' x0, y0 and z0 are all Double, and num, osobaSpis and zz are all String.
+    ''' </summary>
+    Private k1, obecnyRecord As Short
+    ''' <summary>
+    ''' These start at 0 until code assigns them.
+    ''' </summary>
+    Private x0, y0, z0 As Double
+    Private num, osobaSpis, zz As String
+    ''' <summary>
+    ''' The Boolean fields start False until code sets them.
+    ''' </summary>
+    Private blokuj As Boolean
+    Private skalaFormy As Boolean
+    Private wejscie As Boolean
+    ''' <summary>
+    ''' The karta arrays are Nothing until assigned, like da and de. kartaF holds Single values and
+    ''' the other four hold Integer.
+    ''' </summary>
+    Private kartaL As Integer()
+    Private kartaW As Integer()
+    Private kartaT As Integer()
+    Private kartaH As Integer()
+    Private kartaF As Single()
+
+End Class
