@@ -11,31 +11,31 @@ Partial Public Class frmLupa
 			If Trim(daneImie) = "Relacja" Then
 				lupPrint(Trim(UCase(daneImie)), graph)
 				zmienOsobe(osobaA1)
-			ElseIf Right(daneImie, 10) = "planetarny" Or daneImie = "Faza Księżyca" Or Left(daneImie, 9) = "Zaćmienie" _
-					Or Left(daneImie, 9) = "Solariusz" Or Left(daneImie, 9) = "Lunariusz" Or Left(daneImie, 12) = "Planetariusz" _
-					Or Left(daneImie, 18) = "Progresje prymarne" Or Left(daneImie, 7) = "Persona" Or daneImie = "Horoskop efemerydalny" _
-					Or Left(daneImie, 5) = "Węzły" Or daneImie = "Poczęcie" Then
+			ElseIf Strings.Right(daneImie, 10) = "planetarny" Or daneImie = "Faza Księżyca" Or Strings.Left(daneImie, 9) = "Zaćmienie" _
+					Or Strings.Left(daneImie, 9) = "Solariusz" Or Strings.Left(daneImie, 9) = "Lunariusz" Or Strings.Left(daneImie, 12) = "Planetariusz" _
+					Or Strings.Left(daneImie, 18) = "Progresje prymarne" Or Strings.Left(daneImie, 7) = "Persona" Or daneImie = "Horoskop efemerydalny" _
+					Or Strings.Left(daneImie, 5) = "Węzły" Or daneImie = "Poczęcie" Then
 				lupPrint(Trim(UCase(daneImie)), graph)
-				If Left(daneImie, 9) = "Solariusz" Then lupPrint(Space(2) & komentarz, graph)
-			ElseIf Left(daneImie, 9) = "Progresje" Then
+				If Strings.Left(daneImie, 9) = "Solariusz" Then lupPrint(Space(2) & komentarz, graph)
+			ElseIf Strings.Left(daneImie, 9) = "Progresje" Then
 				' "Progresje prymarne" is caught by the branch above, so only secondary and
 				' tertiary titles print here. If the last character is none of T, N, S, A or R,
 				' kluczSekTer keeps its previous value.
-				If Right(Trim(daneImie), 1) = "T" Then
+				If Strings.Right(Trim(daneImie), 1) = "T" Then
 					kluczSekTer = "Time"
-				ElseIf Right(Trim(daneImie), 1) = "N" Then
+				ElseIf Strings.Right(Trim(daneImie), 1) = "N" Then
 					kluczSekTer = "Naibod"
-				ElseIf Right(Trim(daneImie), 1) = "S" Then
+				ElseIf Strings.Right(Trim(daneImie), 1) = "S" Then
 					kluczSekTer = "Solar"
-				ElseIf Right(Trim(daneImie), 1) = "A" Then
+				ElseIf Strings.Right(Trim(daneImie), 1) = "A" Then
 					kluczSekTer = "ArcRA"
-				ElseIf Right(Trim(daneImie), 1) = "R" Then
+				ElseIf Strings.Right(Trim(daneImie), 1) = "R" Then
 					kluczSekTer = "RAMC361"
 				End If
-				If Left(daneImie, 20) = "Progresje sekundarne" Then
-					lupPrint(UCase(Left(daneImie, 20)) & "  klucz " & kluczSekTer, graph)
-				ElseIf Left(daneImie, 19) = "Progresje tercjarne" Then
-					lupPrint(UCase(Left(daneImie, 19)) & "  klucz " & kluczSekTer, graph)
+				If Strings.Left(daneImie, 20) = "Progresje sekundarne" Then
+					lupPrint(UCase(Strings.Left(daneImie, 20)) & "  klucz " & kluczSekTer, graph)
+				ElseIf Strings.Left(daneImie, 19) = "Progresje tercjarne" Then
+					lupPrint(UCase(Strings.Left(daneImie, 19)) & "  klucz " & kluczSekTer, graph)
 				End If
 			ElseIf odkryj = "doradixu" And lw = "r" And aw = "l" Then
 				lupPrint("HOROSKOP RELOKACYJNY DO RADIXU", graph)
@@ -349,44 +349,44 @@ Partial Public Class frmLupa
 		lupLocate(wiersz + 3.7, 1)
 		' The Left(…, 10) test covers both "planetoidy" and "planetoidyTran".
 		If horoskop = "radix" Or horoskop = "horefemer" Or horoskop = "horarna" Or horoskop = "mundoskop" Or lw = "w" _
-			Or (lw = "r" And daneImie = "Węzły księżycowe") Or horoskop = "projekt" Or Left(horoskop, 10) = "planetoidy" Then
+			Or (lw = "r" And daneImie = "Węzły księżycowe") Or horoskop = "projekt" Or Strings.Left(horoskop, 10) = "planetoidy" Then
 			If (osoba1 <> "" And (Not horoskopbiezacy)) Or (horoskopbiezacy And horoskop = "radix") Then
-				If Left(osoba1, 18) = "Aspekt planetarny " Then
+				If Strings.Left(osoba1, 18) = "Aspekt planetarny " Then
 					' Each cut length equals the length of its prefix including the trailing space
 					' ("Aspekt planetarny " is 18). Changing a prefix text means changing its
 					' number too.
-					lupPrint(Right(osoba1, Len(osoba1) - 18), graph)
-				ElseIf Left(osoba1, 18) = "Ingres planetarny " Then
+					lupPrint(Strings.Right(osoba1, Len(osoba1) - 18), graph)
+				ElseIf Strings.Left(osoba1, 18) = "Ingres planetarny " Then
 					If horoskop = "mundoskop" Then
 						lupPrint(osoba1, graph)
 					Else
-						lupPrint(Right(osoba1, Len(osoba1) - 18), graph)
+						lupPrint(Strings.Right(osoba1, Len(osoba1) - 18), graph)
 					End If
-				ElseIf Left(osoba1, 19) = "Zaćmienie Księżyca " Then
-					lupPrint(Right(osoba1, Len(osoba1) - 19), graph)
-				ElseIf Left(osoba1, 17) = "Zaćmienie Słońca " Then
-					lupPrint(Right(osoba1, Len(osoba1) - 17), graph)
-				ElseIf Left(osoba1, 14) = "Faza Księżyca " Then
-					lupPrint(Right(osoba1, Len(osoba1) - 14), graph)
-				ElseIf Left(osoba1, 17) = "Węzły księżycowe " Then
-					lupPrint(Right(osoba1, Len(osoba1) - 17), graph)
-				ElseIf Left(osoba1, 19) = "Progresje prymarne " Then
-					lupPrint(Right(osoba1, Len(osoba1) - 19), graph)
-				ElseIf Left(osoba1, 13) = "Progresje sek" Then
+				ElseIf Strings.Left(osoba1, 19) = "Zaćmienie Księżyca " Then
+					lupPrint(Strings.Right(osoba1, Len(osoba1) - 19), graph)
+				ElseIf Strings.Left(osoba1, 17) = "Zaćmienie Słońca " Then
+					lupPrint(Strings.Right(osoba1, Len(osoba1) - 17), graph)
+				ElseIf Strings.Left(osoba1, 14) = "Faza Księżyca " Then
+					lupPrint(Strings.Right(osoba1, Len(osoba1) - 14), graph)
+				ElseIf Strings.Left(osoba1, 17) = "Węzły księżycowe " Then
+					lupPrint(Strings.Right(osoba1, Len(osoba1) - 17), graph)
+				ElseIf Strings.Left(osoba1, 19) = "Progresje prymarne " Then
+					lupPrint(Strings.Right(osoba1, Len(osoba1) - 19), graph)
+				ElseIf Strings.Left(osoba1, 13) = "Progresje sek" Then
 					' CShort(True) is -1 in VB, so when spb = 0 the cut grows from 14 to 25
 					' characters. For a 40-character osoba1 that leaves the last 15 characters
 					' instead of 26.
-					lupPrint(Right(osoba1, Len(osoba1) - 14 + 11 * CShort(spb = 0)), graph)
+					lupPrint(Strings.Right(osoba1, Len(osoba1) - 14 + 11 * CShort(spb = 0)), graph)
 					' The tail of komentarz is normalised to 24 characters: dd at 1-2, month at
 					' 4-5, year at 7-10, hour at 13-14, minute at 16-17, seconds at 19-20. If the
 					' 10th character from the end is a colon, seconds are already present.
 					' Otherwise the first 17 of the last 21 characters get ":00 GMT" appended.
 					' CInt below throws if any of these slots is not numeric.
-					If Mid(Right(komentarz, 10), 1, 1) = ":" Then
-						databiez = Right(komentarz, 24)
+					If Mid(Strings.Right(komentarz, 10), 1, 1) = ":" Then
+						databiez = Strings.Right(komentarz, 24)
 					Else
-						databiez = Right(komentarz, 21)
-						databiez = Left(databiez, 17) & ":00 GMT"
+						databiez = Strings.Right(komentarz, 21)
+						databiez = Strings.Left(databiez, 17) & ":00 GMT"
 					End If
 					' These globals are overwritten here, and the weekday lookup further down
 					' reads the new y, m and d.
@@ -399,15 +399,15 @@ Partial Public Class frmLupa
 					' The parsed moment carries a GMT suffix, so the zone code is set to "0" to
 					' match it.
 					sc = "0"
-				ElseIf Left(osoba1, 13) = "Progresje ter" Then
+				ElseIf Strings.Left(osoba1, 13) = "Progresje ter" Then
 					' Same parsing as the secondary branch above; a change to the date layout must
 					' be made in both.
-					lupPrint(Right(osoba1, Len(osoba1) - 14 + 11 * CShort(spb = 0)), graph)
-					If Mid(Right(komentarz, 10), 1, 1) = ":" Then
-						databiez = Right(komentarz, 24)
+					lupPrint(Strings.Right(osoba1, Len(osoba1) - 14 + 11 * CShort(spb = 0)), graph)
+					If Mid(Strings.Right(komentarz, 10), 1, 1) = ":" Then
+						databiez = Strings.Right(komentarz, 24)
 					Else
-						databiez = Right(komentarz, 21)
-						databiez = Left(databiez, 17) & ":00 GMT"
+						databiez = Strings.Right(komentarz, 21)
+						databiez = Strings.Left(databiez, 17) & ":00 GMT"
 					End If
 					y = CInt(Mid(databiez, 7, 4))
 					m = CInt(Mid(databiez, 4, 2))
@@ -416,17 +416,17 @@ Partial Public Class frmLupa
 					f = CInt(Mid(databiez, 16, 2))
 					skd = CInt(Mid(databiez, 19, 2))
 					sc = "0"
-				ElseIf Left(osoba1, 9) = "Solariusz" Or Left(osoba1, 9) = "Lunariusz" _
-						Or Left(osoba1, 12) = "Planetariusz" Or Left(osoba1, 7) = "Persona" Or Left(osoba1, 5) = "Węzły" Then
+				ElseIf Strings.Left(osoba1, 9) = "Solariusz" Or Strings.Left(osoba1, 9) = "Lunariusz" _
+						Or Strings.Left(osoba1, 12) = "Planetariusz" Or Strings.Left(osoba1, 7) = "Persona" Or Strings.Left(osoba1, 5) = "Węzły" Then
 					If spb = 0 Then
 						' This drops daneImie plus one separator character, so osoba1 must begin
 						' with daneImie. If osoba1 is shorter than Len(daneImie) + 1, Right gets a
 						' negative length and throws.
-						lupPrint(Right(osoba1, Len(osoba1) - Len(daneImie) - 1), graph)
+						lupPrint(Strings.Right(osoba1, Len(osoba1) - Len(daneImie) - 1), graph)
 					Else
 						lupPrint(Trim(daneNazwisko), graph)
 					End If
-				ElseIf Left(daneImie, 8) = "Poczęcie" Then
+				ElseIf Strings.Left(daneImie, 8) = "Poczęcie" Then
 					lupPrint(daneNazwisko, graph)
 					zmienOsobe(osobaA1pam)
 				Else
@@ -468,7 +468,7 @@ Partial Public Class frmLupa
 			lupLocate(wiersz + 2.5, 1)
 			lupPrint(osoba3, graph)
 			lupLocate(wiersz + 3.5, 1)
-			If Right(horoskop, 3) = "Tra" Then
+			If Strings.Right(horoskop, 3) = "Tra" Then
 				lupPrint(osobaA1, graph)
 				lupLocate(wiersz + 2.5, 1)
 				lupPrint(Space(7) & " & ", graph)
@@ -577,7 +577,7 @@ Partial Public Class frmLupa
 				Else
 					lupStrefa(graph)
 				End If
-			ElseIf Left(horoskop, 7) = "kontakt" Then
+			ElseIf Strings.Left(horoskop, 7) = "kontakt" Then
 				If horoskopbiezacy Then
 					lupPrint(daneNazwisko, graph)
 				Else
@@ -599,7 +599,7 @@ Partial Public Class frmLupa
 				If horoskopbiezacy Then
 					' Drops the first 7 characters, so osobaA1 must have at least 7 or Right
 					' throws.
-					lupPrint(Right(osobaA1, Len(osobaA1) - 7), graph)
+					lupPrint(Strings.Right(osobaA1, Len(osobaA1) - 7), graph)
 					lupLocate(wiersz + 2.5, 1)
 					lupPrint(Space(7) & "&", graph)
 					lupLocate(wiersz + 2.5, 1)
@@ -615,7 +615,7 @@ Partial Public Class frmLupa
 					lupLocate(wiersz + 2.5, 1)
 					lupPrint(mt, graph)
 				End If
-			ElseIf Left(horoskop, 7) = "partner" Then
+			ElseIf Strings.Left(horoskop, 7) = "partner" Then
 				lupPrint(osobaA1, graph)
 				lupLocate(wiersz + 2.5, 1)
 				lupPrint(Space(7) & "&", graph)

@@ -3,7 +3,6 @@ Imports System.Drawing.Imaging
 Imports System.Drawing.Drawing2D
 Imports System.Runtime.InteropServices
 Imports System.Math
-Imports System.String
 Imports System.Reflection
 Imports System.Type
 

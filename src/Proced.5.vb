@@ -145,6 +145,7 @@ Partial Module Proced
         wloz = False
     End Sub
     Public Sub aspkont()
+        Dim p As Short
         ' Current values move to the previous-state arrays before they are overwritten, and avrad
         ' is cleared before it is recomputed.
         For p = 1 To 20

@@ -578,7 +578,7 @@ Partial Module Proced
                 prostokat = New Rectangle(x - r, _
                              y - r, CInt(2 * r), CInt(2 * r))
 
-                graph.DrawArc(kolor, prostokat, xd - cumuAngle - 30 * breakPoint, k)
+                graph.DrawArc(kolor, prostokat, CSng(xd - cumuAngle - 30 * breakPoint), k)
             Next
 
         Next

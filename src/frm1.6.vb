@@ -41,8 +41,8 @@ Partial Public Class frm1
                 If Math.Abs(krok) = 1 Then
                     jeddyr = "rok"
                 Else
-                    If Right(Str(Math.Abs(krok)), 1) = "2" Or Right(Str(Math.Abs(krok)), 1) = "3" Or
-                            Right(Str(Math.Abs(krok)), 1) = "4" Then
+                    If Strings.Right(Str(Math.Abs(krok)), 1) = "2" Or Strings.Right(Str(Math.Abs(krok)), 1) = "3" Or
+                            Strings.Right(Str(Math.Abs(krok)), 1) = "4" Then
                         jeddyr = "lata"
                     Else : jeddyr = "lat"
                     End If
@@ -93,9 +93,9 @@ Partial Public Class frm1
                     ' positive number, so Right(..., 1) is the last digit. A step of 1 gives
                     ' "rok", a last digit of 2, 3 or 4 gives "lata", and any other gives "lat".
                     ' For example 3 gives "lata", 5 gives "lat" and 10 gives "lat".
-                    If Right(Str(Math.Abs(krokdyr)), 1) = "2" Or
-                    Right(Str(Math.Abs(krokdyr)), 1) = "3" Or
-                    Right(Str(Math.Abs(krokdyr)), 1) = "4" Then
+                    If Strings.Right(Str(Math.Abs(krokdyr)), 1) = "2" Or
+                    Strings.Right(Str(Math.Abs(krokdyr)), 1) = "3" Or
+                    Strings.Right(Str(Math.Abs(krokdyr)), 1) = "4" Then
                         jeddyr = "lata"
                     Else : jeddyr = "lat"
                     End If
@@ -127,8 +127,8 @@ Partial Public Class frm1
                 If Math.Abs(kroksol) = 1 Then
                     jedsol = "rok"
                 Else
-                    If Right(Str(Math.Abs(kroksol)), 1) = "2" Or Right(Str(Math.Abs(kroksol)), 1) = "3" Or
-                        Right(Str(Math.Abs(kroksol)), 1) = "4" Then
+                    If Strings.Right(Str(Math.Abs(kroksol)), 1) = "2" Or Strings.Right(Str(Math.Abs(kroksol)), 1) = "3" Or
+                        Strings.Right(Str(Math.Abs(kroksol)), 1) = "4" Then
                         jedsol = "lata"
                     Else : jedsol = "lat"
                     End If
@@ -172,9 +172,9 @@ Partial Public Class frm1
                 ' Same Polish plural rule as the first branch, based on the last digit of kroksol.
                 If Math.Abs(kroksol) = 1 Then : jedsol = "rok"
                 Else
-                    If Right(Str(Math.Abs(kroksol)), 1) = "2" Or
-                    Right(Str(Math.Abs(kroksol)), 1) = "3" Or
-                    Right(Str(Math.Abs(kroksol)), 1) = "4" Then
+                    If Strings.Right(Str(Math.Abs(kroksol)), 1) = "2" Or
+                    Strings.Right(Str(Math.Abs(kroksol)), 1) = "3" Or
+                    Strings.Right(Str(Math.Abs(kroksol)), 1) = "4" Then
                         jedsol = "lata"
                     Else : jedsol = "lat"
                     End If
@@ -187,7 +187,7 @@ Partial Public Class frm1
             krok = kroksol : jedn = jednsol : jed = jedsol
             frmAstrolog.mnuKrok.Text = "Krok: " & Trim(krok.ToString) & " " & jed
             ' =================================================
-        ElseIf Left(horoskop, 5) = "progr" Or horoskop = "partnerProg" Then
+        ElseIf Strings.Left(horoskop, 5) = "progr" Or horoskop = "partnerProg" Then
 
             If k = 32 Then                                                            'SPACE
                 e.Handled = True                                                            ' <--- to blokuje bipa systemowego
@@ -203,8 +203,8 @@ Partial Public Class frm1
                 If Math.Abs(krokpro) = 1 Then
                     jedpro = "rok"
                 Else
-                    If Right(Str(Math.Abs(krokpro)), 1) = "2" Or Right(Str(Math.Abs(krokpro)), 1) = "3" Or
-                        Right(Str(Math.Abs(krokpro)), 1) = "4" Then
+                    If Strings.Right(Str(Math.Abs(krokpro)), 1) = "2" Or Strings.Right(Str(Math.Abs(krokpro)), 1) = "3" Or
+                        Strings.Right(Str(Math.Abs(krokpro)), 1) = "4" Then
                         jedpro = "lata"
                     Else : jedpro = "lat"
                     End If
@@ -245,8 +245,8 @@ Partial Public Class frm1
                 ' Same Polish plural rule, based on the last digit of krokpro.
                 If Math.Abs(krokpro) = 1 Then : jedpro = "rok"
                 Else
-                    If Right(Str(Math.Abs(krokpro)), 1) = "2" Or Right(Str(Math.Abs(krokpro)), 1) = "3" Or
-                        Right(Str(Math.Abs(krokpro)), 1) = "4" Then
+                    If Strings.Right(Str(Math.Abs(krokpro)), 1) = "2" Or Strings.Right(Str(Math.Abs(krokpro)), 1) = "3" Or
+                        Strings.Right(Str(Math.Abs(krokpro)), 1) = "4" Then
                         jedpro = "lata"
                     Else : jedpro = "lat"
                     End If
@@ -276,8 +276,8 @@ Partial Public Class frm1
                 If Math.Abs(kroksfe) = 1 Then
                     jedsfe = "rok"
                 Else
-                    If Right(Str(Math.Abs(kroksfe)), 1) = "2" Or Right(Str(Math.Abs(kroksfe)), 1) = "3" Or
-                        Right(Str(Math.Abs(kroksfe)), 1) = "4" Then
+                    If Strings.Right(Str(Math.Abs(kroksfe)), 1) = "2" Or Strings.Right(Str(Math.Abs(kroksfe)), 1) = "3" Or
+                        Strings.Right(Str(Math.Abs(kroksfe)), 1) = "4" Then
                         jedsfe = "lata"
                     Else : jedsfe = "lat"
                     End If
@@ -323,9 +323,9 @@ Partial Public Class frm1
                 ' Same Polish plural rule, based on the last digit of kroksfe.
                 If Math.Abs(kroksfe) = 1 Then : jedsfe = "rok"
                 Else
-                    If Right(Str(Math.Abs(kroksfe)), 1) = "2" Or
-                    Right(Str(Math.Abs(kroksfe)), 1) = "3" Or
-                    Right(Str(Math.Abs(kroksfe)), 1) = "4" Then
+                    If Strings.Right(Str(Math.Abs(kroksfe)), 1) = "2" Or
+                    Strings.Right(Str(Math.Abs(kroksfe)), 1) = "3" Or
+                    Strings.Right(Str(Math.Abs(kroksfe)), 1) = "4" Then
                         jedsfe = "lata"
                     Else : jedsfe = "lat"
                     End If
@@ -353,8 +353,8 @@ Partial Public Class frm1
                 If Math.Abs(kroktra) = 1 Then
                     jedtra = "rok"
                 Else
-                    If Right(Str(Math.Abs(kroktra)), 1) = "2" Or Right(Str(Math.Abs(kroktra)), 1) = "3" Or
-                        Right(Str(Math.Abs(kroktra)), 1) = "4" Then
+                    If Strings.Right(Str(Math.Abs(kroktra)), 1) = "2" Or Strings.Right(Str(Math.Abs(kroktra)), 1) = "3" Or
+                        Strings.Right(Str(Math.Abs(kroktra)), 1) = "4" Then
                         jedtra = "lata"
                     Else : jedtra = "lat"
                     End If
@@ -398,9 +398,9 @@ Partial Public Class frm1
                 ' Same Polish plural rule, based on the last digit of kroktra.
                 If Math.Abs(kroktra) = 1 Then : jedtra = "rok"
                 Else
-                    If Right(Str(Math.Abs(kroktra)), 1) = "2" Or
-                    Right(Str(Math.Abs(kroktra)), 1) = "3" Or
-                    Right(Str(Math.Abs(kroktra)), 1) = "4" Then
+                    If Strings.Right(Str(Math.Abs(kroktra)), 1) = "2" Or
+                    Strings.Right(Str(Math.Abs(kroktra)), 1) = "3" Or
+                    Strings.Right(Str(Math.Abs(kroktra)), 1) = "4" Then
                         jedtra = "lata"
                     Else : jedtra = "lat"
                     End If

@@ -20,7 +20,7 @@ Partial Public Class frmAstrolog
         End If
     End Sub
 
-    Private Sub Timer1_Tick(sender As Object, e As EventArgs)
+    Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
         If wyrazOpa = "meta" Then
             menuAstrolog1.Enabled = False
             menuAstrolog2.Enabled = False
@@ -55,7 +55,7 @@ Partial Public Class frmAstrolog
                         Exit Sub
                     ElseIf horoskop = "gwiazdyPrecesja" Then
                         Exit Sub
-                    ElseIf Left(horoskop, 9) = "krysztaly" Then
+                    ElseIf Strings.Left(horoskop, 9) = "krysztaly" Then
                         frmLeonowe.obliczAspekty()
                         Exit Sub
                     ElseIf horoskop = "wieleplanet" Then
@@ -66,7 +66,7 @@ Partial Public Class frmAstrolog
                     ElseIf horoskop = "figuryTranzyt" Or horoskop = "figuryEfem" Then
                         frmFigury.obliczFigury()
                         Exit Sub
-                    ElseIf Left(horoskop, 9) = "kalendarz" Then
+                    ElseIf Strings.Left(horoskop, 9) = "kalendarz" Then
                         frmKalendarz.ObliczKalendarz()
                         Exit Sub
                     ElseIf horoskop = "pusty" Then

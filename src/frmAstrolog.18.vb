@@ -71,7 +71,7 @@ Partial Public Class frmAstrolog
         Refresh()
     End Sub
 
-    Private Sub Panel1_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs)
+    Private Sub Panel1_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Panel1.Paint
         ' Scales are relative to a 990x642 base layout after removing 20 and 101 pixels of window
         ' edges. For example, a window of 1010x743 gives skalaX = skalaY = 1, so everything is
         ' drawn at the listed coordinates.
@@ -90,7 +90,7 @@ Partial Public Class frmAstrolog
         End If
     End Sub
 
-    Private Sub Timer2_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Timer2_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer2.Tick
         skalaY = (Height - 101) / 642
         skalaX = (Width - 20) / 990
         If animek Then

@@ -406,7 +406,7 @@ Zawalce:
     ''' This is a one-shot delay. Timer2 restarts only when the main menu is showing and animation
     ''' is on.
     ''' </summary>
-    Private Sub Timer3_Tick(sender As System.Object, e As System.EventArgs)
+    Private Sub Timer3_Tick(sender As System.Object, e As System.EventArgs) Handles Timer3.Tick
         Timer3.Stop()
         If horoskop = "menu" AndAlso animek Then Timer2.Start()
     End Sub

@@ -9,9 +9,6 @@ Partial Public Class frmAstrolog
     Inherits System.Windows.Forms.Form
 
     ' https://stackoverflow.com/questions/63903785/using-vb-net-get-the-screen-resolution-percentage-and-windows-size-percentage
-    <System.Runtime.InteropServices.DllImport("gdi32.dll")>
-    Private Shared Function GetDeviceCaps(ByVal hdc As IntPtr, ByVal nIndex As Integer) As Integer
-    End Function
 
     Public Shared Function DefaultPrintername() As String
         Dim drukarka As PrinterSettings = New PrinterSettings

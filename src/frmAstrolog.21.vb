@@ -312,8 +312,8 @@ Partial Public Class frmAstrolog
                             ' gw0 keeps names of up to 5 and cuts longer ones to 4. A 10-letter
                             ' name becomes 8 and 4 characters; a 5-letter name stays whole in
                             ' both.
-                            If Len(gwLupa(gwnr)) > 9 Then gwLupa(gwnr) = Left(gw0(gwnr), 8)
-                            If Len(gw0(gwnr)) > 5 Then gw0(gwnr) = Left(gw0(gwnr), 4)
+                            If Len(gwLupa(gwnr)) > 9 Then gwLupa(gwnr) = Strings.Left(gw0(gwnr), 8)
+                            If Len(gw0(gwnr)) > 5 Then gw0(gwnr) = Strings.Left(gw0(gwnr), 4)
                             gwiazda(gwnr) = True
                             ' A number repeated in the file is counted again, so lp can exceed the
                             ' number of distinct stars.

@@ -99,7 +99,7 @@ Partial Public Class frmAstrolog
                 If .SaveFileDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
                     ' The case-sensitive 3-character check means any name not ending in lowercase
                     ' "png", including ".PNG", is saved as BMP.
-                    If Right(.SaveFileDialog1.FileName, 3) = "png" Then
+                    If Strings.Right(.SaveFileDialog1.FileName, 3) = "png" Then
                         Obraz.Save(.SaveFileDialog1.FileName, System.Drawing.Imaging.ImageFormat.Png)
                     Else
                         Obraz.Save(.SaveFileDialog1.FileName, System.Drawing.Imaging.ImageFormat.Bmp)
@@ -132,7 +132,7 @@ Partial Public Class frmAstrolog
                     Dim Obraz As Bitmap = GetDecoratedFormImage()
 
                     ' Here BMP is the default; any other ending is saved as PNG.
-                    If Right(.SaveFileDialog1.FileName, 3) = "bmp" Then
+                    If Strings.Right(.SaveFileDialog1.FileName, 3) = "bmp" Then
                         Obraz.Save(.SaveFileDialog1.FileName, System.Drawing.Imaging.ImageFormat.Bmp)
                     Else
                         Obraz.Save(.SaveFileDialog1.FileName, System.Drawing.Imaging.ImageFormat.Png)
@@ -203,7 +203,7 @@ Partial Public Class frmAstrolog
                         If .SaveFileDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
                             Dim Obraz As Bitmap = GetDecoratedFormImage()
 
-                            If Right(.SaveFileDialog1.FileName, 3) = "bmp" Then
+                            If Strings.Right(.SaveFileDialog1.FileName, 3) = "bmp" Then
                                 Obraz.Save(.SaveFileDialog1.FileName, System.Drawing.Imaging.ImageFormat.Bmp)
                             Else
                                 Obraz.Save(.SaveFileDialog1.FileName, System.Drawing.Imaging.ImageFormat.Png)

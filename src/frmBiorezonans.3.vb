@@ -193,7 +193,7 @@ Partial Public Class frmBiorezonans
                 For t = 1 To k
                     If Val(hexagram) < Val(Mid(hexagramy, 2 * t - 1, 2)) Then
                         If t = 1 Then : hexagramy = hexagram + hexagramy
-                        Else : hexagramy = Left(hexagramy, 2 * (t - 1)) & hexagram & Right(hexagramy, Len(hexagramy) - 2 * (t - 1))
+                        Else : hexagramy = Strings.Left(hexagramy, 2 * (t - 1)) & hexagram & Strings.Right(hexagramy, Len(hexagramy) - 2 * (t - 1))
                         End If
                         ' Birth rows (k < 20) colour green and design rows (k >= 20) red. Gates
                         ' 10, 20, 34 and 57 have second labels that get the same colour.

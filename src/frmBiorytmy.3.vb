@@ -278,11 +278,11 @@ Partial Public Class frmBiorytmy
             nom = False
             ' The item text must end in "[number]" with at most five digits. For example, "Ab
             ' [123]" gives "b [123]", then "b [123", then "[123", and CurrentRecord "123".
-            num = Mid(Right(cboOsoby.Text, 7), 1, 6)
-            Do While Left(num, 1) <> "["
-                num = Right(num, Len(num) - 1)
+            num = Mid(Strings.Right(cboOsoby.Text, 7), 1, 6)
+            Do While Strings.Left(num, 1) <> "["
+                num = Strings.Right(num, Len(num) - 1)
             Loop
-            CurrentRecord = Right(num, Len(num) - 1)
+            CurrentRecord = Strings.Right(num, Len(num) - 1)
             FileGet(BazaNum, objO, CurrentRecord)
             Osoby = objO
             txtNazwisko.Text = Trim(Osoby.nazwisko)

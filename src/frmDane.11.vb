@@ -33,20 +33,20 @@ Partial Friend Class frmDane
             ' The item text ends with the record number in brackets, e.g. "... [123]". Right 7
             ' gives "n [123]" and Mid 1,6 gives "n [123"; the loop then strips up to "[", leaving
             ' "123". Only numbers of up to five digits fit.
-            num = Mid(Right(cboOsoby.Text, 7), 1, 6)
+            num = Mid(Strings.Right(cboOsoby.Text, 7), 1, 6)
 
-            If Trim(num) = vbNullString Or Left(Trim(cboOsoby.Text), 1) = "." Then
+            If Trim(num) = vbNullString Or Strings.Left(Trim(cboOsoby.Text), 1) = "." Then
                 MsgBox("Spis " & spistemat(0) & " wymaga sprawdzenia i korekty" & vbCrLf & "Uruchom opcję menu Sprawdzenie i korekta spisów", MsgBoxStyle.Exclamation, "Błąd pliku spisu tematycznego")
                 Exit Sub
             End If
 
             ' If no "[" is present, the string shrinks to empty, and Right with a negative length
             ' raises an error that ends the handler.
-            Do Until Left(num, 1) = "["
-                num = Right(num, Len(num) - 1)
+            Do Until Strings.Left(num, 1) = "["
+                num = Strings.Right(num, Len(num) - 1)
             Loop
 
-            CurrentRecord = Right(num, Len(num) - 1)
+            CurrentRecord = Strings.Right(num, Len(num) - 1)
 
             ' The record length 270 must stay equal to the one used when the list is opened in
             ' cboSpisy_SelectedIndexChanged.
@@ -71,38 +71,38 @@ Partial Friend Class frmDane
             End If
             ' For these chart kinds, nazwisko holds the kind and imie holds the detail. They are
             ' swapped so that txtImie shows the kind, which the prefix tests below rely on.
-            If Trim(Osoby.nazwisko) = "Ingres planetarny" Or Trim(Osoby.nazwisko) = "Aspekt planetarny" Or Trim(Osoby.nazwisko) = "Faza Księżyca" Or Trim(Left(Osoby.nazwisko, 9)) = "Zaćmienie" Or Trim(Left(Osoby.nazwisko, 7)) = "Relacja" Then
+            If Trim(Osoby.nazwisko) = "Ingres planetarny" Or Trim(Osoby.nazwisko) = "Aspekt planetarny" Or Trim(Osoby.nazwisko) = "Faza Księżyca" Or Trim(Strings.Left(Osoby.nazwisko, 9)) = "Zaćmienie" Or Trim(Strings.Left(Osoby.nazwisko, 7)) = "Relacja" Then
                 txtImie.Text = Trim(Osoby.nazwisko)
                 txtNazwisko.Text = Trim(Osoby.imie)
             Else
                 txtNazwisko.Text = Trim(Osoby.nazwisko)
                 txtImie.Text = Trim(Osoby.imie)
             End If
-            If Left(txtImie.Text, 7) = "Relacja" Or Left(txtImie.Text, 6) = "Aspekt" Or Left(txtImie.Text, 6) = "Ingres" Or Left(txtImie.Text, 4) = "Faza" Or Left(txtImie.Text, 9) = "Zaćmienie" Or Left(txtImie.Text, 9) = "Solariusz" Or Left(txtImie.Text, 9) = "Lunariusz" Or Left(txtImie.Text, 12) = "Planetariusz" Or Left(txtImie.Text, 9) = "Progresje" Or Left(txtImie.Text, 5) = "Węzły" Or Trim(txtImie.Text) = "Horoskop efemerydalny" Then
+            If Strings.Left(txtImie.Text, 7) = "Relacja" Or Strings.Left(txtImie.Text, 6) = "Aspekt" Or Strings.Left(txtImie.Text, 6) = "Ingres" Or Strings.Left(txtImie.Text, 4) = "Faza" Or Strings.Left(txtImie.Text, 9) = "Zaćmienie" Or Strings.Left(txtImie.Text, 9) = "Solariusz" Or Strings.Left(txtImie.Text, 9) = "Lunariusz" Or Strings.Left(txtImie.Text, 12) = "Planetariusz" Or Strings.Left(txtImie.Text, 9) = "Progresje" Or Strings.Left(txtImie.Text, 5) = "Węzły" Or Trim(txtImie.Text) = "Horoskop efemerydalny" Then
                 lblImie.Text = "horoskop"
                 lblNazwisko.Text = "ze spisu tematycznego"
             Else
                 lblImie.Text = "imię"
                 lblNazwisko.Text = "nazwisko"
             End If
-            chkZostaw.Visible = Left(txtImie.Text, 7) <> "Kontakt"
-            cmdCzasZegarowy.Visible = Left(txtImie.Text, 7) <> "Kontakt"
-            cmdCzasNieokreślony.Visible = Left(txtImie.Text, 7) <> "Kontakt"
-            chkKalendarz.Visible = Left(txtImie.Text, 7) <> "Kontakt"
-            lblData.Visible = Left(txtImie.Text, 7) <> "Kontakt"
-            lblCzas.Visible = Left(txtImie.Text, 7) <> "Kontakt"
-            lblStrefa.Visible = Left(txtImie.Text, 7) <> "Kontakt"
-            txtStrefa.Visible = Left(txtImie.Text, 7) <> "Kontakt"
-            txtCzasStrefowy.Visible = Left(txtImie.Text, 7) <> "Kontakt"
-            lblDzienTyg.Visible = Left(txtImie.Text, 7) <> "Kontakt"
-            chkGMT.Visible = Left(txtImie.Text, 7) <> "Kontakt"
-            Data.Visible = Left(txtImie.Text, 7) <> "Kontakt"
-            Czas.Visible = Left(txtImie.Text, 7) <> "Kontakt"
-            DzienTygodnia.Visible = Left(txtImie.Text, 7) <> "Kontakt"
-            lblData.Visible = Left(txtImie.Text, 7) <> "Kontakt"
-            lblPlec.Visible = Left(txtImie.Text, 7) <> "Kontakt"
-            txtPlec.Visible = Left(txtImie.Text, 7) <> "Kontakt"
-            If Left(txtImie.Text, 7) <> "Kontakt" Then
+            chkZostaw.Visible = Strings.Left(txtImie.Text, 7) <> "Kontakt"
+            cmdCzasZegarowy.Visible = Strings.Left(txtImie.Text, 7) <> "Kontakt"
+            cmdCzasNieokreślony.Visible = Strings.Left(txtImie.Text, 7) <> "Kontakt"
+            chkKalendarz.Visible = Strings.Left(txtImie.Text, 7) <> "Kontakt"
+            lblData.Visible = Strings.Left(txtImie.Text, 7) <> "Kontakt"
+            lblCzas.Visible = Strings.Left(txtImie.Text, 7) <> "Kontakt"
+            lblStrefa.Visible = Strings.Left(txtImie.Text, 7) <> "Kontakt"
+            txtStrefa.Visible = Strings.Left(txtImie.Text, 7) <> "Kontakt"
+            txtCzasStrefowy.Visible = Strings.Left(txtImie.Text, 7) <> "Kontakt"
+            lblDzienTyg.Visible = Strings.Left(txtImie.Text, 7) <> "Kontakt"
+            chkGMT.Visible = Strings.Left(txtImie.Text, 7) <> "Kontakt"
+            Data.Visible = Strings.Left(txtImie.Text, 7) <> "Kontakt"
+            Czas.Visible = Strings.Left(txtImie.Text, 7) <> "Kontakt"
+            DzienTygodnia.Visible = Strings.Left(txtImie.Text, 7) <> "Kontakt"
+            lblData.Visible = Strings.Left(txtImie.Text, 7) <> "Kontakt"
+            lblPlec.Visible = Strings.Left(txtImie.Text, 7) <> "Kontakt"
+            txtPlec.Visible = Strings.Left(txtImie.Text, 7) <> "Kontakt"
+            If Strings.Left(txtImie.Text, 7) <> "Kontakt" Then
                 txtPlec.Text = Trim(Osoby.plec)
                 ' Outside 1753–9998 the user is only warned; the date is still built below. A
                 ' value New Date rejects raises an error and leaves through the error jump.
@@ -144,7 +144,7 @@ Partial Friend Class frmDane
             txtStrefa.Text = sc
 
 
-            lblTablica.Visible = Left(txtImie.Text, 7) <> "Kontakt" And mpol = "p" And sc <> "m"
+            lblTablica.Visible = Strings.Left(txtImie.Text, 7) <> "Kontakt" And mpol = "p" And sc <> "m"
             txtTablica.Visible = nieradix <> "Kontakt" And mpol = "p" And sc <> "m"
 
             ' Decimal degrees with west negative, e.g. 21° 30' W gives -21.5. Latitude below uses
@@ -162,7 +162,7 @@ Partial Friend Class frmDane
 
             ' Arabic charts always use Alcabitius, whatever code is stored. An empty or unknown
             ' code falls back to Placidus.
-            If Left(horoskop, 8) = "arabskie" Or Trim(Osoby.sysdom) = "L" Then
+            If Strings.Left(horoskop, 8) = "arabskie" Or Trim(Osoby.sysdom) = "L" Then
                 cboDomy.Text = "Alcabitius"
             ElseIf Trim(Osoby.sysdom) = "B" Then
                 cboDomy.Text = "Bez domów"
@@ -376,7 +376,7 @@ nastepny:
         schowajMiasto()
         schowajOsobe()
         ' Arabic charts always start with Alcabitius houses.
-        If Left(horoskop, 8) = "arabskie" Then
+        If Strings.Left(horoskop, 8) = "arabskie" Then
             sd = "Alcabitius"
             cboDomy.Text = sd
         End If

@@ -15,7 +15,7 @@ Partial Friend Class frmDane
 
         ' Chart types that may only be drawn from Radix data. A type ending in "ariusz" covers the
         ' lunariusz case, and the Not clause lets a lunariusz over Solariusz data through.
-        If (horoskop = "wektor" Or horoskop = "profekcja" Or horoskop = "firdaria" Or horoskop = "antiscia" Or Right(horoskop, 6) = "ariusz" Or Left(horoskop, 6) = "harmon" Or Left(horoskop, 8) = "midpunkt" Or Left(horoskop, 10) = "planetoidy" Or horoskop = "węzły księżycowe" Or horoskop = "persona" Or horoskop = "poczęcie") And nieradixc <> "Radix" And Not (horoskop = "lunariusz" And nieradixc = "Solariusz") Then
+        If (horoskop = "wektor" Or horoskop = "profekcja" Or horoskop = "firdaria" Or horoskop = "antiscia" Or Strings.Right(horoskop, 6) = "ariusz" Or Strings.Left(horoskop, 6) = "harmon" Or Strings.Left(horoskop, 8) = "midpunkt" Or Strings.Left(horoskop, 10) = "planetoidy" Or horoskop = "węzły księżycowe" Or horoskop = "persona" Or horoskop = "poczęcie") And nieradixc <> "Radix" And Not (horoskop = "lunariusz" And nieradixc = "Solariusz") Then
             If horoskop = "lunariusz" Then
                 MsgBox("Lunariusz można wykonać jedynie do radixu lub solariusza (wg Johna Frawleya)", MsgBoxStyle.Exclamation, "Wprowadzanie danych horoskopowych z formularza danych")
             Else
@@ -23,15 +23,15 @@ Partial Friend Class frmDane
             End If
             Akcept = False
             Exit Sub
-        ElseIf (horoskop = "gwiazdy133" And nieradixc = "Kontakt") Or Left(nieradixc, 6) = "Wektor" Then
+        ElseIf (horoskop = "gwiazdy133" And nieradixc = "Kontakt") Or Strings.Left(nieradixc, 6) = "Wektor" Then
             MsgBox("Do horoskopów kontaktowych nie można wykreslić gwiazd stałych", MsgBoxStyle.Exclamation, "Wprowadzanie danych horoskopowych z formularza danych")
             Akcept = False
             Exit Sub
-        ElseIf (nieradixA = "" Or nieradixB = "") And (Left(horoskop, 7) = "kontakt" And horoskop <> "kontaktzegar" Or horoskop = "relacja") Then
+        ElseIf (nieradixA = "" Or nieradixB = "") And (Strings.Left(horoskop, 7) = "kontakt" And horoskop <> "kontaktzegar" Or horoskop = "relacja") Then
             MsgBox("Uzupełnij dane w pamięciach A i B", MsgBoxStyle.Exclamation, "Wprowadzanie danych horoskopowych z formularza danych")
             Akcept = False
             Exit Sub
-        ElseIf (nieradixA <> "Radix" Or nieradixB <> "Radix") And (Left(horoskop, 7) = "kontakt" And horoskop <> "kontaktzegar" Or horoskop = "relacja") Then
+        ElseIf (nieradixA <> "Radix" Or nieradixB <> "Radix") And (Strings.Left(horoskop, 7) = "kontakt" And horoskop <> "kontaktzegar" Or horoskop = "relacja") Then
             MsgBox("Horoskopy kontaktowe i relacyjne można wykonać jedynie do danych radixowych", MsgBoxStyle.Exclamation, "Wprowadzanie danych horoskopowych z formularza danych")
             Akcept = False
             Exit Sub
@@ -39,15 +39,15 @@ Partial Friend Class frmDane
             MsgBox("Jeżeli wybrałeś Odtworzenie horoskopu ze spisu bieżacego, musisz wybrać go ze spisu bieżącego, a nie tematycznego", MsgBoxStyle.Exclamation, "Wprowadzanie danych horoskopowych z formularza danych")
             Akcept = False
             Exit Sub
-        ElseIf spb = 0 And horoskop <> "partner" And Left(horoskop, 7) <> "kontakt" And horoskop <> "relacja" And horoskop <> "potrojny" And Left(horoskop, 4) = LCase(Left(txtImie.Text, 4)) Then
+        ElseIf spb = 0 And horoskop <> "partner" And Strings.Left(horoskop, 7) <> "kontakt" And horoskop <> "relacja" And horoskop <> "potrojny" And Strings.Left(horoskop, 4) = LCase(Strings.Left(txtImie.Text, 4)) Then
             MsgBox("Nie można zrobić horoskopu do samego siebie", MsgBoxStyle.Exclamation, "Wprowadzanie danych horoskopowych z formularza danych")
             Akcept = False
             Exit Sub
-        ElseIf txtKomentarz.Text = Nothing And (Left(txtImie.Text, 20) = "Progresje sekundarne" Or Left(txtImie.Text, 19) = "Progresje tercjarne") Then
+        ElseIf txtKomentarz.Text = Nothing And (Strings.Left(txtImie.Text, 20) = "Progresje sekundarne" Or Strings.Left(txtImie.Text, 19) = "Progresje tercjarne") Then
             MsgBox("Błąd zapisu danych progresywnych, brak przeliczonego czasu progresji, usuń rekord", MsgBoxStyle.Exclamation, "Wprowadzanie danych horoskopowych z formularza danych")
             Akcept = False
             Exit Sub
-        ElseIf lw = "r" And (Left(nieradixc, 7) = "Kontakt" Or Left(nieradixc, 6) = "Wektor") Then
+        ElseIf lw = "r" And (Strings.Left(nieradixc, 7) = "Kontakt" Or Strings.Left(nieradixc, 6) = "Wektor") Then
             MsgBox("Horoskopy kontaktowe i relacyjne ze spisu bieżącego mogą byc jedynie odtwarzane w ich własnym typie, a nie wykreślane i zapisywane w typie radixu", MsgBoxStyle.Exclamation, "Wprowadzanie danych horoskopowych z formularza danych")
             Akcept = False
             Exit Sub
@@ -68,11 +68,11 @@ Partial Friend Class frmDane
             MsgBox("Wybierz powtórnie z menu typ sporządzanego horoskopu", MsgBoxStyle.Exclamation, "Wprowadzanie danych horoskopowych z formularza danych")
             Akcept = False
             Exit Sub
-        ElseIf ctr < 4 And nieradixc <> "Projekt" And Left(nieradixc, 8) <> "Dyrekcje" And Left(nieradixc, 9) <> "Progresje" And Left(nieradixc, 7) <> "Kontakt" And (cboDomy.Text = "" Or txtStrefa.Text = "" Or txtMiasto.Text = "" Or txtPanstwo.Text = "" Or txtDlugStopien.Text = "" Or txtDlugMinuty.Text = "" Or txtWE.Text = "" Or txtSzerStopien.Text = "" Or txtSzerMinuty.Text = "" Or txtNS.Text = "") Then
+        ElseIf ctr < 4 And nieradixc <> "Projekt" And Strings.Left(nieradixc, 8) <> "Dyrekcje" And Strings.Left(nieradixc, 9) <> "Progresje" And Strings.Left(nieradixc, 7) <> "Kontakt" And (cboDomy.Text = "" Or txtStrefa.Text = "" Or txtMiasto.Text = "" Or txtPanstwo.Text = "" Or txtDlugStopien.Text = "" Or txtDlugMinuty.Text = "" Or txtWE.Text = "" Or txtSzerStopien.Text = "" Or txtSzerMinuty.Text = "" Or txtNS.Text = "") Then
             MsgBox("Nie wprowadzono wszystkich danych - uzupełnij dane", MsgBoxStyle.Exclamation, "Wprowadzanie danych horoskopowych z formularza danych")
             Akcept = False
             Exit Sub
-        ElseIf ctr = 3 And (Left(nieradixc, 8) = "Dyrekcje" Or Left(nieradixc, 9) = "Progresje") Then
+        ElseIf ctr = 3 And (Strings.Left(nieradixc, 8) = "Dyrekcje" Or Strings.Left(nieradixc, 9) = "Progresje") Then
         ElseIf ctr = 3 And (nieradixc = "Kontakt" Or nieradixc = "Relacja" Or nieradixc = "Wektor chwili" Or nieradixc = "Zegar kontaktowy") And txtMiasto.Text = "" Then
             MsgBox("Nie wprowadzono wszystkich danych - uzupełnij dane", MsgBoxStyle.Exclamation, "Wprowadzanie danych horoskopowych ze spisu bieżącego")
             Akcept = False
@@ -102,7 +102,7 @@ Partial Friend Class frmDane
             ' A radix chart with spb 0 is allowed only for the data types listed here. The
             ' "planetarny" suffix covers any type ending in it, and "ariusz" covers every type
             ' ending in it.
-            If horoskop = "radix" And spb = 0 And nieradixc <> "Radix" And Left(nieradixc, 7) <> "Persona" And nieradixc <> "Poczęcie" And nieradixc <> "Horoskop efemerydalny" And Left(nieradixc, 9) <> "Zaćmienie" And Right(nieradixc, 10) <> "planetarny" And Left(nieradixc, 4) <> "Faza" And Right(nieradixc, 6) <> "ariusz" And Left(nieradixc, 9) <> "Progresje" And Left(nieradixc, 5) <> "Węzły" And Left(nieradixc, 7) <> "Relacja" Then
+            If horoskop = "radix" And spb = 0 And nieradixc <> "Radix" And Strings.Left(nieradixc, 7) <> "Persona" And nieradixc <> "Poczęcie" And nieradixc <> "Horoskop efemerydalny" And Strings.Left(nieradixc, 9) <> "Zaćmienie" And Strings.Right(nieradixc, 10) <> "planetarny" And Strings.Left(nieradixc, 4) <> "Faza" And Strings.Right(nieradixc, 6) <> "ariusz" And Strings.Left(nieradixc, 9) <> "Progresje" And Strings.Left(nieradixc, 5) <> "Węzły" And Strings.Left(nieradixc, 7) <> "Relacja" Then
                 MsgBox("Horoskop radix może być wykonany tylko dla danych radixowych", MsgBoxStyle.Exclamation, "Wprowadzanie danych horoskopowych z formularza danych")
                 Akcept = False
                 Exit Sub
@@ -110,7 +110,7 @@ Partial Friend Class frmDane
                 MsgBox("Brak określenia typu danych, dla których wykreslony ma być horoskop", MsgBoxStyle.Exclamation, "Wprowadzanie danych horoskopowych z formularza danych")
                 Akcept = False
                 Exit Sub
-            ElseIf horoskop <> "radix" And Not (horoskop = "mundoskop" And nieradixc = "Ingres planetarny" Or nieradixc = "Radix" Or Left(nieradixc, 7) = "Persona" Or nieradixc = "Poczęcie" Or nieradixc = "Horoskop efemerydalny" Or Left(nieradixc, 9) = "Zaćmienie" Or Right(nieradixc, 10) = "planetarny" Or Left(nieradixc, 4) = "Faza" Or Right(nieradixc, 6) = "ariusz" Or Left(nieradixc, 9) = "Progresje" Or Left(nieradixc, 5) = "Węzły" Or nieradixc = "Kontakt" Or nieradixc = "Wektor chwili" Or nieradixc = "Relacja") Then
+            ElseIf horoskop <> "radix" And Not (horoskop = "mundoskop" And nieradixc = "Ingres planetarny" Or nieradixc = "Radix" Or Strings.Left(nieradixc, 7) = "Persona" Or nieradixc = "Poczęcie" Or nieradixc = "Horoskop efemerydalny" Or Strings.Left(nieradixc, 9) = "Zaćmienie" Or Strings.Right(nieradixc, 10) = "planetarny" Or Strings.Left(nieradixc, 4) = "Faza" Or Strings.Right(nieradixc, 6) = "ariusz" Or Strings.Left(nieradixc, 9) = "Progresje" Or Strings.Left(nieradixc, 5) = "Węzły" Or nieradixc = "Kontakt" Or nieradixc = "Wektor chwili" Or nieradixc = "Relacja") Then
                 MsgBox("Ten horoskop nie może być wykonany do wprowadzonych z formularza danych", MsgBoxStyle.Exclamation, "Wprowadzanie danych horoskopowych z formularza danych")
                 Akcept = False
                 Exit Sub
@@ -118,11 +118,11 @@ Partial Friend Class frmDane
                 MsgBox("Cykl Jonasa ma sens tylko dla kobiety", MsgBoxStyle.Exclamation, "Wprowadzanie danych horoskopowych z formularza danych")
                 Akcept = False
                 Exit Sub
-            ElseIf (Right(horoskop, 6) = "ariusz" Or horoskop = "poczęcie") And cboDomy.Text = "Bez domów" Then
+            ElseIf (Strings.Right(horoskop, 6) = "ariusz" Or horoskop = "poczęcie") And cboDomy.Text = "Bez domów" Then
                 MsgBox("Horoskop nie może być wykonany dla nieznanego czasu", MsgBoxStyle.Exclamation, "Wprowadzanie danych horoskopowych z formularza danych")
                 Akcept = False
                 Exit Sub
-            ElseIf Left(horoskop, 7) = "gwiazdy" And Data.Value.Year > 4050 Then
+            ElseIf Strings.Left(horoskop, 7) = "gwiazdy" And Data.Value.Year > 4050 Then
                 MsgBox("Data poza zakresem obliczeń pozycji gwiazd (zakres lat od -211 do 4050)", MsgBoxStyle.Exclamation, "Wprowadzanie danych horoskopowych z formularza danych")
                 Akcept = False
                 Exit Sub
@@ -134,11 +134,11 @@ Partial Friend Class frmDane
                 MsgBox("Nie można wykreślić progresji prymarnych wg Gouchona dla horoskopu z nieznanym czasem", MsgBoxStyle.Exclamation, "Wprowadzanie danych horoskopowych z formularza danych")
                 Akcept = False
                 Exit Sub
-            ElseIf Left(horoskop, 8) = "arabskie" And cboDomy.Text = "Bez domów" Then
+            ElseIf Strings.Left(horoskop, 8) = "arabskie" And cboDomy.Text = "Bez domów" Then
                 MsgBox("Nie można wykreślić punktów arabskich dla horoskopu z nieznanym czasem", MsgBoxStyle.Exclamation, "Wprowadzanie danych horoskopowych z formularza danych")
                 Akcept = False
                 Exit Sub
-            ElseIf Left(horoskop, 10) = "planetoidy" And (Data.Value.Year < -1 Or Data.Value.Year >= 2500) Then
+            ElseIf Strings.Left(horoskop, 10) = "planetoidy" And (Data.Value.Year < -1 Or Data.Value.Year >= 2500) Then
                 MsgBox("Data poza zakresem obliczeń planetoid (zakres lat od 2 p.n.e. Do 2500)", MsgBoxStyle.Exclamation, "Wprowadzanie danych horoskopowych z formularza danych")
                 Akcept = False
                 Exit Sub
@@ -169,11 +169,11 @@ Partial Friend Class frmDane
             MsgBox("Ten horoskop można wykonać tylko dla dwóch horoskopów radixowych", MsgBoxStyle.Exclamation, "Wprowadzanie danych horoskopowych z formularza danych")
             Akcept = False
             Exit Sub
-        ElseIf ctr = 5 And Left(horoskop, 7) = "kontakt" And (Left(nieradixA, 7) = "Kontakt" Or Left(nieradixB, 7) = "Kontakt") Then
+        ElseIf ctr = 5 And Strings.Left(horoskop, 7) = "kontakt" And (Strings.Left(nieradixA, 7) = "Kontakt" Or Strings.Left(nieradixB, 7) = "Kontakt") Then
             MsgBox("Horoskopu kontaktowego nie można wykonać Do innego horoskopu kontaktowego", MsgBoxStyle.Exclamation, "Wprowadzanie danych horoskopowych z formularza danych")
             Akcept = False
             Exit Sub
-        ElseIf ctr = 5 And Left(horoskop, 7) = "kontakt" And (nieradixA = "Węzły księżycowe" Or nieradixB = "Węzły księżycowe") Then
+        ElseIf ctr = 5 And Strings.Left(horoskop, 7) = "kontakt" And (nieradixA = "Węzły księżycowe" Or nieradixB = "Węzły księżycowe") Then
             MsgBox("Tego horoskopu nie można wykonać dla innych horoskopów węzłów księżycowych", MsgBoxStyle.Exclamation, "Wprowadzanie danych horoskopowych z formularza danych")
             Akcept = False
             Exit Sub
@@ -187,7 +187,7 @@ Partial Friend Class frmDane
             Exit Sub
         ElseIf ctr = 4 Or ctr = 5 And horoskop <> "wektor" And horoskop <> "kontaktzegar" Or ctr = 6 Or ctr = 7 And (horoskop = "tranzytypor" Or horoskop = "kontaktTrzy") Or horoskop = "zestaw" And zest3 = True Then
             ' Adjective inserted into the messages below.
-            If Left(horoskop, 7) = "kontakt" Then
+            If Strings.Left(horoskop, 7) = "kontakt" Then
                 wyraz = "kontaktowego"
             ElseIf horoskop = "relacja" Then
                 wyraz = "relacyjnego"
@@ -210,13 +210,13 @@ Partial Friend Class frmDane
             ElseIf kontC = 0 And horoskop = "kontaktTrzy" Then
                 MsgBox("Nie wprowadzono danych 3 dla horoskopu " & wyraz, MsgBoxStyle.Exclamation, "Wprowadzanie danych horoskopowych z formularza danych")
                 Akcept = False
-            ElseIf (horoskop = "relacja" Or Left(horoskop, 7) = "kontakt") And (bezdomA = "t" Or bezdomB = "t") Then
+            ElseIf (horoskop = "relacja" Or Strings.Left(horoskop, 7) = "kontakt") And (bezdomA = "t" Or bezdomB = "t") Then
                 MsgBox("Horoskopu " & wyraz & " nie można zrobić dla horoskopu z czasem nieznanym", MsgBoxStyle.Exclamation, "Wprowadzanie danych horoskopowych z formularza danych")
                 Akcept = False
-            ElseIf horoskop <> "partner" And nieradixA = "Projekt" Or (horoskop = "relacja" Or Left(horoskop, 7) = "kontakt") And nieradixB = "Projekt" Then
+            ElseIf horoskop <> "partner" And nieradixA = "Projekt" Or (horoskop = "relacja" Or Strings.Left(horoskop, 7) = "kontakt") And nieradixB = "Projekt" Then
                 MsgBox("Horoskopu " & wyraz & " nie można zrobić dla horoskopu projektowanego", MsgBoxStyle.Exclamation, "Wprowadzanie danych horoskopowych z formularza danych")
                 Akcept = False
-            ElseIf horoskop = "relacja" And Not ((nieradixA = "Radix" Or Right(nieradixA, 6) = "ariusz" Or Left(nieradixA, 3) = "Pow" Or nieradixA = "Tranzyty" Or nieradixA = "Poczęcie") And (nieradixB = "Radix" Or Right(nieradixB, 6) = "ariusz" Or Left(nieradixB, 3) = "Pow" Or nieradixB = "Tranzyty" Or nieradixB = "Poczęcie")) Then
+            ElseIf horoskop = "relacja" And Not ((nieradixA = "Radix" Or Strings.Right(nieradixA, 6) = "ariusz" Or Strings.Left(nieradixA, 3) = "Pow" Or nieradixA = "Tranzyty" Or nieradixA = "Poczęcie") And (nieradixB = "Radix" Or Strings.Right(nieradixB, 6) = "ariusz" Or Strings.Left(nieradixB, 3) = "Pow" Or nieradixB = "Tranzyty" Or nieradixB = "Poczęcie")) Then
                 MsgBox("Horoskopu " & wyraz & " nie można zrobić dla horoskopu z czasem nieznanym", MsgBoxStyle.Exclamation, "Wprowadzanie danych horoskopowych z formularza danych")
                 Akcept = False
             ElseIf horoskop = "partnerProg" And (nieradixA <> "Radix" Or nieradixB <> "Radix") Then

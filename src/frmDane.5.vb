@@ -12,7 +12,7 @@ Partial Class frmDane
     Private kontB As Byte, kontC As Byte
     '*****************************Rozdzielenie kontroli*************************************
     Private Sub pamiecB()
-        Dim znaki2$, i3 As Short
+        Dim znaki2 As String, i3 As Short
         kontB = 1
         ' The source and B arrays must reach index 27; index 0 is never touched.
         For i3 = 1 To 27
@@ -24,7 +24,7 @@ Partial Class frmDane
         vedB = ved : If ved Then ayaB = aya Else ayaB = 0      ' odwołanie do klasy client(2)
         ' Harmonic charts also keep a separate copy of the first 18 positions, the houses and the
         ' labels.
-        If Left(horoskop$, 6) = "harmon" Or Left(horoskop$, 11) = "okresharmon" Then
+        If Strings.Left(horoskop$, 6) = "harmon" Or Strings.Left(horoskop$, 11) = "okresharmon" Then
             For i3 = 1 To 18
                 sBhar(i3) = s(i3)
             Next 'zapamietanie po harmonizacji układu danych do suminx (systemu i)
@@ -65,35 +65,35 @@ Partial Class frmDane
         nieradixB = nieradixc
         ' Only a project chart keeps ir and ip; every other type stores zero.
         If nieradixB = "Projekt" Then irB = ir : ipB = ip Else irB = 0 : ipB = 0
-        If Left(txtImie.Text, 9) = "Progresje" Then
-            osobaB1 = Left(txtImie.Text, 13) + " " + Trim(txtNazwisko.Text)
-        ElseIf Left(txtImie.Text, 9) = "Solariusz" Or Left(txtImie.Text, 9) = "Lunariusz" Or Left(txtImie.Text, 8) = "Persona " Then
+        If Strings.Left(txtImie.Text, 9) = "Progresje" Then
+            osobaB1 = Strings.Left(txtImie.Text, 13) + " " + Trim(txtNazwisko.Text)
+        ElseIf Strings.Left(txtImie.Text, 9) = "Solariusz" Or Strings.Left(txtImie.Text, 9) = "Lunariusz" Or Strings.Left(txtImie.Text, 8) = "Persona " Then
             osobaB1 = Trim(txtImie.Text) + " " + Trim(txtNazwisko.Text)
-        ElseIf Left(txtImie.Text, 12) = "Planetariusz" Then
-            osobaB1 = Left(txtImie.Text, 15) + " " + Trim(txtNazwisko.Text)
-        ElseIf Left(txtImie.Text, 8) = "Poczęcie" Then
+        ElseIf Strings.Left(txtImie.Text, 12) = "Planetariusz" Then
+            osobaB1 = Strings.Left(txtImie.Text, 15) + " " + Trim(txtNazwisko.Text)
+        ElseIf Strings.Left(txtImie.Text, 8) = "Poczęcie" Then
             ' These types set all three labels from the current date and time, then leave before
             ' the spb block.
-            osobaB1 = Left(txtImie.Text, 8) + " " + Trim(txtNazwisko.Text) : osobaB2 = databiez : osobaB3 = mt : Exit Sub
+            osobaB1 = Strings.Left(txtImie.Text, 8) + " " + Trim(txtNazwisko.Text) : osobaB2 = databiez : osobaB3 = mt : Exit Sub
         ElseIf Trim(txtImie.Text) = "Aspekt planetarny" Then
             osobaB1 = Trim(txtNazwisko.Text) : osobaB2 = databiez : osobaB3 = mt : Exit Sub
         ElseIf Trim(txtImie.Text) = "Ingres planetarny" Then
             osobaB1 = "Ingres " + Trim(txtNazwisko.Text) : osobaB2 = databiez : osobaB3 = mt : Exit Sub
         ElseIf Trim(txtImie.Text) = "Węzły księżycowe" Then
             osobaB1 = "Węzły " + Trim(txtNazwisko.Text) : osobaB2 = databiez : osobaB3 = mt : Exit Sub
-        ElseIf Left(txtImie.Text, 13) = "Faza Księżyca" Then
+        ElseIf Strings.Left(txtImie.Text, 13) = "Faza Księżyca" Then
             osobaB1 = Trim(txtImie.Text) + " " + Trim(txtNazwisko.Text)
-        ElseIf Left(txtImie.Text, 18) = "Zaćmienie Księżyca" Then
-            osobaB1 = Left(txtImie.Text, 18)
-        ElseIf Left(txtImie.Text, 16) = "Zaćmienie Słońca" Then
-            osobaB1 = Left(txtImie.Text, 16)
+        ElseIf Strings.Left(txtImie.Text, 18) = "Zaćmienie Księżyca" Then
+            osobaB1 = Strings.Left(txtImie.Text, 18)
+        ElseIf Strings.Left(txtImie.Text, 16) = "Zaćmienie Słońca" Then
+            osobaB1 = Strings.Left(txtImie.Text, 16)
         ElseIf txtImie.Text = "Horoskop efemerydalny" Then
             osobaB1 = txtImie.Text
-        ElseIf (Left(txtImie.Text, 7) = "Kontakt" Or Left(txtImie.Text, 7) = "Relacja" Or Trim(txtImie.Text) = "Wektor chwili") And horoskopbiezacy Then
+        ElseIf (Strings.Left(txtImie.Text, 7) = "Kontakt" Or Strings.Left(txtImie.Text, 7) = "Relacja" Or Trim(txtImie.Text) = "Wektor chwili") And horoskopbiezacy Then
             Exit Sub
-        ElseIf Left(txtImie.Text, 7) = "Kontakt" Then
+        ElseIf Strings.Left(txtImie.Text, 7) = "Kontakt" Then
             osobaB1 = Trim(txtImie.Text)
-        ElseIf Left(txtImie.Text, 7) = "Relacja" Then
+        ElseIf Strings.Left(txtImie.Text, 7) = "Relacja" Then
             osobaB1 = "Relacja " + Trim(txtNazwisko.Text)
         ElseIf Trim(daneImie) = "Wektor chwili" Then
             osobaB1 = "Wektor " + Trim(txtNazwisko.Text)
@@ -115,7 +115,7 @@ Partial Class frmDane
     ''' Same copy as pamiecB, into slot C and the variables ending in 3 or C.
     ''' </summary>
     Private Sub pamiecC()
-        Dim znaki$, i3 As Short
+        Dim znaki As String, i3 As Short
         kontC = 1
         For i3 = 1 To 27
             s3(i3) = s(i3) : w3(i3) = w(i3) : kka3(i3) = ka(i3)
@@ -124,7 +124,7 @@ Partial Class frmDane
             xx3(i3) = x(i3)
         Next         ' zapamiętywanie danych pobranych z client(2)
         vedC = ved : If ved Then ayaC = aya Else ayaC = 0      ' odwołanie do klasy client(2)
-        If Left(horoskop$, 6) = "harmon" Or Left(horoskop$, 11) = "okresharmon" Then
+        If Strings.Left(horoskop$, 6) = "harmon" Or Strings.Left(horoskop$, 11) = "okresharmon" Then
             For i3 = 1 To 18
                 sChar(i3) = s(i3)
             Next 'zapamietanie po harmonizacji układu danych do suminx (systemu i)
@@ -158,14 +158,14 @@ Partial Class frmDane
         okreslNieradixc()
         nieradix3 = nieradixc
         If nieradix3 = "Projekt" Then ir3 = ir : ip3 = ip Else ir3 = 0 : ip3 = 0
-        If Left(txtImie.Text, 9) = "Progresje" Then
-            osobaC1 = Left(txtImie.Text, 13) + " " + Trim(txtNazwisko.Text)
-        ElseIf Left(txtImie.Text, 9) = "Solariusz" Or Left(txtImie.Text, 9) = "Lunariusz" Or Left(txtImie.Text, 8) = "Persona " Then
+        If Strings.Left(txtImie.Text, 9) = "Progresje" Then
+            osobaC1 = Strings.Left(txtImie.Text, 13) + " " + Trim(txtNazwisko.Text)
+        ElseIf Strings.Left(txtImie.Text, 9) = "Solariusz" Or Strings.Left(txtImie.Text, 9) = "Lunariusz" Or Strings.Left(txtImie.Text, 8) = "Persona " Then
             osobaC1 = Trim(txtImie.Text) + " " + Trim(txtNazwisko.Text) : If osoba2 = Trim(txtNazwisko.Text) Then osobaA2 = databiez : osobaA3 = mt
-        ElseIf Left(txtImie.Text, 12) = "Planetariusz" Then
-            osobaC1 = Left(txtImie.Text, 15) + " " + Trim(txtNazwisko.Text)
-        ElseIf Left(txtImie.Text, 8) = "Poczęcie" Then
-            osobaC1 = Left(txtImie.Text, 8) + " " + Trim(txtNazwisko.Text) : osobaC2 = databiez : osobaC3 = mt : Exit Sub
+        ElseIf Strings.Left(txtImie.Text, 12) = "Planetariusz" Then
+            osobaC1 = Strings.Left(txtImie.Text, 15) + " " + Trim(txtNazwisko.Text)
+        ElseIf Strings.Left(txtImie.Text, 8) = "Poczęcie" Then
+            osobaC1 = Strings.Left(txtImie.Text, 8) + " " + Trim(txtNazwisko.Text) : osobaC2 = databiez : osobaC3 = mt : Exit Sub
         ElseIf Trim(txtImie.Text) = "Aspekt planetarny" Then
             osobaC1 = Trim(txtNazwisko.Text) : osobaC2 = databiez : osobaC3 = mt : Exit Sub
         ElseIf Trim(txtImie.Text) = "Ingres planetarny" Then
@@ -174,19 +174,19 @@ Partial Class frmDane
             osobaC1 = "Węzły " + Trim(txtNazwisko.Text) : osobaC2 = databiez : osobaC3 = mt : Exit Sub
         ElseIf Trim(txtImie.Text) = "Poczęcie" Then
             osobaC1 = "Poczęcie " + Trim(txtNazwisko.Text) : osobaC2 = databiez : osobaC3 = mt : Exit Sub
-        ElseIf Left(txtImie.Text, 13) = "Faza Księżyca" Then
+        ElseIf Strings.Left(txtImie.Text, 13) = "Faza Księżyca" Then
             osobaC1 = Trim(txtImie.Text) + " " + Trim(txtNazwisko.Text)
-        ElseIf Left(txtImie.Text, 18) = "Zaćmienie Księżyca" Then
-            osobaC1 = Left(txtImie.Text, 18)
-        ElseIf Left(txtImie.Text, 16) = "Zaćmienie Słońca" Then
-            osobaC1 = Left(txtImie.Text, 16)
+        ElseIf Strings.Left(txtImie.Text, 18) = "Zaćmienie Księżyca" Then
+            osobaC1 = Strings.Left(txtImie.Text, 18)
+        ElseIf Strings.Left(txtImie.Text, 16) = "Zaćmienie Słońca" Then
+            osobaC1 = Strings.Left(txtImie.Text, 16)
         ElseIf txtImie.Text = "Horoskop efemerydalny" Then
             osobaC1 = txtImie.Text
-        ElseIf (Left(txtImie.Text, 7) = "Kontakt" Or Left(txtImie.Text, 7) = "Relacja" Or Trim(txtImie.Text) = "Wektor chwili") And horoskopbiezacy Then
+        ElseIf (Strings.Left(txtImie.Text, 7) = "Kontakt" Or Strings.Left(txtImie.Text, 7) = "Relacja" Or Trim(txtImie.Text) = "Wektor chwili") And horoskopbiezacy Then
             Exit Sub
-        ElseIf Left(txtImie.Text, 7) = "Kontakt" Then
+        ElseIf Strings.Left(txtImie.Text, 7) = "Kontakt" Then
             osobaC1 = Trim(txtImie.Text)
-        ElseIf Left(txtImie.Text, 7) = "Relacja" Then
+        ElseIf Strings.Left(txtImie.Text, 7) = "Relacja" Then
             osobaC1 = "Relacja " + Trim(txtNazwisko.Text)
         ElseIf Trim(daneImie) = "Wektor chwili" Then
             osobaC1 = "Wektor " + Trim(txtNazwisko.Text)

@@ -7,7 +7,7 @@ Partial Friend Class frmDane
 
         If tetetkazap <> Nothing Then tetetka = tetetkazap Else tetetka = Nothing
 
-        If Left(horoskop, 6) = "harmon" Or Left(horoskop, 11) = "okresharmon" Then Deklar.forma = "Daneharm" Else forma = "Dane"
+        If Strings.Left(horoskop, 6) = "harmon" Or Strings.Left(horoskop, 11) = "okresharmon" Then Deklar.forma = "Daneharm" Else forma = "Dane"
 
         If Not lupka Then
             frmAstrolog.Width = 1010 - 200 * (forma = "Daneharm")
@@ -26,11 +26,11 @@ Partial Friend Class frmDane
             sc = txtStrefa.Text
         End If
         kal = chkKalendarz.Checked
-        Data.Visible = Left(daneImie, 7) <> "Kontakt"
-        Czas.Visible = Left(daneImie, 7) <> "Kontakt"
+        Data.Visible = Strings.Left(daneImie, 7) <> "Kontakt"
+        Czas.Visible = Strings.Left(daneImie, 7) <> "Kontakt"
         Czas.Width = (88 - 30 * liczSekundy) * skalaX
         If liczSekundy Then Czas.CustomFormat = " HH:mm:ss" Else Czas.CustomFormat = " HH:mm"
-        DzienTygodnia.Visible = Left(daneImie, 7) <> "Kontakt"
+        DzienTygodnia.Visible = Strings.Left(daneImie, 7) <> "Kontakt"
         lblDzienTyg.Left = 495 * skalaX
         wyraz = cboMiasta.Text
         OkreslStan()
@@ -94,7 +94,7 @@ Partial Friend Class frmDane
 
         cmdDiagramHarm.Enabled = horoskop <> "harmonpor"
 
-        If Left(horoskop, 6) = "harmon" And fraDomy.Enabled = True Then
+        If Strings.Left(horoskop, 6) = "harmon" And fraDomy.Enabled = True Then
             If fraDomy.Enabled = True Then
                 If optBez.Checked = True Then
                     bezdomh = "h"
@@ -198,7 +198,7 @@ Partial Friend Class frmDane
     End Sub
     Private Sub frmDane_Deactivate(ByVal sender As Object, ByVal e As System.EventArgs)
 
-        If Left(horoskop, 6) = "harmon" And fraDomy.Enabled = True Then
+        If Strings.Left(horoskop, 6) = "harmon" And fraDomy.Enabled = True Then
             If optBez.Checked = True Then
                 bezdomh = "h"
                 sdh = "Bez domów"
@@ -218,7 +218,7 @@ Partial Friend Class frmDane
 
         MdiParent = frmAstrolog
 
-        If Left(horoskop, 6) = "harmon" Or Left(horoskop, 11) = "okresharmon" Then Deklar.forma = "Daneharm" Else forma = "Dane"
+        If Strings.Left(horoskop, 6) = "harmon" Or Strings.Left(horoskop, 11) = "okresharmon" Then Deklar.forma = "Daneharm" Else forma = "Dane"
         panHarmoniczne.Visible = forma = "Daneharm"
 
         skalaFormy = lupka

@@ -13,17 +13,17 @@ Partial Friend Class frmDane
         On Error GoTo koniec
 
         'odszukany zostaje numer rekordu o podanym charakterze
-        num = Mid(Right(cboBiezacaPamiec.Text, 6), 1, 5)
+        num = Mid(Strings.Right(cboBiezacaPamiec.Text, 6), 1, 5)
         ' The list text ends in "[number]". For "Kowal [123]" the last six characters are "
         ' [123]", the first five are " [123", and leading characters are dropped until "[" leads.
         ' With no "[" the string runs empty and Right raises an error, which jumps to koniec.
-        Do Until Left(num, 1) = "["
-            num = Right(num, Len(num) - 1)
+        Do Until Strings.Left(num, 1) = "["
+            num = Strings.Right(num, Len(num) - 1)
         Loop
 
         ' Only five characters are taken and one is "[", so at most four digits reach CShort and
         ' it cannot overflow.
-        ObecnyRecord = CShort(Right(num, Len(num) - 1))
+        ObecnyRecord = CShort(Strings.Right(num, Len(num) - 1))
 
         'pobranie rekordu z pamięci
         If spis2 = "bieżący" Then
@@ -91,7 +91,7 @@ Partial Friend Class frmDane
                 OkreślDataplik()
                 txtImie.Text = nieradix
                 txtNazwisko.Text = wyraz1 & " w " & wyraz2
-            ElseIf (Left(nieradix, 9) = "Zaćmienie" Or Left(nieradix, 4) = "Faza") Then
+            ElseIf (Strings.Left(nieradix, 9) = "Zaćmienie" Or Strings.Left(nieradix, 4) = "Faza") Then
                 OkreślDataplik()
                 txtNazwisko.Text = wyraz
             ElseIf nieradix = "Poczęcie" Or nieradix = "Węzły księżycowe" Then
@@ -105,7 +105,7 @@ Partial Friend Class frmDane
                 txtNazwisko.Text = Trim(Biezacy.nazwisko) & " " & Trim(Biezacy.imie)
                 ' If imie already starts with the type name, only nazwisko is shown, so the name
                 ' does not repeat beside txtImie.
-                If Left(Trim(Biezacy.imie), CShort(Len(nieradix))) = nieradix Then
+                If Strings.Left(Trim(Biezacy.imie), CShort(Len(nieradix))) = nieradix Then
                     txtNazwisko.Text = Trim(Biezacy.nazwisko)
                 Else
                     txtNazwisko.Text = Trim(Biezacy.nazwisko) & " " & Trim(Biezacy.imie)
@@ -119,8 +119,8 @@ Partial Friend Class frmDane
 
             ' Only non-Radix entries are cut to 25 characters. imienazw, nazwimie, imie and nazwis
             ' below take the cut text.
-            txtImie.Text = Left(Trim(txtImie.Text), 25)
-            txtNazwisko.Text = Left(Trim(txtNazwisko.Text), 25)
+            txtImie.Text = Strings.Left(Trim(txtImie.Text), 25)
+            txtNazwisko.Text = Strings.Left(Trim(txtNazwisko.Text), 25)
 
         End If
 
@@ -258,7 +258,7 @@ nie:    zmiana = "n"
             GoTo nic
         End If
 
-        If Left(nieradix, 8) = "Dyrekcje" Or Left(nieradix, 9) = "Progresje" Then
+        If Strings.Left(nieradix, 8) = "Dyrekcje" Or Strings.Left(nieradix, 9) = "Progresje" Then
             ' Dyrekcje and Progresje always show zone 0, whatever was loaded at 173.
             txtStrefa.Text = "0"
             If Trim(dataplik) <> Nothing Then
@@ -305,7 +305,7 @@ nie:    zmiana = "n"
             GoTo nic
         End If
 
-        If Left(nieradix, 9) = "Zaćmienie" Or Left(nieradix, 4) = "Faza" Then
+        If Strings.Left(nieradix, 9) = "Zaćmienie" Or Strings.Left(nieradix, 4) = "Faza" Then
             OkreślDataplik()
             spisbiez = nieradix & "  " & wyraz & "  " &
               Trim(Biezacy.osobaSpis) & "  " &
@@ -332,7 +332,7 @@ nie:    zmiana = "n"
                Trim(Biezacy.godzina) & ":" & Trim(Biezacy.minuty) & ":" &
                Trim(Biezacy.sekundy) & "  " & Trim(Biezacy.miasto)
             GoTo nic
-        ElseIf nieradix = "Radix" And Left(Biezacy.imie, 9) = "Progresje" Then
+        ElseIf nieradix = "Radix" And Strings.Left(Biezacy.imie, 9) = "Progresje" Then
             ' This line takes daneImie and daneNazwisko, not the names stored in the record.
             spisbiez = Trim(daneImie) & " " & Trim(daneNazwisko) & "  " & Trim(Biezacy.dzien) & "." &
                 Trim(Biezacy.miesiac) & "." & Trim(Biezacy.rok) & " " &

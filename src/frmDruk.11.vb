@@ -153,72 +153,72 @@ Partial Public Class frmDruk
                             ' rest, the first matching rule wins. A kw = 1 cell with a leading
                             ' blank and no quote at position 5 hits an empty branch and also stays
                             ' unchanged.
-                            If Strings.Left(wyraz, 3) <> "   " Then
+                            If Microsoft.VisualBasic.Left(wyraz, 3) <> "   " Then
                                 If Deklar.lw = "q" And Deklar.aw = "2" And Deklar.kw = 1 Then
-                                    If Strings.Left(wyraz, 1) <> " " Then
+                                    If Microsoft.VisualBasic.Left(wyraz, 1) <> " " Then
                                         wyraz = " " & wyraz
                                     End If
                                     ' After padding, keeps characters 1-4 and the last 5. A
                                     ' 10-character value loses its 5th character.
-                                    wyraz = Strings.Left(wyraz, 4) & Strings.Right(wyraz, 5)
-                                ElseIf Deklar.rw = 1 And Deklar.lw = "o" And Strings.Left(wyraz, 3) = "   " Then
+                                    wyraz = Microsoft.VisualBasic.Left(wyraz, 4) & Microsoft.VisualBasic.Right(wyraz, 5)
+                                ElseIf Deklar.rw = 1 And Deklar.lw = "o" And Microsoft.VisualBasic.Left(wyraz, 3) = "   " Then
                                     wyraz = " " & Trim(wyraz)
-                                ElseIf Deklar.rw = 1 And Deklar.lw = "o" And Strings.Left(wyraz, 1) <> " " Then
+                                ElseIf Deklar.rw = 1 And Deklar.lw = "o" And Microsoft.VisualBasic.Left(wyraz, 1) <> " " Then
                                     ' Inserts a blank after character 5. A 10-character value
                                     ' becomes 11.
-                                    wyraz = Strings.Left(wyraz, 5) & " " & Strings.Right(wyraz, 4)
+                                    wyraz = Microsoft.VisualBasic.Left(wyraz, 5) & " " & Microsoft.VisualBasic.Right(wyraz, 4)
                                 ElseIf Deklar.kw = 1 And
-                                    Strings.Left(wyraz, 1) = " " And Mid(wyraz, 5, 1) <> """" Then
+                                    Microsoft.VisualBasic.Left(wyraz, 1) = " " And Mid(wyraz, 5, 1) <> """" Then
                                 ElseIf Deklar.kw = 1 And Deklar.cykl = 4 And Mid(wyraz, 5, 1) = """" Then
-                                    If Strings.Left(wyraz, 1) <> " " Then
+                                    If Microsoft.VisualBasic.Left(wyraz, 1) <> " " Then
                                         ' Left 4 plus the remaining characters rebuilds the whole
                                         ' value, so this only prepends a blank.
-                                        wyraz = " " & Strings.Left(wyraz, 4) & Strings.Right(wyraz, Len(wyraz) - 4)
+                                        wyraz = " " & Microsoft.VisualBasic.Left(wyraz, 4) & Microsoft.VisualBasic.Right(wyraz, Len(wyraz) - 4)
                                     Else
                                         ' Inserts a blank after character 4.
-                                        wyraz = Strings.Left(wyraz, 4) & " " & Strings.Right(wyraz, Len(wyraz) - 4)
+                                        wyraz = Microsoft.VisualBasic.Left(wyraz, 4) & " " & Microsoft.VisualBasic.Right(wyraz, Len(wyraz) - 4)
                                     End If
                                 ElseIf Deklar.kw = 1 And Mid(wyraz, 4, 3) = "   " And Deklar.cykl <> 5 Then
                                     ' Drops character 5, narrowing the triple blank at 4-6 to two.
-                                    wyraz = Strings.Left(wyraz, 4) & Strings.Right(wyraz, Len(wyraz) - 5)
+                                    wyraz = Microsoft.VisualBasic.Left(wyraz, 4) & Microsoft.VisualBasic.Right(wyraz, Len(wyraz) - 5)
                                 ElseIf Deklar.kw = 1 And Deklar.cykl = 5 And Mid(wyraz, 5, 1) = """" Then
                                     If Deklar.horoskop = "tranzOkresDyr" Then
                                         ' Prepends a blank and inserts another after the original
                                         ' 4th character.
-                                        wyraz = " " + Strings.Left(wyraz, 4) & " " & Strings.Right(wyraz, Len(wyraz) - 4)
+                                        wyraz = " " + Microsoft.VisualBasic.Left(wyraz, 4) & " " & Microsoft.VisualBasic.Right(wyraz, Len(wyraz) - 4)
                                     Else
-                                        wyraz = Strings.Left(wyraz, 4) & " " & Strings.Right(wyraz, 5)
+                                        wyraz = Microsoft.VisualBasic.Left(wyraz, 4) & " " & Microsoft.VisualBasic.Right(wyraz, 5)
                                     End If
                                 ElseIf Deklar.kw = 3 And Deklar.cykl = 4 And Mid(wyraz, 7, 1) = """" And
-                                    Strings.Right(wyraz, 1) <> """" Then
+                                    Microsoft.VisualBasic.Right(wyraz, 1) <> """" Then
                                     ' Inserts a blank after character 6.
-                                    wyraz = Strings.Left(wyraz, 6) & " " & Strings.Right(wyraz, Len(wyraz) - 6)
+                                    wyraz = Microsoft.VisualBasic.Left(wyraz, 6) & " " & Microsoft.VisualBasic.Right(wyraz, Len(wyraz) - 6)
                                 ElseIf Deklar.kw = 3 And Deklar.cykl = 4 And Mid(wyraz, 7, 1) = """" And
-                                    Strings.Right(wyraz, 1) = """" Then
+                                    Microsoft.VisualBasic.Right(wyraz, 1) = """" Then
                                     ' Drops character 6.
-                                    wyraz = Strings.Left(wyraz, 5) & Strings.Right(wyraz, Len(wyraz) - 5)
+                                    wyraz = Microsoft.VisualBasic.Left(wyraz, 5) & Microsoft.VisualBasic.Right(wyraz, Len(wyraz) - 5)
                                 ElseIf Deklar.kw <> 3 Or Deklar.cykl <> 4 Or Mid(wyraz, 7, 1) = """" Or
                                     Deklar.lw = "m" Then
                                     If Deklar.kw = 3 And Deklar.cykl = 6 And Mid(wyraz, 7, 1) = """" Then
                                         ' Inserts a blank after character 5.
-                                        wyraz = Strings.Left(wyraz, 5) & " " & Strings.Right(wyraz, Len(wyraz) - 5)
+                                        wyraz = Microsoft.VisualBasic.Left(wyraz, 5) & " " & Microsoft.VisualBasic.Right(wyraz, Len(wyraz) - 5)
                                     ElseIf Deklar.kw = 3 And Deklar.lw = "m" Then
                                         ' Keeps the first 5 and the last 5 characters, dropping
                                         ' everything in between.
-                                        wyraz = Strings.Left(wyraz, 5) & Strings.Right(wyraz, 5)
+                                        wyraz = Microsoft.VisualBasic.Left(wyraz, 5) & Microsoft.VisualBasic.Right(wyraz, 5)
                                     ElseIf Deklar.kw = 3 And Mid(wyraz, 7, 1) = """" Then
-                                        wyraz = Strings.Left(wyraz, 5) & " " & Strings.Right(wyraz, 5)
+                                        wyraz = Microsoft.VisualBasic.Left(wyraz, 5) & " " & Microsoft.VisualBasic.Right(wyraz, 5)
                                     ElseIf Deklar.kw <> 3 Or Not (Deklar.horoskop = "tranzOkresDyr" Or Len(wyraz) < 7) Then
                                         If Deklar.kw = 3 Then
                                             ' Drops character 6.
-                                            wyraz = Strings.Left(wyraz, 5) & Strings.Right(wyraz, Len(wyraz) - 6)
+                                            wyraz = Microsoft.VisualBasic.Left(wyraz, 5) & Microsoft.VisualBasic.Right(wyraz, Len(wyraz) - 6)
                                         Else
                                             ' The prepended blank shifts every character right by
                                             ' one, so the check below looks at what was character
                                             ' 4.
                                             wyraz = " " & wyraz
                                             If Deklar.kw = 1 And Mid(wyraz, 5, 1) = """" Then
-                                                wyraz = Strings.Left(wyraz, 4) & " " & Strings.Right(wyraz, Len(wyraz) - 4)
+                                                wyraz = Microsoft.VisualBasic.Left(wyraz, 4) & " " & Microsoft.VisualBasic.Right(wyraz, Len(wyraz) - 4)
                                             End If
                                         End If
                                     End If

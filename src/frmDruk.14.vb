@@ -7,7 +7,6 @@ Partial Public Class frmDruk
     ' Obiekty formatujące tekst
     Dim strings2 As StringFormat
     Dim strings3 As StringFormat
-    Dim strings5 As StringFormat
 
     Friend WithEvents PrintDocument1 As System.Drawing.Printing.PrintDocument
     Friend WithEvents PrintPreviewDialog1 As System.Windows.Forms.PrintPreviewDialog

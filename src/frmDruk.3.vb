@@ -2,17 +2,8 @@ Imports System.Drawing.Printing
 Partial Public Class frmDruk
     Inherits System.Windows.Forms.Form
 
-    Dim y0 As Integer
-    Dim y1 As Integer
-    Dim y2 As Integer
-    Dim y3 As Integer
-    Dim y4 As Integer
-    Dim y5 As Integer
     Dim y6 As Integer
     Dim y7 As Integer
-    Dim x1 As Integer
-    Dim x() As Integer
-    Dim fon8 As Font
     Dim fon16 As Font
     Dim fon78 As Font
 

@@ -7,9 +7,6 @@ Partial Public Class frmDruk
     ''' The x values are left edges of the columns and y1 to y6 are column widths; only y0 is a
     ''' vertical position, the top of the table.
     ''' </summary>
-    Private x2 As Integer
-    Private x3 As Integer
-    Private x4 As Integer
     Private x5 As Integer
     Private x6 As Integer
     Private x7 As Integer
@@ -17,7 +14,6 @@ Partial Public Class frmDruk
     Private x9 As Integer
     Private x10 As Integer
     Private strings4 As StringFormat
-    Private fon48 As Font
 
     ''' <summary>
     ''' Draws one page of the midpoint table, starting at row wierszPocz, and sets HasMorePages when

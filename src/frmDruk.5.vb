@@ -4,9 +4,7 @@ Imports System.Drawing.Printing
 Partial Public Class frmDruk
     Inherits System.Windows.Forms.Form
 
-    Private kolorek() As Brush 'tablica koloru komórek tabeli obliczeń
     Private fon49 As Font
-    Private fon41 As Font
     Private fon60 As Font
 
     Private Sub gwiazdy135(ByVal graph As Graphics, ByVal epri As System.Drawing.Printing.PrintPageEventArgs)

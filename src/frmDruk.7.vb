@@ -156,7 +156,7 @@ Partial Public Class frmDruk
                                                 New Rectangle(x(h) - 26, y0 + 24 + ramka * i, y1, ramka), strings3)
                             End If
                         ElseIf horoskop = "kalendarzBio" And TABKRODZ(d, k) = 9 And TABKRODZ(d, k + 1) = 10 And Not warnog1 Then
-                            If CInt(Strings.Left(TABKDATA(d, k), 2)) < CInt(Strings.Left(TABKDATA(d, k + 1), 2)) Then
+                            If CInt(Microsoft.VisualBasic.Left(TABKDATA(d, k), 2)) < CInt(Microsoft.VisualBasic.Left(TABKDATA(d, k + 1), 2)) Then
                                 graph.DrawString(wyraz1 + wyraz2, fon10, Brushes.Navy, _
                                                 New Rectangle(x(h) + 2, y0 + 40 + ramka * i, y1, ramka), strings2)
                                 graph.DrawString(TABKDRUK(d, k + 1) + TABKDATA(d, k + 1), fon10, Brushes.Navy, _
@@ -169,16 +169,16 @@ Partial Public Class frmDruk
                             End If
                             ' TABKDATA holds hours in its first two characters and minutes in its
                             ' last two; these four values feed the moon bar drawn further down.
-                            g1 = CShort(Strings.Left(TABKDATA(d, k), 2))
-                            h1 = CShort(Strings.Right(TABKDATA(d, k), 2))
-                            g2 = CShort(Strings.Left(TABKDATA(d, k + 1), 2))
-                            h2 = CShort(Strings.Right(TABKDATA(d, k + 1), 2))
+                            g1 = CShort(Microsoft.VisualBasic.Left(TABKDATA(d, k), 2))
+                            h1 = CShort(Microsoft.VisualBasic.Right(TABKDATA(d, k), 2))
+                            g2 = CShort(Microsoft.VisualBasic.Left(TABKDATA(d, k + 1), 2))
+                            h2 = CShort(Microsoft.VisualBasic.Right(TABKDATA(d, k + 1), 2))
                             warnog1 = True
                         ElseIf horoskop = "kalendarzBio" And TABKRODZ(d, k) = 9 And Not warnog1 Then
                             graph.DrawString(wyraz1 + wyraz2, fon10, Brushes.Navy, _
                                                      New Rectangle(x(h) + 2, y0 + 40 + ramka * i, y1, ramka), strings2)
-                            g1 = CShort(Strings.Left(TABKDATA(d, k), 2))
-                            h1 = CShort(Strings.Right(TABKDATA(d, k), 2))
+                            g1 = CShort(Microsoft.VisualBasic.Left(TABKDATA(d, k), 2))
+                            h1 = CShort(Microsoft.VisualBasic.Right(TABKDATA(d, k), 2))
                             ' With no end time, e becomes 0, so the bar runs from the start time
                             ' to the right edge of the cell.
                             g2 = 0 : h2 = 0
@@ -188,8 +188,8 @@ Partial Public Class frmDruk
                             ' With no start time, b becomes 0, so the bar runs from the left edge
                             ' of the cell to the end time.
                             g1 = 0 : h1 = 0
-                            g2 = CShort(Strings.Left(TABKDATA(d, k), 2))
-                            h2 = CShort(Strings.Right(TABKDATA(d, k), 2))
+                            g2 = CShort(Microsoft.VisualBasic.Left(TABKDATA(d, k), 2))
+                            h2 = CShort(Microsoft.VisualBasic.Right(TABKDATA(d, k), 2))
                         ElseIf horoskop = "kalendarzBio" And (TABKRODZ(d, k) = 7 Or TABKRODZ(d, k) = 8) Then
                             ' The first line moves to ik = 1, and after a phase or eclipse (ik =
                             ' 1) the next line skips to 3. Line n sits 24 + 16 * (n - 1) px below
@@ -268,7 +268,7 @@ Partial Public Class frmDruk
                             ' The glyph character chooses the colour. It is the third character
                             ' when the text starts with a quote mark, otherwise the second. Any
                             ' other character leaves kolor as it was.
-                            If Strings.Left(wyraz1, 1) = Chr(34) Then wyraz3 = Mid(wyraz1, 3, 1) Else wyraz3 = Mid(wyraz1, 2, 1)
+                            If Microsoft.VisualBasic.Left(wyraz1, 1) = Chr(34) Then wyraz3 = Mid(wyraz1, 3, 1) Else wyraz3 = Mid(wyraz1, 2, 1)
                             If wyraz3 = "[" Then kolor = Brushes.DarkOrange _
                             Else If (wyraz3 = "." Or wyraz3 = "]" Or wyraz3 = "'") Then kolor = Brushes.Green _
                             Else If (wyraz3 = ";" Or wyraz3 = "/" Or wyraz3 = ",") Then kolor = Brushes.Red

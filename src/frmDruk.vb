@@ -3,13 +3,8 @@ Imports System.Drawing.Printing
 Partial Public Class frmDruk
     Inherits System.Windows.Forms.Form
 
-    Dim wierszPocz As Short
-    Dim wydruk As Boolean
-    Dim x0 As Integer, y0 As Integer, y1 As Integer, y2 As Integer, y3 As Integer, y4 As Integer, y5 As Integer, y6 As Integer,
-        x1 As Integer, x2 As Integer, x3 As Integer, x4 As Integer, x5 As Integer, x() As Integer
-    Dim szerokosc As Single, wiersz As String
-    Dim strings, strings1 As StringFormat, kolor As Brush, barwa As Color
-    Dim fon6, fon7, fon9, fon10, fon11, fon12, fon71 As Font, ramka As Integer
+    Dim wiersz As String
+    Dim fon6, fon71 As Font
 
     Private Sub figury(ByVal graph As Graphics, ByVal epri As PrintPageEventArgs)
         Dim i As Short

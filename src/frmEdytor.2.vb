@@ -19,7 +19,7 @@ Partial Public Class frmEdytor
         RichTextBox1.ForeColor = atrament
         optKobieta.Visible = True
         optMezczyzna.Visible = True
-        kolorTła = frm1.BackColor
+        kolorTla = frm1.BackColor
         optKobieta.BackColor = kolorekTla
         optMezczyzna.BackColor = kolorekTla
         optKobieta.ForeColor = atrament

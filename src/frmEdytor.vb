@@ -169,7 +169,7 @@ Partial Public Class frmEdytor
         Dim rozszerz As String
         Dim isText As Boolean
         ' The comparison is case-sensitive, so a name ending in ".TXT" gets ".txt" appended.
-        rozszerz = Right(SaveFileDialog1.FileName, 4)
+        rozszerz = Strings.Right(SaveFileDialog1.FileName, 4)
         If rozszerz = ".txt" Then
             CurrentFileName = SaveFileDialog1.FileName
             savenum = FreeFile()

@@ -198,7 +198,7 @@ Partial Public Class frmElekcja
             nr(b) = 0
             ' A position of 1000 or 0 means nothing is drawn. Body 13 is drawn only when sd ends
             ' in "MC", and body 14 only when it ends in "sc".
-            If se(b) = 1000 Or (b = 13 And Right(sd, 2) <> "MC") Or (b = 14 And Right(sd, 2) <> "sc") Or se(b) = 0 Then GoTo nxtb
+            If se(b) = 1000 Or (b = 13 And Strings.Right(sd, 2) <> "MC") Or (b = 14 And Strings.Right(sd, 2) <> "sc") Or se(b) = 0 Then GoTo nxtb
             l = i - fnx(t, sh + se(b)) - 1.5
             c = n + fny(t, sh + se(b)) - 1.5
             barwa2(b)
@@ -206,7 +206,7 @@ Partial Public Class frmElekcja
             grubosc = 1 - lupka
             e.Graphics.DrawEllipse(New Pen(barwa, grubosc), l, c, 3, 3)
 60:         For d = 1 To b - 1
-                If se(d) = 1000 Or (d = 13 And Right(sd, 2) <> "MC") Or (d = 14 And Right(sd, 2) <> "sc") Or se(d) = 0 Then GoTo nxtd
+                If se(d) = 1000 Or (d = 13 And Strings.Right(sd, 2) <> "MC") Or (d = 14 And Strings.Right(sd, 2) <> "sc") Or se(d) = 0 Then GoTo nxtd
                 ' Booleans count as -1 here, so f is 9 + 2·nr for levels 0 to 4 (9, 11, 13, 15,
                 ' 17°) and 20° from level 5 on. The allowed gap widens as glyphs move onto smaller
                 ' inner rings.

@@ -217,28 +217,28 @@ bledy:
         If spis2 = "miasta" Then
             ' Example: a list entry ending "  [123]" gives "  [123" here. The loop below strips
             ' characters up to "[", leaving "[123", and ObecnyRecord becomes 123.
-            num = Mid(Right(cboMiasta.Text, 7), 1, 6)
+            num = Mid(Strings.Right(cboMiasta.Text, 7), 1, 6)
         ElseIf spis2 = "town" Then
-            num = Mid(Right(cboTown.Text, 7), 1, 6)
+            num = Mid(Strings.Right(cboTown.Text, 7), 1, 6)
         ElseIf spis2 = "towns" Then
-            num = Mid(Right(cboTowns.Text, 7), 1, 6)
+            num = Mid(Strings.Right(cboTowns.Text, 7), 1, 6)
         End If
-        While Left(num, 1) <> "["
-            num = Right(num, Len(num) - 1)
+        While Strings.Left(num, 1) <> "["
+            num = Strings.Right(num, Len(num) - 1)
         End While
         If spis2 = "miasta" Then
             ' Cutting Len(num) + 2 characters removes "[123]" and the space before it, leaving the
             ' town and coordinates.
-            result = MsgBox("Czy na pewno chcesz usunąć miejscowość " & Left(cboMiasta.Text, Len(cboMiasta.Text) - Len(num) - 2) & "ze spisu ?", vbQuestion + vbYesNo, "Usuwanie miejscowości ze spisu miast polskich")
+            result = MsgBox("Czy na pewno chcesz usunąć miejscowość " & Strings.Left(cboMiasta.Text, Len(cboMiasta.Text) - Len(num) - 2) & "ze spisu ?", vbQuestion + vbYesNo, "Usuwanie miejscowości ze spisu miast polskich")
         Else
             MsgBox("Aby usunąć miejscowość " & Trim(txtMiasto.Text) & " musisz wybrać je ze spisu miast polskich lub zagranicznych", vbExclamation, "Usuwanie miejscowości ze spisu miast") : Exit Sub
         End If
         If result = vbYes Then
             Me.Cursor = Cursors.WaitCursor
             Dim pliknowy As Short = CByte(FreeFile())
-            ObecnyRecord = Right(num, Len(num) - 1)
+            ObecnyRecord = Strings.Right(num, Len(num) - 1)
             If spis2 = "miasta" Then
-                nazwa = Left(cboMiasta.Text, Len(cboMiasta.Text) - Len(num) - 2)
+                nazwa = Strings.Left(cboMiasta.Text, Len(cboMiasta.Text) - Len(num) - 2)
             End If
             If spis2 = "miasta" Then
                 Recordczasu = FileLen(Application.StartupPath & "\Miasta.dat") / 35

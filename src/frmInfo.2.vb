@@ -568,12 +568,12 @@ Partial Public Class frmInfo
         ' Takes five characters from the last six of the entry and drops everything up to "["; for
         ' example, "Kraków [123]" gives " [123", then "[123", then "123". A "[" must lie inside
         ' that window.
-        num = Mid(Right(cboMiasta.Text, 6), 1, 5)
-		Do While Left(num, 1) <> "["
-			num = Right(num, Len(num) - 1)
+        num = Mid(Strings.Right(cboMiasta.Text, 6), 1, 5)
+		Do While Strings.Left(num, 1) <> "["
+			num = Strings.Right(num, Len(num) - 1)
         Loop 
 
-        CurrentRecord = Right(num, Len(num) - 1)
+        CurrentRecord = Strings.Right(num, Len(num) - 1)
 
         FileGet(miastaNum, objM, CurrentRecord)
         Miasta = objM

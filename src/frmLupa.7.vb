@@ -32,7 +32,7 @@ Partial Public Class frmLupa
     Private Sub imgDruk_Click(sender As Object, e As EventArgs) Handles imgDruk.Click
 
 
-        Dim drukarka As String = DefaultPrintername(), bieg As Int16, kolorp As System.Drawing.Color
+        Dim drukarka As String = frmAstrolog.DefaultPrintername(), bieg As Int16, kolorp As System.Drawing.Color
         pdf = False
         drukuj = False
         bieg = 0
@@ -333,7 +333,7 @@ Partial Public Class frmLupa
         Dim plik As String = PrintDocument1.PrinterSettings.PrinterName
         ' lupka and atrament are saved here and restored at the end, because export forces black
         ' ink.
-        Dim defaultprinter As String = DefaultPrintername(), lupkawlonace As Boolean = lupka, kolorp As System.Drawing.Color
+        Dim defaultprinter As String = frmAstrolog.DefaultPrintername(), lupkawlonace As Boolean = lupka, kolorp As System.Drawing.Color
         bieg = 0
         pdf = False
         kolorp = atrament
@@ -406,7 +406,7 @@ Partial Public Class frmLupa
 
         Dim plik As String, drukarka As String, lupkawlonace As Boolean = lupka, kolorp As System.Drawing.Color
         kolorp = atrament
-        Dim defaultprinter As String = DefaultPrintername()
+        Dim defaultprinter As String = frmAstrolog.DefaultPrintername()
 
         drukarka = frm1.PrintDocument1.PrinterSettings.PrinterName
         plik = frm1.PrintDocument1.PrinterSettings.PrinterName

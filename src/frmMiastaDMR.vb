@@ -521,7 +521,7 @@ Partial Public Class frmMiastaDMR
             txtNS.TabStop = False
             txtPanstwo.TabStop = False
             optPolskie.BackColor = wybraneMiasta
-            optZagraniczne.BackColor = ColorTranslator.FromOle(vbButtonFace)
+            optZagraniczne.BackColor = SystemColors.Control
 
             mpol = "p"
         End If

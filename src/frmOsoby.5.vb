@@ -167,7 +167,7 @@ Partial Public Class frmOsoby
                     Case 12
                         wyraz = Selekt.eris
                 End Select
-                ik = CShort(Left(wyraz, 3))         'Składnik ik = stopnie ekliptyki
+                ik = CShort(Strings.Left(wyraz, 3))         'Składnik ik = stopnie ekliptyki
                 jk = CShort(Mid(wyraz, 5, 2))       'Składnik jk = minuty ekliptyki
                 ' The two digits after the degrees are hundredths of a degree; times 0.6 and
                 ' rounded they become arc minutes, e.g. a field of 75 gives Int(45.5) = 45.
@@ -180,11 +180,11 @@ Partial Public Class frmOsoby
                 ' Str puts a leading space before non-negative numbers, so Right keeps only the
                 ' digits; degrees are right-aligned to 3 characters and minutes zero-padded to 2,
                 ' e.g. 7 and 5 give "  7° 05' ".
-                If ik < 10 Then wyraz3 = "  " & Right(Str(ik), 1)
-                If ik < 100 And ik > 9 Then wyraz3 = " " & Right(Str(ik), 2)
-                If ik > 99 Then wyraz3 = Right(Str(ik), 3)
-                If jk < 10 Then wyraz4 = "0" & Right(Str(jk), 1)
-                If jk > 9 Then wyraz4 = Right(Str(jk), 2)
+                If ik < 10 Then wyraz3 = "  " & Strings.Right(Str(ik), 1)
+                If ik < 100 And ik > 9 Then wyraz3 = " " & Strings.Right(Str(ik), 2)
+                If ik > 99 Then wyraz3 = Strings.Right(Str(ik), 3)
+                If jk < 10 Then wyraz4 = "0" & Strings.Right(Str(jk), 1)
+                If jk > 9 Then wyraz4 = Strings.Right(Str(jk), 2)
                 If Trim(wyraz) = "" Then
                     spis1 = Space(20) & spis2       'Puste miejsce na cyfry ekliptyki (aspekty)
                 Else
@@ -206,11 +206,11 @@ Partial Public Class frmOsoby
                         wyraz = Selekt.dom6
                 End Select
                 If j < 7 Then
-                    ik = CShort(Left(wyraz, 3))          'Składnik ik = stopnie  ekliptyki
+                    ik = CShort(Strings.Left(wyraz, 3))          'Składnik ik = stopnie  ekliptyki
                 Else
                     ' Houses 7 to 12 are the opposite cusps of houses 1 to 6 plus 180 degrees,
                     ' folded back into 0..359; e.g. dom1 at 350 gives house 7 at 530 - 360 = 170.
-                    ik = CShort(Left(wyraz, 3)) + 180    'Składnik ik = stopnie  ekliptyki
+                    ik = CShort(Strings.Left(wyraz, 3)) + 180    'Składnik ik = stopnie  ekliptyki
                     ik -= 360 * Int(ik / 360)
                 End If
                 jk = CShort(Mid(wyraz, 5, 2))            'Składnik jk = minuty ekliptyki
@@ -220,11 +220,11 @@ Partial Public Class frmOsoby
                     ik += 1
                     If ik = 360 Then ik = 0
                 End If
-                If ik < 10 Then wyraz3 = "  " & Right(Str(ik), 1)
-                If ik < 100 And ik > 9 Then wyraz3 = " " & Right(Str(ik), 2)
-                If ik > 99 Then wyraz3 = Right(Str(ik), 3)
-                If jk < 10 Then wyraz4 = "0" & Right(Str(jk), 1)
-                If jk > 9 Then wyraz4 = Right(Str(jk), 2)
+                If ik < 10 Then wyraz3 = "  " & Strings.Right(Str(ik), 1)
+                If ik < 100 And ik > 9 Then wyraz3 = " " & Strings.Right(Str(ik), 2)
+                If ik > 99 Then wyraz3 = Strings.Right(Str(ik), 3)
+                If jk < 10 Then wyraz4 = "0" & Strings.Right(Str(jk), 1)
+                If jk > 9 Then wyraz4 = Strings.Right(Str(jk), 2)
                 If Trim(wyraz) = "" Then
                     spis1 = Space(20) & spis2       'Puste miejsce na cyfry ekliptyki (aspekty)
                 Else
@@ -365,13 +365,13 @@ Partial Public Class frmOsoby
             ' n1 keeps the unpadded length, so a padded value goes to the Mid branch below, which
             ' reads the same last two characters.
             If n1 < 6 Then wyraz = Space(6 - n1) & wyraz
-            poz = Left(wyraz, 3)
+            poz = Strings.Left(wyraz, 3)
             ' k is the sign number 1..12 and poz the degree within the sign; e.g. 125 gives k = 5
             ' and poz = 5.
             k = CByte(Int(poz / 30) + 1)
             poz = CInt(poz - 30 * Int(poz / 30))
             If n1 = 6 Then
-                minut = Right(wyraz, 2)
+                minut = Strings.Right(wyraz, 2)
             Else
                 minut = Mid(wyraz, 5, 2)
             End If
@@ -392,7 +392,7 @@ Partial Public Class frmOsoby
             ' this procedure; only the blank branch above writes the shared znaczek.
             Dim znaczek As String
             If n1 = 7 Then
-                znaczek = Right(wyraz, 1)
+                znaczek = Strings.Right(wyraz, 1)
             Else
                 znaczek = " "
             End If

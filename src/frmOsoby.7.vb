@@ -202,7 +202,7 @@ Partial Public Class frmOsoby
                 zet0 = zet0 + 180 - 360 * (Int(((zet0 + 180) / 360)))
                 ' Degrees are left-padded to three characters, so 70 with stored minutes "15"
                 ' gives " 70.15".
-                wyraz = Space(3 - Len(zet0.ToString)) & Trim(zet0.ToString) & "." & Right(Selekt.dom1, 2)
+                wyraz = Space(3 - Len(zet0.ToString)) & Trim(zet0.ToString) & "." & Strings.Right(Selekt.dom1, 2)
                 pozytabelkowe()
                 txtDom7.Text = wyraz
             End If
@@ -212,7 +212,7 @@ Partial Public Class frmOsoby
             Else
                 zet0 = Int(Val(Selekt.dom2))
                 zet0 = zet0 + 180 - 360 * (Int(((zet0 + 180) / 360)))
-                wyraz = Space(3 - Len(zet0.ToString)) & Trim(zet0.ToString) & "." & Right(Selekt.dom2, 2)
+                wyraz = Space(3 - Len(zet0.ToString)) & Trim(zet0.ToString) & "." & Strings.Right(Selekt.dom2, 2)
                 pozytabelkowe()
                 txtDom8.Text = wyraz
             End If
@@ -222,7 +222,7 @@ Partial Public Class frmOsoby
             Else
                 zet0 = Int(Val(Selekt.dom3))
                 zet0 = zet0 + 180 - 360 * (Int(((zet0 + 180) / 360)))
-                wyraz = Space(3 - Len(zet0.ToString)) & Trim(zet0.ToString) & "." & Right(Selekt.dom3, 2)
+                wyraz = Space(3 - Len(zet0.ToString)) & Trim(zet0.ToString) & "." & Strings.Right(Selekt.dom3, 2)
                 pozytabelkowe()
                 txtDom9.Text = wyraz
             End If
@@ -232,7 +232,7 @@ Partial Public Class frmOsoby
             Else
                 zet0 = Int(Val(Selekt.dom4))
                 zet0 = zet0 + 180 - 360 * (Int(((zet0 + 180) / 360)))
-                wyraz = Space(3 - Len(zet0.ToString)) & Trim(zet0.ToString) & "." & Right(Selekt.dom4, 2)
+                wyraz = Space(3 - Len(zet0.ToString)) & Trim(zet0.ToString) & "." & Strings.Right(Selekt.dom4, 2)
                 pozytabelkowe()
                 txtDom10.Text = wyraz
             End If
@@ -242,7 +242,7 @@ Partial Public Class frmOsoby
             Else
                 zet0 = Int(Val(Selekt.dom5))
                 zet0 = zet0 + 180 - 360 * (Int(((zet0 + 180) / 360)))
-                wyraz = Space(3 - Len(zet0.ToString)) & Trim(zet0.ToString) & "." & Right(Selekt.dom5, 2)
+                wyraz = Space(3 - Len(zet0.ToString)) & Trim(zet0.ToString) & "." & Strings.Right(Selekt.dom5, 2)
                 pozytabelkowe()
                 txtDom11.Text = wyraz
             End If
@@ -252,7 +252,7 @@ Partial Public Class frmOsoby
             Else
                 zet0 = Int(Val(Selekt.dom6))
                 zet0 = zet0 + 180 - 360 * (Int(((zet0 + 180) / 360)))
-                wyraz = Space(3 - Len(zet0.ToString)) & Trim(zet0.ToString) & "." & Right(Selekt.dom6, 2)
+                wyraz = Space(3 - Len(zet0.ToString)) & Trim(zet0.ToString) & "." & Strings.Right(Selekt.dom6, 2)
                 pozytabelkowe()
                 txtDom12.Text = wyraz
             End If

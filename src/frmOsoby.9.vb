@@ -85,7 +85,7 @@ Partial Public Class frmOsoby
                 ' first, while the drop-down shows it day first.
                 dgvOsoby.Rows.Add(lp, Trim(Osoby.imie), Trim(Osoby.nazwisko), Trim(Osoby.plec), Trim(Osoby.rokur) & "." & Osoby.miesiacur & "." & Osoby.dzienur & " " & Osoby.godzinaur & ":" & Osoby.minutyur & ":" & Osoby.sekundyur, Trim(Osoby.miasto), Trim(Osoby.panstwo), Osoby.slonce, Osoby.ksiezyc, VB.Left(Osoby.merkury, 6), VB.Left(Osoby.wenus, 6), VB.Left(Osoby.mars, 6), VB.Left(Osoby.ceres, 6), VB.Left(Osoby.jowisz, 6), VB.Left(Osoby.saturn, 6), VB.Left(Osoby.uran, 6), VB.Left(Osoby.neptun, 6), VB.Left(Osoby.pluton, 6), VB.Left(Osoby.eris, 6), Osoby.dom1, wyraz5, Osoby.wezel, Osoby.lilith, VB.Left(Osoby.chiron, 6))
                 dgvOsoby.Rows(CInt(lp) - 1).Height = 21 * skalaY
-                dgvOsoby.Rows(CInt(lp) - 1).DefaultCellStyle.Font = New System.Drawing.Font("Arial", 8.25 * skalaY, FontStyle.Regular)
+                dgvOsoby.Rows(CInt(lp) - 1).DefaultCellStyle.Font = New System.Drawing.Font("Arial", 8.25F * skalaY, FontStyle.Regular)
                 ' Each drop-down entry ends with the record number in brackets, e.g. "[7]".
                 ToolStripOsoby.Items.Add(Trim(Osoby.nazwisko) & Space(3) & Trim(Osoby.imie) & Space(3) & Osoby.dzienur & "." & Osoby.miesiacur & "." & Trim(Osoby.rokur) & Space(2) & Osoby.godzinaur & ":" & Osoby.minutyur & ":" & Osoby.sekundyur & Space(3) & Trim(Osoby.miasto) & Space(3) & Trim(Osoby.panstwo) & Space(2) & "[" & Trim(CStr(itemp)) & "]")
             Next itemp

@@ -289,7 +289,7 @@ Partial Public Class frmPlanety
             ' or more digits. The first and last digit are added until one digit is left: 33
             ' becomes 6, and 99 becomes 18 and then 9.
             Do While Len(Str(iws)) > 2
-                iws = CSng(Right(Str(iws), 1)) + CSng(Mid(Str(iws), 2, 1))
+                iws = CSng(Strings.Right(Str(iws), 1)) + CSng(Mid(Str(iws), 2, 1))
 
             Loop
 

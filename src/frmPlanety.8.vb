@@ -140,7 +140,7 @@ Partial Public Class frmPlanety
         ' Example: 1985, 7, 14 gives "1985714", whose digits sum to 35, then 3 + 5 = 8. A sum of
         ' 19 gives 10, then 1.
         Do While Len(Str(iws)) > 2
-            iws = CSng(Right(Str(iws), 1)) + CSng(Mid(Str(iws), 2, 1))
+            iws = CSng(Strings.Right(Str(iws), 1)) + CSng(Mid(Str(iws), 2, 1))
         Loop
         ' Setting the value raises txtWektor_ValueChanged, which writes the same number back to
         ' iws. The value must lie within the control's Minimum..Maximum, or the assignment throws.

@@ -98,19 +98,19 @@ Partial Friend Class frmProjekt
         ' then stripped until "[" comes first. For example, "... o [123]" becomes "o [123", then
         ' "[123", and the record number is 123. The "[" must fall within those six characters, so
         ' a number can have at most five digits.
-        num = Mid(Right(cboOsoby.Text, 7), 1, 6)
+        num = Mid(Strings.Right(cboOsoby.Text, 7), 1, 6)
         ' An empty number part or an entry starting with a dot means the list file is damaged. The
         ' form is left unchanged.
-        If Trim(num) = Nothing Or Left(Trim(cboOsoby.Text), 1) = "." Then
+        If Trim(num) = Nothing Or Strings.Left(Trim(cboOsoby.Text), 1) = "." Then
             MsgBox("Spis " & Deklar.spistemat(0) & " wymaga sprawdzenia i korekty" & vbCrLf & "Uruchom opcję menu Sprawdzenie i korekta spisów", MsgBoxStyle.Exclamation, "Błąd pliku spisu tematycznego")
             Exit Sub
         End If
         GoTo fskocz
 fszukaj:
-        num = Right(num, Len(num) - 1)
+        num = Strings.Right(num, Len(num) - 1)
 fskocz:
-        If Left(num, 1) <> "[" Then GoTo fszukaj
-        Deklar.CurrentRecord = CShort(Val(Right(num, Len(num) - 1)))
+        If Strings.Left(num, 1) <> "[" Then GoTo fszukaj
+        Deklar.CurrentRecord = CShort(Val(Strings.Right(num, Len(num) - 1)))
         ' All optional positions start as checked. Each is unchecked below only if its field in
         ' the record is empty.
         lblPlaneta9.Checked = True
@@ -137,7 +137,7 @@ fskocz:
         ' Deklar.k is read right after this call as the sign index into Deklar.zzod. Each position
         ' string keeps degrees in its first two characters and minutes in the fourth and fifth.
         pozytabelkowe()
-        lst128s.Text = Left(Deklar.wyraz, 2)
+        lst128s.Text = Strings.Left(Deklar.wyraz, 2)
         lst128m.Text = Mid(Deklar.wyraz, 4, 2)
         ' An empty position clears the sign box and leaves the da entry from the previous record.
         If Trim(Deklar.wyraz) = "" Then
@@ -151,7 +151,7 @@ fskocz:
 
         Deklar.wyraz = Deklar.Osoby.ksiezyc
         pozytabelkowe()
-        lst129s.Text = Left(Deklar.wyraz, 2)
+        lst129s.Text = Strings.Left(Deklar.wyraz, 2)
         lst129m.Text = Mid(Deklar.wyraz, 4, 2)
         If Trim(Deklar.wyraz) = "" Then
             lst129z.Text = ""
@@ -162,7 +162,7 @@ fskocz:
 
         Deklar.wyraz = Deklar.Osoby.merkury
         pozytabelkowe()
-        lst130s.Text = Left(Deklar.wyraz, 2)
+        lst130s.Text = Strings.Left(Deklar.wyraz, 2)
         lst130m.Text = Mid(Deklar.wyraz, 4, 2)
         If Trim(Deklar.wyraz) = "" Then
             lst130z.Text = ""
@@ -173,7 +173,7 @@ fskocz:
 
         Deklar.wyraz = Deklar.Osoby.wenus
         pozytabelkowe()
-        lst131s.Text = Left(Deklar.wyraz, 2)
+        lst131s.Text = Strings.Left(Deklar.wyraz, 2)
         lst131m.Text = Mid(Deklar.wyraz, 4, 2)
         If Trim(Deklar.wyraz) = "" Then
             lst131z.Text = ""
@@ -184,7 +184,7 @@ fskocz:
 
         Deklar.wyraz = Deklar.Osoby.mars
         pozytabelkowe()
-        lst132s.Text = Left(Deklar.wyraz, 2)
+        lst132s.Text = Strings.Left(Deklar.wyraz, 2)
         lst132m.Text = Mid(Deklar.wyraz, 4, 2)
         If Trim(Deklar.wyraz) = "" Then
             lst132z.Text = ""
@@ -195,7 +195,7 @@ fskocz:
 
         Deklar.wyraz = Deklar.Osoby.jowisz
         pozytabelkowe()
-        lst133s.Text = Left(Deklar.wyraz, 2)
+        lst133s.Text = Strings.Left(Deklar.wyraz, 2)
         lst133m.Text = Mid(Deklar.wyraz, 4, 2)
         If Trim(Deklar.wyraz) = "" Then
             lst133z.Text = ""
@@ -206,7 +206,7 @@ fskocz:
 
         Deklar.wyraz = Deklar.Osoby.saturn
         pozytabelkowe()
-        lst134s.Text = Left(Deklar.wyraz, 2)
+        lst134s.Text = Strings.Left(Deklar.wyraz, 2)
         lst134m.Text = Mid(Deklar.wyraz, 4, 2)
         If Trim(Deklar.wyraz) = "" Then
             lst134z.Text = ""
@@ -217,7 +217,7 @@ fskocz:
 
         Deklar.wyraz = Deklar.Osoby.uran
         pozytabelkowe()
-        lst135s.Text = Left(Deklar.wyraz, 2)
+        lst135s.Text = Strings.Left(Deklar.wyraz, 2)
         lst135m.Text = Mid(Deklar.wyraz, 4, 2)
         If Trim(Deklar.wyraz) = "" Then
             lst135z.Text = ""
@@ -236,7 +236,7 @@ fskocz:
 
         Deklar.wyraz = Deklar.Osoby.neptun
         pozytabelkowe()
-        lst136s.Text = Left(Deklar.wyraz, 2)
+        lst136s.Text = Strings.Left(Deklar.wyraz, 2)
         lst136m.Text = Mid(Deklar.wyraz, 4, 2)
         If Trim(Deklar.wyraz) = "" Then
             lst136z.Text = ""
@@ -254,7 +254,7 @@ fskocz:
 
         Deklar.wyraz = Deklar.Osoby.pluton
         pozytabelkowe()
-        lst137s.Text = Left(Deklar.wyraz, 2)
+        lst137s.Text = Strings.Left(Deklar.wyraz, 2)
         lst137m.Text = Mid(Deklar.wyraz, 4, 2)
         If Trim(Deklar.wyraz) = "" Then
             lst137z.Text = ""
@@ -273,7 +273,7 @@ fskocz:
         '-----ceres
         Deklar.wyraz = Deklar.Osoby.ceres
         pozytabelkowe()
-        lst171s.Text = Left(Deklar.wyraz, 2)
+        lst171s.Text = Strings.Left(Deklar.wyraz, 2)
         lst171m.Text = Mid(Deklar.wyraz, 4, 2)
         If Trim(Deklar.wyraz) = "" Then
             lst171z.Text = ""
@@ -293,7 +293,7 @@ fskocz:
         '-----eris
         Deklar.wyraz = Deklar.Osoby.eris
         pozytabelkowe()
-        lst172s.Text = Left(Deklar.wyraz, 2)
+        lst172s.Text = Strings.Left(Deklar.wyraz, 2)
         lst172m.Text = Mid(Deklar.wyraz, 4, 2)
         If Trim(Deklar.wyraz) = "" Then
             lst172z.Text = ""
@@ -315,8 +315,8 @@ fskocz:
             Deklar.bezdom = "n"
             Deklar.wyraz = Deklar.Osoby.dom1
             pozytabelkowe()
-            lst1s.Text = Left(Deklar.wyraz, 2)
-            lst7s.Text = Left(Deklar.wyraz, 2)
+            lst1s.Text = Strings.Left(Deklar.wyraz, 2)
+            lst7s.Text = Strings.Left(Deklar.wyraz, 2)
             lst1m.Text = Mid(Deklar.wyraz, 4, 2)
             lst7m.Text = Mid(Deklar.wyraz, 4, 2)
             If Trim(Deklar.wyraz) = "" Then
@@ -339,8 +339,8 @@ fskocz:
             End If
             Deklar.wyraz = Deklar.Osoby.dom2
             pozytabelkowe()
-            lst2s.Text = Left(Deklar.wyraz, 2)
-            lst8s.Text = Left(Deklar.wyraz, 2)
+            lst2s.Text = Strings.Left(Deklar.wyraz, 2)
+            lst8s.Text = Strings.Left(Deklar.wyraz, 2)
             lst2m.Text = Mid(Deklar.wyraz, 4, 2)
             lst8m.Text = Mid(Deklar.wyraz, 4, 2)
             If Trim(Deklar.wyraz) = "" Then
@@ -359,8 +359,8 @@ fskocz:
             End If
             Deklar.wyraz = Deklar.Osoby.dom3
             pozytabelkowe()
-            lst3s.Text = Left(Deklar.wyraz, 2)
-            lst9s.Text = Left(Deklar.wyraz, 2)
+            lst3s.Text = Strings.Left(Deklar.wyraz, 2)
+            lst9s.Text = Strings.Left(Deklar.wyraz, 2)
             lst3m.Text = Mid(Deklar.wyraz, 4, 2)
             lst9m.Text = Mid(Deklar.wyraz, 4, 2)
             If Trim(Deklar.wyraz) = "" Then
@@ -379,8 +379,8 @@ fskocz:
             End If
             Deklar.wyraz = Deklar.Osoby.dom4
             pozytabelkowe()
-            lst4s.Text = Left(Deklar.wyraz, 2)
-            lst10s.Text = Left(Deklar.wyraz, 2)
+            lst4s.Text = Strings.Left(Deklar.wyraz, 2)
+            lst10s.Text = Strings.Left(Deklar.wyraz, 2)
             lst4m.Text = Mid(Deklar.wyraz, 4, 2)
             lst10m.Text = Mid(Deklar.wyraz, 4, 2)
             If Trim(Deklar.wyraz) = "" Then
@@ -399,8 +399,8 @@ fskocz:
             End If
             Deklar.wyraz = Deklar.Osoby.dom5
             pozytabelkowe()
-            lst5s.Text = Left(Deklar.wyraz, 2)
-            lst11s.Text = Left(Deklar.wyraz, 2)
+            lst5s.Text = Strings.Left(Deklar.wyraz, 2)
+            lst11s.Text = Strings.Left(Deklar.wyraz, 2)
             lst5m.Text = Mid(Deklar.wyraz, 4, 2)
             lst11m.Text = Mid(Deklar.wyraz, 4, 2)
             If Trim(Deklar.wyraz) = "" Then
@@ -419,8 +419,8 @@ fskocz:
             End If
             Deklar.wyraz = Deklar.Osoby.dom6
             pozytabelkowe()
-            lst6s.Text = Left(Deklar.wyraz, 2)
-            lst12s.Text = Left(Deklar.wyraz, 2)
+            lst6s.Text = Strings.Left(Deklar.wyraz, 2)
+            lst12s.Text = Strings.Left(Deklar.wyraz, 2)
             lst6m.Text = Mid(Deklar.wyraz, 4, 2)
             lst12m.Text = Mid(Deklar.wyraz, 4, 2)
             If Trim(Deklar.wyraz) = "" Then

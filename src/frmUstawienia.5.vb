@@ -8,6 +8,7 @@ Partial Public Class frmUstawienia
     ''' sub-forms. Each restore reads the value or file saved when that sub-form was opened.
     ''' </summary>
     Private Sub cmdAnuluj_Click(sender As System.Object, e As System.EventArgs)
+        Dim x As Short
         If zmianaObiektów = True Then
             figa = iDruk(12)
             wczytajFige()
