@@ -32,11 +32,6 @@ Partial Module Proced
     Public Sub wyliczpozy(ByVal j As Short)
     End Sub
 End Module
-' issue #3
-Module Roboczy
-    Public Sub porownaj()
-    End Sub
-End Module
 ' issue #6
 Partial Class frmEdytor
     Private edytnum, savenum As Integer

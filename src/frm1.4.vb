@@ -187,7 +187,7 @@ ErrHandler:
         forma = "Frm1"
         WczytajTlo()
     End Sub
-    Private Sub PrintDocument1_BeginPrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs)
+    Private Sub PrintDocument1_BeginPrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles PrintDocument1.BeginPrint
         Dim pagesetup As New Printing.PageSettings
 
         If pdf And zapisPDF Then
@@ -221,7 +221,7 @@ ErrHandler:
         End If
 
     End Sub
-    Public Sub PrintDocument1_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs)
+    Public Sub PrintDocument1_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
         ' tlo is changed only for the printed page and restored at the end. Mono output forces a
         ' plain background and kolor 0.
         tlo_old = tlo
@@ -257,7 +257,7 @@ orient And okresowe = "n" And Not (kopiaAkt > 0 Or horoskop = "gwiazdySfer" Or h
         If wydruk_mono Then kolor = -(tlo > 0)
 
     End Sub
-    Private Sub Timer1_Tick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Timer1_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         If lupa Then
             Exit Sub
         ElseIf horoskop = "tranzegar" Or horoskop = "zegar" Or horoskop = "kontaktzegar" Then

@@ -115,7 +115,7 @@ Partial Public Class frm1
         formularzykWczyt = blokTab And rektkol
     End Sub
 
-    Private Sub Timer2_Tick(sender As Object, e As EventArgs)
+    Private Sub Timer2_Tick(sender As Object, e As EventArgs) Handles Timer2.Tick
         If Me.Opacity = 1 And gasnij Then
             Me.Opacity -= 0.04
         ElseIf Not gasnij Then

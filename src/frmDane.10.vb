@@ -49,7 +49,7 @@ Partial Friend Class frmDane
     End Sub
 
 
-    Public Sub cmdZamien12_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Public Sub cmdZamien12_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdZamien12.Click
 
         Dim num As Byte
         Dim pom As Byte
@@ -140,7 +140,7 @@ Partial Friend Class frmDane
     End Sub
 
 
-    Private Sub cmdZamien23_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub cmdZamien23_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdZamien23.Click
         Dim num As Byte
         Dim pom As Byte
 
@@ -224,7 +224,7 @@ Partial Friend Class frmDane
     End Sub
 
 
-    Private Sub cmdZamien31_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub cmdZamien31_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdZamien31.Click
         Dim num As Byte
         Dim pom As Byte
 
@@ -307,7 +307,7 @@ Partial Friend Class frmDane
 #Region "Wczyt spisu miast"
 
 
-    Private Sub cboMiasta_DropDown(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub cboMiasta_DropDown(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cboMiasta.DropDown
 
         ' Outside Radix charts, city data from the current list is locked; the same test makes the
         ' selection handler return early.
@@ -335,7 +335,7 @@ Partial Friend Class frmDane
 
     End Sub
 
-    Private Sub cboMiasta_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub cboMiasta_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles cboMiasta.KeyPress
         Dim KeyAscii As Integer = Asc(eventArgs.KeyChar)
         ' Runs the drop-down first so the city list is loaded before a typed Enter selects from
         ' it.
@@ -353,7 +353,7 @@ Partial Friend Class frmDane
         End If
     End Sub
 
-    Private Sub cboMiasta_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub cboMiasta_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cboMiasta.SelectedIndexChanged
         ' Any run-time error jumps to the label at the end and leaves without a message. Fields
         ' already set keep their new values, and nom stays 2.
         On Error GoTo Err_cboMiasta_Click
@@ -490,7 +490,7 @@ Err_cboMiasta_Click:
 
 #Region "Wczyt spisu osób"
 
-    Private Sub cboOsoby_DropDown(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub cboOsoby_DropDown(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cboOsoby.DropDown
 
         spis2 = "osoby"
 
@@ -550,7 +550,7 @@ Err_cboMiasta_Click:
 
     End Sub
 
-    Private Sub cboOsoby_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub cboOsoby_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles cboOsoby.KeyPress
         Dim KeyAscii As Integer = Asc(eventArgs.KeyChar)
         Select Case KeyAscii
             ' Enter selects the typed person; other keys reach the combo box unchanged.

@@ -3,7 +3,7 @@ Imports System.IO
 Partial Friend Class frmDane
     Inherits System.Windows.Forms.Form
 
-    Private Sub cboOsoby_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cboOsoby_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboOsoby.SelectedIndexChanged
         ' Any runtime error jumps to the label at the end and the handler returns without a
         ' message. Fields may then be half filled, and nom keeps the value 2.
         On Error GoTo nastepny
@@ -325,7 +325,7 @@ nastepny:
         dw = ""
 
     End Sub
-    Private Sub cboSpisy_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cboSpisy_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboSpisy.SelectedIndexChanged
 
         wyraz = cboSpisy.Text
 
@@ -369,7 +369,7 @@ nastepny:
 
         End If
     End Sub
-    Private Sub cmdNowaOsoba_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdNowaOsoba_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdNowaOsoba.Click
 
         spb = 0
         nom = 0
@@ -390,7 +390,7 @@ nastepny:
 
     End Sub
 
-    Private Sub cmdNoweMiasto_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdNoweMiasto_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdNoweMiasto.Click
 
         ' City data of a record from the current list (spb = 1) cannot be changed.
         If spb = 1 Then

@@ -6,7 +6,7 @@ Partial Friend Class frmDane
     Public WithEvents optPamiecB As System.Windows.Forms.RadioButton
     Public WithEvents optZagraniczne As System.Windows.Forms.RadioButton
 
-    Private Sub cmdUsunMiasto_Click(sender As Object, e As EventArgs)
+    Private Sub cmdUsunMiasto_Click(sender As Object, e As EventArgs) Handles cmdUsunMiasto.Click
         ' Entries from the current list cannot be edited here.
         If spb = 1 Then
             MsgBox("Nie można zmieniać danych miasta ze spisu bieżącgo", 48, "Spis bieżący danych horoskopowych")
@@ -151,7 +151,7 @@ sk_usa2:
         OkreslStan()
     End Sub
 
-    Private Sub cmdWprowadzDane_Click(sender As Object, e As EventArgs)
+    Private Sub cmdWprowadzDane_Click(sender As Object, e As EventArgs) Handles cmdWprowadzDane.Click
         ' Projekt and Kontakt entries are stored without the completeness check.
         If nieradixc <> "Projekt" And nieradixc <> "Kontakt" And
             Microsoft.VisualBasic.Left(txtImie.Text, 7) <> "Kontakt" Then
@@ -229,7 +229,7 @@ sk_usa2:
         End If
     End Sub
 
-    Private Sub optZagraniczne_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub optZagraniczne_CheckedChanged(sender As Object, e As EventArgs) Handles optZagraniczne.CheckedChanged
         If ojciec <> "dane" And ojciec <> vbNullString Then
             Return
         End If

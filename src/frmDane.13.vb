@@ -4,7 +4,7 @@ Partial Friend Class frmDane
     Dim tetetkazap As String
 
 #Region "cmdWykreslHoroskop_Click"
-    Private Sub cmdWykreslHoroskop_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdWykreslHoroskop_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdWykreslHoroskop.Click
         ' Any runtime error in this handler jumps to licznik1g, where Proced.błąd handles it;
         ' nothing after the failing line runs.
         On Error GoTo licznik1g

@@ -5,7 +5,7 @@ Imports System.Drawing.Font
 Partial Friend Class frmDane
     Inherits System.Windows.Forms.Form
 
-    Private Sub cmdZapiszMiasto_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdZapiszMiasto_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdZapiszMiasto.Click
         On Error GoTo blad
         If spb = 1 Then
             Beep()

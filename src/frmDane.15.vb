@@ -9,7 +9,7 @@ Partial Friend Class frmDane
     ''' offers to correct the date when the same person and place already exist. It then computes
     ''' positions, writes an optional comment file and mirrors the change into zbiorczy.dat.
     ''' </summary>
-    Private Sub cmdZapiszOsobe_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdZapiszOsobe_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdZapiszOsobe.Click
         Dim czgodz, czgminuty As Integer
         Dim wyraz2 As String
         Dim plikKom As Byte = 0

@@ -22,10 +22,10 @@ Partial Class frmDane
 			e.Handled = True
 		End If
 	End Sub
-	Private Sub txtMiasto_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
+	Private Sub txtMiasto_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtMiasto.Enter
 		blokMsgBox = False
 	End Sub
-	Private Sub txtMiasto_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+	Private Sub txtMiasto_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtMiasto.KeyPress
 		Dim KeyAscii As Integer = Asc(e.KeyChar)
 		If KeyAscii = 13 Then
 			If txtMiasto.Text = vbNullString Then
@@ -77,7 +77,7 @@ Partial Class frmDane
 			e.Handled = True
 		End If
 	End Sub
-	Private Sub txtNS_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+	Private Sub txtNS_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtNS.KeyPress
 		Dim KeyAscii As Integer = Asc(e.KeyChar)
 		If KeyAscii = 13 Then
 			KeyAscii = 0
@@ -93,11 +93,11 @@ Partial Class frmDane
 			e.Handled = True
 		End If
 	End Sub
-	Private Sub txtPanstwo_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
+	Private Sub txtPanstwo_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtPanstwo.Enter
 		blokMsgBox = False
 	End Sub
 
-	Private Sub txtPanstwo_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+	Private Sub txtPanstwo_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtPanstwo.KeyPress
 		Dim KeyAscii As Integer = Asc(e.KeyChar)
 		If KeyAscii = 13 Then
 			KeyAscii = 0
@@ -131,7 +131,7 @@ Partial Class frmDane
 			e.Handled = True
 		End If
 	End Sub
-	Private Sub txtSzerStopien_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+	Private Sub txtSzerStopien_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtSzerStopien.KeyPress
 		Dim KeyAscii As Integer = Asc(e.KeyChar)
 		If KeyAscii = 13 Then
 			KeyAscii = 0
@@ -153,10 +153,10 @@ Partial Class frmDane
 		End If
 	End Sub
 
-	Private Sub txtSzerMinuty_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
+	Private Sub txtSzerMinuty_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSzerMinuty.Enter
 		blokMsgBox = False
 	End Sub
-	Private Sub txtSzerMinuty_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+	Private Sub txtSzerMinuty_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtSzerMinuty.KeyPress
 		Dim KeyAscii As Integer = Asc(e.KeyChar)
 		If KeyAscii = 13 Then
 			KeyAscii = 0
@@ -180,7 +180,7 @@ Partial Class frmDane
 		End If
 	End Sub
 
-	Private Sub txtWE_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+	Private Sub txtWE_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtWE.KeyPress
 		Dim KeyAscii As Integer = Asc(e.KeyChar)
 		If KeyAscii = 13 Then
 			KeyAscii = 0
@@ -194,7 +194,7 @@ Partial Class frmDane
 		End If
 	End Sub
 
-	Private Sub txtDlugMinuty_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+	Private Sub txtDlugMinuty_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtDlugMinuty.KeyPress
 		Dim KeyAscii As Integer = Asc(e.KeyChar)
 		If KeyAscii = 13 Then
 			KeyAscii = 0
@@ -297,7 +297,7 @@ Partial Class frmDane
 		End If
 	End Sub
 	
-	Private Sub txtNS_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+	Private Sub txtNS_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtNS.Leave
 		' This runs only for places outside Poland (mpol = "z"). blokMsgBox stops the prompt
 		' repeating. The Enter handlers of the town, country and latitude-minutes boxes clear it.
 		If (txtNS.Text = "N" Or txtNS.Text = "S") And blokMsgBox = False And mpol = "z" Then 
@@ -381,7 +381,7 @@ Partial Class frmDane
 		End If
 	End Sub
 	
-	Private Sub txtPanstwo_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+	Private Sub txtPanstwo_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtPanstwo.Leave
 		If txtPanstwo.Text <> vbNullString Then 
 			' When nowemiasto is set, the country is forced to Polska before mpol is worked out
 			' below.
@@ -406,7 +406,7 @@ Partial Class frmDane
 		End If
 	End Sub
 
-	Private Sub txtMiasto_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+	Private Sub txtMiasto_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtMiasto.Leave
 
 		' The offer appears only for a typed town whose coordinate boxes are all empty. It is
 		' shown once until blokMsgBox is cleared.

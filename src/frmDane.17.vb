@@ -93,7 +93,7 @@ Partial Friend Class frmDane
         End If
     End Sub
 
-    Private Sub chkGMT_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub chkGMT_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkGMT.CheckedChanged
         'Obsługa pola Czas strefowy
         If Val(tetka) > 0 Then
             znajdzPoczatekTablicy()
@@ -158,7 +158,7 @@ Partial Friend Class frmDane
     End Sub
 
 
-    Private Sub txtSzerMinuty_Leave(sender As Object, e As EventArgs)
+    Private Sub txtSzerMinuty_Leave(sender As Object, e As EventArgs) Handles txtSzerMinuty.Leave
         If blokMsgBox = False And mpol = "p" Then
             If txtDlugStopien.Text = "" Or txtDlugMinuty.Text = "" Or txtWE.Text = "" Or txtSzerStopien.Text = "" Or txtSzerMinuty.Text = "" Or txtNS.Text = "" Then
                 If nom = 0 Then
@@ -225,7 +225,7 @@ Partial Friend Class frmDane
         End If
     End Sub
 
-    Private Sub txtDlugStopien_Leave(sender As Object, e As EventArgs)
+    Private Sub txtDlugStopien_Leave(sender As Object, e As EventArgs) Handles txtDlugStopien.Leave
         ' When mpol is "p", only longitudes 14–27 are accepted; an empty field is left for
         ' txtSzerMinuty_Leave to report.
         If mpol = "p" And (txtDlugStopien.Value < 14 Or txtDlugStopien.Value > 27) And txtDlugStopien.Text <> vbNullString Then
@@ -235,7 +235,7 @@ Partial Friend Class frmDane
         End If
     End Sub
 
-    Private Sub txtSzerStopien_Leave(sender As Object, e As EventArgs)
+    Private Sub txtSzerStopien_Leave(sender As Object, e As EventArgs) Handles txtSzerStopien.Leave
         ' When mpol is "p", only latitudes 48–55 are accepted.
         If mpol = "p" And (txtSzerStopien.Value < 48 Or txtSzerStopien.Value > 55) And txtSzerStopien.Text <> vbNullString Then
             MsgBox("Wprowadzone współrzędne są nieprawidłowe.", MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "Wprowadzanie współrzędnych geograficznych")
@@ -244,7 +244,7 @@ Partial Friend Class frmDane
         End If
     End Sub
 
-    Private Sub txtDlugStopien_MouseDown(sender As Object, e As MouseEventArgs)
+    Private Sub txtDlugStopien_MouseDown(sender As Object, e As MouseEventArgs) Handles txtDlugStopien.MouseDown
         'przywraca do tekstu oryginalnego po edycji
         If txtDlugStopien.ReadOnly Then
             ' A read-only field is reset to its stored value on every click, so edits cannot
@@ -253,32 +253,32 @@ Partial Friend Class frmDane
         End If
     End Sub
 
-    Private Sub txtDlugMinuty_MouseDown(sender As Object, e As MouseEventArgs)
+    Private Sub txtDlugMinuty_MouseDown(sender As Object, e As MouseEventArgs) Handles txtDlugMinuty.MouseDown
         'przywraca do tekstu oryginalnego po edycji
         If txtDlugMinuty.ReadOnly Then
             txtDlugMinuty.Value = l2m
         End If
     End Sub
 
-    Private Sub txtSzerStopien_MouseDown(sender As Object, e As MouseEventArgs)
+    Private Sub txtSzerStopien_MouseDown(sender As Object, e As MouseEventArgs) Handles txtSzerStopien.MouseDown
         'przywraca do tekstu oryginalnego po edycji
         If txtSzerStopien.ReadOnly Then
             txtSzerStopien.Value = b1m
         End If
     End Sub
 
-    Private Sub txtSzerMinuty_MouseDown(sender As Object, e As MouseEventArgs)
+    Private Sub txtSzerMinuty_MouseDown(sender As Object, e As MouseEventArgs) Handles txtSzerMinuty.MouseDown
         'przywraca do tekstu oryginalnego po edycji
         If txtSzerMinuty.ReadOnly Then
             txtSzerMinuty.Value = b2m
         End If
     End Sub
 
-    Private Sub chkGMT_Click(sender As Object, e As System.EventArgs)
+    Private Sub chkGMT_Click(sender As Object, e As System.EventArgs) Handles chkGMT.Click
         blokMsgBox = False
     End Sub
 
-    Private Sub txtStrefa_Enter(sender As Object, e As EventArgs)
+    Private Sub txtStrefa_Enter(sender As Object, e As EventArgs) Handles txtStrefa.Enter
         If nowemiasto = True And sc = vbNullString And Akcept = False And okinfo = 2 Then
             If txtDlugStopien.Text <> vbNullString And txtDlugMinuty.Text <> vbNullString And txtWE.Text <> vbNullString And txtSzerStopien.Text <> vbNullString And txtSzerMinuty.Text <> vbNullString And txtNS.Text <> vbNullString Then
                 bm = Val(txtSzerStopien.Text) + (Val(txtSzerMinuty.Text) / 60)
@@ -321,7 +321,7 @@ Partial Friend Class frmDane
         End If
     End Sub
 
-    Private Sub txtStrefa_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txtStrefa_TextChanged(sender As Object, e As EventArgs) Handles txtStrefa.TextChanged
         ' Val returns 0 for "m" and for an empty string, so stref is 0 for local time too.
         stref = Val(sc)
         If sc = "m" Then
@@ -355,7 +355,7 @@ Partial Friend Class frmDane
         End If
     End Sub
 
-    Private Sub optZagraniczne_Click(sender As Object, e As EventArgs)
+    Private Sub optZagraniczne_Click(sender As Object, e As EventArgs) Handles optZagraniczne.Click
         If spb = 1 Then
             MsgBox("Nie można zmieniać danych miasta ze spisu bieżącgo", MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "Spis bieżący danych horoskopowych")
         End If
@@ -380,7 +380,7 @@ Partial Friend Class frmDane
     End Sub
 
 
-    Private Sub frmDane_Resize(sender As Object, e As EventArgs)
+    Private Sub frmDane_Resize(sender As Object, e As EventArgs) Handles Me.Resize
         ' Relacja wielkości okna programu do rozmiarów tej formy
         Dim kontolek() As Control = {txtPamiecA, txtPamiecB, txtPamiecC, cboOsoby, cboBiezacaPamiec, fraDaneOsob, fraDaneMiast, cboMiasta, cboTown, cboTowns, fraPamiec, lblSpis, cboSpisy, cmdWykreslHoroskop, cmdNowaOsoba, cmdZapiszOsobe, cmdUsunOsobe, cmdNoweMiasto, cmdZapiszMiasto, cmdUsunMiasto, cmdWyjscie, fraMiasto, linHarmoniczne, panHarmoniczne, chkSort}
         'kontrolki: LiczykontrolekTab31+ ewent. menu harmon.

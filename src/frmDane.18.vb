@@ -43,7 +43,7 @@ Partial Friend Class frmDane
 
 #Region " 1   DANE OSOBY/MIASTA "
 
-    Private Sub fraDaneMiast_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub fraDaneMiast_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles fraDaneMiast.Resize
         ' Array position i maps to karta slot i + 45 (slots 45 to 68); the loop bound 23 must
         ' equal the array length minus one.
         Dim obiekt() As Control = {lblMiasto, txtMiasto, lblPanstwo, txtPanstwo, lblDlugGeogr, txtDlugStopien, lblSepDlugStopien, txtDlugMinuty, lblSepDlugMinuty, txtWE, txtSzerStopien, lblSepSzerStopien, txtSzerMinuty, lblSepSzerMinuty, txtNS, lblStrefa, chkGMT, txtStrefa, txtCzasStrefowy, lblTablica, txtTablica, fraKomunikat, cboPanstwo, cmdInfo}
@@ -103,7 +103,7 @@ Partial Friend Class frmDane
 
 #Region " 2  PAMIEĆ "
 
-    Private Sub fraPamiec_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub fraPamiec_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles fraPamiec.Resize
         ' Maps to karta slots 69 to 76; the loop bound must follow the array length.
         Dim obiekt() As Control = {lblPamiec, optPamiecA, optPamiecB, optPamiecC, cmdZamien12, cmdZamien23, cmdZamien31, cmdWprowadzDane}
         Dim i As Short
@@ -133,7 +133,7 @@ Partial Friend Class frmDane
 
 #Region " 3  NOWE MIASTO "
 
-    Private Sub fraMiasto_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub fraMiasto_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles fraMiasto.Resize
         ' Maps to karta slots 77 and 78.
         Dim obiekt() As Control = {optPolskie, optZagraniczne}
         Dim i As Short
@@ -268,16 +268,16 @@ Partial Friend Class frmDane
         End If
     End Sub
 
-    Private Sub txtNS_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub txtNS_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtNS.TextChanged
     End Sub
 
-    Private Sub txtWE_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub txtWE_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtWE.TextChanged
         ' Typing W or E moves focus straight to latitude degrees; any other text leaves focus
         ' where it is.
         If txtWE.Text = "W" Or txtWE.Text = "E" Then txtSzerStopien.Focus()
     End Sub
 
-    Private Sub frmDane_VisibleChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub frmDane_VisibleChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
         ' The order of this array must match slots 0 to 24 of the karta arrays; adding or moving a
         ' control shifts every later slot.
         Dim obiekt() As Control = {txtPamiecA, txtPamiecB, txtPamiecC, cboOsoby, cboBiezacaPamiec, fraDaneOsob, fraDaneMiast, cboMiasta, cboTown, cboTowns, fraPamiec, lblSpis, cboSpisy, cmdWykreslHoroskop, cmdNowaOsoba, cmdZapiszOsobe, cmdUsunOsobe, cmdNoweMiasto, cmdZapiszMiasto, cmdUsunMiasto, cmdWyjscie, fraMiasto, linHarmoniczne, panHarmoniczne, chkSort}
@@ -348,7 +348,7 @@ Partial Friend Class frmDane
         daneNazwisko = Trim(txtNazwisko.Text)
     End Sub
 
-    Private Sub cboBiezacaPamiec_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub cboBiezacaPamiec_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cboBiezacaPamiec.TextChanged
         ' daneBiezPam holds the trimmed text of the current memory slot.
         daneBiezPam = Trim(cboBiezacaPamiec.Text)
     End Sub

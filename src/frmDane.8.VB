@@ -1,6 +1,6 @@
 Partial Friend Class frmDane
     Inherits System.Windows.Forms.Form
-    Public Sub frmDane_Activated(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Public Sub frmDane_Activated(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Activated
 
         Me.Left = 0
         Me.Top = 0
@@ -196,7 +196,7 @@ Partial Friend Class frmDane
         wyraz = Nothing
         tetetka = Nothing
     End Sub
-    Private Sub frmDane_Deactivate(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmDane_Deactivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Deactivate
 
         If Strings.Left(horoskop, 6) = "harmon" And fraDomy.Enabled = True Then
             If optBez.Checked = True Then
@@ -214,7 +214,7 @@ Partial Friend Class frmDane
         skalaFormy = lupka
 
     End Sub
-    Private Sub frmDane_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub frmDane_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Load
 
         MdiParent = frmAstrolog
 
@@ -400,23 +400,23 @@ Partial Friend Class frmDane
     End Sub
 
 
-    Private Sub optPamiecA_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub optPamiecA_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optPamiecA.CheckedChanged
         If optPamiecA.Checked = True Then
             cmdWprowadzDane.Text = "Wprowadź dane A"
         End If
     End Sub
-    Private Sub optPamiecB_CheckedChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub optPamiecB_CheckedChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optPamiecB.CheckedChanged
         If optPamiecB.Checked = True Then
             cmdWprowadzDane.Text = "Wprowadź dane B"
         End If
     End Sub
-    Private Sub optPamiecC_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub optPamiecC_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optPamiecC.CheckedChanged
         If optPamiecC.Checked = True Then
             cmdWprowadzDane.Text = "Wprowadź dane C"
         End If
     End Sub
 
-    Private Sub txtDlugStopien_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtDlugStopien_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtDlugStopien.KeyPress
         Dim KeyAscii As Integer = Asc(e.KeyChar)
         If KeyAscii = System.Windows.Forms.Keys.Return Then
             KeyAscii = 0
@@ -440,7 +440,7 @@ Partial Friend Class frmDane
         If KeyAscii = 0 Then e.Handled = True
     End Sub
 
-    Private Sub cboBiezacaPamiec_DropDown(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cboBiezacaPamiec_DropDown(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboBiezacaPamiec.DropDown
         spis2 = "bieżący"
     End Sub
 

@@ -6,7 +6,7 @@ Partial Friend Class frmDane
     ''' runtime error jumps to koniec and leaves the form part filled, with nom still 2 and the
     ''' fields still editable.
     ''' </summary>
-    Private Sub cboBiezacaPamiec_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cboBiezacaPamiec_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboBiezacaPamiec.SelectedIndexChanged
 
         'metoda pozwala wybrać wymagany element listy, aby z niego korzystać np. przy wyszukiwaniu lub wykreślaniu horoskopu
 
