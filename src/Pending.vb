@@ -3,14 +3,6 @@
 
 ' issue #3
 Partial Module Proced
-    Public Sub wpiszTytuł()
-    End Sub
-    Public Sub domy(ByVal parametr As String)
-    End Sub
-    Public Sub aspekty()
-    End Sub
-    Public Sub TabeleStref()
-    End Sub
     Public Sub drukujDomy(ByVal par As Integer, ByVal graph As Graphics)
     End Sub
     Public Sub szul()
@@ -23,13 +15,9 @@ Partial Module Proced
     End Sub
     Public Sub szukanyAspekt(ByVal graph As Graphics)
     End Sub
-    Public Sub glowka2(ByVal graph As Graphics)
-    End Sub
     Public Sub figuryPlanetarneMale(ByVal graph As Graphics)
     End Sub
     Public Sub drukSpisu(ByVal graph As Graphics)
-    End Sub
-    Public Sub wyliczpozy(ByVal j As Short)
     End Sub
 End Module
 ' issue #6
@@ -167,14 +155,6 @@ Partial Class frmBazy
     Private akcja, grupa, wypełnijA As Boolean
     Private LRA, LRB As Short
 End Class
-' issue #3
-Partial Class frmDane
-    Private components As System.ComponentModel.IContainer
-    Private blokMsgBox, skalaFormy, blokDataJul As Boolean
-    Private sctab As String
-    Private Sub jeden()
-    End Sub
-End Class
 ' issue #6
 Partial Class frmSymbolFigury
     Private components As System.ComponentModel.IContainer
@@ -213,13 +193,6 @@ Partial Class frmLupa
     Private Sub dpLupa(ByVal k As Short, ByVal par As Short, ByVal graph As Graphics)
     End Sub
     Private Sub rysuj(ByVal graph As Graphics)
-    End Sub
-    Private Sub InitializeComponent()
-    End Sub
-End Class
-' issue #3
-Partial Class frm1
-    Private Sub horoskopMove()
     End Sub
     Private Sub InitializeComponent()
     End Sub

@@ -33,6 +33,8 @@ Module Roboczy
         pla = "!2#$%&'()*+,/01"
         zzod = "6789:;<=>?AB"
         kk = "CDEFGHI"
+        ' Names of the points 1 to 18 in 7-character slots.
+        planetyy = "Słońce Księżyc" & "MerkuryWenus  Mars   Ceres  Jowisz Saturn Uran   Neptun Pluton Eris   Asc    MC     Węzeł  Lilith Chiron Węzeł  "
 
         ' VSOP87D series of the planets (rows 1 to 8), Moon terms and Pluto terms.
         WczytajPetle()

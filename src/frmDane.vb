@@ -4,6 +4,9 @@ Partial Friend Class frmDane
 	Inherits System.Windows.Forms.Form
 	
 	Private gmtek As Boolean
+	Private components As System.ComponentModel.IContainer
+	Private blokMsgBox, skalaFormy, blokDataJul As Boolean
+	Private sctab As String
 	
 	Friend WithEvents txtDlugStopien As System.Windows.Forms.NumericUpDown
 	Friend WithEvents txtDlugMinuty As System.Windows.Forms.NumericUpDown
@@ -123,6 +126,26 @@ Partial Friend Class frmDane
 			frmAstrolog.Hide()
 			frmMiastaDMR.Show()
 			wpiszPodtytuł()
+		End If
+	End Sub
+	
+	Private Sub jeden()
+		' Single-person charts: the form data go to memory A (wprowadzA computes the chart), then
+		' the chart is drawn in frm1, or the next form asks for what the type still needs.
+		wprowadzA()
+		nieradixA = nieradix
+		Me.Hide()
+		frmAstrolog.Hide()
+		If horoskop = "poczęcie" Then
+			frmInfo.Show()
+		ElseIf horoskop = "tranzOkres" Then
+			frmPlanety.Show()
+		ElseIf ctr = 3 Then
+			frmMiastaDMR.Show()
+		Else
+			wloz = True
+			frm1.Show()
+			wpiszTytuł()
 		End If
 	End Sub
 	

@@ -1,0 +1,185 @@
+Option Strict Off
+Option Explicit On
+Partial Module Proced
+
+    ''' <summary>
+    ''' House cusps x(1..12) for the system sd. With "anelek" the Ascendant and MC were already set
+    ''' by ObliczDomy; otherwise they are computed here from lc (RAMC) left by czasgw.
+    ''' </summary>
+    Public Sub domy(ByVal parametr As String)
+        Dim th, fi, ad3, a1, a2, sda, sna As Double
+        If sd = "" Then sd = sysd
+        If sd = "Bez domów" Then bezdom = "t" Else If sd = "Równe od Asc" Then bezdom = "a" Else If sd = "Równe od MC" Then bezdom = "m" Else If sd = "Całoznakowe" Then bezdom = "c" Else bezdom = "n"
+        If parametr <> "anelek" Then ObliczAscendent()
+        th = lc : fi = bm
+        Select Case sd
+            Case "Placidus"
+                For Each i In New Short() {11, 12, 2, 3}
+                    If i > 10 Then b3 = 0 : b4 = -1 Else b3 = 180 : b4 = 1
+                    If i = 11 Or i = 3 Then fd = 3 Else fd = 1.5
+                    y1 = th + 30 * (i - 10 - 12 * CShort(i < 10))
+                    doliczPlacidusa()
+                Next
+            Case "Koch"
+                a1 = Math.Sin(medc * q) * Math.Sin(ekl * q) / Math.Cos(fi * q)
+                If a1 > 1 Then a1 = 1 Else If a1 < -1 Then a1 = -1
+                a2 = Math.Atan(Math.Tan(fi * q) / Math.Sqrt(1 - a1 * a1))
+                ad3 = Math.Asin(Math.Sin(a2) * a1) / q / 3
+                x(11) = AscDla(th - 60 - 2 * ad3, fi) : x(12) = AscDla(th - 30 - ad3, fi)
+                x(2) = AscDla(th + 30 + ad3, fi) : x(3) = AscDla(th + 60 + 2 * ad3, fi)
+            Case "Regiomontanus", "Topocentryczne"
+                ' Poles of the intermediate houses: tan of latitude times 1/2 and 0.866
+                ' (Regiomontanus) or 1/3 and 2/3 (Polich-Page).
+                If sd = "Regiomontanus" Then a1 = 0.5 : a2 = Math.Sqrt(3) / 2 Else a1 = 1 / 3 : a2 = 2 / 3
+                a1 = Math.Atan(Math.Tan(fi * q) * a1) / q : a2 = Math.Atan(Math.Tan(fi * q) * a2) / q
+                x(11) = AscDla(th - 60, a1) : x(12) = AscDla(th - 30, a2)
+                x(2) = AscDla(th + 30, a2) : x(3) = AscDla(th + 60, a1)
+            Case "Campanus"
+                a1 = Math.Asin(Math.Sin(fi * q) / 2) / q : a2 = Math.Asin(Math.Sqrt(3) / 2 * Math.Sin(fi * q)) / q
+                sda = Math.Atan(Math.Sqrt(3) / Math.Cos(fi * q)) / q : sna = Math.Atan(1 / Math.Sqrt(3) / Math.Cos(fi * q)) / q
+                x(11) = AscDla(th - sda, a1) : x(12) = AscDla(th - sna, a2)
+                x(2) = AscDla(th + sna, a2) : x(3) = AscDla(th + sda, a1)
+            Case "Alcabitius"
+                ' The Ascendant's diurnal and nocturnal semi-arcs are split in right ascension.
+                a1 = Math.Asin(Math.Sin(ascendent * q) * Math.Sin(ekl * q))
+                sda = Math.Acos(-Math.Tan(fi * q) * Math.Tan(a1)) / q : sna = 180 - sda
+                For Each i In New Short() {11, 12, 2, 3}
+                    If i > 10 Then x1 = th + sda * (i - 10) / 3 Else x1 = th + 180 - sna * (3 - i) / 3
+                    x1 = x1 - 360 * Int(x1 / 360)
+                    astwer() : x(i) = y1
+                Next
+            Case "Porfiriusz"
+                a1 = ascendent - medc - 360 * Int((ascendent - medc) / 360)
+                a2 = 180 - a1
+                x(11) = medc + a1 / 3 : x(12) = medc + 2 * a1 / 3
+                x(2) = ascendent + a2 / 3 : x(3) = ascendent + 2 * a2 / 3
+            Case Else
+                ' Equal houses from the Ascendant or MC, whole signs, and charts without houses.
+                If sd = "Równe od MC" Then a1 = medc + 90 Else If sd = "Całoznakowe" Then a1 = 30 * Int(ascendent / 30) Else a1 = ascendent
+                For i = 1 To 12
+                    x(i) = a1 + 30 * (i - 1)
+                Next
+        End Select
+        For i = 1 To 6
+            x(i) = x(i) - 360 * Int(x(i) / 360)
+            x(i + 6) = x(i) + 180 - 360 * Int((x(i) + 180) / 360)
+        Next
+    End Sub
+
+    ' Ecliptic longitude rising over the horizon of pole fi when the meridian stands at RA th.
+    Private Function AscDla(ByVal th As Double, ByVal fi As Double) As Double
+        Dim a As Double = Math.Atan2(Math.Cos(th * q), -(Math.Sin(th * q) * Math.Cos(ekl * q) + Math.Tan(fi * q) * Math.Sin(ekl * q))) / q
+        Return a - 360 * Int(a / 360)
+    End Function
+
+    ''' <summary>
+    ''' Aspects between the points of s(): av(i,k) the aspect code 1 to 18 (as in aspkont), ay(i,k)
+    ''' the whole degrees of orb and gr(i,k) the applying mark from aspel. The orbs come from
+    ''' zasp(wh, i, k, aspect); an orb of 0 switches the aspect off.
+    ''' </summary>
+    Public Sub aspekty()
+        Dim i, k, f1, ile As Short
+        Dim odch, najm As Double
+        ile = 20 - 4 * CShort(aspdom And bezdom <> "t")
+        For i = 1 To ile
+            For k = 1 To ile
+                av(i, k) = 0 : ay(i, k) = 0 : gr(i, k) = 0
+                If i = k Or s(i) >= 1000 Or s(k) >= 1000 Then Continue For
+                t(i, k) = Math.Abs(s(i) - s(k)) : If t(i, k) > 180 Then t(i, k) = 360 - t(i, k)
+                u(i, k) = Math.Abs(w(i) - w(k)) : If u(i, k) > 180 Then u(i, k) = 360 - u(i, k)
+                najm = 1000
+                For f1 = 1 To 18
+                    odch = Math.Abs(t(i, k) - KatAspektu(f1))
+                    If zasp(wh, i, k, f1) > 0 And odch <= zasp(wh, i, k, f1) And odch < najm Then
+                        najm = odch : av(i, k) = f1
+                    End If
+                Next f1
+                If av(i, k) > 0 Then
+                    ay(i, k) = Int(najm)
+                    dasp = KatAspektu(av(i, k))
+                    aspel(k, i)
+                    gr(i, k) = gr(k, i)
+                End If
+            Next k
+        Next i
+    End Sub
+
+    ' Aspect angle for code f: 0..180 step 30 for 1..7, then 36, 72, 108, 144, 360/7, 45, 40,
+    ' 135, 20, 80 and 100 (the order of aspkont).
+    Private Function KatAspektu(ByVal f As Short) As Double
+        If f < 8 Then Return 30 * (f - 1)
+        If f < 12 Then Return 36 * (f - 7)
+        If f < 15 Then Return 360 / (f - 5)
+        Return Choose(f - 14, 135, 20, 80, 100)
+    End Function
+
+    ''' <summary>
+    ''' Zone of the civil time y, m, d, g, f for the Polish zone tables, from the system time-zone
+    ''' database (Europe/Warsaw): sc as hours east of Greenwich, "?" for an hour skipped by a change
+    ''' of clocks. mtab1 and mtab2 receive the months in which the clocks change in year y.
+    ''' </summary>
+    Public Sub TabeleStref()
+        Dim strefa As TimeZoneInfo
+        Try
+            strefa = TimeZoneInfo.FindSystemTimeZoneById("Europe/Warsaw")
+        Catch
+            strefa = TimeZoneInfo.FindSystemTimeZoneById("Central European Standard Time")
+        End Try
+        If y < 1 Or y > 9998 Then Exit Sub
+        Dim chwila As New DateTime(y, m, d, 0, 0, 0)
+        chwila = chwila.AddMinutes(60 * g + f)
+        mtab1 = 0 : mtab2 = 0
+        For mies As Integer = 1 To 12
+            Dim od As New DateTime(y, mies, 1)
+            If strefa.GetUtcOffset(od) <> strefa.GetUtcOffset(od.AddMonths(1).AddMinutes(-1)) Then
+                If mtab1 = 0 Then mtab1 = mies Else mtab2 = mies
+            End If
+        Next
+        If strefa.IsInvalidTime(chwila) Then sc = "?" : Exit Sub
+        Dim godz As Double = strefa.GetUtcOffset(chwila).TotalHours
+        If strefa.IsAmbiguousTime(chwila) Then
+            Dim mozliwe() As TimeSpan = strefa.GetAmbiguousTimeOffsets(chwila)
+            godz = If(znakczas = "dół", mozliwe.Min, mozliwe.Max).TotalHours
+        End If
+        sc = Trim(Str(Math.Round(godz, 4)))
+    End Sub
+
+    ''' <summary>
+    ''' Title of the chart window: the subtitle of the chart type and the person or event.
+    ''' </summary>
+    Public Sub wpiszTytuł()
+        wpiszPodtytuł()
+        tytuł = podtytuł
+        If Trim(osoba1) <> "" And typ = 1 Then tytuł = tytuł & "   " & Trim(osoba1)
+        frmAstrolog.Text = "ASTROLOG 5.0 DEMO      " & tytuł
+    End Sub
+
+    ''' <summary>
+    ''' Chart header (glowka draws the wheel with glowka3 afterwards). Live charts are recomputed
+    ''' here; views without a wheel are dispatched to their drawing routines.
+    ''' </summary>
+    Public Sub glowka2(ByVal graph As Graphics)
+        If horoskop = "zegar" Or horoskop = "tranzegar" Then
+            czasgw() : domy("") : pozycje("")
+        End If
+        If okresowe = "t" Or lw = "@" Then graf("", graph) : Exit Sub
+        If Right(horoskop, 9) = "mundoskop" Then mundoskop(graph) : Exit Sub
+        If horoskop = "wedyjska" Then wedyjska(graph) : Exit Sub
+        If lw = "v" Then astrokar(graph) : Exit Sub
+        hName("Arial") : hSize(9) : kredka(16)
+        hlocate(1, 1 - 6 * CShort(orient And Not drukuj))
+        podglowka(graph)
+        strefka(20, graph)
+        hlocate(1, 34 - 43 * CShort(orient And Not drukuj))
+        wstawLogo(graph)
+        If horoskop = "zegar" Or horoskop = "tranzegar" Then zegar(graph)
+    End Sub
+
+    ''' <summary>
+    ''' Longitude x0 as the 6-character text of a stored person's position (plan(j)), read back
+    ''' with Val after "," is turned into ".".
+    ''' </summary>
+    Public Sub wyliczpozy(ByVal j As Short)
+        plan(j) = Left(Format(x0, "000.00"), 6)
+    End Sub
+End Module
