@@ -14,10 +14,12 @@ Partial Module Proced
         th = lc : fi = bm
         Select Case sd
             Case "Placidus"
-                For Each i In New Short() {11, 12, 2, 3}
-                    If i > 10 Then b3 = 0 : b4 = -1 Else b3 = 180 : b4 = 1
-                    If i = 11 Or i = 3 Then fd = 3 Else fd = 1.5
-                    y1 = th + 30 * (i - 10 - 12 * CShort(i < 10))
+                ' doliczPlacidusa iterates from y1 and stores cusp Deklar.i.
+                For Each k As Short In {11, 12, 2, 3}
+                    If k > 10 Then b3 = 0 : b4 = -1 Else b3 = 180 : b4 = 1
+                    If k = 11 Or k = 3 Then fd = 3 Else fd = 1.5
+                    y1 = th + 30 * (k - 10 - 12 * CShort(k < 10))
+                    Deklar.i = k
                     doliczPlacidusa()
                 Next
             Case "Koch"
@@ -43,10 +45,10 @@ Partial Module Proced
                 ' The Ascendant's diurnal and nocturnal semi-arcs are split in right ascension.
                 a1 = Math.Asin(Math.Sin(ascendent * q) * Math.Sin(ekl * q))
                 sda = Math.Acos(-Math.Tan(fi * q) * Math.Tan(a1)) / q : sna = 180 - sda
-                For Each i In New Short() {11, 12, 2, 3}
-                    If i > 10 Then x1 = th + sda * (i - 10) / 3 Else x1 = th + 180 - sna * (3 - i) / 3
+                For Each k As Short In {11, 12, 2, 3}
+                    If k > 10 Then x1 = th + sda * (k - 10) / 3 Else x1 = th + 180 - sna * (3 - k) / 3
                     x1 = x1 - 360 * Int(x1 / 360)
-                    astwer() : x(i) = y1
+                    astwer() : x(k) = y1
                 Next
             Case "Porfiriusz"
                 a1 = ascendent - medc - 360 * Int((ascendent - medc) / 360)
@@ -56,13 +58,14 @@ Partial Module Proced
             Case Else
                 ' Equal houses from the Ascendant or MC, whole signs, and charts without houses.
                 If sd = "Równe od MC" Then a1 = medc + 90 Else If sd = "Całoznakowe" Then a1 = 30 * Int(ascendent / 30) Else a1 = ascendent
-                For i = 1 To 12
-                    x(i) = a1 + 30 * (i - 1)
+                For k As Short = 1 To 12
+                    x(k) = a1 + 30 * (k - 1)
                 Next
         End Select
-        For i = 1 To 6
-            x(i) = x(i) - 360 * Int(x(i) / 360)
-            x(i + 6) = x(i) + 180 - 360 * Int((x(i) + 180) / 360)
+        ' Cusps 4 to 9 lie opposite 10 to 12 and 1 to 3.
+        For Each k As Short In {1, 2, 3, 10, 11, 12}
+            x(k) = x(k) - 360 * Int(x(k) / 360)
+            x((k + 5) Mod 12 + 1) = x(k) + 180 - 360 * Int((x(k) + 180) / 360)
         Next
     End Sub
 

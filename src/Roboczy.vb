@@ -8,6 +8,8 @@ Module Roboczy
         Dim kolorTekst As String
         Dim sciezka0 As String = Application.StartupPath & "\"
 
+        ' Angle constants of the computations: q turns degrees into radians.
+        pi = Math.PI : pi2 = 2 * Math.PI : q = Math.PI / 180
         ' ng holds "00".."99" and nd " 0".."99", two characters per number from position 2n+1.
         ng = "" : nd = ""
         For i = 0 To 99
@@ -145,6 +147,17 @@ Module Roboczy
 
         ' Current list (Spisy.txt) and the orb table of the current set (Zakres\zakres.txt).
         spistemat(0) = WczytajLinie(sciezka0 & "Spisy.txt", "Demo")
+        ' The thematic lists are the person files osoby\<spis>.dat, the working files aside.
+        spistem = 0
+        If IO.Directory.Exists(sciezka0 & "osoby") Then
+            For Each plik As String In IO.Directory.GetFiles(sciezka0 & "osoby", "*.dat").OrderBy(Function(n) n)
+                Dim nazwa As String = IO.Path.GetFileNameWithoutExtension(plik)
+                If Array.IndexOf({"zbiorczy", "selekt", "roboczy"}, LCase(nazwa)) < 0 Then
+                    spistem += 1 : spistemat(spistem) = nazwa
+                End If
+            Next
+        End If
+        OkreślZmianę()
         spiszakres(0) = WczytajLinie(sciezka0 & "Zakres\zakres.txt", "")
         zakresdat = spiszakres(0)
         If zakresdat <> "" And IO.File.Exists(sciezka0 & "Zakres\" & zakresdat & ".dat") Then

@@ -1,0 +1,124 @@
+' Start-up loading (Roboczy.porownaj) and the single-chart path: frmDane, jeden, frm1.
+' Reference positions: Sun and Moon (apparent, of date) from an independent ephemeris.
+Public Class RadixTests
+    ' The program reads its files beside itself (Application.StartupPath), which under the test
+    ' host is the host's folder: the series files the build copies to the test's output folder are
+    ' put there first, as an installation holds them.
+    Private Shared Sub Start()
+        If Deklar.sprawdz Then Exit Sub
+        For Each plik As String In {"vsop87d.txt", "ksiezyc.txt", "pluton.txt"}
+            IO.File.Copy(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, plik), IO.Path.Combine(Application.StartupPath, plik), True)
+        Next
+        Roboczy.porownaj() : Deklar.sprawdz = True
+    End Sub
+
+    ' A default form instance of the program (its My.Forms), as the program's own code reaches it.
+    Private Shared Function Forma(ByVal nazwa As String) As Object
+        Dim my = GetType(frmAstrolog).Assembly.GetType("ASTROLOG_5._0.My.MyProject")
+        Dim formy = my.GetProperty("Forms", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).GetValue(Nothing)
+        Return formy.GetType().GetProperty(nazwa).GetValue(formy)
+    End Function
+
+    Private Shared Function Roznica(ByVal a As Double, ByVal b As Double) As Double
+        Dim r As Double = Math.Abs(a - b) Mod 360
+        Return Math.Min(r, 360 - r)
+    End Function
+
+    <Fact>
+    Public Sub StartupLoadsTablesAndSettings()
+        Start()
+        ' The demo year is read from ng; zone and day names by slot.
+        Assert.Equal("2025", Mid(ng, 41, 2) & Mid(ng, 51, 2))
+        Assert.Equal(" 30", Mid(nd, 7, 2) & "0")
+        Assert.Equal("środkowoeuropejski", Trim(Mid(czs, 20, 19)))
+        Assert.Equal("poniedziałek", Mid(dzienTyg, 13, 12))
+        ' Series: Earth L0 leading term, the last Neptune term, Moon and Pluto tables.
+        Assert.Equal(175347045.673, tabplan1(1, 1), 3)
+        Assert.NotEqual(0.0, tabplan1(8, 1))
+        Assert.Equal(6288774, tabksie5(1))
+        Assert.Equal(-19799805, tabplut4(1))
+        Assert.True(zasp(0, 1, 2, 1) > 0)
+        Assert.False(String.IsNullOrEmpty(sysd))
+        Assert.False(String.IsNullOrEmpty(spistemat(0)))
+    End Sub
+
+    ' The computation of wprowadz: czasgw, domy, pozycje. Testowa Anna, 27.09.1982 12:12 CET, Wrocław.
+    <Fact>
+    Public Sub RadixPositionsMatchEphemeris()
+        Start()
+        lw = "r" : typ = 1 : horoskop = "radix" : bw = "*" : unic = 1 : sd = "Placidus"
+        y = 1982 : m = 9 : d = 27 : g = 12 : f = 12 : skd = 0 : sc = "1"
+        lm = 17 + 2 / 60 : bm = 51 + 7 / 60
+        czasgw() : domy("") : pozycje("")
+        Assert.True(Roznica(s(1), 184.02) < 1, "Słońce " & s(1))
+        Assert.True(Roznica(s(2), 298.93) < 1, "Księżyc " & s(2))
+        ' Placidus: MC and Ascendant are cusps 10 and 1, the other cusps follow in order.
+        Assert.Equal(medc, x(10), 6)
+        Assert.Equal(ascendent, x(1), 6)
+        For i As Integer = 1 To 12
+            Dim nast As Double = x(i Mod 12 + 1) - x(i)
+            If nast < 0 Then nast += 360
+            Assert.True(nast > 0 And nast < 90, "dom " & i)
+        Next
+        ' The aspects of the table: Sun and Moon stand about 115° apart, a trine (code 5).
+        aspekty()
+        Assert.Equal(5, CInt(av(1, 2)))
+        Assert.Equal(av(1, 2), av(2, 1))
+    End Sub
+
+    <Fact>
+    Public Sub HouseSystemsKeepAscendantAndMC()
+        Start()
+        lw = "r" : typ = 1 : horoskop = "radix" : bw = "*" : unic = 1
+        y = 1985 : m = 12 : d = 3 : g = 3 : f = 41 : skd = 0 : sc = "1"
+        lm = 19 + 57 / 60 : bm = 50 + 3 / 60
+        For Each system As String In {"Koch", "Regiomontanus", "Campanus", "Topocentryczne", "Alcabitius", "Porfiriusz"}
+            sd = system
+            czasgw() : domy("")
+            Assert.Equal(ascendent, x(1), 6)
+            Assert.Equal(medc, x(10), 6)
+            Assert.True(Roznica(x(7), x(1) + 180) < 0.000001, system)
+        Next
+        sd = "Równe od Asc" : czasgw() : domy("")
+        Assert.Equal("a", bezdom)
+        Assert.True(Roznica(x(2), x(1) + 30) < 0.000001)
+    End Sub
+
+    ' Polish civil time: winter CET, summer CEST and the hour skipped in spring.
+    <Fact>
+    Public Sub ZoneTableGivesPolishTime()
+        y = 1982 : m = 9 : d = 27 : g = 12 : f = 12 : TabeleStref()
+        Assert.Equal("1", sc)
+        y = 1987 : m = 7 : d = 1 : TabeleStref()
+        Assert.Equal("2", sc)
+        y = 2025 : m = 3 : d = 30 : g = 2 : f = 30 : TabeleStref()
+        Assert.Equal("?", sc)
+        Assert.Equal(3, mtab1)
+        Assert.Equal(10, mtab2)
+    End Sub
+
+    ' Próbny Adam typed in by hand: Wykreśl in frmDane draws the radix in frm1.
+    <Fact>
+    Public Sub TypedPersonDrawsRadixInFrm1()
+        Start()
+        Dim glowne As frmAstrolog = Forma("frmAstrolog")
+        glowne.Show()
+        horoskop = "radix" : ctr = 1 : lw = "r" : blokspis = False : horoskopbiezacy = False : aw = ""
+        Dim dane As frmDane = Forma("frmDane")
+        dane.Show() : Application.DoEvents()
+        dane.txtImie.Text = "Adam" : dane.txtNazwisko.Text = "Próbny"
+        dane.Data.Value = New DateTime(1985, 12, 3) : dane.Czas.Value = New DateTime(1985, 12, 3, 3, 41, 0)
+        dane.txtMiasto.Text = "Kraków" : dane.txtPanstwo.Text = "Polska"
+        dane.txtDlugStopien.Value = 19 : dane.txtDlugMinuty.Value = 57 : dane.txtWE.Text = "E"
+        dane.txtSzerStopien.Value = 50 : dane.txtSzerMinuty.Value = 3 : dane.txtNS.Text = "N"
+        dane.txtStrefa.Text = "1" : dane.cboDomy.Text = "Placidus"
+        dane.cmdWykreslHoroskop.PerformClick() : Application.DoEvents()
+        Dim wykres As frm1 = Forma("frm1")
+        Assert.True(wykres.Visible)
+        Assert.True(Roznica(sA(1), 250.88) < 1, "Słońce " & sA(1))
+        Assert.True(Roznica(sA(2), 133.53) < 1, "Księżyc " & sA(2))
+        Assert.Contains("HOROSKOP RADIX", glowne.Text)
+        wykres.Refresh() : Application.DoEvents()
+        wykres.Hide()
+    End Sub
+End Class
