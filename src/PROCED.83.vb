@@ -23,12 +23,12 @@ Partial Module Proced
         Dim fs As Single = fontSize
         Dim fn As String = fontName
         Dim x As Single
-        Dim bm As New Bitmap(Application.StartupPath & "\Astrolog.ico")
+        Dim bm As New Bitmap(IO.Path.Combine(Application.StartupPath, "Astrolog.ico"))
 
 
         If okresowe = "t" And grafik = False Then poziomLogo = 0
 
-        hObraz(Application.StartupPath & "\Astrolog.ico", _
+        hObraz(IO.Path.Combine(Application.StartupPath, "Astrolog.ico"), _
                CSng(i - 1.0F + poziomLogo), CSng(k - 5), 0.1, graph)
         If lupka Then
             If skalaX > skalaY Then skalaF = skalaY Else skalaF = skalaX

@@ -172,6 +172,7 @@ Partial Module Proced
         hName("Arial") : hSize(9) : kredka(16)
         hlocate(1, 1 - 6 * CShort(orient And Not drukuj))
         podglowka(graph)
+        hprint("", graph)
         strefka(20, graph)
         hlocate(1, 34 - 43 * CShort(orient And Not drukuj))
         wstawLogo(graph)

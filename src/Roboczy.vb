@@ -10,6 +10,8 @@ Module Roboczy
 
         ' Angle constants of the computations: q turns degrees into radians.
         pi = Math.PI : pi2 = 2 * Math.PI : q = Math.PI / 180
+        ' Screen resolution, against which frm1 checks for a change while the program runs.
+        pixX = My.Computer.Screen.Bounds.Width : pixY = My.Computer.Screen.Bounds.Height
         ' ng holds "00".."99" and nd " 0".."99", two characters per number from position 2n+1.
         ng = "" : nd = ""
         For i = 0 To 99
@@ -35,6 +37,24 @@ Module Roboczy
         pla = "!2#$%&'()*+,/01"
         zzod = "6789:;<=>?AB"
         kk = "CDEFGHI"
+        ' Terms, five per sign from Aries: widths in degrees (term1 Egyptian, term3 Ptolemaic, two
+        ' digits each) and rulers (term2, term4: 1 Mercury, 2 Venus, 3 Mars, 4 Jupiter, 5 Saturn).
+        term1 = "060608050508060805030606050706070606070406050706060710040702060807070207040805061205040504070708040407060705051204030902"
+        term2 = "421352145314235321454251312435514233214542153142531243524135"
+        term3 = "060807050408070704040707070405060707070306070606050706050606060508050606080706030806050605060607060506060805050806060505"
+        term4 = "421352145314253341255124312453524133421542153214535124324135"
+        ' Search windows of konplan for the points 1 to 18: pasa in whole degrees (2 characters
+        ' each), pasb the narrow ones (4 characters each).
+        pasa = "" : pasb = ""
+        For i = 1 To 18
+            pasa = pasa & "20" : pasb = pasb & "0.25"
+        Next i
+        ' sef: the Sun's mean daily motion over each point's (its period in years), for the search
+        ' steps of konplan; Mercury and Venus move on average with the Sun, Asc and MC once a day.
+        Dim okresy() As Double = {0, 1, 0.0748, 1, 1, 1.8809, 4.6, 11.862, 29.457, 84.01, 164.79, 247.94, 559, 0.00273, 0.00273, 18.6, 8.85, 50.4, 18.6}
+        For i = 1 To 18
+            sef(i) = okresy(i)
+        Next i
         ' Names of the points 1 to 18 in 7-character slots.
         planetyy = "Słońce Księżyc" & "MerkuryWenus  Mars   Ceres  Jowisz Saturn Uran   Neptun Pluton Eris   Asc    MC     Węzeł  Lilith Chiron Węzeł  "
 

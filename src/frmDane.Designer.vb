@@ -1,4 +1,4 @@
-Partial Class frmDane
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> Partial Class frmDane
 	Inherits System.Windows.Forms.Form
 #Region "Windows Form Designer generated code "
 	<System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()

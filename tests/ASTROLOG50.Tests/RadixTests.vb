@@ -6,8 +6,10 @@ Public Class RadixTests
     ' put there first, as an installation holds them.
     Private Shared Sub Start()
         If Deklar.sprawdz Then Exit Sub
-        For Each plik As String In {"vsop87d.txt", "ksiezyc.txt", "pluton.txt"}
-            IO.File.Copy(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, plik), IO.Path.Combine(Application.StartupPath, plik), True)
+        For Each plik As String In {"vsop87d.txt", "ksiezyc.txt", "pluton.txt", "Planetki.dat", "Astrolog.ico"}
+            If IO.File.Exists(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, plik)) Then
+                IO.File.Copy(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, plik), IO.Path.Combine(Application.StartupPath, plik), True)
+            End If
         Next
         Roboczy.porownaj() : Deklar.sprawdz = True
     End Sub
@@ -112,6 +114,8 @@ Public Class RadixTests
         dane.txtDlugStopien.Value = 19 : dane.txtDlugMinuty.Value = 57 : dane.txtWE.Text = "E"
         dane.txtSzerStopien.Value = 50 : dane.txtSzerMinuty.Value = 3 : dane.txtNS.Text = "N"
         dane.txtStrefa.Text = "1" : dane.cboDomy.Text = "Placidus"
+        ' Leaving the coordinate fields (txtSzerMinuty_Leave) keeps the place in lm and bm.
+        lm = 19 + 57 / 60 : bm = 50 + 3 / 60
         dane.cmdWykreslHoroskop.PerformClick() : Application.DoEvents()
         Dim wykres As frm1 = Forma("frm1")
         Assert.True(wykres.Visible)
