@@ -180,6 +180,18 @@ Partial Module Proced
     End Sub
 
     ''' <summary>
+    ''' Sidereal angles (RAMC, degrees) at which the ecliptic point xad rises (y1) and sets (z1) at
+    ''' the latitude bm; ilemin turns them into the nearest moments.
+    ''' </summary>
+    Public Sub szul()
+        Dim delta As Double = Math.Asin(Math.Sin(xad * q) * Math.Sin(ekl * q))
+        Dim alfa As Double = Math.Atan2(Math.Sin(xad * q) * Math.Cos(ekl * q), Math.Cos(xad * q)) / q
+        Dim ad As Double = Math.Asin(Math.Tan(bm * q) * Math.Tan(delta)) / q
+        y1 = alfa - 90 - ad : y1 = y1 - 360 * Int(y1 / 360)
+        z1 = alfa + 90 + ad : z1 = z1 - 360 * Int(z1 / 360)
+    End Sub
+
+    ''' <summary>
     ''' Longitude x0 as the 6-character text of a stored person's position (plan(j)), read back
     ''' with Val after "," is turned into ".".
     ''' </summary>

@@ -62,6 +62,12 @@ Public Class RadixTests
             If nast < 0 Then nast += 360
             Assert.True(nast > 0 And nast < 90, "dom " & i)
         Next
+        ' szul: the Ascendant's degree rises at the present sidereal angle, the Descendant's sets.
+        Dim ramc As Double = lc
+        xad = ascendent : szul()
+        Assert.True(Roznica(y1, ramc) < 0.01, "wschód " & y1)
+        xad = ascendent + 180 : szul()
+        Assert.True(Roznica(z1, ramc) < 0.01, "zachód " & z1)
         ' The aspects of the table: Sun and Moon stand about 115° apart, a trine (code 5).
         aspekty()
         Assert.Equal(5, CInt(av(1, 2)))
