@@ -184,7 +184,7 @@ Partial Public Class frmWładztwo
         blokklik = False
     End Sub
 
-    Private Sub frmWładztwo_Activated(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub frmWładztwo_Activated(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Activated
         Me.Top = 0 : Me.Left = 0
         forma = "Władztwo"
         ' Without lupka the parent is forced to 1010x710, which makes this form exactly the design
@@ -199,7 +199,7 @@ Partial Public Class frmWładztwo
         If skalaX > skalaY Then skalaF = skalaY Else skalaF = skalaX
     End Sub
 
-    Private Sub frmWładztwo_Load(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub frmWładztwo_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
         Me.MdiParent = frmAstrolog
         If wybraneTlo = Color.FromArgb(64, 64, 64) Then Me.BackgroundImage = Nothing Else Me.BackColor = Color.FromArgb(16, 16, 32)
         forma = "Władztwo"

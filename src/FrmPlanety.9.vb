@@ -7,7 +7,7 @@ Partial Public Class frmPlanety
     ''' Shows the sky image only while the form is visible as the Planety form, kolform is below 3
     ''' and the background is not the dark grey 64,64,64.
     ''' </summary>
-    Private Sub frmPlanety_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmPlanety_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
         ' Color equality also compares how the colour was made, not only its ARGB value, so only a
         ' wybraneTlo built with FromArgb matches the dark grey here.
         If Me.Visible = True And Deklar.forma = "Planety" And Deklar.kolform < 3 And Deklar.wybraneTlo <> Color.FromArgb(64, 64, 64) Then

@@ -339,7 +339,7 @@ Partial Public Class frmAstrolog
         End If
     End Sub
 
-    Private Sub mnuPoczęciowy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuPoczęciowy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPoczęciowy.Click
         ' The chart type is set before the input form opens, because the subtitle written next
         ' depends on the current state.
         horoskop = "poczęcie"
@@ -355,7 +355,7 @@ Partial Public Class frmAstrolog
         MyBase.Show()
     End Sub
 
-    Private Sub mnuHorarny_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuHorarny_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuHorarny.Click
         horoskop = "horarna"
         ' A horary chart sets blokspis True, unlike conception entry.
         blokspis = True

@@ -1,7 +1,7 @@
 Partial Public Class frmAstrolog
     Inherits System.Windows.Forms.Form
 
-    Private Sub mnuEfemerydalny_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuEfemerydalny_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuEfemerydalny.Click
 
         Horoskop = "horefemer"
 
@@ -35,7 +35,7 @@ Partial Public Class frmAstrolog
 
     End Sub
 
-    Private Sub mnuProjektowany_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuProjektowany_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuProjektowany.Click
 
         Horoskop = "projekt"
         ctr = 0

@@ -170,7 +170,7 @@ Partial Public Class frmAstrolog
 ObslugaBledu:
         błąd()
     End Sub
-    Private Sub mnuHoroskopTranzytowy_Click(sender As Object, e As EventArgs)
+    Private Sub mnuHoroskopTranzytowy_Click(sender As Object, e As EventArgs) Handles mnuHoroskopTranzytowy.Click
         If formFrm1 Then
             frm1.Hide()
             Me.Hide()
@@ -185,10 +185,10 @@ ObslugaBledu:
     Private Sub mnuFiguryTranzytowe_Click(sender As Object, e As EventArgs) Handles mnuFiguryTranzytowe.Click
         horoskop = "figuryTranzyt" : ctr = 3 : blokspis = True : Me.Hide() : frmMenuHide() : frmDane.Show() : wpiszPodtytuł() : MyBase.Show()
     End Sub
-    Private Sub mnuTranzytyOkresowe_Click(sender As Object, e As EventArgs)
+    Private Sub mnuTranzytyOkresowe_Click(sender As Object, e As EventArgs) Handles mnuTranzytyOkresowe.Click
         horoskop = "tranzOkres" : ctr = 3 : blokspis = True : Me.Hide() : frmMenuHide() : frmDane.Show() : wpiszPodtytuł() : MyBase.Show()
     End Sub
-    Private Sub mnuZegarTranzytowy_Click(sender As Object, e As EventArgs)
+    Private Sub mnuZegarTranzytowy_Click(sender As Object, e As EventArgs) Handles mnuZegarTranzytowy.Click
         horoskop = "tranzegar" : ctr = 3 : blokspis = True : Me.Hide() : frmMenuHide() : frmDane.Show() : wpiszPodtytuł() : MyBase.Show()
     End Sub
     Private Sub mnuZegAsp_Click(sender As Object, e As EventArgs) Handles mnuZegAsp.Click
@@ -216,7 +216,7 @@ ObslugaBledu:
         Else : rektzeg = False : frm1.Hide() : menuForm.Hide() : Me.Hide() : frmMiasta.Show() : MyBase.Show()
         End If
     End Sub
-    Private Sub mnuSzukAspPla_Click(sender As Object, e As EventArgs)
+    Private Sub mnuSzukAspPla_Click(sender As Object, e As EventArgs) Handles mnuSzukAspPla.Click
         If formFrm1 Then
             frm1.Hide()
             Me.Hide()
@@ -225,7 +225,7 @@ ObslugaBledu:
         horoskop = "szukAspPla" : blokspis = True : Me.Hide() : frmMenuHide() : ctr = 3
         frmDane.Show() : wpiszPodtytuł() : MyBase.Show()
     End Sub
-    Private Sub mnuSzukAspDom_Click(sender As Object, e As EventArgs)
+    Private Sub mnuSzukAspDom_Click(sender As Object, e As EventArgs) Handles mnuSzukAspDom.Click
         horoskop = "szukAspDom" : ctr = 3 : blokspis = True : Me.Hide() : frmMenuHide() : frmDane.Show() : wpiszPodtytuł() : MyBase.Show()
     End Sub
     Private Sub menuForm_ItemClicked(sender As Object, e As ToolStripItemClickedEventArgs) Handles menuForm.ItemClicked
@@ -243,7 +243,7 @@ ObslugaBledu:
         Call menuNie() : frmDynam.Show()
     End Sub
 
-    Private Sub mnuTranzytyDoDyrekcji_Click(sender As Object, e As EventArgs)
+    Private Sub mnuTranzytyDoDyrekcji_Click(sender As Object, e As EventArgs) Handles mnuTranzytyDoDyrekcji.Click
         horoskop = "tranzOkresDyr" : ctr = 3 : blokspis = True : Me.Hide() : frmMenuHide() : frmDane.Show() : wpiszPodtytuł() : MyBase.Show()
     End Sub
 
@@ -268,7 +268,7 @@ ObslugaBledu:
     Private Sub mnuDyrekOkresSol_Click(sender As Object, e As EventArgs) Handles mnuDyrekOkresSol.Click
         horoskop = "dyrekOkresSol" : ctr = 1 : blokspis = True : Me.Hide() : frmMenuHide() : frmDane.Show() : wpiszPodtytuł() : MyBase.Show()
     End Sub
-    Private Sub mnuSolariusz_Click(sender As Object, e As EventArgs)
+    Private Sub mnuSolariusz_Click(sender As Object, e As EventArgs) Handles mnuSolariusz.Click
         If formFrm1 Then
             frm1.Hide()
             Me.Hide()
@@ -280,7 +280,7 @@ ObslugaBledu:
         ' planet returns below.
         Me.Hide() : frmMenuHide() : ctr = 1 : bewu = "1" : frmDane.Show() : wpiszPodtytuł() : MyBase.Show()
     End Sub
-    Private Sub mnuLunariusz_Click(sender As Object, e As EventArgs)
+    Private Sub mnuLunariusz_Click(sender As Object, e As EventArgs) Handles mnuLunariusz.Click
         If formFrm1 Then
             frm1.Hide()
             Me.Hide()

@@ -20,7 +20,7 @@ Partial Public Class frmAstrolog
         ' Nothing here waits for the user's input.
         Me.Show()
     End Sub
-    Private Sub mnuMidpunktyRad_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub mnuMidpunktyRad_Click(sender As System.Object, e As System.EventArgs) Handles mnuMidpunktyRad.Click
         horoskop = "midpunktyRad"
         ctr = 3
         blokspis = True
@@ -30,7 +30,7 @@ Partial Public Class frmAstrolog
         wpiszPodtytuł()
         Me.Show()
     End Sub
-    Private Sub mnuMidpunktyTra_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub mnuMidpunktyTra_Click(sender As System.Object, e As System.EventArgs) Handles mnuMidpunktyTra.Click
         horoskop = "midpunktyTra"
         ctr = 3
         blokspis = True
@@ -90,7 +90,7 @@ Partial Public Class frmAstrolog
         wloz = True
         frm1.Refresh()
     End Sub
-    Private Sub mnuPlanetoidyRad_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub mnuPlanetoidyRad_Click(sender As System.Object, e As System.EventArgs) Handles mnuPlanetoidyRad.Click
         horoskop = "planetoidy"
         ctr = 1
         blokspis = True
@@ -101,7 +101,7 @@ Partial Public Class frmAstrolog
         wpiszPodtytuł()
         Me.Show()
     End Sub
-    Private Sub mnuTrandoPlanetoid_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub mnuTrandoPlanetoid_Click(sender As System.Object, e As System.EventArgs) Handles mnuTrandoPlanetoid.Click
         horoskop = "planetoidyOkres"
         ctr = 1
         blokspis = True
@@ -111,7 +111,7 @@ Partial Public Class frmAstrolog
         wpiszPodtytuł()
         Me.Show()
     End Sub
-    Private Sub mnuTranPlanetoid_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub mnuTranPlanetoid_Click(sender As System.Object, e As System.EventArgs) Handles mnuTranPlanetoid.Click
         horoskop = "planetoidyTran"
         ctr = 3
         blokspis = True

@@ -23,7 +23,7 @@ Partial Public Class frmAstrolog
         Me.Show()
     End Sub
 
-    Private Sub mnuSymbolAspekty_Click(sender As Object, e As EventArgs)
+    Private Sub mnuSymbolAspekty_Click(sender As Object, e As EventArgs) Handles mnuSymbolAspekty.Click
         Me.Hide()
         frmMenuHide()
         frmSymbolAspekty.Show()
@@ -53,7 +53,7 @@ Partial Public Class frmAstrolog
         Me.Show()
     End Sub
 
-    Private Sub mnuSymbolFigury_Click(sender As Object, e As EventArgs)
+    Private Sub mnuSymbolFigury_Click(sender As Object, e As EventArgs) Handles mnuSymbolFigury.Click
         Me.Hide()
         frmMenuHide()
         frmSymbolFigury.Show()
@@ -62,7 +62,7 @@ Partial Public Class frmAstrolog
         Me.Show()
     End Sub
 
-    Private Sub mnuOrbityGeoCiezkie_Click(sender As Object, e As EventArgs)
+    Private Sub mnuOrbityGeoCiezkie_Click(sender As Object, e As EventArgs) Handles mnuOrbityGeoCiezkie.Click
         ' wyraz picks geocentric or heliocentric and lekkie picks the light or heavy planets. Both
         ' are set before frmSfera is shown.
         wyraz = "geo"
@@ -77,7 +77,7 @@ Partial Public Class frmAstrolog
         Me.Show()
     End Sub
 
-    Private Sub mnuOrbityGeoLekkie_Click(sender As Object, e As EventArgs)
+    Private Sub mnuOrbityGeoLekkie_Click(sender As Object, e As EventArgs) Handles mnuOrbityGeoLekkie.Click
         wyraz = "geo"
         lekkie = True
         Me.Hide()
@@ -89,7 +89,7 @@ Partial Public Class frmAstrolog
         Me.Show()
     End Sub
 
-    Private Sub mnuOrbityHelioCiezkie_Click(sender As Object, e As EventArgs)
+    Private Sub mnuOrbityHelioCiezkie_Click(sender As Object, e As EventArgs) Handles mnuOrbityHelioCiezkie.Click
         wyraz = "helio"
         lekkie = False
         Me.Hide()
@@ -101,7 +101,7 @@ Partial Public Class frmAstrolog
         Me.Show()
     End Sub
 
-    Private Sub mnuOrbityHelioLekkie_Click(sender As Object, e As EventArgs)
+    Private Sub mnuOrbityHelioLekkie_Click(sender As Object, e As EventArgs) Handles mnuOrbityHelioLekkie.Click
         wyraz = "helio"
         lekkie = True
         Me.Hide()
@@ -130,7 +130,7 @@ Partial Public Class frmAstrolog
         Me.Show()
     End Sub
 
-    Private Sub mnuEuropa_Click(sender As Object, e As EventArgs)
+    Private Sub mnuEuropa_Click(sender As Object, e As EventArgs) Handles mnuEuropa.Click
         ' astromapa and wloz are set before wpiszTytuł and Refresh, so the title and the repaint
         ' of frm1 both use the chosen region.
         astromapa = "Europa"
@@ -139,63 +139,63 @@ Partial Public Class frmAstrolog
         frm1.Refresh()
     End Sub
 
-    Private Sub mnuSwiat_Click(sender As Object, e As EventArgs)
+    Private Sub mnuSwiat_Click(sender As Object, e As EventArgs) Handles mnuSwiat.Click
         astromapa = "Świat"
         wloz = True
         wpiszTytuł()
         frm1.Refresh()
     End Sub
 
-    Private Sub mnuAfryka_Click(sender As Object, e As EventArgs)
+    Private Sub mnuAfryka_Click(sender As Object, e As EventArgs) Handles mnuAfryka.Click
         astromapa = "Afryka"
         wloz = True
         wpiszTytuł()
         frm1.Refresh()
     End Sub
 
-    Private Sub mnuAmerykaPld_Click(sender As Object, e As EventArgs)
+    Private Sub mnuAmerykaPld_Click(sender As Object, e As EventArgs) Handles mnuAmerykaPld.Click
         astromapa = "Ameryka Południowa"
         wloz = True
         wpiszTytuł()
         frm1.Refresh()
     End Sub
 
-    Private Sub mnuAmerykaPln_Click(sender As Object, e As EventArgs)
+    Private Sub mnuAmerykaPln_Click(sender As Object, e As EventArgs) Handles mnuAmerykaPln.Click
         astromapa = "Ameryka Północna"
         wloz = True
         wpiszTytuł()
         frm1.Refresh()
     End Sub
 
-    Private Sub mnuAmerykaSrodk_Click(sender As Object, e As EventArgs)
+    Private Sub mnuAmerykaSrodk_Click(sender As Object, e As EventArgs) Handles mnuAmerykaSrodk.Click
         astromapa = "Ameryka Środkowa"
         wloz = True
         wpiszTytuł()
         frm1.Refresh()
     End Sub
 
-    Private Sub mnuAustralia_Click(sender As Object, e As EventArgs)
+    Private Sub mnuAustralia_Click(sender As Object, e As EventArgs) Handles mnuAustralia.Click
         astromapa = "Australia"
         wloz = True
         wpiszTytuł()
         frm1.Refresh()
     End Sub
 
-    Private Sub mnuAzja_Click(sender As Object, e As EventArgs)
+    Private Sub mnuAzja_Click(sender As Object, e As EventArgs) Handles mnuAzja.Click
         astromapa = "Azja"
         wloz = True
         wpiszTytuł()
         frm1.Refresh()
     End Sub
 
-    Private Sub mnuBliskiWsch_Click(sender As Object, e As EventArgs)
+    Private Sub mnuBliskiWsch_Click(sender As Object, e As EventArgs) Handles mnuBliskiWsch.Click
         astromapa = "Bliski Wschód"
         wloz = True
         wpiszTytuł()
         frm1.Refresh()
     End Sub
 
-    Private Sub mnuAstrokanC_Click(sender As Object, e As EventArgs)
+    Private Sub mnuAstrokanC_Click(sender As Object, e As EventArgs) Handles mnuAstrokanC.Click
         ' These commands do nothing until mnuAstrokar has set horoskop to "astrokar".
         If horoskop = "astrokar" Then
             odkryj = "astrokan"
@@ -213,7 +213,7 @@ Partial Public Class frmAstrolog
         End If
     End Sub
 
-    Private Sub mnuAstrokanM_Click(sender As Object, e As EventArgs)
+    Private Sub mnuAstrokanM_Click(sender As Object, e As EventArgs) Handles mnuAstrokanM.Click
         If horoskop = "astrokar" Then
             odkryj = "astropas"
             Me.Hide()
@@ -233,7 +233,7 @@ Partial Public Class frmAstrolog
         End If
     End Sub
 
-    Private Sub mnuWyborAspektow_Click(sender As Object, e As EventArgs)
+    Private Sub mnuWyborAspektow_Click(sender As Object, e As EventArgs) Handles mnuWyborAspektow.Click
         ' Leaving the derivation view clears partra and repaints frm1 before the aspect choice
         ' opens.
         If frmDerywacje.Visible Then

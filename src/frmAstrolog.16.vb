@@ -113,7 +113,7 @@ Partial Public Class frmAstrolog
         InitializeComponent()
     End Sub
     '------------------------------------------------------------------------------------------------------
-    Private Sub mnuBazy_Click(sender As Object, e As EventArgs)
+    Private Sub mnuBazy_Click(sender As Object, e As EventArgs) Handles mnuBazy.Click
         ctr = 0
         Cursor = Cursors.WaitCursor
         frmMenuHide()
@@ -126,7 +126,7 @@ Partial Public Class frmAstrolog
         MyBase.Show()
         Cursor = Cursors.Default
     End Sub
-    Private Sub mnuBackup_Click(sender As Object, e As EventArgs)
+    Private Sub mnuBackup_Click(sender As Object, e As EventArgs) Handles mnuBackup.Click
         frmMenuHide()
         Hide()
         frmBackup.Show()
@@ -134,7 +134,7 @@ Partial Public Class frmAstrolog
         Text = "ASTROLOG 5.0 DEMO      " & tytuł
         MyBase.Show()
     End Sub
-    Private Sub mnuAbout_Click(sender As Object, e As EventArgs)
+    Private Sub mnuAbout_Click(sender As Object, e As EventArgs) Handles mnuAbout.Click
         frmOProgramie.Show()
     End Sub
     '------------------------------------------------------------------------------------------------------

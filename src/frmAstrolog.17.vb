@@ -13,7 +13,7 @@ Partial Public Class frmAstrolog
 
         Call Shell("zrodla.bat", AppWinStyle.MinimizedFocus)
     End Sub
-    Private Sub mnuInnyAspekt_Click(sender As Object, e As EventArgs)
+    Private Sub mnuInnyAspekt_Click(sender As Object, e As EventArgs) Handles mnuInnyAspekt.Click
         Me.Hide()
         frm1.Hide()
         wpiszPodtytuł()

@@ -49,7 +49,7 @@ Partial Public Class frmAstrolog
         mnuKrok.Text = "Krok: " & krok.ToString & " " & jed
     End Sub
 
-    Private Sub mnuMapKol_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub mnuMapKol_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuMapKol.MouseEnter
         ' Without a background (tlo = 0) the coloured map cannot be chosen, and contour is shown
         ' as checked even if mapkol is True.
         mnuKolorowana.Enabled = tlo > 0
@@ -57,14 +57,14 @@ Partial Public Class frmAstrolog
         mnuKonturowa.Checked = Not mapkol Or tlo = 0
     End Sub
 
-    Private Sub mnuKolorowana_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuKolorowana_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuKolorowana.Click
         mapkol = True
         mnuKonturowa.Checked = False
         mnuKolorowana.Checked = True
         Refresh()
     End Sub
 
-    Private Sub mnuKonturowa_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuKonturowa_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuKonturowa.Click
         mapkol = False
         mnuKolorowana.Checked = False
         mnuKonturowa.Checked = True
@@ -168,7 +168,7 @@ Partial Public Class frmAstrolog
         End If
     End Sub
 
-    Private Sub mnuTransfer3_Click(sender As Object, e As System.EventArgs)
+    Private Sub mnuTransfer3_Click(sender As Object, e As System.EventArgs) Handles mnuTransfer3.Click
         Dim ik As Byte
         Dim k As Byte
         Dim plik As Boolean
@@ -322,7 +322,7 @@ Partial Public Class frmAstrolog
         Show()
     End Sub
 
-    Private Sub mnuKalendarzEfem_Click(sender As Object, e As System.EventArgs)
+    Private Sub mnuKalendarzEfem_Click(sender As Object, e As System.EventArgs) Handles mnuKalendarzEfem.Click
         ctr = 0
         blokspis = True
         lw = "f"
@@ -347,7 +347,7 @@ Partial Public Class frmAstrolog
         Show()
     End Sub
 
-    Private Sub mnuTabAspPla_Click(sender As Object, e As System.EventArgs)
+    Private Sub mnuTabAspPla_Click(sender As Object, e As System.EventArgs) Handles mnuTabAspPla.Click
         horoskop = "krysztalyPla"
         ctr = 0
         blokspis = True
@@ -358,7 +358,7 @@ Partial Public Class frmAstrolog
         Show()
     End Sub
 
-    Private Sub mnuTabAspDom_Click(sender As Object, e As System.EventArgs)
+    Private Sub mnuTabAspDom_Click(sender As Object, e As System.EventArgs) Handles mnuTabAspDom.Click
         horoskop = "krysztalyDom"
         ctr = 0
         blokspis = True
@@ -369,7 +369,7 @@ Partial Public Class frmAstrolog
         Show()
     End Sub
 
-    Private Sub mnuRocznyBio_Click(sender As Object, e As System.EventArgs)
+    Private Sub mnuRocznyBio_Click(sender As Object, e As System.EventArgs) Handles mnuRocznyBio.Click
         horoskop = "biodynamika"
         tabele = 1
         hide()
@@ -378,7 +378,7 @@ Partial Public Class frmAstrolog
         Show()
     End Sub
 
-    Private Sub mnuKalendarzBio_Click(sender As Object, e As System.EventArgs)
+    Private Sub mnuKalendarzBio_Click(sender As Object, e As System.EventArgs) Handles mnuKalendarzBio.Click
         horoskop = "kalendarzBio"
         hide()
         frmMiastaMR.Show()
@@ -386,7 +386,7 @@ Partial Public Class frmAstrolog
         Show()
     End Sub
 
-    Private Sub mnuOdczytPixeli_Click_(sender As Object, e As System.EventArgs)
+    Private Sub mnuOdczytPixeli_Click_(sender As Object, e As System.EventArgs) Handles mnuOdczytPixeli.Click
         odczytajSkale()
         Dim pixYSug As Integer
         Dim a1, a2 As String
@@ -418,7 +418,7 @@ Partial Public Class frmAstrolog
         End If
     End Sub
 
-    Private Sub mnuAnimacjaUkładuSłonecznego_Click(sender As Object, e As System.EventArgs)
+    Private Sub mnuAnimacjaUkładuSłonecznego_Click(sender As Object, e As System.EventArgs) Handles mnuAnimacjaUkładuSłonecznego.Click
         Hide()
         FrmMenuHide()
         frmAnimacja.Show()
@@ -427,7 +427,7 @@ Partial Public Class frmAstrolog
         Show()
     End Sub
 
-    Private Sub mnuZodiakStały_Click_1(sender As Object, e As System.EventArgs)
+    Private Sub mnuZodiakStały_Click_1(sender As Object, e As System.EventArgs) Handles mnuZodiakStały.Click
         mnuZodiakZmienny.Checked = False
         mnuZodiakKonstelacyjny.Checked = False
         mnuZodiakStały.Checked = True
@@ -435,7 +435,7 @@ Partial Public Class frmAstrolog
         bioZod = 1
     End Sub
 
-    Private Sub mnuZodiakKonstelacyjny_Click(sender As Object, e As System.EventArgs)
+    Private Sub mnuZodiakKonstelacyjny_Click(sender As Object, e As System.EventArgs) Handles mnuZodiakKonstelacyjny.Click
         mnuZodiakStały.Checked = False
         mnuZodiakZmienny.Checked = False
         mnuZodiakKonstelacyjny.Checked = True
@@ -443,7 +443,7 @@ Partial Public Class frmAstrolog
         bioZod = 3
     End Sub
 
-    Private Sub mnuZodiakZmienny_Click(sender As Object, e As System.EventArgs)
+    Private Sub mnuZodiakZmienny_Click(sender As Object, e As System.EventArgs) Handles mnuZodiakZmienny.Click
         mnuZodiakStały.Checked = False
         mnuZodiakKonstelacyjny.Checked = False
         mnuZodiakZmienny.Checked = True
@@ -451,7 +451,7 @@ Partial Public Class frmAstrolog
         bioZod = 2
     End Sub
 
-    Private Sub mnuBiodynamika_MouseEnter(sender As Object, e As System.EventArgs)
+    Private Sub mnuBiodynamika_MouseEnter(sender As Object, e As System.EventArgs) Handles mnuBiodynamika.MouseEnter
         ' The checkmarks are rebuilt from bioZod: 1 is stały, 2 is zmienny, and any other value is
         ' konstelacyjny.
         If bioZod = 1 Then
@@ -469,7 +469,7 @@ Partial Public Class frmAstrolog
         End If
     End Sub
 
-    Private Sub mnuTabelaIngresów_Click(sender As Object, e As System.EventArgs)
+    Private Sub mnuTabelaIngresów_Click(sender As Object, e As System.EventArgs) Handles mnuTabelaIngresów.Click
         ctr = 0
         blokspis = False
         lw = "f"
@@ -484,11 +484,11 @@ Partial Public Class frmAstrolog
         Show()
     End Sub
 
-    Private Sub imgLupa_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub imgLupa_Click(sender As System.Object, e As System.EventArgs) Handles imgLupa.Click
         frmLupa.Show()
     End Sub
 
-    Private Sub imgLupa_MouseEnter(sender As System.Object, e As System.EventArgs)
+    Private Sub imgLupa_MouseEnter(sender As System.Object, e As System.EventArgs) Handles imgLupa.MouseEnter
         ToolTip = True
     End Sub
 End Class

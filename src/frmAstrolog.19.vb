@@ -1,7 +1,7 @@
 Partial Public Class frmAstrolog
     Inherits System.Windows.Forms.Form
 
-    Private Sub imgLupa_MouseLeave(sender As Object, e As System.EventArgs)
+    Private Sub imgLupa_MouseLeave(sender As Object, e As System.EventArgs) Handles imgLupa.MouseLeave
         ToolTip1.SetToolTip(menuForm, Nothing)
         ToolTip = False
     End Sub
@@ -10,7 +10,7 @@ Partial Public Class frmAstrolog
     ''' The flag is cleared after the tip is set, so SetToolTip is not called again on every mouse
     ''' move.
     ''' </summary>
-    Private Sub imgLupa_MouseMove(sender As Object, e As System.Windows.Forms.MouseEventArgs)
+    Private Sub imgLupa_MouseMove(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles imgLupa.MouseMove
         If ToolTip Then ToolTip1.SetToolTip(menuForm, "Powiększenie horoskopu")
         ToolTip = False
     End Sub
@@ -33,7 +33,7 @@ Partial Public Class frmAstrolog
     ''' The chart mode and the ctr, tabele and blokspis flags are all set before the data form is
     ''' shown.
     ''' </summary>
-    Private Sub mnuProgPryRzeczywiste_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub mnuProgPryRzeczywiste_Click(sender As System.Object, e As System.EventArgs) Handles mnuProgPryRzeczywiste.Click
         horoskop = "progrPryRze"
         ctr = 0
         tabele = 1
@@ -129,7 +129,7 @@ Zawalce:
         Me.Show()
     End Sub
 
-    Private Sub mnuProgPryZodiakalne_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub mnuProgPryZodiakalne_Click(sender As System.Object, e As System.EventArgs) Handles mnuProgPryZodiakalne.Click
         horoskop = "progrPryZod"
         ctr = 0
         tabele = 1
@@ -141,7 +141,7 @@ Zawalce:
         Me.Show()
     End Sub
 
-    Private Sub mnuProgPryHorGou_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub mnuProgPryHorGou_Click(sender As System.Object, e As System.EventArgs) Handles mnuProgPryHorGou.Click
         horoskop = "progrPryGou"
         ctr = 1
         blokspis = False
@@ -151,7 +151,7 @@ Zawalce:
         wpiszPodtytuł()
         Me.Show()
     End Sub
-    Private Sub mnuProgPryOkresGou_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub mnuProgPryOkresGou_Click(sender As System.Object, e As System.EventArgs) Handles mnuProgPryOkresGou.Click
         horoskop = "progrOkresPryGou"
         ctr = 1
         blokspis = True
@@ -164,27 +164,27 @@ Zawalce:
     ''' <summary>
     ''' Naibod stores 1 in iDruk(29) and Ptolemeusz stores 0.
     ''' </summary>
-    Private Sub mnuKluczNaibod_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub mnuKluczNaibod_Click(sender As System.Object, e As System.EventArgs) Handles mnuKluczNaibod.Click
         mnuKluczPtolemeusz.Checked = False
         mnuKluczSolar.Checked = False
         mnuKluczNaibod.Checked = True
         kluczPrym = "Naibod"
         iDruk(29) = 1
     End Sub
-    Private Sub mnuKluczPtolemeusz_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub mnuKluczPtolemeusz_Click(sender As System.Object, e As System.EventArgs) Handles mnuKluczPtolemeusz.Click
         mnuKluczNaibod.Checked = False
         mnuKluczSolar.Checked = False
         mnuKluczPtolemeusz.Checked = True
         kluczPrym = "Ptolemeusz"
         iDruk(29) = 0
     End Sub
-    Private Sub mnuKluczSolar_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub mnuKluczSolar_Click(sender As System.Object, e As System.EventArgs) Handles mnuKluczSolar.Click
         mnuKluczPtolemeusz.Checked = False
         mnuKluczNaibod.Checked = False
         mnuKluczSolar.Checked = True
         kluczPrym = "Solar"
     End Sub
-    Private Sub mnuProgPryFieldPlane_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub mnuProgPryFieldPlane_Click(sender As System.Object, e As System.EventArgs) Handles mnuProgPryFieldPlane.Click
         horoskop = "progrPryFie"
         ctr = 0
         tabele = 1
@@ -195,7 +195,7 @@ Zawalce:
         wpiszPodtytuł()
         Me.Show()
     End Sub
-    Private Sub mnukluczPrym_MouseEnter(sender As Object, e As System.EventArgs)
+    Private Sub mnukluczPrym_MouseEnter(sender As Object, e As System.EventArgs) Handles mnuKluczPrym.MouseEnter
         mnuKluczPtolemeusz.Checked = kluczPrym = "Ptolemeusz"
         mnuKluczNaibod.Checked = kluczPrym = "Naibod"
         mnuKluczSolar.Checked = kluczPrym = "Solar"
@@ -203,17 +203,17 @@ Zawalce:
     ''' <summary>
     ''' lukprog True means the fraction format and False means degrees.
     ''' </summary>
-    Private Sub mnuŁukUłamek_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub mnuŁukUłamek_Click(sender As System.Object, e As System.EventArgs) Handles mnuŁukUłamek.Click
         mnuŁukStopnie.Checked = False
         mnuŁukUłamek.Checked = True
         lukprog = True
     End Sub
-    Private Sub mnuŁukStopnie_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub mnuŁukStopnie_Click(sender As System.Object, e As System.EventArgs) Handles mnuŁukStopnie.Click
         mnuŁukUłamek.Checked = False
         mnuŁukStopnie.Checked = True
         lukprog = False
     End Sub
-    Private Sub mnuŁukProgresji_MouseEnter(sender As Object, e As System.EventArgs)
+    Private Sub mnuŁukProgresji_MouseEnter(sender As Object, e As System.EventArgs) Handles mnuŁukProgresji.MouseEnter
         mnuŁukUłamek.Checked = lukprog
         mnuŁukStopnie.Checked = Not lukprog
     End Sub
@@ -376,7 +376,7 @@ Zawalce:
     ''' The mundane chart skips data entry and goes straight to frm1. An open frmLeonowe table is
     ''' closed first and tabele is reset.
     ''' </summary>
-    Private Sub mnuMundo_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub mnuMundo_Click(sender As System.Object, e As System.EventArgs) Handles mnuMundo.Click
         horoskop = "mundoskop"
         lw = ""
         aw = "ingres"
@@ -410,7 +410,7 @@ Zawalce:
         Timer3.Stop()
         If horoskop = "menu" AndAlso animek Then Timer2.Start()
     End Sub
-    Private Sub mnuPrzestrzen_Click_(sender As System.Object, e As System.EventArgs)
+    Private Sub mnuPrzestrzen_Click_(sender As System.Object, e As System.EventArgs) Handles mnuPrzestrzen.Click
         horoskop = "przestrzen"
         ctr = 1
         blokspis = True
@@ -420,7 +420,7 @@ Zawalce:
         wpiszPodtytuł()
         Me.Show()
     End Sub
-    Private Sub mnuUstawWed_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub mnuUstawWed_Click(sender As System.Object, e As System.EventArgs) Handles mnuUstawWed.Click
         Me.Hide()
         frm1.Hide()
         menuHide()
@@ -437,7 +437,7 @@ Zawalce:
         wpiszPodtytuł()
         Me.Show()
     End Sub
-    Private Sub mnuGwiazd38_Click_(sender As System.Object, e As System.EventArgs)
+    Private Sub mnuGwiazd38_Click_(sender As System.Object, e As System.EventArgs) Handles mnuGwiazd38.Click
         horoskop = "gwiazdy38"
         ctr = 1
         blokspis = True
@@ -447,7 +447,7 @@ Zawalce:
         wpiszPodtytuł()
         Me.Show()
     End Sub
-    Private Sub mnuArabskieTab_Click_(sender As System.Object, e As System.EventArgs)
+    Private Sub mnuArabskieTab_Click_(sender As System.Object, e As System.EventArgs) Handles mnuArabskieTab.Click
         horoskop = "arabskieTab"
         ctr = 1
         blokspis = True
@@ -457,7 +457,7 @@ Zawalce:
         wpiszPodtytuł()
         Me.Show()
     End Sub
-    Private Sub mnuArabskieTra_Click_(sender As System.Object, e As System.EventArgs)
+    Private Sub mnuArabskieTra_Click_(sender As System.Object, e As System.EventArgs) Handles mnuArabskieTra.Click
         horoskop = "arabskieOkres"
         ctr = 1
         blokspis = True
@@ -467,7 +467,7 @@ Zawalce:
         wpiszPodtytuł()
         Me.Show()
     End Sub
-    Private Sub mnuArabskieRad_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub mnuArabskieRad_Click(sender As System.Object, e As System.EventArgs) Handles mnuArabskieRad.Click
         horoskop = "arabskieRad"
         ctr = 1
         blokspis = True
@@ -481,21 +481,21 @@ Zawalce:
     ''' Night birth sets dn to 45 and day birth to 43. The value is copied into iDruk(22) and saved
     ''' at once, unlike the key and arc settings, which are not saved in this form.
     ''' </summary>
-    Private Sub mnuUrodzenieNocneTak_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub mnuUrodzenieNocneTak_Click(sender As System.Object, e As System.EventArgs) Handles mnuUrodzenieNocneTak.Click
         mnuUrodzenieNocneNie.Checked = False
         mnuUrodzenieNocneTak.Checked = True
         dn = 45
         iDruk(22) = dn
         ZapiszUstawienia()
     End Sub
-    Private Sub mnuUrodzenieNocneNie_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub mnuUrodzenieNocneNie_Click(sender As System.Object, e As System.EventArgs) Handles mnuUrodzenieNocneNie.Click
         mnuUrodzenieNocneTak.Checked = False
         mnuUrodzenieNocneNie.Checked = True
         dn = 43
         iDruk(22) = dn
         ZapiszUstawienia()
     End Sub
-    Private Sub mnuGwiazd126_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub mnuGwiazd126_Click(sender As System.Object, e As System.EventArgs) Handles mnuGwiazd126.Click
         horoskop = "gwiazdy133"
         ctr = 1
         blokspis = True
@@ -505,7 +505,7 @@ Zawalce:
         wpiszPodtytuł()
         Me.Show()
     End Sub
-    Private Sub mnuPrecesja_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub mnuPrecesja_Click(sender As System.Object, e As System.EventArgs) Handles mnuPrecesja.Click
         horoskop = "gwiazdyPrecesja"
         ctr = 1
         blokspis = True
@@ -515,7 +515,7 @@ Zawalce:
         wpiszPodtytuł()
         Me.Show()
     End Sub
-    Private Sub mnuGwiazdSfer_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub mnuGwiazdSfer_Click(sender As System.Object, e As System.EventArgs) Handles mnuGwiazdSfer.Click
         horoskop = "gwiazdySfer"
         ctr = 0
         blokspis = True
@@ -532,11 +532,11 @@ Zawalce:
     ''' The check marks follow dn each time the menu is opened. Any dn other than 43 or 45 leaves
     ''' both unchecked.
     ''' </summary>
-    Private Sub mnuArabskie_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub mnuArabskie_Click(sender As System.Object, e As System.EventArgs) Handles mnuArabskie.Click
         mnuUrodzenieNocneTak.Checked = dn = 45
         mnuUrodzenieNocneNie.Checked = dn = 43
     End Sub
-    Private Sub mnuFirdaria_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub mnuFirdaria_Click(sender As System.Object, e As System.EventArgs) Handles mnuFirdaria.Click
         horoskop = "firdaria"
         ctr = 1
         blokspis = True
@@ -546,16 +546,16 @@ Zawalce:
         wpiszPodtytuł()
         Me.Show()
     End Sub
-    Private Sub mnuTradycyjna_MouseLeave(sender As Object, e As System.EventArgs)
+    Private Sub mnuTradycyjna_MouseLeave(sender As Object, e As System.EventArgs) Handles mnuTradycyjna.MouseLeave
         mnuTradycyjna.ForeColor = System.Drawing.Color.Gold
     End Sub
-    Private Sub mnuTradycyjna_MouseMove(sender As Object, e As System.Windows.Forms.MouseEventArgs)
+    Private Sub mnuTradycyjna_MouseMove(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles mnuTradycyjna.MouseMove
         mnuTradycyjna.ForeColor = System.Drawing.Color.Black
     End Sub
-    Private Sub mnuWedyjska_MouseLeave(sender As Object, e As System.EventArgs)
+    Private Sub mnuWedyjska_MouseLeave(sender As Object, e As System.EventArgs) Handles mnuWedyjska.MouseLeave
         mnuWedyjska.ForeColor = System.Drawing.Color.Gold
     End Sub
-    Private Sub mnuWedyjska_MouseMove(sender As Object, e As System.Windows.Forms.MouseEventArgs)
+    Private Sub mnuWedyjska_MouseMove(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles mnuWedyjska.MouseMove
         mnuWedyjska.ForeColor = System.Drawing.Color.Black
     End Sub
     Private Sub GodzinyPlanetarne_Click(sender As System.Object, e As System.EventArgs)

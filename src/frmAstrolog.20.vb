@@ -5,7 +5,7 @@ Imports System.IO
 Partial Public Class frmAstrolog
     Inherits System.Windows.Forms.Form
 
-    Private Sub mnuTransfer5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuTransfer5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuTransfer5.Click
         Dim folder0 As String
         Dim folder1 As String
         Dim folder2 As String
@@ -215,7 +215,7 @@ Partial Public Class frmAstrolog
         Me.Text = "ASTROLOG 5.0 DEMO"
     End Sub
 
-    Private Sub mnuProfekcje_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuProfekcje_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuProfekcje.Click
         ' horoskop is set before frmDane opens and before wpiszPodtytuł runs, so both work with
         ' the profection chart type.
         horoskop = "profekcja"
@@ -229,7 +229,7 @@ Partial Public Class frmAstrolog
         Me.Show()
     End Sub
 
-    Private Sub mnuSolProfek_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuSolProfek_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSolProfek.Click
         ctr = 1
         blokspis = True
         horoskop = "profeksol"
@@ -239,7 +239,7 @@ Partial Public Class frmAstrolog
         frm1.Refresh()
     End Sub
 
-    Private Sub mnuHorProfek_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuHorProfek_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuHorProfek.Click
         'rysunek horoskopu Profekcji rocznej
         horoskop = "profekcja"
         Call wpiszTytuł()
@@ -247,7 +247,7 @@ Partial Public Class frmAstrolog
         frm1.Refresh()
     End Sub
 
-    Private Sub mnuAntiscia_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuAntiscia_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuAntiscia.Click
         ' Same sequence as profections, with the antiscia chart type.
         horoskop = "antiscia"
         ctr = 1
@@ -259,7 +259,7 @@ Partial Public Class frmAstrolog
         Me.Show()
     End Sub
 
-    Private Sub imgPDF_MouseMove(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub imgPDF_MouseMove(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles imgPDF.MouseMove
         ' The tooltip text is set only on the first move after MouseEnter, then the flag is
         ' cleared, so SetToolTip is not called on every mouse move.
         If ToolTip = True Then
@@ -268,11 +268,11 @@ Partial Public Class frmAstrolog
         ToolTip = False
     End Sub
 
-    Private Sub imgPDF_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub imgPDF_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles imgPDF.MouseEnter
         ToolTip = True
     End Sub
 
-    Private Sub imgPDF_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub imgPDF_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles imgPDF.MouseLeave
         Me.ToolTip1.SetToolTip(menuForm, Nothing)
     End Sub
 
@@ -292,7 +292,7 @@ Partial Public Class frmAstrolog
         ToolTip = False
     End Sub
 
-    Private Sub imgPDF_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub imgPDF_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles imgPDF.Click
         Dim nazwaakt As String 'nazwa drukarki ewentualnie pliku PDF
         Dim printer As String
         Dim nazwaVar As String
@@ -438,7 +438,7 @@ Partial Public Class frmAstrolog
 
     End Sub
 
-    Private Sub mnuPokazGwiazdy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuPokazGwiazdy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPokazGwiazdy.Click
         ' The state is read from the menu caption, so this text must match exactly the one set in
         ' the Else branch.
         If mnuPokazGwiazdy.Text = "Pokaż gwiazdy w koniunkcji do planet" Then

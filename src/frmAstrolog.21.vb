@@ -5,7 +5,7 @@ Partial Public Class frmAstrolog
 
 #Region "Planetarium"
 
-    Private Sub mnuPlanetariusz_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuPlanetariusz_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPlanetariusz.MouseEnter
         mnuPlanetaCeres.Enabled = wysCer
         mnuPlanetaEris.Enabled = wysEri
     End Sub

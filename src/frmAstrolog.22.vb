@@ -52,7 +52,7 @@ Partial Class frmAstrolog
 
     End Sub
 
-    Private Sub mnuByka_Click(sender As Object, e As EventArgs)
+    Private Sub mnuByka_Click(sender As Object, e As EventArgs) Handles mnuByka.Click
 
         ctr = 0
         blokspis = True
@@ -70,7 +70,7 @@ Partial Class frmAstrolog
 
     End Sub
 
-    Private Sub mnuBliźniat_Click(sender As Object, e As EventArgs)
+    Private Sub mnuBliźniat_Click(sender As Object, e As EventArgs) Handles mnuBliźniat.Click
 
         ctr = 0
         blokspis = True
@@ -88,7 +88,7 @@ Partial Class frmAstrolog
 
     End Sub
 
-    Private Sub mnuRaka_Click(sender As Object, e As EventArgs)
+    Private Sub mnuRaka_Click(sender As Object, e As EventArgs) Handles mnuRaka.Click
 
         ctr = 0
         blokspis = True
@@ -106,7 +106,7 @@ Partial Class frmAstrolog
 
     End Sub
 
-    Private Sub mnuLwa_Click(sender As Object, e As EventArgs)
+    Private Sub mnuLwa_Click(sender As Object, e As EventArgs) Handles mnuLwa.Click
 
         ctr = 0
         blokspis = True
@@ -124,7 +124,7 @@ Partial Class frmAstrolog
 
     End Sub
 
-    Private Sub mnuPanny_Click(sender As Object, e As EventArgs)
+    Private Sub mnuPanny_Click(sender As Object, e As EventArgs) Handles mnuPanny.Click
 
         ctr = 0
         blokspis = True
@@ -141,7 +141,7 @@ Partial Class frmAstrolog
         MyBase.Show()
 
     End Sub
-    Private Sub mnuWagi_Click(sender As Object, e As EventArgs)
+    Private Sub mnuWagi_Click(sender As Object, e As EventArgs) Handles mnuWagi.Click
 
         ctr = 0
         blokspis = True
@@ -159,7 +159,7 @@ Partial Class frmAstrolog
 
     End Sub
 
-    Private Sub mnuSkorpiona_Click(sender As Object, e As EventArgs)
+    Private Sub mnuSkorpiona_Click(sender As Object, e As EventArgs) Handles mnuSkorpiona.Click
 
         ctr = 0
         blokspis = True
@@ -177,7 +177,7 @@ Partial Class frmAstrolog
 
     End Sub
 
-    Private Sub mnuStrzelca_Click(sender As Object, e As EventArgs)
+    Private Sub mnuStrzelca_Click(sender As Object, e As EventArgs) Handles mnuStrzelca.Click
 
         ctr = 0
         blokspis = True
@@ -195,7 +195,7 @@ Partial Class frmAstrolog
 
     End Sub
 
-    Private Sub mnuKoziorożca_Click(sender As Object, e As EventArgs)
+    Private Sub mnuKoziorożca_Click(sender As Object, e As EventArgs) Handles mnuKoziorożca.Click
 
         ctr = 0
         blokspis = True
@@ -213,7 +213,7 @@ Partial Class frmAstrolog
 
     End Sub
 
-    Private Sub mnuWodnika_Click(sender As Object, e As EventArgs)
+    Private Sub mnuWodnika_Click(sender As Object, e As EventArgs) Handles mnuWodnika.Click
 
         ctr = 0
         blokspis = True
@@ -232,7 +232,7 @@ Partial Class frmAstrolog
 
     End Sub
 
-    Private Sub mnuRyb_Click(sender As Object, e As EventArgs)
+    Private Sub mnuRyb_Click(sender As Object, e As EventArgs) Handles mnuRyb.Click
 
         ctr = 0
         blokspis = True
@@ -251,7 +251,7 @@ Partial Class frmAstrolog
 
     End Sub
 
-    Private Sub mnuDwazegary_Click(sender As Object, e As EventArgs)
+    Private Sub mnuDwazegary_Click(sender As Object, e As EventArgs) Handles mnuDwazegary.Click
 
         ' Does nothing unless rektzeg is True. While two clocks are shown, relocation, magnifier,
         ' clock aspects and every print or export command are switched off.
@@ -299,7 +299,7 @@ Partial Class frmAstrolog
 
     End Sub
 
-    Private Sub mnuTattwyDzienne_Click(sender As Object, e As EventArgs)
+    Private Sub mnuTattwyDzienne_Click(sender As Object, e As EventArgs) Handles mnuTattwyDzienne.Click
 
         ctr = 0
         tabele = 1
@@ -315,7 +315,7 @@ Partial Class frmAstrolog
         MyBase.Show()
 
     End Sub
-    Private Sub mnuZestaw6_Click(sender As Object, e As EventArgs)
+    Private Sub mnuZestaw6_Click(sender As Object, e As EventArgs) Handles mnuZestaw6.Click
 
         ' These four values are assigned before the demo check, so they stay changed even when the
         ' check rejects the record and exits.
@@ -341,7 +341,7 @@ Partial Class frmAstrolog
         Call wybierzHoroskop(graph)
 
     End Sub
-    Private Sub mnuDomyLekkie_Click(sender As Object, e As EventArgs)
+    Private Sub mnuDomyLekkie_Click(sender As Object, e As EventArgs) Handles mnuDomyLekkie.Click
 
         ' The light and heavy house variants differ only in bw: "2" here, "1" in
         ' mnuDomyCiężkie_Click.
@@ -359,7 +359,7 @@ Partial Class frmAstrolog
 
     End Sub
 
-    Private Sub mnuDomyCiężkie_Click(sender As Object, e As EventArgs)
+    Private Sub mnuDomyCiężkie_Click(sender As Object, e As EventArgs) Handles mnuDomyCiężkie.Click
 
         lw = "t"
         horoskop = "domyGraficzne"
@@ -375,7 +375,7 @@ Partial Class frmAstrolog
 
     End Sub
 
-    Private Sub mnuMidDyr_Click_1(sender As Object, e As EventArgs)
+    Private Sub mnuMidDyr_Click_1(sender As Object, e As EventArgs) Handles mnuMidDyr.Click
 
         horoskop = "dyrekMid"
         blokspis = True
@@ -391,7 +391,7 @@ Partial Class frmAstrolog
 
     End Sub
 
-    Private Sub mnuMidTra_Click(sender As Object, e As EventArgs)
+    Private Sub mnuMidTra_Click(sender As Object, e As EventArgs) Handles mnuMidTra.Click
 
         horoskop = "tranzMid"
         blokspis = True
@@ -407,7 +407,7 @@ Partial Class frmAstrolog
 
     End Sub
 
-    Private Sub mnuMidPro_Click(sender As Object, e As EventArgs)
+    Private Sub mnuMidPro_Click(sender As Object, e As EventArgs) Handles mnuMidPro.Click
 
         horoskop = "progrMid"
         blokspis = True
@@ -423,7 +423,7 @@ Partial Class frmAstrolog
 
     End Sub
 
-    Private Sub mnuRetroPlanet_Click(sender As Object, e As EventArgs)
+    Private Sub mnuRetroPlanet_Click(sender As Object, e As EventArgs) Handles mnuRetroPlanet.Click
 
         horoskop = "retroPlanet"
         blokspis = True
@@ -440,7 +440,7 @@ Partial Class frmAstrolog
 
     End Sub
 
-    Private Sub mnuSyzygia_Click(sender As Object, e As EventArgs)
+    Private Sub mnuSyzygia_Click(sender As Object, e As EventArgs) Handles mnuSyzygia.Click
 
         lw = "f"
         aw = "19"
@@ -456,7 +456,7 @@ Partial Class frmAstrolog
 
     End Sub
 
-    Private Sub mnuAnimodar_Click(sender As Object, e As EventArgs)
+    Private Sub mnuAnimodar_Click(sender As Object, e As EventArgs) Handles mnuAnimodar.Click
 
         lw = "f"
         aw = "20"
@@ -472,7 +472,7 @@ Partial Class frmAstrolog
 
     End Sub
 
-    Private Sub mnuPunktyArabskie_MouseEnter(sender As Object, e As EventArgs)
+    Private Sub mnuPunktyArabskie_MouseEnter(sender As Object, e As EventArgs) Handles mnuPunktyArabskie.MouseEnter
 
         ' Both checkmarks mirror the same stored byte, so at most one of them can be checked at a
         ' time.
@@ -481,7 +481,7 @@ Partial Class frmAstrolog
 
     End Sub
 
-    Private Sub mnuProgSekPor_Click(sender As Object, e As EventArgs)
+    Private Sub mnuProgSekPor_Click(sender As Object, e As EventArgs) Handles mnuProgSekPor.Click
 
         horoskop = "partnerProg"
 
@@ -514,7 +514,7 @@ Partial Class frmAstrolog
 
     End Sub
 
-    Private Sub mnuZamienOsoby_Click(sender As Object, e As EventArgs)
+    Private Sub mnuZamienOsoby_Click(sender As Object, e As EventArgs) Handles mnuZamienOsoby.Click
         ' Reuses the swap handler of frmDane, then sets wloz and repaints frm1 so the swapped pair
         ' is drawn.
         Call frmDane.cmdZamien12_Click(sender, e)
@@ -590,7 +590,7 @@ Partial Class frmAstrolog
         MyBase.Show()
 
     End Sub
-    Private Sub mnuZakres_Click(sender As Object, e As EventArgs)
+    Private Sub mnuZakres_Click(sender As Object, e As EventArgs) Handles mnuZakres.Click
 
         ' Flips zz on each click, then repaints frm1 with odkryj set to "figury".
         If zz = False Then
@@ -617,7 +617,7 @@ Partial Class frmAstrolog
 
     End Sub
 
-    Private Sub mnuRektyfTradycyjna_Click(sender As Object, e As EventArgs)
+    Private Sub mnuRektyfTradycyjna_Click(sender As Object, e As EventArgs) Handles mnuRektyfTradycyjna.Click
 
         If foremka = "GwiazdOpis" Then
 
@@ -687,7 +687,7 @@ Partial Class frmAstrolog
         frmRelokacja.Show()
 
     End Sub
-    Private Sub mnuRektyfWłasna_Click(sender As Object, e As EventArgs)
+    Private Sub mnuRektyfWłasna_Click(sender As Object, e As EventArgs) Handles mnuRektyfWłasna.Click
 
         If foremka = "GwiazdOpis" Then
 

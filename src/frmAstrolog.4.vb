@@ -350,7 +350,7 @@ Partial Public Class frmAstrolog
 #End Region
 
 #Region "Główne menu programu"
-    Private Sub mnuRadix_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub mnuRadix_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuRadix.Click
         ' If frm1 is open, it is hidden and menu 0 is reloaded before switching to the natal
         ' chart.
         If Deklar.formFrm1 Then
@@ -370,35 +370,35 @@ Partial Public Class frmAstrolog
         MyBase.Show()
     End Sub
 
-    Private Sub mnuProgresje_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub mnuProgresje_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuProgresje.MouseLeave
         Me.mnuProgresje.ForeColor = Color.Gold
     End Sub
 
-    Private Sub mnuProgresje_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub mnuProgresje_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles mnuProgresje.MouseMove
         Me.mnuProgresje.ForeColor = Color.Black
     End Sub
 
-    Private Sub mnuHoroskopy_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub mnuHoroskopy_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuHoroskopy.MouseLeave
         Me.mnuHoroskopy.ForeColor = Color.Gold
     End Sub
 
-    Private Sub mnuHoroskopy_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub mnuHoroskopy_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles mnuHoroskopy.MouseMove
         Me.mnuHoroskopy.ForeColor = Color.Black
     End Sub
 
-    Private Sub mnuTranzyty_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub mnuTranzyty_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuTranzyty.MouseLeave
         Me.mnuTranzyty.ForeColor = Color.Gold
     End Sub
 
-    Private Sub mnuTranzyty_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub mnuTranzyty_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles mnuTranzyty.MouseMove
         Me.mnuTranzyty.ForeColor = Color.Black
     End Sub
 
-    Private Sub mnuDyrekcje_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub mnuDyrekcje_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuDyrekcje.MouseLeave
         Me.mnuDyrekcje.ForeColor = Color.Gold
     End Sub
 
-    Private Sub mnuDyrekcje_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub mnuDyrekcje_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles mnuDyrekcje.MouseMove
         Me.mnuDyrekcje.ForeColor = Color.Black
     End Sub
 

@@ -318,24 +318,24 @@ Partial Public Class frmAstrolog
     ''' Hover colouring: Gold when the pointer leaves an item, Black while it moves over it. Each
     ''' menu item below follows the same pair.
     ''' </summary>
-    Private Sub mnuPlanetariusze_MouseLeave(sender As Object, e As EventArgs)
+    Private Sub mnuPlanetariusze_MouseLeave(sender As Object, e As EventArgs) Handles mnuPlanetariusze.MouseLeave
         mnuPlanetariusze.ForeColor = Color.Gold
     End Sub
     Private Sub Planetariusze_MouseMove(sender As Object, e As MouseEventArgs)
         mnuPlanetariusze.ForeColor = Color.Black
     End Sub
 
-    Private Sub mnuMidpunkty_MouseLeave(sender As Object, e As EventArgs)
+    Private Sub mnuMidpunkty_MouseLeave(sender As Object, e As EventArgs) Handles mnuMidpunkty.MouseLeave
         mnuMidpunkty.ForeColor = Color.Gold
     End Sub
-    Private Sub mnuMidpunkty_MouseMove(sender As Object, e As MouseEventArgs)
+    Private Sub mnuMidpunkty_MouseMove(sender As Object, e As MouseEventArgs) Handles mnuMidpunkty.MouseMove
         mnuMidpunkty.ForeColor = Color.Black
     End Sub
 
-    Private Sub mnuPlanetoidy_MouseLeave(sender As Object, e As EventArgs)
+    Private Sub mnuPlanetoidy_MouseLeave(sender As Object, e As EventArgs) Handles mnuPlanetoidy.MouseLeave
         mnuPlanetoidy.ForeColor = Color.Gold
     End Sub
-    Private Sub mnuPlanetoidy_MouseMove(sender As Object, e As MouseEventArgs)
+    Private Sub mnuPlanetoidy_MouseMove(sender As Object, e As MouseEventArgs) Handles mnuPlanetoidy.MouseMove
         mnuPlanetoidy.ForeColor = Color.Black
     End Sub
 
@@ -371,7 +371,7 @@ Partial Public Class frmAstrolog
     ''' The wait cursor stays on while the town list opens. ctr and lw are set before the form is
     ''' shown.
     ''' </summary>
-    Private Sub mnuMiasta_Click(sender As Object, e As EventArgs)
+    Private Sub mnuMiasta_Click(sender As Object, e As EventArgs) Handles mnuMiasta.Click
         ctr = 0
         Cursor = Cursors.WaitCursor
         Me.Hide()
@@ -391,10 +391,10 @@ Partial Public Class frmAstrolog
         mnuEdytor.ForeColor = Color.Black
     End Sub
 
-    Private Sub mnuSpisy_MouseLeave(sender As Object, e As EventArgs)
+    Private Sub mnuSpisy_MouseLeave(sender As Object, e As EventArgs) Handles mnuSpisy.MouseLeave
         mnuSpisy.ForeColor = Color.Gold
     End Sub
-    Private Sub mnuSpisy_MouseMove(sender As Object, e As MouseEventArgs)
+    Private Sub mnuSpisy_MouseMove(sender As Object, e As MouseEventArgs) Handles mnuSpisy.MouseMove
         mnuSpisy.ForeColor = Color.Black
     End Sub
 
@@ -402,7 +402,7 @@ Partial Public Class frmAstrolog
     ''' ctr and blokspis are set before frmDane opens so the data form can read them. Each
     ''' chart-type handler below uses its own ctr value.
     ''' </summary>
-    Private Sub mnuPorównawczy_Click(sender As Object, e As EventArgs)
+    Private Sub mnuPorównawczy_Click(sender As Object, e As EventArgs) Handles mnuPorównawczy.Click
         horoskop = "partner"
         ctr = 6
         blokspis = True
@@ -412,7 +412,7 @@ Partial Public Class frmAstrolog
         wpiszPodtytuł()
         Me.Show()
     End Sub
-    Private Sub mnuPotrójny_Click(sender As Object, e As EventArgs)
+    Private Sub mnuPotrójny_Click(sender As Object, e As EventArgs) Handles mnuPotrójny.Click
         horoskop = "potrojny"
         ctr = 7
         blokspis = True
@@ -452,7 +452,7 @@ Partial Public Class frmAstrolog
         wpiszPodtytuł()
         Me.Show()
     End Sub
-    Private Sub mnuRelacyjny_Click(sender As Object, e As EventArgs)
+    Private Sub mnuRelacyjny_Click(sender As Object, e As EventArgs) Handles mnuRelacyjny.Click
         horoskop = "relacja"
         ctr = 4
         blokspis = False
@@ -463,7 +463,7 @@ Partial Public Class frmAstrolog
         Me.Show()
     End Sub
 
-    Private Sub mnuWęzłyKsiężycowe_Click(sender As Object, e As EventArgs)
+    Private Sub mnuWęzłyKsiężycowe_Click(sender As Object, e As EventArgs) Handles mnuWęzłyKsiężycowe.Click
         horoskop = "węzły księżycowe"
         ctr = 1
         blokspis = False

@@ -317,7 +317,7 @@ Partial Public Class frmAstrolog
         End If
         frm1.Refresh() 'For All others
     End Sub
-    Private Sub mnuOsoby_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub mnuOsoby_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuOsoby.Click
         ' Opening the birth data list resets its counter and hides the main window, with a wait
         ' cursor shown while the list form loads.
         ctr = 0

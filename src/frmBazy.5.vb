@@ -412,7 +412,7 @@ Partial Public Class frmBazy
         End If
 
     End Sub
-    Private Sub frmBazy_Resize(sender As Object, e As EventArgs)
+    Private Sub frmBazy_Resize(sender As Object, e As EventArgs) Handles Me.Resize
         ' The array order must match entries 0 to 31 of kartaL, kartaT, kartaW, kartaH and kartaF.
         ' Inserting a control anywhere shifts every later entry. panA_Resize uses the entries from
         ' 32 onward.

@@ -40,7 +40,7 @@ Partial Public Class frmBazy
 
     End Sub
 
-    Private Sub frmBazy_VisibleChanged(sender As Object, e As EventArgs)
+    Private Sub frmBazy_VisibleChanged(sender As Object, e As EventArgs) Handles Me.VisibleChanged
 
         If Me.Visible = True And forma = "Bazy" And wybraneTlo <> Color.FromArgb(64, 64, 64) Then
             Me.BackgroundImage = My.Resources.niebo_blue
@@ -52,7 +52,7 @@ Partial Public Class frmBazy
 
     End Sub
 
-    Private Sub frmBazy_Deactivate(sender As Object, e As EventArgs)
+    Private Sub frmBazy_Deactivate(sender As Object, e As EventArgs) Handles Me.Deactivate
         skalaFormy = lupka
     End Sub
 

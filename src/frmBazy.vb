@@ -46,7 +46,7 @@ Partial Public Class frmBazy
         End If
     End Sub
 
-    Private Sub frmBazy_Activated(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmBazy_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         Left = 0 : Top = 0
         odkryj = "" : forma = "Bazy"
         If lupka = False Then
@@ -64,10 +64,10 @@ Partial Public Class frmBazy
         End If
     End Sub
 
-    Private Sub frmBazy_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs)
+    Private Sub frmBazy_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
     End Sub
 
-    Private Sub frmBazy_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub frmBazy_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim i As Byte
         MdiParent = frmAstrolog : horoskop = "bazy" : forma = "Bazy"
         skalaFormy = lupka

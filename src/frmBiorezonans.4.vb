@@ -4,13 +4,13 @@ Imports System.Drawing
 Partial Public Class frmBiorezonans
     Inherits System.Windows.Forms.Form
 
-    Private Sub frmBiorezonans_Deactivate(sender As Object, e As EventArgs)
+    Private Sub frmBiorezonans_Deactivate(sender As Object, e As EventArgs) Handles Me.Deactivate
         ' Resize compares lupka with skalaFormy to detect a zoom toggle. Recording the current
         ' state here means a later Resize only lays out again if lupka changes.
         skalaFormy = lupka
     End Sub
 
-    Private Sub frmBiorezonans_Load(sender As Object, e As EventArgs)
+    Private Sub frmBiorezonans_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         MdiParent = frmAstrolog
         forma = "Human Design"
         ' Only the 64,64,64 background choice drops the image. Every other choice keeps the image
@@ -47,7 +47,7 @@ Partial Public Class frmBiorezonans
         wczytajPlanety()
     End Sub
 
-    Private Sub frmBiorezonans_Activated(sender As Object, e As EventArgs)
+    Private Sub frmBiorezonans_Activated(sender As Object, e As EventArgs) Handles Me.Activated
         Left = 0
         Top = 0
         forma = "Human Design"
@@ -74,7 +74,7 @@ Partial Public Class frmBiorezonans
         End If
     End Sub
 
-    Private Sub frmBiorezonans_Resize(sender As Object, e As EventArgs)
+    Private Sub frmBiorezonans_Resize(sender As Object, e As EventArgs) Handles Me.Resize
         Dim kontrolki(20) As Control
         kontrolki(0) = panWcielenie
         kontrolki(1) = lblProjekt
@@ -236,7 +236,7 @@ Partial Public Class frmBiorezonans
         If skalaX = 1 And skalaY = 1 Or skalaX > 1 And skalaY > 1 Then zmianaRozmiaru = False : skalaFormy = lupka
     End Sub
 
-    Private Sub frmBiorezonans_VisibleChanged(sender As Object, e As EventArgs)
+    Private Sub frmBiorezonans_VisibleChanged(sender As Object, e As EventArgs) Handles Me.VisibleChanged
         ' wejscie records whether the background was removed when the form was hidden or the
         ' dark-gray background was chosen. Resize checks it before restoring the image.
         If Visible And forma = "Human Design" And wybraneTlo <> Color.FromArgb(64, 64, 64) Then
@@ -504,7 +504,7 @@ Partial Public Class frmBiorezonans
     ''' <summary>
     ''' Screenshots are taken only from detached copies, which have no MDI parent.
     ''' </summary>
-    Private Sub frmBiorezonans_DoubleClick(sender As Object, e As EventArgs)
+    Private Sub frmBiorezonans_DoubleClick(sender As Object, e As EventArgs) Handles Me.DoubleClick
         If MdiParent Is Nothing Then
             ' The first three characters of the caption are the copy number. This number indexes
             ' kopiaHor and kopiaDruk, so a caption shorter than three characters makes Substring
@@ -519,7 +519,7 @@ Partial Public Class frmBiorezonans
         End If
     End Sub
 
-    Private Sub frmBiorezonans_FormClosed(sender As Object, e As FormClosedEventArgs)
+    Private Sub frmBiorezonans_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
         ' The same three-character prefix must parse as a number from 0 to 255, or CByte throws.
         ' The entry for this copy is overwritten with a fixed marker string.
         If MdiParent Is Nothing Then kopiaHor(CByte(Text.Substring(0, 3))) = "usunięto z paska"

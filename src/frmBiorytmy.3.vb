@@ -121,7 +121,7 @@ Partial Public Class frmBiorytmy
         frmAstrolog.Show()
     End Sub
 
-    Private Sub frmBiorytmy_Activated(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmBiorytmy_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         Me.Top = 0
         Me.Left = 0
         forma = "Biorytmy"
@@ -186,7 +186,7 @@ Partial Public Class frmBiorytmy
 
     End Sub
 
-    Private Sub frmBiorytmy_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub frmBiorytmy_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         MdiParent = frmAstrolog
         If wybraneTlo = Color.FromArgb(64, 64, 64) Then
             BackgroundImage = Nothing

@@ -341,7 +341,7 @@ Partial Public Class frmBiorytmy
         End If
     End Sub
 
-    Private Sub frmBiorytmy_Resize(sender As Object, e As EventArgs)
+    Private Sub frmBiorytmy_Resize(sender As Object, e As EventArgs) Handles Me.Resize
         Dim ctrl(16) As Control
 
         ctrl(0) = txtOsoba1
@@ -551,7 +551,7 @@ Partial Public Class frmBiorytmy
         End If
     End Sub
 
-    Private Sub frmBiorytmy_VisibleChanged(sender As Object, e As EventArgs)
+    Private Sub frmBiorytmy_VisibleChanged(sender As Object, e As EventArgs) Handles Me.VisibleChanged
         ' The colour (64, 64, 64) is compared here and in frmBiorytmy_Resize. With that colour the
         ' image is never shown. wejscie records that the image was dropped so Resize does not
         ' restore it.
@@ -565,7 +565,7 @@ Partial Public Class frmBiorytmy
         End If
     End Sub
 
-    Private Sub frmBiorytmy_Deactivate(sender As Object, e As EventArgs)
+    Private Sub frmBiorytmy_Deactivate(sender As Object, e As EventArgs) Handles Me.Deactivate
         ' Marks the current zoom as applied, so the next Resize sees no zoom change unless lupka
         ' changes meanwhile.
         skalaFormy = lupka

@@ -638,7 +638,7 @@ l1:
         End If
     End Sub
 
-    Private Sub frmElekcja_Activated(sender As Object, e As EventArgs)
+    Private Sub frmElekcja_Activated(sender As Object, e As EventArgs) Handles Me.Activated
         Me.Left = 0
         Me.Top = 0
 
@@ -666,7 +666,7 @@ l1:
 
     End Sub
 
-    Private Sub FrmElekcja_Load(sender As Object, e As EventArgs)
+    Private Sub FrmElekcja_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         MdiParent = frmAstrolog
 
         forma = "Elekcja"

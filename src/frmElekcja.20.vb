@@ -441,7 +441,7 @@ nxtb:   Next
     End Sub
 
 
-    Private Sub frmElekcja_Resize(sender As Object, e As EventArgs)
+    Private Sub frmElekcja_Resize(sender As Object, e As EventArgs) Handles Me.Resize
 
         Const l As Integer = 20
         ' Slot b must match kartaL/T/W/H/F(b). Slots 0..20 belong to this form, and the frame

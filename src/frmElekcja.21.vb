@@ -36,7 +36,7 @@ Partial Public Class frmElekcja
         End If
     End Sub
 
-    Private Sub frmElekcja_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmElekcja_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
         ' With the grey 64,64,64 background the sky image is never set, and any visibility change
         ' clears it.
         If Me.Visible And forma = "Elekcja" And wybraneTlo <> Color.FromArgb(64, 64, 64) Then
@@ -48,11 +48,11 @@ Partial Public Class frmElekcja
         End If
     End Sub
 
-    Private Sub frmElekcja_Deactivate(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmElekcja_Deactivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Deactivate
         skalaFormy = lupka
     End Sub
 
-    Private Sub frmElekcja_FormClosed(sender As System.Object, e As System.Windows.Forms.FormClosedEventArgs)
+    Private Sub frmElekcja_FormClosed(sender As System.Object, e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         ' Reset the step counter so the next opening starts from zero.
         elekrok = 0
         ' VB reads the second = as a comparison, so liczSekundy becomes True only when iDruk(31)

@@ -296,7 +296,7 @@ bledy:
         OkreslStan()
     End Sub
 
-    Private Sub frmHorarna_Resize(sender As Object, e As EventArgs)
+    Private Sub frmHorarna_Resize(sender As Object, e As EventArgs) Handles Me.Resize
         ' The 16 slots, 0 to 15, match the indices of kartaL, kartaT, kartaW, kartaH and kartaF.
         Dim controlsf3(15) As Control
         controlsf3(0) = cboHorarne

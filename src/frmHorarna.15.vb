@@ -83,7 +83,7 @@ Partial Public Class frmHorarna
         End If
     End Sub
 
-    Private Sub frmHorarna_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmHorarna_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
         ' Only the dark 64,64,64 background never gets the sky image. In that case the image is
         ' always cleared.
         If Me.Visible = True And forma = "Horarna" And wybraneTlo <> Color.FromArgb(64, 64, 64) Then
@@ -97,7 +97,7 @@ Partial Public Class frmHorarna
         End If
     End Sub
 
-    Private Sub frmHorarna_Deactivate(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmHorarna_Deactivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Deactivate
         ' Keeps the lupka state that was current when the window lost focus.
         skalaFormy = lupka
     End Sub

@@ -435,7 +435,7 @@ Partial Public Class frmInfo
         If txtDlugStopien.ReadOnly = True And txtDlugStopien.Text <> vbNullString Then txtDlugStopien.Value = l1m
     End Sub
 
-    Private Sub frmInfo_Resize(sender As Object, e As System.EventArgs)
+    Private Sub frmInfo_Resize(sender As Object, e As System.EventArgs) Handles Me.Resize
 
         ' Positions come from the kartaL/kartaT/kartaW/kartaH/kartaF tables. Slots 0-9 hold these
         ' top-level controls, 10-15 fraPorod, 16-20 fraTermin, 21-26 fraKorelacja and 27-51
@@ -608,7 +608,7 @@ Partial Public Class frmInfo
         End If
     End Sub
 
-    Private Sub frmInfo_VisibleChanged(sender As Object, e As EventArgs)
+    Private Sub frmInfo_VisibleChanged(sender As Object, e As EventArgs) Handles Me.VisibleChanged
         ' The sky picture appears only while the "Poczęcie" panel is visible without the dark grey
         ' theme. wejscie records whether the picture was removed.
         If Me.Visible = True And forma = "Poczęcie" And wybraneTlo <> Color.FromArgb(64, 64, 64) Then
@@ -620,7 +620,7 @@ Partial Public Class frmInfo
         End If
     End Sub
 
-    Private Sub frmInfo_Deactivate(sender As Object, e As EventArgs)
+    Private Sub frmInfo_Deactivate(sender As Object, e As EventArgs) Handles Me.Deactivate
         ' Recording lupka here lets the next resize know whether the scale setting has changed.
         skalaFormy = lupka
     End Sub

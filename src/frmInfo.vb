@@ -205,7 +205,7 @@ L0:     mv(1) = j1 : mv(2) = j2
 #Region "Form events"
 
 
-    Private Sub frmInfo_Activated(sender As Object, e As EventArgs)
+    Private Sub frmInfo_Activated(sender As Object, e As EventArgs) Handles Me.Activated
         Left = 0 : Top = 0 : forma = "Poczęcie"
         If Not lupka Then frmAstrolog.Width = 1010 : frmAstrolog.Height = 710
         ' When lupka is off, the parent is 1010×710, so this form becomes 990×667 and both scales
@@ -223,7 +223,7 @@ L0:     mv(1) = j1 : mv(2) = j2
     End Sub
 
 
-    Private Sub frmInfo_Load(sender As Object, e As EventArgs)
+    Private Sub frmInfo_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         MdiParent = frmAstrolog
         If wybraneTlo = Color.FromArgb(64, 64, 64) Then BackgroundImage = Nothing Else BackColor = Color.MidnightBlue
         forma = "Poczęcie" : skalaFormy = lupka : wczytajPoczecieLocal()

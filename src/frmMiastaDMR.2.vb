@@ -79,7 +79,7 @@ Partial Public Class frmMiastaDMR
         End If
     End Sub
 
-    Private Sub frmMiastaDMR_Activated(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub frmMiastaDMR_Activated(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Activated
         Me.Left = 0 : Me.Top = 0
         Deklar.forma = "MiastaDMR"
         ' Without lupka the main window is forced to 1010 x 710, which makes both factors exactly
@@ -162,7 +162,7 @@ Partial Public Class frmMiastaDMR
         End If
     End Sub
 
-    Public Sub frmMiastaDMR_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Public Sub frmMiastaDMR_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.MdiParent = frmAstrolog
         Deklar.forma = "MiastaDMR"
         skalaFormy = Deklar.lupka
@@ -257,7 +257,7 @@ Partial Public Class frmMiastaDMR
         txtMiasto.Enabled = True : txtMiasto.Focus() : nom = 0 : Deklar.spis2 = ""
     End Sub
 
-    Private Sub optPolskie_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub optPolskie_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optPolskie.CheckedChanged
         schowajMiasto()
         ' FromOle(&H8000000F) is the system button-face colour, which returns the unselected
         ' option to the default look.
@@ -266,7 +266,7 @@ Partial Public Class frmMiastaDMR
         txtMiasto.Focus()
     End Sub
 
-    Private Sub optZagraniczne_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub optZagraniczne_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optZagraniczne.CheckedChanged
         schowajMiasto()
         txtMiasto.Focus()
     End Sub

@@ -9,7 +9,7 @@ Partial Public Class frmMiastaDMR
 	''' hour, then the asteroid year range. Only after all pass are the values saved and the
 	''' matching view opened.
 	''' </summary>
-	Private Sub cmdOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub cmdOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOK.Click
 		gFlag = 1
 		' In Visual Basic a string compared with Nothing is equal when it is empty, so an empty
 		' box counts as missing.
@@ -342,7 +342,7 @@ Partial Public Class frmMiastaDMR
 	''' <summary>
 	''' Cancels the entry. gFlag 0 marks that nothing was accepted.
 	''' </summary>
-	Private Sub cmdExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub cmdExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdExit.Click
 		Me.Hide()
 		frmAstrolog.Hide()
 		gFlag = 0
@@ -370,11 +370,11 @@ Partial Public Class frmMiastaDMR
 	''' <summary>
 	''' Re-arms the one-time question that appears on leaving the town box.
 	''' </summary>
-	Private Sub txtMiasto_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub txtMiasto_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtMiasto.Enter
 		blokMsgBox = False
 	End Sub
 
-    Private Sub txtMiasto_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtMiasto_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtMiasto.KeyPress
         Dim KeyAscii As Integer = Asc(e.KeyChar)
         ' Enter, or any key other than backspace once 25 characters are present, moves focus to
         ' the country box. Setting KeyAscii to 0 swallows the key through Handled.
@@ -391,7 +391,7 @@ Partial Public Class frmMiastaDMR
         If KeyAscii = 0 Then e.Handled = True
     End Sub
 
-    Private Sub txtMiasto_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtMiasto_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtMiasto.Leave
         ' The question appears once per visit, and only if a town was typed and all four degree
         ' and minute boxes are empty.
         If blokMsgBox = False And txtMiasto.Text <> Nothing And (txtDlugStopien.Text = Nothing And txtDlugMinuty.Text = Nothing And txtSzerStopien.Text = Nothing And txtSzerMinuty.Text = "") Then
@@ -426,7 +426,7 @@ Partial Public Class frmMiastaDMR
 
     End Sub
 
-    Private Sub txtPanstwo_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtPanstwo_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtPanstwo.KeyPress
         Dim KeyAscii As Integer = Asc(e.KeyChar)
         If KeyAscii = 13 Or (Len(txtPanstwo.Text) = 25 And KeyAscii <> 8) Then
             If KeyAscii <> 13 Then MsgBox("Nazwa państwa może składać się conajwyżej z 24 liter.", MsgBoxStyle.Exclamation, "Długość wprowadzanego państwa")
@@ -438,7 +438,7 @@ Partial Public Class frmMiastaDMR
         If KeyAscii = 0 Then e.Handled = True
     End Sub
 	
-    Private Sub txtPanstwo_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtPanstwo_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtPanstwo.Leave
         If txtPanstwo.Text <> Nothing Then
             ptw = Trim(txtPanstwo.Text)
             ' mpol is "p" only for the exact trimmed text "Polska"; any other country gives "z".

@@ -3,7 +3,7 @@ Partial Public Class frmMiastaDMR
 
     Private blokwerdatjul As Boolean
 
-    Private Sub cmdCzasZegarowy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdCzasZegarowy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCzasZegarowy.Click
         chkGMT.Checked = False
         ' nom = 2 keeps Data_ValueChanged from calling sprawdzDate when Data.Value is set to Now
         ' below. nom is reset to 0 at the end of this handler.
@@ -57,7 +57,7 @@ Partial Public Class frmMiastaDMR
     End Sub
 
 
-    Private Sub txtStrefa_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtStrefa_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtStrefa.Enter
         ' okinfo is 2 only after the user was told to pick the nearest town. Only a new town with
         ' no zone yet gets its zone filled in on entry.
         If nowemiasto And sc = vbNullString And Not Akcept And okinfo = 2 Then
@@ -104,7 +104,7 @@ Partial Public Class frmMiastaDMR
         End If
     End Sub
 
-    Private Sub txtStrefa_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtStrefa_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtStrefa.KeyPress
         ' Codes: 8 Backspace, 13 Enter, 45 minus, 46 period, 48-57 digits.
         Dim KeyAscii As Integer = Asc(e.KeyChar)
         ' Marks the zone as typed by hand. txtSzerMinuty_Leave gives "m" and "n" their own
@@ -126,7 +126,7 @@ Partial Public Class frmMiastaDMR
         End If
     End Sub
 
-    Private Sub Data_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub Data_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Data.KeyPress
         Dim KeyAscii As Integer = Asc(e.KeyChar)
         If KeyAscii <> 13 And KeyAscii <> 8 And (KeyAscii < 48 Or KeyAscii > 57) Then
             MsgBox("Wprowadzono znak, nie będący cyfrą", MsgBoxStyle.Exclamation, "Wprowadzanie daty w formularzu danych")
@@ -148,14 +148,14 @@ Partial Public Class frmMiastaDMR
     ''' Keeps the date as it was on leaving, as the baseline for the step detection in
     ''' Data_ValueChanged.
     ''' </summary>
-    Private Sub Data_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Data_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Data.Leave
         y = Data.Value.Year
         yp = y
         m = Data.Value.Month
         d = Data.Value.Day
     End Sub
 
-    Private Sub Data_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Data_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Data.ValueChanged
         If blokujdate = False Then
             If nom = 0 Then nom = 1
             If Data.Value.Year <> 2025 Then Beep()
@@ -221,7 +221,7 @@ Partial Public Class frmMiastaDMR
         End If
     End Sub
 
-    Private Sub DzienTygodnia_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub DzienTygodnia_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DzienTygodnia.ValueChanged
         If horoskop = "pusty" And dni = 7 Then
             Data.Value = DzienTygodnia.Value.Date.AddDays(-6)
         Else
@@ -230,7 +230,7 @@ Partial Public Class frmMiastaDMR
         End If
     End Sub
 
-    Private Sub txtDlugStopien_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtDlugStopien_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtDlugStopien.KeyPress
         Dim KeyAscii As Integer = Asc(e.KeyChar)
         If txtDlugStopien.ReadOnly = False Then
             If KeyAscii = 13 Then
@@ -254,7 +254,7 @@ Partial Public Class frmMiastaDMR
         End If
     End Sub
 
-    Private Sub txtDlugMinuty_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtDlugMinuty_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtDlugMinuty.KeyPress
         Dim KeyAscii As Integer = Asc(e.KeyChar)
         If txtDlugMinuty.ReadOnly = False Then
             If KeyAscii = 13 Then
@@ -283,13 +283,13 @@ Partial Public Class frmMiastaDMR
     ''' <summary>
     ''' A read-only field is reset to the stored l2m when clicked, so clicks cannot change it.
     ''' </summary>
-    Private Sub txtDlugMinuty_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub txtDlugMinuty_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles txtDlugMinuty.MouseDown
         If txtDlugMinuty.ReadOnly = True And txtDlugMinuty.Text <> vbNullString Then
             txtDlugMinuty.Value = l2m
         End If
     End Sub
 
-    Private Sub txtSzerStopien_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtSzerStopien_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtSzerStopien.KeyPress
         Dim KeyAscii As Integer = Asc(e.KeyChar)
         If txtSzerStopien.ReadOnly = False Then
             If KeyAscii = 13 Then
@@ -312,7 +312,7 @@ Partial Public Class frmMiastaDMR
             End If
         End If
     End Sub
-    Private Sub txtSzerStopien_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtSzerStopien_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSzerStopien.Leave
         ' For Polish places (mpol "p") latitude must be 48-55 degrees. An out-of-range value is
         ' cleared and focus is kept here.
         If mpol = "p" And (txtSzerStopien.Value < 48 Or txtSzerStopien.Value > 55) And txtSzerStopien.Text <> vbNullString Then
@@ -322,17 +322,17 @@ Partial Public Class frmMiastaDMR
         End If
     End Sub
 
-    Private Sub txtSzerStopien_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub txtSzerStopien_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles txtSzerStopien.MouseDown
         If txtSzerStopien.ReadOnly = True And txtSzerStopien.Text <> vbNullString Then
             txtSzerStopien.Value = b1m
         End If
     End Sub
 
-    Private Sub txtSzerMinuty_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtSzerMinuty_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSzerMinuty.Enter
         blokMsgBox = False
     End Sub
 
-    Private Sub txtSzerMinuty_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtSzerMinuty_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtSzerMinuty.KeyPress
         Dim KeyAscii As Integer = Asc(e.KeyChar)
         If txtSzerMinuty.ReadOnly = False Then
             If KeyAscii = 13 Then
@@ -358,7 +358,7 @@ Partial Public Class frmMiastaDMR
         End If
     End Sub
 
-    Private Sub txtSzerMinuty_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtSzerMinuty_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSzerMinuty.Leave
         If Not blokMsgBox Then
             If mpol = "p" Then
                 If txtDlugStopien.Text = "" Or txtDlugMinuty.Text = "" Or txtWE.Text = "" Or txtSzerStopien.Text = "" Or txtSzerMinuty.Text = "" Or txtNS.Text = "" Then
@@ -417,13 +417,13 @@ Partial Public Class frmMiastaDMR
         End If
     End Sub
 
-    Private Sub txtSzerMinuty_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub txtSzerMinuty_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles txtSzerMinuty.MouseDown
         If txtSzerMinuty.ReadOnly = True And txtSzerMinuty.Text = vbNullString Then
             txtSzerMinuty.Value = b2m
         End If
     End Sub
 
-    Private Sub txtNS_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtNS_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtNS.KeyPress
         Dim KeyAscii As Integer = Asc(e.KeyChar)
         If txtNS.ReadOnly = False Then
             If KeyAscii = 13 Then
@@ -445,7 +445,7 @@ Partial Public Class frmMiastaDMR
         End If
     End Sub
 
-    Private Sub txtDlugStopien_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtDlugStopien_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtDlugStopien.Leave
         ' For Polish places longitude must be 14-27 degrees.
         If mpol = "p" And (txtDlugStopien.Value < 14 Or txtDlugStopien.Value > 27) And txtDlugStopien.Text <> vbNullString Then
             MsgBox("Wprowadzone współrzędne są nieprawidłowe.", MsgBoxStyle.Exclamation, "Wprowadzanie współrzędnych geograficznych")
@@ -454,13 +454,13 @@ Partial Public Class frmMiastaDMR
         End If
     End Sub
 
-    Private Sub txtDlugStopien_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub txtDlugStopien_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles txtDlugStopien.MouseDown
         If txtDlugStopien.ReadOnly = True And txtDlugStopien.Text <> vbNullString Then
             txtDlugStopien.Value = l1m
         End If
     End Sub
 
-    Private Sub txtWE_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtWE_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtWE.KeyPress
         Dim KeyAscii As Integer = Asc(e.KeyChar)
         If txtWE.ReadOnly = False Then
             If KeyAscii = 13 Then
@@ -477,7 +477,7 @@ Partial Public Class frmMiastaDMR
         End If
     End Sub
 
-    Private Sub Czas_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub Czas_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Czas.KeyPress
         Dim KeyAscii As Integer = Asc(e.KeyChar)
         If KeyAscii <> 13 And KeyAscii <> 8 And (KeyAscii < 48 Or KeyAscii > 57) Then
             MsgBox("Wprowadzono znak, nie będący cyfrą.", MsgBoxStyle.Exclamation, "Wprowadzanie czasu w formularzu danych")
@@ -489,7 +489,7 @@ Partial Public Class frmMiastaDMR
             e.Handled = True
         End If
     End Sub
-    Private Sub Czas_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Czas_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Czas.Leave
         g = Czas.Value.Hour
         f = Czas.Value.Minute
         If liczSekundy Then skd = Czas.Value.Second Else skd = 0

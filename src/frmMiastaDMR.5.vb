@@ -3,7 +3,7 @@ Partial Public Class frmMiastaDMR
 
     Dim wejscie As Boolean
 
-    Private Sub Czas_ValueChanged(sender As Object, e As EventArgs)
+    Private Sub Czas_ValueChanged(sender As Object, e As EventArgs) Handles Czas.ValueChanged
 
         If kal Then
             If nom = 0 Then
@@ -94,7 +94,7 @@ Partial Public Class frmMiastaDMR
 
     End Sub
 
-    Private Sub cmdInfo_Click(sender As Object, e As EventArgs)
+    Private Sub cmdInfo_Click(sender As Object, e As EventArgs) Handles cmdInfo.Click
 
         ' Degrees plus minutes/60, negated for W. For example, 21°30' W gives -21.5.
         lm = Val(txtDlugStopien.Text) + (Val(txtDlugMinuty.Text) / 60)
@@ -129,7 +129,7 @@ Partial Public Class frmMiastaDMR
 
     End Sub
 
-    Private Sub chkGMT_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub chkGMT_CheckedChanged(sender As Object, e As EventArgs) Handles chkGMT.CheckedChanged
 
         ' Val gives 0 for text that doesn't start with a number. Such a table falls back to 1884
         ' as its starting year.
@@ -193,7 +193,7 @@ Partial Public Class frmMiastaDMR
 
     End Sub
 
-    Private Sub txtNS_Leave(sender As Object, e As EventArgs)
+    Private Sub txtNS_Leave(sender As Object, e As EventArgs) Handles txtNS.Leave
         If (blokMsgBox = False And mpol = "p") Then
             'sprawdzenie, czy wszystkie pola wypełnione
             If txtDlugStopien.Text = "" Or txtDlugMinuty.Text = "" Or txtWE.Text = "" _
@@ -267,19 +267,19 @@ Partial Public Class frmMiastaDMR
 
     End Sub
 
-    Private Sub chkGMT_Click(sender As Object, e As EventArgs)
+    Private Sub chkGMT_Click(sender As Object, e As EventArgs) Handles chkGMT.Click
         blokMsgBox = False
     End Sub
 
-    Private Sub txtWE_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txtWE_TextChanged(sender As Object, e As EventArgs) Handles txtWE.TextChanged
         nom = 1
     End Sub
 
-    Private Sub txtNS_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txtNS_TextChanged(sender As Object, e As EventArgs) Handles txtNS.TextChanged
         nom = 1
     End Sub
 
-    Private Sub txtStrefa_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txtStrefa_TextChanged(sender As Object, e As EventArgs) Handles txtStrefa.TextChanged
         stref = Val(sc)
 
         If sc = "m" Then
@@ -302,11 +302,11 @@ Partial Public Class frmMiastaDMR
 
     End Sub
 
-    Private Sub chkDomy_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub chkDomy_CheckedChanged(sender As Object, e As EventArgs) Handles chkDomy.CheckedChanged
         wkd = chkDomy.Checked
     End Sub
 
-    Private Sub frmMiastaDMR_Resize(sender As Object, e As EventArgs)
+    Private Sub frmMiastaDMR_Resize(sender As Object, e As EventArgs) Handles Me.Resize
         '   skalowanie ekranu MiastaDMR
         Dim tablica(4) As Control
 
@@ -399,7 +399,7 @@ Partial Public Class frmMiastaDMR
         kartaW(1) = kartaW(1)    'wymuszenie zmiennej "kartaW(1)" jako wczesniej uzywanej, aby nie została odrzucona przez kompilator 
     End Sub
 
-    Private Sub fraMiasto_Resize(sender As Object, e As EventArgs)
+    Private Sub fraMiasto_Resize(sender As Object, e As EventArgs) Handles fraMiasto.Resize
         '   skalowanie grupki wyboru polskie gminy/miasta zagraniczne
         If blokuj = False Then
             ' The option buttons sit at fixed design offsets inside the group, scaled by skalaX
@@ -418,7 +418,7 @@ Partial Public Class frmMiastaDMR
         End If
     End Sub
 
-    Private Sub panMiasto_Resize(sender As Object, e As EventArgs)
+    Private Sub panMiasto_Resize(sender As Object, e As EventArgs) Handles panMiasto.Resize
         '   skalowanie Panelu wprowadzania miast
         Dim tablica(30) As Control
         tablica(0) = lblMiasto
@@ -473,7 +473,7 @@ Partial Public Class frmMiastaDMR
 
     End Sub
 
-    Private Sub panData_Resize(sender As Object, e As EventArgs)
+    Private Sub panData_Resize(sender As Object, e As EventArgs) Handles panData.Resize
         '   skalowanie panelu Daty ('panData')
         Dim tablica(8) As Control
         tablica(0) = lblData
@@ -499,7 +499,7 @@ Partial Public Class frmMiastaDMR
         End If
     End Sub
 
-    Private Sub frmMiastaDMR_VisibleChanged(sender As Object, e As EventArgs)
+    Private Sub frmMiastaDMR_VisibleChanged(sender As Object, e As EventArgs) Handles Me.VisibleChanged
 
         ' The sky image is used only when the chosen background is not the dark grey 64,64,64.
         If Visible = True And forma = "MiastaDMR" And wybraneTlo <> Color.FromArgb(64, 64, 64) Then
@@ -512,7 +512,7 @@ Partial Public Class frmMiastaDMR
         End If
     End Sub
 
-    Private Sub Kalendarz_Resize(sender As Object, e As EventArgs)
+    Private Sub Kalendarz_Resize(sender As Object, e As EventArgs) Handles Kalendarz.Resize
         '   skalowanie kalendarza
         Kalendarz.Width = 815 * skalaX
         Kalendarz.Height = 162 * skalaY
@@ -526,7 +526,7 @@ Partial Public Class frmMiastaDMR
         Data.Value = Kalendarz.SelectionEnd
     End Sub
 
-    Private Sub cboMiasta_DropDown(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub cboMiasta_DropDown(ByVal sender As Object, ByVal e As EventArgs) Handles cboMiasta.DropDown
 
         spis2 = "miasta"
         ' A value below 4 means the list has not been loaded yet. After loading, 1 is added if
@@ -543,7 +543,7 @@ Partial Public Class frmMiastaDMR
 
     End Sub
 
-    Private Sub cboMiasta_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs)
+    Private Sub cboMiasta_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles cboMiasta.KeyPress
         Dim KeyAscii As Integer = Asc(e.KeyChar)
         ' Every key press first makes sure the list is loaded. Enter is swallowed and applies the
         ' current selection.

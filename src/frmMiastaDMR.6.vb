@@ -1,7 +1,7 @@
 Partial Public Class frmMiastaDMR
     Inherits System.Windows.Forms.Form
 
-    Private Sub cboMiasta_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cboMiasta_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboMiasta.SelectedIndexChanged
         nom = 2
         tetetka = Nothing
         txtStrefa.ReadOnly = True
@@ -89,7 +89,7 @@ Partial Public Class frmMiastaDMR
         nom = 0
         cmdOK.Focus()
     End Sub
-    Private Sub fraKomunikat_Resize(sender As Object, e As EventArgs)
+    Private Sub fraKomunikat_Resize(sender As Object, e As EventArgs) Handles fraKomunikat.Resize
         ' Every Resize while blokuj is False multiplies the label and font by the scale again, so
         ' repeated resizes compound.
         If blokuj = False Then

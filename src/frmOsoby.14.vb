@@ -309,7 +309,7 @@ Partial Public Class frmOsoby
     End Sub
 
 
-    Private Sub frmOsoby_Resize(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmOsoby_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         Dim obiekty() As Control
         ' The order of this array must match kartaL/T/W/H/F indices 0 to 14. The inner frames read
         ' their own ranges from offset 15 onwards.

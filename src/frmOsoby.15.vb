@@ -46,14 +46,14 @@ Partial Public Class frmOsoby
         Next
     End Sub
 
-    Private Sub frmOsoby_Deactivate(sender As Object, e As EventArgs)
+    Private Sub frmOsoby_Deactivate(sender As Object, e As EventArgs) Handles Me.Deactivate
 
         ' Stores the lupka flag at the moment the window loses focus.
         skalaFormy = lupka
 
     End Sub
 
-    Private Sub frmOsoby_VisibleChanged(sender As Object, e As EventArgs)
+    Private Sub frmOsoby_VisibleChanged(sender As Object, e As EventArgs) Handles Me.VisibleChanged
         ' Color equality also compares the named-colour state, so a named colour with the same
         ' ARGB as (64, 64, 64) does not match here.
         If Me.Visible = True And forma = "Osoby" And wybraneTlo <> Color.FromArgb(64, 64, 64) Then

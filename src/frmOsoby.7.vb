@@ -298,7 +298,7 @@ Partial Public Class frmOsoby
 
     End Sub
 
-    Private Sub frmOsoby_Activated(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmOsoby_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
 
         Me.Top = 0
         Me.Left = 0
@@ -333,7 +333,7 @@ Partial Public Class frmOsoby
 
     End Sub
 
-    Private Sub frmOsoby_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub frmOsoby_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Me.MdiParent = frmAstrolog
         forma = "Osoby"

@@ -427,7 +427,7 @@ Partial Public Class frmPlanety
             mk = e1
         End If
     End Sub
-    Private Sub frmPlanety_Activated(sender As System.Object, e As System.EventArgs)
+    Private Sub frmPlanety_Activated(sender As System.Object, e As System.EventArgs) Handles Me.Activated
         frmAstrolog.StartPosition = FormStartPosition.CenterScreen
         forma = "Planety"
         ' The window sits at the parent's origin and is 20 by 43 pixels smaller than the parent.
@@ -458,10 +458,10 @@ Partial Public Class frmPlanety
 
         If Visible Then SprawdzDaty()
     End Sub
-    Private Sub frmPlanety_Deactivate(sender As System.Object, e As System.EventArgs)
+    Private Sub frmPlanety_Deactivate(sender As System.Object, e As System.EventArgs) Handles Me.Deactivate
         skalaFormy = lupka
     End Sub
-    Private Sub frmPlanety_Load(sender As System.Object, e As System.EventArgs)
+    Private Sub frmPlanety_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         MdiParent = frmAstrolog
         ' With the dark grey theme the background image is dropped; otherwise the image stays and
         ' a dark navy colour sits behind it.

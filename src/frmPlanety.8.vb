@@ -280,7 +280,7 @@ Partial Public Class frmPlanety
         If txtZnak.Text = "B" Then stopnie = 12
     End Sub
 
-    Private Sub frmPlanety_Resize(sender As Object, e As EventArgs)
+    Private Sub frmPlanety_Resize(sender As Object, e As EventArgs) Handles Me.Resize
         Dim RMSobject As System.Windows.Forms.Control() = New System.Windows.Forms.Control() {fraPrezentacjaPlanet,
             fraPrezentacjaTabelaryczna, fraPrezentacjaGraficzna, fraWektor,
             fraPlanetyWybrane, fraCykl, fraPlanetaWybrana, fraPlanetaRadix, fraElementRadix, fraDom, fraCyklOkres, fraOkresCzasu,

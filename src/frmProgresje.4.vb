@@ -346,7 +346,7 @@ dalej:
         tabela()
     End Sub
 
-    Private Sub frmProgresje_Activated(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmProgresje_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         'frmProgresje zostanie wyświetlone w rogu lewym górnym
         Me.Left = 0
         Me.Top = 0
@@ -402,7 +402,7 @@ dalej:
 dalej:
     End Sub
 
-    Private Sub frmProgresje_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmProgresje_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         'aby okno zachowywało się jak pozostałe okna MDI
         Me.MdiParent = frmAstrolog
         forma = "Progresje"

@@ -14,7 +14,7 @@ Partial Public Class frmProgresje
     Private kartaL(), kartaW(), kartaT(), kartaH() As Integer
     Private kartaF() As Single
 
-    Private Sub frmProgresje_Resize(sender As Object, e As EventArgs)
+    Private Sub frmProgresje_Resize(sender As Object, e As EventArgs) Handles Me.Resize
         Dim Kontrole() As Control = {picLogo, lblProgresje, lblPlanety, lblDomy, lblData, lblCzas, lblOsoba,
                                      fraZakres, fraAspekty, fraPlanety, cmdOk, lblCopy, dgvTabela}
         forma = "Progresje"
@@ -181,13 +181,13 @@ Partial Public Class frmProgresje
         Cursor = Cursors.Default
     End Sub
 
-    Private Sub frmProgresje_Deactivate(sender As Object, e As EventArgs)
+    Private Sub frmProgresje_Deactivate(sender As Object, e As EventArgs) Handles Me.Deactivate
         ' Records the current zoom, so the next Resize sees no change unless lupka is altered
         ' meanwhile.
         skalaFormy = lupka
     End Sub
 
-    Private Sub frmProgresje_VisibleChanged(sender As Object, e As EventArgs)
+    Private Sub frmProgresje_VisibleChanged(sender As Object, e As EventArgs) Handles Me.VisibleChanged
         ' The 64,64,64 background means no sky image. wejscie mirrors whether the image was
         ' withheld.
         If Me.Visible And forma = "Progresje" And wybraneTlo <> Color.FromArgb(64, 64, 64) Then
@@ -198,10 +198,10 @@ Partial Public Class frmProgresje
             wejscie = True
         End If
     End Sub
-    Private Sub frmProgresje_FormClosed(sender As Object, e As FormClosedEventArgs)
+    Private Sub frmProgresje_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
         If vedpam Then ved = True
     End Sub
-    Private Sub frmProgresje_DoubleClick(sender As Object, e As EventArgs)
+    Private Sub frmProgresje_DoubleClick(sender As Object, e As EventArgs) Handles Me.DoubleClick
         If Me.MdiParent Is Nothing Then
             ' The title must start with three characters that CByte converts to 0–255, or this
             ' throws before anything is saved.

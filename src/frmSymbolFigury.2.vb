@@ -64,7 +64,7 @@ Partial Public Class frmSymbolFigury
         End If
     End Sub
 
-    Private Sub frmSymbolFigury_Activated(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmSymbolFigury_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         Me.Left = 0 : Me.Top = 0
         Forma = "SymbolF"
         If lupka = False Then
@@ -81,7 +81,7 @@ Partial Public Class frmSymbolFigury
         If skalaX > skalaY Then skalaF = skalaY Else skalaF = skalaX
     End Sub
 
-    Private Sub frmSymbolFigury_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmSymbolFigury_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.MdiParent = frmAstrolog
         ' The dark grey theme shows no picture. Any other theme gets a dark blue back color.
         If wybraneTlo = Color.FromArgb(64, 64, 64) Then Me.BackgroundImage = Nothing _
@@ -96,7 +96,7 @@ Partial Public Class frmSymbolFigury
         End If
     End Sub
 
-    Private Sub frmSymbolFigury_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs)
+    Private Sub frmSymbolFigury_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
         rysujOrbity(e.Graphics)
     End Sub
 
@@ -107,7 +107,7 @@ Partial Public Class frmSymbolFigury
         wczytajMenu(1)
     End Sub
 
-    Private Sub frmSymbolFigury_Resize(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmSymbolFigury_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
 
         Dim figury() As Control = _
         {picStella1, picStella2, picStella3, picWachlarz1, picWachlarz2, picWachlarz3, picWachlarz4, _
@@ -207,7 +207,7 @@ Partial Public Class frmSymbolFigury
         End If
     End Sub
 
-    Private Sub frmSymbolFigury_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmSymbolFigury_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
         If Me.Visible = True And Forma = "SymbolF" And wybraneTlo <> Color.FromArgb(64, 64, 64) Then
             Me.BackgroundImage = My.Resources.niebo0 : wejscie = False : Exit Sub
         End If
@@ -219,7 +219,7 @@ Partial Public Class frmSymbolFigury
         End If
     End Sub
 
-    Private Sub frmSymbolFigury_Deactivate(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmSymbolFigury_Deactivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Deactivate
         ' Recording the zoom state here means a later Resize rescales only if zoom is toggled
         ' after leaving the form.
         skalaFormy = lupka

@@ -399,7 +399,7 @@ Partial Public Class frmSzukanie
 
 #End Region
 
-    Private Sub frmSzukanie_Activated(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmSzukanie_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         Me.Left = 0
         Me.Top = 0
         forma = "Szukanie"
@@ -513,7 +513,7 @@ Partial Public Class frmSzukanie
         ustaw()
     End Sub
 
-    Private Sub frmSzukanie_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmSzukanie_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim optPlatra() As System.Windows.Forms.RadioButton = {Me.optPlatra0, Me.optPlatra1,
            Me.optPlatra2, Me.optPlatra3, Me.optPlatra4, Me.optPlatra5, Me.optPlatra6, Me.optPlatra7, Me.optPlatra8, Me.optPlatra9, Me.optPlatra10, Me.optPlatra11,
            Me.optPlatra12, Me.optPlatra13, Me.optPlatra14, Me.optPlatra15, Me.optPlatra16,

@@ -491,7 +491,7 @@ blok:
 blok:
     End Sub
 
-    Private Sub frmSzukanie_Resize(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub frmSzukanie_Resize(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Resize
         Dim c() As Global.System.Windows.Forms.Control = New Global.System.Windows.Forms.Control() {fraDaty, fraRetro, fraPlaneta1, fraAspekt, fraZodiak, fraDom, fraPlaneta2, cmdAnuluj, cmdOK}
         Dim zasieg As Short
         forma = "Szukanie"
@@ -560,13 +560,13 @@ blok:
         End If
     End Sub
 
-    Private Sub frmSzukanie_Deactivate(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub frmSzukanie_Deactivate(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Deactivate
         ' Storing the current zoom flag here makes the next resize with the same flag skip
         ' relayout.
         skalaFormy = lupka
     End Sub
 
-    Private Sub frmSzukanie_VisibleChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub frmSzukanie_VisibleChanged(ByVal sender As Object, ByVal e As EventArgs) Handles Me.VisibleChanged
         ' The sky image appears only while this is the current form and the dark colour is not
         ' chosen. Choosing the dark colour always removes it.
         If Visible And forma = "Szukanie" And wybraneTlo <> Color.FromArgb(64, 64, 64) Then

@@ -404,7 +404,7 @@ Partial Public Class frmWładztwo
         txtDS3a(11).Text = txtDS3a11.Text
     End Sub
 
-    Private Sub frmWładztwo_Resize(sender As Object, e As EventArgs)
+    Private Sub frmWładztwo_Resize(sender As Object, e As EventArgs) Handles Me.Resize
         ' The order of this array is the index into kartaL, kartaT, kartaW, kartaH and kartaF, so
         ' entries 0 to 72 must match the recorded layout one for one. There are 14 header labels,
         ' 24 ruler boxes, 1 label, 24 exaltation boxes and 10 closing controls, 73 in all. Adding
@@ -506,11 +506,11 @@ Partial Public Class frmWładztwo
     ''' Losing focus records the current lupka. The next Resize then treats the state as unchanged
     ''' unless lupka is toggled again.
     ''' </summary>
-    Private Sub frmWładztwo_Deactivate(sender As Object, e As EventArgs)
+    Private Sub frmWładztwo_Deactivate(sender As Object, e As EventArgs) Handles Me.Deactivate
         skalaFormy = lupka
     End Sub
 
-    Private Sub frmWładztwo_VisibleChanged(sender As Object, e As EventArgs)
+    Private Sub frmWładztwo_VisibleChanged(sender As Object, e As EventArgs) Handles Me.VisibleChanged
         ' Showing the form while it is the active one restores the sky background. wejscie = 0
         ' stores False, so Resize may set the background again.
         If Me.Visible And forma = "Władztwo" And wybraneTlo <> Color.FromArgb(64, 64, 64) Then Me.BackgroundImage = My.Resources.niebo3 : wejscie = 0 'Wejscie czy główny kod powyżej się wykonuje przy wczytaniu formy
