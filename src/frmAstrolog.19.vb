@@ -45,7 +45,7 @@ Partial Public Class frmAstrolog
         Me.Show()
         Me.Show()
     End Sub
-    Private Sub Mundoskop_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub Mundoskop_Click(sender As System.Object, e As System.EventArgs) Handles mnuMundoskop.Click
         ' An open chart window is hidden and the menu reloaded before the mundane chart is built
         ' over it.
         If formFrm1 Then
@@ -218,7 +218,7 @@ Zawalce:
         mnuŁukStopnie.Checked = Not lukprog
     End Sub
 
-    Private Sub Transfer4_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub Transfer4_Click(sender As System.Object, e As System.EventArgs) Handles mnuTransfer4.Click
         Dim osoby As String = Application.StartupPath & "\Osoby"
         Dim kopia As String = Application.StartupPath & "\Kopia"
         Dim koment As String = Application.StartupPath & "\Koment"
@@ -395,7 +395,7 @@ Zawalce:
         frm1.Show()
         Me.Show()
     End Sub
-    Private Sub UstawieniaUzytkownika_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub UstawieniaUzytkownika_Click(sender As System.Object, e As System.EventArgs) Handles mnuUstawieniaUzytkownika.Click
         wyraz = Nothing
         frmMenuHide()
         Me.Hide()
@@ -427,7 +427,7 @@ Zawalce:
         frmWedyjska.Show()
         Me.Show()
     End Sub
-    Private Sub DlaTrzechOsóbToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub DlaTrzechOsóbToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles mnuDlaTrzechOsób.Click
         horoskop = "kontaktTrzy"
         ctr = 7
         blokspis = True
@@ -558,7 +558,7 @@ Zawalce:
     Private Sub mnuWedyjska_MouseMove(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles mnuWedyjska.MouseMove
         mnuWedyjska.ForeColor = System.Drawing.Color.Black
     End Sub
-    Private Sub GodzinyPlanetarne_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub GodzinyPlanetarne_Click(sender As System.Object, e As System.EventArgs) Handles mnuGodzinyPlanetarne.Click
         horoskop = "godzinaplanetarna"
         ctr = 1
         tabele = 1
@@ -572,7 +572,7 @@ Zawalce:
     ''' <summary>
     ''' The two nakshatra entries differ only in cw, "2" here and "1" in NakshatryS.
     ''' </summary>
-    Private Sub NakshatryK_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub NakshatryK_Click(sender As System.Object, e As System.EventArgs) Handles mnuNakshatryK.Click
         ctr = 0
         tabele = 1
         blokspis = True
@@ -583,7 +583,7 @@ Zawalce:
         frmMiastaMR.Show()
         Me.Show()
     End Sub
-    Private Sub HoroskopWedyjski_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub HoroskopWedyjski_Click(sender As System.Object, e As System.EventArgs) Handles mnuHoroskopWedyjski.Click
         ctr = 1
         orient = orient
         blokspis = True
@@ -602,7 +602,7 @@ Zawalce:
         wpiszPodtytuł()
         Me.Show()
     End Sub
-    Private Sub NakshatryS_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub NakshatryS_Click(sender As System.Object, e As System.EventArgs) Handles mnuNakshatryS.Click
         ctr = 0
         tabele = 1
         blokspis = True

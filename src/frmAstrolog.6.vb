@@ -321,7 +321,7 @@ Partial Public Class frmAstrolog
     Private Sub mnuPlanetariusze_MouseLeave(sender As Object, e As EventArgs) Handles mnuPlanetariusze.MouseLeave
         mnuPlanetariusze.ForeColor = Color.Gold
     End Sub
-    Private Sub Planetariusze_MouseMove(sender As Object, e As MouseEventArgs)
+    Private Sub Planetariusze_MouseMove(sender As Object, e As MouseEventArgs) Handles mnuPlanetariusze.MouseMove
         mnuPlanetariusze.ForeColor = Color.Black
     End Sub
 
