@@ -115,21 +115,6 @@ Partial Class frmInfo
     Private sczap As String
 End Class
 ' issue #5
-Partial Class frmUstawienia
-    Private tloPam, kolFormPam As Byte
-    Private terPam, kolZywPam, kolAspPam, asmaPam As Boolean
-    Private idruk4Pam As Short
-    Private spiszakresPam As String
-    Private zmianaZakresu, zmianaObiektów, zmianaFormy As Boolean
-    Friend WithEvents chkDomyTran, chkGodzinaPlanetarna, chkLinieAsp, chkSygnif, chkWycinanie As CheckBox
-    Friend WithEvents cmdZakres As Button
-    Friend WithEvents fraBiegJalowy, fraCzasMiejscowy, fraDomy, fraStopnie, fraTermy, fraWezel, fraZodiak As GroupBox
-    Friend WithEvents lblFormularze, lblHoroskop, lblObliczenia As Label
-    Friend WithEvents optCampanus, optEgipskie, optJalowyNie, optKoch, optMyszLeon, optMyszNie, optMyszSabian, optOdAsc, optOdMC, optPlacidus, optPorfiriusz, optPrawdziwy, optPtolemejskie, optRegiomontanus, optSredni, optSyderyczny, optTopocentryczne, optTropikalny, optWezełPrawdziwy, optWezełSredni As RadioButton
-    Friend WithEvents panForma, panObliczenia As Panel
-    Friend WithEvents picObiekty As PictureBox
-End Class
-' issue #5
 Partial Class frmDruk
     Private fon7N, fon8N, fon14, fon27B, fon58, fon70 As Font
     Private szer As Single

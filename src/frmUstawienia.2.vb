@@ -239,7 +239,7 @@ Partial Public Class frmUstawienia
 
     ' obsługa zdarzenia activated /Ustawienia/
 
-    Private Sub frmUstawienia_Activated(sender As Object, e As System.EventArgs)
+    Private Sub frmUstawienia_Activated(sender As Object, e As System.EventArgs) Handles Me.Activated
         ' Runs on every activation, so the position, title and size are reset each time the form
         ' comes to the front.
         Left = 0 : Top = 0

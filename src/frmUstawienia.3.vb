@@ -1,7 +1,7 @@
 Partial Class frmUstawienia
     Inherits System.Windows.Forms.Form
 
-    Private Sub frmUstawienia_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub frmUstawienia_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         MdiParent = frmAstrolog
         ' The dark grey background drops the image. Every other choice gets the navy back colour.
         If wybraneTlo = Color.FromArgb(64, 64, 64) Then '64, 64, 64

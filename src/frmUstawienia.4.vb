@@ -1,7 +1,7 @@
 Partial Public Class frmUstawienia
     Inherits System.Windows.Forms.Form
 
-    Private Sub cmdAkceptuj_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdAkceptuj_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAkceptuj.Click
 
         Dim kolorTekst As String = Nothing
         Dim tlP As Short

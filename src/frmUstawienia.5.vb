@@ -7,7 +7,7 @@ Partial Public Class frmUstawienia
     ''' Cancel undoes only the areas whose zmiana flag was set by the buttons that open the
     ''' sub-forms. Each restore reads the value or file saved when that sub-form was opened.
     ''' </summary>
-    Private Sub cmdAnuluj_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub cmdAnuluj_Click(sender As System.Object, e As System.EventArgs) Handles cmdAnuluj.Click
         Dim x As Short
         If zmianaObiektów = True Then
             figa = iDruk(12)
@@ -99,7 +99,7 @@ Partial Public Class frmUstawienia
     End Sub
 
     'Wstawki do modułu zdarzeń formularzy frmUstawienia
-    Private Sub optSyderyczny_CheckedChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub optSyderyczny_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles optSyderyczny.CheckedChanged
         ' The prompt is skipped while the form is hidden and when wyraz is "nasze", so settings
         ' applied in code do not ask the user.
         If (Me.Visible And optSyderyczny.Checked = True) And wyraz <> "nasze" Then
@@ -136,17 +136,17 @@ Partial Public Class frmUstawienia
         End If
     End Sub
 
-    Private Sub optJałowyNie_CheckedChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub optJałowyNie_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles optJalowyNie.CheckedChanged
         If optJalowyNie.Checked Then
             ' cboJalowy is usable only while optJalowyTak is checked.
             cboJalowy.Enabled = optJalowyTak.Checked
         End If
     End Sub
 
-    Private Sub cboJalowy_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cboJalowy_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboJalowy.SelectedIndexChanged
     End Sub
 
-    Private Sub optSredni_CheckedChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub optSredni_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles optSredni.CheckedChanged
         ' blokuj suppresses this explanation while the settings are being loaded.
         If blokuj = False And optSredni.Checked Then
             MsgBox("W czasie miejscowym słonecznym średnim 1 stopień długości geograficznej przelicza się na 4 minuty czasu, czas ten nie uwzględnia niejednostajności orbitalnego ruchu Ziemi wokół Słońca, w związku z czym słońce o godz 12:00 nie góruje zawsze dokładnie nad danym południkiem miejscowym, a nawet kilkunaście minut wcześniej lub później, w zależności od pory roku." & vbCrLf & _
@@ -154,7 +154,7 @@ Partial Public Class frmUstawienia
         End If
     End Sub
 
-    Private Sub optPrawdziwy_CheckedChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub optPrawdziwy_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles optPrawdziwy.CheckedChanged
         If Me.Visible = True And optPrawdziwy.Checked = True Then
             MsgBox("W czasie miejscowym słonecznym prawdziwym słońce góruje nad danym południkiem miejscowym punktualnie o godzinie 12:00. Czas ten wskazywały zegary słoneczne i sygnalizowały w południe obserwatoria astronomiczne" & vbCrLf & _
                   "Czas ten był stosowany do momentu wynalezienia zegarów mechanicznych", MsgBoxStyle.Information, "Wybór czasu słonecznego miejscowego")
@@ -198,7 +198,7 @@ Partial Public Class frmUstawienia
         frmObiekty.Show() : frmAstrolog.Show()
     End Sub
 
-    Private Sub cmdZakres_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub cmdZakres_Click(sender As System.Object, e As System.EventArgs) Handles cmdZakres.Click
         zmianaZakresu = True
         frmAstrolog.Hide() : Me.Hide()
         ' The current range is saved here so cancel can put it back.
@@ -208,7 +208,7 @@ Partial Public Class frmUstawienia
         frmAstrolog.Show()
     End Sub
 
-    Private Sub cmdKolorFormularza_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub cmdKolorFormularza_Click(sender As System.Object, e As System.EventArgs) Handles cmdFormularz.Click
         zmianaFormy = True
         frmAstrolog.Hide() : Me.Hide()
         tytuł = "KOLORYSTYKA FORMULARZY - WYBÓR WZORCA 1(2) LUB ZMIANA TŁA I TEKSTU WZORCA WŁASNEGO"
@@ -236,7 +236,7 @@ Partial Public Class frmUstawienia
         zmianaWed = True
     End Sub
 
-    Private Sub frmUstawienia_Resize(sender As Object, e As System.EventArgs)
+    Private Sub frmUstawienia_Resize(sender As Object, e As System.EventArgs) Handles Me.Resize
         ' The seven controls map to kartaL/T/W/H/F entries 0 to 6. Every layout array in this form
         ' must list its controls in the same order as its karta index range.
         Dim labelneUst As Control() = {lblHoroskop, panHoroskop, lblObliczenia, panObliczenia, lblFormularze, panForma, panPozostałe}
@@ -337,7 +337,7 @@ Partial Public Class frmUstawienia
         End With
     End Sub
 
-    Private Sub fraDomy_Resize(sender As Object, e As System.EventArgs)
+    Private Sub fraDomy_Resize(sender As Object, e As System.EventArgs) Handles fraDomy.Resize
         ' These controls use karta indices 26 to 35.
         Dim labeledomy As Control() = {optPlacidus, optKoch, optAlcabitius, optRegiomontanus, optPorfiriusz, optCampanus, optTopocentryczne, optOdAsc, optOdMC, optCałoznakowe}
         With Me
@@ -369,7 +369,7 @@ Partial Public Class frmUstawienia
         End With
     End Sub
 
-    Private Sub fraStopnie_Resize(sender As Object, e As System.EventArgs)
+    Private Sub fraStopnie_Resize(sender As Object, e As System.EventArgs) Handles fraStopnie.Resize
         ' These controls use karta indices 41 to 43.
         Dim labelestopnie As Control() = {optMyszLeon, optMyszSabian, optMyszNie}
         With Me
@@ -401,7 +401,7 @@ Partial Public Class frmUstawienia
         End With
     End Sub
 
-    Private Sub panObliczenia_Resize(sender As Object, e As System.EventArgs)
+    Private Sub panObliczenia_Resize(sender As Object, e As System.EventArgs) Handles panObliczenia.Resize
         ' These controls use karta indices 46 to 62, with fraWładztwo as entry 16.
         Dim labele46forma As Control() = {fraZodiak, fraWezel, fraTermy, fraCzasObliczen, fraCzasMiejscowy,
                                          chkGodzinaPlanetarna, chkSygnif, fraBiegJalowy, fraProgPryKlucz,
@@ -423,7 +423,7 @@ Partial Public Class frmUstawienia
         End With
     End Sub
 
-    Private Sub fraZodiak_Resize(sender As Object, e As System.EventArgs)
+    Private Sub fraZodiak_Resize(sender As Object, e As System.EventArgs) Handles fraZodiak.Resize
         ' These controls use karta indices 63 to 65.
         Dim labelestyl As Control() = {optTropikalny, optSyderyczny, cboAyanamsa}
         With Me
@@ -439,7 +439,7 @@ Partial Public Class frmUstawienia
         End With
     End Sub
 
-    Private Sub fraWezel_Resize(sender As Object, e As System.EventArgs)
+    Private Sub fraWezel_Resize(sender As Object, e As System.EventArgs) Handles fraWezel.Resize
         ' These controls use karta indices 66 and 67.
         Dim labelewezel As Control() = {optWezełSredni, optWezełPrawdziwy}
         With Me
@@ -455,7 +455,7 @@ Partial Public Class frmUstawienia
         End With
     End Sub
 
-    Private Sub fraTermy_Resize(sender As Object, e As System.EventArgs)
+    Private Sub fraTermy_Resize(sender As Object, e As System.EventArgs) Handles fraTermy.Resize
         ' These controls use karta indices 68 and 69.
         Dim labeletermy As Control() = {optEgipskie, optPtolemejskie}
         With Me
@@ -485,7 +485,7 @@ Partial Public Class frmUstawienia
         End With
     End Sub
 
-    Private Sub fraCzasMiejscowy_Resize(sender As Object, e As System.EventArgs)
+    Private Sub fraCzasMiejscowy_Resize(sender As Object, e As System.EventArgs) Handles fraCzasMiejscowy.Resize
         ' These controls use karta indices 71 and 72.
         Dim labeleCzasMiejsc As Control() = {optSredni, optPrawdziwy}
         With Me
@@ -501,7 +501,7 @@ Partial Public Class frmUstawienia
         End With
     End Sub
 
-    Private Sub fraBiegJalowy_Resize(sender As Object, e As System.EventArgs)
+    Private Sub fraBiegJalowy_Resize(sender As Object, e As System.EventArgs) Handles fraBiegJalowy.Resize
         ' These controls use karta indices 73 to 75.
         Dim labeljalowy As Control() = {optJalowyNie, optJalowyTak, cboJalowy}
         With Me

@@ -78,7 +78,7 @@ Partial Public Class frmUstawienia
         liczSekundy = chkSekundy.Checked
     End Sub
 
-    Private Sub optJalowyTak_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub optJalowyTak_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles optJalowyTak.CheckedChanged
 
         ' The combo is usable only while this option is checked.
         cboJalowy.Enabled = optJalowyTak.Checked
@@ -108,7 +108,7 @@ Partial Public Class frmUstawienia
 
     End Sub
 
-    Private Sub panForma_Resize(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub panForma_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles panForma.Resize
         Dim forma As Short
         ' Nine controls map to slots 98-106. The first entries are the colour panel and the
         ' orientation group, which rescale their own children in their own Resize handlers.
@@ -142,7 +142,7 @@ Partial Public Class frmUstawienia
 
     End Sub
 
-    Private Sub fraOrientacja_Resize(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub fraOrientacja_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles fraOrientacja.Resize
         Dim orientacja As Short
         Dim karta() As Windows.Forms.Control = New Windows.Forms.Control() {optPion, optPoziom}
 
@@ -164,7 +164,7 @@ Partial Public Class frmUstawienia
         zmianaWed = True
     End Sub
 
-    Private Sub optTropikalny_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub optTropikalny_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optTropikalny.CheckedChanged
         frmAstrolog.mnuSfera.Enabled = True
         ' Ayanamsa applies only to sidereal reckoning, so its list is disabled here, while the
         ' sphere menu on the main window is enabled.
@@ -188,7 +188,7 @@ Partial Public Class frmUstawienia
 
     End Sub
 
-    Private Sub fraSkala_Resize(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub fraSkala_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles fraSkala.Resize
         ' This loop counter is local and hides the Boolean field skalaFormy of the same name, so
         ' the field is not touched here.
         Dim skalaFormy As Short
@@ -238,7 +238,7 @@ Partial Public Class frmUstawienia
 
     End Sub
 
-    Private Sub frmUstawienia_Deactivate(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmUstawienia_Deactivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Deactivate
 
         ' When focus leaves this window, the current lupka value is copied into the skalaFormy
         ' field.
@@ -246,7 +246,7 @@ Partial Public Class frmUstawienia
 
     End Sub
 
-    Private Sub frmUstawienia_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmUstawienia_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
 
         ' System.Drawing.Color equality also compares the name and known-colour state, not only
         ' ARGB, so a named colour with the same 64,64,64 value counts as different here.
@@ -292,7 +292,7 @@ Partial Public Class frmUstawienia
 
     End Sub
 
-    Private Sub chkAspektyDomy_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub chkAspektyDomy_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkAspektyDomy.CheckedChanged
         ' This mirrors chkAntiscia: whichever of the two boxes was checked second is cleared, so
         ' at most one of the two tables is ever selected.
         If chkAspektyDomy.Checked = True And chkAntiscia.Checked = True Then MsgBox("Ze względu na ogranoczone miejsce, możesz wybrać albo powiększoną tabelę aspektów o aspekty do domów albo tabelkę Antiscii", MsgBoxStyle.Information, "Ustawienia w opcjach menu programu, które są zapisywane") : chkAspektyDomy.Checked = False
