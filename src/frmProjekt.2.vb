@@ -224,7 +224,7 @@ Partial Friend Class frmProjekt
     End Sub
 
     Private Sub frmProjekt_Activated(ByVal sender As Object,
-                                    ByVal e As EventArgs)
+                                    ByVal e As EventArgs) Handles Me.Activated
         ' The form always opens at the top-left corner and is sized from the main form.
         Me.Left = 0 : Me.Top = 0
         forma = "Projekt"

@@ -255,7 +255,7 @@ Partial Friend Class frmProjekt
         If Val(lst172m.Text) = 0 And lst172m.Text <> "00" And lst172m.Text <> "" Then lst172m.Text = "00"
     End Sub
 
-    Private Sub frmProjekt_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub frmProjekt_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Resize
         Dim a As Control() = {cboOsoby, cboProjekt, lblSpistemat, cboSpisy, fraDane, fraPlanety, chkDomy, fraDomy, cmdOK, cmdNowy, cmdZapisz, cmdUsun, cmdWyjscie}
         Deklar.forma = "Projekt"
 

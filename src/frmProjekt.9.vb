@@ -1,7 +1,7 @@
 Partial Class frmProjekt
     Inherits System.Windows.Forms.Form
 
-    Private Sub frmProjekt_VisibleChanged(sender As Object, e As EventArgs)
+    Private Sub frmProjekt_VisibleChanged(sender As Object, e As EventArgs) Handles Me.VisibleChanged
         If Me.Visible = True And forma = "Projekt" And wybraneTlo <> Color.FromArgb(64, 64, 64) Then
             Me.BackgroundImage = My.Resources.niebo4
             wejscie = False
@@ -10,7 +10,7 @@ Partial Class frmProjekt
             wejscie = True
         End If
     End Sub
-    Private Sub frmProjekt_Deactivate(sender As Object, e As EventArgs)
+    Private Sub frmProjekt_Deactivate(sender As Object, e As EventArgs) Handles Me.Deactivate
         ' Records the magnifier setting as it was when focus left.
         skalaFormy = lupka
     End Sub

@@ -17,11 +17,10 @@ Friend Partial Class frmProjekt
     ''' </summary>
     Private comboRecord As Short
     ''' <summary>
-    ''' da and de start as Nothing. They must be allocated with ReDim or assigned before any element
-    ''' is read or written, or a NullReferenceException follows.
+    ''' da and de hold the sign offsets (0, 30 ... 330) of planets and houses 1 to 12.
     ''' </summary>
-    Private da() As Short
-    Private de() As Short
+    Private da(12) As Short
+    Private de(12) As Short
     ''' <summary>
     ''' In VB.NET one As clause types every name in its list. k1 and obecnyRecord are both Short,
     ''' x0, y0 and z0 are all Double, and num, osobaSpis and zz are all String.
