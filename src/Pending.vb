@@ -197,16 +197,6 @@ End Class
 Partial Class frmHarmontra
     Private kal As Boolean
 End Class
-' issue #5
-Partial Class frmLupa
-    Friend WithEvents lblTermy As Label
-    Private Sub dpLupa(ByVal k As Short, ByVal par As Short, ByVal graph As Graphics)
-    End Sub
-    Private Sub rysuj(ByVal graph As Graphics)
-    End Sub
-    Private Sub InitializeComponent()
-    End Sub
-End Class
 ' issue #3
 Partial Class frm1
     Private Sub horoskopMove()

@@ -190,7 +190,7 @@ Partial Public Class frmLupa
         frmAstrolog.menuForm.Enabled = True
     End Sub
 
-    Private Sub dgvTabela_CellContentClick(sender As Object, e As DataGridViewCellEventArgs)
+    Private Sub dgvTabela_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvTabela.CellContentClick
         ' colLp holds a 1-based number. It indexes tabas directly and the grid rows as ij-1.
         ij = dgvTabela.CurrentRow.Cells("colLp").Value
 
@@ -225,7 +225,7 @@ Partial Public Class frmLupa
 
     End Sub
 
-    Private Sub mnuTabelkaTak_Click(sender As Object, e As EventArgs)
+    Private Sub mnuTabelkaTak_Click(sender As Object, e As EventArgs) Handles mnuTabelkaTak.Click
 
         ' The table is offered only while aspect lines are drawn (linasp = 1).
         If linasp = 1 Then
@@ -241,7 +241,7 @@ Partial Public Class frmLupa
 
     End Sub
 
-    Private Sub mnuTabelkaNie_Click(sender As Object, e As EventArgs)
+    Private Sub mnuTabelkaNie_Click(sender As Object, e As EventArgs) Handles mnuTabelkaNie.Click
 
         dgvTabela.Visible = False
         mnuLinieNie.Enabled = False
@@ -250,26 +250,26 @@ Partial Public Class frmLupa
         tabelkaAsp = False
     End Sub
 
-    Private Sub mnuLInieTak_Click(sender As Object, e As EventArgs)
+    Private Sub mnuLInieTak_Click(sender As Object, e As EventArgs) Handles mnuLInieTak.Click
         linasp = 1
         odkryjlinie = ""
         Me.Refresh()
     End Sub
 
-    Private Sub mnuLinieNIe_Click(sender As Object, e As EventArgs)
+    Private Sub mnuLinieNIe_Click(sender As Object, e As EventArgs) Handles mnuLinieNie.Click
         ' Lines stay on. Only odkryjlinie distinguishes this option from mnuLInieTak.
         linasp = 1
         odkryjlinie = "linie"
         Refresh()
     End Sub
 
-    Private Sub mnuLinieBrak_Click(sender As Object, e As EventArgs)
+    Private Sub mnuLinieBrak_Click(sender As Object, e As EventArgs) Handles mnuLinieBrak.Click
         linasp = 0
         odkryjlinie = ""
         Refresh()
     End Sub
 
-    Private Sub Timer1_Tick(sender As Object, e As EventArgs)
+    Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
         ' Redraws when the minute changes in normal mode. In rektzeg mode it compares minutes
         ' counted as 1440*day + 60*hour + minute, shifted by 60*zone hours. For example, day 2 at
         ' 10:05 gives 2880+600+5 = 3485. Any difference between the current time and d, g, f
@@ -303,21 +303,21 @@ Partial Public Class frmLupa
         End If
     End Sub
 
-    Private Sub mnuLinieNie_MouseLeave(sender As Object, e As EventArgs)
+    Private Sub mnuLinieNie_MouseLeave(sender As Object, e As EventArgs) Handles mnuLinieNie.MouseLeave
         ToolTip1.SetToolTip(menuForm, Nothing)
         ToolTip = False
     End Sub
 
-    Private Sub mnuLinie_MouseEnter(sender As Object, e As EventArgs)
+    Private Sub mnuLinie_MouseEnter(sender As Object, e As EventArgs) Handles mnuLinie.MouseEnter
         ToolTip = mnuLinieNie.Enabled
     End Sub
 
-    Private Sub mnuLinie_MouseLeave(sender As Object, e As EventArgs)
+    Private Sub mnuLinie_MouseLeave(sender As Object, e As EventArgs) Handles mnuLinie.MouseLeave
         ToolTip1.SetToolTip(menuForm, Nothing)
         ToolTip = False
     End Sub
 
-    Private Sub mnuLinie_MouseMove(sender As Object, e As MouseEventArgs)
+    Private Sub mnuLinie_MouseMove(sender As Object, e As MouseEventArgs) Handles mnuLinie.MouseMove
         ' The flag is cleared after the first move, so the tooltip text is set once per MouseEnter
         ' and only when mnuLinieNie is enabled.
         If ToolTip = True Then
@@ -327,7 +327,7 @@ Partial Public Class frmLupa
     End Sub
 
 
-    Private Sub imgPDF_Click(sender As Object, e As EventArgs)
+    Private Sub imgPDF_Click(sender As Object, e As EventArgs) Handles imgPDF.Click
 
         Dim drukarka As String = PrintDocument1.PrinterSettings.PrinterName, bieg As Int16
         Dim plik As String = PrintDocument1.PrinterSettings.PrinterName
@@ -402,7 +402,7 @@ Partial Public Class frmLupa
         atrament = kolorp
     End Sub
 
-    Private Sub mnuObraz_Click(sender As Object, e As EventArgs)
+    Private Sub mnuObraz_Click(sender As Object, e As EventArgs) Handles mnuObraz.Click
 
         Dim plik As String, drukarka As String, lupkawlonace As Boolean = lupka, kolorp As System.Drawing.Color
         kolorp = atrament
