@@ -131,10 +131,6 @@ End Class
 ' issue #5
 Partial Class frmKalendarz
     Private tabPer(4, 3) As Byte
-    Private Sub obliczZacme()
-    End Sub
-    Private Sub obliczFazy()
-    End Sub
     Private Sub ObliczOrbite()
     End Sub
     Private Sub obliczKulminacje()

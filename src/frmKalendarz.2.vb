@@ -1,7 +1,7 @@
 Partial Public Class frmKalendarz
     Inherits System.Windows.Forms.Form
 
-    Dim tabdekD() As Byte
+    Dim tabdekD(31) As Byte
 
     Private Sub obliczDeklinacje()
         Dim ij, ikk As Integer
@@ -16,8 +16,6 @@ Partial Public Class frmKalendarz
             Deklar.tabDek(1, ij) = 0 : Deklar.tabDek(2, ij) = 0 : Deklar.tabDek(3, ij) = 0 : Deklar.tabDek(4, ij) = 0
         Next ij
         For ij = 1 To 31
-            ' tabdekD is declared without bounds, so it must already be sized to index 31 before
-            ' this runs.
             tabdekD(ij) = 0 : Deklar.tabSadD(ij) = False
         Next ij
         ' Nothing in the loop body sets Deklar.y directly. Only the calls made inside it can carry

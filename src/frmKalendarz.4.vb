@@ -3,13 +3,13 @@ Imports VB = Microsoft.VisualBasic
 Partial Public Class frmKalendarz
     Inherits System.Windows.Forms.Form
 
-    Dim tabkal(,) As Integer
+    Dim tabkal(4, 100) As Integer
     Dim lping As Short
     Dim kolnum As Short
-    Dim kolkol() As System.Drawing.Color
-    Dim kolasp() As String
-    Dim datunia() As String
-    Dim tabAsp(,) As String, tabCzas(,) As String, tabKol(,) As Color
+    Dim kolkol(100) As System.Drawing.Color
+    Dim kolasp(100) As String
+    Dim datunia(31) As String
+    Dim tabAsp(31, 100) As String, tabCzas(31, 100) As String, tabKol(31, 100) As Color
     Private Sub szukajAspekty()
         '    aspekty
         Dim dd As String, nn As Short, kk As Short, ll As Short, jj As Short

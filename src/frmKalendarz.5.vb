@@ -1,7 +1,7 @@
 Partial Public Class frmKalendarz
     Inherits System.Windows.Forms.Form
 
-    Dim tabWZK(,) As Integer, sckal As String, blokuj As Boolean, skalaFormy As Boolean
+    Dim tabWZK(31, 4) As Integer, sckal As String, blokuj As Boolean, skalaFormy As Boolean
     Dim kartaL() As Integer, kartaW() As Integer, kartaT() As Integer, kartaH() As Integer, kartaF() As Single
 
     Friend WithEvents picLogo As PictureBox
@@ -145,7 +145,7 @@ Partial Public Class frmKalendarz
         End If
     End Sub
 
-    Private Sub frmKalendarz_Activated(sender As Object, e As EventArgs)
+    Private Sub frmKalendarz_Activated(sender As Object, e As EventArgs) Handles Me.Activated
         Me.Left = 0
         Me.Top = 0
         forma = "Kalendarz"
@@ -170,7 +170,7 @@ Partial Public Class frmKalendarz
         End If
     End Sub
 
-    Private Sub frmKalendarz_Load(sender As Object, e As EventArgs)
+    Private Sub frmKalendarz_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.MdiParent = frmAstrolog
         forma = "Kalendarz"
         skalaFormy = lupka

@@ -6,7 +6,7 @@ Partial Public Class frmKalendarz
     ''' either five rows of 110 or six rows of 91 (all sizes before scaling). Each day is filled
     ''' from the TABK* tables for that day, and the Bio variant adds its bars, bands and legend.
     ''' </summary>
-    Private Sub panKalendarz_Paint(sender As Object, e As PaintEventArgs)
+    Private Sub panKalendarz_Paint(sender As Object, e As PaintEventArgs) Handles panKalendarz.Paint
         ' With maluj off, only a fixed 970 by 570 area is blanked, whatever the form size. Nothing
         ' else is drawn.
         If maluj = False Then

@@ -3,7 +3,7 @@ Partial Public Class frmKalendarz
 
     Dim wejscie As Boolean                                                    ' aktywuje grafikę tylko po wejściu z innej formy
     '-----------------------------------------------------------Resize formy-----------------------------------------------------------------------
-    Private Sub frmKalendarz_Resize(sender As Object, e As EventArgs)
+    Private Sub frmKalendarz_Resize(sender As Object, e As EventArgs) Handles Me.Resize
         ' The order of controls must match the indexes 0 to 6 of the karta arrays.
         Dim K(6) As Control                                                   ' macierz na kontrolki formy
         K = New Control() {picLogo, lblKalendarz, lblOsoba, lblData, lblAyanamsa, panKalendarz, lblCopy}
@@ -67,11 +67,11 @@ Partial Public Class frmKalendarz
             skalaFormy = lupka
         End If
     End Sub
-    Private Sub frmKalendarz_Deactivate(sender As Object, e As EventArgs)
+    Private Sub frmKalendarz_Deactivate(sender As Object, e As EventArgs) Handles Me.Deactivate
         ' Storing the current lupka makes a later switch show up as a size change.
         skalaFormy = lupka
     End Sub
-    Private Sub frmKalendarz_VisibleChanged(sender As Object, e As EventArgs)
+    Private Sub frmKalendarz_VisibleChanged(sender As Object, e As EventArgs) Handles Me.VisibleChanged
         '---------------------Zapisywanie tła do formy--------------------------
         If Me.Visible = True And forma = "Kalendarz" And wybraneTlo <> Color.FromArgb(64, 64, 64) Then
             Me.BackgroundImage = My.Resources.niebo5
@@ -84,7 +84,7 @@ Partial Public Class frmKalendarz
         End If
     End Sub
     '--------------------------------------------Obsługa Kopii ekranowych przez podwójne kliknięcie na plątnie------------------------------------------------------------------
-    Private Sub frmKalendarz_DoubleClick(sender As Object, e As EventArgs)
+    Private Sub frmKalendarz_DoubleClick(sender As Object, e As EventArgs) Handles Me.DoubleClick
         If MdiParent Is Nothing Then
             kopiaAkt = Me.Text.Substring(0, 3)
             kopiaOrient = True
@@ -94,7 +94,7 @@ Partial Public Class frmKalendarz
             kopiaDruk(kopiaAkt) = True
         End If
     End Sub
-    Private Sub frmKalendarz_FormClosed(sender As Object, e As FormClosedEventArgs)
+    Private Sub frmKalendarz_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
         If MdiParent Is Nothing Then
             ' The first three characters of the caption must convert to a Byte.
             kopiaHor(CByte(Me.Text.Substring(0, 3))) = "usunięto z paska"

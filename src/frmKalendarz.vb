@@ -3,17 +3,17 @@ Imports System.Math
 Partial Public Class frmKalendarz
     Inherits System.Windows.Forms.Form
 
-    Dim wpis(,) As Int16
+    Dim wpis(31, 20) As Int16
     Dim maluj As Boolean
-    Dim wpisDnia() As Byte
-    Dim tabPerD() As Byte
-    Dim tabIle() As Int16
+    Dim wpisDnia(31) As Byte
+    Dim tabPerD(31) As Byte
+    Dim tabIle(31) As Int16
     ''' <summary>
     ''' Rows 1-4 hold day, hour and minute of up to two passages for each node.
     ''' </summary>
-    Dim tabWez(,) As Byte
-    Dim tabWezD() As Byte
-    Dim tabZac(,) As Integer
+    Dim tabWez(4, 3) As Byte
+    Dim tabWezD(31) As Byte
+    Dim tabZac(4, 5) As Integer
 
     Friend WithEvents lblKalendarz As Label
     Friend WithEvents lblData As Label
