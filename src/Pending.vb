@@ -115,20 +115,6 @@ Partial Class frmInfo
     Private sczap As String
 End Class
 ' issue #5
-Partial Class frmDruk
-    Private fon7N, fon8N, fon14, fon27B, fon58, fon70 As Font
-    Private szer As Single
-    Private prostokat As Rectangle
-    Friend WithEvents PrintDialog1 As PrintDialog
-    Friend WithEvents SaveFileDialog1 As SaveFileDialog
-    Private Sub drukujLogo(ByVal x As Single, ByVal y As Single, ByVal graph As Graphics)
-    End Sub
-    Private Sub planetyTab(ByVal graph As Graphics)
-    End Sub
-    Private Sub fazy(ByVal graph As Graphics)
-    End Sub
-End Class
-' issue #5
 Partial Class frmKalendarz
     Private tabPer(4, 3) As Byte
     Private Sub ObliczOrbite()

@@ -11,10 +11,10 @@ Partial Public Class frmDruk
     Friend WithEvents PrintDocument1 As System.Drawing.Printing.PrintDocument
     Friend WithEvents PrintPreviewDialog1 As System.Windows.Forms.PrintPreviewDialog
 
-    Sub frmDruk_Activated(ByVal sender As Object, ByVal e As System.EventArgs)
+    Sub frmDruk_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
     End Sub
 
-    Private Sub PrintDocument1_BeginPrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs)
+    Private Sub PrintDocument1_BeginPrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles PrintDocument1.BeginPrint
 
         Dim ustawienie As New PageSettings
 
@@ -69,7 +69,7 @@ Partial Public Class frmDruk
     End Sub
 
 
-    Private Sub PrintDocument1_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs)
+    Private Sub PrintDocument1_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
         strings.Alignment = StringAlignment.Center
         strings.LineAlignment = StringAlignment.Center
         If horoskop = "pusty" Then strings1.Alignment = StringAlignment.Center Else strings1.Alignment = StringAlignment.Near
