@@ -1,8 +1,8 @@
 Partial Public Class frmKalendarz
     Inherits System.Windows.Forms.Form
 
-    Dim tabWZK(31, 4) As Integer, sckal As String, blokuj As Boolean, skalaFormy As Boolean
-    Dim kartaL() As Integer, kartaW() As Integer, kartaT() As Integer, kartaH() As Integer, kartaF() As Single
+    Dim tabWZK(31, 4) As Integer, sckal As String, blokuj As Boolean = True, skalaFormy As Boolean
+    Dim kartaL(6) As Integer, kartaW(6) As Integer, kartaT(6) As Integer, kartaH(6) As Integer, kartaF(6) As Single
 
     Friend WithEvents picLogo As PictureBox
     Friend WithEvents lblCopy As Label

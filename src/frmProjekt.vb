@@ -32,19 +32,19 @@ Friend Partial Class frmProjekt
     Private x0, y0, z0 As Double
     Private num, osobaSpis, zz As String
     ''' <summary>
-    ''' The Boolean fields start False until code sets them.
+    ''' blokuj stays True until wczytajProjektLocal has stored the design layout; the other two
+    ''' start False.
     ''' </summary>
-    Private blokuj As Boolean
+    Private blokuj As Boolean = True
     Private skalaFormy As Boolean
     Private wejscie As Boolean
     ''' <summary>
-    ''' The karta arrays are Nothing until assigned, like da and de. kartaF holds Single values and
-    ''' the other four hold Integer.
+    ''' The design layout of the 173 controls (slots 0 to 172) stored by wczytajProjektLocal.
     ''' </summary>
-    Private kartaL As Integer()
-    Private kartaW As Integer()
-    Private kartaT As Integer()
-    Private kartaH As Integer()
-    Private kartaF As Single()
+    Private kartaL(172) As Integer
+    Private kartaW(172) As Integer
+    Private kartaT(172) As Integer
+    Private kartaH(172) As Integer
+    Private kartaF(172) As Single
 
 End Class

@@ -18,7 +18,8 @@ Partial Public Class frmUstawienia
     Friend WithEvents lblRozdzielczosc As System.Windows.Forms.Label
     Friend WithEvents chkAspektyDomy As System.Windows.Forms.CheckBox
 
-    Private blokuj As Boolean
+    ' True until wczytajUstawLocal has stored the design layout in the karta arrays.
+    Private blokuj As Boolean = True
     ''' <summary>
     ''' zmianaWed records that a Vedic calculation option changed since the window opened. The
     ''' handlers only ever set it to True.
@@ -33,11 +34,11 @@ Partial Public Class frmUstawienia
     ''' 123-127, 128-131, 132-133 and 134. Moving a control between groups or reordering a group's
     ''' control list shifts which stored slot it gets.
     ''' </summary>
-    Private kartaL() As Integer 'położenia w kartotece Forms
-    Private kartaW() As Integer 'szerokość w kartotece Forms
-    Private kartaT() As Integer 'położenia w kartotece Forms
-    Private kartaH() As Integer 'wysokość w kartotece Forms
-    Private kartaF() As Single 'rozmiar czcionki w kartotece Forms
+    Private kartaL(134) As Integer 'położenia w kartotece Forms
+    Private kartaW(134) As Integer 'szerokość w kartotece Forms
+    Private kartaT(134) As Integer 'położenia w kartotece Forms
+    Private kartaH(134) As Integer 'wysokość w kartotece Forms
+    Private kartaF(134) As Single 'rozmiar czcionki w kartotece Forms
 
     ''' <summary>
     ''' Slots 90-93 are read in the order optDevisional, optDasha, optDashas, cboDashas.
