@@ -98,41 +98,8 @@ Partial Class frmInfo
     Private sczap As String
 End Class
 ' issue #5
-Partial Class frmUstawienia
-    Private tloPam, kolFormPam As Byte
-    Private terPam, kolZywPam, kolAspPam, asmaPam As Boolean
-    Private idruk4Pam As Short
-    Private spiszakresPam As String
-    Private zmianaZakresu, zmianaObiektów, zmianaFormy As Boolean
-    Friend WithEvents chkDomyTran, chkGodzinaPlanetarna, chkLinieAsp, chkSygnif, chkWycinanie As CheckBox
-    Friend WithEvents cmdZakres As Button
-    Friend WithEvents fraBiegJalowy, fraCzasMiejscowy, fraDomy, fraStopnie, fraTermy, fraWezel, fraZodiak As GroupBox
-    Friend WithEvents lblFormularze, lblHoroskop, lblObliczenia As Label
-    Friend WithEvents optCampanus, optEgipskie, optJalowyNie, optKoch, optMyszLeon, optMyszNie, optMyszSabian, optOdAsc, optOdMC, optPlacidus, optPorfiriusz, optPrawdziwy, optPtolemejskie, optRegiomontanus, optSredni, optSyderyczny, optTopocentryczne, optTropikalny, optWezełPrawdziwy, optWezełSredni As RadioButton
-    Friend WithEvents panForma, panObliczenia As Panel
-    Friend WithEvents picObiekty As PictureBox
-End Class
-' issue #5
-Partial Class frmDruk
-    Private fon7N, fon8N, fon14, fon27B, fon58, fon70 As Font
-    Private szer As Single
-    Private prostokat As Rectangle
-    Friend WithEvents PrintDialog1 As PrintDialog
-    Friend WithEvents SaveFileDialog1 As SaveFileDialog
-    Private Sub drukujLogo(ByVal x As Single, ByVal y As Single, ByVal graph As Graphics)
-    End Sub
-    Private Sub planetyTab(ByVal graph As Graphics)
-    End Sub
-    Private Sub fazy(ByVal graph As Graphics)
-    End Sub
-End Class
-' issue #5
 Partial Class frmKalendarz
     Private tabPer(4, 3) As Byte
-    Private Sub obliczZacme()
-    End Sub
-    Private Sub obliczFazy()
-    End Sub
     Private Sub ObliczOrbite()
     End Sub
     Private Sub obliczKulminacje()
@@ -186,16 +153,6 @@ End Class
 ' issue #6
 Partial Class frmHarmontra
     Private kal As Boolean
-End Class
-' issue #5
-Partial Class frmLupa
-    Friend WithEvents lblTermy As Label
-    Private Sub dpLupa(ByVal k As Short, ByVal par As Short, ByVal graph As Graphics)
-    End Sub
-    Private Sub rysuj(ByVal graph As Graphics)
-    End Sub
-    Private Sub InitializeComponent()
-    End Sub
 End Class
 ' issue #6
 Partial Class frmAstrolog
