@@ -37,83 +37,6 @@ Module Roboczy
     Public Sub porownaj()
     End Sub
 End Module
-' issue #6
-Partial Class frmEdytor
-    Private edytnum, savenum As Integer
-    Private docIndex, lineIndex, ileWierszy, dlStrony, strona1, strona2 As Integer
-    Private printLine As String
-    Private horoskopOld As String
-    Friend WithEvents FolderBrowserDialog1 As System.Windows.Forms.FolderBrowserDialog
-    Friend WithEvents SaveFileDialog1 As System.Windows.Forms.SaveFileDialog
-    Friend WithEvents PageSetupDialog1 As System.Windows.Forms.PageSetupDialog
-    Friend WithEvents PrintDocument1 As System.Drawing.Printing.PrintDocument
-    Friend WithEvents PrintPreviewDialog1 As System.Windows.Forms.PrintPreviewDialog
-    Friend WithEvents cboSabian As System.Windows.Forms.ComboBox
-    Friend WithEvents cboKontakt As System.Windows.Forms.ComboBox
-    Friend WithEvents cboRadix As System.Windows.Forms.ComboBox
-    Friend WithEvents cboPorownawczy As System.Windows.Forms.ComboBox
-    Friend WithEvents cboTranzyty As System.Windows.Forms.ComboBox
-    Friend WithEvents RichTextBox1 As System.Windows.Forms.RichTextBox
-    Friend WithEvents fraDruk As System.Windows.Forms.GroupBox
-    Friend WithEvents Anuluj As System.Windows.Forms.Button
-    Friend WithEvents cmdOK As System.Windows.Forms.Button
-    Friend WithEvents optOdDo As System.Windows.Forms.RadioButton
-    Friend WithEvents optCałość As System.Windows.Forms.RadioButton
-    Friend WithEvents optKobieta As System.Windows.Forms.RadioButton
-    Friend WithEvents optMezczyzna As System.Windows.Forms.RadioButton
-    Friend WithEvents mnuEditDeselectAll As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents mnuEditCut As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents mnuEditCopy As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents mnuEditPaste As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents mnuEditDelete As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents mnuEditFind As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents mnuWidok As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
-    Friend WithEvents mnuFile As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents mnuFileNew As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents mnuFileOpen As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents mnuOpisy As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents mnuRadix As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents mnuPartner As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents mnuKontakt As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents mnuTranzyty As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents mnuSabian As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents mnuKorekta As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents mnuKorRadix As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents mnuKorPartner As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents mnuKorKontakt As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents mnuKorTranzyty As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents mnuKorSabian As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents mnuFileSave As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents mnuFileSaveAs As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents mnuFilePrinter As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents mnuFilePrint As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents imgFilePrint As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents mnuFileExit As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents OpenFileDialog1 As System.Windows.Forms.OpenFileDialog
-    Friend WithEvents PrintDialog1 As System.Windows.Forms.PrintDialog
-End Class
-' issue #6
-Partial Class frmBiorytmy
-    Private fiz, psy, intl, wla As Single
-    Private fz1, ps1, in1, fz2, ps2, in2, fz3, ps3, in3 As Single
-    Private ox, oy, ofz, ops, oin, owl, pfz, pps, pin, pwl, px, py As Single
-    Private oyold(3), pyold(3) As Single
-    Private nf As Short
-    Private fzbior, psbior, inbior, wlbior, fz1bior, ps1bior, in1bior, fz2bior, ps2bior, in2bior As String
-    Private osobabior, osoba1bior, osoba2bior, databior, data1bior, data2bior As String
-End Class
-' issue #6
-Partial Class frmInfo
-    Private optTermin(3) As RadioButton
-    Private okinfo As Byte
-    Private tetkamiast As String
-    Private blokuj, wejscie As Boolean
-    Private yur, mur, dur, gur, fur, skdur As Integer
-    Private lmur, bmur As Double
-    Private yzap, mzap, dzap, gzap, fzap, skdzap As Integer
-    Private sczap As String
-End Class
 ' issue #5
 Partial Class frmUstawienia
     Private tloPam, kolFormPam As Byte
@@ -157,21 +80,6 @@ Partial Class frmKalendarz
     Private Sub biodynamika()
     End Sub
 End Class
-' issue #6
-Partial Class frmElekcja
-    Private components As System.ComponentModel.IContainer
-    Private chk(11) As Short
-    Private pad(12) As Double
-    Private blok As Byte
-End Class
-' issue #6
-Partial Class frmBazy
-    Private components As System.ComponentModel.IContainer
-    Private roboczy_num As Short
-    Private KoncowyRecord, ObecnyRecordA, ObecnyRecordB As Short
-    Private akcja, grupa, wypełnijA As Boolean
-    Private LRA, LRB As Short
-End Class
 ' issue #3
 Partial Class frmDane
     Private components As System.ComponentModel.IContainer
@@ -180,37 +88,10 @@ Partial Class frmDane
     Private Sub jeden()
     End Sub
 End Class
-' issue #6
+' issue #12 (rysujOrbity draws frmSfera's orbits; frmSymbolFigury_Paint calls it)
 Partial Class frmSymbolFigury
-    Private components As System.ComponentModel.IContainer
     Private Sub rysujOrbity(ByVal graph As Graphics)
     End Sub
-End Class
-' issue #6
-Partial Class frmMiastaDMR
-    Friend WithEvents TextBox3 As System.Windows.Forms.TextBox
-End Class
-' issue #6
-Partial Class frmProgresje
-    Private sort(2000) As Short
-    Private luk(2000), łuk(2000) As Double
-    Private aspekt(2000) As Short
-    Private sygnifikator(2000), promisor(2000) As Byte
-End Class
-' issue #6
-Partial Class frmSzukanie
-    Private blokuj, skalaFormy, wejscie As Boolean
-End Class
-' issue #6
-Partial Class frmHorarna
-    Private zywdod As String
-    Private wysHorCer, wysHorEri As Boolean
-    Private tauhor As Double
-    Private horznak(20) As Byte
-End Class
-' issue #6
-Partial Class frmHarmontra
-    Private kal As Boolean
 End Class
 ' issue #5
 Partial Class frmLupa
@@ -229,14 +110,6 @@ Partial Class frm1
     Private Sub InitializeComponent()
     End Sub
 End Class
-' issue #6
-Partial Class frmAstrolog
-    Private Sub mnuKonwersja_Click(sender As Object, e As EventArgs)
-    End Sub
-    Private Sub mnuSprawdzSpisy_Click(sender As Object, e As EventArgs)
-    End Sub
-End Class
-
 ' issue #8
 Partial Public Class frmAspektyW
     Inherits System.Windows.Forms.Form

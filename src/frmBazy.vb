@@ -2,6 +2,11 @@ Imports System.IO
 
 Partial Public Class frmBazy
     Inherits System.Windows.Forms.Form
+    Private components As System.ComponentModel.IContainer
+    Private roboczy_num As Short
+    Private KoncowyRecord, ObecnyRecordA, ObecnyRecordB As Short
+    Private akcja, grupa, wypełnijA As Boolean
+    Private LRA, LRB As Short
 
     Friend WithEvents nazwiskoB As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents plecB As System.Windows.Forms.DataGridViewTextBoxColumn

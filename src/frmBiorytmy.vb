@@ -2,6 +2,13 @@ Option Explicit On
 
 Partial Public Class frmBiorytmy
     Inherits Form
+    Private fiz, psy, intl, wla As Single
+    Private fz1, ps1, in1, fz2, ps2, in2, fz3, ps3, in3 As Single
+    Private ox, oy, ofz, ops, oin, owl, pfz, pps, pin, pwl, px, py As Single
+    Private oyold(3), pyold(3) As Single
+    Private nf As Short
+    Private fzbior, psbior, inbior, wlbior, fz1bior, ps1bior, in1bior, fz2bior, ps2bior, in2bior As String
+    Private osobabior, osoba1bior, osoba2bior, databior, data1bior, data2bior As String
 
     ''' <summary>
     ''' Draws the page chosen by bior: 1 is one person's month, 2 one person's year, 3 two partners'

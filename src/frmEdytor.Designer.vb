@@ -880,4 +880,53 @@ Partial Class frmEdytor
 
     End Sub
 
+    Friend WithEvents FolderBrowserDialog1 As System.Windows.Forms.FolderBrowserDialog
+    Friend WithEvents SaveFileDialog1 As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents PageSetupDialog1 As System.Windows.Forms.PageSetupDialog
+    Friend WithEvents PrintDocument1 As System.Drawing.Printing.PrintDocument
+    Friend WithEvents PrintPreviewDialog1 As System.Windows.Forms.PrintPreviewDialog
+    Friend WithEvents cboSabian As System.Windows.Forms.ComboBox
+    Friend WithEvents cboKontakt As System.Windows.Forms.ComboBox
+    Friend WithEvents cboRadix As System.Windows.Forms.ComboBox
+    Friend WithEvents cboPorownawczy As System.Windows.Forms.ComboBox
+    Friend WithEvents cboTranzyty As System.Windows.Forms.ComboBox
+    Friend WithEvents RichTextBox1 As System.Windows.Forms.RichTextBox
+    Friend WithEvents fraDruk As System.Windows.Forms.GroupBox
+    Friend WithEvents Anuluj As System.Windows.Forms.Button
+    Friend WithEvents cmdOK As System.Windows.Forms.Button
+    Friend WithEvents optOdDo As System.Windows.Forms.RadioButton
+    Friend WithEvents optCałość As System.Windows.Forms.RadioButton
+    Friend WithEvents optKobieta As System.Windows.Forms.RadioButton
+    Friend WithEvents optMezczyzna As System.Windows.Forms.RadioButton
+    Friend WithEvents mnuEditDeselectAll As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuEditCut As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuEditCopy As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuEditPaste As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuEditDelete As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuEditFind As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuWidok As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
+    Friend WithEvents mnuFile As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuFileNew As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuFileOpen As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuOpisy As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuRadix As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuPartner As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuKontakt As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuTranzyty As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSabian As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuKorekta As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuKorRadix As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuKorPartner As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuKorKontakt As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuKorTranzyty As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuKorSabian As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuFileSave As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuFileSaveAs As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuFilePrinter As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuFilePrint As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents imgFilePrint As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuFileExit As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OpenFileDialog1 As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents PrintDialog1 As System.Windows.Forms.PrintDialog
 End Class

@@ -2,6 +2,10 @@ Imports System.ComponentModel
 
 Partial Public Class frmEdytor
     Inherits System.Windows.Forms.Form
+    Private edytnum, savenum As Integer
+    Private docIndex, lineIndex, ileWierszy, dlStrony, strona1, strona2 As Integer
+    Private printLine As String
+    Private horoskopOld As String
 
     Friend WithEvents mnuFilePreview As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuUstawienia As System.Windows.Forms.ToolStripMenuItem

@@ -1,5 +1,9 @@
 Partial Public Class frmElekcja
     Inherits System.Windows.Forms.Form
+    Private components As System.ComponentModel.IContainer
+    Private chk(11) As Short
+    Private pad(12) As Double
+    Private blok As Byte
 
     Friend WithEvents cmdZaznaczenia As System.Windows.Forms.Button
 

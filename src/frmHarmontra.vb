@@ -1,5 +1,6 @@
 Partial Public Class frmHarmontra
   Inherits System.Windows.Forms.Form
+  Private kal As Boolean
 
   Friend WithEvents optPlaneta4 As RadioButton
   Friend WithEvents optPlaneta3 As RadioButton

@@ -1,5 +1,9 @@
 Partial Public Class frmHorarna
     Inherits System.Windows.Forms.Form
+    Private zywdod As String
+    Private wysHorCer, wysHorEri As Boolean
+    Private tauhor As Double
+    Private horznak(20) As Byte
 
     Public WithEvents optPojedyncze As System.Windows.Forms.RadioButton
     Public WithEvents lblCzas_Miejsce As System.Windows.Forms.Label

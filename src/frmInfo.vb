@@ -1,5 +1,13 @@
 Partial Public Class frmInfo
     Inherits System.Windows.Forms.Form
+    Private optTermin(3) As RadioButton
+    Private okinfo As Byte
+    Private tetkamiast As String
+    Private blokuj, wejscie As Boolean
+    Private yur, mur, dur, gur, fur, skdur As Integer
+    Private lmur, bmur As Double
+    Private yzap, mzap, dzap, gzap, fzap, skdzap As Integer
+    Private sczap As String
 
     Friend WithEvents cmdMenu As System.Windows.Forms.Button
     Friend WithEvents lblRadix3 As System.Windows.Forms.Label

@@ -848,4 +848,5 @@ Partial Class frmMiastaDMR
 
     End Sub
 
+    Friend WithEvents TextBox3 As System.Windows.Forms.TextBox
 End Class

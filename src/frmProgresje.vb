@@ -1,5 +1,9 @@
 Partial Public Class frmProgresje
     Inherits System.Windows.Forms.Form
+    Private sort(2000) As Short
+    Private luk(2000), łuk(2000) As Double
+    Private aspekt(2000) As Short
+    Private sygnifikator(2000), promisor(2000) As Byte
 
     Friend WithEvents colAspekt3 As System.Windows.Forms.DataGridViewTextBoxColumn
 

@@ -1,6 +1,7 @@
 Imports ASTROLOG_5._0.Proced
 Partial Public Class frmSzukanie
     Inherits Form
+    Private blokuj, skalaFormy, wejscie As Boolean
 
 
     Private Sub cmdOK_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdOK.Click

@@ -1,0 +1,36 @@
+Partial Class frmAstrolog
+    Inherits System.Windows.Forms.Form
+
+    Private Sub mnuKonwersja_Click(sender As Object, e As EventArgs) Handles mnuKonwersja.Click
+        Cursor = Cursors.WaitCursor
+        konwertuj267()
+        Cursor = Cursors.Default
+    End Sub
+
+    Private Sub mnuSprawdzSpisy_Click(sender As Object, e As EventArgs) Handles mnuSprawdzSpisy.Click
+        Cursor = Cursors.WaitCursor
+        konwertuj269()
+        Cursor = Cursors.Default
+    End Sub
+
+    Private Sub frmAstrolog_Resize(sender As Object, e As EventArgs) Handles Me.Resize
+        If Not blokResize Then znajdzSkale()
+    End Sub
+
+    Private Sub mnuPersona_Click(sender As Object, e As EventArgs) Handles mnuPersonaKsiężyc.Click, mnuPersonaMerkury.Click,
+        mnuPersonaWenus.Click, mnuPersonaMars.Click, mnuPersonaCeres.Click, mnuPersonaJowisz.Click, mnuPersonaSaturn.Click,
+        mnuPersonaUran.Click, mnuPersonaNeptun.Click, mnuPersonaPluton.Click, mnuPersonaEris.Click
+        ' bewu is the body's number as wpiszPodtytuł reads it: Księżyc 2 ... Ceres 6 ... Eris 12.
+        bewu = CStr(Array.IndexOf(New Object() {Nothing, Nothing, mnuPersonaKsiężyc, mnuPersonaMerkury, mnuPersonaWenus,
+            mnuPersonaMars, mnuPersonaCeres, mnuPersonaJowisz, mnuPersonaSaturn, mnuPersonaUran, mnuPersonaNeptun,
+            mnuPersonaPluton, mnuPersonaEris}, sender))
+        lw = "f" : aw = "4" : odkryj = "" : typ = 1
+        horoskop = "persona" : nieradix = "Persona"
+        wpiszPodtytuł()
+        frm1.Hide()
+        menuForm.Hide()
+        Me.Hide()
+        frmDane.Show()
+        Me.Show()
+    End Sub
+End Class
