@@ -1,5 +1,6 @@
 Imports System.IO
 
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class frmBazy
     Inherits System.Windows.Forms.Form
     Private components As System.ComponentModel.IContainer

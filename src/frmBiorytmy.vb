@@ -1,5 +1,6 @@
 Option Explicit On
 
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class frmBiorytmy
     Inherits Form
     Private fiz, psy, intl, wla As Single

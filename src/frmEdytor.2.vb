@@ -7,7 +7,7 @@ Partial Public Class frmEdytor
     ''' and aw. The first matching branch wins. If none matches, the box keeps its designer text,
     ''' linia1 stays "" and both gender options stay enabled.
     ''' </summary>
-    Private Sub frmEdytor_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub frmEdytor_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         'Z modułem Radix
         formEdyt = True
         ' The previous horoskop value is kept before anything else runs.

@@ -1,5 +1,6 @@
 Imports System.ComponentModel
 
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class frmEdytor
     Inherits System.Windows.Forms.Form
     Private edytnum, savenum As Integer
@@ -169,7 +170,7 @@ Partial Public Class frmEdytor
         korekta = 0
         linia1 = RichTextBox1.Text
     End Sub
-    Private Sub SaveFileDialog1_FileOk(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs)
+    Private Sub SaveFileDialog1_FileOk(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles SaveFileDialog1.FileOk
         Dim rozszerz As String
         Dim isText As Boolean
         ' The comparison is case-sensitive, so a name ending in ".TXT" gets ".txt" appended.
@@ -197,7 +198,7 @@ Partial Public Class frmEdytor
         Me.Text = "ASTROLOG 5.0 DEMO      " & SaveFileDialog1.FileName
     End Sub
 
-    Private Sub mnuKontakt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuKontakt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuKontakt.Click, mnuRadix.Click, mnuTranzyty.Click, mnuProgresje.Click, mnuSolarne.Click, mnuSabian.Click
         optKobieta.Checked = False
         optMezczyzna.Checked = False
         optKobieta.Enabled = False
@@ -213,7 +214,7 @@ Partial Public Class frmEdytor
 
     End Sub
 
-    Private Sub mnuKontaktowe_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuKontaktowe_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuKorKontakt.Click, mnuKorRadix.Click, mnuKorTranzyty.Click, mnuKorProgresje.Click, mnuKorSolar.Click, mnuKorSabian.Click
         optKobieta.Checked = False
         optMezczyzna.Checked = False
         optKobieta.Enabled = False
@@ -223,7 +224,7 @@ Partial Public Class frmEdytor
         korekta = 0
     End Sub
 
-    Private Sub mnuPorównanie_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuPorównanie_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPartner.Click
         optKobieta.Checked = False
         optMezczyzna.Checked = False
         optKobieta.Enabled = False
@@ -237,7 +238,7 @@ Partial Public Class frmEdytor
     End Sub
 
 
-    Private Sub mnuPorównawcze_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuPorównawcze_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuKorPartner.Click
         optKobieta.Checked = False
         optMezczyzna.Checked = False
         optKobieta.Enabled = False

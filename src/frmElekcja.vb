@@ -1,3 +1,4 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class frmElekcja
     Inherits System.Windows.Forms.Form
     Private components As System.ComponentModel.IContainer

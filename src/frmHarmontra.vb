@@ -1,3 +1,4 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class frmHarmontra
   Inherits System.Windows.Forms.Form
   Private kal As Boolean

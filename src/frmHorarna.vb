@@ -1,3 +1,4 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class frmHorarna
     Inherits System.Windows.Forms.Form
     Private zywdod As String

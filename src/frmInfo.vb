@@ -1,3 +1,4 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class frmInfo
     Inherits System.Windows.Forms.Form
     Private optTermin(3) As RadioButton

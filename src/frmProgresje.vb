@@ -1,3 +1,4 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class frmProgresje
     Inherits System.Windows.Forms.Form
     Private sort(2000) As Short

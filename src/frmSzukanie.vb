@@ -1,4 +1,5 @@
 Imports ASTROLOG_5._0.Proced
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class frmSzukanie
     Inherits Form
     Private blokuj, skalaFormy, wejscie As Boolean
