@@ -1,7 +1,13 @@
 Imports System.IO
 
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class frmBazy
     Inherits System.Windows.Forms.Form
+    Private components As System.ComponentModel.IContainer
+    Private roboczy_num As Short
+    Private KoncowyRecord, ObecnyRecordA, ObecnyRecordB As Short
+    Private akcja, grupa, wypełnijA As Boolean
+    Private LRA, LRB As Short
 
     Friend WithEvents nazwiskoB As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents plecB As System.Windows.Forms.DataGridViewTextBoxColumn
