@@ -944,7 +944,7 @@ Module Deklar
     Public pre(3, 135) As Double
     Public panTabela(5, 6), persona(11, 12) As String
     Public plan(21) As String
-    Public pewu(27), pewuEfem(27), pewupam(27), pewuRad(27), pewuG(12), planetaMid(17) As Boolean
+    Public pewu(27), pewuEfem(27), pewupam(27), pewuRad(27), pewuG(18), planetaMid(17) As Boolean
     Public qa(20), R(17), rek(20), rekA(20), rekta(7), rekpam(20), rpla(17), Rz(17) As Double
     Public sab(6) As Short
     ''' <summary>

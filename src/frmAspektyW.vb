@@ -1,0 +1,257 @@
+Partial Public Class frmAspektyW
+    Inherits System.Windows.Forms.Form
+
+    Private skalaFormy As Boolean
+
+    ''' <summary>
+    ''' One exact aspect found over the period: date and time, the moving body j, the target l (a
+    ''' radix body 1 to 17, or 100 + n for house cusp n), the aspect k (k * 30 degrees) and the
+    ''' retrograde mark of j.
+    ''' </summary>
+    Friend Structure AspektOkresu
+        Dim data As Date
+        Dim j, l, k As Short
+        Dim retro As Boolean
+    End Structure
+
+    Private Sub frmAspektyW_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Me.MdiParent = frmAstrolog
+        forma = "AspektyW"
+        skalaFormy = lupka
+        If wybraneTlo = Color.FromArgb(64, 64, 64) Then
+            Me.BackgroundImage = Nothing
+            Me.BackColor = wybraneTlo
+        Else
+            Me.BackColor = Color.FromArgb(16, 16, 32)
+        End If
+        ' As in frmKalendarz: the fade of the main window ends in Timer1_Tick, which calls
+        ' TranAspekty; a copy or a set entry is computed at once.
+        If kopiuj = False Then
+            wyrazOpa = "start"
+            frmAstrolog.Opacity = 0
+            frmAstrolog.Timer1.Start()
+        Else
+            kopiuj = False
+            TranAspekty()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Positions of the bodies chosen in pewu on the date y, m, d, g, f: transits (lw "t" and
+    ''' "f"), progressions (lw "o") or directions (lw "j") in s(), in the same steps as
+    ''' frmKalendarz.szukajAspekty. For "tranzOkresDyr" the directed positions go to padyr and the
+    ''' transits to s.
+    ''' </summary>
+    Friend Shared Sub pozycjeDnia()
+        If lw = "o" Or lw = "j" Then
+            progresje()
+            If horoskop = "tranzOkresDyr" Then
+                For kk As Short = 1 To 17
+                    padyr(kk) = s(kk)
+                Next
+            ElseIf lw = "o" Then
+                datajul() : gdwa() : uni() : pozycjeTab("")
+            End If
+            y = ypro : m = mpro : d = dpro : g = gpro : f = fpro
+        End If
+        If lw <> "o" And lw <> "j" Or horoskop = "tranzOkresDyr" Then datajul() : gdwa() : uni() : pozycjeTab("")
+    End Sub
+
+    ''' <summary>
+    ''' Sets y, m, d, g, f from a date and computes the positions of that moment.
+    ''' </summary>
+    Friend Shared Sub pozycjeNa(ByVal chwila As Date)
+        y = chwila.Year : m = chwila.Month : d = chwila.Day
+        g = chwila.Hour : f = chwila.Minute : skd = 0
+        pozycjeDnia()
+    End Sub
+
+    ''' <summary>
+    ''' Position of target l: radix body (sA), directed body (padyr, for "tranzOkresDyr"), another
+    ''' moving body (s, ephemeris aspects lw "f") or radix house cusp l - 100 (xA).
+    ''' </summary>
+    Friend Shared Function pozycjaCelu(ByVal l As Short) As Double
+        If l > 100 Then Return xA(l - 100)
+        If lw = "f" Then Return s(l)
+        If horoskop = "tranzOkresDyr" Then Return padyr(l)
+        Return sA(l)
+    End Function
+
+    ''' <summary>
+    ''' Fraction (0 to 1) of the step at which the separation passes from a to b over k * 30
+    ''' degrees (either side), or -1 when it does not pass.
+    ''' </summary>
+    Friend Shared Function przejscie(ByVal a As Double, ByVal b As Double, ByVal k As Short) As Double
+        Dim ra, rb As Double
+        For Each cel As Double In {30 * k, -30 * k}
+            ra = a - cel : ra = ra - 360 * Math.Floor((ra + 180) / 360)
+            rb = b - cel : rb = rb - 360 * Math.Floor((rb + 180) / 360)
+            ' A jump of more than 90 degrees is the wrap of the separation, not a pass.
+            If (ra < 0 And rb >= 0 Or ra >= 0 And rb < 0) And Math.Abs(ra - rb) < 90 And Not (ra = 0 And rb = 0) Then
+                Return Math.Abs(ra) / (Math.Abs(ra) + Math.Abs(rb))
+            End If
+        Next
+        Return -1
+    End Function
+
+    ''' <summary>
+    ''' Searches the period dp.mp.yp to dk.mk.yk for the exact aspects of the bodies chosen in pewu
+    ''' to the radix bodies 1 to 15 (with house cusps when zDomami), day by day (week by week
+    ''' without the Moon over more than three years), in time order. y, m, d, g, f, skd are kept.
+    ''' </summary>
+    Friend Shared Function szukajAspektow(ByVal zDomami As Boolean) As List(Of AspektOkresu)
+        Dim lista As New List(Of AspektOkresu)
+        Dim ys As Integer = y, ms As Integer = m, ds As Integer = d, gs As Integer = g, fs As Integer = f, skds As Integer = skd
+        Dim cele As New List(Of Short)
+        Dim ruch As New List(Of Short)
+        Dim poprz(27, 112) As Double
+        Dim start, koniec, chwila As Date
+        Dim krok, ulamek As Double
+        Dim a As AspektOkresu
+
+        Try
+            start = New Date(yp, mp, dp)
+            koniec = New Date(yk, mk, dk)
+        Catch ex As ArgumentOutOfRangeException
+            Return lista
+        End Try
+        If koniec < start Then Return lista
+        krok = 1
+        If (koniec - start).TotalDays > 3 * 366 Then krok = 7
+        For j As Short = 1 To 17
+            If pewu(j) And j <> 13 And j <> 14 And Not (krok > 1 And j = 2) Then ruch.Add(j)
+        Next
+        For l As Short = 1 To 15
+            If Not (bezdomA = "t" And (l = 13 Or l = 14)) Then cele.Add(l)
+        Next
+        If zDomami And bezdomA <> "t" And lw <> "f" Then
+            For l As Short = 101 To 112
+                cele.Add(l)
+            Next
+        End If
+
+        chwila = start
+        pozycjeNa(chwila)
+        For Each j As Short In ruch
+            For Each l As Short In cele
+                poprz(j, l) = s(j) - pozycjaCelu(l)
+            Next
+        Next
+        Do While chwila <= koniec
+            pozycjeNa(chwila.AddDays(krok))
+            For Each j As Short In ruch
+                For Each l As Short In cele
+                    If lw = "f" And l >= j Then Continue For
+                    Dim teraz As Double = s(j) - pozycjaCelu(l)
+                    If s(j) < 1000 And pozycjaCelu(l) < 1000 Then
+                        For k As Short = 0 To 6
+                            ' House cusps take only the conjunction.
+                            If l > 100 And k > 0 Then Exit For
+                            ulamek = przejscie(poprz(j, l), teraz, k)
+                            If ulamek >= 0 Then
+                                a.data = chwila.AddMinutes(Math.Floor(ulamek * krok * 1440))
+                                a.j = j : a.l = l : a.k = k : a.retro = ka(j) > 0
+                                If a.data <= koniec.AddDays(1) Then lista.Add(a)
+                            End If
+                        Next
+                    End If
+                    poprz(j, l) = teraz
+                Next
+            Next
+            chwila = chwila.AddDays(krok)
+        Loop
+        y = ys : m = ms : d = ds : g = gs : f = fs : skd = skds
+        Return lista.OrderBy(Function(z) z.data).ToList()
+    End Function
+
+    ''' <summary>
+    ''' Colour of aspect k as in the period tables: conjunction yellow, sextile, semi-sextile and
+    ''' trine green, the others red.
+    ''' </summary>
+    Friend Shared Function kolorAspektu(ByVal k As Short) As Color
+        If k = 0 Then
+            Return Color.FromArgb(255, 255, 128)
+        ElseIf k = 1 Or k = 2 Or k = 4 Then
+            Return Color.FromArgb(128, 255, 128)
+        Else
+            Return Color.FromArgb(255, 128, 128)
+        End If
+    End Function
+
+    ''' <summary>
+    ''' Fills the heading labels shared with frmAspektyK.
+    ''' </summary>
+    Friend Shared Sub wypelnijNaglowek(ByVal fo As Object)
+        Dim planety As String = ""
+        If lw = "o" Then
+            fo.lblAspekt.Text = "ASPEKTY PROGRESYWNE "
+        ElseIf lw = "j" Then
+            fo.lblAspekt.Text = "ASPEKTY DYREKCYJNE "
+        ElseIf lw = "f" Then
+            fo.lblAspekt.Text = "ASPEKTY EFEMERYDALNE "
+        Else
+            fo.lblAspekt.Text = "ASPEKTY TRANZYTOWE "
+        End If
+        For j As Short = 1 To 17
+            If pewu(j) Then planety = planety & Mid(pla4, j, 1)
+        Next
+        fo.lblPlanety.Text = planety
+        If lw = "f" Then
+            fo.lblAspekt1.Text = ""
+        ElseIf horoskop = "tranzOkresDyr" Then
+            fo.lblAspekt1.Text = " DO DYREKCJI"
+        Else
+            fo.lblAspekt1.Text = " DO RADIXU"
+        End If
+        fo.lblKlucz.Text = klucz
+        fo.lblKlucz.Visible = (lw = "o")
+        fo.lblOsoba.Text = Trim(osobaA1) & "   " & Trim(osobaA2) & "   " & Trim(osobaA3)
+        fo.lblData.Text = Format(dp, "00") & "." & Format(mp, "00") & "." & yp.ToString & " - " & Format(dk, "00") & "." & Format(mk, "00") & "." & yk.ToString
+        fo.lblAyanamsa.Text = "Ayanamsa " & Format(aya, "0.000") & "°"
+        fo.lblAyanamsa.Visible = ved
+    End Sub
+
+    ''' <summary>
+    ''' Table of the period aspects, one row a date: Lp, date and up to 8 aspects (retrograde mark,
+    ''' body, aspect, radix body; with the time in the minute layout kw = 3). Rows of
+    ''' (224,224,224) separate the months. wiersznum is the number of rows, as frmDruk.aspektyKW
+    ''' reads it.
+    ''' </summary>
+    Public Sub TranAspekty()
+        Dim lista As List(Of AspektOkresu)
+        Dim wiersz As DataGridViewRow = Nothing
+        Dim dzien As Date = Date.MinValue
+        Dim kolumna, lp As Short
+
+        Cursor = Cursors.WaitCursor
+        wypelnijNaglowek(Me)
+        lista = szukajAspektow(False)
+        dgvTabela.Rows.Clear()
+        For Each a As AspektOkresu In lista
+            If a.data.Date <> dzien Or kolumna = 8 Then
+                If dzien <> Date.MinValue And (a.data.Month <> dzien.Month Or a.data.Year <> dzien.Year) Then
+                    dgvTabela.Rows.Add("", Format(a.data, "MM.yyyy"), "", "", "", "", "", "", "", "")
+                    dgvTabela.Rows(dgvTabela.Rows.Count - 1).DefaultCellStyle.BackColor = Color.FromArgb(224, 224, 224)
+                End If
+                If a.data.Date <> dzien Then
+                    lp += 1
+                    dgvTabela.Rows.Add(lp.ToString, Format(a.data, "dd.MM.yyyy"), "", "", "", "", "", "", "", "")
+                Else
+                    dgvTabela.Rows.Add("", "", "", "", "", "", "", "", "", "")
+                End If
+                wiersz = dgvTabela.Rows(dgvTabela.Rows.Count - 1)
+                dzien = a.data.Date
+                kolumna = 0
+            End If
+            kolumna += 1
+            Dim wyraz As String = IIf(a.retro, """", Space(2)) & Mid(pla4, a.j, 1) & Mid(kk4, a.k + 1, 1) & Mid(pla4, a.l, 1)
+            If kw = 3 Then wyraz = wyraz & " " & Format(a.data, "HH:mm")
+            wiersz.Cells(kolumna + 1).Value = wyraz
+            wiersz.Cells(kolumna + 1).Style.BackColor = kolorAspektu(a.k)
+        Next
+        wiersznum = dgvTabela.Rows.Count
+        Cursor = Cursors.Default
+        If odkryj = "zestaw" Then frmAspektyG.zestawDalej(Me)
+    End Sub
+
+End Class
