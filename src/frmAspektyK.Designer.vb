@@ -214,7 +214,7 @@ Partial Class frmAspektyK
         Me.colPrzerwa.Name = "colPrzerwa"
         Me.colPrzerwa.ReadOnly = True
         Me.colPrzerwa.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.colPrzerwa.Width = 4
+        Me.colPrzerwa.Width = 5
         '
         'colAspekt16
         '
