@@ -1,7 +1,13 @@
 Imports System.IO
 
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class frmBazy
     Inherits System.Windows.Forms.Form
+    Private components As System.ComponentModel.IContainer
+    Private roboczy_num As Short
+    Private KoncowyRecord, ObecnyRecordA, ObecnyRecordB As Short
+    Private akcja, grupa, wypełnijA As Boolean
+    Private LRA, LRB As Short
 
     Friend WithEvents nazwiskoB As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents plecB As System.Windows.Forms.DataGridViewTextBoxColumn
@@ -46,7 +52,7 @@ Partial Public Class frmBazy
         End If
     End Sub
 
-    Private Sub frmBazy_Activated(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmBazy_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         Left = 0 : Top = 0
         odkryj = "" : forma = "Bazy"
         If lupka = False Then
@@ -64,10 +70,10 @@ Partial Public Class frmBazy
         End If
     End Sub
 
-    Private Sub frmBazy_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs)
+    Private Sub frmBazy_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
     End Sub
 
-    Private Sub frmBazy_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub frmBazy_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim i As Byte
         MdiParent = frmAstrolog : horoskop = "bazy" : forma = "Bazy"
         skalaFormy = lupka
