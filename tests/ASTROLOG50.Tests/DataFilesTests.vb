@@ -97,6 +97,21 @@ Public Class DataFilesTests
         Assert.Equal(0.0F, kondom)
     End Sub
 
+    ' The icon drawn in the chart headers (hIkona) and an interpretation text that frmEdytor opens
+    ' for a sample chart.
+    <Fact>
+    Public Sub IconAndInterpretationTextLoad()
+        Using obraz As New Bitmap(64, 64), graph As Graphics = Graphics.FromImage(obraz)
+            hIkona(0, 0, 32, graph)
+        End Using
+        horoskop = "radix" : osobaA1 = "Jan Kowalski" : odkryj = ""
+        Dim f As New frmEdytor()
+        f.Show()
+        Application.DoEvents()
+        Assert.Equal("Opis w tej wersji jest pusty." & vbCrLf, f.RichTextBox1.Text)
+        f.Close()
+    End Sub
+
     ' The PDF printer: the program's SetDefaultPrinter through WScript.Network and CUPS.
     <Fact>
     Public Sub PdfQueueBecomesTheDefaultPrinter()
