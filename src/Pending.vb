@@ -114,16 +114,6 @@ Partial Class frmInfo
     Private yzap, mzap, dzap, gzap, fzap, skdzap As Integer
     Private sczap As String
 End Class
-' issue #5
-Partial Class frmKalendarz
-    Private tabPer(4, 3) As Byte
-    Private Sub ObliczOrbite()
-    End Sub
-    Private Sub obliczKulminacje()
-    End Sub
-    Private Sub biodynamika()
-    End Sub
-End Class
 ' issue #6
 Partial Class frmElekcja
     Private components As System.ComponentModel.IContainer
