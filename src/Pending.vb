@@ -20,16 +20,6 @@ Partial Module Proced
     Public Sub drukSpisu(ByVal graph As Graphics)
     End Sub
 End Module
-' issue #5
-Partial Class frmKalendarz
-    Private tabPer(4, 3) As Byte
-    Private Sub ObliczOrbite()
-    End Sub
-    Private Sub obliczKulminacje()
-    End Sub
-    Private Sub biodynamika()
-    End Sub
-End Class
 ' issue #9
 Partial Public Class frmMiastaMR
     Inherits System.Windows.Forms.Form
