@@ -466,35 +466,6 @@ Partial Public Class frmZestawienie
     Friend WithEvents Pic5 As PictureBox
     Friend WithEvents Pic6 As PictureBox
 End Class
-' issue #9
-Partial Public Class frmMiastaMR
-    Inherits System.Windows.Forms.Form
-    Friend WithEvents cboMiasta As ComboBox
-    Friend WithEvents cmdOK As Button
-End Class
-' issue #9
-Partial Public Class frmMR
-    Inherits System.Windows.Forms.Form
-End Class
-' issue #9
-Partial Public Class frmDMR
-    Inherits System.Windows.Forms.Form
-End Class
-' issue #9
-Partial Public Class frmDMRP
-    Inherits System.Windows.Forms.Form
-End Class
-' issue #9
-Partial Public Class frmMiasta
-    Inherits System.Windows.Forms.Form
-    Friend WithEvents cboMiasta As ComboBox
-    Friend WithEvents cmdOK As Button
-End Class
-' issue #9
-Partial Public Class frmRelokacja
-    Inherits System.Windows.Forms.Form
-    Friend WithEvents cboMiasta As ComboBox
-End Class
 ' issue #10
 Partial Public Class frmLeonowe
     Inherits System.Windows.Forms.Form

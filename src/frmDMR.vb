@@ -1,0 +1,49 @@
+Partial Public Class frmDMR
+    Inherits System.Windows.Forms.Form
+
+    ' Date of the fixed stars' spherical coordinates (gwiazdySfer) and of the progressed
+    ' comparison (partnerProg).
+    Private skalaFormy As Boolean
+
+    Private Sub frmDMR_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Me.MdiParent = frmAstrolog
+        If wybraneTlo = Color.FromArgb(64, 64, 64) Then Me.BackgroundImage = Nothing Else Me.BackColor = Color.MidnightBlue
+        forma = "DMR" : skalaFormy = lupka
+        Left = 0 : Top = 0 : Width = frmAstrolog.Width - 20 : Height = frmAstrolog.Height - 43
+        Dim rok As Integer = CInt(Mid(ng, 41, 2) & Mid(ng, 51, 2))
+        Data.MinDate = New Date(rok, 1, 1) : Data.MaxDate = New Date(rok, 12, 31)
+        Data.Value = New Date(rok, Now.Month, Now.Day)
+        wyrazOpa = "startResize" : frmAstrolog.Opacity = 0 : frmAstrolog.Timer1.Start()
+    End Sub
+
+    Private Sub cmdOK_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdOK.Click
+        y = CInt(Mid(ng, 41, 2) & Mid(ng, 51, 2))
+        m = Data.Value.Month : d = Data.Value.Day : g = 0 : f = 0 : skd = 0
+        osoba1 = "" : datybiez() : osoba2 = databiez
+        Me.Hide()
+        frmAstrolog.Hide()
+        If horoskop = "partnerProg" Then
+            ' The progressed date that ZrobKrok steps on from.
+            ypro = y : mpro = m : dpro = d : gpro = g : fpro = f : spro = skd
+            wloz = True
+            frm1.Show()
+        Else
+            frmGwiazdy.Show()
+        End If
+        wpiszTytuł()
+        frmAstrolog.Show()
+    End Sub
+
+    Private Sub cmdExit_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdExit.Click
+        Me.Hide()
+        frmAstrolog.Hide()
+        If horoskop = "partnerProg" Then
+            frmDane.Show()
+            wpiszPodtytuł()
+            frmAstrolog.Show()
+        Else
+            wczytajMenu(1)
+        End If
+    End Sub
+
+End Class

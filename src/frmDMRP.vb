@@ -1,0 +1,42 @@
+Partial Public Class frmDMRP
+    Inherits System.Windows.Forms.Form
+
+    ' Date of the harmonic directions (horoskop "harmondyr..."), opened by
+    ' frmDane.cmdDiagramHarm_Click after the harmonic radix is copied into sA and xA.
+    Private skalaFormy As Boolean
+
+    Private Sub frmDMRP_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Me.MdiParent = frmAstrolog
+        If wybraneTlo = Color.FromArgb(64, 64, 64) Then Me.BackgroundImage = Nothing Else Me.BackColor = Color.MidnightBlue
+        forma = "DMRP" : skalaFormy = lupka
+        Left = 0 : Top = 0 : Width = frmAstrolog.Width - 20 : Height = frmAstrolog.Height - 43
+        Dim rok As Integer = CInt(Mid(ng, 41, 2) & Mid(ng, 51, 2))
+        Data.MinDate = New Date(rok, 1, 1) : Data.MaxDate = New Date(rok, 12, 31)
+        Data.Value = New Date(rok, Now.Month, Now.Day)
+        wyrazOpa = "startResize" : frmAstrolog.Opacity = 0 : frmAstrolog.Timer1.Start()
+    End Sub
+
+    Private Sub cmdOK_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdOK.Click
+        y = CInt(Mid(ng, 41, 2) & Mid(ng, 51, 2))
+        m = Data.Value.Month : d = Data.Value.Day : g = 0 : f = 0 : skd = 0
+        osoba1 = "" : datybiez() : osoba2 = databiez
+        Me.Hide()
+        frmAstrolog.Hide()
+        ' The same step as ZrobKrok takes for "harmondyr" charts.
+        ZrobHarmon()
+        wloz = True
+        frm1.Show()
+        wpiszTytuł()
+        frmAstrolog.Show()
+    End Sub
+
+    Private Sub cmdExit_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdExit.Click
+        Me.Hide()
+        frmAstrolog.Hide()
+        frmDane.Show()
+        frmAstrolog.menuHarmon.Visible = True
+        wpiszPodtytuł()
+        frmAstrolog.Show()
+    End Sub
+
+End Class

@@ -1,0 +1,86 @@
+Partial Public Class frmMiastaMR
+    Inherits System.Windows.Forms.Form
+
+    ' Place and month of the month-long tables: eclipses, Moon phases, void Moon, Leo's days,
+    ' houses and bands, risings and settings, Agnihotra, tattwas, ephemeris and biodynamic
+    ' calendars, planetary hours, nakshatras and the month election.
+    Private skalaFormy As Boolean
+
+    Private Sub frmMiastaMR_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Me.MdiParent = frmAstrolog
+        If wybraneTlo = Color.FromArgb(64, 64, 64) Then Me.BackgroundImage = Nothing Else Me.BackColor = Color.MidnightBlue
+        forma = "MiastaMR" : skalaFormy = lupka
+        Left = 0 : Top = 0 : Width = frmAstrolog.Width - 20 : Height = frmAstrolog.Height - 43
+        cboMiasta.BackColor = wybraneMiasta
+        ' Only the months of the demo year, kept in ng as in frmMiastaDMR, can be chosen.
+        Dim rok As Integer = CInt(Mid(ng, 41, 2) & Mid(ng, 51, 2))
+        Data.MinDate = New Date(rok, 1, 1) : Data.MaxDate = New Date(rok, 12, 31)
+        Data.Value = New Date(rok, Now.Month, 1)
+        wyrazOpa = "startResize" : frmAstrolog.Opacity = 0 : frmAstrolog.Timer1.Start()
+    End Sub
+
+    Private Sub cboMiasta_DropDown(ByVal sender As Object, ByVal e As EventArgs) Handles cboMiasta.DropDown
+        frmMiasta.wczytajSpis(cboMiasta, "miastaMR")
+    End Sub
+
+    ''' <summary>
+    ''' Sets the place and the first day of the month, then opens the view that horoskop names,
+    ''' as frmMiastaDMR.cmdOK_Click does for a single moment.
+    ''' </summary>
+    Private Sub cmdOK_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdOK.Click
+        gFlag = 1
+        If Not frmMiasta.wybierzMiasto(cboMiasta, "miastaMR") Then Exit Sub
+        y = CInt(Mid(ng, 41, 2) & Mid(ng, 51, 2))
+        m = Data.Value.Month : d = 1 : g = 0 : f = 0 : skd = 0
+        ' mnuKontynuacja steps the tables on from these.
+        yp = y : mp = m : ypo = y : mpo = m
+        zmiana = "n" : SprawdzStrefe(1)
+        unic = 1
+        osoba1 = "" : datybiez() : osoba2 = databiez
+        Me.Hide()
+        frmAstrolog.Hide()
+        gFlag = 2
+        If horoskop = "zacma" Then
+            frmZacmienia.Show()
+        ElseIf horoskop = "fazy" Then
+            frmFazy.Show()
+        ElseIf horoskop = "pusty" And bw = "anelek" Then
+            ' The month election of frmElekcja samples every day of the month.
+            verdat() : dni = wd
+            frmElekcja.Show()
+            wpiszTytuł()
+            frmAstrolog.Show()
+            frmElekcja.eleOK(graph)
+            Exit Sub
+        ElseIf bw = "Leonowe" Or horoskop = "pusty" Or horoskop = "nakshatry" Then
+            frmLeonowe.Show()
+        ElseIf horoskop = "godzinaplanetarna" Then
+            frmGodzPlanet.Show()
+        ElseIf Strings.Left(horoskop, 9) = "kalendarz" Then
+            frmKalendarz.Show()
+        Else
+            ' Risings and settings, Agnihotra, tattwas, biodynamics and the solar profection are
+            ' drawn in frm1.
+            If Strings.Left(horoskop, 6) = "profek" Then ysol = y : solar("")
+            wloz = True
+            frm1.Show()
+        End If
+        wpiszTytuł()
+        frmAstrolog.Show()
+    End Sub
+
+    Private Sub cmdExit_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdExit.Click
+        Me.Hide()
+        frmAstrolog.Hide()
+        gFlag = 0
+        If bw = "anelek" Then
+            dni = 0 : lw = ""
+            frmElekcja.Show()
+            wpiszPodtytuł()
+            frmAstrolog.Show()
+        Else
+            wczytajMenu(1)
+        End If
+    End Sub
+
+End Class
