@@ -17,11 +17,10 @@ Friend Partial Class frmProjekt
     ''' </summary>
     Private comboRecord As Short
     ''' <summary>
-    ''' da and de start as Nothing. They must be allocated with ReDim or assigned before any element
-    ''' is read or written, or a NullReferenceException follows.
+    ''' da and de hold the sign offsets (0, 30 ... 330) of planets and houses 1 to 12.
     ''' </summary>
-    Private da() As Short
-    Private de() As Short
+    Private da(12) As Short
+    Private de(12) As Short
     ''' <summary>
     ''' In VB.NET one As clause types every name in its list. k1 and obecnyRecord are both Short,
     ''' x0, y0 and z0 are all Double, and num, osobaSpis and zz are all String.
@@ -33,19 +32,19 @@ Friend Partial Class frmProjekt
     Private x0, y0, z0 As Double
     Private num, osobaSpis, zz As String
     ''' <summary>
-    ''' The Boolean fields start False until code sets them.
+    ''' blokuj stays True until wczytajProjektLocal has stored the design layout; the other two
+    ''' start False.
     ''' </summary>
-    Private blokuj As Boolean
+    Private blokuj As Boolean = True
     Private skalaFormy As Boolean
     Private wejscie As Boolean
     ''' <summary>
-    ''' The karta arrays are Nothing until assigned, like da and de. kartaF holds Single values and
-    ''' the other four hold Integer.
+    ''' The design layout of the 173 controls (slots 0 to 172) stored by wczytajProjektLocal.
     ''' </summary>
-    Private kartaL As Integer()
-    Private kartaW As Integer()
-    Private kartaT As Integer()
-    Private kartaH As Integer()
-    Private kartaF As Single()
+    Private kartaL(172) As Integer
+    Private kartaW(172) As Integer
+    Private kartaT(172) As Integer
+    Private kartaH(172) As Integer
+    Private kartaF(172) As Single
 
 End Class

@@ -18,7 +18,8 @@ Partial Public Class frmUstawienia
     Friend WithEvents lblRozdzielczosc As System.Windows.Forms.Label
     Friend WithEvents chkAspektyDomy As System.Windows.Forms.CheckBox
 
-    Private blokuj As Boolean
+    ' True until wczytajUstawLocal has stored the design layout in the karta arrays.
+    Private blokuj As Boolean = True
     ''' <summary>
     ''' zmianaWed records that a Vedic calculation option changed since the window opened. The
     ''' handlers only ever set it to True.
@@ -33,11 +34,11 @@ Partial Public Class frmUstawienia
     ''' 123-127, 128-131, 132-133 and 134. Moving a control between groups or reordering a group's
     ''' control list shifts which stored slot it gets.
     ''' </summary>
-    Private kartaL() As Integer 'położenia w kartotece Forms
-    Private kartaW() As Integer 'szerokość w kartotece Forms
-    Private kartaT() As Integer 'położenia w kartotece Forms
-    Private kartaH() As Integer 'wysokość w kartotece Forms
-    Private kartaF() As Single 'rozmiar czcionki w kartotece Forms
+    Private kartaL(134) As Integer 'położenia w kartotece Forms
+    Private kartaW(134) As Integer 'szerokość w kartotece Forms
+    Private kartaT(134) As Integer 'położenia w kartotece Forms
+    Private kartaH(134) As Integer 'wysokość w kartotece Forms
+    Private kartaF(134) As Single 'rozmiar czcionki w kartotece Forms
 
     ''' <summary>
     ''' Slots 90-93 are read in the order optDevisional, optDasha, optDashas, cboDashas.
@@ -78,7 +79,7 @@ Partial Public Class frmUstawienia
         liczSekundy = chkSekundy.Checked
     End Sub
 
-    Private Sub optJalowyTak_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub optJalowyTak_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles optJalowyTak.CheckedChanged
 
         ' The combo is usable only while this option is checked.
         cboJalowy.Enabled = optJalowyTak.Checked
@@ -108,7 +109,7 @@ Partial Public Class frmUstawienia
 
     End Sub
 
-    Private Sub panForma_Resize(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub panForma_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles panForma.Resize
         Dim forma As Short
         ' Nine controls map to slots 98-106. The first entries are the colour panel and the
         ' orientation group, which rescale their own children in their own Resize handlers.
@@ -142,7 +143,7 @@ Partial Public Class frmUstawienia
 
     End Sub
 
-    Private Sub fraOrientacja_Resize(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub fraOrientacja_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles fraOrientacja.Resize
         Dim orientacja As Short
         Dim karta() As Windows.Forms.Control = New Windows.Forms.Control() {optPion, optPoziom}
 
@@ -164,7 +165,7 @@ Partial Public Class frmUstawienia
         zmianaWed = True
     End Sub
 
-    Private Sub optTropikalny_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub optTropikalny_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optTropikalny.CheckedChanged
         frmAstrolog.mnuSfera.Enabled = True
         ' Ayanamsa applies only to sidereal reckoning, so its list is disabled here, while the
         ' sphere menu on the main window is enabled.
@@ -188,7 +189,7 @@ Partial Public Class frmUstawienia
 
     End Sub
 
-    Private Sub fraSkala_Resize(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub fraSkala_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles fraSkala.Resize
         ' This loop counter is local and hides the Boolean field skalaFormy of the same name, so
         ' the field is not touched here.
         Dim skalaFormy As Short
@@ -238,7 +239,7 @@ Partial Public Class frmUstawienia
 
     End Sub
 
-    Private Sub frmUstawienia_Deactivate(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmUstawienia_Deactivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Deactivate
 
         ' When focus leaves this window, the current lupka value is copied into the skalaFormy
         ' field.
@@ -246,7 +247,7 @@ Partial Public Class frmUstawienia
 
     End Sub
 
-    Private Sub frmUstawienia_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmUstawienia_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
 
         ' System.Drawing.Color equality also compares the name and known-colour state, not only
         ' ARGB, so a named colour with the same 64,64,64 value counts as different here.
@@ -292,7 +293,7 @@ Partial Public Class frmUstawienia
 
     End Sub
 
-    Private Sub chkAspektyDomy_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub chkAspektyDomy_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkAspektyDomy.CheckedChanged
         ' This mirrors chkAntiscia: whichever of the two boxes was checked second is cleared, so
         ' at most one of the two tables is ever selected.
         If chkAspektyDomy.Checked = True And chkAntiscia.Checked = True Then MsgBox("Ze względu na ogranoczone miejsce, możesz wybrać albo powiększoną tabelę aspektów o aspekty do domów albo tabelkę Antiscii", MsgBoxStyle.Information, "Ustawienia w opcjach menu programu, które są zapisywane") : chkAspektyDomy.Checked = False
