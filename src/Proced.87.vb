@@ -266,6 +266,8 @@ Partial Module Proced
         ' Month names sit in 11-character slots of miesiac, so m = 3 reads from position 23. nd
         ' gives two characters per day.
         hlocate(ow, 16 - 0.5 * CShort(d < 10) + 2.5 * CShort(y <= 0)) : hprint(Mid(nd, 2 * d + 1, 2) + "  " + Trim(Mid(miesiac, 11 * m - 10, 11)) + "  ", graph)
+        ' The maximum, in minutes of the day, is what oblczas prints and the phases are timed from.
+        z1 = 60 * g + f + skd / 60 : n = z1
         rok(graph) : hlocate(ow, 37) : oblczas(graph)
         gp = g : fp = f : If liczSekundy = True Then skdp = skd Else skdp = 0    'zapamiętanie początku zaćmienia
         If aw = "6" Then     'druk początku, końca zaćmienia po przecinku + obrączkowe
@@ -299,8 +301,8 @@ Partial Module Proced
         End If
 
         ow = ow + 2.55
-        ' Each printed eclipse fills row lp of zac with rounded jp, g, f, the type lk and skd.
-        zac(1, lp) = Int(jp + 0.5) : zac(2, lp) = gp
+        ' Each printed eclipse fills row lp of zac with the day of jd, g, f, the type lk and skd.
+        zac(1, lp) = Int(jd + 0.5) : zac(2, lp) = gp
         zac(3, lp) = fp : zac(4, lp) = lk : zac(5, lp) = skd
         ' After row 25 on a landscape screen, the first block is closed, the origin shifts
         ' 550*skalaX to the right and the header is redrawn, so rows continue in a second block.
