@@ -498,48 +498,10 @@ End Class
 ' issue #10
 Partial Public Class frmLeonowe
     Inherits System.Windows.Forms.Form
-    Friend WithEvents colCharakter As DataGridViewTextBoxColumn
-    Friend WithEvents colCzas As DataGridViewTextBoxColumn
-    Friend WithEvents colGuny As DataGridViewTextBoxColumn
-    Friend WithEvents colId As DataGridViewTextBoxColumn
-    Friend WithEvents colLeon As DataGridViewTextBoxColumn
-    Friend WithEvents colLp As DataGridViewTextBoxColumn
-    Friend WithEvents colNak As DataGridViewTextBoxColumn
-    Friend WithEvents colNavamsa As DataGridViewTextBoxColumn
-    Friend WithEvents colPada As DataGridViewTextBoxColumn
-    Friend WithEvents colPozycja As DataGridViewTextBoxColumn
-    Friend WithEvents colPur As DataGridViewTextBoxColumn
-    Friend WithEvents colZakres As DataGridViewTextBoxColumn
-    Friend WithEvents colZakresCzasu As DataGridViewTextBoxColumn
-    Friend WithEvents colZakresStopni As DataGridViewTextBoxColumn
-    Friend WithEvents dgvNakshatry As DataGridView
-    Friend WithEvents dgvTabela As DataGridView
-    Friend WithEvents lblAspekt As Label
-    Friend WithEvents lblAyanamsa As Label
-    Friend WithEvents lblLeonowe As Label
-    Friend WithEvents lblOsoba As Label
-    Friend WithEvents lblStrefa As Label
     Public Sub obliczAspekty()
-    End Sub
-    Public Sub obliczDoby()
-    End Sub
-    Public Sub obliczDomy()
     End Sub
     Public Sub obliczJałowy()
     End Sub
-    Public Sub obliczNakshatry()
-    End Sub
-    Public Sub obliczPasma()
-    End Sub
-End Class
-' issue #10
-Partial Public Class frmGwiazdy
-    Inherits System.Windows.Forms.Form
-    Friend WithEvents dgvGwiazdy As DataGridView
-    Friend WithEvents lblAspekt As Label
-    Friend WithEvents lblAyanamsa As Label
-    Friend WithEvents lblData As Label
-    Friend WithEvents lblJD As Label
 End Class
 ' issue #11
 Partial Public Class frmSzukanie1

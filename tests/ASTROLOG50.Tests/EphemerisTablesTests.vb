@@ -37,4 +37,128 @@ Public Class EphemerisTablesTests
         Assert.Equal(lpzac, fo.dgvTabela.Rows.Count)
         fo.Close()
     End Sub
+
+    <Fact>
+    Public Sub FazyKsiezyca2025()
+        Warszawa(2025, 1, 1)
+        horoskop = "fazy" : odkryj = "fazy" : lw = "f" : aw = "10" : bw = ""
+        Dim fo As frmFazy = Forma(Of frmFazy)()
+        fo.Show()
+        Application.DoEvents()
+        Console.WriteLine("ROWS " & fo.dgvTabela.Rows.Count & " lpzac " & lpzac & " y " & y)
+        fo.obliczfazy()
+        For i = 0 To Math.Min(6, fo.dgvTabela.Rows.Count - 1)
+            Console.WriteLine(String.Join(" | ", fo.dgvTabela.Rows(i).Cells.Cast(Of DataGridViewCell).Select(Function(c) CStr(c.Value))))
+        Next
+        ' The new Moon of 29 January 2025, 12:36 UT.
+        Dim now = fo.dgvTabela.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells(2).Value) = "nów")
+        Assert.StartsWith("29.01.2025  12:3", CStr(now.Cells(1).Value))
+        Assert.InRange(fo.dgvTabela.Rows.Count, 48, 51)
+        ' Kontynuacja: the next year from 1 January.
+        y = yk + 1 : m = 1 : d = 1
+        fo.obliczfazy()
+        Assert.EndsWith("2026", CStr(fo.dgvTabela.Rows(0).Cells(1).Value).Substring(0, 10))
+        fo.Close()
+    End Sub
+
+    <Fact>
+    Public Sub EfemerydyMiesiaca()
+        Warszawa(2025, 3, 1)
+        horoskop = "planetyTab" : lw = "f" : aw = "1"
+        Dim fo As New frmEfemerydy()
+        fo.obliczEfemerydy()
+        Assert.Equal(31, fo.dgvTabela.Rows.Count)
+        Assert.Equal("marzec 2025", fo.lblData.Text)
+        ' The Moon, new on 28 February 2025 at 9° Pisces, stands in late Pisces on 1 March.
+        Assert.EndsWith("Ryb", CStr(fo.dgvTabela.Rows(0).Cells(2).Value))
+        Assert.EndsWith("Bar", CStr(fo.dgvTabela.Rows(2).Cells(2).Value))
+    End Sub
+
+    <Fact>
+    Public Sub WspolrzedneSferyczne()
+        Warszawa(2025, 6, 21)
+        horoskop = "sfera" : lw = "f" : grafik = False
+        Dim fo As New frmSferyczne()
+        fo.sferaTab()
+        Assert.Equal(12, fo.dgvSferaHelio.Rows.Count)
+        Assert.Equal(12, fo.dgvSferaGeo.Rows.Count)
+        ' The Moon is 0.0024 to 0.0028 au from the Earth.
+        Assert.InRange(CDbl(Val(fo.dgvSferaGeo.Rows(1).Cells(6).Value)), 0.0024, 0.0028)
+        Assert.Equal(" ", fo.dgvSferaHelio.Rows(1).Cells(1).Value)
+    End Sub
+
+    <Fact>
+    Public Sub TattwyDzienne()
+        Warszawa(2025, 6, 21)
+        horoskop = "tattwydzienne" : sc = "2"
+        Dim fo As New frmTattwy()
+        fo.obliczTattwy()
+        ' Sixty periods of 24 minutes from sunrise, five to a row.
+        Assert.Equal(12, fo.dgvTabela.Rows.Count)
+        Assert.Equal(11, lp)
+        Dim p1 = TimeSpan.Parse(CStr(fo.dgvTabela.Rows(0).Cells(1).Value).Substring(0, 5))
+        Dim p2 = TimeSpan.Parse(CStr(fo.dgvTabela.Rows(0).Cells(2).Value).Substring(0, 5))
+        Assert.InRange((p2 - p1).TotalMinutes, 23, 25)
+        Assert.Equal(Color.White, fo.dgvTabela.Rows(0).Cells(1).Style.ForeColor)
+    End Sub
+
+    <Fact>
+    Public Sub GodzinyPlanetarne()
+        Warszawa(2025, 1, 1)
+        horoskop = "godzinaplanetarna" : sc = "1"
+        pg = "ABCDEFG"
+        Dim fo As New frmGodzPlanet()
+        fo.obliczGodziny()
+        ' A day row and a night row for each of the 31 days.
+        Assert.Equal(62, fo.dgvTabela.Rows.Count)
+        ' 1 January 2025 is a Wednesday: its first hour is Mercury's (3rd in pg), and the night
+        ' opens with the Sun's.
+        Assert.Equal("C", fo.dgvTabela.Rows(0).Cells(1).Value)
+        Assert.Equal("D", fo.dgvTabela.Rows(0).Cells(2).Value)
+        Assert.Equal("A", fo.dgvTabela.Rows(1).Cells(1).Value)
+        ' Thursday 2 January opens with Jupiter (6th).
+        Assert.Equal("F", fo.dgvTabela.Rows(2).Cells(1).Value)
+    End Sub
+
+    <Fact>
+    Public Sub GwiazdySferyczne()
+        Warszawa(2025, 1, 1)
+        horoskop = "gwiazdySfer" : lw = "g" : aw = "0" : g = 0
+        Dim fo As New frmGwiazdy()
+        fo.obliczGwiazdy()
+        Assert.Equal(135, fo.dgvGwiazdy.Rows.Count)
+        ' Sirius, at J2000 06h45m09s -16°42'58", has moved to about 06h46m13s -16°45' in 2025.
+        Dim syriusz = fo.dgvGwiazdy.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells(1).Value) = "Sirius")
+        Assert.StartsWith("06h46m", CStr(syriusz.Cells(4).Value))
+        Assert.StartsWith("-16°4", CStr(syriusz.Cells(6).Value))
+        Assert.EndsWith("Rak", CStr(syriusz.Cells(5).Value))
+    End Sub
+
+    <Fact>
+    Public Sub PasmaKsiezyca()
+        Warszawa(2025, 1, 1)
+        horoskop = "Leonpasma" : bw = "Leonowe" : sc = "1"
+        Dim fo As New frmLeonowe()
+        fo.obliczPasma()
+        ' The Moon crosses all 28 bands in a sidereal month of 27.3 days.
+        Assert.InRange(fo.dgvTabela.Rows.Count, 30, 34)
+        For i = 1 To fo.dgvTabela.Rows.Count - 1
+            Assert.Equal(CInt(fo.dgvTabela.Rows(i - 1).Cells(1).Value) Mod 28 + 1, CInt(fo.dgvTabela.Rows(i).Cells(1).Value))
+        Next
+        Assert.Equal(lp, fo.dgvTabela.Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub NakshatryKsiezyca()
+        Warszawa(2025, 1, 1)
+        horoskop = "nakshatry" : cw = "2" : sc = "1" : ayan = "L"
+        Dim fo As New frmLeonowe()
+        fo.obliczNakshatry()
+        ' About 108 padas of 3°20' in a sidereal month, each following the one before.
+        Assert.InRange(fo.dgvNakshatry.Rows.Count, 118, 126)
+        Assert.Equal(wiersznum, fo.dgvNakshatry.Rows.Count)
+        For i = 1 To fo.dgvNakshatry.Rows.Count - 1
+            Assert.Equal(CInt(fo.dgvNakshatry.Rows(i - 1).Cells(7).Value) Mod 4 + 1, CInt(fo.dgvNakshatry.Rows(i).Cells(7).Value))
+        Next
+    End Sub
 End Class
