@@ -1,5 +1,7 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class frmHarmontra
   Inherits System.Windows.Forms.Form
+  Private kal As Boolean
 
   Friend WithEvents optPlaneta4 As RadioButton
   Friend WithEvents optPlaneta3 As RadioButton
