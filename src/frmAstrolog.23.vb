@@ -14,7 +14,8 @@ Partial Class frmAstrolog
     End Sub
 
     Private Sub frmAstrolog_Resize(sender As Object, e As EventArgs) Handles Me.Resize
-        If Not blokResize Then znajdzSkale()
+        ' Not while InitializeComponent sizes the window: the child forms are not made then.
+        If Visible And Not blokResize Then znajdzSkale()
     End Sub
 
     Private Sub mnuPersona_Click(sender As Object, e As EventArgs) Handles mnuPersonaKsiężyc.Click, mnuPersonaMerkury.Click,

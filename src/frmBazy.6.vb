@@ -1,7 +1,7 @@
 Partial Public Class frmBazy
     Inherits System.Windows.Forms.Form
 
-    Dim blokuj, skalaFormy, wejscie As Boolean
+    Dim blokuj As Boolean = True, skalaFormy, wejscie As Boolean
     'przywracanie rozmiarow
     Dim kartaL(), kartaW(), kartaT(), kartaH() As Integer
     Dim kartaF() As Single

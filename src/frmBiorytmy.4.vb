@@ -1,6 +1,6 @@
 Partial Public Class frmBiorytmy
     Inherits System.Windows.Forms.Form
-    Dim strefazap As String, kal As Boolean, blokuj As Boolean, skalaFormy As Boolean, wejscie As Boolean
+    Dim strefazap As String, kal As Boolean, blokuj As Boolean = True, skalaFormy As Boolean, wejscie As Boolean
     ''' <summary>
     ''' Layout tables indexed by control: 0-16 are the form's own controls, 17-29 fraDaneOsob, 30-34
     ''' panData, 35-37 panPamiec, 38-39 fraBiorytmy, 40-41 panOkres, 42-43 panPrezentacja. Each

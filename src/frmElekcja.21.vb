@@ -1,7 +1,7 @@
 Partial Public Class frmElekcja
     Inherits System.Windows.Forms.Form
 
-    Dim blokuj, skalaFormy, wejscie As Boolean
+    Dim blokuj As Boolean = True, skalaFormy, wejscie As Boolean
 #Region "Konfiguracja formularza"
     Dim kartaL(), kartaW(), kartaT(), kartaH() As Integer, kartaF() As Single
 

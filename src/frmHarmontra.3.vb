@@ -190,7 +190,7 @@ Partial Public Class frmHarmontra
         If txtMiesiacP.Text = "grudzień" Then mp = 12 : Exit Sub
     End Sub
 
-    Private Sub frmHarmontra_Activated(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmHarmontra_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         frmAstrolog.StartPosition = FormStartPosition.CenterScreen
         Me.Left = 0 : Me.Top = 0
         forma = "Harmontra"
@@ -257,7 +257,7 @@ Partial Public Class frmHarmontra
         blokHarmon = 2
     End Sub
 
-    Private Sub frmHarmontra_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub frmHarmontra_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         MdiParent = frmAstrolog
         forma = "Harmontra" : skalaFormy = lupka
         ' The dark grey theme drops the background image; every other theme gets a MidnightBlue

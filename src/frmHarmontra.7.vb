@@ -428,7 +428,7 @@ Partial Public Class frmHarmontra
     ''' 0–14), scaled by the window size relative to a 990×667 layout. For example, a width of 1485
     ''' gives skalaX = 1.5.
     ''' </summary>
-    Private Sub frmHarmontra_Resize(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmHarmontra_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         Dim tabkontrolki(14) As Control
         tabkontrolki(0) = fraPrezentacja
         tabkontrolki(1) = fraPrezentacjaTabelaryczna

@@ -10,7 +10,7 @@ Partial Public Class frmHarmontra
     ''' While blokuj is True, the slot-based resize handlers leave their controls as they are.
     ''' fraOkres_Resize does not check it.
     ''' </summary>
-    Private blokuj As Boolean
+    Private blokuj As Boolean = True
 
     ''' <summary>
     ''' Base layout for each control, stored by slot. kartaL holds the left edge, kartaT the top,
@@ -341,11 +341,11 @@ Partial Public Class frmHarmontra
     ''' <summary>
     ''' Keeps the value lupka had when this window lost activation.
     ''' </summary>
-    Private Sub frmHarmontra_Deactivate(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmHarmontra_Deactivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Deactivate
         skalaFormy = lupka
     End Sub
 
-    Private Sub frmHarmontra_VisibleChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub frmHarmontra_VisibleChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
         ' Color equality also compares whether a colour is a named colour. So the dark-scheme test
         ' matches only a wybraneTlo built from ARGB values, not a named colour with the same
         ' components.

@@ -7,7 +7,7 @@ Partial Public Class frmHorarna
     ''' <summary>
     ''' While True, every resize handler leaves the controls as they are.
     ''' </summary>
-    Dim blokuj As Boolean
+    Dim blokuj As Boolean = True
     Dim skalaFormy As Boolean
     Dim kartaL(), kartaW(), kartaT(), kartaH() As Integer  'tablice współrzędnych wszystkich obrazów ekranowych aplikacji
     Dim kartaF() As Single  'rozmiary czcionek

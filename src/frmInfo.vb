@@ -4,7 +4,7 @@ Partial Public Class frmInfo
     Private optTermin(3) As RadioButton
     Private okinfo As Byte
     Private tetkamiast As String
-    Private blokuj, wejscie As Boolean
+    Private blokuj As Boolean = True, wejscie As Boolean
     Private yur, mur, dur, gur, fur, skdur As Integer
     Private lmur, bmur As Double
     Private yzap, mzap, dzap, gzap, fzap, skdzap As Integer

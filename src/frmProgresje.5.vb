@@ -5,7 +5,7 @@ Partial Public Class frmProgresje
     ''' blokuj suppresses all child rescaling while set. skalaFormy holds the lupka state last
     ''' applied, so a later Resize can tell whether zoom changed.
     ''' </summary>
-    Private blokuj, skalaFormy, wejscie, wypełnij, vedpam As Boolean
+    Private blokuj As Boolean = True, skalaFormy, wejscie, wypełnij, vedpam As Boolean
     ''' <summary>
     ''' Base layout per control. Indices 0–12 are the form's own controls, 13–16 are in fraZakres,
     ''' 17–28 in fraAspekty and 29–49 in fraPlanety. Each Resize handler offsets into these arrays,

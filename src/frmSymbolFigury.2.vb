@@ -4,7 +4,7 @@ Partial Public Class frmSymbolFigury
     ''' <summary>
     ''' While True the baseline has not been captured; capturing sets it to False.
     ''' </summary>
-    Private blokuj As Boolean
+    Private blokuj As Boolean = True
     Private skalaFormy As Boolean
     ''' <summary>
     ''' True while the form is hidden or on the dark grey theme; it stops Resize from setting the

@@ -2,7 +2,7 @@ Imports ASTROLOG_5._0.Proced
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class frmSzukanie
     Inherits Form
-    Private blokuj, skalaFormy, wejscie As Boolean
+    Private blokuj As Boolean = True, skalaFormy, wejscie As Boolean
 
 
     Private Sub cmdOK_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdOK.Click

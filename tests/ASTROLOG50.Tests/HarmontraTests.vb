@@ -1,0 +1,41 @@
+' Periodic harmonic transits: the options accept OK and start the chart.
+Public Class HarmontraTests
+    <Fact>
+    Public Sub OkStartsTheChartWithTheChosenOptions()
+        My.Forms.frmAstrolog.Show() : My.Forms.frmAstrolog.Timer1.Stop()
+        horoskop = "okresharmontra" : lw = "t" : skalaX = 1 : skalaY = 1 : skalaF = 1
+        MiesiaceTestowe()
+        Dim f As frmHarmontra = My.Forms.frmHarmontra
+        f.Show()
+        Application.DoEvents()
+        f.txtHarmon1.Value = 5
+        Assert.Equal(5, CInt(har))
+        Assert.Equal(40, CInt(f.lblMinuty.Value))
+        ' a click checks the option, then raises Click
+        f.optOkreslony.Checked = True : f.optOkreslony.PerformClick()
+        Assert.Equal(3, CInt(rw))
+        f.optMiesiąc.Checked = True
+        f.chkPlaneta6.Checked = True
+        f.chkPlanetaMid0.Checked = True
+        f.optMinutowa.Checked = True
+        f.cmdOk.PerformClick()
+        ' the table presentation (frm1, the graphic one, needs a screen of at least 1280x720)
+        Assert.False(grafik, "grafik")
+        Assert.Equal(5, CInt(cykl))
+        Assert.Equal(3, CInt(kw))
+        Assert.Equal("t", okresowe)
+        Assert.True(pewu(7))
+        Assert.True(planetaMid(0))
+        Assert.True(My.Forms.frmAspektyW.Visible)
+        My.Forms.frmAspektyW.Close()
+        f.Close()
+    End Sub
+
+    ' The month-name tables the start-up fills (11-character slots and their lengths).
+    Friend Shared Sub MiesiaceTestowe()
+        miesiac = "" : miesiaclen = ""
+        For Each n As String In {"styczeń", "luty", "marzec", "kwiecień", "maj", "czerwiec", "lipiec", "sierpień", "wrzesień", "październik", "listopad", "grudzień"}
+            miesiac &= LSet(n, 11) : miesiaclen &= Format(n.Length, "00")
+        Next
+    End Sub
+End Class
