@@ -496,7 +496,7 @@ Partial Class frmBiorytmy
         'DataAktualna
         '
         Me.DataAktualna.CalendarFont = New System.Drawing.Font("Arial", 14.25!, System.Drawing.FontStyle.Italic, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
-        Me.DataAktualna.CalendarMonthBackground = System.Drawing.Color.Transparent
+        Me.DataAktualna.CalendarMonthBackground = System.Drawing.SystemColors.Window
         Me.DataAktualna.CustomFormat = "   yyyy"
         Me.DataAktualna.Font = New System.Drawing.Font("Arial", 15.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
         Me.DataAktualna.Format = System.Windows.Forms.DateTimePickerFormat.Custom

@@ -1,0 +1,34 @@
+' Biorhythms: the curves of a sample person for a month of 2025.
+Public Class BiorytmyTests
+    <Fact>
+    Public Sub DrawsTheMonthCurvesOfASamplePerson()
+        ' colour theme, ink and pen as the start-up settings give them
+        skalaX = 1 : skalaY = 1 : skalaF = 1 : tlo = 1 : atrament = Color.Black : grubosc = 1 : pi = Math.PI : pi2 = 2 * Math.PI
+        HarmontraTests.MiesiaceTestowe()
+        Dim f As New frmBiorytmy()
+        f.Show()
+        Application.DoEvents()
+        ' Testowa Anna 27.09.1982 12:12, Wrocław (zone 1)
+        f.txtImie.Text = "Anna" : f.txtNazwisko.Text = "Testowa"
+        f.Data.Value = New Date(1982, 9, 27)
+        f.Czas.Value = New Date(1982, 9, 27, 12, 12, 0)
+        f.txtStrefa.Text = "1"
+        f.optIndywidualne.Checked = True
+        bior = 1 : ybior = 2025 : mbior = 3
+        Using obraz As New Bitmap(1270, 600), graph As Graphics = Graphics.FromImage(obraz)
+            graph.Clear(Color.White)
+            f.biorytmy(graph)
+            ' the three sine curves rise and fall 120 units about the axis (y 191) within the month
+            Dim wiersze As New HashSet(Of Integer)
+            For x As Integer = 20 To 620
+                For y As Integer = 60 To 320
+                    Dim p As Color = obraz.GetPixel(x, y)
+                    If p.R <> p.G Or p.G <> p.B Then wiersze.Add(y)
+                Next
+            Next
+            Assert.True(wiersze.Min < 100 And wiersze.Max > 280, "curve rows " & wiersze.Min & "-" & wiersze.Max)
+        End Using
+        Assert.Equal("Testowa Anna", nazwimiebior)
+        f.Close()
+    End Sub
+End Class
