@@ -1,18 +1,18 @@
 Partial Friend Class frmDane
     Inherits System.Windows.Forms.Form
 
-    Dim blokuj As Boolean
+    Dim blokuj As Boolean = True
     Dim wejscie As Boolean ' zabezpieczenie pętli Resize przed rekurencyjnym powtarzaniem
     ''' <summary>
     ''' Base layout for each control, indexed by a fixed slot. The Resize handlers read these and
     ''' multiply by skalaX or skalaY without writing them back, so repeated resizing starts from the
     ''' same base.
     ''' </summary>
-    Dim kartaL() As Integer, kartaW() As Integer, kartaT() As Integer, kartaH() As Integer
+    Dim kartaL(94) As Integer, kartaW(94) As Integer, kartaT(94) As Integer, kartaH(94) As Integer
     ''' <summary>
     ''' Base font sizes in the same slot order as the layout arrays.
     ''' </summary>
-    Dim kartaF() As Single
+    Dim kartaF(94) As Single
     Dim blokSort As Boolean 'zabezp zdarzenia przed niechcianym wywoł przy przeladow okna
 
     Public WithEvents fraPamiec As System.Windows.Forms.GroupBox

@@ -134,7 +134,7 @@ Partial Public Class frmHorarna
         sc = Trim(txtStrefa.Text)
     End Sub
 	
-    Private Sub frmHorarna_ChangeUICues(sender As Object, e As UICuesEventArgs)
+    Private Sub frmHorarna_ChangeUICues(sender As Object, e As UICuesEventArgs) Handles Me.ChangeUICues
         ' blokTab is set only for focus-cue changes while the form is visible.
         If (e.Changed = UICues.ChangeFocus) And Me.Visible = True Then blokTab = True
     End Sub

@@ -226,7 +226,7 @@ L0:     mv(1) = j1 : mv(2) = j2
         okreslStan()
     End Sub
 
-    Private Sub frmInfo_ChangeUICues(sender As Object, e As UICuesEventArgs)
+    Private Sub frmInfo_ChangeUICues(sender As Object, e As UICuesEventArgs) Handles Me.ChangeUICues
         If e.Changed = UICues.ChangeFocus And Visible Then blokTab = True _
         Else If e.Changed = UICues.Changed And Visible Then blokTab = False
     End Sub

@@ -11,13 +11,13 @@ Partial Public Class frmMiastaDMR
     Dim sform As Integer    'poprzednia wartość sekund czasu
     Dim scform As String    'poprzednia strefa czasowa
     Dim blokujdate As Boolean
-    Dim blokuj As Boolean
+    Dim blokuj As Boolean = True
     ''' <summary>
-    ''' Slots run from 0 to 44: 0-4 come from h1, 5-13 from h2 and 14-44 from h3. Each array needs
-    ''' at least 45 elements before the first capture.
+    ''' Slots run from 0 to 44: 0-4 come from h1, 5-13 from h2 and 14-44 from h3. Each array holds
+    ''' these 45 slots.
     ''' </summary>
-    Dim kartaL(), kartaW(), kartaT(), kartaH() As Integer
-    Dim kartaF() As Single
+    Dim kartaL(44), kartaW(44), kartaT(44), kartaH(44) As Integer
+    Dim kartaF(44) As Single
     Dim skalaFormy As Boolean
 
     Public WithEvents fraMiasto As System.Windows.Forms.GroupBox
@@ -152,7 +152,7 @@ Partial Public Class frmMiastaDMR
         lblCzas.Text = "czas rzeczywisty"
     End Sub
 
-    Private Sub frmMiastaDMR_ChangeUICues(ByVal sender As Object, ByVal e As UICuesEventArgs)
+    Private Sub frmMiastaDMR_ChangeUICues(ByVal sender As Object, ByVal e As UICuesEventArgs) Handles Me.ChangeUICues
         ' The tests are exact. Changed is the focus and keyboard cues together, so a keyboard-only
         ' change leaves blokTab as it is.
         If e.Changed = UICues.ChangeFocus And Visible = True Then

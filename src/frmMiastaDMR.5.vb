@@ -512,7 +512,7 @@ Partial Public Class frmMiastaDMR
         End If
     End Sub
 
-    Private Sub Kalendarz_Resize(sender As Object, e As EventArgs) Handles Kalendarz.Resize
+    Private Sub Kalendarz_Resize(sender As Object, e As EventArgs)
         '   skalowanie kalendarza
         Kalendarz.Width = 815 * skalaX
         Kalendarz.Height = 162 * skalaY
@@ -521,7 +521,7 @@ Partial Public Class frmMiastaDMR
         Kalendarz.Font = New Font(Kalendarz.Font.Name, 8.25, Kalendarz.Font.Style, Kalendarz.Font.Unit)
     End Sub
 
-    Private Sub Kalendarz_DateSelected(sender As Object, e As DateRangeEventArgs)
+    Private Sub Kalendarz_DateSelected(sender As Object, e As DateRangeEventArgs) Handles Kalendarz.DateSelected
         ' SelectionEnd is used, so for a selected range the last day is taken.
         Data.Value = Kalendarz.SelectionEnd
     End Sub
