@@ -181,34 +181,34 @@ Partial Public Class frmAspektyW
     ''' <summary>
     ''' Fills the heading labels shared with frmAspektyK.
     ''' </summary>
-    Friend Shared Sub wypelnijNaglowek(ByVal fo As Object)
+    Friend Shared Sub wypelnijNaglowek(ByVal fo As Form)
         Dim planety As String = ""
         If lw = "o" Then
-            fo.lblAspekt.Text = "ASPEKTY PROGRESYWNE "
+            fo.Controls("lblAspekt").Text = "ASPEKTY PROGRESYWNE "
         ElseIf lw = "j" Then
-            fo.lblAspekt.Text = "ASPEKTY DYREKCYJNE "
+            fo.Controls("lblAspekt").Text = "ASPEKTY DYREKCYJNE "
         ElseIf lw = "f" Then
-            fo.lblAspekt.Text = "ASPEKTY EFEMERYDALNE "
+            fo.Controls("lblAspekt").Text = "ASPEKTY EFEMERYDALNE "
         Else
-            fo.lblAspekt.Text = "ASPEKTY TRANZYTOWE "
+            fo.Controls("lblAspekt").Text = "ASPEKTY TRANZYTOWE "
         End If
         For j As Short = 1 To 17
             If pewu(j) Then planety = planety & Mid(pla4, j, 1)
         Next
-        fo.lblPlanety.Text = planety
+        fo.Controls("lblPlanety").Text = planety
         If lw = "f" Then
-            fo.lblAspekt1.Text = ""
+            fo.Controls("lblAspekt1").Text = ""
         ElseIf horoskop = "tranzOkresDyr" Then
-            fo.lblAspekt1.Text = " DO DYREKCJI"
+            fo.Controls("lblAspekt1").Text = " DO DYREKCJI"
         Else
-            fo.lblAspekt1.Text = " DO RADIXU"
+            fo.Controls("lblAspekt1").Text = " DO RADIXU"
         End If
-        fo.lblKlucz.Text = klucz
-        fo.lblKlucz.Visible = (lw = "o")
-        fo.lblOsoba.Text = Trim(osobaA1) & "   " & Trim(osobaA2) & "   " & Trim(osobaA3)
-        fo.lblData.Text = Format(dp, "00") & "." & Format(mp, "00") & "." & yp.ToString & " - " & Format(dk, "00") & "." & Format(mk, "00") & "." & yk.ToString
-        fo.lblAyanamsa.Text = "Ayanamsa " & Format(aya, "0.000") & "°"
-        fo.lblAyanamsa.Visible = ved
+        fo.Controls("lblKlucz").Text = klucz
+        fo.Controls("lblKlucz").Visible = (lw = "o")
+        fo.Controls("lblOsoba").Text = Trim(osobaA1) & "   " & Trim(osobaA2) & "   " & Trim(osobaA3)
+        fo.Controls("lblData").Text = Format(dp, "00") & "." & Format(mp, "00") & "." & yp.ToString & " - " & Format(dk, "00") & "." & Format(mk, "00") & "." & yk.ToString
+        fo.Controls("lblAyanamsa").Text = "Ayanamsa " & Format(aya, "0.000") & "°"
+        fo.Controls("lblAyanamsa").Visible = ved
     End Sub
 
     ''' <summary>

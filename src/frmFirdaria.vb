@@ -61,10 +61,14 @@ Partial Public Class frmFirdaria
         Loop
     End Sub
 
+    ' The date that many years after the birth: whole calendar years and the fraction in days.
+    Private Shared Function poLatach(ByVal urodzenie As Date, ByVal lata As Double) As Date
+        Return urodzenie.AddYears(Int(lata)).AddDays((lata - Int(lata)) * 365.2422)
+    End Function
+
     Private Sub dodajWiersz(ByVal lp As String, ByVal wladca As String, ByVal od As Double, ByVal ile As Double, ByVal urodzenie As Date, ByVal glowny As Boolean)
-        Const rok As Double = 365.2422
         dgvTabela.Rows.Add(lp, wladca, Format(od, "0.00"), Format(od + ile, "0.00"),
-                           Format(urodzenie.AddDays(od * rok), "dd.MM.yyyy") & " - " & Format(urodzenie.AddDays((od + ile) * rok), "dd.MM.yyyy"))
+                           Format(poLatach(urodzenie, od), "dd.MM.yyyy") & " - " & Format(poLatach(urodzenie, od + ile), "dd.MM.yyyy"))
         If glowny Then dgvTabela.Rows(dgvTabela.Rows.Count - 1).DefaultCellStyle.BackColor = Color.Gold
     End Sub
 

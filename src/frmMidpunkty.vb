@@ -31,7 +31,7 @@ Partial Public Class frmMidpunkty
 
     ''' <summary>
     ''' Aspects (0, 45, 90, 135 and 180 degrees) of the transiting (tranzMid), progressed (progrMid)
-    ''' or directed (dyrekMid) planets at ypro.mpro.dpro gpro:fpro to the radix midpoints of the
+    ''' or directed (dyrekMid) planets of the radix at ypro.mpro.dpro gpro:fpro to the radix midpoints of the
     ''' planets 1 to 12 with Asc and MC, within 1°30' (1° for progressions and directions). A row:
     ''' Lp, midpoint, planet, aspect, A (applying) or S (separating), the planet's sign and degree,
     ''' the midpoint's sign and degree, orb. kontharm "n" orders the rows by midpoint, "t" by
@@ -60,8 +60,9 @@ Partial Public Class frmMidpunkty
         lblOsoba.Text = Trim(osobaA1) & "   " & Trim(osobaA2) & "   " & Trim(osobaA3) & "   data: " & Format(dpro, "00") & "." & Format(mpro, "00") & "." & ypro.ToString & " " & Format(gpro, "00") & ":" & Format(fpro, "00")
         lblAyanamsa.Text = "Ayanamsa " & Format(aya, "0.000") & "°"
         lblAyanamsa.Visible = ved
+        ' The planets of the radix chart move.
         For j As Short = 1 To 17
-            pewu(j) = (j <= 12)
+            pewu(j) = (j <= 12 AndAlso sA(j) < 1000)
         Next
         For j As Short = 1 To 14
             If sA(j) < 1000 And Not (bezdomA = "t" And (j = 13 Or j = 14)) Then punkty.Add(j)
@@ -84,7 +85,7 @@ Partial Public Class frmMidpunkty
                 r = sA(punkty(b)) - sA(punkty(a)) : r = r - 360 * Math.Floor((r + 180) / 360)
                 srodek = sA(punkty(a)) + r / 2 : srodek = srodek - 360 * Math.Floor(srodek / 360)
                 For j As Short = 1 To 12
-                    If poz(j) >= 1000 Then Continue For
+                    If Not pewu(j) OrElse poz(j) >= 1000 Then Continue For
                     For k As Integer = 0 To katy.Length - 1
                         Dim teraz, potem As Double
                         teraz = Math.Abs(poz(j) - srodek) : teraz = Math.Abs(teraz - 360 * Math.Round(teraz / 360))

@@ -47,20 +47,20 @@ Partial Public Class frmZestaw
             cboPlaneta.Items.Add(planety(p))
         Next
         cboPlaneta.SelectedIndex = 0
-        wypelnijListe()
+        wypelnijListe(0)
         wyrazOpa = "start"
         frmAstrolog.Opacity = 0
         frmAstrolog.Timer1.Start()
     End Sub
 
     ''' <summary>
-    ''' Lists the entries of the chosen set; the mixed set lists all of them, each after the letter
-    ''' of its set.
+    ''' Lists the entries of the set zestawNr (0 to 4 for A to E); the mixed set (5) lists all of
+    ''' them, each after the letter of its set.
     ''' </summary>
-    Private Sub wypelnijListe()
+    Private Sub wypelnijListe(ByVal zestawNr As Short)
         lstHoroskopy.Items.Clear()
         For z As Short = 0 To 4
-            If optMieszany.Checked Or {optA, optB, optC, optD, optE}(z).Checked Then
+            If zestawNr = 5 Or zestawNr = z Then
                 For Each pozycja As String In zestawy(z)
                     lstHoroskopy.Items.Add(Chr(65 + z) & "  " & pozycja)
                 Next
@@ -69,7 +69,7 @@ Partial Public Class frmZestaw
     End Sub
 
     Private Sub optZestaw_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles optA.CheckedChanged, optB.CheckedChanged, optC.CheckedChanged, optD.CheckedChanged, optE.CheckedChanged, optMieszany.CheckedChanged
-        If CType(sender, RadioButton).Checked Then wypelnijListe()
+        If CType(sender, RadioButton).Checked Then wypelnijListe(Array.IndexOf({optA, optB, optC, optD, optE, optMieszany}, sender))
     End Sub
 
     Private Sub lstHoroskopy_ItemCheck(ByVal sender As Object, ByVal e As ItemCheckEventArgs) Handles lstHoroskopy.ItemCheck
