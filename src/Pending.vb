@@ -64,8 +64,6 @@ Partial Public Class frmLeonowe
     Inherits System.Windows.Forms.Form
     Public Sub obliczAspekty()
     End Sub
-    Public Sub obliczJałowy()
-    End Sub
 End Class
 ' issue #11
 Partial Public Class frmSzukanie1

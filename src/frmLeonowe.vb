@@ -92,6 +92,86 @@ Partial Public Class frmLeonowe
     End Sub
 
     ''' <summary>
+    ''' Void-of-course Moon of the month m of year y (horoskop "pusty", bw "jałowy"): from the
+    ''' last exact major aspect of the Moon to the Sun or a planet up to its entry into the next
+    ''' sign, as badajJałowy prints it.
+    ''' </summary>
+    Public Sub obliczJałowy()
+        Dim nazwyAsp() As String = {"koniunkcja", "sekstyl", "kwadratura", "trygon", "opozycja", "trygon", "kwadratura", "sekstyl"}
+        Dim katy() As Integer = {0, 60, 90, 120, 180, 240, 270, 300}
+        Dim planety() As Integer = {1, 3, 4, 5, 7, 8, 9, 10, 11}
+        Dim nazwyPla() As String = {"Słońce", "", "Merkury", "Wenus", "Mars", "", "Jowisz", "Saturn", "Uran", "Neptun", "Pluton"}
+        Dim jd0, jd1, t, ti, ta As Double, znak As Integer, ostatni As String
+        lblLeonowe.Text = "JAŁOWY BIEG KSIĘŻYCA"
+        colLeon.HeaderText = "okres biegu jałowego" : colCzas.HeaderText = "czas trwania"
+        colPozycja.HeaderText = "znak Zodiaku" : colZakres.HeaderText = "ostatni aspekt" : colCharakter.HeaderText = ""
+        okres(1, jd0, jd1)
+        dgvTabela.Rows.Clear()
+        t = jd0 - 3
+        Do While t < jd1
+            ' The next sign ingress of the Moon.
+            znak = CInt(Int(ksiezyc1(t) / 30))
+            ti = t
+            Do While CInt(Int(ksiezyc1(ti) / 30)) = znak
+                ti = ti + 1 / 24
+            Loop
+            ti = zmiana(ti - 1 / 24, ti, znak, Function(x) CInt(Int(ksiezyc1(x) / 30)))
+            ' Back from the ingress, hour by hour, to the last exact aspect.
+            ta = 0 : ostatni = ""
+            For krok As Integer = 1 To 72
+                Dim tb As Double = ti - krok / 24
+                Dim r0() As Double = roznice(tb, planety), r1() As Double = roznice(tb + 1 / 24, planety)
+                For i As Integer = 0 To planety.Length - 1
+                    For a As Integer = 0 To katy.Length - 1
+                        Dim x0 As Double = r0(i) - katy(a), x1 As Double = r1(i) - katy(a)
+                        x0 = x0 - 360 * Math.Round(x0 / 360) : x1 = x1 - 360 * Math.Round(x1 / 360)
+                        If x0 < 0 And x1 >= 0 And x1 - x0 < 10 Then
+                            Dim i0 As Integer = i, a0 As Integer = a
+                            Dim tx As Double = zmiana(tb, tb + 1 / 24, 0, Function(x) If(kat180(roznice(x, planety)(i0) - katy(a0)) < 0, 0, 1))
+                            If tx > ta Then ta = tx : ostatni = nazwyAsp(a) & " " & nazwyPla(planety(i) - 1)
+                        End If
+                    Next
+                Next
+                If ta > 0 Then Exit For
+            Next
+            If ta = 0 Then ta = ti
+            If ti > jd0 And ta < jd1 Then
+                Dim r As Integer = dgvTabela.Rows.Add((dgvTabela.Rows.Count + 1).ToString, czas(ta) & "  -  " & czas(ti),
+                    trwanie(ti - ta), frmEfemerydy.pozycja(30 * znak + 15).Substring(7), ostatni)
+                dgvTabela.Rows(r).DefaultCellStyle.BackColor = If(ti - ta > 0.5, Color.FromArgb(255, 128, 128), Color.FromArgb(255, 255, 128))
+            End If
+            t = ti + 1 / 1440
+        Loop
+        lp = dgvTabela.Rows.Count
+        wiersznum = lp
+    End Sub
+
+    ''' <summary>Length of a period of dni days in hours and minutes, e.g. 52:42.</summary>
+    Private Shared Function trwanie(ByVal dni As Double) As String
+        Dim mn As Long = CLng(Int(dni * 1440 + 0.5))
+        Return String.Format("{0}:{1:00}", mn \ 60, mn Mod 60)
+    End Function
+
+    Private Shared Function kat180(ByVal x As Double) As Double
+        Return x - 360 * Math.Round(x / 360)
+    End Function
+
+    ''' <summary>The Moon's distance in longitude from each of the planets at t, 0..360.</summary>
+    Private Function roznice(ByVal t As Double, ByVal planety() As Integer) As Double()
+        Dim wynik(planety.Length - 1) As Double
+        Dim ks As Double = ksiezyc1(t)
+        jd = t : v = t - 2451545 : tn = v / 36525
+        ipoz = 1 : slonce()
+        For i As Integer = 0 To planety.Length - 1
+            Dim nr As Integer = planety(i)
+            If nr > 2 And nr < 11 Then WczytWspPlanet(CByte(nr))
+            If nr = 11 Then obliczPlanetoidy() : s(11) = pa(7)
+            wynik(i) = ks - s(nr) : wynik(i) = wynik(i) - 360 * Int(wynik(i) / 360)
+        Next
+        Return wynik
+    End Function
+
+    ''' <summary>
     ''' Rows of one Moon table for the month m of year y: each row runs from the moment the
     ''' number (lunar day 1, house 2, band 3) changes to the next change.
     ''' </summary>
@@ -117,7 +197,7 @@ Partial Public Class frmLeonowe
                 Dim r As Integer = dgvTabela.Rows.Add((dgvTabela.Rows.Count + 1).ToString, If(k0 > 0, k0.ToString, ""),
                     czas(Math.Max(t0, jd0)) & " - " & czas(t1), frmEfemerydy.pozycja(s0) & " - " & frmEfemerydy.pozycja(s1),
                     If(rodzaj = 3, frmEfemerydy.pozycja(pasmo(k0 - 1), False) & " - " & frmEfemerydy.pozycja(pasmo(k0), False),
-                       frmEfemerydy.godziny(24 * (t1 - Math.Max(t0, jd0))).Substring(0, 5).Replace("h", ":")),
+                       trwanie(t1 - Math.Max(t0, jd0))),
                     If(rodzaj = 2, If(k0 < 15, "przybywający", "ubywający"), ""))
                 dgvTabela.Rows(r).DefaultCellStyle.BackColor = If(k0 Mod 2 = 0, Color.FromArgb(255, 255, 128), Color.FromArgb(128, 255, 128))
             End If

@@ -158,4 +158,21 @@ Public Class EphemerisTablesTests
             Assert.Equal(CInt(fo.dgvNakshatry.Rows(i - 1).Cells(7).Value) Mod 4 + 1, CInt(fo.dgvNakshatry.Rows(i).Cells(7).Value))
         Next
     End Sub
+
+    <Fact>
+    Public Sub JalowyBiegKsiezyca()
+        Warszawa(2025, 1, 1)
+        horoskop = "pusty" : bw = "jałowy" : sc = "1"
+        Dim fo As New frmLeonowe()
+        fo.obliczJałowy()
+        ' One period before each of the 13 or 14 sign ingresses of the month, the next in the
+        ' next sign.
+        Assert.InRange(fo.dgvTabela.Rows.Count, 13, 15)
+        Dim znaki() As String = {"Bar", "Byk", "Bli", "Rak", "Lew", "Pan", "Wag", "Sko", "Str", "Koz", "Wod", "Ryb"}
+        For i = 1 To fo.dgvTabela.Rows.Count - 1
+            Dim z0 = Array.IndexOf(znaki, CStr(fo.dgvTabela.Rows(i - 1).Cells(3).Value))
+            Assert.Equal((z0 + 1) Mod 12, Array.IndexOf(znaki, CStr(fo.dgvTabela.Rows(i).Cells(3).Value)))
+            Assert.NotEqual("", CStr(fo.dgvTabela.Rows(i).Cells(4).Value))
+        Next
+    End Sub
 End Class
