@@ -59,12 +59,6 @@ Partial Public Class frmRelokacja
     Inherits System.Windows.Forms.Form
     Friend WithEvents cboMiasta As ComboBox
 End Class
-' issue #10
-Partial Public Class frmLeonowe
-    Inherits System.Windows.Forms.Form
-    Public Sub obliczAspekty()
-    End Sub
-End Class
 ' issue #11
 Partial Public Class frmSzukanie1
     Inherits System.Windows.Forms.Form

@@ -172,6 +172,65 @@ Partial Public Class frmLeonowe
     End Function
 
     ''' <summary>
+    ''' Aspect table of the years yp..yk (frmSzukanie): the moments at which the transiting
+    ''' planet kszu makes an exact aspect (multiples of 30°) to the radix planet lszu
+    ''' (krysztalyPla, sA) or house cusp lszu (krysztalyDom, xA), or enters the sign lszu
+    ''' (krysztalyIng). "R" marks a retrograde transit.
+    ''' </summary>
+    Public Sub obliczAspekty()
+        Dim nazwyAsp() As String = {"koniunkcja", "półsekstyl", "sekstyl", "kwadratura", "trygon", "kwinkunks", "opozycja"}
+        Dim tla() As Color = {Color.FromArgb(255, 255, 128), Color.FromArgb(128, 255, 128), Color.FromArgb(128, 255, 128), Color.FromArgb(255, 128, 128),
+            Color.FromArgb(128, 255, 128), Color.FromArgb(255, 128, 128), Color.FromArgb(255, 128, 128)}
+        Dim ingres As Boolean = horoskop = "krysztalyIng"
+        Dim cel As Double = If(ingres, 30 * (lszu - 1), If(horoskop = "krysztalyDom", xA(lszu), sA(lszu)))
+        Dim krok As Double = If(kszu = 2, 1 / 12, 1)
+        Dim t, tk, x0, x1 As Double
+        Dim ya As Integer = y, ma As Integer = m, da As Integer = d
+        Cursor = Cursors.WaitCursor
+        lblLeonowe.Text = If(ingres, "TABELA INGRESÓW PLANETARNYCH", "TABELA ASPEKTÓW EFEMERYDALNYCH")
+        lblAspekt.Text = Mid(pla, kszu, 1) & If(ingres, "", " - " & Mid(pla, lszu, 1))
+        lblOsoba.Text = If(ingres, "", osoba1 & "  " & osoba2 & "   " & osoba3)
+        lblStrefa.Text = yp.ToString & " - " & yk.ToString & "   czas strefowy " & sc
+        colCzas.HeaderText = "data i czas" : colPozycja.HeaderText = "pozycja planety"
+        colZakres.HeaderText = If(ingres, "znak", "punkt radix i aspekt")
+        dgvTabela.Rows.Clear()
+        y = yp : m = 1 : d = 1 : g = 0 : f = 0 : datajul() : t = jd - Val(sc) / 24
+        y = yk + 1 : datajul() : tk = jd - Val(sc) / 24
+        Do While t < tk
+            For a As Integer = 0 To If(ingres, 0, 11)
+                Dim kat As Double = 30 * a
+                x0 = kat180(polozenie(t) - cel - kat) : x1 = kat180(polozenie(t + krok) - cel - kat)
+                If Math.Sign(x0) <> Math.Sign(x1) And Math.Abs(x1 - x0) < 10 Then
+                    Dim kk As Double = kat
+                    Dim tx As Double = zmiana(t, t + krok, Math.Sign(x0), Function(x) Math.Sign(kat180(polozenie(x) - cel - kk)))
+                    Dim wstecz As Boolean = polozenie(tx) < polozenie(tx - 1 / 24) And Math.Abs(polozenie(tx) - polozenie(tx - 1 / 24)) < 180
+                    Dim nr As Integer = If(a > 6, 12 - a, a)
+                    Dim r As Integer = dgvTabela.Rows.Add((dgvTabela.Rows.Count + 1).ToString, If(ingres, "ingres", nazwyAsp(nr)),
+                        New Date(2000, 1, 1, 12, 0, 0).AddDays(tx - 2451545 + Val(sc) / 24).AddSeconds(30).ToString("dd.MM.yyyy HH:mm"),
+                        If(wstecz, "R ", "") & frmEfemerydy.pozycja(polozenie(tx)),
+                        If(ingres, frmEfemerydy.pozycja(cel + 15).Substring(7), frmEfemerydy.pozycja(cel) & " " & nazwyAsp(nr)))
+                    dgvTabela.Rows(r).Cells(4).Style.BackColor = If(ingres, tla(0), tla(nr))
+                End If
+            Next
+            t = t + krok
+        Loop
+        lp = dgvTabela.Rows.Count
+        wiersznum = lp
+        y = ya : m = ma : d = da
+        Cursor = Cursors.Default
+    End Sub
+
+    ''' <summary>Geocentric longitude of the planet kszu at the UT Julian day t.</summary>
+    Private Function polozenie(ByVal t As Double) As Double
+        jd = t : v = t - 2451545 : tn = v / 36525
+        ipoz = 1 : slonce()
+        If kszu = 2 Then ipoz = 2 : ksiezyc()
+        If kszu > 2 And kszu < 11 And kszu <> 6 Then WczytWspPlanet(CByte(kszu))
+        If kszu = 6 Or kszu > 10 Then obliczPlanetoidy() : s(6) = pa(1) : s(11) = pa(7) : s(12) = pa(6)
+        Return s(kszu) - 360 * Int(s(kszu) / 360)
+    End Function
+
+    ''' <summary>
     ''' Rows of one Moon table for the month m of year y: each row runs from the moment the
     ''' number (lunar day 1, house 2, band 3) changes to the next change.
     ''' </summary>

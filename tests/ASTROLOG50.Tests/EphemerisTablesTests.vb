@@ -175,4 +175,24 @@ Public Class EphemerisTablesTests
             Assert.NotEqual("", CStr(fo.dgvTabela.Rows(i).Cells(4).Value))
         Next
     End Sub
+
+    <Fact>
+    Public Sub TabelaIngresow()
+        Warszawa(2023, 1, 1)
+        horoskop = "krysztalyIng" : lw = "t" : sc = "0" : kszu = 11 : lszu = 11 : yp = 2023 : yk = 2024
+        Dim fo As New frmLeonowe()
+        fo.obliczAspekty()
+        ' Pluto crossed into Aquarius on 23 March 2023, back on 11 June 2023, again on 21 January
+        ' 2024, back on 1 September 2024 and for good on 19 November 2024 (near its stations
+        ' Pluto moves a few arc seconds a day, so a day either way).
+        Dim daty = fo.dgvTabela.Rows.Cast(Of DataGridViewRow)().Select(Function(r) Date.ParseExact(CStr(r.Cells(2).Value), "dd.MM.yyyy HH:mm", Nothing)).ToArray()
+        Dim znane() As Date = {#3/23/2023 12:00#, #6/11/2023 12:00#, #1/21/2024 12:00#, #9/1/2024 12:00#, #11/19/2024 12:00#}
+        Assert.Equal(5, daty.Length)
+        For i = 0 To 4
+            Assert.InRange((daty(i) - znane(i)).TotalDays, -1.6, 1.6)
+        Next
+        Assert.StartsWith("R ", CStr(fo.dgvTabela.Rows(1).Cells(3).Value))
+        Assert.DoesNotContain("R", CStr(fo.dgvTabela.Rows(2).Cells(3).Value))
+        Assert.Equal(5, lp)
+    End Sub
 End Class
