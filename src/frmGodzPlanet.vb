@@ -51,8 +51,8 @@ Partial Public Class frmGodzPlanet
             dgvTabela.Rows.Add()
             dgvTabela.Rows(r + 1).Cells(0).Value = String.Format("    {0:00}:{1:00}", gz, fz)
             For k As Integer = 1 To 12
-                dgvTabela.Rows(r).Cells(k).Value = Mid(pg, wladca(3 * dt + k), 1)
-                dgvTabela.Rows(r + 1).Cells(k).Value = Mid(pg, wladca(12 + 3 * dt + k), 1)
+                dgvTabela.Rows(r).Cells(k).Value = Mid(pla, wladca(3 * dt + k), 1)
+                dgvTabela.Rows(r + 1).Cells(k).Value = Mid(pla, wladca(12 + 3 * dt + k), 1)
             Next
             dgvTabela.Rows(r).DefaultCellStyle.BackColor = Color.FromArgb(255, 255, 128)
             dgvTabela.Rows(r + 1).DefaultCellStyle.BackColor = Color.FromArgb(192, 192, 255)
@@ -63,9 +63,13 @@ Partial Public Class frmGodzPlanet
         Cursor = Cursors.Default
     End Sub
 
-    ''' <summary>Number 1..7 of the ruler of hour st, as godzpl in Proced.godzplan.</summary>
+    ''' <summary>
+    ''' The ruler of hour st: godzpl 1..7 of Proced.godzplan (Sun, Venus, Mercury, Moon, Saturn,
+    ''' Jupiter, Mars) as its number in pla.
+    ''' </summary>
     Private Function wladca(ByVal st As Integer) As Integer
+        Dim numery() As Integer = {1, 4, 3, 2, 8, 7, 5}
         st = st - 7 * Int(st / 7)
-        Return If(st = 0, 7, st)
+        Return numery(If(st = 0, 7, st) - 1)
     End Function
 End Class

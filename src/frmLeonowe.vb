@@ -17,8 +17,6 @@ Partial Public Class frmLeonowe
         Else
             Me.BackColor = Color.FromArgb(16, 16, 32)
         End If
-        dgvNakshatry.Visible = horoskop = "nakshatry"
-        dgvTabela.Visible = Not dgvNakshatry.Visible
         ' Lunar days, houses and bands are computed here; void Moon, nakshatras and aspect tables
         ' after the fade-in (frmAstrolog.Timer1_Tick), or here for a copy.
         If horoskop = "Leondoby" Then obliczDoby()
@@ -71,6 +69,7 @@ Partial Public Class frmLeonowe
         If ayan = Nothing Then ayan = "L"
         okres(If(ksiezycowe, 1, 12), jd0, jd1)
         dgvNakshatry.Rows.Clear()
+        dgvNakshatry.Visible = True : dgvTabela.Visible = False
         ' The sidereal longitude in padas of 3°20': four to a nakshatra, nine to a sign of the
         ' navamsa.
         t0 = jd0 : k0 = pada(t0, ksiezycowe)
@@ -88,6 +87,7 @@ Partial Public Class frmLeonowe
             t0 = t1 : k0 = k1
         Loop
         wiersznum = dgvNakshatry.Rows.Count
+        lblAyanamsa.Text = "ayanamsa " & frmEfemerydy.pozycja(aya, False)
         lp = wiersznum
     End Sub
 
@@ -107,6 +107,7 @@ Partial Public Class frmLeonowe
         colPozycja.HeaderText = "znak Zodiaku" : colZakres.HeaderText = "ostatni aspekt" : colCharakter.HeaderText = ""
         okres(1, jd0, jd1)
         dgvTabela.Rows.Clear()
+        dgvTabela.Visible = True : dgvNakshatry.Visible = False
         t = jd0 - 3
         Do While t < jd1
             ' The next sign ingress of the Moon.
@@ -194,6 +195,7 @@ Partial Public Class frmLeonowe
         colCzas.HeaderText = "data i czas" : colPozycja.HeaderText = "pozycja planety"
         colZakres.HeaderText = If(ingres, "znak", "punkt radix i aspekt")
         dgvTabela.Rows.Clear()
+        dgvTabela.Visible = True : dgvNakshatry.Visible = False
         y = yp : m = 1 : d = 1 : g = 0 : f = 0 : datajul() : t = jd - Val(sc) / 24
         y = yk + 1 : datajul() : tk = jd - Val(sc) / 24
         Do While t < tk
@@ -238,6 +240,7 @@ Partial Public Class frmLeonowe
         Dim jd0, jd1, t0, t1, tp As Double, k0, k1 As Integer
         okres(1, jd0, jd1)
         dgvTabela.Rows.Clear()
+        dgvTabela.Visible = True : dgvNakshatry.Visible = False
         ' The lunar day count needs the new Moon before the month.
         tp = If(rodzaj = 1, jd0 - 31, jd0)
         t0 = tp : k0 = numer(t0, rodzaj, 0)
@@ -318,7 +321,7 @@ Partial Public Class frmLeonowe
             Return If(el < 180, 14, 15)
         End If
         ' A new Moon within the last half hour starts day 1; a moonrise in it adds a day.
-        Dim elp As Double = ks - slonce1(t - 1 / 48) : elp = elp - 360 * Int(elp / 360)
+        Dim elp As Double = ksiezyc1(t - 1 / 48) - slonce1(t - 1 / 48) : elp = elp - 360 * Int(elp / 360)
         ksiezyc1(t)
         If elp > 300 And el < 60 Then Return 1
         If poprzedni > 0 And wysokoscKsiezyca(t - 1 / 48) < 0.125 And wysokoscKsiezyca(t) >= 0.125 Then Return poprzedni + 1

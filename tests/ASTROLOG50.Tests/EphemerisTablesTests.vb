@@ -10,6 +10,28 @@ Public Class EphemerisTablesTests
         Return CType(formy.GetType().GetProperty(GetType(T).Name).GetValue(formy), T)
     End Function
 
+    ' The planetary series that Roboczy.porownaj reads at the start from beside the program; the
+    ' test host starts elsewhere, so they come from src/Data.
+    Private Shared wczytane As Boolean
+    Private Shared Sub Tablice()
+        If wczytane Then Exit Sub
+        Dim dane As String = IO.Path.GetFullPath(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../../src/Data/vsop87d.txt"))
+        Dim i, j As Short, nr As Integer = FreeFile()
+        WczytajPetle()
+        FileOpen(nr, dane, OpenMode.Input, OpenAccess.Read, OpenShare.Shared)
+        Do While Not EOF(nr)
+            Input(nr, i) : Input(nr, j)
+            Input(nr, tabplan1(i, j)) : Input(nr, tabplan2(i, j)) : Input(nr, tabplan3(i, j))
+        Loop
+        FileClose(nr)
+        FileOpen(nr, dane.Replace("vsop87d", "ksiezyc"), OpenMode.Input, OpenAccess.Read, OpenShare.Shared)
+        For i = 1 To 180
+            Input(nr, tabksie1(i)) : Input(nr, tabksie2(i)) : Input(nr, tabksie3(i)) : Input(nr, tabksie4(i)) : Input(nr, tabksie5(i))
+        Next i
+        FileClose(nr)
+        wczytane = True
+    End Sub
+
     Private Shared Sub Warszawa(ByVal rok As Integer, ByVal miesiac As Integer, ByVal dzien As Integer)
         q = Math.PI / 180 : pi = Math.PI : pi2 = 2 * Math.PI
         ng = String.Concat(Enumerable.Range(0, 100).Select(Function(i) i.ToString("00")))
@@ -35,6 +57,10 @@ Public Class EphemerisTablesTests
         Assert.Equal(Color.FromArgb(225, 142, 74), fo.dgvTabela.Rows(0).DefaultCellStyle.BackColor)
         Assert.Equal("całkowite", fo.colZac3.HeaderText)
         Assert.Equal(lpzac, fo.dgvTabela.Rows.Count)
+        ' Kontynuacja: the next 20 years from 1 January.
+        y = yk + 1 : m = 1 : d = 1
+        fo.obliczZacmienia()
+        Assert.EndsWith("2045", CStr(fo.dgvTabela.Rows(0).Cells(1).Value))
         fo.Close()
     End Sub
 
@@ -103,18 +129,18 @@ Public Class EphemerisTablesTests
     Public Sub GodzinyPlanetarne()
         Warszawa(2025, 1, 1)
         horoskop = "godzinaplanetarna" : sc = "1"
-        pg = "ABCDEFG"
+        pla = "ABCDEFGHIJKLMNO"
         Dim fo As New frmGodzPlanet()
         fo.obliczGodziny()
         ' A day row and a night row for each of the 31 days.
         Assert.Equal(62, fo.dgvTabela.Rows.Count)
-        ' 1 January 2025 is a Wednesday: its first hour is Mercury's (3rd in pg), and the night
-        ' opens with the Sun's.
+        ' 1 January 2025 is a Wednesday: its first hour is Mercury's (3rd in pla), the next the
+        ' Moon's, and the night opens with the Sun's.
         Assert.Equal("C", fo.dgvTabela.Rows(0).Cells(1).Value)
-        Assert.Equal("D", fo.dgvTabela.Rows(0).Cells(2).Value)
+        Assert.Equal("B", fo.dgvTabela.Rows(0).Cells(2).Value)
         Assert.Equal("A", fo.dgvTabela.Rows(1).Cells(1).Value)
-        ' Thursday 2 January opens with Jupiter (6th).
-        Assert.Equal("F", fo.dgvTabela.Rows(2).Cells(1).Value)
+        ' Thursday 2 January opens with Jupiter (7th).
+        Assert.Equal("G", fo.dgvTabela.Rows(2).Cells(1).Value)
     End Sub
 
     <Fact>
@@ -194,5 +220,26 @@ Public Class EphemerisTablesTests
         Assert.StartsWith("R ", CStr(fo.dgvTabela.Rows(1).Cells(3).Value))
         Assert.DoesNotContain("R", CStr(fo.dgvTabela.Rows(2).Cells(3).Value))
         Assert.Equal(5, lp)
+    End Sub
+
+    <Fact>
+    Public Sub DobyIDomyKsiezycowe()
+        Tablice()
+        Warszawa(2025, 3, 1)
+        horoskop = "Leondoby" : bw = "Leonowe" : sc = "1"
+        Dim fo As New frmLeonowe()
+        fo.obliczDoby()
+        ' The new Moon of 29 March 2025, 10:58 UT, starts lunar day 1; each moonrise the next.
+        Dim doba1 = fo.dgvTabela.Rows.Cast(Of DataGridViewRow)().Last(Function(r) CStr(r.Cells(1).Value) = "1")
+        Assert.InRange(TimeSpan.Parse(CStr(doba1.Cells(2).Value).Substring(6, 5)).TotalMinutes, 11 * 60 + 48, 12 * 60 + 8)
+        Assert.StartsWith("29.03", CStr(doba1.Cells(2).Value))
+        Assert.Equal("2", CStr(fo.dgvTabela.Rows(doba1.Index + 1).Cells(1).Value))
+        ' Lunar houses: the 15th opens at the full Moon of 14 March 2025, 06:55 UT.
+        horoskop = "Leondomy"
+        fo.obliczDomy()
+        Dim dom15 = fo.dgvTabela.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells(1).Value) = "15")
+        Assert.InRange(TimeSpan.Parse(CStr(dom15.Cells(2).Value).Substring(6, 5)).TotalMinutes, 7 * 60 + 45, 8 * 60 + 5)
+        Assert.StartsWith("14.03", CStr(dom15.Cells(2).Value))
+        Assert.Equal("ubywający", dom15.Cells(5).Value)
     End Sub
 End Class
