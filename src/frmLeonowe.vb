@@ -17,8 +17,6 @@ Partial Public Class frmLeonowe
         Else
             Me.BackColor = Color.FromArgb(16, 16, 32)
         End If
-        dgvNakshatry.Visible = horoskop = "nakshatry"
-        dgvTabela.Visible = Not dgvNakshatry.Visible
         ' Lunar days, houses and bands are computed here; void Moon, nakshatras and aspect tables
         ' after the fade-in (frmAstrolog.Timer1_Tick), or here for a copy.
         If horoskop = "Leondoby" Then obliczDoby()
@@ -71,6 +69,7 @@ Partial Public Class frmLeonowe
         If ayan = Nothing Then ayan = "L"
         okres(If(ksiezycowe, 1, 12), jd0, jd1)
         dgvNakshatry.Rows.Clear()
+        dgvNakshatry.Visible = True : dgvTabela.Visible = False
         ' The sidereal longitude in padas of 3°20': four to a nakshatra, nine to a sign of the
         ' navamsa.
         t0 = jd0 : k0 = pada(t0, ksiezycowe)
@@ -88,8 +87,150 @@ Partial Public Class frmLeonowe
             t0 = t1 : k0 = k1
         Loop
         wiersznum = dgvNakshatry.Rows.Count
+        lblAyanamsa.Text = "ayanamsa " & frmEfemerydy.pozycja(aya, False)
         lp = wiersznum
     End Sub
+
+    ''' <summary>
+    ''' Void-of-course Moon of the month m of year y (horoskop "pusty", bw "jałowy"): from the
+    ''' last exact major aspect of the Moon to the Sun or a planet up to its entry into the next
+    ''' sign, as badajJałowy prints it.
+    ''' </summary>
+    Public Sub obliczJałowy()
+        Dim nazwyAsp() As String = {"koniunkcja", "sekstyl", "kwadratura", "trygon", "opozycja", "trygon", "kwadratura", "sekstyl"}
+        Dim katy() As Integer = {0, 60, 90, 120, 180, 240, 270, 300}
+        Dim planety() As Integer = {1, 3, 4, 5, 7, 8, 9, 10, 11}
+        Dim nazwyPla() As String = {"Słońce", "", "Merkury", "Wenus", "Mars", "", "Jowisz", "Saturn", "Uran", "Neptun", "Pluton"}
+        Dim jd0, jd1, t, ti, ta As Double, znak As Integer, ostatni As String
+        lblLeonowe.Text = "JAŁOWY BIEG KSIĘŻYCA"
+        colLeon.HeaderText = "okres biegu jałowego" : colCzas.HeaderText = "czas trwania"
+        colPozycja.HeaderText = "znak Zodiaku" : colZakres.HeaderText = "ostatni aspekt" : colCharakter.HeaderText = ""
+        okres(1, jd0, jd1)
+        dgvTabela.Rows.Clear()
+        dgvTabela.Visible = True : dgvNakshatry.Visible = False
+        t = jd0 - 3
+        Do While t < jd1
+            ' The next sign ingress of the Moon.
+            znak = CInt(Int(ksiezyc1(t) / 30))
+            ti = t
+            Do While CInt(Int(ksiezyc1(ti) / 30)) = znak
+                ti = ti + 1 / 24
+            Loop
+            ti = zmiana(ti - 1 / 24, ti, znak, Function(x) CInt(Int(ksiezyc1(x) / 30)))
+            ' Back from the ingress, hour by hour, to the last exact aspect.
+            ta = 0 : ostatni = ""
+            For krok As Integer = 1 To 72
+                Dim tb As Double = ti - krok / 24
+                Dim r0() As Double = roznice(tb, planety), r1() As Double = roznice(tb + 1 / 24, planety)
+                For i As Integer = 0 To planety.Length - 1
+                    For a As Integer = 0 To katy.Length - 1
+                        Dim x0 As Double = r0(i) - katy(a), x1 As Double = r1(i) - katy(a)
+                        x0 = x0 - 360 * Math.Round(x0 / 360) : x1 = x1 - 360 * Math.Round(x1 / 360)
+                        If x0 < 0 And x1 >= 0 And x1 - x0 < 10 Then
+                            Dim i0 As Integer = i, a0 As Integer = a
+                            Dim tx As Double = zmiana(tb, tb + 1 / 24, 0, Function(x) If(kat180(roznice(x, planety)(i0) - katy(a0)) < 0, 0, 1))
+                            If tx > ta Then ta = tx : ostatni = nazwyAsp(a) & " " & nazwyPla(planety(i) - 1)
+                        End If
+                    Next
+                Next
+                If ta > 0 Then Exit For
+            Next
+            If ta = 0 Then ta = ti
+            If ti > jd0 And ta < jd1 Then
+                Dim r As Integer = dgvTabela.Rows.Add((dgvTabela.Rows.Count + 1).ToString, czas(ta) & "  -  " & czas(ti),
+                    trwanie(ti - ta), frmEfemerydy.pozycja(30 * znak + 15).Substring(7), ostatni)
+                dgvTabela.Rows(r).DefaultCellStyle.BackColor = If(ti - ta > 0.5, Color.FromArgb(255, 128, 128), Color.FromArgb(255, 255, 128))
+            End If
+            t = ti + 1 / 1440
+        Loop
+        lp = dgvTabela.Rows.Count
+        wiersznum = lp
+    End Sub
+
+    ''' <summary>Length of a period of dni days in hours and minutes, e.g. 52:42.</summary>
+    Private Shared Function trwanie(ByVal dni As Double) As String
+        Dim mn As Long = CLng(Int(dni * 1440 + 0.5))
+        Return String.Format("{0}:{1:00}", mn \ 60, mn Mod 60)
+    End Function
+
+    Private Shared Function kat180(ByVal x As Double) As Double
+        Return x - 360 * Math.Round(x / 360)
+    End Function
+
+    ''' <summary>The Moon's distance in longitude from each of the planets at t, 0..360.</summary>
+    Private Function roznice(ByVal t As Double, ByVal planety() As Integer) As Double()
+        Dim wynik(planety.Length - 1) As Double
+        Dim ks As Double = ksiezyc1(t)
+        jd = t : v = t - 2451545 : tn = v / 36525
+        ipoz = 1 : slonce()
+        For i As Integer = 0 To planety.Length - 1
+            Dim nr As Integer = planety(i)
+            If nr > 2 And nr < 11 Then WczytWspPlanet(CByte(nr))
+            If nr = 11 Then obliczPlanetoidy() : s(11) = pa(7)
+            wynik(i) = ks - s(nr) : wynik(i) = wynik(i) - 360 * Int(wynik(i) / 360)
+        Next
+        Return wynik
+    End Function
+
+    ''' <summary>
+    ''' Aspect table of the years yp..yk (frmSzukanie): the moments at which the transiting
+    ''' planet kszu makes an exact aspect (multiples of 30°) to the radix planet lszu
+    ''' (krysztalyPla, sA) or house cusp lszu (krysztalyDom, xA), or enters the sign lszu
+    ''' (krysztalyIng). "R" marks a retrograde transit.
+    ''' </summary>
+    Public Sub obliczAspekty()
+        Dim nazwyAsp() As String = {"koniunkcja", "półsekstyl", "sekstyl", "kwadratura", "trygon", "kwinkunks", "opozycja"}
+        Dim tla() As Color = {Color.FromArgb(255, 255, 128), Color.FromArgb(128, 255, 128), Color.FromArgb(128, 255, 128), Color.FromArgb(255, 128, 128),
+            Color.FromArgb(128, 255, 128), Color.FromArgb(255, 128, 128), Color.FromArgb(255, 128, 128)}
+        Dim ingres As Boolean = horoskop = "krysztalyIng"
+        Dim cel As Double = If(ingres, 30 * (lszu - 1), If(horoskop = "krysztalyDom", xA(lszu), sA(lszu)))
+        Dim krok As Double = If(kszu = 2, 1 / 12, 1)
+        Dim t, tk, x0, x1 As Double
+        Dim ya As Integer = y, ma As Integer = m, da As Integer = d
+        Cursor = Cursors.WaitCursor
+        lblLeonowe.Text = If(ingres, "TABELA INGRESÓW PLANETARNYCH", "TABELA ASPEKTÓW EFEMERYDALNYCH")
+        lblAspekt.Text = Mid(pla, kszu, 1) & If(ingres, "", " - " & Mid(pla, lszu, 1))
+        lblOsoba.Text = If(ingres, "", osoba1 & "  " & osoba2 & "   " & osoba3)
+        lblStrefa.Text = yp.ToString & " - " & yk.ToString & "   czas strefowy " & sc
+        colCzas.HeaderText = "data i czas" : colPozycja.HeaderText = "pozycja planety"
+        colZakres.HeaderText = If(ingres, "znak", "punkt radix i aspekt")
+        dgvTabela.Rows.Clear()
+        dgvTabela.Visible = True : dgvNakshatry.Visible = False
+        y = yp : m = 1 : d = 1 : g = 0 : f = 0 : datajul() : t = jd - Val(sc) / 24
+        y = yk + 1 : datajul() : tk = jd - Val(sc) / 24
+        Do While t < tk
+            For a As Integer = 0 To If(ingres, 0, 11)
+                Dim kat As Double = 30 * a
+                x0 = kat180(polozenie(t) - cel - kat) : x1 = kat180(polozenie(t + krok) - cel - kat)
+                If Math.Sign(x0) <> Math.Sign(x1) And Math.Abs(x1 - x0) < 10 Then
+                    Dim kk As Double = kat
+                    Dim tx As Double = zmiana(t, t + krok, Math.Sign(x0), Function(x) Math.Sign(kat180(polozenie(x) - cel - kk)))
+                    Dim wstecz As Boolean = polozenie(tx) < polozenie(tx - 1 / 24) And Math.Abs(polozenie(tx) - polozenie(tx - 1 / 24)) < 180
+                    Dim nr As Integer = If(a > 6, 12 - a, a)
+                    Dim r As Integer = dgvTabela.Rows.Add((dgvTabela.Rows.Count + 1).ToString, If(ingres, "ingres", nazwyAsp(nr)),
+                        New Date(2000, 1, 1, 12, 0, 0).AddDays(tx - 2451545 + Val(sc) / 24).AddSeconds(30).ToString("dd.MM.yyyy HH:mm"),
+                        If(wstecz, "R ", "") & frmEfemerydy.pozycja(polozenie(tx)),
+                        If(ingres, frmEfemerydy.pozycja(cel + 15).Substring(7), frmEfemerydy.pozycja(cel) & " " & nazwyAsp(nr)))
+                    dgvTabela.Rows(r).Cells(4).Style.BackColor = If(ingres, tla(0), tla(nr))
+                End If
+            Next
+            t = t + krok
+        Loop
+        lp = dgvTabela.Rows.Count
+        wiersznum = lp
+        y = ya : m = ma : d = da
+        Cursor = Cursors.Default
+    End Sub
+
+    ''' <summary>Geocentric longitude of the planet kszu at the UT Julian day t.</summary>
+    Private Function polozenie(ByVal t As Double) As Double
+        jd = t : v = t - 2451545 : tn = v / 36525
+        ipoz = 1 : slonce()
+        If kszu = 2 Then ipoz = 2 : ksiezyc()
+        If kszu > 2 And kszu < 11 And kszu <> 6 Then WczytWspPlanet(CByte(kszu))
+        If kszu = 6 Or kszu > 10 Then obliczPlanetoidy() : s(6) = pa(1) : s(11) = pa(7) : s(12) = pa(6)
+        Return s(kszu) - 360 * Int(s(kszu) / 360)
+    End Function
 
     ''' <summary>
     ''' Rows of one Moon table for the month m of year y: each row runs from the moment the
@@ -99,6 +240,7 @@ Partial Public Class frmLeonowe
         Dim jd0, jd1, t0, t1, tp As Double, k0, k1 As Integer
         okres(1, jd0, jd1)
         dgvTabela.Rows.Clear()
+        dgvTabela.Visible = True : dgvNakshatry.Visible = False
         ' The lunar day count needs the new Moon before the month.
         tp = If(rodzaj = 1, jd0 - 31, jd0)
         t0 = tp : k0 = numer(t0, rodzaj, 0)
@@ -117,7 +259,7 @@ Partial Public Class frmLeonowe
                 Dim r As Integer = dgvTabela.Rows.Add((dgvTabela.Rows.Count + 1).ToString, If(k0 > 0, k0.ToString, ""),
                     czas(Math.Max(t0, jd0)) & " - " & czas(t1), frmEfemerydy.pozycja(s0) & " - " & frmEfemerydy.pozycja(s1),
                     If(rodzaj = 3, frmEfemerydy.pozycja(pasmo(k0 - 1), False) & " - " & frmEfemerydy.pozycja(pasmo(k0), False),
-                       frmEfemerydy.godziny(24 * (t1 - Math.Max(t0, jd0))).Substring(0, 5).Replace("h", ":")),
+                       trwanie(t1 - Math.Max(t0, jd0))),
                     If(rodzaj = 2, If(k0 < 15, "przybywający", "ubywający"), ""))
                 dgvTabela.Rows(r).DefaultCellStyle.BackColor = If(k0 Mod 2 = 0, Color.FromArgb(255, 255, 128), Color.FromArgb(128, 255, 128))
             End If
@@ -179,7 +321,7 @@ Partial Public Class frmLeonowe
             Return If(el < 180, 14, 15)
         End If
         ' A new Moon within the last half hour starts day 1; a moonrise in it adds a day.
-        Dim elp As Double = ks - slonce1(t - 1 / 48) : elp = elp - 360 * Int(elp / 360)
+        Dim elp As Double = ksiezyc1(t - 1 / 48) - slonce1(t - 1 / 48) : elp = elp - 360 * Int(elp / 360)
         ksiezyc1(t)
         If elp > 300 And el < 60 Then Return 1
         If poprzedni > 0 And wysokoscKsiezyca(t - 1 / 48) < 0.125 And wysokoscKsiezyca(t) >= 0.125 Then Return poprzedni + 1
