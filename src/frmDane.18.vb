@@ -1,7 +1,6 @@
 Partial Friend Class frmDane
     Inherits System.Windows.Forms.Form
 
-    ' True until wczytajDaneLocal has stored the design layout in the karta arrays.
     Dim blokuj As Boolean = True
     Dim wejscie As Boolean ' zabezpieczenie pętli Resize przed rekurencyjnym powtarzaniem
     ''' <summary>

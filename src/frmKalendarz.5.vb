@@ -1,8 +1,8 @@
 Partial Public Class frmKalendarz
     Inherits System.Windows.Forms.Form
 
-    Dim tabWZK(,) As Integer, sckal As String, blokuj As Boolean, skalaFormy As Boolean
-    Dim kartaL() As Integer, kartaW() As Integer, kartaT() As Integer, kartaH() As Integer, kartaF() As Single
+    Dim tabWZK(31, 4) As Integer, sckal As String, blokuj As Boolean = True, skalaFormy As Boolean
+    Dim kartaL(6) As Integer, kartaW(6) As Integer, kartaT(6) As Integer, kartaH(6) As Integer, kartaF(6) As Single
 
     Friend WithEvents picLogo As PictureBox
     Friend WithEvents lblCopy As Label
@@ -145,7 +145,7 @@ Partial Public Class frmKalendarz
         End If
     End Sub
 
-    Private Sub frmKalendarz_Activated(sender As Object, e As EventArgs)
+    Private Sub frmKalendarz_Activated(sender As Object, e As EventArgs) Handles Me.Activated
         Me.Left = 0
         Me.Top = 0
         forma = "Kalendarz"
@@ -170,7 +170,7 @@ Partial Public Class frmKalendarz
         End If
     End Sub
 
-    Private Sub frmKalendarz_Load(sender As Object, e As EventArgs)
+    Private Sub frmKalendarz_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.MdiParent = frmAstrolog
         forma = "Kalendarz"
         skalaFormy = lupka

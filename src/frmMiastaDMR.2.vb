@@ -11,13 +11,13 @@ Partial Public Class frmMiastaDMR
     Dim sform As Integer    'poprzednia wartość sekund czasu
     Dim scform As String    'poprzednia strefa czasowa
     Dim blokujdate As Boolean
-    Dim blokuj As Boolean
+    Dim blokuj As Boolean = True
     ''' <summary>
-    ''' Slots run from 0 to 44: 0-4 come from h1, 5-13 from h2 and 14-44 from h3. Each array needs
-    ''' at least 45 elements before the first capture.
+    ''' Slots run from 0 to 44: 0-4 come from h1, 5-13 from h2 and 14-44 from h3. Each array holds
+    ''' these 45 slots.
     ''' </summary>
-    Dim kartaL(), kartaW(), kartaT(), kartaH() As Integer
-    Dim kartaF() As Single
+    Dim kartaL(44), kartaW(44), kartaT(44), kartaH(44) As Integer
+    Dim kartaF(44) As Single
     Dim skalaFormy As Boolean
 
     Public WithEvents fraMiasto As System.Windows.Forms.GroupBox
@@ -79,7 +79,7 @@ Partial Public Class frmMiastaDMR
         End If
     End Sub
 
-    Private Sub frmMiastaDMR_Activated(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub frmMiastaDMR_Activated(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Activated
         Me.Left = 0 : Me.Top = 0
         Deklar.forma = "MiastaDMR"
         ' Without lupka the main window is forced to 1010 x 710, which makes both factors exactly
@@ -152,7 +152,7 @@ Partial Public Class frmMiastaDMR
         lblCzas.Text = "czas rzeczywisty"
     End Sub
 
-    Private Sub frmMiastaDMR_ChangeUICues(ByVal sender As Object, ByVal e As UICuesEventArgs)
+    Private Sub frmMiastaDMR_ChangeUICues(ByVal sender As Object, ByVal e As UICuesEventArgs) Handles Me.ChangeUICues
         ' The tests are exact. Changed is the focus and keyboard cues together, so a keyboard-only
         ' change leaves blokTab as it is.
         If e.Changed = UICues.ChangeFocus And Visible = True Then
@@ -162,7 +162,7 @@ Partial Public Class frmMiastaDMR
         End If
     End Sub
 
-    Public Sub frmMiastaDMR_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Public Sub frmMiastaDMR_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.MdiParent = frmAstrolog
         Deklar.forma = "MiastaDMR"
         skalaFormy = Deklar.lupka
@@ -244,7 +244,7 @@ Partial Public Class frmMiastaDMR
         wczytajMiastaLocal()
     End Sub
 
-    Private Sub cmdMiasto_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdMiasto_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdNoweMiasto.Click
         nom = 0
         Deklar.nowemiasto = True    'nie znajduje na liście miasta
         schowajMiasto()
@@ -257,7 +257,7 @@ Partial Public Class frmMiastaDMR
         txtMiasto.Enabled = True : txtMiasto.Focus() : nom = 0 : Deklar.spis2 = ""
     End Sub
 
-    Private Sub optPolskie_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub optPolskie_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optPolskie.CheckedChanged
         schowajMiasto()
         ' FromOle(&H8000000F) is the system button-face colour, which returns the unselected
         ' option to the default look.
@@ -266,7 +266,7 @@ Partial Public Class frmMiastaDMR
         txtMiasto.Focus()
     End Sub
 
-    Private Sub optZagraniczne_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub optZagraniczne_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optZagraniczne.CheckedChanged
         schowajMiasto()
         txtMiasto.Focus()
     End Sub

@@ -1,3 +1,4 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmMiastaDMR
     Inherits System.Windows.Forms.Form
 
@@ -848,4 +849,5 @@ Partial Class frmMiastaDMR
 
     End Sub
 
+    Friend WithEvents TextBox3 As System.Windows.Forms.TextBox
 End Class
