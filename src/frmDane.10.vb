@@ -501,7 +501,7 @@ Err_cboMiasta_Click:
             matka = "dane"
 
             ' chkSort decides whether the sorted list is loaded.
-            If Not chkSort.Checked Then
+            If chkSort.Checked Then
                 WczytSpisOsob()
 
             Else

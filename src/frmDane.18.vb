@@ -326,13 +326,13 @@ Partial Friend Class frmDane
             ' The list is rebuilt only when osobyWczyt is 1; otherwise only the caption changes.
             If osobyWczyt = 1 Then
                 cboOsoby.Items.Clear()
-                Call wczytSpisOsobSort()
+                Call WczytSpisOsob()
             End If
         Else
             chkSort.Text = "sortuj spis wg nazwisk"
             If osobyWczyt = 1 Then
                 cboOsoby.Items.Clear()
-                Call WczytSpisOsob()
+                Call wczytSpisOsobSort()
             End If
         End If
         blokSort = False
