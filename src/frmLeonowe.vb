@@ -205,7 +205,7 @@ Partial Public Class frmLeonowe
                 If Math.Sign(x0) <> Math.Sign(x1) And Math.Abs(x1 - x0) < 10 Then
                     Dim kk As Double = kat
                     Dim tx As Double = zmiana(t, t + krok, Math.Sign(x0), Function(x) Math.Sign(kat180(polozenie(x) - cel - kk)))
-                    Dim wstecz As Boolean = polozenie(tx) < polozenie(tx - 1 / 24) And Math.Abs(polozenie(tx) - polozenie(tx - 1 / 24)) < 180
+                    Dim wstecz As Boolean = kat180(polozenie(tx) - polozenie(tx - 1 / 24)) < 0
                     Dim nr As Integer = If(a > 6, 12 - a, a)
                     Dim r As Integer = dgvTabela.Rows.Add((dgvTabela.Rows.Count + 1).ToString, If(ingres, "ingres", nazwyAsp(nr)),
                         New Date(2000, 1, 1, 12, 0, 0).AddDays(tx - 2451545 + Val(sc) / 24).AddSeconds(30).ToString("dd.MM.yyyy HH:mm"),

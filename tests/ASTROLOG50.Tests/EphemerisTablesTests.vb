@@ -220,6 +220,13 @@ Public Class EphemerisTablesTests
         Assert.StartsWith("R ", CStr(fo.dgvTabela.Rows(1).Cells(3).Value))
         Assert.DoesNotContain("R", CStr(fo.dgvTabela.Rows(2).Cells(3).Value))
         Assert.Equal(5, lp)
+        ' Saturn entered Aries on 25 May 2025, 03:35 UT, went back across 0° on 1 September.
+        Tablice()
+        kszu = 8 : lszu = 1 : yp = 2025 : yk = 2025
+        fo.obliczAspekty()
+        Assert.StartsWith("25.05.2025 03:", CStr(fo.dgvTabela.Rows(0).Cells(2).Value))
+        Assert.StartsWith("01.09.2025", CStr(fo.dgvTabela.Rows(1).Cells(2).Value))
+        Assert.StartsWith("R ", CStr(fo.dgvTabela.Rows(1).Cells(3).Value))
     End Sub
 
     <Fact>
