@@ -20,45 +20,6 @@ Partial Module Proced
     Public Sub drukSpisu(ByVal graph As Graphics)
     End Sub
 End Module
-' issue #5
-Partial Class frmKalendarz
-    Private tabPer(4, 3) As Byte
-    Private Sub ObliczOrbite()
-    End Sub
-    Private Sub obliczKulminacje()
-    End Sub
-    Private Sub biodynamika()
-    End Sub
-End Class
-' issue #9
-Partial Public Class frmMiastaMR
-    Inherits System.Windows.Forms.Form
-    Friend WithEvents cboMiasta As ComboBox
-    Friend WithEvents cmdOK As Button
-End Class
-' issue #9
-Partial Public Class frmMR
-    Inherits System.Windows.Forms.Form
-End Class
-' issue #9
-Partial Public Class frmDMR
-    Inherits System.Windows.Forms.Form
-End Class
-' issue #9
-Partial Public Class frmDMRP
-    Inherits System.Windows.Forms.Form
-End Class
-' issue #9
-Partial Public Class frmMiasta
-    Inherits System.Windows.Forms.Form
-    Friend WithEvents cboMiasta As ComboBox
-    Friend WithEvents cmdOK As Button
-End Class
-' issue #9
-Partial Public Class frmRelokacja
-    Inherits System.Windows.Forms.Form
-    Friend WithEvents cboMiasta As ComboBox
-End Class
 ' issue #11
 Partial Public Class frmSzukanie1
     Inherits System.Windows.Forms.Form
