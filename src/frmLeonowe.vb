@@ -105,6 +105,7 @@ Partial Public Class frmLeonowe
         lblLeonowe.Text = "JAŁOWY BIEG KSIĘŻYCA"
         colLeon.HeaderText = "okres biegu jałowego" : colCzas.HeaderText = "czas trwania"
         colPozycja.HeaderText = "znak Zodiaku" : colZakres.HeaderText = "ostatni aspekt" : colCharakter.HeaderText = ""
+        colLeon.Width = 250 : colCzas.Width = 100
         okres(1, jd0, jd1)
         dgvTabela.Rows.Clear()
         dgvTabela.Visible = True : dgvNakshatry.Visible = False
@@ -238,6 +239,7 @@ Partial Public Class frmLeonowe
     ''' </summary>
     Private Sub tabela(ByVal rodzaj As Integer)
         Dim jd0, jd1, t0, t1, tp As Double, k0, k1 As Integer
+        colLeon.Width = 60 : colCzas.Width = 250
         okres(1, jd0, jd1)
         dgvTabela.Rows.Clear()
         dgvTabela.Visible = True : dgvNakshatry.Visible = False
