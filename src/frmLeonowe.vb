@@ -105,6 +105,7 @@ Partial Public Class frmLeonowe
         lblLeonowe.Text = "JAŁOWY BIEG KSIĘŻYCA"
         colLeon.HeaderText = "okres biegu jałowego" : colCzas.HeaderText = "czas trwania"
         colPozycja.HeaderText = "znak Zodiaku" : colZakres.HeaderText = "ostatni aspekt" : colCharakter.HeaderText = ""
+        colLeon.Width = 250 : colCzas.Width = 100
         okres(1, jd0, jd1)
         dgvTabela.Rows.Clear()
         dgvTabela.Visible = True : dgvNakshatry.Visible = False
@@ -205,7 +206,7 @@ Partial Public Class frmLeonowe
                 If Math.Sign(x0) <> Math.Sign(x1) And Math.Abs(x1 - x0) < 10 Then
                     Dim kk As Double = kat
                     Dim tx As Double = zmiana(t, t + krok, Math.Sign(x0), Function(x) Math.Sign(kat180(polozenie(x) - cel - kk)))
-                    Dim wstecz As Boolean = polozenie(tx) < polozenie(tx - 1 / 24) And Math.Abs(polozenie(tx) - polozenie(tx - 1 / 24)) < 180
+                    Dim wstecz As Boolean = kat180(polozenie(tx) - polozenie(tx - 1 / 24)) < 0
                     Dim nr As Integer = If(a > 6, 12 - a, a)
                     Dim r As Integer = dgvTabela.Rows.Add((dgvTabela.Rows.Count + 1).ToString, If(ingres, "ingres", nazwyAsp(nr)),
                         New Date(2000, 1, 1, 12, 0, 0).AddDays(tx - 2451545 + Val(sc) / 24).AddSeconds(30).ToString("dd.MM.yyyy HH:mm"),
@@ -238,6 +239,7 @@ Partial Public Class frmLeonowe
     ''' </summary>
     Private Sub tabela(ByVal rodzaj As Integer)
         Dim jd0, jd1, t0, t1, tp As Double, k0, k1 As Integer
+        colLeon.Width = 60 : colCzas.Width = 250
         okres(1, jd0, jd1)
         dgvTabela.Rows.Clear()
         dgvTabela.Visible = True : dgvNakshatry.Visible = False
