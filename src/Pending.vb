@@ -5,8 +5,6 @@
 Partial Module Proced
     Public Sub drukujDomy(ByVal par As Integer, ByVal graph As Graphics)
     End Sub
-    Public Sub spisbiezacy()
-    End Sub
     Public Sub tabela3(ByVal graph As Graphics)
     End Sub
     Public Sub szukanyString(ByVal par As Integer, ByVal graph As Graphics)

@@ -180,6 +180,53 @@ Partial Module Proced
     End Sub
 
     ''' <summary>
+    ''' Adds the chart just drawn to the list of charts made while the program runs: one record of
+    ''' Biezacy.dat (read back by wykreslbiezacy) and one line, ending in its record number, in
+    ''' frmDane's cboBiezacaPamiec.
+    ''' </summary>
+    Public Sub spisbiezacy()
+        Dim liczba = Function(v As Double) CStr(v)
+        If BiezNum = 0 Then
+            BiezNum = CByte(FreeFile())
+            FileOpen(BiezNum, Application.StartupPath & "\Biezacy.dat", OpenMode.Random, OpenAccess.ReadWrite, OpenShare.Shared, Len(Biezacy))
+            BiezacyRecord = 0
+        End If
+        With Biezacy
+            .nieradix = nieradix : .dataplik = dataplik : .nazwisko = daneNazwisko : .imie = daneImie : .plec = plec
+            .komentarz = komentarz : .rok = y.ToString : .miesiac = Format(m, "00") : .dzien = Format(d, "00")
+            .godzina = Format(g, "00") : .minuty = Format(f, "00") : .sekundy = Format(skd, "00")
+            .miasto = mt : .panstwo = ptw : .stopnieDlug = l1m.ToString : .minutyDlug = l2m.ToString : .dlugGeog = dg
+            .stopnieSzer = b1m.ToString : .minutySzer = b2m.ToString : .szerGeog = sg : .strefa = sc : .tetka = tetka
+            .planeta0 = liczba(s(1)) : .planeta1 = liczba(s(2)) : .planeta2 = liczba(s(3)) : .planeta3 = liczba(s(4))
+            .planeta4 = liczba(s(5)) : .planeta5 = liczba(s(6)) : .planeta6 = liczba(s(7)) : .planeta7 = liczba(s(8))
+            .planeta8 = liczba(s(9)) : .planeta9 = liczba(s(10)) : .planeta10 = liczba(s(11)) : .planeta11 = liczba(s(12))
+            .planeta12 = liczba(s(13)) : .planeta13 = liczba(s(14)) : .planeta14 = liczba(s(15)) : .planeta15 = liczba(s(16))
+            .planeta16 = liczba(s(17)) : .planeta17 = liczba(s(19)) : .planeta18 = liczba(s(20))
+            .wczoraj0 = liczba(w(1)) : .wczoraj1 = liczba(w(2)) : .wczoraj2 = liczba(w(3)) : .wczoraj3 = liczba(w(4))
+            .wczoraj4 = liczba(w(5)) : .wczoraj5 = liczba(w(6)) : .wczoraj6 = liczba(w(7)) : .wczoraj7 = liczba(w(8))
+            .wczoraj8 = liczba(w(9)) : .wczoraj9 = liczba(w(10)) : .wczoraj10 = liczba(w(11)) : .wczoraj11 = liczba(w(12))
+            .wczoraj12 = liczba(w(13)) : .wczoraj13 = liczba(w(14)) : .wczoraj14 = liczba(w(15)) : .wczoraj15 = liczba(w(16))
+            .wczoraj16 = liczba(w(17)) : .wczoraj17 = liczba(w(19)) : .wczoraj18 = liczba(w(20))
+            .retrogradacja0 = ka(1) : .retrogradacja1 = ka(2) : .retrogradacja2 = ka(3) : .retrogradacja3 = ka(4)
+            .retrogradacja4 = ka(5) : .retrogradacja5 = ka(6) : .retrogradacja6 = ka(7) : .retrogradacja7 = ka(8)
+            .retrogradacja8 = ka(9) : .retrogradacja9 = ka(10) : .retrogradacja10 = ka(11) : .retrogradacja11 = ka(12)
+            .retrogradacja12 = ka(15) : .retrogradacja13 = ka(16) : .retrogradacja14 = ka(17)
+            .sysdom = sd
+            .dom0 = liczba(x(1)) : .dom1 = liczba(x(2)) : .dom2 = liczba(x(3)) : .dom3 = liczba(x(4)) : .dom4 = liczba(x(5))
+            .dom5 = liczba(x(6)) : .dom6 = liczba(x(7)) : .dom7 = liczba(x(8)) : .dom8 = liczba(x(9)) : .dom9 = liczba(x(10))
+            .dom10 = liczba(x(11)) : .dom11 = liczba(x(12))
+            .uni = unic.ToString : .ved = If(ved, "t", "n") : .datajulianska = liczba(jd) : .nachylenieEkl = liczba(ekl)
+            .datajulrad = liczba(jpro) : .czasgwiazdowyrad = liczba(lcrad) : .osobaSpis = spis
+            .osobaA1 = osobaA1 : .osobaA2 = osobaA2 : .osobaA3 = osobaA3
+            .osobaA1pam = osobaA1pam : .osobaA2pam = osobaA2pam : .osobaA3pam = osobaA3pam
+            .osobaB1 = osobaB1 : .osobaB2 = osobaB2 : .osobaB3 = osobaB3
+        End With
+        BiezacyRecord += 1
+        FilePut(BiezNum, Biezacy, BiezacyRecord)
+        frmDane.cboBiezacaPamiec.Items.Add(Trim(nieradix) & "  " & Trim(daneNazwisko) & "  " & Trim(daneImie) & "  " & Format(d, "00") & "." & Format(m, "00") & "." & y & "  " & Format(g, "00") & ":" & Format(f, "00") & ":" & Format(skd, "00") & "  " & mt & "  [" & BiezacyRecord & "]")
+    End Sub
+
+    ''' <summary>
     ''' Sidereal angles (RAMC, degrees) at which the ecliptic point xad rises (y1) and sets (z1) at
     ''' the latitude bm; ilemin turns them into the nearest moments.
     ''' </summary>

@@ -129,6 +129,11 @@ Public Class RadixTests
         Assert.True(Roznica(sA(2), 133.53) < 1, "Księżyc " & sA(2))
         Assert.Contains("HOROSKOP RADIX", glowne.Text)
         wykres.Refresh() : Application.DoEvents()
+        ' The chart drawn is kept in the list of the session (Biezacy.dat) and read back from it.
+        Assert.EndsWith("[" & BiezacyRecord & "]", dane.cboBiezacaPamiec.Items(dane.cboBiezacaPamiec.Items.Count - 1).ToString())
+        sbf = BiezacyRecord : s(1) = 0 : s(2) = 0
+        wykreslbiezacy()
+        Assert.True(Roznica(s(1), 250.88) < 1 And Roznica(s(2), 133.53) < 1)
         wykres.Hide()
     End Sub
 End Class
