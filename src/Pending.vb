@@ -3,8 +3,6 @@
 
 ' issue #3
 Partial Module Proced
-    Public Sub drukujDomy(ByVal par As Integer, ByVal graph As Graphics)
-    End Sub
     Public Sub tabela3(ByVal graph As Graphics)
     End Sub
     Public Sub szukanyString(ByVal par As Integer, ByVal graph As Graphics)

@@ -227,6 +227,24 @@ Partial Module Proced
     End Sub
 
     ''' <summary>
+    ''' The column of house cusps, the pair of drukujPlanety: the cusps of the chart computed last
+    ''' (par 1) or of person A (par 2), each with its number, degree, minute and sign.
+    ''' </summary>
+    Public Sub drukujDomy(ByVal par As Integer, ByVal graph As Graphics)
+        If bezdom = "t" Then Exit Sub
+        hName("Arial") : hSize(9) : kredka(16)
+        hlocate(wiersz + 1, 1) : hprint("domy " & sd, graph)
+        hlocate(wiersz + 3, 1)
+        For j As Short = 1 To 12
+            If par = 1 Then x1 = x(j) Else x1 = xA(j)
+            drukujPozycje(j, 1, graph)
+            hlocate(wiersz + 0.18, kolumna) : kredka(9)
+            hprint(Mid(zzod, da(j), 1), graph)
+            kredka(16) : hlocate(wiersz + 2, 1)
+        Next j
+    End Sub
+
+    ''' <summary>
     ''' Sidereal angles (RAMC, degrees) at which the ecliptic point xad rises (y1) and sets (z1) at
     ''' the latitude bm; ilemin turns them into the nearest moments.
     ''' </summary>
