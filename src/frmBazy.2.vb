@@ -13,8 +13,8 @@ Partial Public Class frmBazy
     Dim ijB As Short                       ' numer rekordu
     Dim spisA As String                ' nazwa spisu
     Dim spisB As String                ' nazwa spisu
-    Dim wyborA() As Boolean
-    Dim wyborB() As Boolean
+    Dim wyborA(100) As Boolean
+    Dim wyborB(100) As Boolean
     Dim wypełnijB As Boolean
 
     Private Sub wyswietlOsobeB()

@@ -3,8 +3,8 @@ Partial Public Class frmBazy
 
     Dim blokuj As Boolean = True, skalaFormy, wejscie As Boolean
     'przywracanie rozmiarow
-    Dim kartaL(), kartaW(), kartaT(), kartaH() As Integer
-    Dim kartaF() As Single
+    Dim kartaL(265), kartaW(265), kartaT(265), kartaH(265) As Integer
+    Dim kartaF(265) As Single
 
     Private Sub panB_Resize(sender As Object, e As EventArgs) Handles panB.Resize
 

@@ -7,7 +7,7 @@ Partial Public Class frmBiorytmy
     ''' resize handler's ctrl() order must match these offsets, so the tables need at least 44
     ''' entries.
     ''' </summary>
-    Dim kartaL() As Integer, kartaW() As Integer, kartaT() As Integer, kartaH() As Integer, kartaF() As Single
+    Dim kartaL(265) As Integer, kartaW(265) As Integer, kartaT(265) As Integer, kartaH(265) As Integer, kartaF(265) As Single
 
     Private Sub optRok_Click(sender As Object, e As EventArgs) Handles optRok.Click
         If optRok.Checked Then

@@ -3,7 +3,7 @@ Partial Public Class frmElekcja
 
     Dim blokuj As Boolean = True, skalaFormy, wejscie As Boolean
 #Region "Konfiguracja formularza"
-    Dim kartaL(), kartaW(), kartaT(), kartaH() As Integer, kartaF() As Single
+    Dim kartaL(265), kartaW(265), kartaT(265), kartaH(265) As Integer, kartaF(265) As Single
 
     Private Sub fraZnaki_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles fraZnaki.Resize
         Dim wekKontrolki(11) As Control

@@ -18,11 +18,11 @@ Partial Public Class frmHarmontra
     ''' reads a fixed run of slots, so its ctl array must list controls in the same order the slots
     ''' were filled.
     ''' </summary>
-    Private kartaL() As Integer
-    Private kartaW() As Integer
-    Private kartaT() As Integer
-    Private kartaH() As Integer
-    Private kartaF() As Single
+    Private kartaL(265) As Integer
+    Private kartaW(265) As Integer
+    Private kartaT(265) As Integer
+    Private kartaH(265) As Integer
+    Private kartaF(265) As Single
 
     ''' <summary>
     ''' The date fields use slots 109 to 114. For example, ctl(2), txtMiesiacP, reads slot 111.

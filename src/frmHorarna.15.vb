@@ -9,8 +9,8 @@ Partial Public Class frmHorarna
     ''' </summary>
     Dim blokuj As Boolean = True
     Dim skalaFormy As Boolean
-    Dim kartaL(), kartaW(), kartaT(), kartaH() As Integer  'tablice współrzędnych wszystkich obrazów ekranowych aplikacji
-    Dim kartaF() As Single  'rozmiary czcionek
+    Dim kartaL(265), kartaW(265), kartaT(265), kartaH(265) As Integer  'tablice współrzędnych wszystkich obrazów ekranowych aplikacji
+    Dim kartaF(265) As Single  'rozmiary czcionek
 
     Private Sub fraDaneMiast_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles fraDaneMiast.Resize
         Dim kontrolki As Control()

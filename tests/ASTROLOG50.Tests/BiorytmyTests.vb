@@ -6,8 +6,14 @@ Public Class BiorytmyTests
         skalaX = 1 : skalaY = 1 : skalaF = 1 : tlo = 1 : atrament = Color.Black : grubosc = 1 : pi = Math.PI : pi2 = 2 * Math.PI
         HarmontraTests.MiesiaceTestowe()
         Dim f As New frmBiorytmy()
+        ' an error in Load would otherwise close every form (Application.Exit under Mono)
+        Dim blad As String = ""
+        Dim zapisz As Threading.ThreadExceptionEventHandler = Sub(s, a) If a.Exception.ToString().Contains("frmBiorytmy") Then blad = a.Exception.ToString()
+        AddHandler Application.ThreadException, zapisz
         f.Show()
         Application.DoEvents()
+        RemoveHandler Application.ThreadException, zapisz
+        Assert.True(blad = "", blad)
         ' Testowa Anna 27.09.1982 12:12, Wrocław (zone 1)
         f.txtImie.Text = "Anna" : f.txtNazwisko.Text = "Testowa"
         f.Data.Value = New Date(1982, 9, 27)

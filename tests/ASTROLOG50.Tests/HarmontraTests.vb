@@ -6,8 +6,13 @@ Public Class HarmontraTests
         horoskop = "okresharmontra" : lw = "t" : skalaX = 1 : skalaY = 1 : skalaF = 1
         MiesiaceTestowe()
         Dim f As frmHarmontra = My.Forms.frmHarmontra
+        Dim blad As String = ""
+        Dim zapisz As Threading.ThreadExceptionEventHandler = Sub(s, a) If a.Exception.ToString().Contains("frmHarmontra") Then blad = a.Exception.ToString()
+        AddHandler Application.ThreadException, zapisz
         f.Show()
         Application.DoEvents()
+        RemoveHandler Application.ThreadException, zapisz
+        Assert.True(blad = "", blad)
         f.txtHarmon1.Value = 5
         Assert.Equal(5, CInt(har))
         Assert.Equal(40, CInt(f.lblMinuty.Value))
@@ -26,9 +31,11 @@ Public Class HarmontraTests
         Assert.Equal("t", okresowe)
         Assert.True(pewu(7))
         Assert.True(planetaMid(0))
+        Assert.False(f.Visible)
         Assert.True(My.Forms.frmAspektyW.Visible)
         My.Forms.frmAspektyW.Close()
         f.Close()
+        My.Forms.frmAstrolog.Timer1.Stop() : My.Forms.frmAstrolog.Hide()
     End Sub
 
     ' The month-name tables the start-up fills (11-character slots and their lengths).

@@ -1,0 +1,62 @@
+Imports System.IO
+
+' Spisy tematyczne: create a list, copy a person into it, delete the list.
+Public Class BazyTests
+    ' Answers each message box with its first button (Tak / OK), as a user confirming.
+    Private WithEvents odpowiedz As New Timer With {.Interval = 100}
+    Private Sub odpowiedz_Tick(sender As Object, e As EventArgs) Handles odpowiedz.Tick
+        For Each okno As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If okno.GetType().Name.Contains("MessageBox") Then
+                okno.Controls.OfType(Of Button).OrderBy(Function(b) b.Left).First().PerformClick()
+            End If
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub CreatesAListCopiesAPersonIntoItAndDeletesIt()
+        DataFilesTests.DaneObok()
+        Roboczy.porownaj()
+        Dim osoby As String = Application.StartupPath & "/osoby/"
+        File.Copy(osoby & "zbiorczy.dat", osoby & "Znajomi.dat", True)
+        My.Forms.frmAstrolog.Show() : My.Forms.frmAstrolog.Timer1.Stop()
+        skalaX = 1 : skalaY = 1 : skalaF = 1
+        ' the list table as the start-up gives it, with a current list other than Demo
+        spistemat(0) = "zbiorczy" : spistem = 2 : spistemat(1) = "zbiorczy" : spistemat(2) = "Znajomi"
+        Dim f As frmBazy = My.Forms.frmBazy
+        ' an error in Load would otherwise close every form (Application.Exit under Mono)
+        Dim blad As String = ""
+        Dim zapisz As Threading.ThreadExceptionEventHandler = Sub(s, a) If a.Exception.ToString().Contains("frmBazy") Then blad = a.Exception.ToString()
+        AddHandler Application.ThreadException, zapisz
+        f.Show()
+        Application.DoEvents()
+        RemoveHandler Application.ThreadException, zapisz
+        Assert.True(blad = "", blad)
+        odpowiedz.Start()
+
+        f.optSpisB.Checked = True
+        f.cmdUtworzSpis.PerformClick()
+        f.txtSpisB.Text = "Próbna"
+        f.cmdPotwierdz.PerformClick()
+        Assert.True(File.Exists(osoby & "Próbna.dat"))
+        Assert.Equal("Próbna", spistemat(3))
+
+        f.cboSpisB.Text = "Próbna"
+        f.optSpisA.Checked = True
+        f.cmdKopiujRekord.PerformClick()
+        f.numOd.Value = 1 : f.numDo.Value = 1
+        f.cmdZaznacz.PerformClick()
+        f.cmdPotwierdz.PerformClick()
+        Assert.Equal(270L, FileLen(osoby & "Próbna.dat"))
+
+        f.optSpisB.Checked = True
+        f.cmdUsunSpis.PerformClick()
+        f.txtSpisB.Text = "Próbna"
+        f.cmdPotwierdz.PerformClick()
+        Assert.False(File.Exists(osoby & "Próbna.dat"))
+        Assert.Equal(2, CInt(spistem))
+        odpowiedz.Stop()
+        f.Close()
+        File.Delete(osoby & "Znajomi.dat")
+        My.Forms.frmAstrolog.Timer1.Stop() : My.Forms.frmAstrolog.Hide()
+    End Sub
+End Class
