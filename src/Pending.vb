@@ -20,14 +20,6 @@ Partial Module Proced
     Public Sub drukSpisu(ByVal graph As Graphics)
     End Sub
 End Module
-' issue #10
-Partial Public Class frmLeonowe
-    Inherits System.Windows.Forms.Form
-    Public Sub obliczAspekty()
-    End Sub
-    Public Sub obliczJałowy()
-    End Sub
-End Class
 ' issue #11
 Partial Public Class frmSzukanie1
     Inherits System.Windows.Forms.Form
