@@ -200,31 +200,6 @@ Partial Public Class frmRektyfikacja
     End Sub
 End Class
 ' issue #12
-Partial Public Class frmRamka
-    Inherits System.Windows.Forms.Form
-    Friend WithEvents optDzien As RadioButton
-    Friend WithEvents optGodzina As RadioButton
-    Friend WithEvents optMiesiac As RadioButton
-    Friend WithEvents optMinuta As RadioButton
-    Friend WithEvents optRok As RadioButton
-End Class
-' issue #12
-Partial Public Class frmHorPlan
-    Inherits System.Windows.Forms.Form
-    Friend WithEvents chkCeres As CheckBox
-    Friend WithEvents chkEris As CheckBox
-    Friend WithEvents chkJowisz As CheckBox
-    Friend WithEvents chkMars As CheckBox
-    Friend WithEvents chkMerkury As CheckBox
-    Friend WithEvents chkNeptun As CheckBox
-    Friend WithEvents chkPluton As CheckBox
-    Friend WithEvents chkPółsekstyl As CheckBox
-    Friend WithEvents chkSaturn As CheckBox
-    Friend WithEvents chkSłońce As CheckBox
-    Friend WithEvents chkUran As CheckBox
-    Friend WithEvents chkWenus As CheckBox
-End Class
-' issue #12
 Partial Public Class frmDerywacje
     Inherits System.Windows.Forms.Form
 End Class
