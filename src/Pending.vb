@@ -143,10 +143,6 @@ Partial Public Class frmGwiazdOpis
     Inherits System.Windows.Forms.Form
 End Class
 ' issue #12
-Partial Public Class frmSfera
-    Inherits System.Windows.Forms.Form
-End Class
-' issue #12
 Partial Public Class frmTaniec
     Inherits System.Windows.Forms.Form
 End Class
@@ -357,8 +353,3 @@ Partial Public Class Dialog1
     Inherits System.Windows.Forms.Form
 End Class
 
-' issue #12 (rysujOrbity draws frmSfera's orbits; frmSymbolFigury_Paint calls it)
-Partial Class frmSymbolFigury
-    Private Sub rysujOrbity(ByVal graph As Graphics)
-    End Sub
-End Class
