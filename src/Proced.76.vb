@@ -9,12 +9,12 @@ Partial Module Proced
             ' in monochrome and Mapa3.jpg in colour.
             If mapkol = False Or tlo = 0 Then
                 If tlo < 2 Then
-                    bitmapa = New Bitmap(Application.StartupPath & "\Mapy\Mapa01.jpg")
+                    bitmapa = New Bitmap(Application.StartupPath & "/Mapy/Mapa01.jpg")
                 Else
-                    bitmapa = New Bitmap(Application.StartupPath & "\Mapy\Mapa0" & tlo.ToString & ".jpg")
+                    bitmapa = New Bitmap(Application.StartupPath & "/Mapy/Mapa0" & tlo.ToString & ".jpg")
                 End If
             Else
-                bitmapa = New Bitmap(Application.StartupPath & "\Mapy\Mapa" & tlo.ToString & ".jpg") 'Kolorowe
+                bitmapa = New Bitmap(Application.StartupPath & "/Mapy/Mapa" & tlo.ToString & ".jpg") 'Kolorowe
             End If
 
             ' CInt(True) is -1, so landscape on screen adds 100*skalaX to the left offset. With
@@ -27,9 +27,9 @@ Partial Module Proced
             ' Regional maps use the colour file only when a background is set and mapkol is True.
             ' Otherwise they use the file with the "0" suffix.
             If (tlo > 0) And (mapkol = True) Then
-                bitmapa = New System.Drawing.Bitmap(Application.StartupPath & "\Mapy\Europa.gif")
+                bitmapa = New System.Drawing.Bitmap(Application.StartupPath & "/Mapy/Europa.gif")
             Else
-                bitmapa = New System.Drawing.Bitmap(Application.StartupPath & "\Mapy\Europa0.gif")
+                bitmapa = New System.Drawing.Bitmap(Application.StartupPath & "/Mapy/Europa0.gif")
             End If
             bmtx = (7 * skalaX - 100 * CInt(orient And drukuj = False) * skalaX)
             ' Only the 30 is scaled here. With skalaY 1 the top is 60 - 30 = 30 in landscape on
@@ -38,9 +38,9 @@ Partial Module Proced
             bmtz = -30
         ElseIf astromapa = "Afryka" Then
             If (tlo > 0) And (mapkol = True) Then
-                bitmapa = New System.Drawing.Bitmap(Application.StartupPath & "\Mapy\Afryka.gif")
+                bitmapa = New System.Drawing.Bitmap(Application.StartupPath & "/Mapy/Afryka.gif")
             Else
-                bitmapa = New System.Drawing.Bitmap(Application.StartupPath & "\Mapy\Afryka0.gif")
+                bitmapa = New System.Drawing.Bitmap(Application.StartupPath & "/Mapy/Afryka0.gif")
             End If
             bmtx = (121 * skalaX - 100 * CInt(orient And drukuj = False) * skalaX)
             ' Here the whole sum is scaled. Landscape on screen gives (60 - 60) * skalaY = 0.
@@ -48,54 +48,54 @@ Partial Module Proced
             bmtz = -60
         ElseIf astromapa = "Ameryka Południowa" Then
             If (tlo > 0) And (mapkol = True) Then
-                bitmapa = New System.Drawing.Bitmap(Application.StartupPath & "\Mapy\AmerPld.gif")
+                bitmapa = New System.Drawing.Bitmap(Application.StartupPath & "/Mapy/AmerPld.gif")
             Else
-                bitmapa = New System.Drawing.Bitmap(Application.StartupPath & "\Mapy\AmerPld0.gif")
+                bitmapa = New System.Drawing.Bitmap(Application.StartupPath & "/Mapy/AmerPld0.gif")
             End If
             bmtx = (172 * skalaX - 100 * CInt(orient And drukuj = False) * skalaX)
             bmty = ((60 + 60 * CInt(orient And drukuj = False)) * skalaY)
             bmtz = -60
         ElseIf astromapa = "Ameryka Północna" Then
             If (tlo > 0) And (mapkol = True) Then
-                bitmapa = New System.Drawing.Bitmap(Application.StartupPath & "\Mapy\AmerPln.gif")
+                bitmapa = New System.Drawing.Bitmap(Application.StartupPath & "/Mapy/AmerPln.gif")
             Else
-                bitmapa = New System.Drawing.Bitmap(Application.StartupPath & "\Mapy\AmerPln0.gif")
+                bitmapa = New System.Drawing.Bitmap(Application.StartupPath & "/Mapy/AmerPln0.gif")
             End If
             bmtx = (7 * skalaX - 100 * CInt(orient And drukuj = False) * skalaX)
             bmty = (60 + 30 * CInt(orient And drukuj = False) * skalaY)
             bmtz = -30
         ElseIf astromapa = "Azja" Then
             If (tlo > 0) And (mapkol = True) Then
-                bitmapa = New System.Drawing.Bitmap(Application.StartupPath & "\Mapy\Azja.gif")
+                bitmapa = New System.Drawing.Bitmap(Application.StartupPath & "/Mapy/Azja.gif")
             Else
-                bitmapa = New System.Drawing.Bitmap(Application.StartupPath & "\Mapy\Azja0.gif")
+                bitmapa = New System.Drawing.Bitmap(Application.StartupPath & "/Mapy/Azja0.gif")
             End If
             bmtx = (7 * skalaX - 100 * CInt(orient And drukuj = False) * skalaX)
             bmty = (60 + 30 * CInt(orient And drukuj = False) * skalaY)
             bmtz = -30
         ElseIf astromapa = "Bliski Wschód" Then
             If (tlo > 0) And (mapkol = True) Then
-                bitmapa = New System.Drawing.Bitmap(Application.StartupPath & "\Mapy\BlisWsch.gif")
+                bitmapa = New System.Drawing.Bitmap(Application.StartupPath & "/Mapy/BlisWsch.gif")
             Else
-                bitmapa = New System.Drawing.Bitmap(Application.StartupPath & "\Mapy\BlisWsch0.gif")
+                bitmapa = New System.Drawing.Bitmap(Application.StartupPath & "/Mapy/BlisWsch0.gif")
             End If
             bmtx = (7 * skalaX - 100 * CInt(orient And drukuj = False) * skalaX)
             bmty = (60 + 30 * CInt(orient And drukuj = False) * skalaY)
             bmtz = -30
         ElseIf astromapa = "Australia" Then
             If (tlo > 0) And (mapkol = True) Then
-                bitmapa = New System.Drawing.Bitmap(Application.StartupPath & "\Mapy\Australia.gif")
+                bitmapa = New System.Drawing.Bitmap(Application.StartupPath & "/Mapy/Australia.gif")
             Else
-                bitmapa = New System.Drawing.Bitmap(Application.StartupPath & "\Mapy\Australia0.gif")
+                bitmapa = New System.Drawing.Bitmap(Application.StartupPath & "/Mapy/Australia0.gif")
             End If
             bmtx = (7 * skalaX - 100 * CInt(orient And drukuj = False) * skalaX)
             bmty = (60 * skalaY)
             bmtz = 0
         ElseIf astromapa = "Ameryka Środkowa" Then
             If ((tlo > 0) And (mapkol = True)) Then
-                bitmapa = New System.Drawing.Bitmap(Application.StartupPath & "\Mapy\AmerSr.gif")
+                bitmapa = New System.Drawing.Bitmap(Application.StartupPath & "/Mapy/AmerSr.gif")
             Else
-                bitmapa = New System.Drawing.Bitmap(Application.StartupPath & "\Mapy\AmerSr0.gif")
+                bitmapa = New System.Drawing.Bitmap(Application.StartupPath & "/Mapy/AmerSr0.gif")
             End If
             bmtx = ((7 * skalaX - 100 * CInt(orient And drukuj = False) * skalaX))
             bmty = ((60 * skalaY))
