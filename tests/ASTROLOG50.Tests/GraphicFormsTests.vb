@@ -1,0 +1,108 @@
+' Issue 12: the orbits window (frmSfera), the step dialog (frmRamka) and the horary aspect choice
+' (frmHorPlan), driven through the chart toolbar as the program joins them, in the year 2025.
+Public Class GraphicFormsTests
+    Implements IDisposable
+
+    Public Sub New()
+        DataFilesTests.DaneObok()
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("pl-PL")
+        If Not Deklar.sprawdz Then Roboczy.porownaj() : Deklar.sprawdz = True
+        CType(Okno("frmAstrolog"), Form).Show()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each okno As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            If Not TypeOf okno Is frmAstrolog Then okno.Close()
+        Next
+        forma = Nothing : odkryj = "" : grafik = False
+        Application.DoEvents()
+    End Sub
+
+    ' A default form instance of the program (its My.Forms), as the program's own code reaches it.
+    Private Shared Function Okno(ByVal nazwa As String) As Object
+        Dim my = GetType(frmAstrolog).Assembly.GetType("ASTROLOG_5._0.My.MyProject")
+        Dim formy = my.GetProperty("Forms", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).GetValue(Nothing)
+        Return formy.GetType().GetProperty(nazwa).GetValue(formy)
+    End Function
+
+    ' 15.05.2025 12:00 in Kraków, the spherical chart (lw "f") as frmSferyczne leaves it.
+    Private Shared Sub UstawSfere()
+        y = 2025 : m = 5 : d = 15 : g = 12 : f = 0 : skd = 0 : sc = "2" : lm = 19.95 : bm = 50.0667 : mt = "Kraków"
+        lw = "f" : horoskop = "sfera" : odkryj = "" : bw = "*" : unic = 1 : ved = False
+    End Sub
+
+    ' Zmień krok: the dialog opens on the current unit, OK sets the step of the chart type, and the
+    ' next step of the orbits window moves the date by it and draws the orbits again.
+    <Fact>
+    Public Sub ZmienKrokMovesOrbitsByNewStep()
+        UstawSfere()
+        wyraz = "helio" : lekkie = True
+        Dim astrolog As frmAstrolog = Okno("frmAstrolog")
+        Dim wykres As frmSfera = Okno("frmSfera")
+        wykres.Show() : Application.DoEvents()
+        Assert.True(grafik)
+        Assert.Equal("Sfera", forma)
+        kroksfe = 1 : jednsfe = "d" : jedsfe = "dzień" : krok = 1 : jedn = "d"
+        astrolog.mnuZmiana.Enabled = True : astrolog.mnuZmiana.PerformClick()
+        Dim ramka As frmRamka = Okno("frmRamka")
+        Assert.True(ramka.Visible)
+        Assert.True(ramka.optDzien.Checked)
+        ramka.optMiesiac.Checked = True : ramka.nudKrok.Value = 2
+        ramka.cmdOK.PerformClick()
+        Assert.False(ramka.Visible)
+        Assert.Equal(2, kroksfe) : Assert.Equal("m", jednsfe)
+        Assert.Equal("Krok: 2 mies.", astrolog.mnuKrok.Text)
+        Dim przed As Double = z(3)
+        Using bmp As New Bitmap(10, 10), gr As Graphics = Graphics.FromImage(bmp)
+            ZrobKrok(gr)
+        End Using
+        Assert.Equal(7, m) : Assert.Equal(15, d)
+        ' Mercury moves about 4° a day round the Sun: two months move it far.
+        Assert.True(Math.Abs(z(3) - przed) > 30, "Merkury " & przed & " -> " & z(3))
+    End Sub
+
+    ' Orbity, heliocentric light planets: each body is drawn on its circle at its heliocentric
+    ' longitude (Mercury on the first circle, the Earth on the third opposite the Sun's longitude).
+    <Fact>
+    Public Sub OrbityDrawsPlanetsAtTheirLongitudes()
+        UstawSfere()
+        wyraz = "helio" : lekkie = True : tlo = 1
+        Dim wykres As frmSfera = Okno("frmSfera")
+        wykres.Show() : Application.DoEvents()
+        skalaX = 1 : skalaY = 1
+        Using bmp As New Bitmap(1010, 738), gr As Graphics = Graphics.FromImage(bmp)
+            gr.Clear(Color.Black)
+            rysujOrbity(gr)
+            ' Five circles: Mercury, Venus, the Earth, Mars, Ceres; radius 330 k / 5.
+            For Each pk As Double() In {New Double() {66, z(3)}, New Double() {198, s(1) + 180}}
+                Dim px As Integer = CInt(360 - pk(0) * Math.Cos(pk(1) * Math.PI / 180) + 7)
+                Dim py As Integer = CInt(360 + pk(0) * Math.Sin(pk(1) * Math.PI / 180) + 11)
+                Dim kolor As Integer = bmp.GetPixel(px, py).ToArgb()
+                Assert.NotEqual(Color.Black.ToArgb(), kolor) : Assert.NotEqual(Color.Gray.ToArgb(), kolor)
+                ' The opposite point of the same circle has only the circle.
+                Dim qx As Integer = CInt(360 + pk(0) * Math.Cos(pk(1) * Math.PI / 180) + 7)
+                Dim qy As Integer = CInt(360 - pk(0) * Math.Sin(pk(1) * Math.PI / 180) + 11)
+                Assert.NotEqual(kolor, bmp.GetPixel(qx, qy).ToArgb())
+            Next
+        End Using
+    End Sub
+
+    ' Wybór Aspektów of the horary chart: the boxes the horary table reads, and OK that draws the
+    ' aspect table again.
+    <Fact>
+    Public Sub HorPlanChoiceRedrawsAspectTable()
+        Dim astrolog As frmAstrolog = Okno("frmAstrolog")
+        horoskop = "horarna" : odkryj = "" : derel = 0 : aw = "h"
+        astrolog.mnuWyborAspektow.Enabled = True : astrolog.mnuWyborAspektow.PerformClick()
+        Dim plan As frmHorPlan = Okno("frmHorPlan")
+        Assert.True(plan.Visible)
+        Assert.True(plan.chkSłońce.Checked)
+        Assert.False(plan.chkPółsekstyl.Checked)
+        plan.chkSłońce.Checked = False : plan.chkPółsekstyl.Checked = True
+        plan.cmdOK.PerformClick()
+        Assert.False(plan.Visible)
+        Assert.Equal("aspektyHor", odkryj)
+        Assert.Equal("a", aw)
+        Assert.False(plan.chkSłońce.Checked)
+    End Sub
+End Class
