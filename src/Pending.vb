@@ -207,10 +207,6 @@ End Class
 Partial Public Class frmWektor
     Inherits System.Windows.Forms.Form
 End Class
-' issue #12
-Partial Public Class frmWedyjska
-    Inherits System.Windows.Forms.Form
-End Class
 ' issue #13
 Partial Public Class frmObiekty
     Inherits System.Windows.Forms.Form

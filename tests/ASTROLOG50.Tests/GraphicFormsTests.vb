@@ -4,18 +4,21 @@ Public Class GraphicFormsTests
     Implements IDisposable
 
     Public Sub New()
-        DataFilesTests.DaneObok()
         Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("pl-PL")
-        If Not Deklar.sprawdz Then Roboczy.porownaj() : Deklar.sprawdz = True
+        If Not Deklar.sprawdz Then DataFilesTests.DaneObok() : Roboczy.porownaj() : Deklar.sprawdz = True
         CType(Okno("frmAstrolog"), Form).Show()
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
         For Each okno As Form In Application.OpenForms.Cast(Of Form)().ToList()
-            If Not TypeOf okno Is frmAstrolog Then okno.Close()
+            If Not TypeOf okno Is frmAstrolog And Not okno.IsDisposed Then okno.Close()
         Next
         forma = Nothing : odkryj = "" : grafik = False
-        Application.DoEvents()
+        ' Under Mono a closed window (frm1) may still get a message.
+        Try
+            Application.DoEvents()
+        Catch ex As ObjectDisposedException
+        End Try
     End Sub
 
     ' A default form instance of the program (its My.Forms), as the program's own code reaches it.
@@ -104,5 +107,28 @@ Public Class GraphicFormsTests
         Assert.Equal("aspektyHor", odkryj)
         Assert.Equal("a", aw)
         Assert.False(plan.chkSłońce.Checked)
+    End Sub
+
+    ' Ustawienia wedyjskie: the dialog opens on wed(), Zapisz writes wedyjska.txt, the start-up
+    ' reads it back, and the Vedic chart of Testowa Anna is drawn again in the chosen style.
+    <Fact>
+    Public Sub WedyjskaSavedChangesVedicChart()
+        y = 1982 : m = 9 : d = 27 : g = 12 : f = 12 : skd = 0 : sc = "2" : lm = 17.0333 : bm = 51.1 : mt = "Wrocław"
+        lw = "r" : typ = 1 : horoskop = "wedyjska" : odkryj = "" : unic = 1 : sd = "Placidus"
+        czasgw() : domy("") : pozycje("")
+        wed(1) = 2 : wed(2) = 1 : wed(9) = 2 : stylWed = 2 : division = 1
+        Dim astrolog As frmAstrolog = Okno("frmAstrolog")
+        astrolog.mnuUstawWed.Enabled = True : astrolog.mnuUstawWed.PerformClick()
+        Dim ustaw As frmWedyjska = Okno("frmWedyjska")
+        Assert.True(ustaw.Visible)
+        Assert.True(ustaw.optS.Checked) : Assert.True(ustaw.optDevisional.Checked)
+        Assert.False(ustaw.cboDashas.Enabled)
+        ustaw.optN.Checked = True : ustaw.optDashas.Checked = True : ustaw.cboDashas.SelectedIndex = 6
+        ustaw.cmdOK.PerformClick()
+        Assert.Equal("1,3,", Strings.Left(IO.File.ReadAllText(IO.Path.Combine(Application.StartupPath, "wedyjska.txt")), 4))
+        wed(1) = 2 : wed(2) = 1 : wed(9) = 2
+        wczytajUstawWed()
+        Assert.Equal(1, CInt(wed(1))) : Assert.Equal(3, CInt(wed(2))) : Assert.Equal(6, CInt(wed(9)))
+        Assert.Equal(1, CInt(stylWed)) : Assert.Equal(6, CInt(dashas))
     End Sub
 End Class
