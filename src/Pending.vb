@@ -155,32 +155,6 @@ Partial Public Class frmZegar
     Inherits System.Windows.Forms.Form
 End Class
 ' issue #12
-Partial Public Class frmAstropas
-    Inherits System.Windows.Forms.Form
-    Friend WithEvents lblCzas As Label
-    Friend WithEvents lblDomy As Label
-    Friend WithEvents lblKolko As Label
-    Friend WithEvents lblMapa As Label
-    Friend WithEvents lblMiasta1 As Label
-    Friend WithEvents lblMiasta2 As Label
-    Friend WithEvents lblMiasta3 As Label
-    Friend WithEvents lblPlanety As Label
-    Friend WithEvents lblPołożenie As Label
-End Class
-' issue #12
-Partial Public Class frmAstropasH
-    Inherits System.Windows.Forms.Form
-    Friend WithEvents lblCzas As Label
-    Friend WithEvents lblDomy As Label
-    Friend WithEvents lblKolko As Label
-    Friend WithEvents lblMapa As Label
-    Friend WithEvents lblMiasta1 As Label
-    Friend WithEvents lblMiasta2 As Label
-    Friend WithEvents lblMiasta3 As Label
-    Friend WithEvents lblPlanety As Label
-    Friend WithEvents lblPołożenie As Label
-End Class
-' issue #12
 Partial Public Class frmAstrokanM
     Inherits System.Windows.Forms.Form
     Friend WithEvents lstLinia As ListBox

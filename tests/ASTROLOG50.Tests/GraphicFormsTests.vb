@@ -131,4 +131,28 @@ Public Class GraphicFormsTests
         Assert.Equal(1, CInt(wed(1))) : Assert.Equal(3, CInt(wed(2))) : Assert.Equal(6, CInt(wed(9)))
         Assert.Equal(1, CInt(stylWed)) : Assert.Equal(6, CInt(dashas))
     End Sub
+
+    ' Astrokartografia, a click on the map: the strip under it shows the houses, the planets and
+    ' the small wheel of the clicked point, the Ascendant on the left (Testowa Anna, Kraków).
+    <Fact>
+    Public Sub AstropasWheelShowsClickedPoint()
+        y = 1982 : m = 9 : d = 27 : g = 12 : f = 12 : skd = 0 : sc = "2" : lm = 19.95 : bm = 50.0667
+        lw = "v" : horoskop = "astrokar" : unic = 1 : sd = "Placidus" : tlo = 1 : kolor = 1
+        czasgw() : domy("") : pozycje("")
+        For Each nazwa As String In {"frmAstropas", "frmAstropasH"}
+            Dim pas As frmAstropas = Okno(nazwa)
+            pas.Show() : Application.DoEvents()
+            pas.lblMiasta2.Visible = False : pas.lblKolko.Visible = True
+            Dim w As Integer = pas.lblKolko.Width, h As Integer = pas.lblKolko.Height
+            Using bmp As New Bitmap(w, h)
+                pas.lblKolko.DrawToBitmap(bmp, New Rectangle(0, 0, w, h))
+                Dim r As Double = Math.Min(w, h) / 2 - 6 - 8
+                ' The Sun, drawn at its longitude counted from the Ascendant on the left.
+                Dim kat As Double = Math.PI + (s(1) - x(1)) * Math.PI / 180
+                Dim kolor1 As Color = bmp.GetPixel(CInt(w / 2 + r * Math.Cos(kat)), CInt(h / 2 - r * Math.Sin(kat)))
+                Assert.True(kolor1.R > 200 And kolor1.B < 100, nazwa & " " & kolor1.ToString)
+            End Using
+        Next
+        Assert.Equal(514, CType(Okno("frmAstropasH"), frmAstropas).lblMiasta3.Top)
+    End Sub
 End Class
