@@ -143,14 +143,6 @@ Partial Public Class frmGwiazdOpis
     Inherits System.Windows.Forms.Form
 End Class
 ' issue #12
-Partial Public Class frmTaniec
-    Inherits System.Windows.Forms.Form
-End Class
-' issue #12
-Partial Public Class frmAnimacja
-    Inherits System.Windows.Forms.Form
-End Class
-' issue #12
 Partial Public Class frmZegar
     Inherits System.Windows.Forms.Form
 End Class

@@ -52,7 +52,8 @@ Partial Module Proced
     ''' bodies, the centre body (the Sun for "helio", the Earth for "geo") in the middle, each body
     ''' on its circle at its heliocentric (z) or geocentric (s) ecliptic longitude, 0° Aries on
     ''' the left and the longitude growing counter-clockwise. The table on the right gives the
-    ''' longitude and the distance (Rz from the Sun, R from the Earth) in AU.
+    ''' longitude and the distance in AU: R from the Sun, Rz from the Earth (R for the Sun and
+    ''' the Moon).
     ''' </summary>
     Public Sub rysujOrbity(ByVal graph As Graphics)
         Dim nazwy() As String = {"Słońce", "Księżyc", "Merkury", "Wenus", "Mars", "Ceres", "Jowisz", "Saturn", "Uran", "Neptun", "Pluton", "Eris"}
@@ -81,9 +82,9 @@ Partial Module Proced
             If a = 0 Then
                 dl = s(1) + 180 : odl = R(1)
             ElseIf hel And a > 2 Then
-                dl = z(a) : odl = Rz(a)
+                dl = z(a) : odl = R(a)
             Else
-                dl = s(a) : odl = R(a)
+                dl = s(a) : odl = If(a > 2, Rz(a), R(a))
             End If
             okragSfer(cx, cy, pr, Color.Gray, graph)
             If a = 0 Then barwa = Color.DodgerBlue Else barwa2(a)

@@ -155,4 +155,56 @@ Public Class GraphicFormsTests
         Next
         Assert.Equal(514, CType(Okno("frmAstropasH"), frmAstropas).lblMiasta3.Top)
     End Sub
+
+    Private Shared Sub Czekaj(ByVal ms As Integer)
+        Dim koniec As Date = Date.Now.AddMilliseconds(ms)
+        Do While Date.Now < koniec
+            Application.DoEvents() : Threading.Thread.Sleep(10)
+        Loop
+    End Sub
+
+    ' Taniec planet, the Earth and Venus: Start draws the lines with the date running on, Stop
+    ' halts it; the dance of 8 years stops by itself at its end.
+    <Fact>
+    Public Sub TaniecRunsAndStops()
+        y = 2025 : m = 1 : d = 1 : g = 0 : f = 0 : sc = "0" : unic = 1 : tlo = 1
+        Dim astrolog As frmAstrolog = Okno("frmAstrolog")
+        astrolog.mnuTaniec.Enabled = True : astrolog.mnuTaniec.PerformClick()
+        Dim taniec As frmTaniec = Okno("frmTaniec")
+        Assert.Equal("taniec", horoskop)
+        taniec.cboPlaneta1.SelectedIndex = 0 : taniec.cboPlaneta2.SelectedIndex = 3
+        taniec.cmdStart.PerformClick()
+        Czekaj(400)
+        taniec.cmdStart.PerformClick()
+        Assert.False(taniec.tmrTaniec.Enabled)
+        Dim data As String = taniec.lblData.Text
+        Assert.NotEqual("01.01.2025", data)
+        Czekaj(100)
+        Assert.Equal(data, taniec.lblData.Text)
+        Assert.Equal(1, CInt(kszu)) : Assert.Equal(4, CInt(lszu))
+        Dim od As New Date(y, m, d)
+        taniec.nudLata.Value = 1 : taniec.cmdStart.PerformClick()
+        Czekaj(3000)
+        Assert.False(taniec.tmrTaniec.Enabled)
+        Assert.InRange((New Date(y, m, d) - od.AddYears(1)).TotalDays, 0, 4)
+    End Sub
+
+    ' Animacja Układu Słonecznego: Start moves the date a day a frame, Stop halts it.
+    <Fact>
+    Public Sub AnimacjaRunsAndStops()
+        Dim astrolog As frmAstrolog = Okno("frmAstrolog")
+        astrolog.mnuAnimacjaUkładuSłonecznego.Enabled = True : astrolog.mnuAnimacjaUkładuSłonecznego.PerformClick()
+        Dim anim As frmAnimacja = Okno("frmAnimacja")
+        Assert.Equal(Date.Today, New Date(y, m, d))
+        Dim z3 As Double = z(3)
+        anim.cmdStart.PerformClick()
+        Czekaj(400)
+        anim.cmdStart.PerformClick()
+        Assert.False(anim.tmrAnimacja.Enabled)
+        Dim dni As Double = (New Date(y, m, d) - Date.Today).TotalDays
+        Assert.True(dni >= 2, "dni " & dni)
+        Assert.NotEqual(z3, z(3))
+        Czekaj(100)
+        Assert.Equal(dni, (New Date(y, m, d) - Date.Today).TotalDays)
+    End Sub
 End Class
