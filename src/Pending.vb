@@ -143,10 +143,6 @@ Partial Public Class frmGwiazdOpis
     Inherits System.Windows.Forms.Form
 End Class
 ' issue #12
-Partial Public Class frmZegar
-    Inherits System.Windows.Forms.Form
-End Class
-' issue #12
 Partial Public Class frmAstrokanM
     Inherits System.Windows.Forms.Form
     Friend WithEvents lstLinia As ListBox
@@ -163,14 +159,6 @@ Partial Public Class frmRektyfikacja
 End Class
 ' issue #12
 Partial Public Class frmDerywacje
-    Inherits System.Windows.Forms.Form
-End Class
-' issue #12
-Partial Public Class frmDynam
-    Inherits System.Windows.Forms.Form
-End Class
-' issue #12
-Partial Public Class frmWektor
     Inherits System.Windows.Forms.Form
 End Class
 ' issue #13
