@@ -151,16 +151,6 @@ End Class
 Partial Public Class frmAstrokanC
     Inherits System.Windows.Forms.Form
 End Class
-' issue #12
-Partial Public Class frmRektyfikacja
-    Inherits System.Windows.Forms.Form
-    Public Sub rysujKolko()
-    End Sub
-End Class
-' issue #12
-Partial Public Class frmDerywacje
-    Inherits System.Windows.Forms.Form
-End Class
 ' issue #13
 Partial Public Class frmObiekty
     Inherits System.Windows.Forms.Form
