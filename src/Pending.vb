@@ -143,11 +143,6 @@ Partial Public Class frmGwiazdOpis
     Inherits System.Windows.Forms.Form
 End Class
 ' issue #12
-Partial Public Class frmAstrokanM
-    Inherits System.Windows.Forms.Form
-    Friend WithEvents lstLinia As ListBox
-End Class
-' issue #12
 Partial Public Class frmAstrokanC
     Inherits System.Windows.Forms.Form
 End Class
