@@ -93,8 +93,8 @@ Partial Public Class frmMidpunkty
                         teraz = Math.Abs(teraz - katy(k)) : potem = Math.Abs(potem - katy(k))
                         If teraz <= orbis Then
                             wiersze.Add({Mid(pla4, punkty(a), 1) & "/" & Mid(pla4, punkty(b), 1), Mid(pla4, j, 1), katy(k).ToString & "°",
-                                         IIf(potem < teraz, "A", "S"), Mid(zzod, Int(poz(j) / 30) + 1, 1), stopnie(poz(j)),
-                                         Mid(zzod, Int(srodek / 30) + 1, 1), stopnie(srodek), Int(teraz).ToString & "°" & Format(Int(60 * (teraz - Int(teraz))), "00") & "'", barwy(k)})
+                                         IIf(potem < teraz, "A", "S"), Mid(zzod4, Int(poz(j) / 30) + 1, 1), stopnie(poz(j)),
+                                         Mid(zzod4, Int(srodek / 30) + 1, 1), stopnie(srodek), Int(teraz).ToString & "°" & Format(Int(60 * (teraz - Int(teraz))), "00") & "'", barwy(k)})
                             If kontharm = "t" Then
                                 klucze.Add(Format(j, "00") & Format(a, "00") & Format(b, "00") & k.ToString)
                             Else

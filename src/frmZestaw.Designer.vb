@@ -155,6 +155,7 @@ Partial Class frmZestaw
         'lstHoroskopy
         '
         Me.lstHoroskopy.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
+        Me.lstHoroskopy.BackColor = System.Drawing.SystemColors.Window
         Me.lstHoroskopy.CheckOnClick = True
         Me.lstHoroskopy.Location = New System.Drawing.Point(330, 40)
         Me.lstHoroskopy.Size = New System.Drawing.Size(420, 420)
@@ -164,6 +165,7 @@ Partial Class frmZestaw
         'lstPlanety
         '
         Me.lstPlanety.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
+        Me.lstPlanety.BackColor = System.Drawing.SystemColors.Window
         Me.lstPlanety.CheckOnClick = True
         Me.lstPlanety.Location = New System.Drawing.Point(12, 276)
         Me.lstPlanety.Size = New System.Drawing.Size(140, 184)
@@ -173,6 +175,7 @@ Partial Class frmZestaw
         'cboPlaneta
         '
         Me.cboPlaneta.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
+        Me.cboPlaneta.BackColor = System.Drawing.SystemColors.Window
         Me.cboPlaneta.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cboPlaneta.Location = New System.Drawing.Point(170, 276)
         Me.cboPlaneta.Size = New System.Drawing.Size(142, 23)
@@ -182,6 +185,7 @@ Partial Class frmZestaw
         'cmdOK
         '
         Me.cmdOK.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
+        Me.cmdOK.BackColor = System.Drawing.SystemColors.Control
         Me.cmdOK.Location = New System.Drawing.Point(560, 480)
         Me.cmdOK.Size = New System.Drawing.Size(90, 30)
         Me.cmdOK.Text = "OK"
@@ -192,6 +196,7 @@ Partial Class frmZestaw
         'cmdAnuluj
         '
         Me.cmdAnuluj.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
+        Me.cmdAnuluj.BackColor = System.Drawing.SystemColors.Control
         Me.cmdAnuluj.Location = New System.Drawing.Point(660, 480)
         Me.cmdAnuluj.Size = New System.Drawing.Size(90, 30)
         Me.cmdAnuluj.Text = "Anuluj"
