@@ -3,13 +3,20 @@
 Public Class AspektyTablesTests
     Implements IDisposable
 
-    ' Each test closes the windows it opened beside the main window.
+    ' Each test closes the windows it opened, the main window last in the program's own state of a
+    ' close without asking (wyraz1 "close"), and undoes its start-up mark.
     Public Sub Dispose() Implements IDisposable.Dispose
+        forma = Nothing : odkryj = Nothing
         For Each okno As Form In Application.OpenForms.Cast(Of Form)().ToList()
             If Not TypeOf okno Is frmAstrolog Then okno.Close()
         Next
-        forma = Nothing : odkryj = Nothing
         Application.DoEvents()
+        wyraz1 = "close"
+        For Each okno As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            okno.Close()
+        Next
+        Application.DoEvents()
+        wyraz1 = Nothing : wyrazOpa = Nothing : sprawdz = False
     End Sub
 
     ' A default form instance of the program (its My.Forms), as the program's own code reaches it.
