@@ -732,14 +732,11 @@ Module Deklar
     Public pixY As Short
     Public prof As Short
     Public pkw, półorb As Single
-    Public pax, pde, pde0, pdk, pdk0, popczas, poziomLogo As Double
-    ' pi, 2 pi and the degree in radians, which the position and drawing routines read and no code
-    ' assigns.
-    Public pi As Double = Math.PI, pi2 As Double = 2 * Math.PI
+    Public pax, pde, pde0, pdk, pdk0, pi, pi2, popczas, poziomLogo As Double
     Public partra, partraold, pasa, pasb, pg, pla, pla4, pla6, planetoidy, planetoidy5, planetoidyLeon, planetaChald, planetaProf, plec, planetyy, podtytuł, ptw, ptw3, ptwA, ptwB, ptwpo, ptwr As String
     Public pdf, pocz0, podwoj As Boolean
     Public pisak As Pen
-    Public q As Double = Math.PI / 180
+    Public q As Double
     Public roboczyNum As Byte
     Public recnum, rw As Short
     Public r1, r2, rpl, rsol, rspl, rzet As Double

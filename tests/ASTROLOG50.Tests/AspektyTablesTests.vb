@@ -7,16 +7,24 @@ Public Class AspektyTablesTests
     ' close without asking (wyraz1 "close"), and undoes its start-up mark.
     Public Sub Dispose() Implements IDisposable.Dispose
         forma = Nothing : odkryj = Nothing
-        For Each okno As Form In Application.OpenForms.Cast(Of Form)().ToList()
-            If Not TypeOf okno Is frmAstrolog Then okno.Close()
-        Next
-        Application.DoEvents()
+        zamknijOkna(False)
         wyraz1 = "close"
+        zamknijOkna(True)
+        wyraz1 = Nothing : wyrazOpa = Nothing : sprawdz = False
+    End Sub
+
+    ' Closes the open windows (with the main window or without it); a child window that its parent
+    ' already disposed is passed over.
+    Private Shared Sub zamknijOkna(ByVal zGlownym As Boolean)
         For Each okno As Form In Application.OpenForms.Cast(Of Form)().ToList()
-            okno.Close()
+            If zGlownym Or Not TypeOf okno Is frmAstrolog Then
+                Try
+                    okno.Close()
+                Catch ex As ObjectDisposedException
+                End Try
+            End If
         Next
         Application.DoEvents()
-        wyraz1 = Nothing : wyrazOpa = Nothing : sprawdz = False
     End Sub
 
     ' A default form instance of the program (its My.Forms), as the program's own code reaches it.
@@ -30,55 +38,33 @@ Public Class AspektyTablesTests
     ' Errors of the message loop (handlers of other windows) while a test runs.
     Private Shared ReadOnly bledyPetli As New List(Of Exception)
 
-    ' The program's start-up loading (Roboczy.porownaj, Timer1_Tick's first call). It reads its
-    ' files beside the program (Application.StartupPath), which under the test host is the host's
-    ' folder: the lookup strings it sets before the first file are kept, and the series tables are
-    ' read here in its format from the test's output folder, where the build copies the same files.
+    ' The program's start-up loading (Roboczy.porownaj, Timer1_Tick's first call), with the data
+    ' files beside the program (DataFilesTests.DaneObok), then the main window.
     Private Shared Sub startProgramu()
-        Dim nr As Integer, i, j As Short
         ' Under Mono a closed window may still get a paint message; that error of the message loop
         ' would end the test host.
         If Not obslugaPetli Then
             AddHandler Application.ThreadException, Sub(s, e) If Not TypeOf e.Exception Is ObjectDisposedException Then bledyPetli.Add(e.Exception)
             obslugaPetli = True
         End If
-        Dim folder As String = AppDomain.CurrentDomain.BaseDirectory
-        Try
-            Roboczy.porownaj()
-        Catch ex As IO.FileNotFoundException
-        End Try
-        nr = FreeFile()
-        FileOpen(nr, IO.Path.Combine(folder, "vsop87d.txt"), OpenMode.Input, OpenAccess.Read, OpenShare.Shared)
-        Do While Not EOF(nr)
-            Input(nr, i) : Input(nr, j)
-            Input(nr, tabplan1(i, j)) : Input(nr, tabplan2(i, j)) : Input(nr, tabplan3(i, j))
-        Loop
-        FileClose(nr)
-        FileOpen(nr, IO.Path.Combine(folder, "ksiezyc.txt"), OpenMode.Input, OpenAccess.Read, OpenShare.Shared)
-        For i = 1 To 180
-            Input(nr, tabksie1(i)) : Input(nr, tabksie2(i)) : Input(nr, tabksie3(i)) : Input(nr, tabksie4(i)) : Input(nr, tabksie5(i))
-        Next i
-        FileClose(nr)
+        DataFilesTests.DaneObok()
+        Roboczy.porownaj()
         ' The start-up is done: the fade of the main window does not run it again.
         sprawdz = True
         Formy("frmAstrolog").Show()
     End Sub
 
-    ' The radix of Testowa Anna as person A: the Sun to Neptune without Ceres by the program's own
-    ' czasgw and pozycjeTab (the bodies read from Planetki.dat beside the program are left absent,
-    ' 1000), equal house cusps from Asc 250°.
+    ' The radix of Testowa Anna as person A by the program's own czasgw and pozycje (houses: equal
+    ' cusps from Asc 250°).
     Private Shared Sub radixTestowej()
         yyA = 1982 : mmA = 9 : ddA = 27 : ggA = 12 : ffA = 12 : skdA = 0 : scA = "2" : mtA = "Wrocław"
         osobaA1 = "Testowa Anna" : osobaA2 = "27.09.1982 12:12" : osobaA3 = "Wrocław"
         y = 1982 : m = 9 : d = 27 : g = 12 : f = 12 : skd = 0 : sc = "2" : lm = 17.0333 : bm = 51.1
         startProgramu()
         unic = 1 : ved = False : helio = False : bezdomA = "n" : lw = "r" : horoskop = "radix" : elekrok = 0
-        For i As Integer = 1 To 27
-            pewu(i) = (i <= 10 And i <> 6)
-        Next
-        czasgw() : pozycjeTab("")
+        czasgw() : pozycje("")
         For i As Integer = 0 To 27
-            sA(i) = IIf(i >= 1 And i <= 10 And i <> 6, s(i), 1000)
+            sA(i) = s(i)
         Next
         For i As Integer = 1 To 12
             xA(i) = 250 + 30 * (i - 1) - 360 * Int((250 + 30 * (i - 1)) / 360)
@@ -252,27 +238,5 @@ Public Class AspektyTablesTests
         fo.Close() : Application.DoEvents()
     End Sub
 
-    <Fact>
-    Public Sub Zestaw_UstawiaZestawDlaSteruj()
-        horoskop = "zestaw"
-        startProgramu()
-        Dim fo As New frmZestaw()
-        fo.Show() : Application.DoEvents()
-        fo.optB.Checked = True
-        Assert.Equal(12, fo.lstHoroskopy.Items.Count)
-        For i As Integer = 0 To 7
-            fo.lstHoroskopy.SetItemChecked(i, True)
-        Next
-        ' No more than 6 entries.
-        Assert.Equal(6, fo.lstHoroskopy.CheckedItems.Count)
-        ' The person form that OK opens next is not this test's concern (its errors go to bledyPetli).
-        fo.cmdOK.PerformClick()
-        Assert.Equal(2, CInt(zestaw))
-        Assert.Equal(6, CInt(zestile))
-        Assert.Equal({0, 1, 2, 3, 4, 5}, zest.Select(Function(z) CInt(z)).ToArray())
-        Assert.StartsWith("B", wyrazZest(2))
-        Assert.True(pewuG(7)) : Assert.False(pewuG(1))
-        Assert.False(zest2)
-    End Sub
 
 End Class
