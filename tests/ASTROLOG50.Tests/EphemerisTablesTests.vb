@@ -10,25 +10,16 @@ Public Class EphemerisTablesTests
         Return CType(formy.GetType().GetProperty(GetType(T).Name).GetValue(formy), T)
     End Function
 
-    ' The planetary series that Roboczy.porownaj reads at the start from beside the program; the
-    ' test host starts elsewhere, so they come from src/Data.
+    Public Sub New()
+        Tablice()
+    End Sub
+
+    ' The start-up loading, with the data files beside the program as the start finds them.
     Private Shared wczytane As Boolean
     Private Shared Sub Tablice()
         If wczytane Then Exit Sub
-        Dim dane As String = IO.Path.GetFullPath(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../../src/Data/vsop87d.txt"))
-        Dim i, j As Short, nr As Integer = FreeFile()
-        WczytajPetle()
-        FileOpen(nr, dane, OpenMode.Input, OpenAccess.Read, OpenShare.Shared)
-        Do While Not EOF(nr)
-            Input(nr, i) : Input(nr, j)
-            Input(nr, tabplan1(i, j)) : Input(nr, tabplan2(i, j)) : Input(nr, tabplan3(i, j))
-        Loop
-        FileClose(nr)
-        FileOpen(nr, dane.Replace("vsop87d", "ksiezyc"), OpenMode.Input, OpenAccess.Read, OpenShare.Shared)
-        For i = 1 To 180
-            Input(nr, tabksie1(i)) : Input(nr, tabksie2(i)) : Input(nr, tabksie3(i)) : Input(nr, tabksie4(i)) : Input(nr, tabksie5(i))
-        Next i
-        FileClose(nr)
+        DataFilesTests.DaneObok()
+        Roboczy.porownaj()
         wczytane = True
     End Sub
 
@@ -64,9 +55,7 @@ Public Class EphemerisTablesTests
         fo.Close()
     End Sub
 
-    ' Proced.fazy puts the logo Astrolog.ico from Application.StartupPath on its page; under the
-    ' test host that is the SDK's folder, which holds no such file.
-    <Fact(Skip:="Proced.fazy reads Astrolog.ico beside the program; the test host has none")>
+    <Fact>
     Public Sub FazyKsiezyca2025()
         Warszawa(2025, 1, 1)
         horoskop = "fazy" : odkryj = "fazy" : lw = "f" : aw = "10" : bw = ""
@@ -106,7 +95,7 @@ Public Class EphemerisTablesTests
         Assert.Equal(12, fo.dgvSferaHelio.Rows.Count)
         Assert.Equal(12, fo.dgvSferaGeo.Rows.Count)
         ' The Moon is 0.0024 to 0.0028 au from the Earth.
-        Assert.InRange(CDbl(Val(fo.dgvSferaGeo.Rows(1).Cells(6).Value)), 0.0024, 0.0028)
+        Assert.InRange(CDbl(fo.dgvSferaGeo.Rows(1).Cells(6).Value), 0.0024, 0.0028)
         Assert.Equal(" ", fo.dgvSferaHelio.Rows(1).Cells(1).Value)
     End Sub
 
