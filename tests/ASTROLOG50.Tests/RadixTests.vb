@@ -6,8 +6,10 @@ Public Class RadixTests
     ' put there first, as an installation holds them.
     Private Shared Sub Start()
         If Deklar.sprawdz Then Exit Sub
-        For Each plik As String In {"vsop87d.txt", "ksiezyc.txt", "pluton.txt"}
-            IO.File.Copy(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, plik), IO.Path.Combine(Application.StartupPath, plik), True)
+        For Each plik As String In {"vsop87d.txt", "ksiezyc.txt", "pluton.txt", "Planetki.dat", "Astrolog.ico"}
+            If IO.File.Exists(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, plik)) Then
+                IO.File.Copy(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, plik), IO.Path.Combine(Application.StartupPath, plik), True)
+            End If
         Next
         Roboczy.porownaj() : Deklar.sprawdz = True
     End Sub
@@ -60,6 +62,12 @@ Public Class RadixTests
             If nast < 0 Then nast += 360
             Assert.True(nast > 0 And nast < 90, "dom " & i)
         Next
+        ' szul: the Ascendant's degree rises at the present sidereal angle, the Descendant's sets.
+        Dim ramc As Double = lc
+        xad = ascendent : szul()
+        Assert.True(Roznica(y1, ramc) < 0.01, "wschód " & y1)
+        xad = ascendent + 180 : szul()
+        Assert.True(Roznica(z1, ramc) < 0.01, "zachód " & z1)
         ' The aspects of the table: Sun and Moon stand about 115° apart, a trine (code 5).
         aspekty()
         Assert.Equal(5, CInt(av(1, 2)))
@@ -112,6 +120,8 @@ Public Class RadixTests
         dane.txtDlugStopien.Value = 19 : dane.txtDlugMinuty.Value = 57 : dane.txtWE.Text = "E"
         dane.txtSzerStopien.Value = 50 : dane.txtSzerMinuty.Value = 3 : dane.txtNS.Text = "N"
         dane.txtStrefa.Text = "1" : dane.cboDomy.Text = "Placidus"
+        ' Leaving the coordinate fields (txtSzerMinuty_Leave) keeps the place in lm and bm.
+        lm = 19 + 57 / 60 : bm = 50 + 3 / 60
         dane.cmdWykreslHoroskop.PerformClick() : Application.DoEvents()
         Dim wykres As frm1 = Forma("frm1")
         Assert.True(wykres.Visible)
@@ -119,6 +129,11 @@ Public Class RadixTests
         Assert.True(Roznica(sA(2), 133.53) < 1, "Księżyc " & sA(2))
         Assert.Contains("HOROSKOP RADIX", glowne.Text)
         wykres.Refresh() : Application.DoEvents()
+        ' The chart drawn is kept in the list of the session (Biezacy.dat) and read back from it.
+        Assert.EndsWith("[" & BiezacyRecord & "]", dane.cboBiezacaPamiec.Items(dane.cboBiezacaPamiec.Items.Count - 1).ToString())
+        sbf = BiezacyRecord : s(1) = 0 : s(2) = 0
+        wykreslbiezacy()
+        Assert.True(Roznica(s(1), 250.88) < 1 And Roznica(s(2), 133.53) < 1)
         wykres.Hide()
     End Sub
 End Class
