@@ -34,7 +34,7 @@ Public Class AspektyTablesTests
         Return wszystkie.GetType().GetProperty(nazwa).GetValue(wszystkie)
     End Function
 
-    Private Shared obslugaPetli As Boolean
+    Private Shared obslugaPetli, wystartowany As Boolean
     ' Errors of the message loop (handlers of other windows) while a test runs.
     Private Shared ReadOnly bledyPetli As New List(Of Exception)
 
@@ -47,8 +47,12 @@ Public Class AspektyTablesTests
             AddHandler Application.ThreadException, Sub(s, e) If Not TypeOf e.Exception Is ObjectDisposedException Then bledyPetli.Add(e.Exception)
             obslugaPetli = True
         End If
-        DataFilesTests.DaneObok()
-        Roboczy.porownaj()
+        ' Once a test run: porownaj keeps the town base open.
+        If Not wystartowany Then
+            DataFilesTests.DaneObok()
+            Roboczy.porownaj()
+            wystartowany = True
+        End If
         ' The start-up is done: the fade of the main window does not run it again.
         sprawdz = True
         Formy("frmAstrolog").Show()
