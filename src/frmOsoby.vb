@@ -50,15 +50,16 @@ Partial Public Class frmOsoby
     Dim x2 As Double, x3 As Double, y2 As Double, y3 As Double, z2 As Double
     ''' <summary>
     ''' konwertuj() has no bounds and is Nothing until ReDim, so indexing it first throws
-    ''' NullReferenceException. The Boolean fields start False. byk is a field separate from the
+    ''' NullReferenceException. The other Boolean fields start False, blokuj True until the layout is
+    ''' stored. byk is a field separate from the
     ''' optByk radio button.
     ''' </summary>
-    Dim konwers As Boolean, konwertuj() As String, byk As Boolean, wyliczone As Boolean, blokuj As Boolean
+    Dim konwers As Boolean, konwertuj() As String, byk As Boolean, wyliczone As Boolean, blokuj As Boolean = True
     Dim skalaFormy As Boolean, wejscie As Boolean, wypełnij As Boolean
     ''' <summary>
-    ''' All the karta arrays are Nothing until ReDim sizes them. kartaF is Single, about 7
+    ''' The karta arrays hold the 225 layout slots. kartaF is Single, about 7
     ''' significant digits, unlike the other four, which are Integer.
     ''' </summary>
-    Dim kartaL() As Integer, kartaW() As Integer, kartaT() As Integer, kartaH() As Integer, kartaF() As Single
+    Dim kartaL(224) As Integer, kartaW(224) As Integer, kartaT(224) As Integer, kartaH(224) As Integer, kartaF(224) As Single
     Dim wyszDruk As Short
 End Class
