@@ -73,13 +73,13 @@ Partial Public Class frmPlanety
     ''' All three start at 0 until assigned.
     ''' </summary>
     Dim yform As Integer, mform As Integer, dform As Integer
-    Dim blokuj As Boolean
+    Dim blokuj As Boolean = True
     ''' <summary>
-    ''' These arrays are Nothing until assigned or ReDim'd, and a ReDim without Preserve discards
+    ''' These arrays hold the layout slots 0 to 136; a ReDim without Preserve would discard
     ''' their contents. kartaF holds Single while the other four hold Integer, so arithmetic that
     ''' mixes them widens to Single.
     ''' </summary>
-    Dim kartaL() As Integer, kartaW() As Integer, kartaT() As Integer, kartaH() As Integer, kartaF() As Single
+    Dim kartaL(136) As Integer, kartaW(136) As Integer, kartaT(136) As Integer, kartaH(136) As Integer, kartaF(136) As Single
 
 
 End Class
