@@ -58,5 +58,6 @@ Public Class MenuTests
             glowne.Show()
             Application.DoEvents()
         Next
+        glowne.Hide()
     End Sub
 End Class
