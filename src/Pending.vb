@@ -3,12 +3,6 @@
 
 ' issue #3
 Partial Module Proced
-    Public Sub drukujDomy(ByVal par As Integer, ByVal graph As Graphics)
-    End Sub
-    Public Sub szul()
-    End Sub
-    Public Sub spisbiezacy()
-    End Sub
     Public Sub tabela3(ByVal graph As Graphics)
     End Sub
     Public Sub szukanyString(ByVal par As Integer, ByVal graph As Graphics)
@@ -20,14 +14,6 @@ Partial Module Proced
     Public Sub drukSpisu(ByVal graph As Graphics)
     End Sub
 End Module
-' issue #10
-Partial Public Class frmLeonowe
-    Inherits System.Windows.Forms.Form
-    Public Sub obliczAspekty()
-    End Sub
-    Public Sub obliczJałowy()
-    End Sub
-End Class
 ' issue #11
 Partial Public Class frmSzukanie1
     Inherits System.Windows.Forms.Form

@@ -1,13 +1,13 @@
 Partial Public Class frmBiorytmy
     Inherits System.Windows.Forms.Form
-    Dim strefazap As String, kal As Boolean, blokuj As Boolean, skalaFormy As Boolean, wejscie As Boolean
+    Dim strefazap As String, kal As Boolean, blokuj As Boolean = True, skalaFormy As Boolean, wejscie As Boolean
     ''' <summary>
     ''' Layout tables indexed by control: 0-16 are the form's own controls, 17-29 fraDaneOsob, 30-34
     ''' panData, 35-37 panPamiec, 38-39 fraBiorytmy, 40-41 panOkres, 42-43 panPrezentacja. Each
     ''' resize handler's ctrl() order must match these offsets, so the tables need at least 44
     ''' entries.
     ''' </summary>
-    Dim kartaL() As Integer, kartaW() As Integer, kartaT() As Integer, kartaH() As Integer, kartaF() As Single
+    Dim kartaL(265) As Integer, kartaW(265) As Integer, kartaT(265) As Integer, kartaH(265) As Integer, kartaF(265) As Single
 
     Private Sub optRok_Click(sender As Object, e As EventArgs) Handles optRok.Click
         If optRok.Checked Then

@@ -10,7 +10,7 @@ Partial Public Class frmHarmontra
     ''' While blokuj is True, the slot-based resize handlers leave their controls as they are.
     ''' fraOkres_Resize does not check it.
     ''' </summary>
-    Private blokuj As Boolean
+    Private blokuj As Boolean = True
 
     ''' <summary>
     ''' Base layout for each control, stored by slot. kartaL holds the left edge, kartaT the top,
@@ -18,11 +18,11 @@ Partial Public Class frmHarmontra
     ''' reads a fixed run of slots, so its ctl array must list controls in the same order the slots
     ''' were filled.
     ''' </summary>
-    Private kartaL() As Integer
-    Private kartaW() As Integer
-    Private kartaT() As Integer
-    Private kartaH() As Integer
-    Private kartaF() As Single
+    Private kartaL(265) As Integer
+    Private kartaW(265) As Integer
+    Private kartaT(265) As Integer
+    Private kartaH(265) As Integer
+    Private kartaF(265) As Single
 
     ''' <summary>
     ''' The date fields use slots 109 to 114. For example, ctl(2), txtMiesiacP, reads slot 111.
@@ -341,11 +341,11 @@ Partial Public Class frmHarmontra
     ''' <summary>
     ''' Keeps the value lupka had when this window lost activation.
     ''' </summary>
-    Private Sub frmHarmontra_Deactivate(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmHarmontra_Deactivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Deactivate
         skalaFormy = lupka
     End Sub
 
-    Private Sub frmHarmontra_VisibleChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub frmHarmontra_VisibleChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
         ' Color equality also compares whether a colour is a named colour. So the dark-scheme test
         ' matches only a wybraneTlo built from ARGB values, not a named colour with the same
         ' components.
