@@ -33,7 +33,7 @@ Partial Public Class frmDruk
     ''' (px, py), as wstawLogo does on the chart.
     ''' </summary>
     Private Sub drukujLogo(ByVal px As Single, ByVal py As Single, ByVal graph As Graphics)
-        Using ikona As New Bitmap(Application.StartupPath & "\Astrolog.ico")
+        Using ikona As New Bitmap(Application.StartupPath & "/Astrolog.ico")
             graph.DrawImage(ikona, px, py, 24, 24)
         End Using
         graph.DrawString("ASTROLOG 5.0", fon7N, Brushes.Black, px + 26, py + 6)

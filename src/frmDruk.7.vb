@@ -140,17 +140,17 @@ Partial Public Class frmDruk
                         If TABKRODZ(d, k) < 7 Then
                             ik = 1
                             If TABKRODZ(d, k) > 2 Then
-                                graph.DrawImage(New Bitmap(Application.StartupPath + "\Kalendarz\" + "Faza" + (TABKRODZ(d, k) - 3).ToString + ".bmp"), _
+                                graph.DrawImage(New Bitmap(Application.StartupPath + "/Kalendarz/" + "Faza" + (TABKRODZ(d, k) - 3).ToString + ".bmp"), _
                                                 x(h) + y1 - 22, y0 + 22 + ramka * i, 20, 20)
                                 graph.DrawString(wyraz1 + wyraz2, fon10, Brushes.Black, _
                                                 New Rectangle(x(h) - 26, y0 + 24 + ramka * i, y1, ramka), strings3)
                             ElseIf TABKRODZ(d, k) = 1 Then
-                                graph.DrawImage(New Bitmap(Application.StartupPath + "\Kalendarz\ZacmaK.bmp"), _
+                                graph.DrawImage(New Bitmap(Application.StartupPath + "/Kalendarz/ZacmaK.bmp"), _
                                          x(h) + y1 - 22, y0 + 22 + ramka * i, 20, 20)
                                 graph.DrawString(wyraz1 + wyraz2, fon10, Brushes.Red, _
                                                 New Rectangle(x(h) - 26, y0 + 24 + ramka * i, y1, ramka), strings3)
                             ElseIf TABKRODZ(d, k) = 2 Then
-                                graph.DrawImage(New Bitmap(Application.StartupPath + "\Kalendarz\ZacmaS.bmp"), _
+                                graph.DrawImage(New Bitmap(Application.StartupPath + "/Kalendarz/ZacmaS.bmp"), _
                                           x(h) + y1 - 22, y0 + 22 + ramka * i, 20, 20)
                                 graph.DrawString(wyraz1 + wyraz2, fon10, Brushes.Red, _
                                                 New Rectangle(x(h) - 26, y0 + 24 + ramka * i, y1, ramka), strings3)

@@ -25,9 +25,9 @@ Partial Public Class frmKalendarz
 
             duzeN = System.Drawing.Brushes.White
             duzeS = System.Drawing.Brushes.White
-            nowKs = New Bitmap(Application.StartupPath & "\Kalendarz\Faza0.bmp")
-            zacS = New Bitmap(Application.StartupPath & "\Kalendarz\ZacmaS.bmp")
-            zacK = New Bitmap(Application.StartupPath & "\Kalendarz\ZacmaK.bmp")
+            nowKs = New Bitmap(Application.StartupPath & "/Kalendarz/Faza0.bmp")
+            zacS = New Bitmap(Application.StartupPath & "/Kalendarz/ZacmaS.bmp")
+            zacK = New Bitmap(Application.StartupPath & "/Kalendarz/ZacmaK.bmp")
             p = New Rectangle(x0, y0, o, mn)
             SprawdzDzienTygodnia(d, mp, yp)
             ' In arithmetic a True comparison counts as -1, so this turns 0 into 7 and leaves 1 to
@@ -75,7 +75,7 @@ Partial Public Class frmKalendarz
                         ' The phase 0 icon is 26 px instead of 22 and is moved 2 px left and up,
                         ' so it keeps the same centre.
                         mn = 22 - 4 * (zac(4, j) = 0) : o = 22 - 4 * (zac(4, j) = 0)
-                        nowKs = New Bitmap(Application.StartupPath & "\Kalendarz\Faza" & zac(4, j).ToString & ".bmp")
+                        nowKs = New Bitmap(Application.StartupPath & "/Kalendarz/Faza" & zac(4, j).ToString & ".bmp")
                         x0 = 138 * (dt + s - 2 - 7 * Int((dt + s - 2) / 7))
                         y0 = 90 * Int((dt + s - 2) / 7)
                         p = New Rectangle(x0 + 117 + 2 * (zac(4, j) = 0), y0 + 30 + 2 * (zac(4, j) = 0), o, mn)

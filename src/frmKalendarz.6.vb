@@ -24,9 +24,9 @@ Partial Public Class frmKalendarz
         End If
         Dim b As Brush = Brushes.White
         Dim kolorTla As Brush = Brushes.White
-        Dim Faza0 As New Bitmap(Application.StartupPath & "\Kalendarz\Faza0.bmp")
-        Dim ZacmaS As New Bitmap(Application.StartupPath & "\Kalendarz\ZacmaS.bmp")
-        Dim ZacmaK As New Bitmap(Application.StartupPath & "\Kalendarz\ZacmaK.bmp")
+        Dim Faza0 As New Bitmap(Application.StartupPath & "/Kalendarz/Faza0.bmp")
+        Dim ZacmaS As New Bitmap(Application.StartupPath & "/Kalendarz/ZacmaS.bmp")
+        Dim ZacmaK As New Bitmap(Application.StartupPath & "/Kalendarz/ZacmaK.bmp")
         Dim btm As Boolean = False
         Dim jc As Integer = 0
         Dim bjd As Integer = 0
@@ -169,13 +169,13 @@ Partial Public Class frmKalendarz
                         If TABKRODZ(d, i1) < 7 Then
                             ik = 1
                             If TABKRODZ(d, i1) > 2 Then
-                                e.Graphics.DrawImage(New Bitmap(Application.StartupPath & "\Kalendarz\Faza" & (TABKRODZ(d, i1) - 3).ToString & ".bmp"), CInt(kolxb(imp) + kolszer - (22 * skalaX)), CInt(bsy + (22 * skalaY) + (dtwysokosc * pk)), CInt(20 * skalaY), CInt(20 * skalaY))
+                                e.Graphics.DrawImage(New Bitmap(Application.StartupPath & "/Kalendarz/Faza" & (TABKRODZ(d, i1) - 3).ToString & ".bmp"), CInt(kolxb(imp) + kolszer - (22 * skalaX)), CInt(bsy + (22 * skalaY) + (dtwysokosc * pk)), CInt(20 * skalaY), CInt(20 * skalaY))
                                 e.Graphics.DrawString(wyraz1 & wyraz2, frmTd, Brushes.Black, New Rectangle(kolxb(imp) - (25 * skalaX), bsy + (25 * skalaY) + (dtwysokosc * pk), kolszer, dtwysokosc), dtp)
                             ElseIf TABKRODZ(d, i1) = 1 Then
-                                e.Graphics.DrawImage(New Bitmap(Application.StartupPath & "\Kalendarz\ZacmaK.bmp"), CInt(kolxb(imp) + kolszer - (22 * skalaX)), CInt(bsy + (22 * skalaY) + (dtwysokosc * pk)), CInt(20 * skalaY), CInt(20 * skalaY))
+                                e.Graphics.DrawImage(New Bitmap(Application.StartupPath & "/Kalendarz/ZacmaK.bmp"), CInt(kolxb(imp) + kolszer - (22 * skalaX)), CInt(bsy + (22 * skalaY) + (dtwysokosc * pk)), CInt(20 * skalaY), CInt(20 * skalaY))
                                 e.Graphics.DrawString(wyraz1 & wyraz2, frmTd, Brushes.Red, New Rectangle(kolxb(imp) - (25 * skalaX), bsy + (25 * skalaY) + (dtwysokosc * pk), kolszer, dtwysokosc), dtp)
                             ElseIf TABKRODZ(d, i1) = 2 Then
-                                e.Graphics.DrawImage(New Bitmap(Application.StartupPath & "\Kalendarz\ZacmaS.bmp"), CInt(kolxb(imp) + kolszer - (22 * skalaX)), CInt(bsy + (22 * skalaY) + (dtwysokosc * pk)), CInt(20 * skalaY), CInt(20 * skalaY))
+                                e.Graphics.DrawImage(New Bitmap(Application.StartupPath & "/Kalendarz/ZacmaS.bmp"), CInt(kolxb(imp) + kolszer - (22 * skalaX)), CInt(bsy + (22 * skalaY) + (dtwysokosc * pk)), CInt(20 * skalaY), CInt(20 * skalaY))
                                 e.Graphics.DrawString(wyraz1 & wyraz2, frmTd, Brushes.Red, New Rectangle(kolxb(imp) - (25 * skalaX), bsy + (25 * skalaY) + (dtwysokosc * pk), kolszer, dtwysokosc), dtp)
                             End If
                         ElseIf horoskop = "kalendarzBio" And TABKRODZ(d, i1) = 9 And TABKRODZ(d, i1 + 1) = 10 And btm = False Then ' Bio wsch i zach jednego dnia

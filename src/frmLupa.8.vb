@@ -11,6 +11,9 @@ Partial Public Class frmLupa
     Private Sub rysuj(ByVal graph As Graphics)
         Dim st0 As Double = 0.78350514
         Dim i, g1, g2 As Short
+        ' The lupa's positions are those of the single-chart window (AktForm 1), kept for frm1.
+        Dim aktPam As Short = AktForm
+        AktForm = 1
         wp = CSng((ClientSize.Height - menuForm.Height - 40) / (600 * st0))
         graph.Clear(kolorekTlaLupki)
         If Not (drukuj And wydruk_mono) Then barwa = atrament Else barwa = Color.Black
@@ -73,6 +76,7 @@ Partial Public Class frmLupa
             End If
         End If
         barwa = atrament
+        AktForm = aktPam
     End Sub
 
     ''' <summary>

@@ -93,7 +93,7 @@ Cykl:
         kolumna = fnhpos / 7 / wp
     End Sub
     Private Sub lupLogo(ByVal graph As Graphics)
-        hObraz(Application.StartupPath + "\" + "Astrolog.ico", 3, 1.6, 0.1 * wp, graph)
+        hObraz(Application.StartupPath + "/" + "Astrolog.ico", 3, 1.6, 0.1 * wp, graph)
         hName("Arial Narrow") : hSize(4 * wp)
         lupLocate(2.75 + (wf - 15) / wf, 0.5)
         lupPrint("ASTROLOG 5.0", graph)

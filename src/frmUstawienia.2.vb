@@ -23,84 +23,84 @@ Partial Public Class frmUstawienia
             If Deklar.asma = True Then
                 ' The mono background has no coloured-aspect variant, so kolAsp is ignored here
                 ' and only asma chooses the file.
-                picAspekty.Image = New Bitmap(Application.StartupPath + "\ekran\monoaspm.png")
+                picAspekty.Image = New Bitmap(Application.StartupPath + "/ekran/monoaspm.png")
             Else
-                picAspekty.Image = New Bitmap(Application.StartupPath + "\ekran\monoasp.png")
+                picAspekty.Image = New Bitmap(Application.StartupPath + "/ekran/monoasp.png")
             End If
         ElseIf Deklar.tlo = 1 Then
             If Deklar.kolAsp = True And Deklar.asma = True Then
-                picAspekty.Image = New Bitmap(Application.StartupPath + "\ekran\whiteasppm.png")
+                picAspekty.Image = New Bitmap(Application.StartupPath + "/ekran/whiteasppm.png")
             ElseIf Deklar.kolAsp = True And Deklar.asma = False Then
-                picAspekty.Image = New Bitmap(Application.StartupPath + "\ekran\whiteaspp.png")
+                picAspekty.Image = New Bitmap(Application.StartupPath + "/ekran/whiteaspp.png")
             ElseIf Deklar.kolAsp = False And Deklar.asma = True Then
-                picAspekty.Image = New Bitmap(Application.StartupPath + "\ekran\whiteaspm.png")
+                picAspekty.Image = New Bitmap(Application.StartupPath + "/ekran/whiteaspm.png")
             Else
-                picAspekty.Image = New Bitmap(Application.StartupPath + "\ekran\whiteasp.png")
+                picAspekty.Image = New Bitmap(Application.StartupPath + "/ekran/whiteasp.png")
             End If
         ElseIf Deklar.tlo = 2 Then
             If Deklar.kolAsp = True And Deklar.asma = True Then
-                picAspekty.Image = New Bitmap(Application.StartupPath + "\ekran\blueasppm.png")
+                picAspekty.Image = New Bitmap(Application.StartupPath + "/ekran/blueasppm.png")
             ElseIf Deklar.kolAsp = True And Deklar.asma = False Then
-                picAspekty.Image = New Bitmap(Application.StartupPath + "\ekran\blueaspp.png")
+                picAspekty.Image = New Bitmap(Application.StartupPath + "/ekran/blueaspp.png")
             ElseIf Deklar.kolAsp = False And Deklar.asma = True Then
-                picAspekty.Image = New Bitmap(Application.StartupPath + "\ekran\blueaspm.png")
+                picAspekty.Image = New Bitmap(Application.StartupPath + "/ekran/blueaspm.png")
             Else
-                picAspekty.Image = New Bitmap(Application.StartupPath + "\ekran\blueasp.png")
+                picAspekty.Image = New Bitmap(Application.StartupPath + "/ekran/blueasp.png")
             End If
         ElseIf Deklar.tlo = 3 Then
             If Deklar.kolAsp = True And Deklar.asma = True Then
-                picAspekty.Image = New Bitmap(Application.StartupPath + "\ekran\navyasppm.png")
+                picAspekty.Image = New Bitmap(Application.StartupPath + "/ekran/navyasppm.png")
             ElseIf Deklar.kolAsp = True And Deklar.asma = False Then
-                picAspekty.Image = New Bitmap(Application.StartupPath + "\ekran\navyaspp.png")
+                picAspekty.Image = New Bitmap(Application.StartupPath + "/ekran/navyaspp.png")
             ElseIf Deklar.kolAsp = False And Deklar.asma = True Then
-                picAspekty.Image = New Bitmap(Application.StartupPath + "\ekran\navyaspm.png")
+                picAspekty.Image = New Bitmap(Application.StartupPath + "/ekran/navyaspm.png")
             Else
-                picAspekty.Image = New Bitmap(Application.StartupPath + "\ekran\navyasp.png")
+                picAspekty.Image = New Bitmap(Application.StartupPath + "/ekran/navyasp.png")
             End If
         ElseIf Deklar.tlo = 4 Then
             If Deklar.kolAsp = True And Deklar.asma = True Then
-                picAspekty.Image = New Bitmap(Application.StartupPath + "\ekran\silverasppm.png")
+                picAspekty.Image = New Bitmap(Application.StartupPath + "/ekran/silverasppm.png")
             ElseIf Deklar.kolAsp = True And Deklar.asma = False Then
-                picAspekty.Image = New Bitmap(Application.StartupPath + "\ekran\silveraspp.png")
+                picAspekty.Image = New Bitmap(Application.StartupPath + "/ekran/silveraspp.png")
             ElseIf Deklar.kolAsp = False And Deklar.asma = True Then
-                picAspekty.Image = New Bitmap(Application.StartupPath + "\ekran\silveraspm.png")
+                picAspekty.Image = New Bitmap(Application.StartupPath + "/ekran/silveraspm.png")
             Else
-                picAspekty.Image = New Bitmap(Application.StartupPath + "\ekran\silverasp.png")
+                picAspekty.Image = New Bitmap(Application.StartupPath + "/ekran/silverasp.png")
             End If
         ElseIf Deklar.tlo = 5 Then
             ' Background 5 has two aspect sets: gray when kolZyw or ter is True, dimgray only when
             ' both are False.
             If Deklar.kolZyw = True Or Deklar.ter = True Then
                 If Deklar.kolAsp = True And Deklar.asma = True Then
-                    picAspekty.Image = New Bitmap(Application.StartupPath + "\ekran\grayasppm.png")
+                    picAspekty.Image = New Bitmap(Application.StartupPath + "/ekran/grayasppm.png")
                 ElseIf Deklar.kolAsp = True And Deklar.asma = False Then
-                    picAspekty.Image = New Bitmap(Application.StartupPath + "\ekran\grayaspp.png")
+                    picAspekty.Image = New Bitmap(Application.StartupPath + "/ekran/grayaspp.png")
                 ElseIf Deklar.kolAsp = False And Deklar.asma = True Then
-                    picAspekty.Image = New Bitmap(Application.StartupPath + "\ekran\grayaspm.png")
+                    picAspekty.Image = New Bitmap(Application.StartupPath + "/ekran/grayaspm.png")
                 Else
-                    picAspekty.Image = New Bitmap(Application.StartupPath + "\ekran\grayasp.png")
+                    picAspekty.Image = New Bitmap(Application.StartupPath + "/ekran/grayasp.png")
                 End If
             Else
                 If Deklar.kolAsp = True And Deklar.asma = True Then
-                    picAspekty.Image = New Bitmap(Application.StartupPath + "\ekran\dimgrayasppm.png")
+                    picAspekty.Image = New Bitmap(Application.StartupPath + "/ekran/dimgrayasppm.png")
                 ElseIf Deklar.kolAsp = True And Deklar.asma = False Then
-                    picAspekty.Image = New Bitmap(Application.StartupPath + "\ekran\dimgrayaspp.png")
+                    picAspekty.Image = New Bitmap(Application.StartupPath + "/ekran/dimgrayaspp.png")
                 ElseIf Deklar.kolAsp = False And Deklar.asma = True Then
-                    picAspekty.Image = New Bitmap(Application.StartupPath + "\ekran\dimgrayaspm.png")
+                    picAspekty.Image = New Bitmap(Application.StartupPath + "/ekran/dimgrayaspm.png")
                 Else
-                    picAspekty.Image = New Bitmap(Application.StartupPath + "\ekran\dimgrayasp.png")
+                    picAspekty.Image = New Bitmap(Application.StartupPath + "/ekran/dimgrayasp.png")
                 End If
             End If
 
         ElseIf Deklar.tlo = 6 Then
             If Deklar.kolAsp = True And Deklar.asma = True Then
-                picAspekty.Image = New Bitmap(Application.StartupPath + "\ekran\blackasppm.png")
+                picAspekty.Image = New Bitmap(Application.StartupPath + "/ekran/blackasppm.png")
             ElseIf Deklar.kolAsp = True And Deklar.asma = False Then
-                picAspekty.Image = New Bitmap(Application.StartupPath + "\ekran\blackaspp.png")
+                picAspekty.Image = New Bitmap(Application.StartupPath + "/ekran/blackaspp.png")
             ElseIf Deklar.kolAsp = False And Deklar.asma = True Then
-                picAspekty.Image = New Bitmap(Application.StartupPath + "\ekran\blackaspm.png")
+                picAspekty.Image = New Bitmap(Application.StartupPath + "/ekran/blackaspm.png")
             Else
-                picAspekty.Image = New Bitmap(Application.StartupPath + "\ekran\blackasp.png")
+                picAspekty.Image = New Bitmap(Application.StartupPath + "/ekran/blackasp.png")
             End If
         End If
     End Sub
@@ -115,57 +115,57 @@ Partial Public Class frmUstawienia
                 If Deklar.ter = True Then
                     ' For background 0 both sets use the same mono files and the same label
                     ' colours.
-                    picWybór.Image = New Bitmap(Application.StartupPath + "\ekran\monoter.png")
+                    picWybór.Image = New Bitmap(Application.StartupPath + "/ekran/monoter.png")
                 Else
-                    picWybór.Image = New Bitmap(Application.StartupPath + "\ekran\mono.png")
+                    picWybór.Image = New Bitmap(Application.StartupPath + "/ekran/mono.png")
                 End If
                 lblWybór.BackColor = Color.White
                 lblWybór.ForeColor = Color.Black
             ElseIf Deklar.tlo = 1 Then
                 If Deklar.ter = True Then
-                    picWybór.Image = New Bitmap(Application.StartupPath + "\ekran\whiteter.png")
+                    picWybór.Image = New Bitmap(Application.StartupPath + "/ekran/whiteter.png")
                 Else
-                    picWybór.Image = New Bitmap(Application.StartupPath + "\ekran\white.png")
+                    picWybór.Image = New Bitmap(Application.StartupPath + "/ekran/white.png")
                 End If
                 lblWybór.BackColor = Color.White
                 lblWybór.ForeColor = Color.Navy
             ElseIf Deklar.tlo = 2 Then
                 If Deklar.ter = True Then
-                    picWybór.Image = New Bitmap(Application.StartupPath + "\ekran\blueter.png")
+                    picWybór.Image = New Bitmap(Application.StartupPath + "/ekran/blueter.png")
                 Else
-                    picWybór.Image = New Bitmap(Application.StartupPath + "\ekran\blue.png")
+                    picWybór.Image = New Bitmap(Application.StartupPath + "/ekran/blue.png")
                 End If
                 lblWybór.BackColor = Color.LightSteelBlue
                 lblWybór.ForeColor = Color.Navy
             ElseIf Deklar.tlo = 3 Then
                 If Deklar.ter = True Then
-                    picWybór.Image = New Bitmap(Application.StartupPath + "\ekran\navyter.png")
+                    picWybór.Image = New Bitmap(Application.StartupPath + "/ekran/navyter.png")
                 Else
-                    picWybór.Image = New Bitmap(Application.StartupPath + "\ekran\navy.png")
+                    picWybór.Image = New Bitmap(Application.StartupPath + "/ekran/navy.png")
                 End If
                 lblWybór.BackColor = Color.Navy
                 lblWybór.ForeColor = Color.Cyan
             ElseIf Deklar.tlo = 4 Then
                 If Deklar.ter = True Then
-                    picWybór.Image = New Bitmap(Application.StartupPath + "\ekran\silverter.png")
+                    picWybór.Image = New Bitmap(Application.StartupPath + "/ekran/silverter.png")
                 Else
-                    picWybór.Image = New Bitmap(Application.StartupPath + "\ekran\silver.png")
+                    picWybór.Image = New Bitmap(Application.StartupPath + "/ekran/silver.png")
                 End If
                 lblWybór.BackColor = Color.Silver
                 lblWybór.ForeColor = Color.Navy
             ElseIf Deklar.tlo = 5 Then
                 If Deklar.ter = True Then
-                    picWybór.Image = New Bitmap(Application.StartupPath + "\ekran\grayter.png")
+                    picWybór.Image = New Bitmap(Application.StartupPath + "/ekran/grayter.png")
                 Else
-                    picWybór.Image = New Bitmap(Application.StartupPath + "\ekran\gray.png")
+                    picWybór.Image = New Bitmap(Application.StartupPath + "/ekran/gray.png")
                 End If
                 lblWybór.BackColor = Color.DimGray
                 lblWybór.ForeColor = Color.Cyan
             ElseIf Deklar.tlo = 6 Then
                 If Deklar.ter = True Then
-                    picWybór.Image = New Bitmap(Application.StartupPath + "\ekran\blackter.png")
+                    picWybór.Image = New Bitmap(Application.StartupPath + "/ekran/blackter.png")
                 Else
-                    picWybór.Image = New Bitmap(Application.StartupPath + "\ekran\black.png")
+                    picWybór.Image = New Bitmap(Application.StartupPath + "/ekran/black.png")
                 End If
                 lblWybór.BackColor = Color.Black
                 lblWybór.ForeColor = Color.Cyan
@@ -173,17 +173,17 @@ Partial Public Class frmUstawienia
         Else
             If Deklar.tlo = 0 Then
                 If Deklar.ter = True Then
-                    picWybór.Image = New Bitmap(Application.StartupPath + "\ekran\monoter.png")
+                    picWybór.Image = New Bitmap(Application.StartupPath + "/ekran/monoter.png")
                 Else
-                    picWybór.Image = New Bitmap(Application.StartupPath + "\ekran\mono.png")
+                    picWybór.Image = New Bitmap(Application.StartupPath + "/ekran/mono.png")
                 End If
                 lblWybór.BackColor = Color.White
                 lblWybór.ForeColor = Color.Black
             ElseIf Deklar.tlo = 1 Then
                 If Deklar.ter = True Then
-                    picWybór.Image = New Bitmap(Application.StartupPath + "\ekran\bielter.png")
+                    picWybór.Image = New Bitmap(Application.StartupPath + "/ekran/bielter.png")
                 Else
-                    picWybór.Image = New Bitmap(Application.StartupPath + "\ekran\biel.png")
+                    picWybór.Image = New Bitmap(Application.StartupPath + "/ekran/biel.png")
                 End If
                 lblWybór.BackColor = Color.White
                 lblWybór.ForeColor = Color.Navy
@@ -191,43 +191,43 @@ Partial Public Class frmUstawienia
                 If Deklar.ter = True Then
                     ' Only backgrounds 2 and 5 of this set give the label a different back colour
                     ' with and without ter.
-                    picWybór.Image = New Bitmap(Application.StartupPath + "\ekran\blekitter.png")
+                    picWybór.Image = New Bitmap(Application.StartupPath + "/ekran/blekitter.png")
                     lblWybór.BackColor = Color.LightSteelBlue
                 Else
-                    picWybór.Image = New Bitmap(Application.StartupPath + "\ekran\blekit.png")
+                    picWybór.Image = New Bitmap(Application.StartupPath + "/ekran/blekit.png")
                     lblWybór.BackColor = Color.FromArgb(192, 192, 255)
                 End If
                 lblWybór.ForeColor = Color.Navy
             ElseIf Deklar.tlo = 3 Then
                 If Deklar.ter = True Then
-                    picWybór.Image = New Bitmap(Application.StartupPath + "\ekran\granatter.png")
+                    picWybór.Image = New Bitmap(Application.StartupPath + "/ekran/granatter.png")
                 Else
-                    picWybór.Image = New Bitmap(Application.StartupPath + "\ekran\granat.png")
+                    picWybór.Image = New Bitmap(Application.StartupPath + "/ekran/granat.png")
                 End If
                 lblWybór.BackColor = Color.Navy
                 lblWybór.ForeColor = Color.Cyan
             ElseIf Deklar.tlo = 4 Then
                 If Deklar.ter = True Then
-                    picWybór.Image = New Bitmap(Application.StartupPath + "\ekran\popielter.png")
+                    picWybór.Image = New Bitmap(Application.StartupPath + "/ekran/popielter.png")
                 Else
-                    picWybór.Image = New Bitmap(Application.StartupPath + "\ekran\popiel.png")
+                    picWybór.Image = New Bitmap(Application.StartupPath + "/ekran/popiel.png")
                 End If
                 lblWybór.BackColor = Color.Silver
                 lblWybór.ForeColor = Color.Navy
             ElseIf Deklar.tlo = 5 Then
                 If Deklar.ter = True Then
-                    picWybór.Image = New Bitmap(Application.StartupPath + "\ekran\szaryter.png")
+                    picWybór.Image = New Bitmap(Application.StartupPath + "/ekran/szaryter.png")
                     lblWybór.BackColor = Color.DimGray
                 Else
-                    picWybór.Image = New Bitmap(Application.StartupPath + "\ekran\szary.png")
+                    picWybór.Image = New Bitmap(Application.StartupPath + "/ekran/szary.png")
                     lblWybór.BackColor = Color.FromArgb(64, 64, 64)
                 End If
                 lblWybór.ForeColor = Color.Cyan
             ElseIf Deklar.tlo = 6 Then
                 If Deklar.ter = True Then
-                    picWybór.Image = New Bitmap(Application.StartupPath + "\ekran\czernter.png")
+                    picWybór.Image = New Bitmap(Application.StartupPath + "/ekran/czernter.png")
                 Else
-                    picWybór.Image = New Bitmap(Application.StartupPath + "\ekran\czern.png")
+                    picWybór.Image = New Bitmap(Application.StartupPath + "/ekran/czern.png")
                 End If
                 lblWybór.BackColor = Color.Black
                 lblWybór.ForeColor = Color.Cyan
