@@ -468,6 +468,7 @@ Partial Class frmProjekt
         '
         'lst128s
         '
+        Me.lst128s.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "20", "21", "22", "23", "24", "25", "26", "27", "28", "29"})
         Me.lst128s.Location = New System.Drawing.Point(130, 22)
         Me.lst128s.Name = "lst128s"
         Me.lst128s.Size = New System.Drawing.Size(50, 20)
@@ -486,6 +487,7 @@ Partial Class frmProjekt
         '
         'lst128m
         '
+        Me.lst128m.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "20", "21", "22", "23", "24", "25", "26", "27", "28", "29", "30", "31", "32", "33", "34", "35", "36", "37", "38", "39", "40", "41", "42", "43", "44", "45", "46", "47", "48", "49", "50", "51", "52", "53", "54", "55", "56", "57", "58", "59"})
         Me.lst128m.Location = New System.Drawing.Point(195, 22)
         Me.lst128m.Name = "lst128m"
         Me.lst128m.Size = New System.Drawing.Size(50, 20)
@@ -504,10 +506,12 @@ Partial Class frmProjekt
         '
         'lst128z
         '
+        Me.lst128z.Items.AddRange(New Object() {"6", "7", "8", "9", ":", ";", "<", "=", ">", "?", "A", "B"})
         Me.lst128z.Location = New System.Drawing.Point(262, 22)
         Me.lst128z.Name = "lst128z"
         Me.lst128z.Size = New System.Drawing.Size(60, 20)
         Me.lst128z.TabIndex = 5
+        Me.lst128z.Font = New System.Drawing.Font("Astrolog1", 9.75!)
         '
         'lblPlaneta2
         '
@@ -519,6 +523,7 @@ Partial Class frmProjekt
         '
         'lst129s
         '
+        Me.lst129s.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "20", "21", "22", "23", "24", "25", "26", "27", "28", "29"})
         Me.lst129s.Location = New System.Drawing.Point(130, 54)
         Me.lst129s.Name = "lst129s"
         Me.lst129s.Size = New System.Drawing.Size(50, 20)
@@ -537,6 +542,7 @@ Partial Class frmProjekt
         '
         'lst129m
         '
+        Me.lst129m.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "20", "21", "22", "23", "24", "25", "26", "27", "28", "29", "30", "31", "32", "33", "34", "35", "36", "37", "38", "39", "40", "41", "42", "43", "44", "45", "46", "47", "48", "49", "50", "51", "52", "53", "54", "55", "56", "57", "58", "59"})
         Me.lst129m.Location = New System.Drawing.Point(195, 54)
         Me.lst129m.Name = "lst129m"
         Me.lst129m.Size = New System.Drawing.Size(50, 20)
@@ -555,10 +561,12 @@ Partial Class frmProjekt
         '
         'lst129z
         '
+        Me.lst129z.Items.AddRange(New Object() {"6", "7", "8", "9", ":", ";", "<", "=", ">", "?", "A", "B"})
         Me.lst129z.Location = New System.Drawing.Point(262, 54)
         Me.lst129z.Name = "lst129z"
         Me.lst129z.Size = New System.Drawing.Size(60, 20)
         Me.lst129z.TabIndex = 11
+        Me.lst129z.Font = New System.Drawing.Font("Astrolog1", 9.75!)
         '
         'lblPlaneta3
         '
@@ -570,6 +578,7 @@ Partial Class frmProjekt
         '
         'lst130s
         '
+        Me.lst130s.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "20", "21", "22", "23", "24", "25", "26", "27", "28", "29"})
         Me.lst130s.Location = New System.Drawing.Point(130, 86)
         Me.lst130s.Name = "lst130s"
         Me.lst130s.Size = New System.Drawing.Size(50, 20)
@@ -588,6 +597,7 @@ Partial Class frmProjekt
         '
         'lst130m
         '
+        Me.lst130m.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "20", "21", "22", "23", "24", "25", "26", "27", "28", "29", "30", "31", "32", "33", "34", "35", "36", "37", "38", "39", "40", "41", "42", "43", "44", "45", "46", "47", "48", "49", "50", "51", "52", "53", "54", "55", "56", "57", "58", "59"})
         Me.lst130m.Location = New System.Drawing.Point(195, 86)
         Me.lst130m.Name = "lst130m"
         Me.lst130m.Size = New System.Drawing.Size(50, 20)
@@ -606,10 +616,12 @@ Partial Class frmProjekt
         '
         'lst130z
         '
+        Me.lst130z.Items.AddRange(New Object() {"6", "7", "8", "9", ":", ";", "<", "=", ">", "?", "A", "B"})
         Me.lst130z.Location = New System.Drawing.Point(262, 86)
         Me.lst130z.Name = "lst130z"
         Me.lst130z.Size = New System.Drawing.Size(60, 20)
         Me.lst130z.TabIndex = 17
+        Me.lst130z.Font = New System.Drawing.Font("Astrolog1", 9.75!)
         '
         'lblPlaneta4
         '
@@ -621,6 +633,7 @@ Partial Class frmProjekt
         '
         'lst131s
         '
+        Me.lst131s.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "20", "21", "22", "23", "24", "25", "26", "27", "28", "29"})
         Me.lst131s.Location = New System.Drawing.Point(130, 118)
         Me.lst131s.Name = "lst131s"
         Me.lst131s.Size = New System.Drawing.Size(50, 20)
@@ -639,6 +652,7 @@ Partial Class frmProjekt
         '
         'lst131m
         '
+        Me.lst131m.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "20", "21", "22", "23", "24", "25", "26", "27", "28", "29", "30", "31", "32", "33", "34", "35", "36", "37", "38", "39", "40", "41", "42", "43", "44", "45", "46", "47", "48", "49", "50", "51", "52", "53", "54", "55", "56", "57", "58", "59"})
         Me.lst131m.Location = New System.Drawing.Point(195, 118)
         Me.lst131m.Name = "lst131m"
         Me.lst131m.Size = New System.Drawing.Size(50, 20)
@@ -657,10 +671,12 @@ Partial Class frmProjekt
         '
         'lst131z
         '
+        Me.lst131z.Items.AddRange(New Object() {"6", "7", "8", "9", ":", ";", "<", "=", ">", "?", "A", "B"})
         Me.lst131z.Location = New System.Drawing.Point(262, 118)
         Me.lst131z.Name = "lst131z"
         Me.lst131z.Size = New System.Drawing.Size(60, 20)
         Me.lst131z.TabIndex = 23
+        Me.lst131z.Font = New System.Drawing.Font("Astrolog1", 9.75!)
         '
         'lblPlaneta5
         '
@@ -672,6 +688,7 @@ Partial Class frmProjekt
         '
         'lst132s
         '
+        Me.lst132s.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "20", "21", "22", "23", "24", "25", "26", "27", "28", "29"})
         Me.lst132s.Location = New System.Drawing.Point(130, 150)
         Me.lst132s.Name = "lst132s"
         Me.lst132s.Size = New System.Drawing.Size(50, 20)
@@ -690,6 +707,7 @@ Partial Class frmProjekt
         '
         'lst132m
         '
+        Me.lst132m.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "20", "21", "22", "23", "24", "25", "26", "27", "28", "29", "30", "31", "32", "33", "34", "35", "36", "37", "38", "39", "40", "41", "42", "43", "44", "45", "46", "47", "48", "49", "50", "51", "52", "53", "54", "55", "56", "57", "58", "59"})
         Me.lst132m.Location = New System.Drawing.Point(195, 150)
         Me.lst132m.Name = "lst132m"
         Me.lst132m.Size = New System.Drawing.Size(50, 20)
@@ -708,10 +726,12 @@ Partial Class frmProjekt
         '
         'lst132z
         '
+        Me.lst132z.Items.AddRange(New Object() {"6", "7", "8", "9", ":", ";", "<", "=", ">", "?", "A", "B"})
         Me.lst132z.Location = New System.Drawing.Point(262, 150)
         Me.lst132z.Name = "lst132z"
         Me.lst132z.Size = New System.Drawing.Size(60, 20)
         Me.lst132z.TabIndex = 29
+        Me.lst132z.Font = New System.Drawing.Font("Astrolog1", 9.75!)
         '
         'lblPlaneta6
         '
@@ -726,6 +746,7 @@ Partial Class frmProjekt
         '
         'lst133s
         '
+        Me.lst133s.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "20", "21", "22", "23", "24", "25", "26", "27", "28", "29"})
         Me.lst133s.Location = New System.Drawing.Point(130, 182)
         Me.lst133s.Name = "lst133s"
         Me.lst133s.Size = New System.Drawing.Size(50, 20)
@@ -744,6 +765,7 @@ Partial Class frmProjekt
         '
         'lst133m
         '
+        Me.lst133m.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "20", "21", "22", "23", "24", "25", "26", "27", "28", "29", "30", "31", "32", "33", "34", "35", "36", "37", "38", "39", "40", "41", "42", "43", "44", "45", "46", "47", "48", "49", "50", "51", "52", "53", "54", "55", "56", "57", "58", "59"})
         Me.lst133m.Location = New System.Drawing.Point(195, 182)
         Me.lst133m.Name = "lst133m"
         Me.lst133m.Size = New System.Drawing.Size(50, 20)
@@ -762,10 +784,12 @@ Partial Class frmProjekt
         '
         'lst133z
         '
+        Me.lst133z.Items.AddRange(New Object() {"6", "7", "8", "9", ":", ";", "<", "=", ">", "?", "A", "B"})
         Me.lst133z.Location = New System.Drawing.Point(262, 182)
         Me.lst133z.Name = "lst133z"
         Me.lst133z.Size = New System.Drawing.Size(60, 20)
         Me.lst133z.TabIndex = 35
+        Me.lst133z.Font = New System.Drawing.Font("Astrolog1", 9.75!)
         '
         'lblPlaneta7
         '
@@ -777,6 +801,7 @@ Partial Class frmProjekt
         '
         'lst134s
         '
+        Me.lst134s.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "20", "21", "22", "23", "24", "25", "26", "27", "28", "29"})
         Me.lst134s.Location = New System.Drawing.Point(130, 214)
         Me.lst134s.Name = "lst134s"
         Me.lst134s.Size = New System.Drawing.Size(50, 20)
@@ -795,6 +820,7 @@ Partial Class frmProjekt
         '
         'lst134m
         '
+        Me.lst134m.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "20", "21", "22", "23", "24", "25", "26", "27", "28", "29", "30", "31", "32", "33", "34", "35", "36", "37", "38", "39", "40", "41", "42", "43", "44", "45", "46", "47", "48", "49", "50", "51", "52", "53", "54", "55", "56", "57", "58", "59"})
         Me.lst134m.Location = New System.Drawing.Point(195, 214)
         Me.lst134m.Name = "lst134m"
         Me.lst134m.Size = New System.Drawing.Size(50, 20)
@@ -813,10 +839,12 @@ Partial Class frmProjekt
         '
         'lst134z
         '
+        Me.lst134z.Items.AddRange(New Object() {"6", "7", "8", "9", ":", ";", "<", "=", ">", "?", "A", "B"})
         Me.lst134z.Location = New System.Drawing.Point(262, 214)
         Me.lst134z.Name = "lst134z"
         Me.lst134z.Size = New System.Drawing.Size(60, 20)
         Me.lst134z.TabIndex = 41
+        Me.lst134z.Font = New System.Drawing.Font("Astrolog1", 9.75!)
         '
         'lblPlaneta8
         '
@@ -828,6 +856,7 @@ Partial Class frmProjekt
         '
         'lst135s
         '
+        Me.lst135s.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "20", "21", "22", "23", "24", "25", "26", "27", "28", "29"})
         Me.lst135s.Location = New System.Drawing.Point(130, 246)
         Me.lst135s.Name = "lst135s"
         Me.lst135s.Size = New System.Drawing.Size(50, 20)
@@ -846,6 +875,7 @@ Partial Class frmProjekt
         '
         'lst135m
         '
+        Me.lst135m.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "20", "21", "22", "23", "24", "25", "26", "27", "28", "29", "30", "31", "32", "33", "34", "35", "36", "37", "38", "39", "40", "41", "42", "43", "44", "45", "46", "47", "48", "49", "50", "51", "52", "53", "54", "55", "56", "57", "58", "59"})
         Me.lst135m.Location = New System.Drawing.Point(195, 246)
         Me.lst135m.Name = "lst135m"
         Me.lst135m.Size = New System.Drawing.Size(50, 20)
@@ -864,10 +894,12 @@ Partial Class frmProjekt
         '
         'lst135z
         '
+        Me.lst135z.Items.AddRange(New Object() {"6", "7", "8", "9", ":", ";", "<", "=", ">", "?", "A", "B"})
         Me.lst135z.Location = New System.Drawing.Point(262, 246)
         Me.lst135z.Name = "lst135z"
         Me.lst135z.Size = New System.Drawing.Size(60, 20)
         Me.lst135z.TabIndex = 47
+        Me.lst135z.Font = New System.Drawing.Font("Astrolog1", 9.75!)
         '
         'lblPlaneta9
         '
@@ -882,6 +914,7 @@ Partial Class frmProjekt
         '
         'lst136s
         '
+        Me.lst136s.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "20", "21", "22", "23", "24", "25", "26", "27", "28", "29"})
         Me.lst136s.Location = New System.Drawing.Point(130, 278)
         Me.lst136s.Name = "lst136s"
         Me.lst136s.Size = New System.Drawing.Size(50, 20)
@@ -900,6 +933,7 @@ Partial Class frmProjekt
         '
         'lst136m
         '
+        Me.lst136m.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "20", "21", "22", "23", "24", "25", "26", "27", "28", "29", "30", "31", "32", "33", "34", "35", "36", "37", "38", "39", "40", "41", "42", "43", "44", "45", "46", "47", "48", "49", "50", "51", "52", "53", "54", "55", "56", "57", "58", "59"})
         Me.lst136m.Location = New System.Drawing.Point(195, 278)
         Me.lst136m.Name = "lst136m"
         Me.lst136m.Size = New System.Drawing.Size(50, 20)
@@ -918,10 +952,12 @@ Partial Class frmProjekt
         '
         'lst136z
         '
+        Me.lst136z.Items.AddRange(New Object() {"6", "7", "8", "9", ":", ";", "<", "=", ">", "?", "A", "B"})
         Me.lst136z.Location = New System.Drawing.Point(262, 278)
         Me.lst136z.Name = "lst136z"
         Me.lst136z.Size = New System.Drawing.Size(60, 20)
         Me.lst136z.TabIndex = 53
+        Me.lst136z.Font = New System.Drawing.Font("Astrolog1", 9.75!)
         '
         'lblPlaneta10
         '
@@ -936,6 +972,7 @@ Partial Class frmProjekt
         '
         'lst137s
         '
+        Me.lst137s.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "20", "21", "22", "23", "24", "25", "26", "27", "28", "29"})
         Me.lst137s.Location = New System.Drawing.Point(130, 310)
         Me.lst137s.Name = "lst137s"
         Me.lst137s.Size = New System.Drawing.Size(50, 20)
@@ -954,6 +991,7 @@ Partial Class frmProjekt
         '
         'lst137m
         '
+        Me.lst137m.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "20", "21", "22", "23", "24", "25", "26", "27", "28", "29", "30", "31", "32", "33", "34", "35", "36", "37", "38", "39", "40", "41", "42", "43", "44", "45", "46", "47", "48", "49", "50", "51", "52", "53", "54", "55", "56", "57", "58", "59"})
         Me.lst137m.Location = New System.Drawing.Point(195, 310)
         Me.lst137m.Name = "lst137m"
         Me.lst137m.Size = New System.Drawing.Size(50, 20)
@@ -972,10 +1010,12 @@ Partial Class frmProjekt
         '
         'lst137z
         '
+        Me.lst137z.Items.AddRange(New Object() {"6", "7", "8", "9", ":", ";", "<", "=", ">", "?", "A", "B"})
         Me.lst137z.Location = New System.Drawing.Point(262, 310)
         Me.lst137z.Name = "lst137z"
         Me.lst137z.Size = New System.Drawing.Size(60, 20)
         Me.lst137z.TabIndex = 59
+        Me.lst137z.Font = New System.Drawing.Font("Astrolog1", 9.75!)
         '
         'lblPlaneta11
         '
@@ -990,6 +1030,7 @@ Partial Class frmProjekt
         '
         'lst171s
         '
+        Me.lst171s.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "20", "21", "22", "23", "24", "25", "26", "27", "28", "29"})
         Me.lst171s.Location = New System.Drawing.Point(130, 342)
         Me.lst171s.Name = "lst171s"
         Me.lst171s.Size = New System.Drawing.Size(50, 20)
@@ -1008,6 +1049,7 @@ Partial Class frmProjekt
         '
         'lst171m
         '
+        Me.lst171m.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "20", "21", "22", "23", "24", "25", "26", "27", "28", "29", "30", "31", "32", "33", "34", "35", "36", "37", "38", "39", "40", "41", "42", "43", "44", "45", "46", "47", "48", "49", "50", "51", "52", "53", "54", "55", "56", "57", "58", "59"})
         Me.lst171m.Location = New System.Drawing.Point(195, 342)
         Me.lst171m.Name = "lst171m"
         Me.lst171m.Size = New System.Drawing.Size(50, 20)
@@ -1026,10 +1068,12 @@ Partial Class frmProjekt
         '
         'lst171z
         '
+        Me.lst171z.Items.AddRange(New Object() {"6", "7", "8", "9", ":", ";", "<", "=", ">", "?", "A", "B"})
         Me.lst171z.Location = New System.Drawing.Point(262, 342)
         Me.lst171z.Name = "lst171z"
         Me.lst171z.Size = New System.Drawing.Size(60, 20)
         Me.lst171z.TabIndex = 65
+        Me.lst171z.Font = New System.Drawing.Font("Astrolog1", 9.75!)
         '
         'lblPlaneta12
         '
@@ -1044,6 +1088,7 @@ Partial Class frmProjekt
         '
         'lst172s
         '
+        Me.lst172s.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "20", "21", "22", "23", "24", "25", "26", "27", "28", "29"})
         Me.lst172s.Location = New System.Drawing.Point(130, 374)
         Me.lst172s.Name = "lst172s"
         Me.lst172s.Size = New System.Drawing.Size(50, 20)
@@ -1062,6 +1107,7 @@ Partial Class frmProjekt
         '
         'lst172m
         '
+        Me.lst172m.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "20", "21", "22", "23", "24", "25", "26", "27", "28", "29", "30", "31", "32", "33", "34", "35", "36", "37", "38", "39", "40", "41", "42", "43", "44", "45", "46", "47", "48", "49", "50", "51", "52", "53", "54", "55", "56", "57", "58", "59"})
         Me.lst172m.Location = New System.Drawing.Point(195, 374)
         Me.lst172m.Name = "lst172m"
         Me.lst172m.Size = New System.Drawing.Size(50, 20)
@@ -1080,10 +1126,12 @@ Partial Class frmProjekt
         '
         'lst172z
         '
+        Me.lst172z.Items.AddRange(New Object() {"6", "7", "8", "9", ":", ";", "<", "=", ">", "?", "A", "B"})
         Me.lst172z.Location = New System.Drawing.Point(262, 374)
         Me.lst172z.Name = "lst172z"
         Me.lst172z.Size = New System.Drawing.Size(60, 20)
         Me.lst172z.TabIndex = 71
+        Me.lst172z.Font = New System.Drawing.Font("Astrolog1", 9.75!)
         '
         'lbl172m
         '
@@ -1196,6 +1244,7 @@ Partial Class frmProjekt
         '
         'lst1s
         '
+        Me.lst1s.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "20", "21", "22", "23", "24", "25", "26", "27", "28", "29"})
         Me.lst1s.Location = New System.Drawing.Point(130, 22)
         Me.lst1s.Name = "lst1s"
         Me.lst1s.Size = New System.Drawing.Size(50, 20)
@@ -1216,6 +1265,7 @@ Partial Class frmProjekt
         '
         'lst1m
         '
+        Me.lst1m.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "20", "21", "22", "23", "24", "25", "26", "27", "28", "29", "30", "31", "32", "33", "34", "35", "36", "37", "38", "39", "40", "41", "42", "43", "44", "45", "46", "47", "48", "49", "50", "51", "52", "53", "54", "55", "56", "57", "58", "59"})
         Me.lst1m.Location = New System.Drawing.Point(195, 22)
         Me.lst1m.Name = "lst1m"
         Me.lst1m.Size = New System.Drawing.Size(50, 20)
@@ -1236,11 +1286,13 @@ Partial Class frmProjekt
         '
         'lst1z
         '
+        Me.lst1z.Items.AddRange(New Object() {"6", "7", "8", "9", ":", ";", "<", "=", ">", "?", "A", "B"})
         Me.lst1z.Location = New System.Drawing.Point(262, 22)
         Me.lst1z.Name = "lst1z"
         Me.lst1z.Size = New System.Drawing.Size(60, 20)
         Me.lst1z.TabIndex = 5
         Me.lst1z.Visible = False
+        Me.lst1z.Font = New System.Drawing.Font("Astrolog1", 9.75!)
         '
         'lbl2
         '
@@ -1252,6 +1304,7 @@ Partial Class frmProjekt
         '
         'lst2s
         '
+        Me.lst2s.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "20", "21", "22", "23", "24", "25", "26", "27", "28", "29"})
         Me.lst2s.Location = New System.Drawing.Point(130, 54)
         Me.lst2s.Name = "lst2s"
         Me.lst2s.Size = New System.Drawing.Size(50, 20)
@@ -1272,6 +1325,7 @@ Partial Class frmProjekt
         '
         'lst2m
         '
+        Me.lst2m.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "20", "21", "22", "23", "24", "25", "26", "27", "28", "29", "30", "31", "32", "33", "34", "35", "36", "37", "38", "39", "40", "41", "42", "43", "44", "45", "46", "47", "48", "49", "50", "51", "52", "53", "54", "55", "56", "57", "58", "59"})
         Me.lst2m.Location = New System.Drawing.Point(195, 54)
         Me.lst2m.Name = "lst2m"
         Me.lst2m.Size = New System.Drawing.Size(50, 20)
@@ -1292,11 +1346,13 @@ Partial Class frmProjekt
         '
         'lst2z
         '
+        Me.lst2z.Items.AddRange(New Object() {"6", "7", "8", "9", ":", ";", "<", "=", ">", "?", "A", "B"})
         Me.lst2z.Location = New System.Drawing.Point(262, 54)
         Me.lst2z.Name = "lst2z"
         Me.lst2z.Size = New System.Drawing.Size(60, 20)
         Me.lst2z.TabIndex = 11
         Me.lst2z.Visible = False
+        Me.lst2z.Font = New System.Drawing.Font("Astrolog1", 9.75!)
         '
         'lbl3
         '
@@ -1308,6 +1364,7 @@ Partial Class frmProjekt
         '
         'lst3s
         '
+        Me.lst3s.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "20", "21", "22", "23", "24", "25", "26", "27", "28", "29"})
         Me.lst3s.Location = New System.Drawing.Point(130, 86)
         Me.lst3s.Name = "lst3s"
         Me.lst3s.Size = New System.Drawing.Size(50, 20)
@@ -1328,6 +1385,7 @@ Partial Class frmProjekt
         '
         'lst3m
         '
+        Me.lst3m.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "20", "21", "22", "23", "24", "25", "26", "27", "28", "29", "30", "31", "32", "33", "34", "35", "36", "37", "38", "39", "40", "41", "42", "43", "44", "45", "46", "47", "48", "49", "50", "51", "52", "53", "54", "55", "56", "57", "58", "59"})
         Me.lst3m.Location = New System.Drawing.Point(195, 86)
         Me.lst3m.Name = "lst3m"
         Me.lst3m.Size = New System.Drawing.Size(50, 20)
@@ -1348,11 +1406,13 @@ Partial Class frmProjekt
         '
         'lst3z
         '
+        Me.lst3z.Items.AddRange(New Object() {"6", "7", "8", "9", ":", ";", "<", "=", ">", "?", "A", "B"})
         Me.lst3z.Location = New System.Drawing.Point(262, 86)
         Me.lst3z.Name = "lst3z"
         Me.lst3z.Size = New System.Drawing.Size(60, 20)
         Me.lst3z.TabIndex = 17
         Me.lst3z.Visible = False
+        Me.lst3z.Font = New System.Drawing.Font("Astrolog1", 9.75!)
         '
         'lbl4
         '
@@ -1364,6 +1424,7 @@ Partial Class frmProjekt
         '
         'lst4s
         '
+        Me.lst4s.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "20", "21", "22", "23", "24", "25", "26", "27", "28", "29"})
         Me.lst4s.Location = New System.Drawing.Point(130, 118)
         Me.lst4s.Name = "lst4s"
         Me.lst4s.Size = New System.Drawing.Size(50, 20)
@@ -1384,6 +1445,7 @@ Partial Class frmProjekt
         '
         'lst4m
         '
+        Me.lst4m.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "20", "21", "22", "23", "24", "25", "26", "27", "28", "29", "30", "31", "32", "33", "34", "35", "36", "37", "38", "39", "40", "41", "42", "43", "44", "45", "46", "47", "48", "49", "50", "51", "52", "53", "54", "55", "56", "57", "58", "59"})
         Me.lst4m.Location = New System.Drawing.Point(195, 118)
         Me.lst4m.Name = "lst4m"
         Me.lst4m.Size = New System.Drawing.Size(50, 20)
@@ -1404,11 +1466,13 @@ Partial Class frmProjekt
         '
         'lst4z
         '
+        Me.lst4z.Items.AddRange(New Object() {"6", "7", "8", "9", ":", ";", "<", "=", ">", "?", "A", "B"})
         Me.lst4z.Location = New System.Drawing.Point(262, 118)
         Me.lst4z.Name = "lst4z"
         Me.lst4z.Size = New System.Drawing.Size(60, 20)
         Me.lst4z.TabIndex = 23
         Me.lst4z.Visible = False
+        Me.lst4z.Font = New System.Drawing.Font("Astrolog1", 9.75!)
         '
         'lbl5
         '
@@ -1420,6 +1484,7 @@ Partial Class frmProjekt
         '
         'lst5s
         '
+        Me.lst5s.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "20", "21", "22", "23", "24", "25", "26", "27", "28", "29"})
         Me.lst5s.Location = New System.Drawing.Point(130, 150)
         Me.lst5s.Name = "lst5s"
         Me.lst5s.Size = New System.Drawing.Size(50, 20)
@@ -1440,6 +1505,7 @@ Partial Class frmProjekt
         '
         'lst5m
         '
+        Me.lst5m.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "20", "21", "22", "23", "24", "25", "26", "27", "28", "29", "30", "31", "32", "33", "34", "35", "36", "37", "38", "39", "40", "41", "42", "43", "44", "45", "46", "47", "48", "49", "50", "51", "52", "53", "54", "55", "56", "57", "58", "59"})
         Me.lst5m.Location = New System.Drawing.Point(195, 150)
         Me.lst5m.Name = "lst5m"
         Me.lst5m.Size = New System.Drawing.Size(50, 20)
@@ -1460,11 +1526,13 @@ Partial Class frmProjekt
         '
         'lst5z
         '
+        Me.lst5z.Items.AddRange(New Object() {"6", "7", "8", "9", ":", ";", "<", "=", ">", "?", "A", "B"})
         Me.lst5z.Location = New System.Drawing.Point(262, 150)
         Me.lst5z.Name = "lst5z"
         Me.lst5z.Size = New System.Drawing.Size(60, 20)
         Me.lst5z.TabIndex = 29
         Me.lst5z.Visible = False
+        Me.lst5z.Font = New System.Drawing.Font("Astrolog1", 9.75!)
         '
         'lbl6
         '
@@ -1476,6 +1544,7 @@ Partial Class frmProjekt
         '
         'lst6s
         '
+        Me.lst6s.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "20", "21", "22", "23", "24", "25", "26", "27", "28", "29"})
         Me.lst6s.Location = New System.Drawing.Point(130, 182)
         Me.lst6s.Name = "lst6s"
         Me.lst6s.Size = New System.Drawing.Size(50, 20)
@@ -1496,6 +1565,7 @@ Partial Class frmProjekt
         '
         'lst6m
         '
+        Me.lst6m.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "20", "21", "22", "23", "24", "25", "26", "27", "28", "29", "30", "31", "32", "33", "34", "35", "36", "37", "38", "39", "40", "41", "42", "43", "44", "45", "46", "47", "48", "49", "50", "51", "52", "53", "54", "55", "56", "57", "58", "59"})
         Me.lst6m.Location = New System.Drawing.Point(195, 182)
         Me.lst6m.Name = "lst6m"
         Me.lst6m.Size = New System.Drawing.Size(50, 20)
@@ -1516,11 +1586,13 @@ Partial Class frmProjekt
         '
         'lst6z
         '
+        Me.lst6z.Items.AddRange(New Object() {"6", "7", "8", "9", ":", ";", "<", "=", ">", "?", "A", "B"})
         Me.lst6z.Location = New System.Drawing.Point(262, 182)
         Me.lst6z.Name = "lst6z"
         Me.lst6z.Size = New System.Drawing.Size(60, 20)
         Me.lst6z.TabIndex = 35
         Me.lst6z.Visible = False
+        Me.lst6z.Font = New System.Drawing.Font("Astrolog1", 9.75!)
         '
         'lbl7
         '
@@ -1532,6 +1604,7 @@ Partial Class frmProjekt
         '
         'lst7s
         '
+        Me.lst7s.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "20", "21", "22", "23", "24", "25", "26", "27", "28", "29"})
         Me.lst7s.Location = New System.Drawing.Point(130, 214)
         Me.lst7s.Name = "lst7s"
         Me.lst7s.Size = New System.Drawing.Size(50, 20)
@@ -1552,6 +1625,7 @@ Partial Class frmProjekt
         '
         'lst7m
         '
+        Me.lst7m.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "20", "21", "22", "23", "24", "25", "26", "27", "28", "29", "30", "31", "32", "33", "34", "35", "36", "37", "38", "39", "40", "41", "42", "43", "44", "45", "46", "47", "48", "49", "50", "51", "52", "53", "54", "55", "56", "57", "58", "59"})
         Me.lst7m.Location = New System.Drawing.Point(195, 214)
         Me.lst7m.Name = "lst7m"
         Me.lst7m.Size = New System.Drawing.Size(50, 20)
@@ -1572,11 +1646,13 @@ Partial Class frmProjekt
         '
         'lst7z
         '
+        Me.lst7z.Items.AddRange(New Object() {"6", "7", "8", "9", ":", ";", "<", "=", ">", "?", "A", "B"})
         Me.lst7z.Location = New System.Drawing.Point(262, 214)
         Me.lst7z.Name = "lst7z"
         Me.lst7z.Size = New System.Drawing.Size(60, 20)
         Me.lst7z.TabIndex = 41
         Me.lst7z.Visible = False
+        Me.lst7z.Font = New System.Drawing.Font("Astrolog1", 9.75!)
         '
         'lbl8
         '
@@ -1588,6 +1664,7 @@ Partial Class frmProjekt
         '
         'lst8s
         '
+        Me.lst8s.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "20", "21", "22", "23", "24", "25", "26", "27", "28", "29"})
         Me.lst8s.Location = New System.Drawing.Point(130, 246)
         Me.lst8s.Name = "lst8s"
         Me.lst8s.Size = New System.Drawing.Size(50, 20)
@@ -1608,6 +1685,7 @@ Partial Class frmProjekt
         '
         'lst8m
         '
+        Me.lst8m.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "20", "21", "22", "23", "24", "25", "26", "27", "28", "29", "30", "31", "32", "33", "34", "35", "36", "37", "38", "39", "40", "41", "42", "43", "44", "45", "46", "47", "48", "49", "50", "51", "52", "53", "54", "55", "56", "57", "58", "59"})
         Me.lst8m.Location = New System.Drawing.Point(195, 246)
         Me.lst8m.Name = "lst8m"
         Me.lst8m.Size = New System.Drawing.Size(50, 20)
@@ -1628,11 +1706,13 @@ Partial Class frmProjekt
         '
         'lst8z
         '
+        Me.lst8z.Items.AddRange(New Object() {"6", "7", "8", "9", ":", ";", "<", "=", ">", "?", "A", "B"})
         Me.lst8z.Location = New System.Drawing.Point(262, 246)
         Me.lst8z.Name = "lst8z"
         Me.lst8z.Size = New System.Drawing.Size(60, 20)
         Me.lst8z.TabIndex = 47
         Me.lst8z.Visible = False
+        Me.lst8z.Font = New System.Drawing.Font("Astrolog1", 9.75!)
         '
         'lbl9
         '
@@ -1644,6 +1724,7 @@ Partial Class frmProjekt
         '
         'lst9s
         '
+        Me.lst9s.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "20", "21", "22", "23", "24", "25", "26", "27", "28", "29"})
         Me.lst9s.Location = New System.Drawing.Point(130, 278)
         Me.lst9s.Name = "lst9s"
         Me.lst9s.Size = New System.Drawing.Size(50, 20)
@@ -1664,6 +1745,7 @@ Partial Class frmProjekt
         '
         'lst9m
         '
+        Me.lst9m.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "20", "21", "22", "23", "24", "25", "26", "27", "28", "29", "30", "31", "32", "33", "34", "35", "36", "37", "38", "39", "40", "41", "42", "43", "44", "45", "46", "47", "48", "49", "50", "51", "52", "53", "54", "55", "56", "57", "58", "59"})
         Me.lst9m.Location = New System.Drawing.Point(195, 278)
         Me.lst9m.Name = "lst9m"
         Me.lst9m.Size = New System.Drawing.Size(50, 20)
@@ -1684,11 +1766,13 @@ Partial Class frmProjekt
         '
         'lst9z
         '
+        Me.lst9z.Items.AddRange(New Object() {"6", "7", "8", "9", ":", ";", "<", "=", ">", "?", "A", "B"})
         Me.lst9z.Location = New System.Drawing.Point(262, 278)
         Me.lst9z.Name = "lst9z"
         Me.lst9z.Size = New System.Drawing.Size(60, 20)
         Me.lst9z.TabIndex = 53
         Me.lst9z.Visible = False
+        Me.lst9z.Font = New System.Drawing.Font("Astrolog1", 9.75!)
         '
         'lbl10
         '
@@ -1700,6 +1784,7 @@ Partial Class frmProjekt
         '
         'lst10s
         '
+        Me.lst10s.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "20", "21", "22", "23", "24", "25", "26", "27", "28", "29"})
         Me.lst10s.Location = New System.Drawing.Point(130, 310)
         Me.lst10s.Name = "lst10s"
         Me.lst10s.Size = New System.Drawing.Size(50, 20)
@@ -1720,6 +1805,7 @@ Partial Class frmProjekt
         '
         'lst10m
         '
+        Me.lst10m.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "20", "21", "22", "23", "24", "25", "26", "27", "28", "29", "30", "31", "32", "33", "34", "35", "36", "37", "38", "39", "40", "41", "42", "43", "44", "45", "46", "47", "48", "49", "50", "51", "52", "53", "54", "55", "56", "57", "58", "59"})
         Me.lst10m.Location = New System.Drawing.Point(195, 310)
         Me.lst10m.Name = "lst10m"
         Me.lst10m.Size = New System.Drawing.Size(50, 20)
@@ -1740,11 +1826,13 @@ Partial Class frmProjekt
         '
         'lst10z
         '
+        Me.lst10z.Items.AddRange(New Object() {"6", "7", "8", "9", ":", ";", "<", "=", ">", "?", "A", "B"})
         Me.lst10z.Location = New System.Drawing.Point(262, 310)
         Me.lst10z.Name = "lst10z"
         Me.lst10z.Size = New System.Drawing.Size(60, 20)
         Me.lst10z.TabIndex = 59
         Me.lst10z.Visible = False
+        Me.lst10z.Font = New System.Drawing.Font("Astrolog1", 9.75!)
         '
         'lbl11
         '
@@ -1756,6 +1844,7 @@ Partial Class frmProjekt
         '
         'lst11s
         '
+        Me.lst11s.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "20", "21", "22", "23", "24", "25", "26", "27", "28", "29"})
         Me.lst11s.Location = New System.Drawing.Point(130, 342)
         Me.lst11s.Name = "lst11s"
         Me.lst11s.Size = New System.Drawing.Size(50, 20)
@@ -1776,6 +1865,7 @@ Partial Class frmProjekt
         '
         'lst11m
         '
+        Me.lst11m.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "20", "21", "22", "23", "24", "25", "26", "27", "28", "29", "30", "31", "32", "33", "34", "35", "36", "37", "38", "39", "40", "41", "42", "43", "44", "45", "46", "47", "48", "49", "50", "51", "52", "53", "54", "55", "56", "57", "58", "59"})
         Me.lst11m.Location = New System.Drawing.Point(195, 342)
         Me.lst11m.Name = "lst11m"
         Me.lst11m.Size = New System.Drawing.Size(50, 20)
@@ -1796,11 +1886,13 @@ Partial Class frmProjekt
         '
         'lst11z
         '
+        Me.lst11z.Items.AddRange(New Object() {"6", "7", "8", "9", ":", ";", "<", "=", ">", "?", "A", "B"})
         Me.lst11z.Location = New System.Drawing.Point(262, 342)
         Me.lst11z.Name = "lst11z"
         Me.lst11z.Size = New System.Drawing.Size(60, 20)
         Me.lst11z.TabIndex = 65
         Me.lst11z.Visible = False
+        Me.lst11z.Font = New System.Drawing.Font("Astrolog1", 9.75!)
         '
         'lbl12
         '
@@ -1812,6 +1904,7 @@ Partial Class frmProjekt
         '
         'lst12s
         '
+        Me.lst12s.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "20", "21", "22", "23", "24", "25", "26", "27", "28", "29"})
         Me.lst12s.Location = New System.Drawing.Point(130, 374)
         Me.lst12s.Name = "lst12s"
         Me.lst12s.Size = New System.Drawing.Size(50, 20)
@@ -1832,6 +1925,7 @@ Partial Class frmProjekt
         '
         'lst12m
         '
+        Me.lst12m.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "20", "21", "22", "23", "24", "25", "26", "27", "28", "29", "30", "31", "32", "33", "34", "35", "36", "37", "38", "39", "40", "41", "42", "43", "44", "45", "46", "47", "48", "49", "50", "51", "52", "53", "54", "55", "56", "57", "58", "59"})
         Me.lst12m.Location = New System.Drawing.Point(195, 374)
         Me.lst12m.Name = "lst12m"
         Me.lst12m.Size = New System.Drawing.Size(50, 20)
@@ -1852,11 +1946,13 @@ Partial Class frmProjekt
         '
         'lst12z
         '
+        Me.lst12z.Items.AddRange(New Object() {"6", "7", "8", "9", ":", ";", "<", "=", ">", "?", "A", "B"})
         Me.lst12z.Location = New System.Drawing.Point(262, 374)
         Me.lst12z.Name = "lst12z"
         Me.lst12z.Size = New System.Drawing.Size(60, 20)
         Me.lst12z.TabIndex = 71
         Me.lst12z.Visible = False
+        Me.lst12z.Font = New System.Drawing.Font("Astrolog1", 9.75!)
         '
         'cmdOK
         '
