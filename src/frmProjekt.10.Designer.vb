@@ -55,37 +55,37 @@ Partial Class frmProjekt
         Me.lst132m = New System.Windows.Forms.DomainUpDown()
         Me.txt5m = New System.Windows.Forms.TextBox()
         Me.lst132z = New System.Windows.Forms.DomainUpDown()
-        Me.lblPlaneta6 = New System.Windows.Forms.CheckBox()
+        Me.lblPlaneta7 = New System.Windows.Forms.Label()
         Me.lst133s = New System.Windows.Forms.DomainUpDown()
         Me.txt6s = New System.Windows.Forms.TextBox()
         Me.lst133m = New System.Windows.Forms.DomainUpDown()
         Me.txt6m = New System.Windows.Forms.TextBox()
         Me.lst133z = New System.Windows.Forms.DomainUpDown()
-        Me.lblPlaneta7 = New System.Windows.Forms.Label()
+        Me.lblPlaneta8 = New System.Windows.Forms.Label()
         Me.lst134s = New System.Windows.Forms.DomainUpDown()
         Me.txt7s = New System.Windows.Forms.TextBox()
         Me.lst134m = New System.Windows.Forms.DomainUpDown()
         Me.txt7m = New System.Windows.Forms.TextBox()
         Me.lst134z = New System.Windows.Forms.DomainUpDown()
-        Me.lblPlaneta8 = New System.Windows.Forms.Label()
+        Me.lblPlaneta9 = New System.Windows.Forms.CheckBox()
         Me.lst135s = New System.Windows.Forms.DomainUpDown()
         Me.txt8s = New System.Windows.Forms.TextBox()
         Me.lst135m = New System.Windows.Forms.DomainUpDown()
         Me.txt8m = New System.Windows.Forms.TextBox()
         Me.lst135z = New System.Windows.Forms.DomainUpDown()
-        Me.lblPlaneta9 = New System.Windows.Forms.CheckBox()
+        Me.lblPlaneta10 = New System.Windows.Forms.CheckBox()
         Me.lst136s = New System.Windows.Forms.DomainUpDown()
         Me.txt9s = New System.Windows.Forms.TextBox()
         Me.lst136m = New System.Windows.Forms.DomainUpDown()
         Me.txt9m = New System.Windows.Forms.TextBox()
         Me.lst136z = New System.Windows.Forms.DomainUpDown()
-        Me.lblPlaneta10 = New System.Windows.Forms.CheckBox()
+        Me.lblPlaneta11 = New System.Windows.Forms.CheckBox()
         Me.lst137s = New System.Windows.Forms.DomainUpDown()
         Me.txt10s = New System.Windows.Forms.TextBox()
         Me.lst137m = New System.Windows.Forms.DomainUpDown()
         Me.txt10m = New System.Windows.Forms.TextBox()
         Me.lst137z = New System.Windows.Forms.DomainUpDown()
-        Me.lblPlaneta11 = New System.Windows.Forms.CheckBox()
+        Me.lblPlaneta6 = New System.Windows.Forms.CheckBox()
         Me.lst171s = New System.Windows.Forms.DomainUpDown()
         Me.txt11s = New System.Windows.Forms.TextBox()
         Me.lst171m = New System.Windows.Forms.DomainUpDown()
@@ -408,37 +408,37 @@ Partial Class frmProjekt
         Me.fraPlanety.Controls.Add(Me.lst132m)
         Me.fraPlanety.Controls.Add(Me.txt5m)
         Me.fraPlanety.Controls.Add(Me.lst132z)
-        Me.fraPlanety.Controls.Add(Me.lblPlaneta6)
+        Me.fraPlanety.Controls.Add(Me.lblPlaneta7)
         Me.fraPlanety.Controls.Add(Me.lst133s)
         Me.fraPlanety.Controls.Add(Me.txt6s)
         Me.fraPlanety.Controls.Add(Me.lst133m)
         Me.fraPlanety.Controls.Add(Me.txt6m)
         Me.fraPlanety.Controls.Add(Me.lst133z)
-        Me.fraPlanety.Controls.Add(Me.lblPlaneta7)
+        Me.fraPlanety.Controls.Add(Me.lblPlaneta8)
         Me.fraPlanety.Controls.Add(Me.lst134s)
         Me.fraPlanety.Controls.Add(Me.txt7s)
         Me.fraPlanety.Controls.Add(Me.lst134m)
         Me.fraPlanety.Controls.Add(Me.txt7m)
         Me.fraPlanety.Controls.Add(Me.lst134z)
-        Me.fraPlanety.Controls.Add(Me.lblPlaneta8)
+        Me.fraPlanety.Controls.Add(Me.lblPlaneta9)
         Me.fraPlanety.Controls.Add(Me.lst135s)
         Me.fraPlanety.Controls.Add(Me.txt8s)
         Me.fraPlanety.Controls.Add(Me.lst135m)
         Me.fraPlanety.Controls.Add(Me.txt8m)
         Me.fraPlanety.Controls.Add(Me.lst135z)
-        Me.fraPlanety.Controls.Add(Me.lblPlaneta9)
+        Me.fraPlanety.Controls.Add(Me.lblPlaneta10)
         Me.fraPlanety.Controls.Add(Me.lst136s)
         Me.fraPlanety.Controls.Add(Me.txt9s)
         Me.fraPlanety.Controls.Add(Me.lst136m)
         Me.fraPlanety.Controls.Add(Me.txt9m)
         Me.fraPlanety.Controls.Add(Me.lst136z)
-        Me.fraPlanety.Controls.Add(Me.lblPlaneta10)
+        Me.fraPlanety.Controls.Add(Me.lblPlaneta11)
         Me.fraPlanety.Controls.Add(Me.lst137s)
         Me.fraPlanety.Controls.Add(Me.txt10s)
         Me.fraPlanety.Controls.Add(Me.lst137m)
         Me.fraPlanety.Controls.Add(Me.txt10m)
         Me.fraPlanety.Controls.Add(Me.lst137z)
-        Me.fraPlanety.Controls.Add(Me.lblPlaneta11)
+        Me.fraPlanety.Controls.Add(Me.lblPlaneta6)
         Me.fraPlanety.Controls.Add(Me.lst171s)
         Me.fraPlanety.Controls.Add(Me.txt11s)
         Me.fraPlanety.Controls.Add(Me.lst171m)
@@ -733,16 +733,13 @@ Partial Class frmProjekt
         Me.lst132z.TabIndex = 29
         Me.lst132z.Font = New System.Drawing.Font("Astrolog1", 9.75!)
         '
-        'lblPlaneta6
+        'lblPlaneta7
         '
-        Me.lblPlaneta6.Location = New System.Drawing.Point(10, 182)
-        Me.lblPlaneta6.Name = "lblPlaneta6"
-        Me.lblPlaneta6.Size = New System.Drawing.Size(110, 20)
-        Me.lblPlaneta6.TabIndex = 30
-        Me.lblPlaneta6.Text = "Ceres"
-        Me.lblPlaneta6.UseVisualStyleBackColor = True
-        Me.lblPlaneta6.Checked = True
-        Me.lblPlaneta6.CheckState = System.Windows.Forms.CheckState.Checked
+        Me.lblPlaneta7.Location = New System.Drawing.Point(10, 184)
+        Me.lblPlaneta7.Name = "lblPlaneta7"
+        Me.lblPlaneta7.Size = New System.Drawing.Size(110, 18)
+        Me.lblPlaneta7.TabIndex = 30
+        Me.lblPlaneta7.Text = "Jowisz"
         '
         'lst133s
         '
@@ -791,13 +788,13 @@ Partial Class frmProjekt
         Me.lst133z.TabIndex = 35
         Me.lst133z.Font = New System.Drawing.Font("Astrolog1", 9.75!)
         '
-        'lblPlaneta7
+        'lblPlaneta8
         '
-        Me.lblPlaneta7.Location = New System.Drawing.Point(10, 216)
-        Me.lblPlaneta7.Name = "lblPlaneta7"
-        Me.lblPlaneta7.Size = New System.Drawing.Size(110, 18)
-        Me.lblPlaneta7.TabIndex = 36
-        Me.lblPlaneta7.Text = "Jowisz"
+        Me.lblPlaneta8.Location = New System.Drawing.Point(10, 216)
+        Me.lblPlaneta8.Name = "lblPlaneta8"
+        Me.lblPlaneta8.Size = New System.Drawing.Size(110, 18)
+        Me.lblPlaneta8.TabIndex = 36
+        Me.lblPlaneta8.Text = "Saturn"
         '
         'lst134s
         '
@@ -846,13 +843,16 @@ Partial Class frmProjekt
         Me.lst134z.TabIndex = 41
         Me.lst134z.Font = New System.Drawing.Font("Astrolog1", 9.75!)
         '
-        'lblPlaneta8
+        'lblPlaneta9
         '
-        Me.lblPlaneta8.Location = New System.Drawing.Point(10, 248)
-        Me.lblPlaneta8.Name = "lblPlaneta8"
-        Me.lblPlaneta8.Size = New System.Drawing.Size(110, 18)
-        Me.lblPlaneta8.TabIndex = 42
-        Me.lblPlaneta8.Text = "Saturn"
+        Me.lblPlaneta9.Location = New System.Drawing.Point(10, 246)
+        Me.lblPlaneta9.Name = "lblPlaneta9"
+        Me.lblPlaneta9.Size = New System.Drawing.Size(110, 20)
+        Me.lblPlaneta9.TabIndex = 42
+        Me.lblPlaneta9.Text = "Uran"
+        Me.lblPlaneta9.UseVisualStyleBackColor = True
+        Me.lblPlaneta9.Checked = True
+        Me.lblPlaneta9.CheckState = System.Windows.Forms.CheckState.Checked
         '
         'lst135s
         '
@@ -901,16 +901,16 @@ Partial Class frmProjekt
         Me.lst135z.TabIndex = 47
         Me.lst135z.Font = New System.Drawing.Font("Astrolog1", 9.75!)
         '
-        'lblPlaneta9
+        'lblPlaneta10
         '
-        Me.lblPlaneta9.Location = New System.Drawing.Point(10, 278)
-        Me.lblPlaneta9.Name = "lblPlaneta9"
-        Me.lblPlaneta9.Size = New System.Drawing.Size(110, 20)
-        Me.lblPlaneta9.TabIndex = 48
-        Me.lblPlaneta9.Text = "Uran"
-        Me.lblPlaneta9.UseVisualStyleBackColor = True
-        Me.lblPlaneta9.Checked = True
-        Me.lblPlaneta9.CheckState = System.Windows.Forms.CheckState.Checked
+        Me.lblPlaneta10.Location = New System.Drawing.Point(10, 278)
+        Me.lblPlaneta10.Name = "lblPlaneta10"
+        Me.lblPlaneta10.Size = New System.Drawing.Size(110, 20)
+        Me.lblPlaneta10.TabIndex = 48
+        Me.lblPlaneta10.Text = "Neptun"
+        Me.lblPlaneta10.UseVisualStyleBackColor = True
+        Me.lblPlaneta10.Checked = True
+        Me.lblPlaneta10.CheckState = System.Windows.Forms.CheckState.Checked
         '
         'lst136s
         '
@@ -959,16 +959,16 @@ Partial Class frmProjekt
         Me.lst136z.TabIndex = 53
         Me.lst136z.Font = New System.Drawing.Font("Astrolog1", 9.75!)
         '
-        'lblPlaneta10
+        'lblPlaneta11
         '
-        Me.lblPlaneta10.Location = New System.Drawing.Point(10, 310)
-        Me.lblPlaneta10.Name = "lblPlaneta10"
-        Me.lblPlaneta10.Size = New System.Drawing.Size(110, 20)
-        Me.lblPlaneta10.TabIndex = 54
-        Me.lblPlaneta10.Text = "Neptun"
-        Me.lblPlaneta10.UseVisualStyleBackColor = True
-        Me.lblPlaneta10.Checked = True
-        Me.lblPlaneta10.CheckState = System.Windows.Forms.CheckState.Checked
+        Me.lblPlaneta11.Location = New System.Drawing.Point(10, 310)
+        Me.lblPlaneta11.Name = "lblPlaneta11"
+        Me.lblPlaneta11.Size = New System.Drawing.Size(110, 20)
+        Me.lblPlaneta11.TabIndex = 54
+        Me.lblPlaneta11.Text = "Pluton"
+        Me.lblPlaneta11.UseVisualStyleBackColor = True
+        Me.lblPlaneta11.Checked = True
+        Me.lblPlaneta11.CheckState = System.Windows.Forms.CheckState.Checked
         '
         'lst137s
         '
@@ -1017,16 +1017,16 @@ Partial Class frmProjekt
         Me.lst137z.TabIndex = 59
         Me.lst137z.Font = New System.Drawing.Font("Astrolog1", 9.75!)
         '
-        'lblPlaneta11
+        'lblPlaneta6
         '
-        Me.lblPlaneta11.Location = New System.Drawing.Point(10, 342)
-        Me.lblPlaneta11.Name = "lblPlaneta11"
-        Me.lblPlaneta11.Size = New System.Drawing.Size(110, 20)
-        Me.lblPlaneta11.TabIndex = 60
-        Me.lblPlaneta11.Text = "Pluton"
-        Me.lblPlaneta11.UseVisualStyleBackColor = True
-        Me.lblPlaneta11.Checked = True
-        Me.lblPlaneta11.CheckState = System.Windows.Forms.CheckState.Checked
+        Me.lblPlaneta6.Location = New System.Drawing.Point(10, 342)
+        Me.lblPlaneta6.Name = "lblPlaneta6"
+        Me.lblPlaneta6.Size = New System.Drawing.Size(110, 20)
+        Me.lblPlaneta6.TabIndex = 60
+        Me.lblPlaneta6.Text = "Ceres"
+        Me.lblPlaneta6.UseVisualStyleBackColor = True
+        Me.lblPlaneta6.Checked = True
+        Me.lblPlaneta6.CheckState = System.Windows.Forms.CheckState.Checked
         '
         'lst171s
         '
