@@ -4,7 +4,7 @@ Partial Public Class frmInfo
     Private optTermin(3) As RadioButton
     Private okinfo As Byte
     Private tetkamiast As String
-    Private blokuj, wejscie As Boolean
+    Private blokuj As Boolean = True, wejscie As Boolean
     Private yur, mur, dur, gur, fur, skdur As Integer
     Private lmur, bmur As Double
     Private yzap, mzap, dzap, gzap, fzap, skdzap As Integer
@@ -226,7 +226,7 @@ L0:     mv(1) = j1 : mv(2) = j2
         okreslStan()
     End Sub
 
-    Private Sub frmInfo_ChangeUICues(sender As Object, e As UICuesEventArgs)
+    Private Sub frmInfo_ChangeUICues(sender As Object, e As UICuesEventArgs) Handles Me.ChangeUICues
         If e.Changed = UICues.ChangeFocus And Visible Then blokTab = True _
         Else If e.Changed = UICues.Changed And Visible Then blokTab = False
     End Sub
