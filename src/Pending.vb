@@ -5,10 +5,6 @@
 Partial Module Proced
     Public Sub tabela3(ByVal graph As Graphics)
     End Sub
-    Public Sub szukanyString(ByVal par As Integer, ByVal graph As Graphics)
-    End Sub
-    Public Sub szukanyAspekt(ByVal graph As Graphics)
-    End Sub
     Public Sub figuryPlanetarneMale(ByVal graph As Graphics)
     End Sub
     Public Sub drukSpisu(ByVal graph As Graphics)
