@@ -136,4 +136,21 @@ Public Class RadixTests
         Assert.True(Roznica(s(1), 250.88) < 1 And Roznica(s(2), 133.53) < 1)
         wykres.Hide()
     End Sub
+    ' A searched aspect heads its chart (aspklik): "SZUKANY ASPEKT", the aspect and the two planets.
+    <Fact>
+    Public Sub SearchedAspectHeaderIsWritten()
+        Start()
+        horoskop = "szukAspPla" : typ = 1 : kszu = 1 : lszu = 2 : ld = 4 : orient = False : drukuj = False
+        Using obraz As New Bitmap(800, 200), graph As Graphics = Graphics.FromImage(obraz)
+            graph.Clear(Color.White)
+            szukanyAspekt(graph)
+            Dim ink As Integer = 0
+            For px As Integer = 0 To 799
+                For py As Integer = 20 To 45
+                    If obraz.GetPixel(px, py).GetBrightness() < 0.6 Then ink += 1
+                Next
+            Next
+            Assert.True(ink > 50, "ink " & ink)
+        End Using
+    End Sub
 End Class
