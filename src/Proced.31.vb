@@ -19,6 +19,8 @@ Partial Module Proced
         frmAstrolog.menuForm.Visible = False
         frmAstrolog.menuHarmon.Visible = False
         frmAstrolog.Panel1.Visible = False
+        ' The orbit animation stops with its panel: its ticks set the shared skalaX/skalaY.
+        frmAstrolog.Timer2.Stop()
     End Sub
 
     Public Sub frmMenuShow()

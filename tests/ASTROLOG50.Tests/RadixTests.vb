@@ -153,4 +153,13 @@ Public Class RadixTests
             Assert.True(ink > 50, "ink " & ink)
         End Using
     End Sub
+    ' Leaving the main menu stops its orbit animation, whose ticks set the scales frm1 draws with.
+    <Fact>
+    Public Sub LeavingMenuStopsOrbitAnimation()
+        Start()
+        Dim glowne As frmAstrolog = Forma("frmAstrolog")
+        glowne.Timer2.Start()
+        frmMenuHide()
+        Assert.False(glowne.Timer2.Enabled)
+    End Sub
 End Class
