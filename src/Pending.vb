@@ -50,78 +50,8 @@ Partial Public Class frmSzukacz
     End Sub
 End Class
 ' issue #11
-Partial Public Class frmFiguryTranzytowe
-    Inherits System.Windows.Forms.Form
-    Friend WithEvents chkPlaneta1 As CheckBox
-    Friend WithEvents chkPlaneta10 As CheckBox
-    Friend WithEvents chkPlaneta11 As CheckBox
-    Friend WithEvents chkPlaneta12 As CheckBox
-    Friend WithEvents chkPlaneta15 As CheckBox
-    Friend WithEvents chkPlaneta16 As CheckBox
-    Friend WithEvents chkPlaneta17 As CheckBox
-    Friend WithEvents chkPlaneta18 As CheckBox
-    Friend WithEvents chkPlaneta2 As CheckBox
-    Friend WithEvents chkPlaneta3 As CheckBox
-    Friend WithEvents chkPlaneta4 As CheckBox
-    Friend WithEvents chkPlaneta5 As CheckBox
-    Friend WithEvents chkPlaneta6 As CheckBox
-    Friend WithEvents chkPlaneta7 As CheckBox
-    Friend WithEvents chkPlaneta8 As CheckBox
-    Friend WithEvents chkPlaneta9 As CheckBox
-End Class
-' issue #11
-Partial Public Class frmFigury
-    Inherits System.Windows.Forms.Form
-    Friend WithEvents colDataKonc As DataGridViewTextBoxColumn
-    Friend WithEvents colDataPocz As DataGridViewTextBoxColumn
-    Friend WithEvents colFigura As DataGridViewTextBoxColumn
-    Friend WithEvents colLp As DataGridViewTextBoxColumn
-    Friend WithEvents colPlanetaRad As DataGridViewTextBoxColumn
-    Friend WithEvents colPlanetaTra As DataGridViewTextBoxColumn
-    Friend WithEvents dgvFigury As DataGridView
-    Friend WithEvents lblAspekty As Label
-    Friend WithEvents lblAyanamsa As Label
-    Friend WithEvents lblCzas As Label
-    Friend WithEvents lblFigury As Label
-    Friend WithEvents lblIleFigur As Label
-    Friend WithEvents lblOsoba As Label
-    Public Sub obliczFigury()
-    End Sub
-End Class
-' issue #11
 Partial Public Class frmOptimum
     Inherits System.Windows.Forms.Form
-End Class
-' issue #11
-Partial Public Class frmGwiazdy133
-    Inherits System.Windows.Forms.Form
-    Friend WithEvents colASpekt10 As DataGridViewTextBoxColumn
-    Friend WithEvents colASpekt11 As DataGridViewTextBoxColumn
-    Friend WithEvents colASpekt14 As DataGridViewTextBoxColumn
-    Friend WithEvents colASpekt15 As DataGridViewTextBoxColumn
-    Friend WithEvents colAspekt1 As DataGridViewTextBoxColumn
-    Friend WithEvents colAspekt12 As DataGridViewTextBoxColumn
-    Friend WithEvents colAspekt13 As DataGridViewTextBoxColumn
-    Friend WithEvents colAspekt16 As DataGridViewTextBoxColumn
-    Friend WithEvents colAspekt17 As DataGridViewTextBoxColumn
-    Friend WithEvents colAspekt2 As DataGridViewTextBoxColumn
-    Friend WithEvents colAspekt3 As DataGridViewTextBoxColumn
-    Friend WithEvents colAspekt4 As DataGridViewTextBoxColumn
-    Friend WithEvents colAspekt5 As DataGridViewTextBoxColumn
-    Friend WithEvents colAspekt6 As DataGridViewTextBoxColumn
-    Friend WithEvents colAspekt7 As DataGridViewTextBoxColumn
-    Friend WithEvents colAspekt8 As DataGridViewTextBoxColumn
-    Friend WithEvents colAspekt9 As DataGridViewTextBoxColumn
-    Friend WithEvents colDeklinacja As DataGridViewTextBoxColumn
-    Friend WithEvents colDługEklipt As DataGridViewTextBoxColumn
-    Friend WithEvents colGwiazda As DataGridViewTextBoxColumn
-    Friend WithEvents colWielkGw As DataGridViewTextBoxColumn
-    Friend WithEvents dgvTabela As DataGridView
-    Public Sub interpretujGwiazdy()
-    End Sub
-    Friend WithEvents lblAyanamsa As Label
-    Friend WithEvents lblOrb As Label
-    Friend WithEvents lblOsoba As Label
 End Class
 ' issue #11
 Partial Public Class frmArabskie
