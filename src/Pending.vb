@@ -29,31 +29,6 @@ Partial Public Class frmLeonowe
     End Sub
 End Class
 ' issue #11
-Partial Public Class frmSzukanie1
-    Inherits System.Windows.Forms.Form
-End Class
-' issue #11
-Partial Public Class frmSzukacz
-    Inherits System.Windows.Forms.Form
-    Friend WithEvents colAspekt As DataGridViewTextBoxColumn
-    Friend WithEvents colDatajulK As DataGridViewTextBoxColumn
-    Friend WithEvents colDatajulP As DataGridViewTextBoxColumn
-    Friend WithEvents colLP As DataGridViewTextBoxColumn
-    Friend WithEvents colPlaneta1 As DataGridViewTextBoxColumn
-    Friend WithEvents colPlaneta2 As DataGridViewTextBoxColumn
-    Friend WithEvents colPrzedział As DataGridViewTextBoxColumn
-    Friend WithEvents dgvSzukPlanet As DataGridView
-    Friend WithEvents lblAyanamsa As Label
-    Friend WithEvents lblCzas As Label
-    Friend WithEvents lblLeonowe As Label
-    Public Sub szukajWieluplanet()
-    End Sub
-End Class
-' issue #11
-Partial Public Class frmOptimum
-    Inherits System.Windows.Forms.Form
-End Class
-' issue #11
 Partial Public Class frmArabskie
     Inherits System.Windows.Forms.Form
     Friend WithEvents colASpekt10 As DataGridViewTextBoxColumn
