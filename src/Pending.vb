@@ -57,10 +57,6 @@ Partial Public Class frmArabskie
     Friend WithEvents lblOrb As Label
     Friend WithEvents lblOsoba As Label
 End Class
-' issue #11
-Partial Public Class frmGwiazdOpis
-    Inherits System.Windows.Forms.Form
-End Class
 ' issue #12
 Partial Public Class frmSfera
     Inherits System.Windows.Forms.Form
