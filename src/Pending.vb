@@ -40,46 +40,8 @@ Partial Public Class frmArabskie
     Friend WithEvents lblOsoba As Label
 End Class
 ' issue #12
-Partial Public Class frmSfera
-    Inherits System.Windows.Forms.Form
-End Class
-' issue #12
-Partial Public Class frmTaniec
-    Inherits System.Windows.Forms.Form
-End Class
-' issue #12
-Partial Public Class frmAnimacja
-    Inherits System.Windows.Forms.Form
-End Class
-' issue #12
 Partial Public Class frmZegar
     Inherits System.Windows.Forms.Form
-End Class
-' issue #12
-Partial Public Class frmAstropas
-    Inherits System.Windows.Forms.Form
-    Friend WithEvents lblCzas As Label
-    Friend WithEvents lblDomy As Label
-    Friend WithEvents lblKolko As Label
-    Friend WithEvents lblMapa As Label
-    Friend WithEvents lblMiasta1 As Label
-    Friend WithEvents lblMiasta2 As Label
-    Friend WithEvents lblMiasta3 As Label
-    Friend WithEvents lblPlanety As Label
-    Friend WithEvents lblPołożenie As Label
-End Class
-' issue #12
-Partial Public Class frmAstropasH
-    Inherits System.Windows.Forms.Form
-    Friend WithEvents lblCzas As Label
-    Friend WithEvents lblDomy As Label
-    Friend WithEvents lblKolko As Label
-    Friend WithEvents lblMapa As Label
-    Friend WithEvents lblMiasta1 As Label
-    Friend WithEvents lblMiasta2 As Label
-    Friend WithEvents lblMiasta3 As Label
-    Friend WithEvents lblPlanety As Label
-    Friend WithEvents lblPołożenie As Label
 End Class
 ' issue #12
 Partial Public Class frmAstrokanM
@@ -97,31 +59,6 @@ Partial Public Class frmRektyfikacja
     End Sub
 End Class
 ' issue #12
-Partial Public Class frmRamka
-    Inherits System.Windows.Forms.Form
-    Friend WithEvents optDzien As RadioButton
-    Friend WithEvents optGodzina As RadioButton
-    Friend WithEvents optMiesiac As RadioButton
-    Friend WithEvents optMinuta As RadioButton
-    Friend WithEvents optRok As RadioButton
-End Class
-' issue #12
-Partial Public Class frmHorPlan
-    Inherits System.Windows.Forms.Form
-    Friend WithEvents chkCeres As CheckBox
-    Friend WithEvents chkEris As CheckBox
-    Friend WithEvents chkJowisz As CheckBox
-    Friend WithEvents chkMars As CheckBox
-    Friend WithEvents chkMerkury As CheckBox
-    Friend WithEvents chkNeptun As CheckBox
-    Friend WithEvents chkPluton As CheckBox
-    Friend WithEvents chkPółsekstyl As CheckBox
-    Friend WithEvents chkSaturn As CheckBox
-    Friend WithEvents chkSłońce As CheckBox
-    Friend WithEvents chkUran As CheckBox
-    Friend WithEvents chkWenus As CheckBox
-End Class
-' issue #12
 Partial Public Class frmDerywacje
     Inherits System.Windows.Forms.Form
 End Class
@@ -131,10 +68,6 @@ Partial Public Class frmDynam
 End Class
 ' issue #12
 Partial Public Class frmWektor
-    Inherits System.Windows.Forms.Form
-End Class
-' issue #12
-Partial Public Class frmWedyjska
     Inherits System.Windows.Forms.Form
 End Class
 ' issue #13
@@ -279,8 +212,3 @@ Partial Public Class Dialog1
     Inherits System.Windows.Forms.Form
 End Class
 
-' issue #12 (rysujOrbity draws frmSfera's orbits; frmSymbolFigury_Paint calls it)
-Partial Class frmSymbolFigury
-    Private Sub rysujOrbity(ByVal graph As Graphics)
-    End Sub
-End Class
