@@ -1,0 +1,23 @@
+Partial Public Class frmSymbolZodiak
+    Inherits System.Windows.Forms.Form
+
+    ' Help page of the Pomoc menu (astrologiczna symbolika znaków zodiaku), a sibling of frmSymbolFigury. The symbol
+    ' pictures are blank placeholders: the art is missing.
+    Private skalaFormy As Boolean
+
+    Private Sub frmSymbolZodiak_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Me.MdiParent = frmAstrolog
+        If wybraneTlo = Color.FromArgb(64, 64, 64) Then Me.BackgroundImage = Nothing _
+        Else Me.BackColor = Color.FromArgb(16, 16, 32)
+        forma = "SymbolZ" : horoskop = "pomoc" : skalaFormy = lupka
+        Left = 0 : Top = 0
+        wyrazOpa = "start" : frmAstrolog.Opacity = 0 : frmAstrolog.Timer1.Start()
+    End Sub
+
+    Private Sub cmdExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdExit.Click
+        frmAstrolog.Hide()
+        Me.Close()
+        wczytajMenu(1)
+    End Sub
+
+End Class
