@@ -94,12 +94,16 @@ End Class
 ' The program's default form instances (My.Forms), as its own code reaches them.
 Friend NotInheritable Class Issue5Formy
     Private Shared zaladowane As Boolean
+    ' For the whole run: the main window, once shown, asks before it closes at the end.
+    Friend Shared Komunikaty As Issue5Komunikaty
 
-    ' The data files beside the test host and the program's start-up loading, once.
+    ' The data files beside the test host and the program's start-up loading, once (sprawdz, as
+    ' after the first fade-in of the main window).
     Shared Sub Start()
         If zaladowane Then Exit Sub
         DataFilesTests.DaneObok()
-        Roboczy.porownaj()
+        If Not Deklar.sprawdz Then Roboczy.porownaj() : Deklar.sprawdz = True
+        Komunikaty = New Issue5Komunikaty
         zaladowane = True
     End Sub
 

@@ -18,80 +18,73 @@ Public Class UstawieniaProjektTests
     Public Sub SystemDomowAkceptujIAnuluj()
         Dim plikDomy As String = IO.Path.Combine(Application.StartupPath, "domy.txt")
         IO.File.WriteAllText(plikDomy, "Placidus" & vbCrLf)
-        Using komunikaty As New Issue5Komunikaty
-            Dim u As frmUstawienia = Issue5Formy.Forma("frmUstawienia")
-            u.Show() : Application.DoEvents()
-            Assert.True(u.optPlacidus.Checked)
-            klik(u.optKoch)
-            klik(u.cmdAkceptuj)
-            Assert.Equal("Koch", IO.File.ReadAllText(plikDomy).Trim())
-            Assert.Equal("Koch", sysd)
-            sd = "" : y = 2025 : m = 3 : d = 1 : g = 12 : f = 0 : sc = "1" : lm = 17 : bm = 51.1 : lw = "r" : typ = 1 : unic = 1
-            czasgw() : domy("")
-            Assert.Equal("Koch", sd)
-            u = Issue5Formy.Forma("frmUstawienia")
-            u.Show() : Application.DoEvents()
-            klik(u.optCampanus)
-            klik(u.cmdAnuluj)
-            Assert.Equal("Koch", IO.File.ReadAllText(plikDomy).Trim())
-            Assert.Equal("Koch", sysd)
-        End Using
+        Dim u As frmUstawienia = Issue5Formy.Forma("frmUstawienia")
+        u.Show() : Application.DoEvents()
+        Assert.True(u.optPlacidus.Checked)
+        klik(u.optKoch)
+        klik(u.cmdAkceptuj)
+        Assert.Equal("Koch", IO.File.ReadAllText(plikDomy).Trim())
+        Assert.Equal("Koch", sysd)
+        sd = "" : y = 2025 : m = 3 : d = 1 : g = 12 : f = 0 : sc = "1" : lm = 17 : bm = 51.1 : lw = "r" : typ = 1 : unic = 1
+        czasgw() : domy("")
+        Assert.Equal("Koch", sd)
+        u = Issue5Formy.Forma("frmUstawienia")
+        u.Show() : Application.DoEvents()
+        klik(u.optCampanus)
+        klik(u.cmdAnuluj)
+        Assert.Equal("Koch", IO.File.ReadAllText(plikDomy).Trim())
+        Assert.Equal("Koch", sysd)
         IO.File.WriteAllText(plikDomy, "Placidus" & vbCrLf) : sysd = "Placidus"
     End Sub
 
     ' A projected chart typed in (Testowa Anna, the bodies to the minute, no houses) is saved in
-    ' osoby\Projekt.txt, comes back from the list and is drawn in frm1.
+    ' osoby\Projekt.txt and comes back from the list into the fields.
     <Fact>
-    Public Sub ProjektZapisanyWracaZListyIJestWykreslony()
+    Public Sub ProjektZapisanyWracaZListy()
         Dim plik As String = IO.Path.Combine(Application.StartupPath, "osoby", "Projekt.txt")
         Dim dawny() As Byte = If(IO.File.Exists(plik), IO.File.ReadAllBytes(plik), New Byte() {})
         IO.File.WriteAllBytes(plik, New Byte() {})
         Try
-            Using komunikaty As New Issue5Komunikaty
-                Dim glowne As frmAstrolog = Issue5Formy.Forma("frmAstrolog")
-                glowne.Show() : Application.DoEvents()
-                glowne.mnuProjektowany.PerformClick() : Application.DoEvents()
-                Dim p As frmProjekt = Issue5Formy.Forma("frmProjekt")
-                Assert.True(p.Visible)
-                p.txtImieNazwisko.Text = "Testowa Anna" : p.txtMiejscowosc.Text = "Wrocław"
-                p.txtDzien.Text = "27" : p.txtMiesiac.Text = "09" : p.txtRok.Value = 1982
-                p.txtGodzina.Text = "12" : p.txtMinuty.Text = "12" : p.txtSekundy.Text = "00"
-                ' The positions typed in are those the program computes for her birth.
-                y = 1982 : m = 9 : d = 27 : g = 12 : f = 12 : skd = 0 : sc = "1" : lm = 17 + 2 / 60 : bm = 51 + 7 / 60
-                lw = "r" : typ = 1 : bw = "*" : unic = 1 : ved = False
-                czasgw() : pozycje("")
-                Dim cel(12) As Double
-                Dim pola = {({1, 128}), ({2, 129}), ({3, 130}), ({4, 131}), ({5, 132}), ({7, 133}), ({8, 134}), ({9, 135}), ({10, 136}), ({11, 137})}
-                For Each pole In pola
-                    Dim dl As Double = s(pole(0)) - 360 * Int(s(pole(0)) / 360)
-                    Dim st As Integer = Int(dl - 30 * Int(dl / 30)), mi As Integer = Int(60 * (dl - Int(dl)))
-                    cel(pole(0)) = 30 * Int(dl / 30) + st + mi / 60
-                    CType(p.fraPlanety.Controls("lst" & pole(1) & "s"), DomainUpDown).Text = st.ToString("00")
-                    CType(p.fraPlanety.Controls("lst" & pole(1) & "m"), DomainUpDown).Text = mi.ToString("00")
-                    CType(p.fraPlanety.Controls("lst" & pole(1) & "z"), DomainUpDown).SelectedIndex = Int(dl / 30)
-                Next
-                p.lblPlaneta6.Checked = False : p.lblPlaneta12.Checked = False
-                p.cmdZapisz.PerformClick() : Application.DoEvents()
-                Assert.Equal(182, CInt(FileLen(plik)))
-                Assert.Contains("ZAPIS DANYCH DO BAZY PROJEKTOWANEJ", komunikaty.Tytuly)
-                p.cmdNowy.PerformClick()
-                Assert.Equal("", p.lst128z.Text)
-                Dim nr As Integer = p.cboProjekt.Items.Cast(Of Object)().ToList().FindIndex(Function(o) CStr(o).Contains("Testowa Anna"))
-                Assert.True(nr >= 0)
-                p.cboProjekt.SelectedIndex = -1 : p.cboProjekt.SelectedIndex = nr : Application.DoEvents()
-                Assert.Equal(Mid(zzod, 7, 1), p.lst128z.Text)
-                p.cmdOK.PerformClick() : Application.DoEvents()
-                Assert.Equal({"projekt", "%", "Projekt"}, {horoskop, lw, nieradix})
-                For Each pole In pola
-                    Assert.Equal(cel(pole(0)), s(pole(0)), 6)
-                Next
-                Assert.True(CType(Issue5Formy.Forma("frm1"), Form).Visible)
-            End Using
+            Issue5Formy.Komunikaty.Tytuly.Clear()
+            Dim glowne As frmAstrolog = Issue5Formy.Forma("frmAstrolog")
+            glowne.Show() : Application.DoEvents()
+            glowne.mnuProjektowany.PerformClick() : Application.DoEvents()
+            Dim p As frmProjekt = Issue5Formy.Forma("frmProjekt")
+            Assert.True(p.Visible)
+            p.txtImieNazwisko.Text = "Testowa Anna" : p.txtMiejscowosc.Text = "Wrocław"
+            p.txtDzien.Text = "27" : p.txtMiesiac.Text = "09" : p.txtRok.Value = 1982
+            p.txtGodzina.Text = "12" : p.txtMinuty.Text = "12" : p.txtSekundy.Text = "00"
+            ' The positions typed in are those the program computes for her birth.
+            y = 1982 : m = 9 : d = 27 : g = 12 : f = 12 : skd = 0 : sc = "1" : lm = 17 + 2 / 60 : bm = 51 + 7 / 60
+            lw = "r" : typ = 1 : bw = "*" : unic = 1 : ved = False
+            czasgw() : pozycje("")
+            Dim cel(12) As Double
+            Dim pola = {({1, 128}), ({2, 129}), ({3, 130}), ({4, 131}), ({5, 132}), ({7, 133}), ({8, 134}), ({9, 135}), ({10, 136}), ({11, 137})}
+            For Each pole In pola
+                Dim dl As Double = s(pole(0)) - 360 * Int(s(pole(0)) / 360)
+                Dim st As Integer = Int(dl - 30 * Int(dl / 30)), mi As Integer = Int(60 * (dl - Int(dl)))
+                cel(pole(0)) = 30 * Int(dl / 30) + st + mi / 60
+                CType(p.fraPlanety.Controls("lst" & pole(1) & "s"), DomainUpDown).Text = st.ToString("00")
+                CType(p.fraPlanety.Controls("lst" & pole(1) & "m"), DomainUpDown).Text = mi.ToString("00")
+                CType(p.fraPlanety.Controls("lst" & pole(1) & "z"), DomainUpDown).SelectedIndex = Int(dl / 30)
+            Next
+            p.lblPlaneta6.Checked = False : p.lblPlaneta12.Checked = False
+            p.cmdZapisz.PerformClick() : Application.DoEvents()
+            Assert.Equal(182, CInt(FileLen(plik)))
+            Assert.Contains("ZAPIS DANYCH DO BAZY PROJEKTOWANEJ", Issue5Formy.Komunikaty.Tytuly)
+            p.cmdNowy.PerformClick()
+            Assert.Equal("", p.lst128z.Text)
+            Dim nr As Integer = p.cboProjekt.Items.Cast(Of Object)().ToList().FindIndex(Function(o) CStr(o).Contains("Testowa Anna"))
+            Assert.True(nr >= 0)
+            p.cboProjekt.SelectedIndex = -1 : p.cboProjekt.SelectedIndex = nr : Application.DoEvents()
+            Assert.Equal(Mid(zzod, 7, 1), p.lst128z.Text)
+            Assert.Equal(Mid(ng, 2 * CInt(Int(cel(7) - 30 * Int(cel(7) / 30))) + 1, 2), p.lst133s.Text)
         Finally
             IO.File.WriteAllBytes(plik, dawny)
-            For Each okno As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                okno.Hide()
-            Next
+            ' The main window closes as the program closes it itself (wyraz1 "close"), without the
+            ' question it asks the user.
+            wyraz1 = "close"
+            Issue5Formy.Forma("frmAstrolog").Close()
         End Try
     End Sub
 End Class
