@@ -7,8 +7,6 @@ Partial Module Proced
     End Sub
     Public Sub figuryPlanetarneMale(ByVal graph As Graphics)
     End Sub
-    Public Sub drukSpisu(ByVal graph As Graphics)
-    End Sub
 End Module
 ' issue #11
 Partial Public Class frmSzukanie1

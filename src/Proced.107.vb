@@ -43,4 +43,37 @@ Partial Module Proced
         AktForm = a
     End Sub
 
+    ''' <summary>
+    ''' The searched records of the person list (frmOsoby's grid) shown in frm1 before they are
+    ''' printed: the title with the list name in wyraz, the search conditions on the right, the
+    ''' column headers and one line a record, in the columns frmDruk.spisy prints them in.
+    ''' </summary>
+    Public Sub drukSpisu(ByVal graph As Graphics)
+        Dim kol(24) As Integer
+        Dim ile, w As Integer
+        Dim siatka As DataGridView = frmOsoby.dgvOsoby
+        kol(0) = 25
+        For n As Integer = 1 To 24
+            kol(n) = kol(n - 1) + If(n = 1, 30, If(n = 2 Or n = 7, 65, If(n = 3 Or n = 5 Or n = 6, 100, If(n = 4, 20, If(n = 10, 40, 38)))))
+        Next n
+        AktForm = 1 : kredka(16) : hName("Arial") : fontStyl = FontStyle.Regular
+        hSize(12) : hlocate(1, 6) : hprint("WYSZUKANE REKORDY SPISU " & wyraz, graph)
+        hSize(7)
+        For j As Integer = 1 To frmOsoby.cboWarunki.Items.Count
+            hlocate(1 + 2.5 * j, 118) : hprint(frmOsoby.cboWarunki.Items(j - 1).ToString(), graph)
+        Next j
+        ile = Math.Min(24, siatka.Columns.Count)
+        w = 7 + 2.5 * frmOsoby.cboWarunki.Items.Count
+        For k As Integer = 1 To ile
+            hlocate(w, kol(k - 1) / 7) : hprint(siatka.Columns(k - 1).HeaderText, graph)
+        Next k
+        For Each rekord As DataGridViewRow In siatka.Rows
+            If rekord.IsNewRow Then Continue For
+            w = w + 3
+            For k As Integer = 1 To ile
+                hlocate(w, kol(k - 1) / 7) : hprint(rekord.Cells(k - 1).Value & "", graph)
+            Next k
+        Next rekord
+    End Sub
+
 End Module
