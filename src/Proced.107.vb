@@ -31,10 +31,12 @@ Partial Module Proced
 
     ''' <summary>
     ''' Heading of a searched aspect over the chart (aspklik, tabelaProfekcji): "SZUKANY ASPEKT"
-    ''' and the aspect, in the title column under the chart title.
+    ''' and the aspect, in the title column under the chart title. As in the magnifier's header,
+    ''' only the charts of a searched aspect carry it; the returns and profections have none.
     ''' </summary>
     Public Sub szukanyAspekt(ByVal graph As Graphics)
         Dim a = AktForm
+        If Not (Left(horoskop, 7) = "szukAsp" Or horoskop = "aspekty") Then Exit Sub
         AktForm = 1
         hName("Arial") : hSize(9) : kredka(16) : fontStyl = FontStyle.Regular
         hlocate(4, 34 - 43 * CShort(orient And Not drukuj))
