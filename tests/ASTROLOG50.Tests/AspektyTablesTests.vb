@@ -231,7 +231,7 @@ Public Class AspektyTablesTests
         Assert.Equal("Wenus", fo.dgvTabela.Rows(8).Cells(1).Value)
         ' The nodes close the 75 years, then the cycle starts again.
         Assert.Equal("Węzeł południowy", fo.dgvTabela.Rows(57).Cells(1).Value)
-        Assert.Equal("75.00", fo.dgvTabela.Rows(57).Cells(3).Value)
+        Assert.Equal("75,00", fo.dgvTabela.Rows(57).Cells(3).Value)
         Assert.Equal("Słońce", fo.dgvTabela.Rows(58).Cells(1).Value)
         ' By night the Moon leads.
         For i As Integer = 1 To 12

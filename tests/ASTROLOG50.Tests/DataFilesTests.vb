@@ -12,17 +12,26 @@ Public Class DataFilesTests
     End Sub
 
     ' Under dotnet test, Application.StartupPath is the test host's folder, not the test output
-    ' folder that the build fills with the data files (src/Data): they are copied there.
+    ' folder that the build fills with the data files (src/Data): once a test host, what earlier
+    ' tests left there is removed (all but the host's own files) and the data files are copied in.
+    Private Shared obok As Boolean
     Public Shared Sub DaneObok()
         Dim zrodlo As String = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c, "\"c)
-        If zrodlo = Application.StartupPath Then Exit Sub
+        If obok OrElse zrodlo = Application.StartupPath Then Exit Sub
+        Dim hosta = {".dll", ".exe", ".pdb", ".config", ".json"}
+        For Each plik As String In Directory.GetFiles(Application.StartupPath, "*", SearchOption.AllDirectories)
+            If Not hosta.Contains(Path.GetExtension(plik)) Then File.Delete(plik)
+        Next
+        For Each folder As String In Directory.GetDirectories(Application.StartupPath)
+            If Directory.GetFiles(folder, "*", SearchOption.AllDirectories).Length = 0 Then Directory.Delete(folder, True)
+        Next
         For Each plik As String In Directory.GetFiles(zrodlo, "*", SearchOption.AllDirectories)
-            If {".dll", ".exe", ".pdb", ".config", ".json"}.Contains(Path.GetExtension(plik)) Then Continue For
+            If hosta.Contains(Path.GetExtension(plik)) Then Continue For
             Dim cel As String = Application.StartupPath & plik.Substring(zrodlo.Length)
-            If File.Exists(cel) AndAlso New FileInfo(cel).Length = New FileInfo(plik).Length AndAlso File.GetLastWriteTimeUtc(cel) = File.GetLastWriteTimeUtc(plik) Then Continue For
             Directory.CreateDirectory(Path.GetDirectoryName(cel))
             File.Copy(plik, cel, True)
         Next
+        obok = True
     End Sub
 
     ' Start-up loading reads the list name (Spisy.txt), the orb set named in Zakres\zakres.txt and
