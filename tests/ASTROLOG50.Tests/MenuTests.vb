@@ -46,7 +46,7 @@ Public Class MenuTests
             ({"2", "Zestaw 6", "frmZestaw"}),
             ({"2", "Spisy > Spis miejscowości polskich", "frmMiastapol"}),
             ({"2", "Spisy > Spis sporządzonych kopii ekranowych i horoskopów", "frmTabelaKopii"}),
-            ({"2", "Pomoc > Symbolika figur", "frmSymbolFigury"}),
+            ({"2", "Pomoc > Symbolika planet", "frmSymbolPlanety"}),
             ({"2", "Pomoc > Informacja o programie", "frmOProgramie"})}
         For Each proba As String() In proby
             Dim pasek As MenuStrip = If(proba(0) = "1", glowne.menuAstrolog1, glowne.menuAstrolog2)
