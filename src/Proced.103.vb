@@ -16,7 +16,7 @@ Partial Module Proced
     Public Sub konwertuj267()
         Dim sciezka, dep As String
         Dim tabplikow() As String
-        sciezka = Application.StartupPath & "\Osoby"
+        sciezka = Application.StartupPath & "\osoby"
         tabplikow = Directory.GetFiles(sciezka)
         ' The shared handles are closed first so nothing stays open on a file that is about to be
         ' replaced.
@@ -257,7 +257,7 @@ Partial Module Proced
     Public Sub konwertuj269()
         Dim sciezka, dep As String
         Dim tabplikow() As String
-        sciezka = Application.StartupPath & "\Osoby"
+        sciezka = Application.StartupPath & "\osoby"
         tabplikow = Directory.GetFiles(sciezka)
         If osobyNum > 0 Then FileClose(osobyNum)
         If osobyNum1 > 0 Then FileClose(osobyNum1)

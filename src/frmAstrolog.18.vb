@@ -206,9 +206,9 @@ Partial Public Class frmAstrolog
             End If
 
             ik = 0
-            plikitem = Directory.GetFiles(Application.StartupPath & "\Osoby\")
+            plikitem = Directory.GetFiles(Application.StartupPath & "\osoby\")
             For Each i In plikitem
-                zet = FileLen(Application.StartupPath & "\Osoby\" & Path.GetFileName(i))
+                zet = FileLen(Application.StartupPath & "\osoby\" & Path.GetFileName(i))
                 ' Empty files are left out of the backup, and ik counts only the files actually
                 ' copied.
                 If zet > 0 Then
@@ -265,7 +265,7 @@ Partial Public Class frmAstrolog
             End If
 
             If plik Then
-                FileCopy(i, Application.StartupPath & "\Osoby\" & Path.GetFileName(i))
+                FileCopy(i, Application.StartupPath & "\osoby\" & Path.GetFileName(i))
                 ik += 1
             End If
         Next

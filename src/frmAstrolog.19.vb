@@ -219,7 +219,7 @@ Zawalce:
     End Sub
 
     Private Sub Transfer4_Click(sender As System.Object, e As System.EventArgs) Handles mnuTransfer4.Click
-        Dim osoby As String = Application.StartupPath & "\Osoby"
+        Dim osoby As String = Application.StartupPath & "\osoby"
         Dim kopia As String = Application.StartupPath & "\Kopia"
         Dim koment As String = Application.StartupPath & "\Koment"
         Dim osoby_E As String = Application.StartupPath & "\Osoby_Excel"
@@ -292,7 +292,7 @@ Zawalce:
             ' miasta.dat is closed before it is copied. If it was not open, a free file number is
             ' reserved for the reopen after the restore.
             If miastaNum > 0 Then FileClose(miastaNum) Else miastaNum = FreeFile()
-            FileCopy(Application.StartupPath & "\miasta.dat", kopia & "\miasta.dat")
+            FileCopy(Application.StartupPath & "\Miasta.dat", kopia & "\miasta.dat")
             MsgBox("Przekopiowano pliki programu AStrolog do folderu Kopia",
                       CType(MsgBoxStyle.Information, MsgBoxStyle), "Kopiowanie plków do folderu Kopia programu Astrolog")
             Me.Cursor = Cursors.Default
@@ -349,7 +349,7 @@ Zawalce:
             FileCopy(backup & "\władztwo.txt", Application.StartupPath & "\władztwo.txt")
             FileCopy(backup & "\zegar.txt", Application.StartupPath & "\zegar.txt")
             If miastaNum > 0 Then FileClose(miastaNum) Else miastaNum = FreeFile()
-            FileCopy(backup & "\miasta.dat", Application.StartupPath & "\miasta.dat")
+            FileCopy(backup & "\miasta.dat", Application.StartupPath & "\Miasta.dat")
             ' miasta.dat is reopened with 35-byte records, as the rest of the program expects it
             ' open after this point.
             FileOpen(miastaNum, Application.StartupPath & "\Miasta.dat", OpenMode.Random, OpenAccess.ReadWrite, OpenShare.Shared, 35)

@@ -72,7 +72,7 @@ Partial Public Class frmAstrolog
             Me.Text = tytuł & "      " & "Kopiowanie pików folderu Osoby do folderu Kopia"
             ' Overwrite is on, so each backup replaces the previous contents of Kopia file by
             ' file.
-            My.Computer.FileSystem.CopyDirectory(Application.StartupPath & "\Osoby", folder0 & "\Osoby", True)
+            My.Computer.FileSystem.CopyDirectory(Application.StartupPath & "\osoby", folder0 & "\Osoby", True)
 
             Me.Text = tytuł & "      " & "Kopiowanie pików folderu Koment do folderu Kopia"
             My.Computer.FileSystem.CopyDirectory(Application.StartupPath & "\Koment", folder0 & "\Koment", True)
@@ -124,7 +124,7 @@ Partial Public Class frmAstrolog
             Else
                 miastaNum = CByte(FreeFile())
             End If
-            FileCopy(Application.StartupPath & "\" & "miasta.dat", folder0 & "\miasta.dat")
+            FileCopy(Application.StartupPath & "\" & "Miasta.dat", folder0 & "\miasta.dat")
             FileOpen(miastaNum, Application.StartupPath & "" & "\Miasta.dat", OpenMode.Random, OpenAccess.ReadWrite, OpenShare.Shared, 35)
             MsgBox("Przekopiowano pliki programu AStrolog do folderu Kopia", MsgBoxStyle.Information, "Kopiowanie plków do folderu Kopia programu Astrolog")
             Me.Cursor = Cursors.Default
@@ -137,7 +137,7 @@ Partial Public Class frmAstrolog
         ' survive.
         If Directory.Exists(folder1) Then
             Me.Text = tytuł & "      " & "Kopiowanie pików archiwizacyjnych Astrologa do folderu Osoby"
-            My.Computer.FileSystem.CopyDirectory(folder1, Application.StartupPath & "\Osoby", True)
+            My.Computer.FileSystem.CopyDirectory(folder1, Application.StartupPath & "\osoby", True)
         End If
         If Directory.Exists(folder2) Then
             Me.Text = tytuł & "      " & "Kopiowanie pików archiwizacyjnych Astrologa do folderu Koment"
@@ -194,7 +194,7 @@ Partial Public Class frmAstrolog
                 Else
                     miastaNum = CByte(FreeFile())
                 End If
-                FileCopy(folder9 & "\miasta.dat", Application.StartupPath & "\" & "miasta.dat")
+                FileCopy(folder9 & "\miasta.dat", Application.StartupPath & "\" & "Miasta.dat")
                 FileOpen(miastaNum, Application.StartupPath & "" & "\Miasta.dat", OpenMode.Random, OpenAccess.ReadWrite, OpenShare.Shared, 35)
             End If
         End If

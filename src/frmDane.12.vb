@@ -136,7 +136,7 @@ sk_usa2:
 
                 ' miastaNum was closed above, so it is reopened on the new file before the list is
                 ' rebuilt from it.
-                FileOpen(miastaNum, Application.StartupPath & "\miasta.dat", OpenMode.Random, OpenAccess.ReadWrite, OpenShare.Shared, 35)
+                FileOpen(miastaNum, Application.StartupPath & "\Miasta.dat", OpenMode.Random, OpenAccess.ReadWrite, OpenShare.Shared, 35)
 
                 tranSpis = 1
                 TransformujMiasta()

@@ -282,7 +282,7 @@ bledy:
                 Rename(Application.StartupPath & "\roboczy.dat", Application.StartupPath & "\Miasta.dat")
                 MsgBox("Miejscowość " & nazwa & " została usunięta z pliku miasta.dat", vbInformation, "Usunięcie miejscowości ze spisu miast polskich")
                 LastRecord = FileLen(Application.StartupPath & "\Miasta.dat") / 35
-                FileOpen(miastaNum, Application.StartupPath & "\miasta.dat", OpenMode.Random, OpenAccess.ReadWrite, OpenShare.Shared, 35)
+                FileOpen(miastaNum, Application.StartupPath & "\Miasta.dat", OpenMode.Random, OpenAccess.ReadWrite, OpenShare.Shared, 35)
                 tranSpis = 1
                 TransformujMiasta()
                 ' Record numbers after the removed town have shifted, so the whole list is
