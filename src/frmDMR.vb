@@ -9,6 +9,8 @@ Partial Public Class frmDMR
         Me.MdiParent = frmAstrolog
         If wybraneTlo = Color.FromArgb(64, 64, 64) Then Me.BackgroundImage = Nothing Else Me.BackColor = Color.MidnightBlue
         forma = "DMR" : skalaFormy = lupka
+        ' As in frmMiastaDMR_Activated: without lupka the main window takes its base size 1010 x 710.
+        If lupka = False Then frmAstrolog.Width = 1010 : frmAstrolog.Height = 710
         Left = 0 : Top = 0 : Width = frmAstrolog.Width - 20 : Height = frmAstrolog.Height - 43
         Dim rok As Integer = CInt(Mid(ng, 41, 2) & Mid(ng, 51, 2))
         Data.MinDate = New Date(rok, 1, 1) : Data.MaxDate = New Date(rok, 12, 31)
@@ -20,7 +22,7 @@ Partial Public Class frmDMR
         y = CInt(Mid(ng, 41, 2) & Mid(ng, 51, 2))
         m = Data.Value.Month : d = Data.Value.Day : g = 0 : f = 0 : skd = 0
         osoba1 = "" : datybiez() : osoba2 = databiez
-        Me.Hide()
+        Me.Close()
         frmAstrolog.Hide()
         If horoskop = "partnerProg" Then
             ' The progressed date that ZrobKrok steps on from.
@@ -35,7 +37,7 @@ Partial Public Class frmDMR
     End Sub
 
     Private Sub cmdExit_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdExit.Click
-        Me.Hide()
+        Me.Close()
         frmAstrolog.Hide()
         If horoskop = "partnerProg" Then
             frmDane.Show()

@@ -35,7 +35,7 @@ Partial Public Class frmDMRP
         Me.Data.Location = New System.Drawing.Point(185, 282)
         Me.Data.Name = "Data"
         Me.Data.ShowUpDown = True
-        Me.Data.Size = New System.Drawing.Size(250, 32)
+        Me.Data.Size = New System.Drawing.Size(147, 32)
         Me.Data.TabIndex = 3
         '
         'cmdOK

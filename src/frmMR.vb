@@ -8,6 +8,8 @@ Partial Public Class frmMR
         Me.MdiParent = frmAstrolog
         If wybraneTlo = Color.FromArgb(64, 64, 64) Then Me.BackgroundImage = Nothing Else Me.BackColor = Color.MidnightBlue
         forma = "MR" : skalaFormy = lupka
+        ' As in frmMiastaDMR_Activated: without lupka the main window takes its base size 1010 x 710.
+        If lupka = False Then frmAstrolog.Width = 1010 : frmAstrolog.Height = 710
         Left = 0 : Top = 0 : Width = frmAstrolog.Width - 20 : Height = frmAstrolog.Height - 43
         Dim rok As Integer = CInt(Mid(ng, 41, 2) & Mid(ng, 51, 2))
         Data.MinDate = New Date(rok, 1, 1) : Data.MaxDate = New Date(rok, 12, 31)
@@ -20,7 +22,7 @@ Partial Public Class frmMR
         m = Data.Value.Month : d = 1 : g = 0 : f = 0 : skd = 0
         yp = y : mp = m
         osoba1 = "" : datybiez() : osoba2 = databiez
-        Me.Hide()
+        Me.Close()
         frmAstrolog.Hide()
         If horoskop = "retroPlanet" Then
             frmAspektyG.Show()
@@ -32,7 +34,7 @@ Partial Public Class frmMR
     End Sub
 
     Private Sub cmdExit_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdExit.Click
-        Me.Hide()
+        Me.Close()
         frmAstrolog.Hide()
         wczytajMenu(1)
     End Sub

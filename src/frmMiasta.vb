@@ -52,6 +52,8 @@ Partial Public Class frmMiasta
         ' The dark grey theme shows no picture, as in frmMiastaDMR.
         If wybraneTlo = Color.FromArgb(64, 64, 64) Then Me.BackgroundImage = Nothing Else Me.BackColor = Color.MidnightBlue
         forma = "Miasta" : skalaFormy = lupka
+        ' As in frmMiastaDMR_Activated: without lupka the main window takes its base size 1010 x 710.
+        If lupka = False Then frmAstrolog.Width = 1010 : frmAstrolog.Height = 710
         Left = 0 : Top = 0 : Width = frmAstrolog.Width - 20 : Height = frmAstrolog.Height - 43
         cboMiasta.BackColor = wybraneMiasta
         ' "startResize" fades the main window in without starting a chart's calculation, which
@@ -68,7 +70,7 @@ Partial Public Class frmMiasta
     ''' </summary>
     Private Sub cmdOK_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdOK.Click
         If Not wybierzMiasto(cboMiasta, "miasta") Then Exit Sub
-        Me.Hide()
+        Me.Close()
         frmAstrolog.Hide()
         wloz = True
         frm1.Show()
@@ -77,7 +79,7 @@ Partial Public Class frmMiasta
     End Sub
 
     Private Sub cmdExit_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdExit.Click
-        Me.Hide()
+        Me.Close()
         frmAstrolog.Hide()
         ' Contact and relation charts return to the data form that opened this one.
         If lw = "k" Or lw = "n" Then

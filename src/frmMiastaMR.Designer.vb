@@ -33,13 +33,13 @@ Partial Public Class frmMiastaMR
         'Data
         '
         Me.Data.Anchor = System.Windows.Forms.AnchorStyles.None
-        Me.Data.CustomFormat = " MMMM yyyy"
+        Me.Data.CustomFormat = " MM.yyyy"
         Me.Data.Font = New System.Drawing.Font("Arial", 15.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
         Me.Data.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.Data.Location = New System.Drawing.Point(185, 182)
         Me.Data.Name = "Data"
         Me.Data.ShowUpDown = True
-        Me.Data.Size = New System.Drawing.Size(250, 32)
+        Me.Data.Size = New System.Drawing.Size(147, 32)
         Me.Data.TabIndex = 3
         '
         'lblMiasto

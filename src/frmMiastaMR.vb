@@ -10,6 +10,8 @@ Partial Public Class frmMiastaMR
         Me.MdiParent = frmAstrolog
         If wybraneTlo = Color.FromArgb(64, 64, 64) Then Me.BackgroundImage = Nothing Else Me.BackColor = Color.MidnightBlue
         forma = "MiastaMR" : skalaFormy = lupka
+        ' As in frmMiastaDMR_Activated: without lupka the main window takes its base size 1010 x 710.
+        If lupka = False Then frmAstrolog.Width = 1010 : frmAstrolog.Height = 710
         Left = 0 : Top = 0 : Width = frmAstrolog.Width - 20 : Height = frmAstrolog.Height - 43
         cboMiasta.BackColor = wybraneMiasta
         ' Only the months of the demo year, kept in ng as in frmMiastaDMR, can be chosen.
@@ -37,7 +39,7 @@ Partial Public Class frmMiastaMR
         zmiana = "n" : SprawdzStrefe(1)
         unic = 1
         osoba1 = "" : datybiez() : osoba2 = databiez
-        Me.Hide()
+        Me.Close()
         frmAstrolog.Hide()
         gFlag = 2
         If horoskop = "zacma" Then
@@ -70,7 +72,7 @@ Partial Public Class frmMiastaMR
     End Sub
 
     Private Sub cmdExit_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdExit.Click
-        Me.Hide()
+        Me.Close()
         frmAstrolog.Hide()
         gFlag = 0
         If bw = "anelek" Then
