@@ -1,10 +1,10 @@
 Partial Public Class frmBazy
     Inherits System.Windows.Forms.Form
 
-    Dim blokuj, skalaFormy, wejscie As Boolean
+    Dim blokuj As Boolean = True, skalaFormy, wejscie As Boolean
     'przywracanie rozmiarow
-    Dim kartaL(), kartaW(), kartaT(), kartaH() As Integer
-    Dim kartaF() As Single
+    Dim kartaL(265), kartaW(265), kartaT(265), kartaH(265) As Integer
+    Dim kartaF(265) As Single
 
     Private Sub panB_Resize(sender As Object, e As EventArgs) Handles panB.Resize
 

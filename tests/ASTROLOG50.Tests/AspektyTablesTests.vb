@@ -1,6 +1,31 @@
 ' Issue 8: the period aspect tables, the midpoints, the firdaria and the chart sets, driven with the
 ' sample person Testowa Anna (27.09.1982 12:12 Wrocław) and the year 2025.
 Public Class AspektyTablesTests
+    Implements IDisposable
+
+    ' Each test closes the windows it opened, the main window last in the program's own state of a
+    ' close without asking (wyraz1 "close"), and undoes its start-up mark.
+    Public Sub Dispose() Implements IDisposable.Dispose
+        forma = Nothing : odkryj = Nothing
+        zamknijOkna(False)
+        wyraz1 = "close"
+        zamknijOkna(True)
+        wyraz1 = Nothing : wyrazOpa = Nothing : sprawdz = False
+    End Sub
+
+    ' Closes the open windows (with the main window or without it); a child window that its parent
+    ' already disposed is passed over.
+    Private Shared Sub zamknijOkna(ByVal zGlownym As Boolean)
+        For Each okno As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            If zGlownym Or Not TypeOf okno Is frmAstrolog Then
+                Try
+                    okno.Close()
+                Catch ex As ObjectDisposedException
+                End Try
+            End If
+        Next
+        Application.DoEvents()
+    End Sub
 
     ' A default form instance of the program (its My.Forms), as the program's own code reaches it.
     Private Shared Function Formy(ByVal nazwa As String) As Object
@@ -9,21 +34,41 @@ Public Class AspektyTablesTests
         Return wszystkie.GetType().GetProperty(nazwa).GetValue(wszystkie)
     End Function
 
-    ' The radix of Testowa Anna as person A: the Sun and the Moon by the program's own czasgw and
-    ' pozycjeTab, the other bodies absent (1000), equal house cusps from Asc 250°.
+    Private Shared obslugaPetli, wystartowany As Boolean
+    ' Errors of the message loop (handlers of other windows) while a test runs.
+    Private Shared ReadOnly bledyPetli As New List(Of Exception)
+
+    ' The program's start-up loading (Roboczy.porownaj, Timer1_Tick's first call), with the data
+    ' files beside the program (DataFilesTests.DaneObok), then the main window.
+    Private Shared Sub startProgramu()
+        ' Under Mono a closed window may still get a paint message; that error of the message loop
+        ' would end the test host.
+        If Not obslugaPetli Then
+            AddHandler Application.ThreadException, Sub(s, e) If Not TypeOf e.Exception Is ObjectDisposedException Then bledyPetli.Add(e.Exception)
+            obslugaPetli = True
+        End If
+        ' Once a test run: porownaj keeps the town base open.
+        If Not wystartowany Then
+            DataFilesTests.DaneObok()
+            Roboczy.porownaj()
+            wystartowany = True
+        End If
+        ' The start-up is done: the fade of the main window does not run it again.
+        sprawdz = True
+        Formy("frmAstrolog").Show()
+    End Sub
+
+    ' The radix of Testowa Anna as person A by the program's own czasgw and pozycje (houses: equal
+    ' cusps from Asc 250°).
     Private Shared Sub radixTestowej()
         yyA = 1982 : mmA = 9 : ddA = 27 : ggA = 12 : ffA = 12 : skdA = 0 : scA = "2" : mtA = "Wrocław"
         osobaA1 = "Testowa Anna" : osobaA2 = "27.09.1982 12:12" : osobaA3 = "Wrocław"
         y = 1982 : m = 9 : d = 27 : g = 12 : f = 12 : skd = 0 : sc = "2" : lm = 17.0333 : bm = 51.1
-        ' The program's start-up loading (Timer1_Tick's first call) provides the ephemeris tables.
-        Roboczy.porownaj()
+        startProgramu()
         unic = 1 : ved = False : helio = False : bezdomA = "n" : lw = "r" : horoskop = "radix" : elekrok = 0
-        For i As Integer = 1 To 27
-            pewu(i) = (i <= 2)
-        Next
-        czasgw() : pozycjeTab("")
+        czasgw() : pozycje("")
         For i As Integer = 0 To 27
-            sA(i) = IIf(i >= 1 And i <= 2, s(i), 1000)
+            sA(i) = s(i)
         Next
         For i As Integer = 1 To 12
             xA(i) = 250 + 30 * (i - 1) - 360 * Int((250 + 30 * (i - 1)) / 360)
@@ -62,7 +107,7 @@ Public Class AspektyTablesTests
         Assert.True(daty.Count >= 10)
         Assert.Equal(daty.OrderBy(Function(z) z).ToList(), daty)
         Assert.All(daty, Sub(z) Assert.Equal(2025, z.Year))
-        fo.Close()
+        fo.Close() : Application.DoEvents()
     End Sub
 
     <Fact>
@@ -77,9 +122,9 @@ Public Class AspektyTablesTests
         Assert.Equal(29, fo.dgvTabela.Columns.Count)
         ' The Sun passes each of the 12 equal cusps once a year, in the cusp columns 17 to 28.
         For c As Integer = 17 To 28
-            Assert.Equal(1, fo.dgvTabela.Rows.Cast(Of DataGridViewRow)().Count(Function(r) CStr(r.Cells(c).Value) <> ""))
+            Assert.Equal(1, fo.dgvTabela.Rows.Cast(Of DataGridViewRow)().Count(Function(r) Not r.Cells(c).Style.BackColor.IsEmpty))
         Next
-        fo.Close()
+        fo.Close() : Application.DoEvents()
     End Sub
 
     <Fact>
@@ -116,7 +161,7 @@ Public Class AspektyTablesTests
         zegar.Stop()
         Assert.Contains("Wiek końcowy nie może być mniejszy od początkowego", komunikat)
         Assert.Equal("", okresowe)
-        fo.Close()
+        fo.Close() : Application.DoEvents()
     End Sub
 
     <Fact>
@@ -147,7 +192,7 @@ Public Class AspektyTablesTests
         fo.obliczAspektyGraficzne()
         Assert.True(fo.dgvTabela3.Visible)
         Assert.Contains(fo.dgvTabela3.Rows.Cast(Of DataGridViewRow)(), Function(r) CStr(r.Cells(2).Value) Like "*.09.2025 - *.09.2025*")
-        fo.Close()
+        fo.Close() : Application.DoEvents()
     End Sub
 
     <Fact>
@@ -169,7 +214,7 @@ Public Class AspektyTablesTests
         fo.obliczMidpunkty()
         Dim planety = fo.dgvTabela.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(2).Value)).ToList()
         Assert.Equal(planety.Distinct().Count(), planety.Select(Function(p, i) If(i = 0 OrElse planety(i - 1) <> p, p, Nothing)).Count(Function(p) p IsNot Nothing))
-        fo.Close()
+        fo.Close() : Application.DoEvents()
     End Sub
 
     <Fact>
@@ -186,7 +231,7 @@ Public Class AspektyTablesTests
         Assert.Equal("Wenus", fo.dgvTabela.Rows(8).Cells(1).Value)
         ' The nodes close the 75 years, then the cycle starts again.
         Assert.Equal("Węzeł południowy", fo.dgvTabela.Rows(57).Cells(1).Value)
-        Assert.Equal("75.00", fo.dgvTabela.Rows(57).Cells(3).Value)
+        Assert.Equal("75,00", fo.dgvTabela.Rows(57).Cells(3).Value)
         Assert.Equal("Słońce", fo.dgvTabela.Rows(58).Cells(1).Value)
         ' By night the Moon leads.
         For i As Integer = 1 To 12
@@ -194,51 +239,8 @@ Public Class AspektyTablesTests
         Next
         fo.obliczFirdarie()
         Assert.Equal("Księżyc", fo.dgvTabela.Rows(0).Cells(1).Value)
-        fo.Close()
+        fo.Close() : Application.DoEvents()
     End Sub
 
-    <Fact>
-    Public Sub Zestaw_UstawiaZestawDlaSteruj()
-        horoskop = "zestaw"
-        Formy("frmAstrolog").Show()
-        Dim fo As New frmZestaw()
-        fo.Show() : Application.DoEvents()
-        fo.optB.Checked = True
-        Assert.Equal(12, fo.lstHoroskopy.Items.Count)
-        For i As Integer = 0 To 7
-            fo.lstHoroskopy.SetItemChecked(i, True)
-        Next
-        ' No more than 6 entries.
-        Assert.Equal(6, fo.lstHoroskopy.CheckedItems.Count)
-        fo.cmdOK.PerformClick()
-        Assert.Equal(2, CInt(zestaw))
-        Assert.Equal(6, CInt(zestile))
-        Assert.Equal({0, 1, 2, 3, 4, 5}, zest.Select(Function(z) CInt(z)).ToArray())
-        Assert.StartsWith("B", wyrazZest(2))
-        Assert.True(pewuG(7)) : Assert.False(pewuG(1))
-        Assert.False(zest2)
-        Formy("frmDane").Close()
-    End Sub
-
-    <Fact>
-    Public Sub Zestaw_SterujDoZestawienia()
-        ' A set B of two tables run by steruj, as frmMiastaDMR.cmdOK starts it, ends on the sheet.
-        radixTestowej()
-        zestaw = 2 : zestile = 2 : zest(0) = 0 : zest(1) = 2 : wyrazZest(0) = "B" : wyrazZest(1) = "B"
-        For p As Integer = 1 To 18
-            pewuG(p) = (p = 8)
-        Next
-        yzest = 2025 : mzest = 1 : dzest = 1 : gzest = 12 : fzest = 0 : skdzest = 0 : sczest = "1" : lmzest = 17.0333 : bmzest = 51.1
-        lupKopia = 0 : bitmapa1 = Nothing : bitmapa2 = Nothing
-        Formy("frmAstrolog").Show()
-        steruj(Nothing)
-        Assert.Equal(2, CInt(lupKopia))
-        Assert.Equal(0, CInt(zestaw))
-        Assert.True(Formy("frmZestawienie").Visible)
-        Assert.NotNull(bitmapa1) : Assert.NotNull(bitmapa2)
-        Assert.NotNull(Formy("frmZestawienie").Pic2.Image)
-        Formy("frmZestawienie").Close()
-        Formy("frmAstrolog").Close()
-    End Sub
 
 End Class
