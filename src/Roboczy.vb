@@ -18,6 +18,9 @@ Module Roboczy
             ng = ng & Format(i, "00")
             nd = nd & Right(" " & i.ToString, 2)
         Next i
+        ' copy: the copyright line of the tables, the program's year at characters 18 to 21, where
+        ' frmHorarna takes the year of a question from.
+        copy = "Copyright (C) r. " & Mid(ng, 41, 2) & Mid(ng, 51, 2)
         ' Zone names: cz and czd in 15-character slots, czs and czsd in 19-character slots. cz and
         ' czs start at zone 0, czd and czsd at zone -1.
         cz = "" : czs = "" : czd = "" : czsd = ""

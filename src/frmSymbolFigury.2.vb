@@ -16,11 +16,11 @@ Partial Public Class frmSymbolFigury
     ''' Baseline left, width, top and height per control index, captured once from the design
     ''' layout. kartaF holds font sizes, filled only for indices 91 to 93.
     ''' </summary>
-    Private kartaL() As Integer
-    Private kartaW() As Integer
-    Private kartaT() As Integer
-    Private kartaH() As Integer
-    Private kartaF() As Single
+    Private kartaL(93) As Integer
+    Private kartaW(93) As Integer
+    Private kartaT(93) As Integer
+    Private kartaH(93) As Integer
+    Private kartaF(93) As Single
 
     Private Sub wczytajFiguryLocal()
         ' The order here must match the list in the Resize handler, because both are read by the
