@@ -1,13 +1,6 @@
 ' Pending.vb: what the open issues have not yet written, declared so that the build is green.
 ' Each entry names the issue that replaces it; the issue that writes a part removes its entries.
 
-' issue #3
-Partial Module Proced
-    Public Sub tabela3(ByVal graph As Graphics)
-    End Sub
-    Public Sub figuryPlanetarneMale(ByVal graph As Graphics)
-    End Sub
-End Module
 ' issue #11
 Partial Public Class frmArabskie
     Inherits System.Windows.Forms.Form

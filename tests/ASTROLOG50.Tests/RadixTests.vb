@@ -162,4 +162,63 @@ Public Class RadixTests
         frmMenuHide()
         Assert.False(glowne.Timer2.Enabled)
     End Sub
+
+    ' Positions of a sample person, computed as wprowadz computes them (czasgw, domy, pozycje).
+    Private Shared Sub Osoba(ByVal rok As Integer, ByVal mies As Integer, ByVal dzien As Integer, ByVal godz As Integer, ByVal min As Integer, ByVal dl As Double, ByVal szer As Double)
+        lw = "r" : typ = 1 : horoskop = "radix" : bw = "*" : unic = 1 : sd = "Placidus"
+        y = rok : m = mies : d = dzien : g = godz : f = min : skd = 0 : sc = "1" : lm = dl : bm = szer
+        czasgw() : domy("") : pozycje("")
+    End Sub
+
+    ' The triple chart (glowka3): Anna (A), Barbara (B) and Adam (C); tabela3 writes the aspects of
+    ' C to A and then of C to B, the last one left in av. Sun of Adam (250.9°) and Sun of Barbara
+    ' (351.5°) stand 100.6° apart: the 100° aspect, code 18.
+    <Fact>
+    Public Sub TripleChartTableHoldsCrossAspects()
+        Start()
+        Osoba(1982, 9, 27, 12, 12, 17 + 2 / 60, 51 + 7 / 60)
+        Array.Copy(s, sA, 21) : Array.Copy(w, wA, 21) : Array.Copy(ka, kaA, 21) : Array.Copy(x, xA, 13) : bezdomA = bezdom
+        Osoba(1987, 3, 12, 7, 23, 21 + 1 / 60, 52 + 14 / 60)
+        Array.Copy(s, sB, 21) : Array.Copy(w, wB, 21) : Array.Copy(ka, kaB, 21) : Array.Copy(x, xB, 13) : bezdomB = bezdom
+        Osoba(1985, 12, 3, 3, 41, 19 + 57 / 60, 50 + 3 / 60)
+        Array.Copy(s, s3, 21) : Array.Copy(w, w3, 21) : Array.Copy(ka, kka3, 21) : Array.Copy(x, xx3, 13) : bezdom3 = bezdom
+        horoskop = "potrojny" : lw = "3" : typ = 4 : nieradixA = "" : nieradixB = "" : nieradix3 = ""
+        orient = False : drukuj = False : odkryj = "" : AktForm = 1 : skalaX = 1 : skalaY = 1 : druknum1 = 0
+        Using obraz As New Bitmap(1200, 900), graph As Graphics = Graphics.FromImage(obraz)
+            graph.Clear(Color.White)
+            glowka3(graph)
+            obraz.Save(IO.Path.Combine(IO.Path.GetTempPath(), "tabela3.png"))
+            Assert.Equal(1, l)
+            Assert.True(h1 >= 10 And h2 >= 10, h1 & " " & h2)
+            Assert.True(Math.Abs(Roznica(s3(1), s1(1)) - 100.6) < 0.5)
+            Assert.Equal(18, CInt(av(1, 1)))
+            ' The grid of C against A, right of the first one.
+            Dim ink As Integer = 0
+            For px As Integer = 330 To 600
+                For py As Integer = 680 To 890
+                    If obraz.GetPixel(px, py).GetBrightness() < 0.6 Then ink += 1
+                Next
+            Next
+            Assert.True(ink > 500, "ink " & ink)
+        End Using
+    End Sub
+
+    ' A radix drawn with its figures (glowka1, odkryj "figury"): Sun 10°, Mercury 145°, Venus 235°
+    ' form a palec diabła (two sesquiquadrates on a square), a minor figure, l0 15.
+    <Fact>
+    Public Sub RadixListsMinorFigure()
+        Start()
+        lw = "r" : typ = 1 : horoskop = "radix" : bezdom = "" : orient = False : drukuj = False : druknum1 = 0
+        For i As Integer = 1 To 20 : s(i) = 1000 : w(i) = 0 : Next
+        s(1) = 10 : s(3) = 145 : s(4) = 235
+        zapTyp() : aspekty()
+        Assert.Equal(15, CInt(av(1, 3)))
+        odkryj = "figury" : gFlag = 1 : li = 0 : l0 = 0
+        Using obraz As New Bitmap(1200, 900), graph As Graphics = Graphics.FromImage(obraz)
+            glowka1(graph)
+        End Using
+        Assert.Equal(15, CInt(l0))
+        Assert.Equal({1, 3, 4}, {CInt(fig(1)), CInt(fig(2)), CInt(fig(3))})
+        odkryj = ""
+    End Sub
 End Class
