@@ -48,15 +48,15 @@ Partial Module Proced
     ''' Minor figures of a radix, after figuryPlanetarneDuze, in the aspect codes that
     ''' FiguryTranzytoweMale and figkolko give them: palec diabła (legs 135°, base 90°), trójkąt
     ''' twórczy (144°, 144°, 72°), statek (72°, 72°, 144°), łódź (36°, 36°, 72°), pudło (20°, 20°,
-    ''' 40°, 60°, 80°, 100°) and twardy prostokąt (45°, 45°, 135°, 135°, 180°, 180°). Each record is
-    ''' the l0 code, then the sorted codes of all pairs. Every set of bodies whose pair codes are
+    ''' 40°, 60°, 80°, 100°), twardy prostokąt (45°, 45°, 135°, 135°, 180°, 180°) and wieniec (five
+    ''' bodies 72° apart). Each record is the l0 code, then the sorted codes of all pairs. Every set of bodies whose pair codes are
     ''' exactly these is drawn by figkolko, numbered on after the major figures.
     ''' </summary>
     Public Sub figuryPlanetarneMale(ByVal graph As Graphics)
         Dim wzory() As String = {"15 04 15 15", "16 09 11 11", "17 09 09 11", "18 08 08 09",
-                                 "19 03 14 16 16 17 18", "24 07 07 13 13 15 15"}
+                                 "19 03 14 16 16 17 18", "24 07 07 13 13 15 15", "22 09 09 09 09 09 11 11 11 11 11"}
         Dim ciala(18) As Byte
-        Dim n, ile, i1, i2, i3, i4, a1, a2 As Integer
+        Dim n, ile, i1, i2, i3, i4, i5, a1, a2 As Integer
         Dim pla As Short
         If odkryj = "" Then Exit Sub
         ' The bodies are filtered by the same options as the major figures.
@@ -67,26 +67,29 @@ Partial Module Proced
             n += 1 : ciala(n) = pla
         Next pla
         For Each wzor As String In wzory
-            ile = If(Len(wzor) = 11, 3, 4)
+            ' 3 pairs join 3 bodies, 6 join 4 and 10 join 5.
+            ile = Choose(Len(wzor) \ 3 - 2, 3, 0, 0, 4, 0, 0, 0, 5)
             For i1 = 1 To n
                 For i2 = i1 + 1 To n
                     For i3 = i2 + 1 To n
                         For i4 = If(ile = 3, 0, i3 + 1) To If(ile = 3, 0, n)
-                            Dim zbior() As Byte = {ciala(i1), ciala(i2), ciala(i3), ciala(i4)}
-                            Dim kody As New List(Of String)
-                            For a1 = 0 To ile - 1
-                                For a2 = a1 + 1 To ile - 1
-                                    kody.Add(Format(av(zbior(a1), zbior(a2)), "00"))
-                                Next a2
-                            Next a1
-                            kody.Sort()
-                            If Mid(wzor, 4) <> String.Join(" ", kody) Then Continue For
-                            l = ile : l0 = Val(Left(wzor, 2)) : l1 = l1 + 1
-                            For a1 = 1 To ile
-                                fig(a1) = zbior(a1 - 1)
-                            Next a1
-                            figkolko(graph)
-                            If odkryj = "" Or gFlag = 0 Then Exit Sub
+                            For i5 = If(ile < 5, 0, i4 + 1) To If(ile < 5, 0, n)
+                                Dim zbior() As Byte = {ciala(i1), ciala(i2), ciala(i3), ciala(i4), ciala(i5)}
+                                Dim kody As New List(Of String)
+                                For a1 = 0 To ile - 1
+                                    For a2 = a1 + 1 To ile - 1
+                                        kody.Add(Format(av(zbior(a1), zbior(a2)), "00"))
+                                    Next a2
+                                Next a1
+                                kody.Sort()
+                                If Mid(wzor, 4) <> String.Join(" ", kody) Then Continue For
+                                l = ile : l0 = Val(Left(wzor, 2)) : l1 = l1 + 1
+                                For a1 = 1 To ile
+                                    fig(a1) = zbior(a1 - 1)
+                                Next a1
+                                figkolko(graph)
+                                If odkryj = "" Or gFlag = 0 Then Exit Sub
+                            Next i5
                         Next i4
                     Next i3
                 Next i2
