@@ -131,15 +131,34 @@ Partial Friend Class frmDane
 	
 	Private Sub jeden()
 		' Single-person charts: the form data go to memory A (wprowadzA computes the chart), then
-		' the chart is drawn in frm1, or the next form asks for what the type still needs.
+		' the chart is drawn in frm1, or the next form asks for what the type still needs or shows
+		' the table of the type.
 		wprowadzA()
 		nieradixA = nieradix
 		Me.Hide()
 		frmAstrolog.Hide()
 		If horoskop = "poczęcie" Then
 			frmInfo.Show()
-		ElseIf horoskop = "tranzOkres" Then
+		ElseIf horoskop = "tranzOkres" Or horoskop = "tranzOkresDyr" Or horoskop = "midpunktyTra" Or horoskop = "planetoidyOkres" Or horoskop = "progrOkresSek" Or horoskop = "progrOkresTer" Or Strings.Left(horoskop, 10) = "dyrekOkres" Then
 			frmPlanety.Show()
+		ElseIf horoskop = "aspektyGraficzne" Or horoskop = "domyGraficzne" Then
+			frmAspektyG.Show()
+		ElseIf horoskop = "kalendarzTranzyt" Then
+			frmKalendarz.Show()
+		ElseIf Strings.Left(horoskop, 9) = "krysztaly" Then
+			frmLeonowe.Show()
+		ElseIf horoskop = "progrPryRze" Or horoskop = "progrPryZod" Or horoskop = "progrPryFie" Then
+			frmProgresje.Show()
+		ElseIf horoskop = "figuryTranzyt" Then
+			frmFiguryTranzytowe.Show()
+		ElseIf horoskop = "firdaria" Then
+			frmFirdaria.Show()
+		ElseIf horoskop = "gwiazdy133" Then
+			frmGwiazdy133.Show()
+		ElseIf horoskop = "dyrekMid" Or horoskop = "progrMid" Then
+			frmMidpunkty.Show()
+		ElseIf horoskop = "biorezonans" Then
+			frmBiorezonans.Show()
 		ElseIf ctr = 3 Then
 			frmMiastaDMR.Show()
 		Else
