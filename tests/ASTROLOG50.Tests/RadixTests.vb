@@ -113,16 +113,7 @@ Public Class RadixTests
         glowne.Show()
         horoskop = "radix" : ctr = 1 : lw = "r" : blokspis = False : horoskopbiezacy = False : aw = ""
         Dim dane As frmDane = Forma("frmDane")
-        dane.Show() : Application.DoEvents()
-        dane.txtImie.Text = "Adam" : dane.txtNazwisko.Text = "Próbny"
-        dane.Data.Value = New DateTime(1985, 12, 3) : dane.Czas.Value = New DateTime(1985, 12, 3, 3, 41, 0)
-        dane.txtMiasto.Text = "Kraków" : dane.txtPanstwo.Text = "Polska"
-        dane.txtDlugStopien.Value = 19 : dane.txtDlugMinuty.Value = 57 : dane.txtWE.Text = "E"
-        dane.txtSzerStopien.Value = 50 : dane.txtSzerMinuty.Value = 3 : dane.txtNS.Text = "N"
-        dane.txtStrefa.Text = "1" : dane.cboDomy.Text = "Placidus"
-        ' Leaving the coordinate fields (txtSzerMinuty_Leave) keeps the place in lm and bm.
-        lm = 19 + 57 / 60 : bm = 50 + 3 / 60
-        dane.cmdWykreslHoroskop.PerformClick() : Application.DoEvents()
+        WpiszProbnego(dane)
         Dim wykres As frm1 = Forma("frm1")
         Assert.True(wykres.Visible)
         Assert.True(Roznica(sA(1), 250.88) < 1, "Słońce " & sA(1))
@@ -136,6 +127,32 @@ Public Class RadixTests
         Assert.True(Roznica(s(1), 250.88) < 1 And Roznica(s(2), 133.53) < 1)
         wykres.Hide()
     End Sub
+    ' Próbny Adam typed into the data form, then Wykreśl.
+    Private Shared Sub WpiszProbnego(ByVal dane As frmDane)
+        dane.Show() : Application.DoEvents()
+        dane.txtImie.Text = "Adam" : dane.txtNazwisko.Text = "Próbny"
+        dane.Data.Value = New DateTime(1985, 12, 3) : dane.Czas.Value = New DateTime(1985, 12, 3, 3, 41, 0)
+        dane.txtMiasto.Text = "Kraków" : dane.txtPanstwo.Text = "Polska"
+        dane.txtDlugStopien.Value = 19 : dane.txtDlugMinuty.Value = 57 : dane.txtWE.Text = "E"
+        dane.txtSzerStopien.Value = 50 : dane.txtSzerMinuty.Value = 3 : dane.txtNS.Text = "N"
+        dane.txtStrefa.Text = "1" : dane.cboDomy.Text = "Placidus"
+        ' Leaving the coordinate fields (txtSzerMinuty_Leave) keeps the place in lm and bm.
+        lm = 19 + 57 / 60 : bm = 50 + 3 / 60
+        dane.cmdWykreslHoroskop.PerformClick() : Application.DoEvents()
+    End Sub
+
+    ' Kalendarz tranzytowy: the data form hands the person on to the month calendar.
+    <Fact>
+    Public Sub TransitCalendarOpensFromTheDataForm()
+        Start()
+        Forma("frmAstrolog").Show()
+        horoskop = "kalendarzTranzyt" : ctr = 0 : aw = "16" : blokspis = True : horoskopbiezacy = False
+        WpiszProbnego(Forma("frmDane"))
+        Dim kalendarz As frmKalendarz = Forma("frmKalendarz")
+        Assert.True(kalendarz.Visible)
+        Assert.False(CType(Forma("frm1"), Form).Visible)
+    End Sub
+
     ' A searched aspect heads its chart (aspklik): "SZUKANY ASPEKT", the aspect and the two planets.
     <Fact>
     Public Sub SearchedAspectHeaderIsWritten()
