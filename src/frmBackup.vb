@@ -53,8 +53,8 @@ Partial Public Class frmBackup
 
     Private Sub cmdExit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdExit.Click
         If wyrazOpa = "backup" Then zakoncz() : Exit Sub
-        frmAstrolog.Hide()
         Me.Close()
+        frmAstrolog.Hide()
         wczytajMenu(1)
     End Sub
 

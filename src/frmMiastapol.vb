@@ -65,8 +65,8 @@ Partial Public Class frmMiastapol
     End Sub
 
     Private Sub cmdExit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdExit.Click
-        frmAstrolog.Hide()
         Me.Close()
+        frmAstrolog.Hide()
         wczytajMenu(1)
     End Sub
 

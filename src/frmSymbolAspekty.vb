@@ -15,6 +15,7 @@ Partial Public Class frmSymbolAspekty
     End Sub
 
     Private Sub cmdExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdExit.Click
+        Me.Hide()
         frmAstrolog.Hide()
         Me.Close()
         wczytajMenu(1)
