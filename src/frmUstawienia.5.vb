@@ -61,7 +61,7 @@ Partial Public Class frmUstawienia
             'W programie zapisuję zawsze tylko jeden bieżacy zakres i zmieniam jego nazwę na .old
             Dim fileEntries As String() = Directory.GetFiles(Application.StartupPath & "\Zakres")
             For Each fileName As String In fileEntries
-                If Path.GetFileName(fileName) = ".old" Then
+                If Path.GetExtension(fileName) = ".old" Then
                     FileSystem.FileCopy(Application.StartupPath & "\Zakres\" & Path.GetFileName(fileName), Application.StartupPath & "\Zakres\" & Path.GetFileNameWithoutExtension(fileName) & ".dat")
                 End If
             Next fileName
