@@ -30,7 +30,3 @@ Partial Public Class frmArabskie
     Friend WithEvents lblOrb As Label
     Friend WithEvents lblOsoba As Label
 End Class
-' issue #12
-Partial Public Class frmAstrokanC
-    Inherits System.Windows.Forms.Form
-End Class

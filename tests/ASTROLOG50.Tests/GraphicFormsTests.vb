@@ -207,4 +207,20 @@ Public Class GraphicFormsTests
         Czekaj(100)
         Assert.Equal(dni, (New Date(y, m, d) - Date.Today).TotalDays)
     End Sub
+
+    ' Szukanie czasu: Próbny Adam (03.12.1985 03:41, Kraków), the Sun's MC line passes Kraków at its
+    ' true noon, about 11:29 CET, and its IC line twelve hours later; each planet has its four lines.
+    <Fact>
+    Public Sub AstrokanCFindsSunNoonOverKrakow()
+        y = 1985 : m = 12 : d = 3 : g = 3 : f = 41 : skd = 0 : sc = "1" : lm = 19 + 57 / 60 : bm = 50 + 3 / 60 : mt = "Kraków"
+        l1m = 19 : l2m = 57 : dg = "E" : b1m = 50 : b2m = 3 : sg = "N"
+        lw = "r" : typ = 1 : horoskop = "radix" : bw = "*" : unic = 1 : ved = False : sd = "Placidus"
+        Using szukanie As New frmAstrokanC()
+            szukanie.szukaj(lm, bm)
+            Assert.Equal(40, szukanie.lstCzasy.Items.Count)
+            Dim mc As Date = Date.ParseExact(Mid(szukanie.lstCzasy.Items(0), Len("Słońce MC   ") + 1), "dd.MM.yyyy HH:mm", Nothing)
+            Assert.True(mc > New Date(1985, 12, 3, 11, 20, 0) And mc < New Date(1985, 12, 3, 11, 40, 0), mc.ToString())
+            Assert.StartsWith("Słońce IC   03.12.1985 23:", szukanie.lstCzasy.Items(1))
+        End Using
+    End Sub
 End Class
