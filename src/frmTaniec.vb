@@ -31,6 +31,8 @@ Partial Public Class frmTaniec
             cboPlaneta1.Items.Add(nazwa) : cboPlaneta2.Items.Add(nazwa)
         Next
         cboPlaneta1.SelectedIndex = 2 : cboPlaneta2.SelectedIndex = 1
+        ' Opened from the menu before any chart: the dance starts on the computer's date.
+        If y = 0 Then zegdata()
     End Sub
 
     ' Heliocentric place of body a: the Earth opposite the Sun.
