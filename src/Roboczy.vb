@@ -184,22 +184,7 @@ Module Roboczy
         spiszakres(0) = WczytajLinie(sciezka0 & "Zakres\zakres.txt", "")
         zakresdat = spiszakres(0)
         If zakresdat <> "" And IO.File.Exists(sciezka0 & "Zakres\" & zakresdat & ".dat") Then
-            Dim rek As Integer = 1, d, c, a, b As Byte
-            FileOpen(nr, sciezka0 & "Zakres\" & zakresdat & ".dat", OpenMode.Random, OpenAccess.Read, OpenShare.Shared, 2)
-            For d = 0 To 4
-                For c = 1 To 18
-                    For a = 1 To 18
-                        For b = 1 To 18
-                            FileGet(nr, objZ, rek) : ZakresTab = objZ
-                            zasp(d, a, b, c) = Val(ZakresTab.zakresAspektu)
-                            rek += 1
-                        Next b
-                    Next a
-                Next c
-            Next d
-            FileGet(nr, objZ, rek) : ZakresTab = objZ
-            iw(5) = Val(ZakresTab.zakresAspektu)
-            FileClose(nr)
+            wczytajZakres(sciezka0 & "Zakres\" & zakresdat & ".dat")
         Else
             ' Standard orbs in degrees by aspect: conjunction and opposition 8, square and trine 7,
             ' sextile 5, quincunx 3, semi-sextile 2, the others 1.
@@ -247,4 +232,24 @@ Module Roboczy
         WczytajLinie = If(EOF(nr), domyslna, Trim(LineInput(nr)))
         FileClose(nr)
     End Function
+    ' An orb set of Zakres\ (2-character records): zasp(0..4, 1..18, 1..18, 1..18), then the
+    ' record of kondom (iw(5)), kept as it is when the record holds none.
+    Public Sub wczytajZakres(ByVal plik As String)
+        Dim nr As Integer = FreeFile(), rek As Integer = 1, d, c, a, b As Byte
+        FileOpen(nr, plik, OpenMode.Random, OpenAccess.Read, OpenShare.Shared, 2)
+        For d = 0 To 4
+            For c = 1 To 18
+                For a = 1 To 18
+                    For b = 1 To 18
+                        FileGet(nr, objZ, rek) : ZakresTab = objZ
+                        zasp(d, a, b, c) = Val(ZakresTab.zakresAspektu)
+                        rek += 1
+                    Next b
+                Next a
+            Next c
+        Next d
+        FileGet(nr, objZ, rek) : ZakresTab = objZ
+        If Val(ZakresTab.zakresAspektu) > 0 Then iw(5) = Val(ZakresTab.zakresAspektu)
+        FileClose(nr)
+    End Sub
 End Module

@@ -64,22 +64,8 @@ Partial Public Class frmZakres
     Private Sub cboZbior_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboZbior.SelectedIndexChanged
         If wczytuje Or cboZbior.Text = zakresdat Then Exit Sub
         zakresdat = cboZbior.Text : spiszakres(0) = zakresdat
-        Dim nr As Integer = FreeFile(), rek As Integer = 1, d, c, a, b As Byte
-        FileOpen(nr, Application.StartupPath & "\Zakres\" & zakresdat & ".dat", OpenMode.Random, OpenAccess.Read, OpenShare.Shared, 2)
-        For d = 0 To 4
-            For c = 1 To 18
-                For a = 1 To 18
-                    For b = 1 To 18
-                        FileGet(nr, objZ, rek) : ZakresTab = objZ
-                        zasp(d, a, b, c) = Val(ZakresTab.zakresAspektu)
-                        rek += 1
-                    Next b
-                Next a
-            Next c
-        Next d
-        FileGet(nr, objZ, rek) : ZakresTab = objZ
-        If Val(ZakresTab.zakresAspektu) > 0 Then iw(5) = Val(ZakresTab.zakresAspektu)
-        FileClose(nr)
+        Dim nr As Integer = FreeFile()
+        wczytajZakres(Application.StartupPath & "\Zakres\" & zakresdat & ".dat")
         kondom = iw(5) / 100
         dodajZakres()
         FileOpen(nr, Application.StartupPath & "\Zakres\zakres.txt", OpenMode.Output, OpenAccess.Write, OpenShare.Shared)
