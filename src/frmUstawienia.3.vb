@@ -1,8 +1,14 @@
 Partial Class frmUstawienia
     Inherits System.Windows.Forms.Form
 
+    Private załadowany As Boolean
+
     Private Sub frmUstawienia_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         MdiParent = frmAstrolog
+        ' Under Mono the line above makes the window anew and runs Load once more inside it: the
+        ' rest runs once, so the *Pam copies keep the values from before the standard settings.
+        If załadowany Then Exit Sub
+        załadowany = True
         ' The dark grey background drops the image. Every other choice gets the navy back colour.
         If wybraneTlo = Color.FromArgb(64, 64, 64) Then '64, 64, 64
             BackgroundImage = Nothing

@@ -4,7 +4,6 @@ Imports System.Threading
 
 ' Ustawienia dialogs, Archiwizacja, Spis miejscowości polskich, screen copies and the Pomoc pages.
 Public Class SettingsDialogsTests
-    Private Shared start As Boolean
     ' Answers a message box of the settings form with its first button, as a user confirming.
     Private WithEvents odpowiedz As New System.Windows.Forms.Timer With {.Interval = 100, .Enabled = True}
     Private Sub odpowiedz_Tick(sender As Object, e As EventArgs) Handles odpowiedz.Tick
@@ -14,7 +13,7 @@ Public Class SettingsDialogsTests
     End Sub
     Public Sub New()
         Thread.CurrentThread.CurrentCulture = New CultureInfo("pl-PL")
-        If Not start Then DataFilesTests.DaneObok() : Roboczy.porownaj() : start = True
+        If Not sprawdz Then DataFilesTests.DaneObok() : Roboczy.porownaj() : sprawdz = True
         My.Forms.frmAstrolog.Show() : My.Forms.frmAstrolog.Timer1.Stop()
         skalaX = 1 : skalaY = 1 : skalaF = 1
     End Sub
@@ -23,8 +22,7 @@ Public Class SettingsDialogsTests
         Application.DoEvents() : My.Forms.frmAstrolog.Timer1.Stop()
     End Sub
 
-    ' Under Mono the settings form loads again when shown after cmdObiekty hid it, and its Load
-    ' reads wyswietl back from the settings: the test checks the dialog up to its return.
+    ' The choice comes back to the settings form and Akceptuj keeps it (iDruk(7)).
     <Fact>
     Public Sub ObiektyShowsTheObjectsAndKeepsAtMostFour()
         Dim u As frmUstawienia = My.Forms.frmUstawienia
@@ -40,11 +38,14 @@ Public Class SettingsDialogsTests
         ' five of six: SprawdzObiekty warns, the choice is not taken and the dialog stays open
         Assert.Equal(przed, wyswietl)
         Assert.False(f.IsDisposed)
-        f.chkVtx.Checked = False
+        f.chkCer.Checked = False
         f.cmdOK.PerformClick() : Czekaj()
         Assert.True(f.IsDisposed)
         Assert.True(u.Visible)
-        u.cmdAnuluj.PerformClick() : Czekaj()
+        Dim nowe As Byte = wyswietl
+        Assert.NotEqual(przed, nowe)
+        u.cmdAkceptuj.PerformClick() : Czekaj()
+        Assert.Equal(nowe, wyswietl) : Assert.Equal(nowe, CByte(iDruk(7)))
     End Sub
 
     <Fact>
@@ -66,6 +67,19 @@ Public Class SettingsDialogsTests
         Assert.True(u.Visible)
         u.cmdAnuluj.PerformClick() : Czekaj()
         Assert.Equal(kolPrzed, kolform)
+    End Sub
+
+    ' Ustawienia standardowe set the standard colours; Anuluj after Ekran gives back the user's.
+    <Fact>
+    Public Sub StandardoweAnulujRestoresTheUsersColours()
+        tlo = 3 : kolAsp = False : wyraz = "nasze"
+        Dim u As frmUstawienia = My.Forms.frmUstawienia
+        u.Show() : Czekaj()
+        Assert.Equal(1, CInt(tlo)) : Assert.True(kolAsp)
+        u.cmdEkran.PerformClick() : Czekaj()
+        My.Forms.frmBarwy.cmdOK.PerformClick() : Czekaj()
+        u.cmdAnuluj.PerformClick() : Czekaj()
+        Assert.Equal(3, CInt(tlo)) : Assert.False(kolAsp)
     End Sub
 
     <Fact>
