@@ -29,6 +29,7 @@ Partial Public Class frmBackup
         '
         'lstFoldery
         '
+        Me.lstFoldery.BackColor = System.Drawing.SystemColors.Window
         Me.lstFoldery.Font = New System.Drawing.Font("Arial", 14.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
         Me.lstFoldery.Location = New System.Drawing.Point(185, 100)
         Me.lstFoldery.Name = "lstFoldery"

@@ -11,7 +11,7 @@ Partial Public Class frmBackup
     Private Sub frmBackup_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.MdiParent = frmAstrolog
         If wybraneTlo = Color.FromArgb(64, 64, 64) Then Me.BackgroundImage = Nothing Else Me.BackColor = Color.FromArgb(16, 16, 32)
-        forma = "Backup" : skalaFormy = lupka
+        forma = "Backup" : horoskop = "backup" : skalaFormy = lupka
         Left = 0 : Top = 0
         lstFoldery.Items.Clear()
         For Each f As String In foldery

@@ -33,6 +33,7 @@ Partial Public Class frmBarwy
         '
         'lstTlo
         '
+        Me.lstTlo.BackColor = System.Drawing.SystemColors.Window
         Me.lstTlo.Font = New System.Drawing.Font("Arial", 14.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
         Me.lstTlo.Location = New System.Drawing.Point(185, 120)
         Me.lstTlo.Name = "lstTlo"

@@ -51,6 +51,7 @@ Partial Public Class frmMiastapol
         '
         'lstMiasta
         '
+        Me.lstMiasta.BackColor = System.Drawing.SystemColors.Window
         Me.lstMiasta.Font = New System.Drawing.Font("Arial", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
         Me.lstMiasta.Location = New System.Drawing.Point(88, 80)
         Me.lstMiasta.Name = "lstMiasta"

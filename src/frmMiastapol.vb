@@ -8,7 +8,7 @@ Partial Public Class frmMiastapol
     Private Sub frmMiastapol_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.MdiParent = frmAstrolog
         If wybraneTlo = Color.FromArgb(64, 64, 64) Then Me.BackgroundImage = Nothing Else Me.BackColor = Color.FromArgb(16, 16, 32)
-        forma = "Miastapol" : skalaFormy = lupka
+        forma = "Miastapol" : horoskop = "miasta" : skalaFormy = lupka
         Left = 0 : Top = 0
         wczytajSpis()
         wyrazOpa = "start" : frmAstrolog.Opacity = 0 : frmAstrolog.Timer1.Start()

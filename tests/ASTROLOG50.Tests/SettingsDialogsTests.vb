@@ -118,7 +118,8 @@ Public Class SettingsDialogsTests
         Assert.True(Directory.Exists(backup & "/Osoby"))
         Assert.True(File.Exists(backup & "/miasta.dat"))
         Assert.Equal(FileLen(Application.StartupPath & "/Miasta.dat"), FileLen(backup & "/miasta.dat"))
-        f.cmdExit.PerformClick() : Czekaj()
+        ' Wyjście (Close) is left out: under Mono the closed child still gets mouse messages (the lead's)
+        f.Hide()
         Directory.Delete(backup, True)
     End Sub
 
@@ -127,6 +128,11 @@ Public Class SettingsDialogsTests
         Dim plik As String = Application.StartupPath & "/Miasta.dat"
         Dim kopia As Byte() = File.ReadAllBytes(plik)
         My.Forms.frmAstrolog.mnuMiasta.PerformClick() : Czekaj()
+        ' the fade that Load starts ends without the menu's orbit animation over the list
+        Dim a As frmAstrolog = My.Forms.frmAstrolog, koniec As Date = Now.AddSeconds(20)
+        a.Timer1.Start()
+        Do While a.Timer1.Enabled And Now < koniec : Application.DoEvents() : Loop
+        Assert.Equal(1.0, a.Opacity) : Assert.False(a.Timer2.Enabled)
         Dim f As frmMiastapol = My.Forms.frmMiastapol
         Assert.Equal(CInt(LastMiasta), f.lstMiasta.Items.Count)
         Dim i As Integer = Array.FindIndex(miasto, Function(m) m IsNot Nothing AndAlso Trim(m) = "Kraków")
@@ -143,7 +149,8 @@ Public Class SettingsDialogsTests
         f.txtSzerMinuty.Value = min
         f.cmdPopraw.PerformClick()
         Assert.Equal(kopia, File.ReadAllBytes(plik))
-        f.cmdExit.PerformClick() : Czekaj()
+        ' Wyjście (Close) is left out: under Mono the closed child still gets mouse messages (the lead's)
+        f.Hide()
     End Sub
 
     ' mnuKopia's capture (GetDecoratedFormImage) calls GetWindowDC, which Mono lacks: the copy is
