@@ -1,13 +1,14 @@
 Partial Public Class frmOProgramie
     Inherits System.Windows.Forms.Form
 
-    ' About box (Pomoc - Informacja o programie).
+    ' About box (Pomoc - Informacja o programie). mnuAbout leaves the menu and its orbit panel in
+    ' place, which an MDI child would stand behind: the box is a window of its own over the main one.
     Private Sub frmOProgramie_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Me.MdiParent = frmAstrolog
+        Me.Owner = frmAstrolog
         forma = "Oprogramie"
         lblWersja.Text = "wersja " & My.Application.Info.Version.ToString
-        Left = Math.Max(0, (frmAstrolog.ClientSize.Width - Width) \ 2)
-        Top = Math.Max(0, (frmAstrolog.ClientSize.Height - Height) \ 2)
+        Left = frmAstrolog.Left + Math.Max(0, (frmAstrolog.Width - Width) \ 2)
+        Top = frmAstrolog.Top + Math.Max(0, (frmAstrolog.Height - Height) \ 2)
     End Sub
 
     Private Sub cmdOK_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdOK.Click

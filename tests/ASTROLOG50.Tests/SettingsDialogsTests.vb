@@ -189,6 +189,8 @@ Public Class SettingsDialogsTests
         Next
         a.mnuAbout.PerformClick() : Czekaj()
         Assert.True(My.Forms.frmOProgramie.Visible)
+        ' over the menu's orbit panel, which would cover an MDI child
+        Assert.False(My.Forms.frmOProgramie.IsMdiChild)
         Assert.StartsWith("wersja", My.Forms.frmOProgramie.lblWersja.Text)
         My.Forms.frmOProgramie.Hide()
     End Sub
