@@ -9,7 +9,6 @@ Partial Public Class frmMala
     Private Sub frmMala_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Icon = New System.Drawing.Icon(Application.StartupPath & "/Astrolog.ico")
         If nr = 0 Then nr = kopia
-        forma = "Kopie"
     End Sub
 
     Private Sub picKopia_Paint(ByVal sender As Object, ByVal e As PaintEventArgs) Handles picKopia.Paint
@@ -18,7 +17,9 @@ Partial Public Class frmMala
 
 End Class
 
-' frmKopie is the former name of frmMala (znajdzSkale still sizes it under forma "Kopie").
+' frmKopie is the former name of frmMala (znajdzSkale sizes it under forma "Kopie"). The copy
+' leaves forma as it is: mnuKopia names the copy after the chart (sciezkaPDF, forma "Frm1")
+' once this window is shown.
 Partial Public Class frmKopie
     Inherits frmMala
 End Class

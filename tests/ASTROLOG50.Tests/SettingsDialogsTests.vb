@@ -165,12 +165,15 @@ Public Class SettingsDialogsTests
         Assert.Equal(1, My.Forms.frmTabelaKopii.grdKopie.Rows.Count)
         Assert.Equal("Testowa Anna.png", My.Forms.frmTabelaKopii.grdKopie.Rows(0).Cells(1).Value)
         My.Forms.frmMiniPoziom.Show() : Czekaj()
+        forma = "Frm1"
         Dim klik = GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
         klik.Invoke(My.Forms.frmMiniPoziom.pic0, {EventArgs.Empty}) : Czekaj()
         Dim mala As frmMala = Application.OpenForms.OfType(Of frmMala)().Single()
         mala.picKopia.Refresh() : Czekaj()
         Assert.Same(bitmapka(0), mala.picKopia.Image)
         Assert.Equal("1   Testowa Anna.png", mala.Text)
+        ' a copy window leaves forma to the chart, after which sciezkaPDF names mnuKopia's copy
+        Assert.Equal("Frm1", forma)
         mala.Hide() : My.Forms.frmMiniPoziom.Hide() : My.Forms.frmTabelaKopii.Hide()
     End Sub
 
