@@ -512,6 +512,9 @@ Partial Public Class frmMiastaDMR
         End If
     End Sub
 
+    ' Not joined to Kalendarz.Resize: under Mono each Font set raises FontChanged even for an equal
+    ' font, and the calendar then snaps back to its CalendarDimensions width, so this Sub re-enters
+    ' itself until the stack overflows. The designer and Load already size and place the calendar.
     Private Sub Kalendarz_Resize(sender As Object, e As EventArgs)
         '   skalowanie kalendarza
         Kalendarz.Width = 815 * skalaX
