@@ -180,6 +180,11 @@ Module Roboczy
                 End If
             Next
         End If
+        ' The current list stays open in BazaNum, as mnuTransfer3 and the close of frmOsoby leave it.
+        If BazaNum = 0 And IO.File.Exists(sciezka0 & "osoby\" & spistemat(0) & ".dat") Then
+            BazaNum = FreeFile()
+            FileOpen(BazaNum, sciezka0 & "osoby\" & spistemat(0) & ".dat", OpenMode.Random, OpenAccess.ReadWrite, OpenShare.Shared, 270)
+        End If
         OkreślZmianę()
         spiszakres(0) = WczytajLinie(sciezka0 & "Zakres\zakres.txt", "")
         zakresdat = spiszakres(0)

@@ -39,6 +39,7 @@ Public Class MenuTests
         End While
         ' Each window once: a hidden window is shown again only through its own return path.
         Dim proby = {
+            ({"2", "Spisy > Dane horoskopowe", "frmOsoby"}),
             ({"1", "Horoskop > Kontaktowy > Trzech osób", "frmDane"}),
             ({"1", "Horoskop > Efemerydalny", "frmMiastaDMR"}),
             ({"1", "Horoskop > Projektowany", "frmProjekt"}),
@@ -63,6 +64,9 @@ Public Class MenuTests
             glowne.Show()
             Application.DoEvents()
         Next
-        glowne.Hide()
+        ' The main window closes as the program closes it itself (wyraz1 "close"), without the
+        ' question it asks the user.
+        wyraz1 = "close"
+        glowne.Close()
     End Sub
 End Class
