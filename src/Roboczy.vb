@@ -168,6 +168,16 @@ Module Roboczy
         władPam = iDruk(9)
         wczytajUstawWed()
 
+        ' The Arabic parts (Arabskie.txt), a line each: the 7-character code that obliczArabskie
+        ' reads into ara() and, from character 9, the name into arapkt(); slots past the file
+        ' stay empty.
+        If IO.File.Exists(sciezka0 & "Arabskie.txt") Then
+            Dim linie() As String = IO.File.ReadAllLines(sciezka0 & "Arabskie.txt")
+            For i = 1 To Math.Min(linie.Length, 460)
+                ara(i) = Left(linie(i - 1), 7) : arapkt(i) = Trim(Mid(linie(i - 1), 9))
+            Next i
+        End If
+
         ' Current list (Spisy.txt) and the orb table of the current set (Zakres\zakres.txt).
         spistemat(0) = WczytajLinie(sciezka0 & "Spisy.txt", "Demo")
         ' The thematic lists are the person files osoby\<spis>.dat, the working files aside.

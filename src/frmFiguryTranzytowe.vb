@@ -28,17 +28,11 @@ Partial Public Class frmFiguryTranzytowe
     Private Sub cmdOK_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdOK.Click
         Dim planety() As CheckBox = {Nothing, chkPlaneta1, chkPlaneta2, chkPlaneta3, chkPlaneta4, chkPlaneta5, chkPlaneta6, chkPlaneta7, chkPlaneta8, chkPlaneta9, chkPlaneta10, chkPlaneta11, chkPlaneta12, Nothing, Nothing, chkPlaneta15, chkPlaneta16, chkPlaneta17, chkPlaneta18}
         Dim figury() As CheckBox = {chkFigura0, chkFigura1, chkFigura2, chkFigura3, chkFigura4, chkFigura5, chkFigura6, chkFigura7, chkFigura8, chkFigura9, chkFigura10, chkFigura11, chkFigura12, chkFigura13, chkFigura14}
-        Dim ile As Short = 0
         For i As Short = 1 To 18
             pewu(i) = planety(i) IsNot Nothing AndAlso planety(i).Checked
             chkPlaneta_fig(i) = pewu(i)
-            If pewu(i) Then ile += 1
         Next
         For i As Short = 0 To 14 : chkFigura_fig(i) = figury(i).Checked : Next
-        If ile = 0 Then
-            MsgBox("Nie wybrano żadnej planety", MsgBoxStyle.Exclamation, "Szukanie figur planetarnych")
-            Exit Sub
-        End If
         yp = CInt(txtRok.Value) : mp = CInt(txtMiesiac.Value) : dp = CInt(txtDzien.Value)
         If optRok.Checked Then
             cykl = 4 : mp = 1 : dp = 1

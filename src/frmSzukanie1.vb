@@ -27,23 +27,14 @@ Partial Public Class frmSzukanie1
     Private Sub cmdOK_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdOK.Click
         Dim planety() As CheckBox = {Nothing, chkPlaneta1, chkPlaneta2, chkPlaneta3, chkPlaneta4, chkPlaneta5, chkPlaneta6, chkPlaneta7, chkPlaneta8, chkPlaneta9, chkPlaneta10, chkPlaneta11, chkPlaneta12, Nothing, Nothing, chkPlaneta15, chkPlaneta16, chkPlaneta17}
         Dim asp() As CheckBox = {Nothing, chkAspekt1, chkAspekt2, chkAspekt3, chkAspekt4, chkAspekt5, chkAspekt6, chkAspekt7}
-        Dim ile, ileAsp As Short
         For i As Short = 1 To 17
             pewuEfem(i) = planety(i) IsNot Nothing AndAlso planety(i).Checked
-            If pewuEfem(i) Then ile += 1
         Next
         pewuEfem(18) = False
         For i As Short = 1 To 7
             aspekty(i) = asp(i).Checked
-            If aspekty(i) Then ileAsp += 1
         Next
-        If ile < 2 Then
-            MsgBox("Wybierz co najmniej dwie planety", MsgBoxStyle.Exclamation, "Szukanie grup aspektów")
-            Exit Sub
-        ElseIf ileAsp = 0 Then
-            MsgBox("Nie wybrano żadnego aspektu", MsgBoxStyle.Exclamation, "Szukanie grup aspektów")
-            Exit Sub
-        ElseIf txtDataK.Value.Date < txtDataP.Value.Date Then
+        If txtDataK.Value.Date < txtDataP.Value.Date Then
             Beep()
             txtDataK.Value = txtDataP.Value
             Exit Sub
