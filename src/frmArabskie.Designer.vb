@@ -74,7 +74,7 @@ Partial Class frmArabskie
         Me.dgvTabela.Name = "dgvTabela"
         Me.dgvTabela.ReadOnly = True
         Me.dgvTabela.RowHeadersVisible = False
-        Me.dgvTabela.Size = New System.Drawing.Size(1180, 600)
+        Me.dgvTabela.Size = New System.Drawing.Size(950, 600)
         '
         'colLp
         '
@@ -82,7 +82,7 @@ Partial Class frmArabskie
         Me.colLp.Name = "colLp"
         Me.colLp.ReadOnly = True
         Me.colLp.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.colLp.Width = 34
+        Me.colLp.Width = 30
         '
         'colPunkt
         '
@@ -90,7 +90,7 @@ Partial Class frmArabskie
         Me.colPunkt.Name = "colPunkt"
         Me.colPunkt.ReadOnly = True
         Me.colPunkt.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.colPunkt.Width = 150
+        Me.colPunkt.Width = 125
         '
         'colFormuła
         '
@@ -98,7 +98,7 @@ Partial Class frmArabskie
         Me.colFormuła.Name = "colFormuła"
         Me.colFormuła.ReadOnly = True
         Me.colFormuła.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.colFormuła.Width = 150
+        Me.colFormuła.Width = 140
         '
         'colAB
         '
@@ -106,7 +106,7 @@ Partial Class frmArabskie
         Me.colAB.Name = "colAB"
         Me.colAB.ReadOnly = True
         Me.colAB.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.colAB.Width = 26
+        Me.colAB.Width = 20
         '
         'colAM
         '
@@ -114,7 +114,7 @@ Partial Class frmArabskie
         Me.colAM.Name = "colAM"
         Me.colAM.ReadOnly = True
         Me.colAM.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.colAM.Width = 26
+        Me.colAM.Width = 20
         '
         'colAL
         '
@@ -122,7 +122,7 @@ Partial Class frmArabskie
         Me.colAL.Name = "colAL"
         Me.colAL.ReadOnly = True
         Me.colAL.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.colAL.Width = 26
+        Me.colAL.Width = 20
         '
         'colEH
         '
@@ -130,7 +130,7 @@ Partial Class frmArabskie
         Me.colEH.Name = "colEH"
         Me.colEH.ReadOnly = True
         Me.colEH.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.colEH.Width = 26
+        Me.colEH.Width = 20
         '
         'colJH
         '
@@ -138,7 +138,7 @@ Partial Class frmArabskie
         Me.colJH.Name = "colJH"
         Me.colJH.ReadOnly = True
         Me.colJH.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.colJH.Width = 26
+        Me.colJH.Width = 20
         '
         'colMB
         '
@@ -146,7 +146,7 @@ Partial Class frmArabskie
         Me.colMB.Name = "colMB"
         Me.colMB.ReadOnly = True
         Me.colMB.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.colMB.Width = 26
+        Me.colMB.Width = 20
         '
         'colRG
         '
@@ -154,7 +154,7 @@ Partial Class frmArabskie
         Me.colRG.Name = "colRG"
         Me.colRG.ReadOnly = True
         Me.colRG.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.colRG.Width = 26
+        Me.colRG.Width = 20
         '
         'colPZ
         '
@@ -162,7 +162,7 @@ Partial Class frmArabskie
         Me.colPZ.Name = "colPZ"
         Me.colPZ.ReadOnly = True
         Me.colPZ.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.colPZ.Width = 26
+        Me.colPZ.Width = 20
         '
         'colPozycja
         '
@@ -170,7 +170,7 @@ Partial Class frmArabskie
         Me.colPozycja.Name = "colPozycja"
         Me.colPozycja.ReadOnly = True
         Me.colPozycja.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.colPozycja.Width = 84
+        Me.colPozycja.Width = 80
         '
         'colEklipt
         '
@@ -178,7 +178,7 @@ Partial Class frmArabskie
         Me.colEklipt.Name = "colEklipt"
         Me.colEklipt.ReadOnly = True
         Me.colEklipt.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.colEklipt.Width = 54
+        Me.colEklipt.Width = 50
         '
         'colAspekt1
         '
@@ -186,7 +186,7 @@ Partial Class frmArabskie
         Me.colAspekt1.Name = "colAspekt1"
         Me.colAspekt1.ReadOnly = True
         Me.colAspekt1.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.colAspekt1.Width = 25
+        Me.colAspekt1.Width = 21
         '
         'colAspekt2
         '
@@ -194,7 +194,7 @@ Partial Class frmArabskie
         Me.colAspekt2.Name = "colAspekt2"
         Me.colAspekt2.ReadOnly = True
         Me.colAspekt2.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.colAspekt2.Width = 25
+        Me.colAspekt2.Width = 21
         '
         'colAspekt3
         '
@@ -202,7 +202,7 @@ Partial Class frmArabskie
         Me.colAspekt3.Name = "colAspekt3"
         Me.colAspekt3.ReadOnly = True
         Me.colAspekt3.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.colAspekt3.Width = 25
+        Me.colAspekt3.Width = 21
         '
         'colAspekt4
         '
@@ -210,7 +210,7 @@ Partial Class frmArabskie
         Me.colAspekt4.Name = "colAspekt4"
         Me.colAspekt4.ReadOnly = True
         Me.colAspekt4.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.colAspekt4.Width = 25
+        Me.colAspekt4.Width = 21
         '
         'colAspekt5
         '
@@ -218,7 +218,7 @@ Partial Class frmArabskie
         Me.colAspekt5.Name = "colAspekt5"
         Me.colAspekt5.ReadOnly = True
         Me.colAspekt5.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.colAspekt5.Width = 25
+        Me.colAspekt5.Width = 21
         '
         'colAspekt6
         '
@@ -226,7 +226,7 @@ Partial Class frmArabskie
         Me.colAspekt6.Name = "colAspekt6"
         Me.colAspekt6.ReadOnly = True
         Me.colAspekt6.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.colAspekt6.Width = 25
+        Me.colAspekt6.Width = 21
         '
         'colAspekt7
         '
@@ -234,7 +234,7 @@ Partial Class frmArabskie
         Me.colAspekt7.Name = "colAspekt7"
         Me.colAspekt7.ReadOnly = True
         Me.colAspekt7.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.colAspekt7.Width = 25
+        Me.colAspekt7.Width = 21
         '
         'colAspekt8
         '
@@ -242,7 +242,7 @@ Partial Class frmArabskie
         Me.colAspekt8.Name = "colAspekt8"
         Me.colAspekt8.ReadOnly = True
         Me.colAspekt8.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.colAspekt8.Width = 25
+        Me.colAspekt8.Width = 21
         '
         'colAspekt9
         '
@@ -250,7 +250,7 @@ Partial Class frmArabskie
         Me.colAspekt9.Name = "colAspekt9"
         Me.colAspekt9.ReadOnly = True
         Me.colAspekt9.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.colAspekt9.Width = 25
+        Me.colAspekt9.Width = 21
         '
         'colASpekt10
         '
@@ -258,7 +258,7 @@ Partial Class frmArabskie
         Me.colASpekt10.Name = "colASpekt10"
         Me.colASpekt10.ReadOnly = True
         Me.colASpekt10.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.colASpekt10.Width = 25
+        Me.colASpekt10.Width = 21
         '
         'colASpekt11
         '
@@ -266,7 +266,7 @@ Partial Class frmArabskie
         Me.colASpekt11.Name = "colASpekt11"
         Me.colASpekt11.ReadOnly = True
         Me.colASpekt11.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.colASpekt11.Width = 25
+        Me.colASpekt11.Width = 21
         '
         'colAspekt12
         '
@@ -274,7 +274,7 @@ Partial Class frmArabskie
         Me.colAspekt12.Name = "colAspekt12"
         Me.colAspekt12.ReadOnly = True
         Me.colAspekt12.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.colAspekt12.Width = 25
+        Me.colAspekt12.Width = 21
         '
         'colAspekt13
         '
@@ -282,7 +282,7 @@ Partial Class frmArabskie
         Me.colAspekt13.Name = "colAspekt13"
         Me.colAspekt13.ReadOnly = True
         Me.colAspekt13.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.colAspekt13.Width = 25
+        Me.colAspekt13.Width = 21
         '
         'colASpekt14
         '
@@ -290,7 +290,7 @@ Partial Class frmArabskie
         Me.colASpekt14.Name = "colASpekt14"
         Me.colASpekt14.ReadOnly = True
         Me.colASpekt14.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.colASpekt14.Width = 25
+        Me.colASpekt14.Width = 21
         '
         'colASpekt15
         '
@@ -298,7 +298,7 @@ Partial Class frmArabskie
         Me.colASpekt15.Name = "colASpekt15"
         Me.colASpekt15.ReadOnly = True
         Me.colASpekt15.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.colASpekt15.Width = 25
+        Me.colASpekt15.Width = 21
         '
         'colAspekt16
         '
@@ -306,7 +306,7 @@ Partial Class frmArabskie
         Me.colAspekt16.Name = "colAspekt16"
         Me.colAspekt16.ReadOnly = True
         Me.colAspekt16.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.colAspekt16.Width = 25
+        Me.colAspekt16.Width = 21
         '
         'colAspekt17
         '
@@ -314,7 +314,7 @@ Partial Class frmArabskie
         Me.colAspekt17.Name = "colAspekt17"
         Me.colAspekt17.ReadOnly = True
         Me.colAspekt17.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.colAspekt17.Width = 25
+        Me.colAspekt17.Width = 21
         '
         'lblOsoba
         '
@@ -383,7 +383,7 @@ Partial Class frmArabskie
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 15.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(1220, 664)
+        Me.ClientSize = New System.Drawing.Size(990, 664)
         Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.dgvTabela, Me.lblOsoba, Me.lblAspekt, Me.lblNocne, Me.lblOrb, Me.lblAyanamsa, Me.lblFormuła, Me.lblLegenda})
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
         Me.Name = "frmArabskie"

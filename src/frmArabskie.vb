@@ -31,7 +31,6 @@ Partial Public Class frmArabskie
 
     Public Sub obliczPunkty()
         Dim x1 As Double, k1, k2, k3 As Integer
-        Cursor = Cursors.WaitCursor
         lblOsoba.Text = Trim(osobaA1 & "  " & osobaA2)
         lblAyanamsa.Text = If(ved, "ayanamsa " & frmEfemerydy.pozycja(aya, False), "")
         ' The Sun below the horizon (houses 1 to 6) makes a night birth, as obliczArabskie takes it.
@@ -76,7 +75,6 @@ Partial Public Class frmArabskie
             If arab(i) Then zaznacz(wiersz, True)
         Next
         lp = dgvTabela.Rows.Count
-        Cursor = Cursors.Default
     End Sub
 
     ''' <summary>
@@ -137,6 +135,15 @@ Partial Public Class frmArabskie
         arab(nr) = wybrany
         dgvTabela.Rows(wiersz).Cells(0).Style.BackColor = If(wybrany, Color.Red, Color.Empty)
         dgvTabela.Rows(wiersz).Cells(1).Style.BackColor = If(wybrany, Color.Red, Color.Empty)
+    End Sub
+
+    ' Zapisz gwiazdy and Wczytaj gwiazdy read and mark this table: they stand in the menu while it
+    ' is shown and leave with it (not for a copy, which has no MDI parent).
+    Private Sub frmArabskie_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged, Me.FormClosed
+        If Me.MdiParent Is Nothing Then Exit Sub
+        Dim widoczne As Boolean = Me.Visible And Not TypeOf e Is FormClosedEventArgs
+        frmAstrolog.mnuZapiszGwiazdy.Visible = widoczne
+        frmAstrolog.mnuWczytajGwiazdy.Visible = widoczne
     End Sub
 
     Private Sub dgvTabela_CellClick(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles dgvTabela.CellClick

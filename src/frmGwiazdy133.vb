@@ -30,7 +30,6 @@ Partial Public Class frmGwiazdy133
     Public Sub obliczGwiazdy()
         Dim ya As Integer = y, ma As Integer = m, da As Integer = d, ga As Integer = g, fa As Integer = f, awa As String = aw
         Dim x1 As Double
-        Cursor = Cursors.WaitCursor
         czasgw()
         y = ya : m = ma : d = da : g = ga : f = fa
         v = jd - 2451545 : tn = v / 36525
@@ -78,7 +77,6 @@ Partial Public Class frmGwiazdy133
         Next
         aw = awa
         lp = 135
-        Cursor = Cursors.Default
     End Sub
 
     Private Sub zaznacz(ByVal wiersz As Integer, ByVal wybrana As Boolean)
@@ -93,6 +91,15 @@ Partial Public Class frmGwiazdy133
             If Len(gwLupa(nr)) > 9 Then gwLupa(nr) = Strings.Left(gw0(nr), 8)
             If Len(gw0(nr)) > 5 Then gw0(nr) = Strings.Left(gw0(nr), 4)
         End If
+    End Sub
+
+    ' Zapisz gwiazdy and Wczytaj gwiazdy read and mark this table: they stand in the menu while it
+    ' is shown and leave with it (not for a copy, which has no MDI parent).
+    Private Sub frmGwiazdy133_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged, Me.FormClosed
+        If Me.MdiParent Is Nothing Then Exit Sub
+        Dim widoczne As Boolean = Me.Visible And Not TypeOf e Is FormClosedEventArgs
+        frmAstrolog.mnuZapiszGwiazdy.Visible = widoczne
+        frmAstrolog.mnuWczytajGwiazdy.Visible = widoczne
     End Sub
 
     Private Sub dgvTabela_CellClick(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles dgvTabela.CellClick
