@@ -91,6 +91,37 @@ Public Class SearchFormsTests
         wynik.Hide() : dialog.Hide()
     End Sub
 
+    Private Shared Sub BezPlanet(ByVal forma As Form)
+        For Each pole As Reflection.PropertyInfo In forma.GetType().GetProperties(Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic).Where(Function(w) w.Name.StartsWith("chkPlaneta"))
+            CType(pole.GetValue(forma), CheckBox).Checked = False
+        Next
+    End Sub
+
+    ' With no planet chosen the code gives no message: both searches run and find nothing.
+    <Fact>
+    Public Sub SzukanieBezPlanet_NieZnajdujeNiczego()
+        ctr = 0 : lw = "f" : aw = "4" : horoskop = "wieleplanet"
+        Dim dialog As frmSzukanie1 = Forma(Of frmSzukanie1)()
+        dialog.Show()
+        BezPlanet(dialog)
+        dialog.txtDataP.Value = New Date(2025, 1, 1) : dialog.txtDataK.Value = New Date(2025, 1, 31)
+        kopiuj = True : Klik(dialog, "cmdOK_Click")
+        Dim wynik As frmSzukacz = Forma(Of frmSzukacz)()
+        wynik.szukajWieluplanet()
+        Assert.Empty(Wiersze(wynik.dgvSzukPlanet))
+        wynik.Hide()
+        Dim figury As frmFiguryTranzytowe = Forma(Of frmFiguryTranzytowe)()
+        figury.Show()
+        ctr = 0 : horoskop = "figuryEfem" : typ = 1 : lw = "f"
+        BezPlanet(figury)
+        figury.optMiesiac.Checked = True : figury.txtRok.Value = 2025 : figury.txtMiesiac.Value = 1
+        kopiuj = True : Klik(figury, "cmdOK_Click")
+        Dim lista As frmFigury = Forma(Of frmFigury)()
+        lista.obliczFigury()
+        Assert.Empty(Wiersze(lista.dgvFigury))
+        lista.Hide() : figury.Hide()
+    End Sub
+
     ' The radix of Testowa Anna as person A (the program's czasgw and pozycjeTab).
     Private Shared Sub radixTestowej()
         yyA = 1982 : mmA = 9 : ddA = 27 : ggA = 12 : ffA = 12 : skdA = 0 : scA = "2"
