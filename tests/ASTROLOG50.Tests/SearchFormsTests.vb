@@ -119,7 +119,7 @@ Public Class SearchFormsTests
         Dim lista As frmFigury = Forma(Of frmFigury)()
         lista.obliczFigury()
         Assert.Empty(Wiersze(lista.dgvFigury))
-        lista.Hide() : figury.Hide()
+        lista.Hide() : figury.Close() : dialog.Close()
     End Sub
 
     ' The radix of Testowa Anna as person A (the program's czasgw and pozycjeTab).
