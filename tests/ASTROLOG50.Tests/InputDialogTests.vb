@@ -1,6 +1,10 @@
 ' Issue 9: the place and date input dialogs, opened as the menus and forms open them, given a
 ' Polish town of Miasta.dat and a date in 2025, and confirmed with OK.
 Public Class InputDialogTests
+    Public Sub New()
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("pl-PL")
+        DataFilesTests.DaneObok()
+    End Sub
 
     ' A default form instance of the program (its My.Forms), as the program's own code reaches it.
     Private Shared Function Formy(ByVal nazwa As String) As Form
@@ -12,6 +16,11 @@ Public Class InputDialogTests
     ' The main window after the program's start-up loading (digit table ng, zone tables, towns).
     Private Shared Function glowne() As frmAstrolog
         Roboczy.porownaj()
+        ' As the program's UnhandledException handler does: under Mono a closed dialog's window
+        ' still gets paint messages, which reach the disposed form.
+        Static odlaczone As Boolean
+        If Not odlaczone Then AddHandler Application.ThreadException, Sub(s, e) If Not TypeOf e.Exception Is ObjectDisposedException Then Throw e.Exception
+        odlaczone = True
         Dim fa As frmAstrolog = Formy("frmAstrolog")
         fa.Show()
         ' A former test's dialog hid the menus; the program shows them again on its way back.
@@ -121,6 +130,49 @@ Public Class InputDialogTests
         Assert.False(fo.Visible)
         Assert.Equal("l", aw) : Assert.Equal(1, CInt(derel)) : Assert.Equal("Warszawa", mt)
         Assert.Equal(100 - (17 + 2 / 60) + (21 + 1 / 60), lc, 4)
+    End Sub
+
+    ' The clock chart's "change of place" (mnuZmianaMiasta) redraws the clock for the new town.
+    <Fact>
+    Public Sub Miasto_ZmieniaMiejsceZegara()
+        Dim fa = glowne()
+        fa.mnuZegary.PerformClick()
+        fa.mnuZmianaMiasta.PerformClick()
+        Dim fo As frmMiasta = Formy("frmMiasta")
+        Assert.True(fo.Visible)
+        fo.cboMiasta.Text = "Kraków"
+        fo.cmdOK.PerformClick()
+        Assert.False(fo.Visible)
+        Assert.Equal("Kraków", mt) : Assert.Equal("Kraków", osoba3)
+        Assert.Equal(19 + 56 / 60, lm, 4) : Assert.Equal(50 + 4 / 60, bm, 4)
+        Assert.True(pokazany("frm1"))
+    End Sub
+
+    ' Harmonic primary directions: the data form's harmonic diagram asks for the date of the
+    ' directions, then the directed chart is drawn around the radix of Próbny Adam.
+    <Fact>
+    Public Sub DataDyrekcjiHarmonicznych_RysujeDyrekcje()
+        Dim fa = glowne()
+        fa.mnuDyrekPryHarm.PerformClick()
+        Dim dane As frmDane = Formy("frmDane")
+        dane.Show()
+        dane.txtImie.Text = "Adam" : dane.txtNazwisko.Text = "Próbny"
+        dane.Data.Value = New DateTime(1985, 12, 3) : dane.Czas.Value = New DateTime(1985, 12, 3, 3, 41, 0)
+        dane.txtMiasto.Text = "Kraków" : dane.txtPanstwo.Text = "Polska"
+        dane.txtDlugStopien.Value = 19 : dane.txtDlugMinuty.Value = 57 : dane.txtWE.Text = "E"
+        dane.txtSzerStopien.Value = 50 : dane.txtSzerMinuty.Value = 3 : dane.txtNS.Text = "N"
+        dane.txtStrefa.Text = "1" : dane.cboDomy.Text = "Placidus"
+        lm = 19 + 57 / 60 : bm = 50 + 3 / 60
+        dane.cmdDiagramHarm.PerformClick()
+        Dim fo As frmDMRP = Formy("frmDMRP")
+        Assert.True(fo.Visible)
+        fo.Data.Value = New Date(2025, 5, 15)
+        fo.cmdOK.PerformClick()
+        ' Shown while the main window was hidden, it has no window yet: Close disposes it at once.
+        Assert.True(fo.IsDisposed)
+        Assert.Equal(15, d) : Assert.Equal(5, m) : Assert.Equal(2025, y)
+        Assert.Equal("Dyrekcje harmoniczne", nieradix) : Assert.Equal(2, CInt(typ))
+        Assert.True(pokazany("frm1"))
     End Sub
 
 End Class
