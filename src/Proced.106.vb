@@ -169,6 +169,10 @@ Partial Module Proced
         If Right(horoskop, 9) = "mundoskop" Then mundoskop(graph) : Exit Sub
         If horoskop = "wedyjska" Then wedyjska(graph) : Exit Sub
         If lw = "v" Then astrokar(graph) : Exit Sub
+        ' The yearly Agnihotra and rising/setting tables and the monthly tattwa table write their
+        ' own heads.
+        If lw = "f" And (aw = "9" Or aw = "15") Then agnihotra(graph) : Exit Sub
+        If lw = "f" And aw = "11" Then tattwy(graph) : Exit Sub
         hName("Arial") : hSize(9) : kredka(16)
         hlocate(1, 1 - 6 * CShort(orient And Not drukuj))
         podglowka(graph)

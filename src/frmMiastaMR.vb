@@ -8,6 +8,9 @@ Partial Public Class frmMiastaMR
 
     Private Sub frmMiastaMR_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.MdiParent = frmAstrolog
+        ' The dialog fills the main window: Tattwy and both biodynamic calendars open it with the
+        ' menus and the orbit panel still shown.
+        frmMenuHide()
         If wybraneTlo = Color.FromArgb(64, 64, 64) Then Me.BackgroundImage = Nothing Else Me.BackColor = Color.MidnightBlue
         forma = "MiastaMR" : skalaFormy = lupka
         ' As in frmMiastaDMR_Activated: without lupka the main window takes its base size 1010 x 710.

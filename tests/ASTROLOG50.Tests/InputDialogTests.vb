@@ -175,4 +175,23 @@ Public Class InputDialogTests
         Assert.True(pokazany("frm1"))
     End Sub
 
+    ' Agnihotra is drawn in frm1: the table walks the whole year, month by month, from the place
+    ' of the dialog.
+    <Fact>
+    Public Sub Agnihotra_RysujeTabeleRoku()
+        glowne().mnuAgnihotra.PerformClick()
+        Dim fo As frmMiastaMR = Formy("frmMiastaMR")
+        fo.cboMiasta.Text = "Warszawa"
+        fo.cmdOK.PerformClick()
+        Assert.True(CType(Formy("frm1"), Form).Visible)
+        Using obraz As New Bitmap(1270, 2000), graph As Graphics = Graphics.FromImage(obraz)
+            glowka(graph)
+        End Using
+        ' Past December; the last row, 31 December in Warszawa: the Sun's centre rises at 7:52 and
+        ' sets at 15:26 civil time.
+        Assert.Equal(13, m)
+        Assert.Equal("7:52 15:26", gw & ":" & fw & " " & gz & ":" & fz)
+        Assert.True(pokazany("frm1"))
+    End Sub
+
 End Class
