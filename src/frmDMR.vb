@@ -5,6 +5,12 @@ Partial Public Class frmDMR
     ' comparison (partnerProg).
     Private skalaFormy As Boolean
 
+    Public Sub New()
+        InitializeComponent()
+        ' Set before the window exists, as in frmMiastaMR.New.
+        Me.MdiParent = frmAstrolog
+    End Sub
+
     Private Sub frmDMR_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.MdiParent = frmAstrolog
         If wybraneTlo = Color.FromArgb(64, 64, 64) Then Me.BackgroundImage = Nothing Else Me.BackColor = Color.MidnightBlue
@@ -24,6 +30,8 @@ Partial Public Class frmDMR
         osoba1 = "" : datybiez() : osoba2 = databiez
         Me.Close()
         frmAstrolog.Hide()
+        ' The result is shown once the main window is back (frmMiastaMR.cmdOK_Click).
+        frmAstrolog.Show()
         If horoskop = "partnerProg" Then
             ' The progressed date that ZrobKrok steps on from.
             ypro = y : mpro = m : dpro = d : gpro = g : fpro = f : spro = skd
@@ -33,16 +41,15 @@ Partial Public Class frmDMR
             frmGwiazdy.Show()
         End If
         wpiszTytuł()
-        frmAstrolog.Show()
     End Sub
 
     Private Sub cmdExit_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdExit.Click
         Me.Close()
         frmAstrolog.Hide()
         If horoskop = "partnerProg" Then
+            frmAstrolog.Show()
             frmDane.Show()
             wpiszPodtytuł()
-            frmAstrolog.Show()
         Else
             wczytajMenu(1)
         End If

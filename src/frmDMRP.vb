@@ -5,6 +5,12 @@ Partial Public Class frmDMRP
     ' frmDane.cmdDiagramHarm_Click after the harmonic radix is copied into sA and xA.
     Private skalaFormy As Boolean
 
+    Public Sub New()
+        InitializeComponent()
+        ' Set before the window exists, as in frmMiastaMR.New.
+        Me.MdiParent = frmAstrolog
+    End Sub
+
     Private Sub frmDMRP_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.MdiParent = frmAstrolog
         If wybraneTlo = Color.FromArgb(64, 64, 64) Then Me.BackgroundImage = Nothing Else Me.BackColor = Color.MidnightBlue
@@ -27,18 +33,19 @@ Partial Public Class frmDMRP
         ' The same step as ZrobKrok takes for "harmondyr" charts.
         ZrobHarmon()
         wloz = True
+        ' The result is shown once the main window is back (frmMiastaMR.cmdOK_Click).
+        frmAstrolog.Show()
         frm1.Show()
         wpiszTytuł()
-        frmAstrolog.Show()
     End Sub
 
     Private Sub cmdExit_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdExit.Click
         Me.Close()
         frmAstrolog.Hide()
+        frmAstrolog.Show()
         frmDane.Show()
         frmAstrolog.menuHarmon.Visible = True
         wpiszPodtytuł()
-        frmAstrolog.Show()
     End Sub
 
 End Class

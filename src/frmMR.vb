@@ -4,6 +4,12 @@ Partial Public Class frmMR
     ' Month of the ephemeris table (planetyTab) and of the retrogradations (retroPlanet).
     Private skalaFormy As Boolean
 
+    Public Sub New()
+        InitializeComponent()
+        ' Set before the window exists, as in frmMiastaMR.New.
+        Me.MdiParent = frmAstrolog
+    End Sub
+
     Private Sub frmMR_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.MdiParent = frmAstrolog
         If wybraneTlo = Color.FromArgb(64, 64, 64) Then Me.BackgroundImage = Nothing Else Me.BackColor = Color.MidnightBlue
@@ -24,13 +30,14 @@ Partial Public Class frmMR
         osoba1 = "" : datybiez() : osoba2 = databiez
         Me.Close()
         frmAstrolog.Hide()
+        ' The result is shown once the main window is back (frmMiastaMR.cmdOK_Click).
+        frmAstrolog.Show()
         If horoskop = "retroPlanet" Then
             frmAspektyG.Show()
         Else
             frmEfemerydy.Show()
         End If
         wpiszTytuł()
-        frmAstrolog.Show()
     End Sub
 
     Private Sub cmdExit_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdExit.Click

@@ -47,6 +47,12 @@ Partial Public Class frmMiasta
         Return True
     End Function
 
+    Public Sub New()
+        InitializeComponent()
+        ' Set before the window exists, as in frmMiastaMR.New.
+        Me.MdiParent = frmAstrolog
+    End Sub
+
     Private Sub frmMiasta_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.MdiParent = frmAstrolog
         ' The dark grey theme shows no picture, as in frmMiastaDMR.
@@ -73,9 +79,10 @@ Partial Public Class frmMiasta
         Me.Close()
         frmAstrolog.Hide()
         wloz = True
+        ' The result is shown once the main window is back (frmMiastaMR.cmdOK_Click).
+        frmAstrolog.Show()
         frm1.Show()
         wpiszTytuł()
-        frmAstrolog.Show()
     End Sub
 
     Private Sub cmdExit_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdExit.Click
@@ -83,9 +90,9 @@ Partial Public Class frmMiasta
         frmAstrolog.Hide()
         ' Contact and relation charts return to the data form that opened this one.
         If lw = "k" Or lw = "n" Then
+            frmAstrolog.Show()
             frmDane.Show()
             wpiszPodtytuł()
-            frmAstrolog.Show()
         Else
             wczytajMenu(1)
         End If

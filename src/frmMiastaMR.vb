@@ -6,6 +6,14 @@ Partial Public Class frmMiastaMR
     ' calendars, planetary hours, nakshatras and the month election.
     Private skalaFormy As Boolean
 
+    Public Sub New()
+        InitializeComponent()
+        ' Under Mono, MdiParent set once the window exists (as Load sets it) leaves that first
+        ' window behind, and it then covers the windows shown again after this one closes (frm1
+        ' after Nowy, frmElekcja). Set before the window exists, it leaves none.
+        Me.MdiParent = frmAstrolog
+    End Sub
+
     Private Sub frmMiastaMR_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.MdiParent = frmAstrolog
         ' The dialog fills the main window: Tattwy and both biodynamic calendars open it with the
@@ -45,6 +53,9 @@ Partial Public Class frmMiastaMR
         Me.Close()
         frmAstrolog.Hide()
         gFlag = 2
+        ' Under Mono a window shown again while the main window is hidden stays hidden, so the
+        ' result (frm1 after Nowy, frmElekcja) is shown once the main window is back.
+        frmAstrolog.Show()
         If horoskop = "zacma" Then
             frmZacmienia.Show()
         ElseIf horoskop = "fazy" Then
@@ -54,7 +65,6 @@ Partial Public Class frmMiastaMR
             verdat() : dni = wd
             frmElekcja.Show()
             wpiszTytuł()
-            frmAstrolog.Show()
             frmElekcja.eleOK(graph)
             Exit Sub
         ElseIf bw = "Leonowe" Or horoskop = "pusty" Or horoskop = "nakshatry" Then
@@ -71,7 +81,6 @@ Partial Public Class frmMiastaMR
             frm1.Show()
         End If
         wpiszTytuł()
-        frmAstrolog.Show()
     End Sub
 
     Private Sub cmdExit_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdExit.Click
@@ -80,9 +89,9 @@ Partial Public Class frmMiastaMR
         gFlag = 0
         If bw = "anelek" Then
             dni = 0 : lw = ""
+            frmAstrolog.Show()
             frmElekcja.Show()
             wpiszPodtytuł()
-            frmAstrolog.Show()
         Else
             wczytajMenu(1)
         End If

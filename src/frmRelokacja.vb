@@ -4,6 +4,12 @@ Partial Public Class frmRelokacja
     ' New place of a relocated radix, over the chart window (mnuRelokacja, mnuZmianaMiasta). The
     ' place of residence is kept in mer, ptwr, l1r... before this opens.
 
+    Public Sub New()
+        InitializeComponent()
+        ' Set before the window exists, as in frmMiastaMR.New.
+        Me.MdiParent = frmAstrolog
+    End Sub
+
     Private Sub frmRelokacja_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.MdiParent = frmAstrolog
         If wybraneTlo = Color.FromArgb(64, 64, 64) Then Me.BackgroundImage = Nothing Else Me.BackColor = Color.MidnightBlue

@@ -23,8 +23,9 @@ Public Class InputDialogTests
         odlaczone = True
         Dim fa As frmAstrolog = Formy("frmAstrolog")
         fa.Show()
-        ' A former test's dialog hid the menus; the program shows them again on its way back.
-        frmMenuShow()
+        ' A former test's dialog hid the menus and left its settings (bw ...): the way back to the
+        ' menu shows the one and clears the other.
+        wczytajMenu(1)
         For Each okno In fa.MdiChildren
             okno.Close()
         Next
@@ -191,6 +192,27 @@ Public Class InputDialogTests
         ' sets at 15:26 civil time.
         Assert.Equal(13, m)
         Assert.Equal("7:52 15:26", gw & ":" & fw & " " & gz & ":" & fz)
+        Assert.True(pokazany("frm1"))
+    End Sub
+
+    ' Nowy on the table's toolbar asks for the place again; the table is then shown anew (under
+    ' Mono a hidden window shown while the main window is hidden stayed hidden).
+    <Fact>
+    Public Sub Nowy_PytaOMiejsceIPokazujeTabeleZnowu()
+        Dim fa = glowne()
+        fa.mnuWZSlonce.PerformClick()
+        Dim fo As frmMiastaMR = Formy("frmMiastaMR")
+        fo.cboMiasta.Text = "Kraków"
+        fo.cmdOK.PerformClick()
+        fa.mnuNowy.PerformClick()
+        Dim wykres As Form = Formy("frm1")
+        Assert.False(wykres.Visible)
+        fo = Formy("frmMiastaMR")
+        Assert.True(fo.Visible)
+        fo.cboMiasta.Text = "Warszawa"
+        fo.cmdOK.PerformClick()
+        Assert.Equal("Warszawa", mt)
+        Assert.True(wykres.Visible)
         Assert.True(pokazany("frm1"))
     End Sub
 
