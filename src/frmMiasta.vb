@@ -34,6 +34,7 @@ Partial Public Class frmMiasta
             If Trim(pozycja) = tekst Or Trim(miasto(k)) = tekst Then n = k : cbo.Text = pozycja : Exit For
         Next
         If n = 0 Then
+            cbo.Text = tekst
             MsgBox("Uzupełnij współrzędne geograficzne", MsgBoxStyle.Exclamation, "Wprowadzanie współrzędnych geograficznych")
             cbo.Focus()
             Return False
