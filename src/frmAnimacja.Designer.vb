@@ -5,6 +5,7 @@ Partial Public Class frmAnimacja
     Friend WithEvents lblAnimacja As System.Windows.Forms.Label
     Friend WithEvents chkLekkie As System.Windows.Forms.CheckBox
     Friend WithEvents cmdStart As System.Windows.Forms.Button
+    Public WithEvents cmdExit As System.Windows.Forms.Button
 
     Friend WithEvents tmrAnimacja As System.Windows.Forms.Timer
     Private components As System.ComponentModel.IContainer
@@ -14,6 +15,7 @@ Partial Public Class frmAnimacja
         Me.lblAnimacja = New System.Windows.Forms.Label()
         Me.chkLekkie = New System.Windows.Forms.CheckBox()
         Me.cmdStart = New System.Windows.Forms.Button()
+        Me.cmdExit = New System.Windows.Forms.Button()
         Me.components = New System.ComponentModel.Container()
         Me.tmrAnimacja = New System.Windows.Forms.Timer(Me.components)
         Me.tmrAnimacja.Interval = 40
@@ -24,7 +26,7 @@ Partial Public Class frmAnimacja
         Me.lblAnimacja.BackColor = System.Drawing.Color.Transparent
         Me.lblAnimacja.ForeColor = System.Drawing.Color.White
         Me.lblAnimacja.Font = New System.Drawing.Font("Arial", 12!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
-        Me.lblAnimacja.Location = New System.Drawing.Point(830, 20)
+        Me.lblAnimacja.Location = New System.Drawing.Point(830, 440)
         Me.lblAnimacja.Name = "lblAnimacja"
         Me.lblAnimacja.Size = New System.Drawing.Size(170, 24)
         Me.lblAnimacja.TabIndex = 0
@@ -35,7 +37,7 @@ Partial Public Class frmAnimacja
         Me.chkLekkie.BackColor = System.Drawing.Color.Transparent
         Me.chkLekkie.ForeColor = System.Drawing.Color.White
         Me.chkLekkie.Font = New System.Drawing.Font("Arial", 12!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
-        Me.chkLekkie.Location = New System.Drawing.Point(830, 60)
+        Me.chkLekkie.Location = New System.Drawing.Point(830, 480)
         Me.chkLekkie.Name = "chkLekkie"
         Me.chkLekkie.Size = New System.Drawing.Size(170, 26)
         Me.chkLekkie.TabIndex = 1
@@ -47,12 +49,23 @@ Partial Public Class frmAnimacja
         '
         Me.cmdStart.BackColor = System.Drawing.SystemColors.Control
         Me.cmdStart.Font = New System.Drawing.Font("Arial", 12!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
-        Me.cmdStart.Location = New System.Drawing.Point(830, 100)
+        Me.cmdStart.Location = New System.Drawing.Point(830, 520)
         Me.cmdStart.Name = "cmdStart"
         Me.cmdStart.Size = New System.Drawing.Size(140, 31)
         Me.cmdStart.TabIndex = 2
         Me.cmdStart.Text = "Start"
         Me.cmdStart.UseVisualStyleBackColor = False
+        '
+        'cmdExit
+        '
+        Me.cmdExit.BackColor = System.Drawing.SystemColors.Control
+        Me.cmdExit.Font = New System.Drawing.Font("Arial", 12!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
+        Me.cmdExit.Location = New System.Drawing.Point(830, 560)
+        Me.cmdExit.Name = "cmdExit"
+        Me.cmdExit.Size = New System.Drawing.Size(140, 31)
+        Me.cmdExit.TabIndex = 3
+        Me.cmdExit.Text = "Zamknij"
+        Me.cmdExit.UseVisualStyleBackColor = False
         '
         'frmAnimacja
         '
@@ -66,10 +79,12 @@ Partial Public Class frmAnimacja
         Me.Controls.Add(Me.lblAnimacja)
         Me.Controls.Add(Me.chkLekkie)
         Me.Controls.Add(Me.cmdStart)
+        Me.Controls.Add(Me.cmdExit)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
         Me.MaximizeBox = False
         Me.MinimizeBox = False
         Me.Name = "frmAnimacja"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
         Me.ResumeLayout(False)
 
     End Sub

@@ -10,8 +10,10 @@ Partial Public Class frmAnimacja
 
     Private Sub frmAnimacja_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.MdiParent = frmAstrolog
-        forma = "Animacja"
+        forma = "Animacja" : horoskop = "pomoc"
         skalaFormy = lupka
+        ' The size that frmAstrolog.znajdzSkale gives this form (placed at the top left, Manual).
+        Me.Width = frmAstrolog.Width - 20 : Me.Height = frmAstrolog.Height - 100 + 57
         If wybraneTlo = Color.FromArgb(64, 64, 64) Then
             Me.BackgroundImage = Nothing
         Else
@@ -51,6 +53,13 @@ Partial Public Class frmAnimacja
         wyraz = "helio" : lekkie = chkLekkie.Checked : AktForm = 1
         rysujOrbity(e.Graphics)
         skalaX = sx : skalaY = sy : wyraz = wyr : lekkie = lek
+    End Sub
+
+    ' As the help pages' cmdExit: back to the main menu.
+    Private Sub cmdExit_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdExit.Click
+        frmAstrolog.Hide()
+        Me.Close()
+        wczytajMenu(1)
     End Sub
 
     Private Sub frmAnimacja_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles Me.FormClosed

@@ -20,6 +20,7 @@ Partial Public Class frmSfera
         Me.MaximizeBox = False
         Me.MinimizeBox = False
         Me.Name = "frmSfera"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
         Me.ResumeLayout(False)
 
     End Sub

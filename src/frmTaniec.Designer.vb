@@ -119,6 +119,7 @@ Partial Public Class frmTaniec
         Me.MaximizeBox = False
         Me.MinimizeBox = False
         Me.Name = "frmTaniec"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
         Me.ResumeLayout(False)
 
     End Sub

@@ -17,6 +17,8 @@ Partial Public Class frmTaniec
         Me.MdiParent = frmAstrolog
         forma = "Taniec"
         skalaFormy = lupka
+        ' The size that frmAstrolog.znajdzSkale gives this form (placed at the top left, Manual).
+        Me.Width = frmAstrolog.Width - 20 : Me.Height = frmAstrolog.Height - 100 + 30
         If wybraneTlo = Color.FromArgb(64, 64, 64) Then
             Me.BackgroundImage = Nothing
         Else
