@@ -2,7 +2,7 @@ Partial Public Class frmRektyfikacja
     Inherits System.Windows.Forms.Form
 
     ' Own rectification (mnuRektyfWłasna, aw "r", rektkol) beside the radix in frm1: the buttons
-    ' move the birth time by minutes and the radix is drawn again for it; rysujKolko, which
+    ' move the birth time by minutes and frm1 draws the radix again for it; rysujKolko, which
     ' Proced.dorysuj calls in place of a step while rektkol is on, shows the time, the Ascendant,
     ' the MC and the small wheel of that moment here.
 
@@ -11,6 +11,8 @@ Partial Public Class frmRektyfikacja
         If wybraneTlo = Color.FromArgb(64, 64, 64) Then Me.BackgroundImage = Nothing Else Me.BackColor = Color.MidnightBlue
         Left = Math.Min(frm1.Right, frmAstrolog.ClientSize.Width - Width - 4) : Top = frm1.Top
         rysujKolko()
+        ' The radix is drawn again in the rectification layout, its paint waiting in getCiagly.
+        wloz = True : frm1.Invalidate()
     End Sub
 
     Public Sub rysujKolko()
@@ -25,8 +27,9 @@ Partial Public Class frmRektyfikacja
         f = f + minuty
         badf() : badg() : badd()
         czasgw() : domy("") : pozycje("")
-        wloz = True
-        frm1.Refresh()
+        ' frm1's paint waits in getCiagly while rektkol is on: gFlag 2 makes it draw the new time
+        ' (dorysuj, which calls rysujKolko) and wait again.
+        gFlag = 2
         rysujKolko()
     End Sub
 
