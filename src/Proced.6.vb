@@ -7,6 +7,8 @@ Partial Module Proced
         Dim planeta, licz As Short
         Dim wstaw As Integer
 
+        ' The working copy (druk0.prn) is replayed over this map by kopiaFormy.
+        kopiaTab(0, 0) = lw : kopiaTab(0, 1) = astromapa
         'Inicjalizacja tablic
         For u = 0 To 3
             For v = 0 To 153

@@ -35,6 +35,7 @@ Partial Public Class frmAstrokanM
         'lstLinia
         '
         Me.lstLinia.Font = New System.Drawing.Font("Arial", 12!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
+        Me.lstLinia.BackColor = System.Drawing.SystemColors.Window
         Me.lstLinia.Location = New System.Drawing.Point(20, 44)
         Me.lstLinia.Name = "lstLinia"
         Me.lstLinia.Size = New System.Drawing.Size(200, 520)
@@ -79,6 +80,7 @@ Partial Public Class frmAstrokanM
         'lstMiasta
         '
         Me.lstMiasta.Font = New System.Drawing.Font("Arial", 12!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
+        Me.lstMiasta.BackColor = System.Drawing.SystemColors.Window
         Me.lstMiasta.Location = New System.Drawing.Point(240, 84)
         Me.lstMiasta.Name = "lstMiasta"
         Me.lstMiasta.Size = New System.Drawing.Size(520, 480)
@@ -114,6 +116,7 @@ Partial Public Class frmAstrokanM
         Me.MaximizeBox = False
         Me.MinimizeBox = False
         Me.Name = "frmAstrokanM"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
         Me.ResumeLayout(False)
 
     End Sub

@@ -31,10 +31,10 @@ Partial Public Class frmAstrokanM
     Private Sub cmdSzukaj_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdSzukaj.Click
         dokl = CDbl(nudOrb.Value)
         lstMiasta.Items.Clear()
-        ' sfera computes rek and ygrek of every body and lc, its table goes to a page not shown.
+        ' sfera computes rek and ygrek of every body and lc; in its graphic mode it prints no table.
         Dim gra As Boolean = grafik
-        grafik = False : AktForm = 1
-        Using bmp As New Bitmap(1300, 1000), gr As Graphics = Graphics.FromImage(bmp)
+        grafik = True
+        Using bmp As New Bitmap(10, 10), gr As Graphics = Graphics.FromImage(bmp)
             sfera(gr)
         End Using
         grafik = gra

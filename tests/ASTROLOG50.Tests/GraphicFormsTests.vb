@@ -223,4 +223,22 @@ Public Class GraphicFormsTests
             Assert.StartsWith("Słońce IC   03.12.1985 23:", szukanie.lstCzasy.Items(1))
         End Using
     End Sub
+    ' Szukanie miast: Próbny Adam's Jupiter IC line crosses eastern Poland; the search runs while
+    ' the map's print script (druk0.prn) is open for reading, as after a repaint of the map.
+    <Fact>
+    Public Sub AstrokanMListsTownsOnJupiterIC()
+        y = 1985 : m = 12 : d = 3 : g = 3 : f = 41 : skd = 0 : sc = "1" : lm = 19 + 57 / 60 : bm = 50 + 3 / 60 : mt = "Kraków"
+        lw = "v" : horoskop = "astrokar" : bw = "astrokar" : unic = 1 : ved = False : sd = "Placidus"
+        Dim skrypt As String = IO.Path.Combine(Application.StartupPath, "druk0.prn")
+        IO.File.WriteAllText(skrypt, "")
+        If druknum1 > 0 Then FileClose(druknum1) Else druknum1 = FreeFile()
+        FileOpen(druknum1, skrypt, OpenMode.Input, OpenAccess.Read, OpenShare.Shared)
+        Dim szukanie As frmAstrokanM = Okno("frmAstrokanM")
+        szukanie.Show() : Application.DoEvents()
+        For i As Integer = 0 To szukanie.lstLinia.Items.Count - 1 : szukanie.lstLinia.SetSelected(i, True) : Next
+        szukanie.cmdSzukaj.PerformClick()
+        FileClose(druknum1)
+        Assert.Contains("Zamość   Jowisz IC   0,01°", szukanie.lstMiasta.Items.Cast(Of String)())
+        Assert.DoesNotContain(szukanie.lstMiasta.Items.Cast(Of String)(), Function(w) w.StartsWith("Szczecin"))
+    End Sub
 End Class
