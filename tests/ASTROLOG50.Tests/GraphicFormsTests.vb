@@ -241,4 +241,24 @@ Public Class GraphicFormsTests
         Assert.Contains("Zamość   Jowisz IC   0,01°", szukanie.lstMiasta.Items.Cast(Of String)())
         Assert.DoesNotContain(szukanie.lstMiasta.Items.Cast(Of String)(), Function(w) w.StartsWith("Szczecin"))
     End Sub
+    ' Rektyfikacja własna: +10 moves the birth time of Demowska Barbara by ten minutes, shows the
+    ' new time and Ascendant, and hands the redraw to frm1's rectification loop (gFlag 2).
+    <Fact>
+    Public Sub RektyfikacjaStepsBirthTime()
+        y = 1987 : m = 3 : d = 12 : g = 7 : f = 23 : skd = 0 : sc = "1" : lm = 21 : bm = 52.25 : mt = "Warszawa"
+        lw = "r" : typ = 1 : horoskop = "radix" : bw = "*" : unic = 1 : ved = False : sd = "Placidus" : liczSekundy = False
+        czasgw() : domy("") : pozycje("")
+        Dim asc As Double = x(1)
+        rektkol = True : aw = "r" : gFlag = 1
+        Dim rekt As frmRektyfikacja = Okno("frmRektyfikacja")
+        rekt.Show() : Application.DoEvents()
+        Assert.Equal("12.03.1987  07:23", rekt.lblCzas.Text)
+        rekt.cmdPlus10.PerformClick()
+        Assert.Equal(33, CInt(f)) : Assert.Equal(2, CInt(gFlag))
+        Assert.Equal("12.03.1987  07:33", rekt.lblCzas.Text)
+        Assert.True(x(1) - asc > 1 And x(1) - asc < 5, "Asc " & asc & " -> " & x(1))
+        Assert.Equal("Asc  " & frmEfemerydy.pozycja(x(1)), rekt.lblAsc.Text)
+        rekt.cmdExit.PerformClick()
+        Assert.False(rektkol)
+    End Sub
 End Class
