@@ -51,6 +51,7 @@ Partial Public Class frmAstrokanC
         'lstCzasy
         '
         Me.lstCzasy.Font = New System.Drawing.Font("Arial", 12!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
+        Me.lstCzasy.BackColor = System.Drawing.SystemColors.Window
         Me.lstCzasy.Location = New System.Drawing.Point(20, 84)
         Me.lstCzasy.Name = "lstCzasy"
         Me.lstCzasy.Size = New System.Drawing.Size(540, 480)

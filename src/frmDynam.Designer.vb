@@ -29,6 +29,7 @@ Partial Public Class frmDynam
         'lstPlanety
         '
         Me.lstPlanety.Font = New System.Drawing.Font("Arial", 12!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
+        Me.lstPlanety.BackColor = System.Drawing.SystemColors.Window
         Me.lstPlanety.Location = New System.Drawing.Point(20, 44)
         Me.lstPlanety.Name = "lstPlanety"
         Me.lstPlanety.Size = New System.Drawing.Size(260, 380)
