@@ -39,10 +39,16 @@ Public Class MenuTests
         End While
         ' Each window once: a hidden window is shown again only through its own return path.
         Dim proby = {
+            ({"2", "Spisy > Dane horoskopowe", "frmOsoby"}),
             ({"1", "Horoskop > Kontaktowy > Trzech osób", "frmDane"}),
             ({"1", "Horoskop > Efemerydalny", "frmMiastaDMR"}),
             ({"1", "Horoskop > Projektowany", "frmProjekt"}),
             ({"1", "Efemerydy > Zaćmienia > Zaćmienie Słońca w znaku > Barana", "frmMiastaMR"}),
+            ({"1", "Efemerydy > Efemerydy planetarne > Tabelaryczne", "frmMR"}),
+            ({"1", "Efemerydy > Szukanie aspektu", "frmSzukanie"}),
+            ({"2", "Biocykle > Biorytmy", "frmBiorytmy"}),
+            ({"2", "Spisy > Spisy tematyczne", "frmBazy"}),
+            ({"2", "Ustawienia > Ustawienia Użytkownika", "frmUstawienia"}),
             ({"2", "Zestaw 6", "frmZestaw"}),
             ({"2", "Spisy > Spis miejscowości polskich", "frmMiastapol"}),
             ({"2", "Spisy > Spis sporządzonych kopii ekranowych i horoskopów", "frmTabelaKopii"}),
@@ -58,6 +64,9 @@ Public Class MenuTests
             glowne.Show()
             Application.DoEvents()
         Next
-        glowne.Hide()
+        ' The main window closes as the program closes it itself (wyraz1 "close"), without the
+        ' question it asks the user.
+        wyraz1 = "close"
+        glowne.Close()
     End Sub
 End Class
