@@ -230,7 +230,8 @@ Public Class GraphicFormsTests
         y = 1985 : m = 12 : d = 3 : g = 3 : f = 41 : skd = 0 : sc = "1" : lm = 19 + 57 / 60 : bm = 50 + 3 / 60 : mt = "Kraków"
         lw = "v" : horoskop = "astrokar" : bw = "astrokar" : unic = 1 : ved = False : sd = "Placidus"
         Dim skrypt As String = IO.Path.Combine(Application.StartupPath, "druk0.prn")
-        IO.File.WriteAllText(skrypt, "")
+        Dim bylo As Boolean = IO.File.Exists(skrypt)
+        If Not bylo Then IO.File.WriteAllText(skrypt, "")
         If druknum1 > 0 Then FileClose(druknum1) Else druknum1 = FreeFile()
         FileOpen(druknum1, skrypt, OpenMode.Input, OpenAccess.Read, OpenShare.Shared)
         Dim szukanie As frmAstrokanM = Okno("frmAstrokanM")
@@ -238,6 +239,7 @@ Public Class GraphicFormsTests
         For i As Integer = 0 To szukanie.lstLinia.Items.Count - 1 : szukanie.lstLinia.SetSelected(i, True) : Next
         szukanie.cmdSzukaj.PerformClick()
         FileClose(druknum1)
+        If Not bylo Then IO.File.Delete(skrypt)
         Assert.Contains("Zamość   Jowisz IC   0,01°", szukanie.lstMiasta.Items.Cast(Of String)())
         Assert.DoesNotContain(szukanie.lstMiasta.Items.Cast(Of String)(), Function(w) w.StartsWith("Szczecin"))
     End Sub
