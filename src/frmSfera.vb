@@ -31,6 +31,8 @@ Partial Public Class frmSfera
         gr.Dispose() : bmp.Dispose()
         frmAstrolog.imgDruk.Visible = False : frmAstrolog.mnuDruk.Visible = False
         frmAstrolog.mnuPowrot.Visible = True : frmAstrolog.mnuOrbity.Visible = True
+        ' The Orbity items hid the chart toolbar (frmMenuHide); the steps and Powrót stand on it.
+        frmAstrolog.menuForm.Visible = True
     End Sub
 
     Private Sub frmSfera_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint

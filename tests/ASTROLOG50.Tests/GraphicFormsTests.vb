@@ -42,7 +42,10 @@ Public Class GraphicFormsTests
         wyraz = "helio" : lekkie = True
         Dim astrolog As frmAstrolog = Okno("frmAstrolog")
         Dim wykres As frmSfera = Okno("frmSfera")
+        ' As the Orbity items open it: the chart toolbar hidden first.
+        frmMenuHide()
         wykres.Show() : Application.DoEvents()
+        Assert.True(astrolog.menuForm.Visible)
         Assert.True(grafik)
         Assert.Equal("Sfera", forma)
         kroksfe = 1 : jednsfe = "d" : jedsfe = "dzień" : krok = 1 : jedn = "d"
