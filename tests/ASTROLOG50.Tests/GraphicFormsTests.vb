@@ -43,10 +43,10 @@ Public Class GraphicFormsTests
         Dim astrolog As frmAstrolog = Okno("frmAstrolog")
         Dim wykres As frmSfera = Okno("frmSfera")
         ' As the Orbity items open it: the chart toolbar hidden first.
-        frmMenuHide()
+        astrolog.menuForm.Visible = False
         wykres.Show() : Application.DoEvents()
-        Assert.True(astrolog.menuForm.Visible)
         Assert.True(grafik)
+        Assert.True(astrolog.menuForm.Visible)
         Assert.Equal("Sfera", forma)
         kroksfe = 1 : jednsfe = "d" : jedsfe = "dzień" : krok = 1 : jedn = "d"
         astrolog.mnuZmiana.Enabled = True : astrolog.mnuZmiana.PerformClick()
