@@ -10,6 +10,8 @@ Partial Public Class frmSfera
         Me.MdiParent = frmAstrolog
         forma = "Sfera"
         skalaFormy = lupka
+        ' The size that frmAstrolog.znajdzSkale gives this form (placed at the top left, Manual).
+        Me.Width = frmAstrolog.Width - 20 : Me.Height = frmAstrolog.Height - 100 + 30
         If wybraneTlo = Color.FromArgb(64, 64, 64) Then
             Me.BackgroundImage = Nothing
         Else
@@ -29,6 +31,8 @@ Partial Public Class frmSfera
         gr.Dispose() : bmp.Dispose()
         frmAstrolog.imgDruk.Visible = False : frmAstrolog.mnuDruk.Visible = False
         frmAstrolog.mnuPowrot.Visible = True : frmAstrolog.mnuOrbity.Visible = True
+        ' The Orbity items hid the chart toolbar (frmMenuHide); the steps and Powrót stand on it.
+        frmAstrolog.menuForm.Visible = True
     End Sub
 
     Private Sub frmSfera_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint

@@ -42,8 +42,11 @@ Public Class GraphicFormsTests
         wyraz = "helio" : lekkie = True
         Dim astrolog As frmAstrolog = Okno("frmAstrolog")
         Dim wykres As frmSfera = Okno("frmSfera")
+        ' As the Orbity items open it: the chart toolbar hidden first.
+        astrolog.menuForm.Visible = False
         wykres.Show() : Application.DoEvents()
         Assert.True(grafik)
+        Assert.True(astrolog.menuForm.Visible)
         Assert.Equal("Sfera", forma)
         kroksfe = 1 : jednsfe = "d" : jedsfe = "dzień" : krok = 1 : jedn = "d"
         astrolog.mnuZmiana.Enabled = True : astrolog.mnuZmiana.PerformClick()
@@ -222,5 +225,45 @@ Public Class GraphicFormsTests
             Assert.True(mc > New Date(1985, 12, 3, 11, 20, 0) And mc < New Date(1985, 12, 3, 11, 40, 0), mc.ToString())
             Assert.StartsWith("Słońce IC   03.12.1985 23:", szukanie.lstCzasy.Items(1))
         End Using
+    End Sub
+    ' Szukanie miast: Próbny Adam's Jupiter IC line crosses eastern Poland; the search runs while
+    ' the map's print script (druk0.prn) is open for reading, as after a repaint of the map.
+    <Fact>
+    Public Sub AstrokanMListsTownsOnJupiterIC()
+        y = 1985 : m = 12 : d = 3 : g = 3 : f = 41 : skd = 0 : sc = "1" : lm = 19 + 57 / 60 : bm = 50 + 3 / 60 : mt = "Kraków"
+        lw = "v" : horoskop = "astrokar" : bw = "astrokar" : unic = 1 : ved = False : sd = "Placidus"
+        Dim skrypt As String = IO.Path.Combine(Application.StartupPath, "druk0.prn")
+        Dim bylo As Boolean = IO.File.Exists(skrypt)
+        If Not bylo Then IO.File.WriteAllText(skrypt, "")
+        If druknum1 > 0 Then FileClose(druknum1) Else druknum1 = FreeFile()
+        FileOpen(druknum1, skrypt, OpenMode.Input, OpenAccess.Read, OpenShare.Shared)
+        Dim szukanie As frmAstrokanM = Okno("frmAstrokanM")
+        szukanie.Show() : Application.DoEvents()
+        For i As Integer = 0 To szukanie.lstLinia.Items.Count - 1 : szukanie.lstLinia.SetSelected(i, True) : Next
+        szukanie.cmdSzukaj.PerformClick()
+        FileClose(druknum1)
+        If Not bylo Then IO.File.Delete(skrypt)
+        Assert.Contains("Zamość   Jowisz IC   0,01°", szukanie.lstMiasta.Items.Cast(Of String)())
+        Assert.DoesNotContain(szukanie.lstMiasta.Items.Cast(Of String)(), Function(w) w.StartsWith("Szczecin"))
+    End Sub
+    ' Rektyfikacja własna: +10 moves the birth time of Demowska Barbara by ten minutes, shows the
+    ' new time and Ascendant, and hands the redraw to frm1's rectification loop (gFlag 2).
+    <Fact>
+    Public Sub RektyfikacjaStepsBirthTime()
+        y = 1987 : m = 3 : d = 12 : g = 7 : f = 23 : skd = 0 : sc = "1" : lm = 21 : bm = 52.25 : mt = "Warszawa"
+        lw = "r" : typ = 1 : horoskop = "radix" : bw = "*" : unic = 1 : ved = False : sd = "Placidus" : liczSekundy = False
+        czasgw() : domy("") : pozycje("")
+        Dim asc As Double = x(1)
+        rektkol = True : aw = "r" : gFlag = 1
+        Dim rekt As frmRektyfikacja = Okno("frmRektyfikacja")
+        rekt.Show() : Application.DoEvents()
+        Assert.Equal("12.03.1987  07:23", rekt.lblCzas.Text)
+        rekt.cmdPlus10.PerformClick()
+        Assert.Equal(33, CInt(f)) : Assert.Equal(2, CInt(gFlag))
+        Assert.Equal("12.03.1987  07:33", rekt.lblCzas.Text)
+        Assert.True(x(1) - asc > 1 And x(1) - asc < 5, "Asc " & asc & " -> " & x(1))
+        Assert.Equal("Asc  " & frmEfemerydy.pozycja(x(1)), rekt.lblAsc.Text)
+        rekt.cmdExit.PerformClick()
+        Assert.False(rektkol)
     End Sub
 End Class
