@@ -138,6 +138,8 @@ Module Roboczy
         wkde = iDruk(16) = 1 : wkd = wkde
         wytnij = iDruk(17) = 1
         orient = iDruk(18) = 0 : lupOrient = orient
+        ' The astrocartography map first drawn, until a region is chosen from its menu.
+        astromapa = "Świat"
         aspdom = iDruk(19) = 1
         centruj = iDruk(20) = 1
         asma = iDruk(21) = 1

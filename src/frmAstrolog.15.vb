@@ -119,6 +119,8 @@ Partial Public Class frmAstrolog
         ctr = 1
         blokspis = True
         horoskop = "astrokar"
+        ' The chart from frmDane is a radix (lw "r"), whose Powrót leads to the map, as mnuRadix sets it.
+        lw = "r"
         odkryj = ""
         astrowyraz = ""
         bw = ""
