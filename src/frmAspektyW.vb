@@ -30,10 +30,65 @@ Partial Public Class frmAspektyW
             wyrazOpa = "start"
             frmAstrolog.Opacity = 0
             frmAstrolog.Timer1.Start()
-        Else
+        ElseIf horoskop <> "gwiazdyPrecesja" Then
             kopiuj = False
             TranAspekty()
         End If
+        ' Timer1_Tick leaves the precession table to the form, as frmGwiazdy133 computes its own.
+        If horoskop = "gwiazdyPrecesja" Then
+            kopiuj = False
+            obliczPrecesje()
+            menuHide() : menuShow()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Precession transits (horoskop "gwiazdyPrecesja"): the 38 stars of the short catalogue
+    ''' (Proced.gwiazdy), carried by precession over 100 years from the birth moment jd, reach
+    ''' the exact aspects (multiples of 30 degrees) to the radix bodies sA. One row an aspect:
+    ''' Lp, date, the radix body in the column of its aspect (0 to 180 degrees) and the star, as
+    ''' frmDruk.gwiazdyPrec prints them. jd is stepped a year at a time and kept in jdpam.
+    ''' </summary>
+    Public Sub obliczPrecesje()
+        Dim awa As String = aw
+        Dim poprz(38, 17), teraz, ulamek As Double
+        Dim start As Date = New Date(yyA, mmA, ddA)
+        Dim lista As New List(Of Tuple(Of Double, Short, Short, Short))
+        Cursor = Cursors.WaitCursor
+        lblAspekt.Text = "TRANZYTY PRECESYJNE GWIAZD" : lblPlanety.Text = "" : lblAspekt1.Text = "" : lblKlucz.Visible = False
+        lblOsoba.Text = Trim(osobaA1) & "   " & Trim(osobaA2) & "   " & Trim(osobaA3)
+        lblData.Text = Format(start, "dd.MM.yyyy") & " - " & Format(start.AddYears(100), "dd.MM.yyyy")
+        lblAyanamsa.Text = "Ayanamsa " & Format(aya, "0.000") & "°" : lblAyanamsa.Visible = ved
+        For k As Short = 0 To 6
+            dgvTabela.Columns(k + 2).HeaderText = (30 * k).ToString & "°"
+        Next
+        colAspekt8.HeaderText = "gwiazda"
+        jdpam = jd
+        aw = "1" : wczytajGwiazdy()
+        For rok As Short = 0 To 100
+            jd = jdpam + 365.25 * rok : tn = (jd - 2451545) / 36525
+            gwiazdy()
+            For i As Short = 1 To 38
+                For h As Short = 1 To 17
+                    If sA(h) >= 1000 Or (bezdomA = "t" And (h = 13 Or h = 14)) Then Continue For
+                    teraz = pa(i) - sA(h)
+                    For k As Short = 0 To 6
+                        ulamek = If(rok > 0, przejscie(poprz(i, h), teraz, k), -1)
+                        If ulamek >= 0 Then lista.Add(Tuple.Create(rok - 1 + ulamek, i, h, k))
+                    Next
+                    poprz(i, h) = teraz
+                Next
+            Next
+        Next
+        aw = awa : jd = jdpam
+        dgvTabela.Rows.Clear()
+        For Each zd As Tuple(Of Double, Short, Short, Short) In lista.OrderBy(Function(z) z.Item1)
+            Dim wiersz As DataGridViewRow = dgvTabela.Rows(dgvTabela.Rows.Add((dgvTabela.Rows.Count + 1).ToString, Format(start.AddDays(zd.Item1 * 365.25), "dd.MM.yyyy"), "", "", "", "", "", "", "", Trim(Mid(gw1, 17 * zd.Item2 - 16, 17))))
+            wiersz.Cells(zd.Item4 + 2).Value = Trim(Mid(planetyy, 7 * zd.Item3 - 6, 7))
+            wiersz.Cells(zd.Item4 + 2).Style.BackColor = kolorAspektu(zd.Item4)
+        Next
+        wiersznum = dgvTabela.Rows.Count
+        Cursor = Cursors.Default
     End Sub
 
     ''' <summary>
@@ -225,6 +280,9 @@ Partial Public Class frmAspektyW
 
         Cursor = Cursors.WaitCursor
         wypelnijNaglowek(Me)
+        For Each kolumna1 As DataGridViewColumn In dgvTabela.Columns
+            If kolumna1.Index > 1 Then kolumna1.HeaderText = ""
+        Next
         lista = szukajAspektow(False)
         dgvTabela.Rows.Clear()
         For Each a As AspektOkresu In lista

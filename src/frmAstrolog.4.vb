@@ -130,7 +130,7 @@ Partial Public Class frmAstrolog
         If form1 Is My.Forms.frmLupa Or form1 Is My.Forms.frmZestawienie Then
             ' For frmLupa and frmZestawienie the bitmap is trimmed by 16 pixels in width and 67 in
             ' height, e.g. an 800x600 window gives 784x533. This must stay in step with the 8,59
-            ' source offset in the BitBlt below.
+            ' source offset in the copy below.
             bmp = New Bitmap(form1.Width - 16, form1.Height - 67, myGraphics)
         ElseIf form1 Is My.Forms.frmTaniec Then
             ' Keeps 82% of the width, e.g. 1000 pixels gives 820. The Double result is converted
@@ -141,22 +141,17 @@ Partial Public Class frmAstrolog
 
         Dim g As Graphics = Graphics.FromImage(bmp)
 
-        ' get form content and form border, but form contents first
-        Dim hdc As IntPtr = g.GetHdc()
-        ' GetWindowDC covers the whole window including border and title bar, so a source offset
-        ' of 0,0 copies the frame together with the contents.
-        Dim hdcSrc As IntPtr = GetWindowDC(form1.Handle)
+        ' The window is copied from the screen from its top left corner, so the frame and title
+        ' bar come with the contents. An MDI child's place is given in its parent's client area.
+        Dim okno As Point = If(form1.Parent Is Nothing, form1.Location, form1.Parent.PointToScreen(form1.Location))
         If form1 Is My.Forms.frmLupa Or form1 Is My.Forms.frmZestawienie Then
             ' Starting the copy at 8,59 skips the left border and the title area, matching the 16
             ' and 67 pixels trimmed from the bitmap.
-            BitBlt(hdc, 0, 0, form1.Width, form1.Height, hdcSrc, 8, 59, SRCCOPY)
+            g.CopyFromScreen(okno.X + 8, okno.Y + 59, 0, 0, bmp.Size)
         Else
-            BitBlt(hdc, 0, 0, form1.Width, form1.Height, hdcSrc, 0, 0, SRCCOPY)
+            g.CopyFromScreen(okno, Point.Empty, bmp.Size)
         End If
-
-
-        ' The device context must be released before the bitmap is used through GDI+ again.
-        g.ReleaseHdc(hdc)
+        g.Dispose()
         Return bmp
     End Function
 

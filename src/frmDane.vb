@@ -155,6 +155,8 @@ Partial Friend Class frmDane
 			frmFirdaria.Show()
 		ElseIf horoskop = "gwiazdy133" Then
 			frmGwiazdy133.Show()
+		ElseIf horoskop = "gwiazdyPrecesja" Then
+			frmAspektyW.Show()
 		ElseIf horoskop = "dyrekMid" Or horoskop = "progrMid" Then
 			frmMidpunkty.Show()
 		ElseIf horoskop = "biorezonans" Then
