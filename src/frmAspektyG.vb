@@ -32,6 +32,7 @@ Partial Public Class frmAspektyG
         Else
             obliczAspektyGraficzne()
         End If
+        menuHide() : przyciski() : menuShow()
     End Sub
 
     ''' <summary>

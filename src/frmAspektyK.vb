@@ -64,6 +64,7 @@ Partial Public Class frmAspektyK
         Next
         wiersznum = dgvTabela.Rows.Count
         Cursor = Cursors.Default
+        menuHide() : przyciski() : menuShow()
     End Sub
 
 End Class

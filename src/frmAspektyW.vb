@@ -38,7 +38,7 @@ Partial Public Class frmAspektyW
         If horoskop = "gwiazdyPrecesja" Then
             kopiuj = False
             obliczPrecesje()
-            menuHide() : menuShow()
+            menuHide() : przyciski() : menuShow()
         End If
     End Sub
 
@@ -309,6 +309,8 @@ Partial Public Class frmAspektyW
         Next
         wiersznum = dgvTabela.Rows.Count
         Cursor = Cursors.Default
+        ' The print, copy and continuation items of the main window, as the other table forms show them.
+        menuHide() : przyciski() : menuShow()
         If odkryj = "zestaw" Then frmAspektyG.zestawDalej(Me)
     End Sub
 

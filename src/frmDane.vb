@@ -157,6 +157,8 @@ Partial Friend Class frmDane
 			frmGwiazdy133.Show()
 		ElseIf horoskop = "gwiazdyPrecesja" Then
 			frmAspektyW.Show()
+		ElseIf horoskop = "zestaw" Then
+			frmMiastaDMR.Show()
 		ElseIf horoskop = "dyrekMid" Or horoskop = "progrMid" Then
 			frmMidpunkty.Show()
 		ElseIf horoskop = "biorezonans" Then

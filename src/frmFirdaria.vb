@@ -17,6 +17,7 @@ Partial Public Class frmFirdaria
         frmAstrolog.Opacity = 0
         frmAstrolog.Timer1.Start()
         obliczFirdarie()
+        menuHide() : przyciski() : menuShow()
     End Sub
 
     ''' <summary>

@@ -18,6 +18,7 @@ Partial Public Class frmMidpunkty
         frmAstrolog.Opacity = 0
         frmAstrolog.Timer1.Start()
         obliczMidpunkty()
+        menuHide() : przyciski() : menuShow()
     End Sub
 
     ''' <summary>
