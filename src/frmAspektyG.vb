@@ -5,6 +5,8 @@ Partial Public Class frmAspektyG
     ' True while zestawDalej steps through the entries of a set, so that a table drawn there does
     ' not start the stepping again.
     Private Shared wZestawie As Boolean
+    ' The table window that filled itself for the next entry while the loop ran.
+    Private Shared nowaTabela As Form
 
     Private Sub frmAspektyG_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.MdiParent = frmAstrolog
@@ -214,7 +216,7 @@ Partial Public Class frmAspektyG
         Next
         wiersznum = tabela.Rows.Count
         Cursor = Cursors.Default
-        If odkryj = "zestaw" Then zestawDalej(Me)
+        If odkryj = "zestaw" Then BeginInvoke(New Action(Sub() zestawDalej(Me)))
     End Sub
 
     ''' <summary>
@@ -290,7 +292,7 @@ Partial Public Class frmAspektyG
         verdat()
         wiersznum = tabela.Rows.Count
         Cursor = Cursors.Default
-        If odkryj = "zestaw" Then zestawDalej(Me)
+        If odkryj = "zestaw" Then BeginInvoke(New Action(Sub() zestawDalej(Me)))
     End Sub
 
     ''' <summary>
@@ -350,27 +352,33 @@ Partial Public Class frmAspektyG
     End Sub
 
     ''' <summary>
-    ''' After a table of a set (Zestaw 6) is filled: grafzestaw keeps its picture and runs steruj,
-    ''' which prepares the next entry. When that entry opens the table window that is already
-    ''' shown, Show does not load it again, so it is filled here; the loop ends when steruj has
-    ''' closed the window at the end of the set or another window took the entry.
+    ''' After a table of a set (Zestaw 6) is filled and shown (the tables post this call, so it
+    ''' runs once their window is on the screen): grafzestaw keeps its picture and runs steruj,
+    ''' which prepares the next entry. A table window that steruj loads for the next entry fills
+    ''' itself and posts this call again, which hands the window on to the running loop; a table
+    ''' window that is already shown is not loaded again, so it is filled here. The loop ends at
+    ''' the end of the set or when the next entry is not a table (set B).
     ''' </summary>
     Friend Shared Sub zestawDalej(ByVal fo As Form)
         Dim nr As Byte
-        If wZestawie Then Exit Sub
+        If wZestawie Then nowaTabela = fo : Exit Sub
         wZestawie = True
         Try
             Do
-                fo.Refresh()
-                nr = lupKopia
+                ' The picture is taken of the window named by forma.
+                forma = Mid(fo.Name, 4)
+                fo.BringToFront() : fo.Refresh() : Application.DoEvents()
+                nr = lupKopia : nowaTabela = Nothing
                 grafzestaw()
-                If zestaw = 0 Or lupKopia = nr Or fo.IsDisposed OrElse Not fo.Visible Then Exit Do
-                If TypeOf fo Is frmAspektyG And horoskop = "aspektyGraficzne" Then
-                    CType(fo, frmAspektyG).obliczAspektyGraficzne()
-                ElseIf TypeOf fo Is frmAspektyW And horoskop <> "aspektyGraficzne" Then
-                    CType(fo, frmAspektyW).TranAspekty()
+                If zestaw = 0 Or lupKopia = nr Then Exit Do
+                If Not (zestaw = 2 Or Strings.Left(wyrazZest(lupKopia - 1), 1) = "B") Then Exit Do
+                Application.DoEvents()
+                If nowaTabela IsNot Nothing Then
+                    fo = nowaTabela
                 Else
-                    Exit Do
+                    If horoskop = "aspektyGraficzne" Then fo = My.Forms.frmAspektyG Else fo = My.Forms.frmAspektyW
+                    If fo.IsDisposed OrElse Not fo.Visible Then Exit Do
+                    If TypeOf fo Is frmAspektyG Then CType(fo, frmAspektyG).obliczAspektyGraficzne() Else CType(fo, frmAspektyW).TranAspekty()
                 End If
             Loop
         Finally

@@ -311,7 +311,7 @@ Partial Public Class frmAspektyW
         Cursor = Cursors.Default
         ' The print, copy and continuation items of the main window, as the other table forms show them.
         menuHide() : przyciski() : menuShow()
-        If odkryj = "zestaw" Then frmAspektyG.zestawDalej(Me)
+        If odkryj = "zestaw" Then BeginInvoke(New Action(Sub() frmAspektyG.zestawDalej(Me)))
     End Sub
 
 End Class

@@ -142,15 +142,18 @@ Partial Public Class frmAstrolog
         Dim g As Graphics = Graphics.FromImage(bmp)
 
         ' The window is copied from the screen from its top left corner, so the frame and title
-        ' bar come with the contents. An MDI child's place is given in its parent's client area.
-        Dim okno As Point = If(form1.Parent Is Nothing, form1.Location, form1.Parent.PointToScreen(form1.Location))
+        ' bar come with the contents: the corner lies a border width left of the client area and
+        ' the rest of the frame above it.
+        Dim ramka As Integer = (form1.Width - form1.ClientSize.Width) \ 2
+        Dim okno As Point = form1.PointToScreen(New Point(-ramka, ramka + form1.ClientSize.Height - form1.Height))
         If form1 Is My.Forms.frmLupa Or form1 Is My.Forms.frmZestawienie Then
             ' Starting the copy at 8,59 skips the left border and the title area, matching the 16
             ' and 67 pixels trimmed from the bitmap.
-            g.CopyFromScreen(okno.X + 8, okno.Y + 59, 0, 0, bmp.Size)
-        Else
-            g.CopyFromScreen(okno, Point.Empty, bmp.Size)
+            okno.Offset(8, 59)
         End If
+        ' Only the part of the window that is on the screen can be copied; the rest stays blank.
+        Dim zrodlo As Rectangle = Rectangle.Intersect(New Rectangle(okno, bmp.Size), SystemInformation.VirtualScreen)
+        If zrodlo.Width > 0 And zrodlo.Height > 0 Then g.CopyFromScreen(zrodlo.Location, zrodlo.Location - New Size(okno), zrodlo.Size)
         g.Dispose()
         Return bmp
     End Function

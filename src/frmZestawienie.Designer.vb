@@ -108,18 +108,17 @@ Partial Class frmZestawienie
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Dpi
         Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(16, Byte), Integer), CType(CType(32, Byte), Integer))
         Me.ClientSize = New System.Drawing.Size(818, 848)
-        Me.ControlBox = False
         Me.Controls.Add(Me.Pic6)
         Me.Controls.Add(Me.Pic5)
         Me.Controls.Add(Me.Pic4)
         Me.Controls.Add(Me.Pic3)
         Me.Controls.Add(Me.Pic2)
         Me.Controls.Add(Me.Pic1)
-        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
         Me.MaximizeBox = False
         Me.Name = "frmZestawienie"
         Me.ShowIcon = False
-        Me.ShowInTaskbar = False
+        Me.Text = "ASTROLOG 5.0 DEMO      ZESTAWIENIE WYBRANYCH HOROSKOPÓW"
         CType(Me.Pic1, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.Pic2, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.Pic3, System.ComponentModel.ISupportInitialize).EndInit()

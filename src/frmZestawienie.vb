@@ -1,8 +1,9 @@
 Partial Public Class frmZestawienie
     Inherits System.Windows.Forms.Form
 
+    ' The sheet is a window of its own with its frame (its copy skips the frame, as frmLupa's does):
+    ' steruj hides the main window before it shows the sheet at the end of a set.
     Private Sub frmZestawienie_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Me.MdiParent = frmAstrolog
         forma = "Zestawienie"
         If wybraneTlo = Color.FromArgb(64, 64, 64) Then
             Me.BackColor = wybraneTlo
@@ -16,6 +17,18 @@ Partial Public Class frmZestawienie
         For i As Short = 0 To 5
             If obrazy(i) IsNot Nothing Then ramki(i).Image = New Bitmap(obrazy(i), 397, 270)
         Next
+    End Sub
+
+    ' Closing the sheet that ended a set brings back the main window with its menu, as
+    ' mnuMenuHarm returns to it.
+    Private Sub frmZestawienie_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles Me.FormClosed
+        If frmAstrolog.Visible Then Exit Sub
+        frmAstrolog.Text = "ASTROLOG 5.0 DEMO"
+        frmMenuShow()
+        forma = Nothing
+        horoskop = "menu"
+        frmAstrolog.Show()
+        wczytajMenu(1)
     End Sub
 
 End Class
