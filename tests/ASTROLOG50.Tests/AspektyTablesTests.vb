@@ -244,4 +244,75 @@ Public Class AspektyTablesTests
     End Sub
 
 
+    <Fact>
+    Public Sub TranzytyPrecesyjneGwiazd_ListujaIDrukuja()
+        ' Gwiazdy stałe / Tranzyty precesyjne gwiazd: frmDane.jeden opens frmAspektyW for the radix.
+        radixTestowej()
+        lw = "r" : horoskop = "gwiazdyPrecesja" : okresowe = "n" : kopiuj = False
+        Dim urodzenie As Double = jd
+        Dim fo = CType(Formy("frmAspektyW"), frmAspektyW)
+        fo.Show() : Application.DoEvents()
+        Assert.Equal("TRANZYTY PRECESYJNE GWIAZD", fo.lblAspekt.Text)
+        Assert.Equal("27.09.1982 - 27.09.2082", fo.lblData.Text)
+        Assert.True(fo.dgvTabela.Rows.Count >= 10)
+        Assert.Equal(fo.dgvTabela.Rows.Count, CInt(wiersznum))
+        ' jd is left at the birth moment, kept in jdpam.
+        Assert.Equal(urodzenie, jd)
+        Dim daty As New List(Of Date)
+        For Each r As DataGridViewRow In fo.dgvTabela.Rows
+            daty.Add(Date.ParseExact(CStr(r.Cells(1).Value), "dd.MM.yyyy", Nothing))
+            ' One radix body in the column of its aspect, coloured as the aspect, and the star.
+            Dim aspekty = Enumerable.Range(2, 7).Where(Function(c) CStr(r.Cells(c).Value) <> "").ToList()
+            Assert.Single(aspekty)
+            Assert.Equal(frmAspektyW.kolorAspektu(CShort(aspekty(0) - 2)), r.Cells(aspekty(0)).Style.BackColor)
+            Assert.NotEqual("", CStr(r.Cells(9).Value))
+        Next
+        Assert.Equal(daty.OrderBy(Function(z) z).ToList(), daty)
+        Assert.InRange(daty.First(), New Date(1982, 9, 27), New Date(2082, 9, 28))
+        ' frmDruk.gwiazdyPrec prints the table to the preview.
+        Dim podglad As New Printing.PreviewPrintController
+        Dim druk = CType(Formy("frmDruk"), frmDruk)
+        druk.PrintDocument1.PrintController = podglad
+        druk.PrintDocument1.Print()
+        Dim strona = CType(podglad.GetPreviewPageInfo()(0).Image, Bitmap)
+        Dim ciemne As Integer = 0
+        For px As Integer = 0 To strona.Width - 1 Step 3
+            For py As Integer = 0 To strona.Height - 1 Step 3
+                If strona.GetPixel(px, py).GetBrightness() < 0.5 Then ciemne += 1
+            Next
+        Next
+        Assert.True(ciemne > 500)
+        fo.Close() : Application.DoEvents()
+    End Sub
+
+    <Fact>
+    Public Sub Zestaw6Tabel_DoZestawienia()
+        ' A set B of two tables (the yearly transits of the slow planets as a list, then as the
+        ' colour grid), as frmZestaw and frmMiastaDMR leave it, run by steruj to the sheet.
+        radixTestowej()
+        horoskop = "zestaw" : zestaw = 2 : zestile = 2 : lupKopia = 0
+        zest(0) = 0 : wyrazZest(0) = "B  tabela tranzytów rocznych planet wolnych"
+        zest(1) = 2 : wyrazZest(1) = "B  tabela graficzna tranzytów rocznych"
+        For p As Integer = 1 To 12
+            pewuG(p) = (p = 8 Or p = 9)
+        Next
+        yzest = 2025 : mzest = 1 : dzest = 1 : gzest = 12 : fzest = 0 : skdzest = 0 : sczest = "1"
+        lmzest = 17.0333 : bmzest = 51.1
+        bitmapa1 = Nothing : bitmapa2 = Nothing
+        steruj(Nothing)
+        Dim arkusz = CType(Formy("frmZestawienie"), frmZestawienie)
+        Dim koniec = Date.Now.AddMinutes(3)
+        Do While Not arkusz.Visible And Date.Now < koniec
+            Application.DoEvents() : Threading.Thread.Sleep(20)
+        Loop
+        Assert.True(arkusz.Visible)
+        Assert.Equal(0, CInt(zestaw))
+        Assert.NotNull(bitmapa1) : Assert.NotNull(bitmapa2)
+        Assert.NotNull(arkusz.Pic1.Image) : Assert.NotNull(arkusz.Pic2.Image) : Assert.Null(arkusz.Pic3.Image)
+        ' The copy of the list window is the window itself: its size.
+        Dim lista = CType(Formy("frmAspektyW"), frmAspektyW)
+        Assert.Equal(New Size(lista.Width, lista.Height), bitmapa1.Size)
+        arkusz.Close() : Application.DoEvents()
+    End Sub
+
 End Class
