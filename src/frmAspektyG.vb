@@ -18,6 +18,9 @@ Partial Public Class frmAspektyG
         Else
             Me.BackColor = Color.FromArgb(16, 16, 32)
         End If
+        ' Opened from the data form (frmDane.jeden) the table is for the event year, which the demo
+        ' keeps in ng as frmMR reads it, from the current month.
+        If Not kopiuj And odkryj <> "zestaw" And horoskop <> "retroPlanet" Then y = CInt(Mid(ng, 41, 2) & Mid(ng, 51, 2)) : m = Now.Month
         kopiuj = False
         ' The table is for the year y (the month m of y in the monthly view), as the opener left
         ' them; mnuKontynuacja moves yp itself.

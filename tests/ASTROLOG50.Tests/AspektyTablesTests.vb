@@ -91,6 +91,22 @@ Public Class AspektyTablesTests
         Return tabela.Rows.Cast(Of DataGridViewRow)().FirstOrDefault(Function(r) CStr(r.Cells(kolumna).Value).StartsWith(wzor))
     End Function
 
+    ' The dark pixels (every third) of the first page of frmDruk's printout in the print preview.
+    Private Shared Function ciemneWPodgladzie() As Integer
+        Dim podglad As New Printing.PreviewPrintController
+        Dim druk = CType(Formy("frmDruk"), frmDruk)
+        druk.PrintDocument1.PrintController = podglad
+        druk.PrintDocument1.Print()
+        Dim strona = CType(podglad.GetPreviewPageInfo()(0).Image, Bitmap)
+        Dim ciemne As Integer = 0
+        For px As Integer = 0 To strona.Width - 1 Step 3
+            For py As Integer = 0 To strona.Height - 1 Step 3
+                If strona.GetPixel(px, py).GetBrightness() < 0.5 Then ciemne += 1
+            Next
+        Next
+        Return ciemne
+    End Function
+
     <Fact>
     Public Sub TranzytyOkresoweWierszowe_ListujaDatowaneAspekty()
         okresSlonca2025(1)
@@ -173,7 +189,7 @@ Public Class AspektyTablesTests
         Next
         lw = "t" : horoskop = "aspektyGraficzne" : bw = "1" : odkryj = "" : orby = True
         y = 2025 : m = 1 : d = 1 : sc = "1"
-        Dim fo As New frmAspektyG()
+        Dim fo = CType(Formy("frmAspektyG"), frmAspektyG)
         fo.Show() : Application.DoEvents()
         Assert.True(fo.dgvTabela1.Visible)
         Assert.Equal(51, fo.dgvTabela1.Columns.Count)
@@ -188,6 +204,8 @@ Public Class AspektyTablesTests
                 Assert.Equal(r.Cells(c).Style.BackColor.IsEmpty, CStr(r.Cells(c).Value) = "")
             Next
         Next
+        ' frmDruk.aspektyG prints the grid to the preview.
+        Assert.True(ciemneWPodgladzie() > 500)
         ' The three-year view lists periods.
         bw = "3"
         fo.obliczAspektyGraficzne()
@@ -270,18 +288,7 @@ Public Class AspektyTablesTests
         Assert.Equal(daty.OrderBy(Function(z) z).ToList(), daty)
         Assert.InRange(daty.First(), New Date(1982, 9, 27), New Date(2082, 9, 28))
         ' frmDruk.gwiazdyPrec prints the table to the preview.
-        Dim podglad As New Printing.PreviewPrintController
-        Dim druk = CType(Formy("frmDruk"), frmDruk)
-        druk.PrintDocument1.PrintController = podglad
-        druk.PrintDocument1.Print()
-        Dim strona = CType(podglad.GetPreviewPageInfo()(0).Image, Bitmap)
-        Dim ciemne As Integer = 0
-        For px As Integer = 0 To strona.Width - 1 Step 3
-            For py As Integer = 0 To strona.Height - 1 Step 3
-                If strona.GetPixel(px, py).GetBrightness() < 0.5 Then ciemne += 1
-            Next
-        Next
-        Assert.True(ciemne > 500)
+        Assert.True(ciemneWPodgladzie() > 500)
         fo.Close() : Application.DoEvents()
     End Sub
 
