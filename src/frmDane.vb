@@ -157,7 +157,7 @@ Partial Friend Class frmDane
 			frmGwiazdy133.Show()
 		ElseIf horoskop = "gwiazdyPrecesja" Then
 			frmAspektyW.Show()
-		ElseIf horoskop = "zestaw" Then
+		ElseIf horoskop = "zestaw" Or horoskop = "tranzMid" Then
 			frmMiastaDMR.Show()
 		ElseIf horoskop = "dyrekMid" Or horoskop = "progrMid" Then
 			frmMidpunkty.Show()
