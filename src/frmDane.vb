@@ -157,6 +157,10 @@ Partial Friend Class frmDane
 			frmGwiazdy133.Show()
 		ElseIf horoskop = "arabskieTab" Then
 			frmArabskie.Show()
+		ElseIf horoskop = "gwiazdyPrecesja" Then
+			frmAspektyW.Show()
+		ElseIf horoskop = "zestaw" Or horoskop = "tranzMid" Then
+			frmMiastaDMR.Show()
 		ElseIf horoskop = "dyrekMid" Or horoskop = "progrMid" Then
 			frmMidpunkty.Show()
 		ElseIf horoskop = "biorezonans" Then
