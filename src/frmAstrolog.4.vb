@@ -130,7 +130,7 @@ Partial Public Class frmAstrolog
         If form1 Is My.Forms.frmLupa Or form1 Is My.Forms.frmZestawienie Then
             ' For frmLupa and frmZestawienie the bitmap is trimmed by 16 pixels in width and 67 in
             ' height, e.g. an 800x600 window gives 784x533. This must stay in step with the 8,59
-            ' source offset in the BitBlt below.
+            ' source offset in the copy below.
             bmp = New Bitmap(form1.Width - 16, form1.Height - 67, myGraphics)
         ElseIf form1 Is My.Forms.frmTaniec Then
             ' Keeps 82% of the width, e.g. 1000 pixels gives 820. The Double result is converted
@@ -141,22 +141,20 @@ Partial Public Class frmAstrolog
 
         Dim g As Graphics = Graphics.FromImage(bmp)
 
-        ' get form content and form border, but form contents first
-        Dim hdc As IntPtr = g.GetHdc()
-        ' GetWindowDC covers the whole window including border and title bar, so a source offset
-        ' of 0,0 copies the frame together with the contents.
-        Dim hdcSrc As IntPtr = GetWindowDC(form1.Handle)
+        ' The window is copied from the screen from its top left corner, so the frame and title
+        ' bar come with the contents: the corner lies a border width left of the client area and
+        ' the rest of the frame above it.
+        Dim ramka As Integer = (form1.Width - form1.ClientSize.Width) \ 2
+        Dim okno As Point = form1.PointToScreen(New Point(-ramka, ramka + form1.ClientSize.Height - form1.Height))
         If form1 Is My.Forms.frmLupa Or form1 Is My.Forms.frmZestawienie Then
             ' Starting the copy at 8,59 skips the left border and the title area, matching the 16
             ' and 67 pixels trimmed from the bitmap.
-            BitBlt(hdc, 0, 0, form1.Width, form1.Height, hdcSrc, 8, 59, SRCCOPY)
-        Else
-            BitBlt(hdc, 0, 0, form1.Width, form1.Height, hdcSrc, 0, 0, SRCCOPY)
+            okno.Offset(8, 59)
         End If
-
-
-        ' The device context must be released before the bitmap is used through GDI+ again.
-        g.ReleaseHdc(hdc)
+        ' Only the part of the window that is on the screen can be copied; the rest stays blank.
+        Dim zrodlo As Rectangle = Rectangle.Intersect(New Rectangle(okno, bmp.Size), SystemInformation.VirtualScreen)
+        If zrodlo.Width > 0 And zrodlo.Height > 0 Then g.CopyFromScreen(zrodlo.Location, zrodlo.Location - New Size(okno), zrodlo.Size)
+        g.Dispose()
         Return bmp
     End Function
 
