@@ -100,11 +100,6 @@ Partial Public Class frmSymbolFigury
         rysujOrbity(e.Graphics)
     End Sub
 
-    ' The figures of this help page are its pictures; the page draws no orbits of its own, so
-    ' its Paint puts nothing over them (the orbit drawing is Proced.rysujOrbity, for frmSfera).
-    Private Sub rysujOrbity(ByVal graph As Graphics)
-    End Sub
-
     Private Sub cmdExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdExit.Click
         ' The main window is hidden before this form closes, and the menu is loaded last.
         frmAstrolog.Hide()
