@@ -5,6 +5,12 @@ Partial Public Class frmBarwy
     ' kolZyw, kolAsp, asma and ter. Anuluj in frmUstawienia restores them from the *Pam copies.
     Private skalaFormy As Boolean
 
+    Public Sub New()
+        InitializeComponent()
+        ' Set before the window exists, as in frmMiastaMR.New.
+        Me.MdiParent = frmAstrolog
+    End Sub
+
     Private Sub frmBarwy_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.MdiParent = frmAstrolog
         If wybraneTlo = Color.FromArgb(64, 64, 64) Then Me.BackgroundImage = Nothing Else Me.BackColor = Color.FromArgb(16, 16, 32)

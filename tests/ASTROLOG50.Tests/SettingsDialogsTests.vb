@@ -13,6 +13,9 @@ Public Class SettingsDialogsTests
     End Sub
     Public Sub New()
         Thread.CurrentThread.CurrentCulture = New CultureInfo("pl-PL")
+        ' Under Mono a closed window may still get a paint message; the program drops that error
+        ' (ApplicationEvents.vb), so the test host does too.
+        AddHandler Application.ThreadException, Sub(s, e) If Not TypeOf e.Exception Is ObjectDisposedException Then Throw e.Exception
         If Not sprawdz Then DataFilesTests.DaneObok() : Roboczy.porownaj() : sprawdz = True
         My.Forms.frmAstrolog.Show() : My.Forms.frmAstrolog.Timer1.Stop()
         skalaX = 1 : skalaY = 1 : skalaF = 1
