@@ -17,6 +17,10 @@ Partial Module Proced
         Dim wej2(153, 7), wej1(153, 7), wyj1(153, 7), pozKon(153, 7), wyj2(153, 7) As Double
         Dim wykres(17), wykresdekli(17) As Boolean
 
+        ' The plot's scales across (m) and down (n): one unit a pixel, as the labels' columns (7
+        ' units) and rows (5.5 units) take them; hline and hlocate apply the zoom.
+        stm = 1 : stn = 1
+
         ' This runs before label 1, so it applies to every entry. Setting ostrz in advance for
         ' 6, 11, 12 and 17 keeps those bodies from raising the out-of-range warning later.
         If y < -1 Or y >= 2500 Then ostrz(6) = 1 : ostrz(11) = 1 : ostrz(12) = 1 : ostrz(17) = 1

@@ -5,6 +5,8 @@ Partial Public Class frmLupa
     Inherits System.Windows.Forms.Form
 
     Dim sciezka As String, odkryjlinie As String
+    ' The entry of a set (Zestaw 6) whose chart was last handed on to grafzestaw.
+    Dim kopiaZestawu As Byte
 
     Friend WithEvents imgDruk As ToolStripButton
     Friend WithEvents mnuDruk As ToolStripMenuItem
@@ -25,6 +27,9 @@ Partial Public Class frmLupa
         If lupa = True Then
 
             rysuj(e.Graphics)
+            ' A chart of a set, once drawn on the screen, hands on to grafzestaw (as graf does for
+            ' its charts), once an entry: grafzestaw keeps its picture and runs steruj.
+            If odkryj = "zestaw" And kopiaZestawu <> lupKopia Then kopiaZestawu = lupKopia : BeginInvoke(New Action(AddressOf grafzestaw))
 
         End If
     End Sub

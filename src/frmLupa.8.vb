@@ -15,6 +15,8 @@ Partial Public Class frmLupa
         Dim aktPam As Short = AktForm
         AktForm = 1
         wp = CSng((ClientSize.Height - menuForm.Height - 40) / (600 * st0))
+        ' The lupa's text size: frm1's 9 points times wp (the header and labels read wf).
+        wf = 9 * wp
         graph.Clear(kolorekTlaLupki)
         If Not (drukuj And wydruk_mono) Then barwa = atrament Else barwa = Color.Black
         naglowek(graph)

@@ -1,0 +1,104 @@
+Imports System.Globalization
+Imports System.Threading
+
+' Zestaw 6: the sets of charts and tables that steruj runs entry by entry onto the frmZestawienie
+' sheet, with the sample persons Testowa Anna (27.09.1982 12:12 Wrocław) and Demowska Barbara
+' (12.03.1987 07:23:34 Warszawa) and the year 2025, as frmZestaw, frmDane and frmMiastaDMR leave them.
+Public Class ZestawTests
+    Implements IDisposable
+
+    Private Shared ReadOnly bledyPetli As New List(Of Exception)
+    Private Shared obslugaPetli As Boolean
+
+    Public Sub New()
+        Thread.CurrentThread.CurrentCulture = New CultureInfo("pl-PL")
+        ' Under Mono a closed window may still get a paint message (the program drops that error).
+        If Not obslugaPetli Then
+            AddHandler Application.ThreadException, Sub(s, e) If Not TypeOf e.Exception Is ObjectDisposedException Then bledyPetli.Add(e.Exception)
+            obslugaPetli = True
+        End If
+        DataFilesTests.DaneObok()
+        Roboczy.porownaj()
+        sprawdz = True
+        My.Forms.frmAstrolog.Show()
+        Application.DoEvents()
+    End Sub
+
+    ' Closes the windows the set left open, the main window last, without asking.
+    Public Sub Dispose() Implements IDisposable.Dispose
+        forma = Nothing : odkryj = Nothing : zestaw = 0
+        For Each okno As Form In Application.OpenForms.Cast(Of Form)().Where(Function(o) Not TypeOf o Is frmAstrolog).ToList()
+            Try
+                okno.Close()
+            Catch ex As ObjectDisposedException
+            End Try
+        Next
+        Application.DoEvents()
+        wyraz1 = "close"
+        My.Forms.frmAstrolog.Close()
+        Application.DoEvents()
+        wyraz1 = Nothing : wyrazOpa = Nothing : sprawdz = False
+    End Sub
+
+    ' Person A Testowa Anna, person B Demowska Barbara, the date of the set 01.01.2025 12:00 in
+    ' Wrocław, and the set's entries (the letter of the set and the entry numbers of frmZestaw).
+    Private Shared Sub ustawZestaw(ByVal nrZestawu As Byte, ByVal litera As String, ByVal ParamArray numery() As Short)
+        yyA = 1982 : mmA = 9 : ddA = 27 : ggA = 12 : ffA = 12 : skdA = 0 : scA = "2"
+        b1mA = 51 : b2mA = 6 : sgA = "N" : l1mA = 17 : l2mA = 2 : dgA = "E"
+        osobaA1 = "Testowa Anna" : osobaA2 = "27.09.1982 12:12" : osobaA3 = "Wrocław"
+        yyB = 1987 : mmB = 3 : ddB = 12 : ggB = 7 : ffB = 23 : skdB = 34 : scB = "1"
+        b1mB = 52 : b2mB = 14 : sgB = "N" : l1mB = 21 : l2mB = 1 : dgB = "E"
+        osobaB1 = "Demowska Barbara" : osobaB2 = "12.03.1987 07:23:34" : osobaB3 = "Warszawa"
+        y = 1982 : m = 9 : d = 27 : g = 12 : f = 12 : skd = 0 : sc = "2" : lm = 17.0333 : bm = 51.1
+        czasgw() : pozycje("")
+        For i As Integer = 0 To 27
+            sA(i) = s(i)
+        Next
+        For i As Integer = 1 To 12
+            xA(i) = 250 + 30 * (i - 1) - 360 * Int((250 + 30 * (i - 1)) / 360)
+        Next
+        yzest = 2025 : mzest = 1 : dzest = 1 : gzest = 12 : fzest = 0 : skdzest = 0 : sczest = "1"
+        lmzest = 17.0333 : bmzest = 51.1 : osoba1zest = Nothing : osoba2zest = "01.01.2025" : osoba3zest = "Wrocław"
+        horoskop = "zestaw" : zestaw = nrZestawu : zestile = CByte(numery.Length) : lupKopia = 0
+        For i As Integer = 0 To numery.Length - 1
+            zest(i) = numery(i) : wyrazZest(i) = litera & "  "
+        Next
+        For p As Integer = 1 To 12
+            pewuG(p) = p >= 7
+        Next
+        zestpla = 1 : zestpla1 = 1 : zestpla2 = 1
+        bitmapa1 = Nothing : bitmapa2 = Nothing : bitmapa3 = Nothing
+        bitmapa4 = Nothing : bitmapa5 = Nothing : bitmapa6 = Nothing
+    End Sub
+
+    ' Runs the set as frmMiastaDMR's OK does and waits for the sheet.
+    Private Shared Function uruchom() As frmZestawienie
+        steruj(Nothing)
+        Dim arkusz = My.Forms.frmZestawienie
+        Dim koniec = Date.Now.AddSeconds(40)
+        Do While Not arkusz.Visible And Date.Now < koniec
+            Application.DoEvents() : Thread.Sleep(20)
+        Loop
+        Return arkusz
+    End Function
+
+    <Fact>
+    Public Sub ZestawA_WykresyOkresoweNaArkusz()
+        ustawZestaw(1, "A", 0, 1, 2, 3, 4, 5)
+        Dim arkusz = uruchom()
+        Assert.True(arkusz.Visible)
+        Assert.Equal(0, CInt(zestaw))
+        Assert.NotNull(bitmapa1) : Assert.NotNull(bitmapa2)
+        Assert.NotNull(arkusz.Pic1.Image) : Assert.NotNull(arkusz.Pic2.Image) : Assert.Null(arkusz.Pic3.Image)
+    End Sub
+
+    <Fact>
+    Public Sub ZestawC_HoroskopyLupyNaArkusz()
+        ustawZestaw(3, "C", 0, 2)
+        Dim arkusz = uruchom()
+        Assert.True(arkusz.Visible)
+        Assert.Equal(0, CInt(zestaw))
+        Assert.NotNull(arkusz.Pic1.Image) : Assert.NotNull(arkusz.Pic2.Image) : Assert.Null(arkusz.Pic3.Image)
+    End Sub
+
+End Class
