@@ -238,7 +238,8 @@ Partial Module Proced
             czasgw()
             domy("")
             pozycje("")
-            drukujDomy(1, graph)
+            ' The houses are listed on frm1's chart only, as above: a lupa chart (a set's) draws its own.
+            If Not lupa Then drukujDomy(1, graph)
         End If
     End Sub
 

@@ -341,6 +341,8 @@ Partial Module Proced
                 lw = Nothing
                 horoskop = "profekcja"
                 daneRadixowe()
+                ' The profection of the set's year, as the solar profection below takes it.
+                ysol = yzest
                 profekcja()
                 For p = 1 To 19
                     s(p) = sA(p)

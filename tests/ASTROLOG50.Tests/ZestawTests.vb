@@ -82,23 +82,48 @@ Public Class ZestawTests
         Return arkusz
     End Function
 
-    <Fact>
-    Public Sub ZestawA_WykresyOkresoweNaArkusz()
-        ustawZestaw(1, "A", 0, 1, 2, 3, 4, 5)
-        Dim arkusz = uruchom()
+    ' Checks the sheet at the end of a set of two entries: both pictures kept, the third box empty.
+    Private Shared Sub arkuszDwochObrazow(ByVal arkusz As frmZestawienie)
+        Assert.Empty(bledyPetli)
         Assert.True(arkusz.Visible)
         Assert.Equal(0, CInt(zestaw))
-        Assert.NotNull(bitmapa1) : Assert.NotNull(bitmapa2)
+        Assert.NotNull(bitmapa1) : Assert.NotNull(bitmapa2) : Assert.Null(bitmapa3)
         Assert.NotNull(arkusz.Pic1.Image) : Assert.NotNull(arkusz.Pic2.Image) : Assert.Null(arkusz.Pic3.Image)
     End Sub
 
+    ' Set A draws its period charts in frm1 (graf, whose label 13 hands on to grafzestaw): the
+    ' yearly transits of the slow planets and the transits of the chosen planet, whose labels stack
+    ' in graf's label loop.
+    <Fact>
+    Public Sub ZestawA_WykresyOkresoweNaArkusz()
+        ustawZestaw(1, "A", 0, 2)
+        arkuszDwochObrazow(uruchom())
+        ' The plot spans the window (its scales are set): coloured curves in the right half of the copy.
+        Dim barwne As Integer = 0
+        For px As Integer = bitmapa1.Width \ 2 To bitmapa1.Width - 1 Step 2
+            For py As Integer = 0 To bitmapa1.Height - 1 Step 2
+                If bitmapa1.GetPixel(px, py).GetSaturation() > 0.5 Then barwne += 1
+            Next
+        Next
+        Assert.True(barwne > 300, "barwne " & barwne)
+    End Sub
+
+    ' Set C draws its charts in frmLupa, which hands each drawn chart on to grafzestaw: the radix
+    ' and the profection of the set's year.
     <Fact>
     Public Sub ZestawC_HoroskopyLupyNaArkusz()
-        ustawZestaw(3, "C", 0, 2)
-        Dim arkusz = uruchom()
-        Assert.True(arkusz.Visible)
-        Assert.Equal(0, CInt(zestaw))
-        Assert.NotNull(arkusz.Pic1.Image) : Assert.NotNull(arkusz.Pic2.Image) : Assert.Null(arkusz.Pic3.Image)
+        ustawZestaw(3, "C", 0, 12)
+        arkuszDwochObrazow(uruchom())
+        Assert.Equal(CShort(((2025 - 1982 + 1) Mod 12)), domprof)
+        Assert.False(lupa)
+    End Sub
+
+    ' Set E in frmLupa: the radix of person 1 and the transit contact chart (kontakt's transit pass).
+    <Fact>
+    Public Sub ZestawE_KontaktTranzytowyNaArkusz()
+        ustawZestaw(5, "E", 0, 7)
+        arkuszDwochObrazow(uruchom())
+        Assert.Equal("kontaktKrotTra", horoskop)
     End Sub
 
 End Class
