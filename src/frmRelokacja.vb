@@ -17,6 +17,12 @@ Partial Public Class frmRelokacja
         cboMiasta.BackColor = wybraneMiasta
     End Sub
 
+    ' Each time it opens (OK and Wyjście only hide it), the box holds the list of Polish towns and
+    ' starts from the place of the chart, kept in mer by mnuRelokacja.
+    Private Sub frmRelokacja_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.VisibleChanged
+        If Visible Then frmMiasta.wczytajSpis(cboMiasta, "relokacja") : cboMiasta.Text = mer
+    End Sub
+
     Private Sub cboMiasta_DropDown(ByVal sender As Object, ByVal e As EventArgs) Handles cboMiasta.DropDown
         frmMiasta.wczytajSpis(cboMiasta, "relokacja")
     End Sub

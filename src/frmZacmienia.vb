@@ -48,7 +48,7 @@ Partial Public Class frmZacmienia
     ''' <summary>Fills the grid from rows 1..lpzac of zac(); the row colour gives the kind.</summary>
     Private Sub wypelnij()
         Dim ya As Integer = y, ma As Integer = m, da As Integer = d, jda As Double = jd
-        Dim lk0 As Integer, t(2) As String, czas As String
+        Dim lk0 As Integer, n As Integer, t(2) As String, czas As String
         If aw = "6" Then
             lblFazy1.Text = "ZAĆMIENIA KSIĘŻYCA"
             colCzas.HeaderText = "maximum" : colZac1.HeaderText = "półcieniowe"
@@ -73,7 +73,11 @@ Partial Public Class frmZacmienia
             Next
             ' The Sun at the hour of the maximum; the Moon stands opposite in a lunar eclipse.
             v = zac(1, i) - 0.5 + (zac(2, i) + zac(3, i) / 60) / 24 - 2451545 : ipoz = 1 : slonce()
-            Dim r As Integer = dgvTabela.Rows.Add(i.ToString, String.Format("{0:00}.{1:00}.{2}", d, m, y), czas, t(0), t(1), t(2),
+            ' A sign item of the menu (bw "1" to "12") keeps the solar eclipses with the Sun in that
+            ' sign; they move up in zac, so that zac, lpzac, the grid and frmDruk.zacma agree.
+            If aw = "7" And Val(bw) > 0 And Int((z(1) - 360 * Int(z(1) / 360)) / 30) + 1 <> Val(bw) Then Continue For
+            n += 1 : For k As Integer = 1 To 5 : zac(k, n) = zac(k, i) : Next
+            Dim r As Integer = dgvTabela.Rows.Add(n.ToString, String.Format("{0:00}.{1:00}.{2}", d, m, y), czas, t(0), t(1), t(2),
                                                    frmEfemerydy.pozycja(z(1) + If(aw = "6", 180, 0)))
             If aw = "6" Then
                 dgvTabela.Rows(r).DefaultCellStyle.BackColor = If(lk0 = 3, Color.FromArgb(225, 142, 74), If(lk0 = 2, Color.FromArgb(196, 191, 185), Color.FromArgb(152, 152, 152)))
@@ -81,6 +85,7 @@ Partial Public Class frmZacmienia
                 dgvTabela.Rows(r).DefaultCellStyle.BackColor = If(lk0 = 2, Color.Silver, If(lk0 = 1, Color.Gold, Color.FromArgb(255, 255, 128)))
             End If
         Next
+        lpzac = n
         y = ya : m = ma : d = da : jd = jda
     End Sub
 

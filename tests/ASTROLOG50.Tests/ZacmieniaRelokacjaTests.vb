@@ -1,0 +1,60 @@
+' Efemerydy > Zaćmienia > Zaćmienie Słońca w znaku, and the chart toolbar's Relokacja, as a user
+' reaches them from the menus.
+Public Class ZacmieniaRelokacjaTests
+    Public Sub New()
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("pl-PL")
+        DataFilesTests.DaneObok()
+    End Sub
+
+    ' A default form instance of the program (its My.Forms), as the program's own code reaches it.
+    Private Shared Function Formy(ByVal nazwa As String) As Form
+        Dim typ = GetType(frmAstrolog).Assembly.GetType("ASTROLOG_5._0.My.MyProject")
+        Dim wszystkie = typ.GetProperty("Forms", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).GetValue(Nothing)
+        Return wszystkie.GetType().GetProperty(nazwa).GetValue(wszystkie)
+    End Function
+
+    ' The main window after the program's start-up loading; a closed dialog's window still gets
+    ' paint messages under Mono, which the program drops as these tests do.
+    Private Shared Function glowne() As frmAstrolog
+        Roboczy.porownaj()
+        AddHandler Application.ThreadException, Sub(s, e) If Not TypeOf e.Exception Is ObjectDisposedException Then Throw e.Exception
+        Dim fa As frmAstrolog = Formy("frmAstrolog")
+        fa.Show()
+        Return fa
+    End Function
+
+    ' Leo: the total eclipses of 12.08.2026 and 2.08.2027 and the partial ones of 23.07.2036 and
+    ' 21.08.2036; the grid, zac and lpzac keep the same rows, as frmDruk.zacma and a click read them.
+    <Fact>
+    Public Sub ZacmieniaSlonca_WZnakuLwa()
+        glowne().mnuLwa.PerformClick()
+        Dim fo As frmMiastaMR = Formy("frmMiastaMR")
+        fo.cboMiasta.Text = "Warszawa"
+        fo.Data.Value = New Date(2025, 1, 1)
+        fo.cmdOK.PerformClick()
+        Application.DoEvents()
+        Dim tabela As frmZacmienia = Formy("frmZacmienia")
+        Dim wiersze = tabela.dgvTabela.Rows.Cast(Of DataGridViewRow)().ToList()
+        Assert.Equal({"12.08.2026", "02.08.2027", "23.07.2036", "21.08.2036"}, wiersze.Select(Function(r) CStr(r.Cells(1).Value)))
+        Assert.All(wiersze, Sub(r) Assert.EndsWith("Lew", CStr(r.Cells(6).Value)))
+        Assert.Equal("4", CStr(wiersze(3).Cells(0).Value))
+        Assert.Equal(4, CInt(lpzac))
+        jd = zac(1, 2) : datakal(2)
+        Assert.Equal("02.08.2027", String.Format("{0:00}.{1:00}.{2}", d, m, y))
+        tabela.Close()
+    End Sub
+
+    ' The box holds the towns and starts from the chart's place when Relokacja opens it.
+    <Fact>
+    Public Sub Relokacja_OtwieraSpisOdMiejscaHoroskopu()
+        Dim fa = glowne()
+        horoskop = "radix" : lw = "r" : aw = ""
+        y = 1982 : m = 9 : d = 27 : g = 12 : f = 12 : mt = "Wrocław"
+        fa.mnuRelokacja.PerformClick()
+        Dim fo As frmRelokacja = Formy("frmRelokacja")
+        Assert.True(fo.Visible)
+        Assert.Equal(CInt(LastMiasta), fo.cboMiasta.Items.Count)
+        Assert.Equal("Wrocław", fo.cboMiasta.Text)
+        fo.cmdExit.PerformClick()
+    End Sub
+End Class
