@@ -281,6 +281,9 @@ Partial Friend Class frmDane
         ' The order of this array must match slots 0 to 24 of the karta arrays; adding or moving a
         ' control shifts every later slot.
         Dim obiekt() As Control = {txtPamiecA, txtPamiecB, txtPamiecC, cboOsoby, cboBiezacaPamiec, fraDaneOsob, fraDaneMiast, cboMiasta, cboTown, cboTowns, fraPamiec, lblSpis, cboSpisy, cmdWykreslHoroskop, cmdNowaOsoba, cmdZapiszOsobe, cmdUsunOsobe, cmdNoweMiasto, cmdZapiszMiasto, cmdUsunMiasto, cmdWyjscie, fraMiasto, linHarmoniczne, panHarmoniczne, chkSort}
+        ' Under Mono the panel's background label (the last of its controls) is drawn over the
+        ' others: they are raised above it, where Windows puts them.
+        If Me.Visible Then Array.ForEach(New Control() {optPamiecA, optPamiecB, optPamiecC, cmdZamien12, cmdZamien23, cmdZamien31, cmdWprowadzDane}, Sub(c) c.BringToFront())
         ' When shown as the "Dane" form with a background other than dark gray, only the sky image
         ' is set and the layout pass is skipped.
         If Me.Visible And forma = "Dane" And wybraneTlo <> Color.FromArgb(64, 64, 64) Then
