@@ -6,6 +6,12 @@ Partial Public Class frmHorarna
     Private tauhor As Double
     Private horznak(20) As Byte
 
+    Public Sub New()
+        InitializeComponent()
+        ' Set before the window exists, as in frmMiastaMR.New.
+        Me.MdiParent = frmAstrolog
+    End Sub
+
     Public WithEvents optPojedyncze As System.Windows.Forms.RadioButton
     Public WithEvents lblCzas_Miejsce As System.Windows.Forms.Label
     Public WithEvents chkGMT As System.Windows.Forms.CheckBox
