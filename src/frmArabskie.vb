@@ -10,7 +10,7 @@ Partial Public Class frmArabskie
     ''' labels.
     ''' </summary>
     Private Sub frmArabskie_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Me.MdiParent = frmAstrolog
+        If Me Is My.Forms.frmArabskie Then Me.MdiParent = frmAstrolog
         forma = "Arabskie"
         skalaFormy = lupka
         If wybraneTlo = Color.FromArgb(64, 64, 64) Then

@@ -9,7 +9,7 @@ Partial Public Class frmAspektyG
     Private Shared nowaTabela As Form
 
     Private Sub frmAspektyG_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Me.MdiParent = frmAstrolog
+        If Me Is My.Forms.frmAspektyG Then Me.MdiParent = frmAstrolog
         forma = "AspektyG"
         skalaFormy = lupka
         If wybraneTlo = Color.FromArgb(64, 64, 64) Then

@@ -4,7 +4,7 @@ Partial Public Class frmAspektyK
     Private skalaFormy As Boolean
 
     Private Sub frmAspektyK_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Me.MdiParent = frmAstrolog
+        If Me Is My.Forms.frmAspektyK Then Me.MdiParent = frmAstrolog
         forma = "AspektyK"
         skalaFormy = lupka
         If wybraneTlo = Color.FromArgb(64, 64, 64) Then

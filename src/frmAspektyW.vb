@@ -15,7 +15,7 @@ Partial Public Class frmAspektyW
     End Structure
 
     Private Sub frmAspektyW_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Me.MdiParent = frmAstrolog
+        If Me Is My.Forms.frmAspektyW Then Me.MdiParent = frmAstrolog
         forma = "AspektyW"
         skalaFormy = lupka
         If wybraneTlo = Color.FromArgb(64, 64, 64) Then

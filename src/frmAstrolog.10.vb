@@ -33,8 +33,8 @@ Partial Public Class frmAstrolog
                     .ControlBox = True, .MaximizeBox = False, .Icon = New System.Drawing.Icon(Application.StartupPath + "\Astrolog.ico"),
                     .FormBorderStyle = System.Windows.Forms.FormBorderStyle.Fixed3D, .Text = kopia.ToString & "   " & Me.Text
                 }
-                ' MdiParent is set to Nothing only after Show, so every copy is a free-standing
-                ' window.
+                ' A copy's Load leaves MdiParent unset (only the default instance becomes an MDI
+                ' child), so every copy is a free-standing window.
                 fo.Show() : fo.MdiParent = Nothing
             ElseIf horoskop = "zacma" And odkryj = horoskop Then
                 kopiuj = True

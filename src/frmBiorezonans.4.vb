@@ -11,7 +11,7 @@ Partial Public Class frmBiorezonans
     End Sub
 
     Private Sub frmBiorezonans_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        MdiParent = frmAstrolog
+        If Me Is My.Forms.frmBiorezonans Then MdiParent = frmAstrolog
         forma = "Human Design"
         ' Only the 64,64,64 background choice drops the image. Every other choice keeps the image
         ' from the designer over a dark navy back colour.

@@ -7,7 +7,7 @@ Partial Public Class frmEfemerydy
     ''' horoskop "planetyTab"). mnuNastepny / mnuPoprzedni close it, step m and show it again.
     ''' </summary>
     Private Sub frmEfemerydy_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Me.MdiParent = frmAstrolog
+        If Me Is My.Forms.frmEfemerydy Then Me.MdiParent = frmAstrolog
         forma = "Efemerydy"
         skalaFormy = lupka
         If wybraneTlo = Color.FromArgb(64, 64, 64) Then

@@ -10,7 +10,7 @@ Partial Public Class frmFazy
     ''' chosen row is charted by mnuHoroskop.
     ''' </summary>
     Private Sub frmFazy_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Me.MdiParent = frmAstrolog
+        If Me Is My.Forms.frmFazy Then Me.MdiParent = frmAstrolog
         forma = "Fazy"
         skalaFormy = lupka
         If wybraneTlo = Color.FromArgb(64, 64, 64) Then

@@ -9,7 +9,7 @@ Partial Public Class frmFigury
     ''' prints the rows and labels.
     ''' </summary>
     Private Sub frmFigury_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Me.MdiParent = frmAstrolog
+        If Me Is My.Forms.frmFigury Then Me.MdiParent = frmAstrolog
         forma = "Figury"
         skalaFormy = lupka
         If wybraneTlo = Color.FromArgb(64, 64, 64) Then

@@ -4,7 +4,7 @@ Partial Public Class frmFirdaria
     Private skalaFormy As Boolean
 
     Private Sub frmFirdaria_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Me.MdiParent = frmAstrolog
+        If Me Is My.Forms.frmFirdaria Then Me.MdiParent = frmAstrolog
         forma = "Firdaria"
         skalaFormy = lupka
         If wybraneTlo = Color.FromArgb(64, 64, 64) Then

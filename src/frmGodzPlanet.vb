@@ -8,7 +8,7 @@ Partial Public Class frmGodzPlanet
     ''' hour under its ruler (horoskop "godzinaplanetarna").
     ''' </summary>
     Private Sub frmGodzPlanet_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Me.MdiParent = frmAstrolog
+        If Me Is My.Forms.frmGodzPlanet Then Me.MdiParent = frmAstrolog
         forma = "GodzPlanet"
         skalaFormy = lupka
         If wybraneTlo = Color.FromArgb(64, 64, 64) Then

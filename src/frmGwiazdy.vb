@@ -9,7 +9,7 @@ Partial Public Class frmGwiazdy
     ''' Proced.gwiazdy.
     ''' </summary>
     Private Sub frmGwiazdy_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Me.MdiParent = frmAstrolog
+        If Me Is My.Forms.frmGwiazdy Then Me.MdiParent = frmAstrolog
         forma = "Gwiazdy"
         skalaFormy = lupka
         If wybraneTlo = Color.FromArgb(64, 64, 64) Then

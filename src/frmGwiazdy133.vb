@@ -9,7 +9,7 @@ Partial Public Class frmGwiazdy133
     ''' the selection on the radix. frmDruk.gwiazdy135 prints the rows and labels.
     ''' </summary>
     Private Sub frmGwiazdy133_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Me.MdiParent = frmAstrolog
+        If Me Is My.Forms.frmGwiazdy133 Then Me.MdiParent = frmAstrolog
         forma = "Gwiazdy133"
         skalaFormy = lupka
         If wybraneTlo = Color.FromArgb(64, 64, 64) Then

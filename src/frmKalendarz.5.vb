@@ -171,7 +171,7 @@ Partial Public Class frmKalendarz
     End Sub
 
     Private Sub frmKalendarz_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Me.MdiParent = frmAstrolog
+        If Me Is My.Forms.frmKalendarz Then Me.MdiParent = frmAstrolog
         forma = "Kalendarz"
         skalaFormy = lupka
 

@@ -9,7 +9,7 @@ Partial Public Class frmLeonowe
     ''' for a year, of the Sun (cw "1").
     ''' </summary>
     Private Sub frmLeonowe_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Me.MdiParent = frmAstrolog
+        If Me Is My.Forms.frmLeonowe Then Me.MdiParent = frmAstrolog
         forma = "Leonowe"
         skalaFormy = lupka
         If wybraneTlo = Color.FromArgb(64, 64, 64) Then

@@ -4,7 +4,7 @@ Partial Public Class frmMidpunkty
     Private skalaFormy As Boolean
 
     Private Sub frmMidpunkty_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Me.MdiParent = frmAstrolog
+        If Me Is My.Forms.frmMidpunkty Then Me.MdiParent = frmAstrolog
         forma = "Midpunkty"
         skalaFormy = lupka
         If wybraneTlo = Color.FromArgb(64, 64, 64) Then

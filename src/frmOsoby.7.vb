@@ -335,7 +335,7 @@ Partial Public Class frmOsoby
 
     Private Sub frmOsoby_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        Me.MdiParent = frmAstrolog
+        If Me Is My.Forms.frmOsoby Then Me.MdiParent = frmAstrolog
         forma = "Osoby"
         horoskop = "osoby"
 

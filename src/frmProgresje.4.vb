@@ -404,7 +404,7 @@ dalej:
 
     Private Sub frmProgresje_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         'aby okno zachowywało się jak pozostałe okna MDI
-        Me.MdiParent = frmAstrolog
+        If Me Is My.Forms.frmProgresje Then Me.MdiParent = frmAstrolog
         forma = "Progresje"
         skalaFormy = lupka
         'Tło okna MDI

@@ -7,7 +7,7 @@ Partial Public Class frmSfera
     ' refreshes this form; each step of ZrobKrok does the same.
 
     Private Sub frmSfera_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Me.MdiParent = frmAstrolog
+        If Me Is My.Forms.frmSfera Then Me.MdiParent = frmAstrolog
         forma = "Sfera"
         skalaFormy = lupka
         ' The size that frmAstrolog.znajdzSkale gives this form (placed at the top left, Manual).

@@ -8,7 +8,7 @@ Partial Public Class frmSferyczne
     ''' calls sferaTab for each step.
     ''' </summary>
     Private Sub frmSferyczne_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Me.MdiParent = frmAstrolog
+        If Me Is My.Forms.frmSferyczne Then Me.MdiParent = frmAstrolog
         forma = "Sferyczne"
         skalaFormy = lupka
         If wybraneTlo = Color.FromArgb(64, 64, 64) Then

@@ -14,7 +14,7 @@ Partial Public Class frmSzukacz
     ''' fade-in (frmAstrolog.Timer1); frmDruk.wieleplanet prints the rows and labels.
     ''' </summary>
     Private Sub frmSzukacz_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Me.MdiParent = frmAstrolog
+        If Me Is My.Forms.frmSzukacz Then Me.MdiParent = frmAstrolog
         forma = "Szukacz"
         skalaFormy = lupka
         If wybraneTlo = Color.FromArgb(64, 64, 64) Then

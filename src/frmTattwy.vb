@@ -8,7 +8,7 @@ Partial Public Class frmTattwy
     ''' closes the form and shows it again for the next day.
     ''' </summary>
     Private Sub frmTattwy_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Me.MdiParent = frmAstrolog
+        If Me Is My.Forms.frmTattwy Then Me.MdiParent = frmAstrolog
         forma = "Tattwy"
         skalaFormy = lupka
         If wybraneTlo = Color.FromArgb(64, 64, 64) Then

@@ -10,7 +10,7 @@ Partial Public Class frmZacmienia
     ''' those rows and frmDruk.zacma prints the grid.
     ''' </summary>
     Private Sub frmZacmienia_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Me.MdiParent = frmAstrolog
+        If Me Is My.Forms.frmZacmienia Then Me.MdiParent = frmAstrolog
         forma = "Zaćmienia"
         skalaFormy = lupka
         If wybraneTlo = Color.FromArgb(64, 64, 64) Then
