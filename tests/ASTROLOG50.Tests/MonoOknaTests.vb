@@ -1,0 +1,54 @@
+Imports System.Globalization
+Imports System.Threading
+
+' Windows under Mono: the horary form's Load runs once, a screen copy is a free window.
+Public Class MonoOknaTests
+    ' Answers each message box with its button and counts the boxes shown.
+    Private Shared ReadOnly komunikaty As New HashSet(Of Form)
+    Private WithEvents odpowiedz As New System.Windows.Forms.Timer With {.Interval = 100, .Enabled = True}
+    Private Sub odpowiedz_Tick(sender As Object, e As EventArgs) Handles odpowiedz.Tick
+        For Each okno As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If okno.GetType().Name.Contains("MessageBox") Then komunikaty.Add(okno) : okno.Controls.OfType(Of Button).First().PerformClick()
+        Next
+    End Sub
+    Public Sub New()
+        Thread.CurrentThread.CurrentCulture = New CultureInfo("pl-PL")
+        AddHandler Application.ThreadException, Sub(s, e) If Not TypeOf e.Exception Is ObjectDisposedException Then Throw e.Exception
+        If Not sprawdz Then DataFilesTests.DaneObok() : Roboczy.porownaj() : sprawdz = True
+        My.Forms.frmAstrolog.Show() : My.Forms.frmAstrolog.Timer1.Stop()
+        skalaX = 1 : skalaY = 1 : skalaF = 1
+    End Sub
+
+    Private Shared Sub Czekaj()
+        For i As Integer = 1 To 20
+            Application.DoEvents() : Thread.Sleep(20)
+        Next
+        My.Forms.frmAstrolog.Timer1.Stop()
+    End Sub
+
+    ' Horoskop > Horarny with a rulership other than the traditional one: the suggestion shows once.
+    <Fact>
+    Public Sub HorarnySuggestsTheTraditionalRulershipOnce()
+        iDruk(9) = 1 : komunikaty.Clear()
+        My.Forms.frmAstrolog.mnuHorarny.PerformClick() : Czekaj()
+        Assert.True(My.Forms.frmHorarna.IsMdiChild)
+        Assert.Equal(1, komunikaty.Count)
+        My.Forms.frmHorarna.Hide()
+    End Sub
+
+    ' Kopia of the Moon phases table: the copy is a free window beside the table, an MDI child.
+    <Fact>
+    Public Sub KopiaIsAFreeWindow()
+        lpzac = 0 : kopiuj = True : iDruk(36) = 0
+        Dim tabela As frmFazy = My.Forms.frmFazy
+        tabela.Show() : Czekaj()
+        Assert.True(tabela.IsMdiChild)
+        horoskop = "fazy" : odkryj = "fazy"
+        My.Forms.frmAstrolog.mnuKopia.PerformClick() : Czekaj()
+        Dim kopia1 As frmFazy = Application.OpenForms.OfType(Of frmFazy)().Single(Function(f) f IsNot tabela)
+        Assert.False(kopia1.IsMdiChild)
+        Assert.True(kopia1.Visible)
+        Assert.StartsWith(kopia.ToString & "   ", kopia1.Text)
+        kopia1.Hide() : tabela.Hide()
+    End Sub
+End Class
