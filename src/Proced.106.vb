@@ -168,7 +168,7 @@ Partial Module Proced
         If okresowe = "t" Or lw = "@" Then graf("", graph) : Exit Sub
         If Right(horoskop, 9) = "mundoskop" Then mundoskop(graph) : Exit Sub
         If horoskop = "wedyjska" Then wedyjska(graph) : Exit Sub
-        If lw = "v" Then astrokar(graph) : Exit Sub
+        If lw = "v" Then jestastro = True : wczytajMape(1, graph) : astrokar(graph) : Exit Sub
         ' The yearly Agnihotra and rising/setting tables and the monthly tattwa table write their
         ' own heads.
         If lw = "f" And (aw = "9" Or aw = "15") Then agnihotra(graph) : Exit Sub

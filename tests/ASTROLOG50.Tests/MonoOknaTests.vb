@@ -1,7 +1,8 @@
 Imports System.Globalization
 Imports System.Threading
 
-' Windows under Mono: the horary form's Load runs once, a screen copy is a free window.
+' Windows under Mono: the horary form's Load runs once, a screen copy is a free window, the
+' world map lies where the pointer reads it.
 Public Class MonoOknaTests
     ' Answers each message box with its button and counts the boxes shown.
     Private Shared ReadOnly komunikaty As New HashSet(Of Form)
@@ -50,5 +51,23 @@ Public Class MonoOknaTests
         Assert.True(kopia1.Visible)
         Assert.StartsWith(kopia.ToString & "   ", kopia1.Text)
         kopia1.Hide() : tabela.Hide()
+    End Sub
+
+    ' Astrokartografia, Świat: the map is drawn at its offset (67, 60), where astroMove
+    ' reads the pointer (x1 = 321 for 0°), so the meridian of 0° lies at 67 + 7 + 321 (Testowa Anna).
+    <Fact>
+    Public Sub WorldMapLiesWherePointerReadsIt()
+        y = 1982 : m = 9 : d = 27 : g = 12 : f = 12 : skd = 0 : sc = "1" : lm = 17 + 2 / 60 : bm = 51 + 7 / 60
+        lw = "v" : horoskop = "astrokar" : astromapa = "Świat" : unic = 1 : sd = "Placidus" : tlo = 1 : orient = False : drukuj = False
+        czasgw() : domy("") : pozycje("")
+        Using bmp As New Bitmap(1000, 600), gr As Graphics = Graphics.FromImage(bmp)
+            gr.Clear(Color.White)
+            glowka2(gr)
+            Dim ciemne As Integer = 0
+            For wiersz As Integer = 100 To 440
+                If bmp.GetPixel(67 + 7 + 321, wiersz).GetBrightness() < 0.5 Then ciemne += 1
+            Next
+            Assert.True(ciemne > 100, ciemne.ToString)
+        End Using
     End Sub
 End Class
