@@ -162,7 +162,7 @@ Partial Module Proced
     ''' here; views without a wheel are dispatched to their drawing routines.
     ''' </summary>
     Public Sub glowka2(ByVal graph As Graphics)
-        If horoskop = "zegar" Or horoskop = "tranzegar" Then
+        If horoskop = "zegar" Or horoskop = "tranzegar" Or horoskop = "wektor" Then
             czasgw() : domy("") : pozycje("")
         End If
         If okresowe = "t" Or lw = "@" Then graf("", graph) : Exit Sub
@@ -180,7 +180,9 @@ Partial Module Proced
         strefka(20, graph)
         hlocate(1, 34 - 43 * CShort(orient And Not drukuj))
         wstawLogo(graph)
-        If horoskop = "zegar" Or horoskop = "tranzegar" Then zegar(graph)
+        If horoskop = "zegar" Or horoskop = "tranzegar" Or horoskop = "kontaktzegar" Then zegar(graph)
+        ' The moment vector: the chart of the moment (computed above) is joined with radix A.
+        If horoskop = "wektor" Then lw = "k" : kontakt(graph)
     End Sub
 
     ''' <summary>

@@ -191,6 +191,14 @@ ObslugaBledu:
     Private Sub mnuZegarTranzytowy_Click(sender As Object, e As EventArgs) Handles mnuZegarTranzytowy.Click
         horoskop = "tranzegar" : ctr = 3 : blokspis = True : Me.Hide() : frmMenuHide() : frmDane.Show() : wpiszPodtytuł() : MyBase.Show()
     End Sub
+    Private Sub mnuMundoskopTranzytowy_Click(sender As Object, e As EventArgs) Handles mnuMundoskopTranzytowy.Click
+        If formFrm1 Then
+            frm1.Hide()
+            Me.Hide()
+            wczytajMenu(0)
+        End If
+        horoskop = "tmundoskop" : ctr = 3 : blokspis = True : Me.Hide() : frmMenuHide() : frmDane.Show() : wpiszPodtytuł() : MyBase.Show()
+    End Sub
     Private Sub mnuZegAsp_Click(sender As Object, e As EventArgs) Handles mnuZegAsp.Click
         ' This is a comparison, not an assignment. zegasp is True when the menu currently offers
         ' to show aspects.

@@ -452,6 +452,28 @@ Partial Public Class frmAstrolog
         wpiszPodtytuł()
         Me.Show()
     End Sub
+    Private Sub mnuWektorChwili_Click(sender As Object, e As EventArgs) Handles mnuWektorChwili.Click
+        horoskop = "wektor"
+        ctr = 5
+        lw = "t"
+        blokspis = False
+        Me.Hide()
+        frmMenuHide()
+        frmDane.Show()
+        wpiszPodtytuł()
+        Me.Show()
+    End Sub
+    Private Sub mnuKontZegar_Click(sender As Object, e As EventArgs) Handles mnuKontZegar.Click
+        horoskop = "kontaktzegar"
+        ctr = 5
+        lw = "k"
+        blokspis = True
+        Me.Hide()
+        frmMenuHide()
+        frmDane.Show()
+        wpiszPodtytuł()
+        Me.Show()
+    End Sub
     Private Sub mnuRelacyjny_Click(sender As Object, e As EventArgs) Handles mnuRelacyjny.Click
         horoskop = "relacja"
         ctr = 4

@@ -165,6 +165,10 @@ Partial Friend Class frmDane
 			frmMidpunkty.Show()
 		ElseIf horoskop = "biorezonans" Then
 			frmBiorezonans.Show()
+		ElseIf horoskop = "wektor" Or horoskop = "kontaktzegar" Then
+			' The moment (or the clock's start) and its place are asked for next.
+			If horoskop = "wektor" Then nieradix = "Wektor chwili"
+			frmMiastaDMR.Show()
 		ElseIf ctr = 3 Then
 			frmMiastaDMR.Show()
 		Else
