@@ -162,8 +162,10 @@ Partial Module Proced
     ''' here; views without a wheel are dispatched to their drawing routines.
     ''' </summary>
     Public Sub glowka2(ByVal graph As Graphics)
-        If horoskop = "zegar" Or horoskop = "tranzegar" Or horoskop = "wektor" Then
-            czasgw() : domy("") : pozycje("")
+        ' The transit chart is recomputed too: its moment may have been stepped (ZrobKrok). The
+        ' head prints the moment from databiez.
+        If horoskop = "zegar" Or horoskop = "tranzegar" Or horoskop = "wektor" Or horoskop = "tranzyty" Then
+            datybiez() : czasgw() : domy("") : pozycje("")
         End If
         If okresowe = "t" Or lw = "@" Then graf("", graph) : Exit Sub
         If Right(horoskop, 9) = "mundoskop" Then mundoskop(graph) : Exit Sub
@@ -178,11 +180,17 @@ Partial Module Proced
         podglowka(graph)
         hprint("", graph)
         strefka(20, graph)
+        ' The transit chart names its radix under the moment, as the transit mundoscope does; osobaA
+        ' leaves in ow the row where the transit houses and the planets' columns start.
+        If horoskop = "tranzyty" Then hprint("", graph) : hprint("      &", graph) : hprint("", graph) : osobaA(graph)
         hlocate(1, 34 - 43 * CShort(orient And Not drukuj))
         wstawLogo(graph)
+        If horoskop = "tranzyty" Then hlocate(ow, 1) : drukujDomy(1, graph)
         If horoskop = "zegar" Or horoskop = "tranzegar" Or horoskop = "kontaktzegar" Then zegar(graph)
-        ' The moment vector: the chart of the moment (computed above) is joined with radix A.
-        If horoskop = "wektor" Then lw = "k" : kontakt(graph)
+        ' The moment vector: the chart of the moment (computed above) is joined with radix A; the
+        ' contact charts join A and B (and C) the same way (the contact clock does it in zegar).
+        If horoskop = "wektor" Then lw = "k"
+        If horoskop = "wektor" Or Left(horoskop, 7) = "kontakt" And horoskop <> "kontaktzegar" Then kontakt(graph)
     End Sub
 
     ''' <summary>
@@ -248,6 +256,8 @@ Partial Module Proced
             hprint(Mid(zzod, da(j), 1), graph)
             kredka(16) : hlocate(wiersz + 2, 1)
         Next j
+        ' drukujPlanety starts the planets' column from ow, below the cusps.
+        ow = wiersz
     End Sub
 
     ''' <summary>

@@ -130,6 +130,8 @@ Partial Public Class frmAstrolog
         juld = False
         blokspis = True
         typ = 1
+        ' The clock starts at the present moment, in the town kept in zegar.txt.
+        zegczas()
         ' gFlag is set to 1 here, and in this class only mnuMenuHarm_Click resets it to 0.
         gFlag = 1
         Me.Hide()
