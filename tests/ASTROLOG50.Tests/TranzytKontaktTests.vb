@@ -1,0 +1,126 @@
+Imports System.Globalization
+Imports System.Threading
+
+' Tranzyty > Horoskop tranzytowy, Horoskop > Kontaktowy > Po krótszym łuku and the plain Zegar,
+' clicked from a fresh start and driven through their forms to the chart drawn in frm1. Each job
+' has its class, so that each starts from the program's start.
+Public MustInherit Class TranzytKontaktBaza
+    Public Sub New()
+        Thread.CurrentThread.CurrentCulture = New CultureInfo("pl-PL")
+        DataFilesTests.DaneObok()
+    End Sub
+
+    Protected Shared Function Forma(ByVal nazwa As String) As Form
+        Dim mp As Type = GetType(frmAstrolog).Assembly.GetType("ASTROLOG_5._0.My.MyProject")
+        Dim formy As Object = mp.GetProperty("Forms", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).GetValue(Nothing)
+        Return CType(formy.GetType().GetProperty(nazwa).GetValue(formy), Form)
+    End Function
+
+    Protected Shared Function Roznica(ByVal a As Double, ByVal b As Double) As Double
+        Dim r As Double = Math.Abs(a - b) Mod 360
+        Return Math.Min(r, 360 - r)
+    End Function
+
+    ' The main window after its start, then the menu item clicked.
+    Protected Shared Function Start(ByVal pozycja As Func(Of frmAstrolog, ToolStripMenuItem)) As frmAstrolog
+        Dim glowne = CType(Forma("frmAstrolog"), frmAstrolog)
+        glowne.Show()
+        Dim zegar = Stopwatch.StartNew()
+        While Not Deklar.sprawdz And zegar.ElapsedMilliseconds < 30000
+            Application.DoEvents() : Thread.Sleep(10)
+        End While
+        pozycja(glowne).PerformClick() : Application.DoEvents()
+        Return glowne
+    End Function
+
+    Protected Shared Function Narysowany() As frm1
+        Dim f = CType(Forma("frm1"), frm1)
+        Assert.True(f.Visible)
+        f.Refresh() : Application.DoEvents()
+        Return f
+    End Function
+End Class
+
+Public Class HoroskopTranzytowyTests
+    Inherits TranzytKontaktBaza
+
+    ' Testowa Anna typed into the data form, Wykreśl, then 15.12.2025 12:00 CET in Warszawa: radix A
+    ' in the inner ring (s2), the planets of that moment in the outer one (s1).
+    <Fact>
+    Public Sub HoroskopTranzytowyRysujeRadixITranzyty()
+        Start(Function(f) f.mnuHoroskopTranzytowy)
+        Dim dane = CType(Forma("frmDane"), frmDane)
+        dane.txtImie.Text = "Anna" : dane.txtNazwisko.Text = "Testowa"
+        dane.Data.Value = New DateTime(1982, 9, 27) : dane.Czas.Value = New DateTime(1982, 9, 27, 12, 12, 0)
+        dane.txtMiasto.Text = "Wrocław" : dane.txtPanstwo.Text = "Polska"
+        dane.txtDlugStopien.Value = 17 : dane.txtDlugMinuty.Value = 2 : dane.txtWE.Text = "E"
+        dane.txtSzerStopien.Value = 51 : dane.txtSzerMinuty.Value = 7 : dane.txtNS.Text = "N"
+        dane.txtStrefa.Text = "1" : dane.cboDomy.Text = "Placidus"
+        lm = 17 + 2 / 60 : bm = 51 + 7 / 60
+        dane.cmdWykreslHoroskop.PerformClick() : Application.DoEvents()
+        Dim dmr = CType(Forma("frmMiastaDMR"), frmMiastaDMR)
+        Assert.True(dmr.Visible)
+        dmr.txtMiasto.Text = "Warszawa" : dmr.txtDlugStopien.Value = 21 : dmr.txtDlugMinuty.Value = 1
+        dmr.txtSzerStopien.Value = 52 : dmr.txtSzerMinuty.Value = 13 : dmr.txtStrefa.Text = "1"
+        dmr.Data.Value = New DateTime(2025, 12, 15) : dmr.Czas.Value = New DateTime(2025, 12, 15, 12, 0, 0)
+        dmr.cmdOK.PerformClick()
+        Dim wykres = Narysowany()
+        Assert.Equal(2, CInt(typ))
+        Assert.Equal("Tranzyty", nieradix)
+        Assert.Equal(1982, CInt(yyA))
+        Assert.Equal(sA(1), s2(1))
+        Assert.True(Roznica(s1(1), 263.7) < 1, "Słońce tranzytowe " & s1(1))
+        wykres.Hide()
+    End Sub
+
+End Class
+
+Public Class KontaktPunktyTests
+    Inherits TranzytKontaktBaza
+
+    ' Demowska Barbara as A and Próbny Adam as B through the memory panel, Wykreśl, Kraków as the
+    ' place: every point drawn is the middle of the shorter arc between A's and B's (kontakt).
+    <Fact>
+    Public Sub KontaktowyRysujePunktyKontaktu()
+        Start(Function(f) f.mnuPoKrotszymLuku)
+        Dim dane = CType(Forma("frmDane"), frmDane)
+        For Each osoba As String() In {({"A", "Demowska"}), ({"B", "Próbny"})}
+            If osoba(0) = "B" Then dane.optPamiecB.Checked = True
+            GetType(ComboBox).GetMethod("OnDropDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(dane.cboOsoby, {EventArgs.Empty})
+            dane.cboOsoby.SelectedIndex = dane.cboOsoby.Items.Cast(Of Object).ToList().FindIndex(Function(o) o.ToString().StartsWith(osoba(1)))
+            dane.cboOsoby.DroppedDown = False : Application.DoEvents()
+            dane.cmdWprowadzDane.PerformClick() : Application.DoEvents()
+        Next
+        dane.cmdWykreslHoroskop.PerformClick() : Application.DoEvents()
+        Dim miasta = CType(Forma("frmMiasta"), frmMiasta)
+        Assert.True(miasta.Visible)
+        miasta.cboMiasta.Text = "Kraków" : miasta.cmdOK.PerformClick() : Application.DoEvents()
+        Dim wykres = Narysowany()
+        Assert.Equal("k", lw)
+        Assert.Equal("Kraków", mt)
+        For k As Integer = 1 To 5
+            Dim srodek As Double = (sA(k) + sB(k)) / 2
+            If Math.Abs(sA(k) - sB(k)) > 180 Then srodek += 180
+            Assert.True(Roznica(s1(k), srodek) < 0.01, "punkt " & k & ": " & s1(k) & " zamiast " & srodek)
+        Next
+        wykres.Hide()
+    End Sub
+
+End Class
+
+Public Class ZegarMiejsceTests
+    Inherits TranzytKontaktBaza
+
+    ' Zegar: the chart of the present moment (year 2025) in the town kept in zegar.txt.
+    <Fact>
+    Public Sub ZegarCzytaMiejsceIChwile()
+        Start(Function(f) f.mnuZegary)
+        Dim wykres = Narysowany()
+        Assert.Equal("Warszawa", mt)
+        Assert.Equal(2025, CInt(y))
+        Assert.Equal(Now.Month, CInt(m))
+        Assert.True(Math.Abs(lm - (21 + 1 / 60)) < 0.000001, "długość " & lm)
+        Assert.StartsWith(Format(Now.Day, "00") & "." & Format(Now.Month, "00") & ".2025", databiez)
+        wykres.Hide()
+    End Sub
+End Class
