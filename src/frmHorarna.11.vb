@@ -128,6 +128,8 @@ Partial Public Class frmHorarna
         osoba3 = mt
         typ = 1
         zmiana = "n"
+        ' The chart of the moment asked: houses and positions, as the data forms compute them.
+        czasgw() : domy("") : pozycje("")
         ' The order matters. Both forms are hidden, wloz is set before the chart form is shown,
         ' the title is written, and then the main form reappears.
         Hide()

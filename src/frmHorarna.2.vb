@@ -3,7 +3,7 @@ Imports System.Drawing.Printing
 Partial Public Class frmHorarna
     Inherits System.Windows.Forms.Form
 
-    Dim hortra(,) As Integer
+    Dim hortra(12, 12) As Integer
 
 
     Private Sub BadajTranslacje()

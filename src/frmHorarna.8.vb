@@ -7,8 +7,8 @@ Partial Public Class frmHorarna
     Inherits System.Windows.Forms.Form
 
     Dim okinfo As Byte
-    Dim horłuk1(,) As Double
-    Dim horłuk2(,) As Double
+    Dim horłuk1(12, 12) As Double
+    Dim horłuk2(12, 12) As Double
     Dim tetkamiast As String
     ''' <summary>
     ''' sctab holds the zone last applied to Czas. przelicz(1) and sprawdzZmianeStrefy read it.

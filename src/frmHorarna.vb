@@ -30,24 +30,24 @@ Partial Public Class frmHorarna
     Public WithEvents lblKomunikat As System.Windows.Forms.Label
     Public WithEvents cboPanstwo As System.Windows.Forms.ComboBox
 
-    Dim de() As Integer                                             'TABLICA DECAN
-    Dim frupro(,) As Integer                                        'frustracja i prohibicja
-    Dim ho() As Integer                                             'TABLICA HYPSOM
-    Dim horfru(,) As Integer                                        'frustracja
-    Dim horkol(,) As Integer                                        'KOLEKCJA TRANZYTU
-    Dim horpro(,) As Integer                                        'prohibicja
-    Dim porb() As Single
+    Dim de(18) As Integer                                           'TABLICA DECAN
+    Dim frupro(12, 12) As Integer                                   'frustracja i prohibicja
+    Dim ho(18) As Integer                                           'TABLICA HYPSOM
+    Dim horfru(12, 12) As Integer                                   'frustracja
+    Dim horkol(12, 12) As Integer                                   'KOLEKCJA TRANZYTU
+    Dim horpro(12, 12) As Integer                                   'prohibicja
+    Dim porb(12) As Single
 
-    Dim horczas() As Double                                         'ASC + OBIEGI
-    Dim horczas1(,) As Double                                       'APL W DZIEŃ I NOC 'MACIERZ APLIKACJI KOLEKCJI
+    Dim horczas(12) As Double                                       'ASC + OBIEGI
+    Dim horczas1(12, 12) As Double                                  'APL W DZIEŃ I NOC 'MACIERZ APLIKACJI KOLEKCJI
                                                                     'MACIERZ APLIKACJI PROHIBICJI I FRUSTRACJI
-    Dim horczas2(,) As Double                                       'S/A
-    Dim horref(,) As Double                                         'MACIERZ KONCENTRACJI
-    Dim grhor(,) As Double
-    Dim horkier(,) As String                                        'strzalki
+    Dim horczas2(12, 12) As Double                                  'S/A
+    Dim horref(12, 12) As Double                                    'MACIERZ KONCENTRACJI
+    Dim grhor(12, 12) As Double
+    Dim horkier(12, 12) As String                                   'strzalki
     Dim zywd As String
     Dim zywn As String
-    Dim kahor() As Byte
+    Dim kahor(18) As Byte
 
     Private Sub BadajAplikacyjność()                                'UWZGLĘDNIENIE BUG: WYSTĘP JEDNEGO ZNAKU
         lw = "r"                                                    'W CZĘŚCI JEST PEŁNÓWKĄ W KOLEJNEJ CZĘŚCI TYLKO APLIKACJĄ SEPARACJĄ

@@ -1,0 +1,57 @@
+Imports System.Globalization
+Imports System.Threading
+
+' Horoskop > Horarny: the horary form (frmHorarna) draws the horary chart on frm1, in 2025.
+Public Class HorarnaTests
+    Implements IDisposable
+
+    ' Answers each message box with its button and keeps its title.
+    Private Shared ReadOnly komunikaty As New List(Of String)
+    Private WithEvents odpowiedz As New System.Windows.Forms.Timer With {.Interval = 100, .Enabled = True}
+    Private Sub odpowiedz_Tick(sender As Object, e As EventArgs) Handles odpowiedz.Tick
+        For Each okno As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If okno.GetType().Name.Contains("MessageBox") Then komunikaty.Add(okno.Text) : okno.Controls.OfType(Of Button).First().PerformClick()
+        Next
+    End Sub
+
+    Public Sub New()
+        Thread.CurrentThread.CurrentCulture = New CultureInfo("pl-PL")
+        AddHandler Application.ThreadException, Sub(s, e) If Not TypeOf e.Exception Is ObjectDisposedException Then Throw e.Exception
+        DataFilesTests.DaneObok() : Roboczy.porownaj() : sprawdz = True
+        My.Forms.frmAstrolog.Show() : My.Forms.frmAstrolog.Timer1.Stop()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each okno As Form In Application.OpenForms.Cast(Of Form)().Where(Function(o) Not TypeOf o Is frmAstrolog).ToList()
+            okno.Hide()
+        Next
+        forma = Nothing : odkryj = Nothing
+    End Sub
+
+    Private Shared Sub Czekaj()
+        For i As Integer = 1 To 20
+            Application.DoEvents() : Thread.Sleep(20)
+        Next
+        My.Forms.frmAstrolog.Timer1.Stop()
+    End Sub
+
+    ' A question asked on 15.06.2025 14:00 in Wrocław, picked from the town list: Wykreśl Horoskop
+    ' computes and draws the chart on frm1.
+    <Fact>
+    Public Sub WykreslDrawsHoraryChart()
+        iDruk(9) = 0 : komunikaty.Clear()
+        My.Forms.frmAstrolog.mnuHorarny.PerformClick() : Czekaj()
+        Dim hor As frmHorarna = My.Forms.frmHorarna
+        hor.txtPytanie.Text = "Czy dostanę tę pracę?"
+        hor.Data.Value = New Date(2025, 6, 15) : hor.Czas.Value = New Date(2025, 6, 15, 14, 0, 0)
+        hor.cboMiasta.Focus()
+        hor.cboMiasta.DroppedDown = True : Czekaj() : hor.cboMiasta.DroppedDown = False
+        Dim wroclaw As Integer = hor.cboMiasta.Items.Cast(Of Object).ToList().FindIndex(Function(o) o.ToString.StartsWith("Wrocław"))
+        hor.cboMiasta.Text = hor.cboMiasta.Items(wroclaw).ToString : Czekaj()
+        hor.cmdWykreslHoroskop.PerformClick() : Czekaj()
+        ' No error box (Błąd nr 91 from frm1's Paint), and the Sun of 15.06.2025 stands at 24° Gemini.
+        Assert.Empty(komunikaty)
+        Assert.True(My.Forms.frm1.Visible)
+        Assert.InRange(s(1), 84.0, 85.0)
+    End Sub
+End Class
