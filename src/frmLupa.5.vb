@@ -175,6 +175,9 @@ Partial Public Class frmLupa
 
     Private Sub frmLupa_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         lupa = True
+        ' The background of the theme, also for a first showing that Mono does not activate (a set's
+        ' charts, whose copies were black).
+        wczytajtloLupki()
         frmAstrolog.Opacity = 0.85
         frmAstrolog.menuForm.Enabled = False
         ' Right(..., 9) matches any chart name ending in "mundoskop".

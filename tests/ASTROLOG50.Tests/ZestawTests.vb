@@ -114,6 +114,17 @@ Public Class ZestawTests
     Public Sub ZestawC_HoroskopyLupyNaArkusz()
         ustawZestaw(3, "C", 0, 12)
         arkuszDwochObrazow(uruchom())
+        ' The copies show the charts on the magnifier's light background, not a black window.
+        For Each kopia1 As Bitmap In {bitmapa1, bitmapa2}
+            Dim czarne As Integer = 0, wszystkie As Integer = 0
+            For px As Integer = 0 To kopia1.Width - 1 Step 4
+                For py As Integer = 0 To kopia1.Height - 1 Step 4
+                    wszystkie += 1
+                    If kopia1.GetPixel(px, py).GetBrightness() < 0.1 Then czarne += 1
+                Next
+            Next
+            Assert.True(czarne < wszystkie \ 2, "czarne " & czarne & " / " & wszystkie)
+        Next
         Assert.Equal(CShort(((2025 - 1982 + 1) Mod 12)), domprof)
         Assert.False(lupa)
     End Sub
