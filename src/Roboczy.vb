@@ -52,9 +52,10 @@ Module Roboczy
         For i = 1 To 18
             pasa = pasa & "20" : pasb = pasb & "0.25"
         Next i
-        ' sef: the Sun's mean daily motion over each point's (its period in years), for the search
-        ' steps of konplan; Mercury and Venus move on average with the Sun, Asc and MC once a day.
-        Dim okresy() As Double = {0, 1, 0.0748, 1, 1, 1.8809, 4.6, 11.862, 29.457, 84.01, 164.79, 247.94, 559, 0.00273, 0.00273, 18.6, 8.85, 50.4, 18.6}
+        ' sef: the Sun's mean daily motion over each point's (its sidereal period in years), for the
+        ' search steps of konplan, whose pair rate sef(l)*sef(k)/|sef(l)-sef(k)| is the synodic period
+        ' (Mercury 0.2408 with the Sun gives its 116 days); Asc and MC go round once a day.
+        Dim okresy() As Double = {0, 1, 0.0748, 0.2408, 0.6152, 1.8809, 4.6, 11.862, 29.457, 84.01, 164.79, 247.94, 559, 0.00273, 0.00273, 18.6, 8.85, 50.4, 18.6}
         For i = 1 To 18
             sef(i) = okresy(i)
         Next i

@@ -54,4 +54,15 @@ Public Class HorarnaTests
         Assert.True(My.Forms.frm1.Visible)
         Assert.InRange(s(1), 84.0, 85.0)
     End Sub
+
+    ' Aspekty on frm1 after the chart: the aspect table searches the applying dates of each
+    ' pair (Sun-Mercury too, whose step rate is their synodic period) and draws with no error box.
+    <Fact>
+    Public Sub AspektyDrawsHoraryAspectTable()
+        WykreslDrawsHoraryChart()
+        My.Forms.frmAstrolog.mnuAspekty.PerformClick() : Czekaj()
+        Assert.Empty(komunikaty)
+        Assert.Equal("aspektyHor", odkryj)
+        Assert.Equal(0, konty)
+    End Sub
 End Class
