@@ -1,36 +1,13 @@
-Imports System.Globalization
-Imports System.Threading
-
 ' The three chart items that had no handler: Horoskop > Kontaktowy > Wektor chwili and Zegar
 ' kontaktowy, Tranzyty > Mundoskop tranzytowy, clicked from a fresh start and driven through the
 ' data form frmDane (Próbny Adam) and the date form frmMiastaDMR (Warszawa, 2025) to the chart in frm1.
 Public Class KontaktoweMenuTests
-    Public Sub New()
-        Thread.CurrentThread.CurrentCulture = New CultureInfo("pl-PL")
-        DataFilesTests.DaneObok()
-    End Sub
-
-    Private Shared Function Forma(ByVal nazwa As String) As Form
-        Dim mp As Type = GetType(frmAstrolog).Assembly.GetType("ASTROLOG_5._0.My.MyProject")
-        Dim formy As Object = mp.GetProperty("Forms", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).GetValue(Nothing)
-        Return CType(formy.GetType().GetProperty(nazwa).GetValue(formy), Form)
-    End Function
-
-    Private Shared Function Roznica(ByVal a As Double, ByVal b As Double) As Double
-        Dim r As Double = Math.Abs(a - b) Mod 360
-        Return Math.Min(r, 360 - r)
-    End Function
+    Inherits TranzytKontaktBaza
 
     ' The main window after its start (Timer1 ends the fade-in with Roboczy.porownaj), the menu item
     ' clicked, then Próbny Adam typed into the data form it opens and Wykreśl.
     Private Shared Function Wybierz(ByVal pozycja As Func(Of frmAstrolog, ToolStripMenuItem)) As frmAstrolog
-        Dim glowne = CType(Forma("frmAstrolog"), frmAstrolog)
-        glowne.Show()
-        Dim zegar = Stopwatch.StartNew()
-        While Not Deklar.sprawdz And zegar.ElapsedMilliseconds < 30000
-            Application.DoEvents() : Thread.Sleep(10)
-        End While
-        pozycja(glowne).PerformClick() : Application.DoEvents()
+        Dim glowne = Start(pozycja)
         Dim dane = CType(Forma("frmDane"), frmDane)
         Assert.True(dane.Visible)
         dane.txtImie.Text = "Adam" : dane.txtNazwisko.Text = "Próbny"
