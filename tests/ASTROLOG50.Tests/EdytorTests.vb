@@ -4,7 +4,7 @@ Imports System.IO
 Public Class EdytorTests
     <Fact>
     Public Sub OpensFindsReplacesUndoesAndSaves()
-        Dim plik As String = Path.Combine(Path.GetTempPath(), "edytor-test.txt")
+        Dim plik As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "edytor-test.txt")
         File.WriteAllText(plik, "Słońce w Wadze, Księżyc w Wadze." & vbCrLf & "Koniec." & vbCrLf)
         Dim f As New frmEdytor()
         f.Show()

@@ -33,7 +33,6 @@ Public Class LupaTests
         Assert.True(Deklar.lupa)
         Using obraz As New Bitmap(lupa.ClientSize.Width, lupa.ClientSize.Height)
             lupa.DrawToBitmap(obraz, New Rectangle(0, 0, obraz.Width, obraz.Height))
-            obraz.Save("/tmp/scratch/t5/lupa.png", Imaging.ImageFormat.Png)
             Assert.True(jasneInne(obraz, lupa.BackColor) > 2000, "ekran " & jasneInne(obraz, lupa.BackColor))
         End Using
         Dim podglad As New Printing.PreviewPrintController
@@ -42,7 +41,6 @@ Public Class LupaTests
         Dim strony = podglad.GetPreviewPageInfo()
         Assert.Single(strony)
         Dim strona As Bitmap = CType(strony(0).Image, Bitmap)
-        strona.Save("/tmp/scratch/t5/lupa_druk.png", Imaging.ImageFormat.Png)
         Assert.True(jasneInne(strona, Color.White) > 2000, "druk " & jasneInne(strona, Color.White))
         lupa.Close()
     End Sub

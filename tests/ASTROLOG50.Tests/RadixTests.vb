@@ -204,7 +204,6 @@ Public Class RadixTests
         Using obraz As New Bitmap(1200, 900), graph As Graphics = Graphics.FromImage(obraz)
             graph.Clear(Color.White)
             glowka3(graph)
-            obraz.Save(IO.Path.Combine(IO.Path.GetTempPath(), "tabela3.png"))
             Assert.Equal(1, l)
             Assert.True(h1 >= 10 And h2 >= 10, h1 & " " & h2)
             Assert.True(Math.Abs(Roznica(s3(1), s1(1)) - 100.6) < 0.5)
