@@ -164,7 +164,7 @@ Partial Module Proced
     Public Sub glowka2(ByVal graph As Graphics)
         ' The transit chart is recomputed too: its moment may have been stepped (ZrobKrok). The
         ' head prints the moment from databiez.
-        If horoskop = "zegar" Or horoskop = "tranzegar" Or horoskop = "wektor" Or horoskop = "tranzyty" Then
+        If horoskop = "zegar" Or horoskop = "tranzegar" Or horoskop = "wektor" Or horoskop = "tranzyty" Or horoskop = "planetoidyTran" Then
             datybiez() : czasgw() : domy("") : pozycje("")
         End If
         If okresowe = "t" Or lw = "@" Then graf("", graph) : Exit Sub
@@ -182,10 +182,12 @@ Partial Module Proced
         strefka(20, graph)
         ' The transit chart names its radix under the moment, as the transit mundoscope does; osobaA
         ' leaves in ow the row where the transit houses and the planets' columns start.
-        If horoskop = "tranzyty" Then hprint("", graph) : hprint("      &", graph) : hprint("", graph) : osobaA(graph)
+        If horoskop = "tranzyty" Or horoskop = "planetoidyTran" Then hprint("", graph) : hprint("      &", graph) : hprint("", graph) : osobaA(graph)
+        ' The radix planetoids, Arabic parts and stars list the positions below the head as well.
+        If horoskop = "planetoidy" Or lw = "q" Or lw = "g" Then ow = wiersz
         hlocate(1, 34 - 43 * CShort(orient And Not drukuj))
         wstawLogo(graph)
-        If horoskop = "tranzyty" Then hlocate(ow, 1) : drukujDomy(1, graph)
+        If horoskop = "tranzyty" Or horoskop = "planetoidyTran" Then hlocate(ow, 1) : drukujDomy(1, graph)
         If horoskop = "zegar" Or horoskop = "tranzegar" Or horoskop = "kontaktzegar" Then zegar(graph)
         ' The moment vector: the chart of the moment (computed above) is joined with radix A; the
         ' contact charts join A and B (and C) the same way (the contact clock does it in zegar).

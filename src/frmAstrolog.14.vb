@@ -22,6 +22,7 @@ Partial Public Class frmAstrolog
     End Sub
     Private Sub mnuMidpunktyRad_Click(sender As System.Object, e As System.EventArgs) Handles mnuMidpunktyRad.Click
         horoskop = "midpunktyRad"
+        lw = "m" : aw = "1"
         ctr = 3
         blokspis = True
         Me.Hide()
@@ -32,6 +33,7 @@ Partial Public Class frmAstrolog
     End Sub
     Private Sub mnuMidpunktyTra_Click(sender As System.Object, e As System.EventArgs) Handles mnuMidpunktyTra.Click
         horoskop = "midpunktyTra"
+        lw = "m"
         ctr = 3
         blokspis = True
         Me.Hide()

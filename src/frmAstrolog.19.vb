@@ -439,6 +439,7 @@ Zawalce:
     End Sub
     Private Sub mnuGwiazd38_Click_(sender As System.Object, e As System.EventArgs) Handles mnuGwiazd38.Click
         horoskop = "gwiazdy38"
+        lw = "g"
         ctr = 1
         blokspis = True
         Me.Hide()
@@ -459,6 +460,7 @@ Zawalce:
     End Sub
     Private Sub mnuArabskieTra_Click_(sender As System.Object, e As System.EventArgs) Handles mnuArabskieTra.Click
         horoskop = "arabskieOkres"
+        lw = "q"
         ctr = 1
         blokspis = True
         Me.Hide()
@@ -469,6 +471,7 @@ Zawalce:
     End Sub
     Private Sub mnuArabskieRad_Click(sender As System.Object, e As System.EventArgs) Handles mnuArabskieRad.Click
         horoskop = "arabskieRad"
+        lw = "q"
         ctr = 1
         blokspis = True
         Me.Hide()

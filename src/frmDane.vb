@@ -169,10 +169,19 @@ Partial Friend Class frmDane
 			' The moment (or the clock's start) and its place are asked for next.
 			If horoskop = "wektor" Then nieradix = "Wektor chwili"
 			frmMiastaDMR.Show()
+		ElseIf horoskop = "midpunktyRad" Or horoskop = "planetoidy" Or horoskop = "arabskieRad" Or horoskop = "gwiazdy38" Then
+			' Drawn from radix A at once (the radix midpoints ask no moment). The planetoids (pa), the
+			' Arabic parts (parab) and the 38 stars (pa) form the outer ring round radix A (typ 2).
+			If horoskop <> "midpunktyRad" Then typ = 2
+			If horoskop = "arabskieRad" Then arabskie()
+			If horoskop = "gwiazdy38" Then aw = "1" : wczytajGwiazdy() : gwiazdy()
+			wloz = True
+			frm1.Show()
+			wpiszTytuł()
 		ElseIf ctr = 3 Then
 			' The transit chart keeps the two rings cmdWykreslHoroskop set (wprowadz resets typ): radix
 			' A inside, the moment of frmMiastaDMR outside (glowka2 computes it).
-			If horoskop = "tranzyty" Then nieradix = "Tranzyty" : typ = 2
+			If horoskop = "tranzyty" Or horoskop = "planetoidyTran" Then nieradix = "Tranzyty" : typ = 2
 			frmMiastaDMR.Show()
 		Else
 			wloz = True
