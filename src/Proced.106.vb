@@ -157,6 +157,9 @@ Partial Module Proced
         frmAstrolog.Text = "ASTROLOG 5.0 DEMO      " & tytuł
     End Sub
 
+    ''' <summary>True while animodar draws and asks (frm1_Paint).</summary>
+    Friend wAnimodarze As Boolean
+
     ''' <summary>
     ''' Chart header (glowka draws the wheel with glowka3 afterwards). Live charts are recomputed
     ''' here; views without a wheel are dispatched to their drawing routines.
@@ -166,6 +169,36 @@ Partial Module Proced
         ' head prints the moment from databiez.
         If horoskop = "zegar" Or horoskop = "tranzegar" Or horoskop = "wektor" Or horoskop = "tranzyty" Or horoskop = "planetoidyTran" Then
             datybiez() : czasgw() : domy("") : pozycje("")
+        End If
+        ' The profection of the year ysol (radix A in whole-sign houses from the Ascendant's sign),
+        ' its solar return at the place asked (the profection's solar chart, round radix A) and the
+        ' antiscia (radix A mirrored over the solstice points, round radix A), as the set's charts
+        ' compute them; the syzygy before birth (syzygia leaves aw "4").
+        If Left(horoskop, 6) = "profek" Or horoskop = "antiscia" Then
+            typ = 2 + CShort(horoskop = "profekcja")
+            If horoskop = "profeksol" Then
+                y = ysol : solar("") : y = ypro : m = mpro : d = dpro : g = gpro : f = fpro : skd = spro : sc = scpro
+                datybiez() : czasgw() : ObliczAscendent() : pozycje("")
+            Else
+                For p As Short = 0 To 20
+                    s(p) = sA(p) : If horoskop = "antiscia" Then s(p) = 180 - sA(p) - 360 * Int((180 - sA(p)) / 360)
+                Next
+            End If
+            For p As Short = 1 To 12
+                x(p) = xA(p) : If horoskop <> "antiscia" Then x(p) = 30 * (Int(xA(1) / 30) + p - 1) - 360 * Int((Int(xA(1) / 30) + p - 1) / 12)
+            Next
+            profekcja()
+        End If
+        If horoskop = "syzygia" Then syzygia() : aw = "19" : datybiez() : osoba2 = databiez
+        ' Animodar asks its questions while frm1 paints; under Mono each closed message box repaints
+        ' frm1 at once, inside this paint, and frm1_Paint leaves those repaints out. A rectified chart
+        ' (animodar leaves a radix) is drawn once this paint is over.
+        If lw = "f" And aw = "20" Then
+            wAnimodarze = True : animodar(graph) : wAnimodarze = False
+            If horoskop = "radix" Then frm1.BeginInvoke(New Action(Sub()
+                                                                     wloz = True : frm1.Refresh()
+                                                                 End Sub))
+            Exit Sub
         End If
         If okresowe = "t" Or lw = "@" Then graf("", graph) : Exit Sub
         If Right(horoskop, 9) = "mundoskop" Then mundoskop(graph) : Exit Sub
@@ -185,10 +218,19 @@ Partial Module Proced
         If horoskop = "tranzyty" Or horoskop = "planetoidyTran" Then hprint("", graph) : hprint("      &", graph) : hprint("", graph) : osobaA(graph)
         ' The radix planetoids, Arabic parts and stars list the positions below the head as well.
         If horoskop = "planetoidy" Or lw = "q" Or lw = "g" Then ow = wiersz
+        If Left(horoskop, 6) = "profek" Or horoskop = "antiscia" Or horoskop = "syzygia" Then hprint("", graph) : osobaA(graph)
         hlocate(1, 34 - 43 * CShort(orient And Not drukuj))
         wstawLogo(graph)
         If horoskop = "tranzyty" Or horoskop = "planetoidyTran" Then hlocate(ow, 1) : drukujDomy(1, graph)
         If horoskop = "zegar" Or horoskop = "tranzegar" Or horoskop = "kontaktzegar" Then zegar(graph)
+        ' glowka draws no wheel for these: the profection and antiscia charts come with their tables
+        ' of dignities, the syzygy as a radix (as animodar draws its radix; with lw "f" the eclipse
+        ' check of the wheel would list the eclipses of 20 years).
+        If Left(horoskop, 6) = "profek" Or horoskop = "antiscia" Then
+            zapTyp() : kolko(graph)
+            If horoskop = "antiscia" Then tabelaAntiscii(graph) Else tabelaProfekcji(graph)
+        End If
+        If horoskop = "syzygia" Then lw = "r" : glowka3(graph) : lw = "f"
         ' The moment vector: the chart of the moment (computed above) is joined with radix A; the
         ' contact charts join A and B (and C) the same way (the contact clock does it in zegar).
         If horoskop = "wektor" Then lw = "k"

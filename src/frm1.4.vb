@@ -114,6 +114,9 @@ Partial Public Class frm1
     End Sub
     Private Sub frm1_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
         On Error GoTo ErrHandler
+        ' Under Mono a message box that Animodar shows while frm1 paints repaints frm1 within this
+        ' paint; such a repaint would draw and ask again.
+        If wAnimodarze Then Exit Sub
         forma = "Frm1"
         ' The first paint after formularzykWczyt is skipped unless blokTab is set. When blokTab is
         ' set, only blokTab is cleared, so the next paint is skipped instead.

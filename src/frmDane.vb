@@ -169,6 +169,9 @@ Partial Friend Class frmDane
 			' The moment (or the clock's start) and its place are asked for next.
 			If horoskop = "wektor" Then nieradix = "Wektor chwili"
 			frmMiastaDMR.Show()
+		ElseIf horoskop = "profekcja" Then
+			' The year of the profection (and the place of its solar return) is asked next.
+			frmMiastaMR.Show()
 		ElseIf horoskop = "midpunktyRad" Or horoskop = "planetoidy" Or horoskop = "arabskieRad" Or horoskop = "gwiazdy38" Then
 			' Drawn from radix A at once (the radix midpoints ask no moment). The planetoids (pa), the
 			' Arabic parts (parab) and the 38 stars (pa) form the outer ring round radix A (typ 2).

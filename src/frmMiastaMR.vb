@@ -74,9 +74,9 @@ Partial Public Class frmMiastaMR
         ElseIf Strings.Left(horoskop, 9) = "kalendarz" Then
             frmKalendarz.Show()
         Else
-            ' Risings and settings, Agnihotra, tattwas, biodynamics and the solar profection are
-            ' drawn in frm1.
-            If Strings.Left(horoskop, 6) = "profek" Then ysol = y : solar("")
+            ' Risings and settings, Agnihotra, tattwas, biodynamics and the profection of the year
+            ' (glowka2 computes its solar return) are drawn in frm1.
+            If Strings.Left(horoskop, 6) = "profek" Then ysol = y
             wloz = True
             frm1.Show()
         End If
