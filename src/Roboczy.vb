@@ -40,6 +40,19 @@ Module Roboczy
         pla = "!2#$%&'()*+,/01"
         zzod = "6789:;<=>?AB"
         kk = "CDEFGHI"
+        ' The same in the font Astrolog4: points 1 to 18 (A the Sun, B the Moon, as the Arabic parts'
+        ' "dA" and "dB" read them), signs 1 to 12, aspects 1 to 7 (Mid(kk4, k + 1, 1) for k = 0 to 6).
+        ' The signs leave out d, h and w, which stand as letters beside these in the same font.
+        pla4 = "ABCDEFGHIJKLMNOPQR"
+        zzod4 = "abcefgijklmn"
+        kk4 = "opqrstu"
+        ' Month names in 11-character slots (Mid(miesiac, 11 * m - 10, 11)) and their lengths in
+        ' two-character slots (Mid(miesiaclen, 2 * m - 1, 2)).
+        miesiac = "" : miesiaclen = ""
+        For Each nazwa As String In {"styczeń", "luty", "marzec", "kwiecień", "maj", "czerwiec", "lipiec", "sierpień", "wrzesień", "październik", "listopad", "grudzień"}
+            miesiac = miesiac & LSet(nazwa, 11)
+            miesiaclen = miesiaclen & Format(Len(nazwa), "00")
+        Next
         ' Terms, five per sign from Aries: widths in degrees (term1 Egyptian, term3 Ptolemaic, two
         ' digits each) and rulers (term2, term4: 1 Mercury, 2 Venus, 3 Mars, 4 Jupiter, 5 Saturn).
         term1 = "060608050508060805030606050706070606070406050706060710040702060807070207040805061205040504070708040407060705051204030902"
