@@ -44,6 +44,9 @@ Module Roboczy
         ' "dA" and "dB" read them), signs 1 to 12, aspects 1 to 7 (Mid(kk4, k + 1, 1) for k = 0 to 6).
         ' The signs leave out d, h and w, which stand as letters beside these in the same font.
         pla4 = "ABCDEFGHIJKLMNOPQR"
+        ' The six planetoids (Ceres, Pallas, Juno, Vesta, Chiron, Eris) in their lists, as the
+        ' wheel draws them (Proced.99).
+        planetoidy = "&RST1,"
         zzod4 = "abcefgijklmn"
         kk4 = "opqrstu"
         ' Month names in 11-character slots (Mid(miesiac, 11 * m - 10, 11)) and their lengths in
@@ -184,11 +187,11 @@ Module Roboczy
         władPam = iDruk(9)
         wczytajUstawWed()
 
-        ' The Arabic parts (Arabskie.txt), a line each: the 7-character code that obliczArabskie
+        ' The Arabic parts (PunktyArabskie.txt), a line each: the 7-character code that obliczArabskie
         ' reads into ara() and, from character 9, the name into arapkt(); slots past the file
         ' stay empty.
-        If IO.File.Exists(sciezka0 & "Arabskie.txt") Then
-            Dim linie() As String = IO.File.ReadAllLines(sciezka0 & "Arabskie.txt")
+        If IO.File.Exists(sciezka0 & "PunktyArabskie.txt") Then
+            Dim linie() As String = IO.File.ReadAllLines(sciezka0 & "PunktyArabskie.txt")
             For i = 1 To Math.Min(linie.Length, 460)
                 ara(i) = Left(linie(i - 1), 7) : arapkt(i) = Trim(Mid(linie(i - 1), 9))
             Next i

@@ -3,7 +3,7 @@ Partial Public Class frmArabskie
     Dim skalaFormy As Boolean
 
     ''' <summary>
-    ''' The Arabic parts of the catalogue (ara, arapkt, read at start from Arabskie.txt) for the
+    ''' The Arabic parts of the catalogue (ara, arapkt, read at start from PunktyArabskie.txt) for the
     ''' radix of memory A, with their aspects to the radix bodies sA() (horoskop "arabskieTab",
     ''' lw "q"). A click on a row selects or frees the part (arab(i), cells 0 and 1 red);
     ''' mnuHoroskop then draws the selection on the radix. frmDruk.arabskie prints the rows and

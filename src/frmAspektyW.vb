@@ -54,7 +54,8 @@ Partial Public Class frmAspektyW
         Dim poprz(38, 17), teraz, ulamek As Double
         Dim start As Date = New Date(yyA, mmA, ddA)
         Dim lista As New List(Of Tuple(Of Double, Short, Short, Short))
-        Cursor = Cursors.WaitCursor
+        ' The main window shows the wait, as in frmMidpunkty.obliczMidpunkty (this runs in Load).
+        frmAstrolog.Cursor = Cursors.WaitCursor
         lblAspekt.Text = "TRANZYTY PRECESYJNE GWIAZD" : lblPlanety.Text = "" : lblAspekt1.Text = "" : lblKlucz.Visible = False
         lblOsoba.Text = Trim(osobaA1) & "   " & Trim(osobaA2) & "   " & Trim(osobaA3)
         lblData.Text = Format(start, "dd.MM.yyyy") & " - " & Format(start.AddYears(100), "dd.MM.yyyy")
@@ -88,7 +89,7 @@ Partial Public Class frmAspektyW
             wiersz.Cells(zd.Item4 + 2).Style.BackColor = kolorAspektu(zd.Item4)
         Next
         wiersznum = dgvTabela.Rows.Count
-        Cursor = Cursors.Default
+        frmAstrolog.Cursor = Cursors.Default
     End Sub
 
     ''' <summary>
@@ -126,6 +127,11 @@ Partial Public Class frmAspektyW
     ''' moving body (s, ephemeris aspects lw "f") or radix house cusp l - 100 (xA).
     ''' </summary>
     Friend Shared Function pozycjaCelu(ByVal l As Short) As Double
+        ' The radix midpoint l (lw "m"), the Arabic part l (lw "q") or the radix planetoid l (1 Ceres,
+        ' Pallas, Juno, Vesta, Chiron, 6 Eris) of the transits to them.
+        If lw = "m" Then Return mdpa(l)
+        If lw = "q" Then Return parab(l)
+        If horoskop = "planetoidyOkres" Then Return sA(Choose(l, 6, 25, 26, 27, 17, 12))
         If l > 100 Then Return xA(l - 100)
         If lw = "f" Then Return s(l)
         If horoskop = "tranzOkresDyr" Then Return padyr(l)
@@ -159,7 +165,7 @@ Partial Public Class frmAspektyW
         Dim ys As Integer = y, ms As Integer = m, ds As Integer = d, gs As Integer = g, fs As Integer = f, skds As Integer = skd
         Dim cele As New List(Of Short)
         Dim ruch As New List(Of Short)
-        Dim poprz(27, 112) As Double
+        Dim poprz(27, 153) As Double
         Dim start, koniec, chwila As Date
         Dim krok, ulamek As Double
         Dim a As AspektOkresu
@@ -176,10 +182,23 @@ Partial Public Class frmAspektyW
         For j As Short = 1 To 17
             If pewu(j) And j <> 13 And j <> 14 And Not (krok > 1 And j = 2) Then ruch.Add(j)
         Next
-        For l As Short = 1 To 15
-            If Not (bezdomA = "t" And (l = 13 Or l = 14)) Then cele.Add(l)
-        Next
-        If zDomami And bezdomA <> "t" And lw <> "f" Then
+        If lw = "m" Then
+            ' The 136 pairs of radix bodies (midpunkty, aw "2"); a hidden pair holds 1000.
+            Dim awa As String = aw : aw = "2" : midpunkty(Nothing) : aw = awa
+            For l As Short = 1 To 136
+                If mdpa(l) < 1000 Then cele.Add(l)
+            Next
+        ElseIf lw = "q" Or horoskop = "planetoidyOkres" Then
+            If lw = "q" Then arabskie()
+            For l As Short = 1 To If(lw = "q", 38, 6)
+                cele.Add(l)
+            Next
+        Else
+            For l As Short = 1 To 15
+                If Not (bezdomA = "t" And (l = 13 Or l = 14)) Then cele.Add(l)
+            Next
+        End If
+        If zDomami And bezdomA <> "t" And lw <> "f" And lw <> "m" And lw <> "q" Then
             For l As Short = 101 To 112
                 cele.Add(l)
             Next
@@ -255,6 +274,12 @@ Partial Public Class frmAspektyW
             fo.Controls("lblAspekt1").Text = ""
         ElseIf horoskop = "tranzOkresDyr" Then
             fo.Controls("lblAspekt1").Text = " DO DYREKCJI"
+        ElseIf lw = "m" Then
+            fo.Controls("lblAspekt1").Text = " DO MIDPUNKTÓW RADIXU"
+        ElseIf lw = "q" Then
+            fo.Controls("lblAspekt1").Text = " DO PUNKTÓW ARABSKICH"
+        ElseIf horoskop = "planetoidyOkres" Then
+            fo.Controls("lblAspekt1").Text = " DO PLANETOID RADIXU"
         Else
             fo.Controls("lblAspekt1").Text = " DO RADIXU"
         End If
@@ -302,7 +327,17 @@ Partial Public Class frmAspektyW
                 kolumna = 0
             End If
             kolumna += 1
-            Dim wyraz As String = IIf(a.retro, """", Space(2)) & Mid(pla4, a.j, 1) & Mid(kk4, a.k + 1, 1) & Mid(pla4, a.l, 1)
+            Dim wyraz As String = IIf(a.retro, """", Space(2)) & Mid(pla4, a.j, 1) & Mid(kk4, a.k + 1, 1)
+            ' The pair of a midpoint (mdp), the Arabic part (spa5) or the planetoid the aspect is to.
+            If lw = "m" Then
+                wyraz = wyraz & Mid(mdp, 2 * a.l - 1, 2)
+            ElseIf lw = "q" Then
+                wyraz = wyraz & Mid(spa5, a.l, 1)
+            ElseIf horoskop = "planetoidyOkres" Then
+                wyraz = wyraz & Mid(planetoidy, a.l, 1)
+            Else
+                wyraz = wyraz & Mid(pla4, a.l, 1)
+            End If
             If kw = 3 Then wyraz = wyraz & " " & Format(a.data, "HH:mm")
             wiersz.Cells(kolumna + 1).Value = wyraz
             wiersz.Cells(kolumna + 1).Style.BackColor = kolorAspektu(a.k)

@@ -139,7 +139,7 @@ Partial Friend Class frmDane
 		frmAstrolog.Hide()
 		If horoskop = "poczęcie" Then
 			frmInfo.Show()
-		ElseIf horoskop = "tranzOkres" Or horoskop = "tranzOkresDyr" Or horoskop = "midpunktyTra" Or horoskop = "planetoidyOkres" Or horoskop = "progrOkresSek" Or horoskop = "progrOkresTer" Or Strings.Left(horoskop, 10) = "dyrekOkres" Then
+		ElseIf horoskop = "tranzOkres" Or horoskop = "tranzOkresDyr" Or horoskop = "midpunktyTra" Or horoskop = "planetoidyOkres" Or horoskop = "arabskieOkres" Or horoskop = "progrOkresSek" Or horoskop = "progrOkresTer" Or Strings.Left(horoskop, 10) = "dyrekOkres" Then
 			frmPlanety.Show()
 		ElseIf horoskop = "aspektyGraficzne" Or horoskop = "domyGraficzne" Then
 			frmAspektyG.Show()
@@ -159,10 +159,9 @@ Partial Friend Class frmDane
 			frmArabskie.Show()
 		ElseIf horoskop = "gwiazdyPrecesja" Then
 			frmAspektyW.Show()
-		ElseIf horoskop = "zestaw" Or horoskop = "tranzMid" Then
+		ElseIf horoskop = "zestaw" Or horoskop = "tranzMid" Or horoskop = "progrMid" Or horoskop = "dyrekMid" Then
+			' The moment of the transits, progressions or directions to the midpoints is asked first.
 			frmMiastaDMR.Show()
-		ElseIf horoskop = "dyrekMid" Or horoskop = "progrMid" Then
-			frmMidpunkty.Show()
 		ElseIf horoskop = "biorezonans" Then
 			frmBiorezonans.Show()
 		ElseIf horoskop = "wektor" Or horoskop = "kontaktzegar" Then

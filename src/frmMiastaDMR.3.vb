@@ -243,7 +243,7 @@ Partial Public Class frmMiastaDMR
 			frmAstrolog.Show()
 			Exit Sub
 		End If
-		If lw = "o" Or lw = "j" Then
+		If (lw = "o" Or lw = "j") And Strings.Right(horoskop, 3) <> "Mid" Then
 			ypro = CShort(y)
 			mpro = CShort(m)
 			dpro = CShort(d)
@@ -256,7 +256,7 @@ Partial Public Class frmMiastaDMR
 			frmAstrolog.Show()
 			Exit Sub
 		End If
-		If horoskop = "tranzMid" Then
+		If horoskop = "tranzMid" Or horoskop = "progrMid" Or horoskop = "dyrekMid" Then
 			ypro = CShort(y)
 			mpro = CShort(m)
 			dpro = CShort(d)

@@ -48,11 +48,14 @@ Partial Public Class frmMidpunkty
         Dim wiersze As New List(Of Object())
         Dim klucze As New List(Of String)
 
-        Cursor = Cursors.WaitCursor
+        ' The main window shows the wait: under Mono a cursor set on this form while its Load gives it
+        ' to the main window as an MDI child reaches the window it leaves (NullReferenceException).
+        frmAstrolog.Cursor = Cursors.WaitCursor
+        ' Secondary progressions (aw "2") and primary directions (aw "1"), as progresje takes them.
         If horoskop = "progrMid" Then
-            lw = "o" : lblAspekt.Text = "PROGRESJE SEKUNDARNE DO MIDPUNKTÓW RADIXU"
+            lw = "o" : aw = "2" : lblAspekt.Text = "PROGRESJE SEKUNDARNE DO MIDPUNKTÓW RADIXU"
         ElseIf horoskop = "dyrekMid" Then
-            lw = "j" : lblAspekt.Text = "DYREKCJE PRYMARNE DO MIDPUNKTÓW RADIXU"
+            lw = "j" : aw = "1" : lblAspekt.Text = "DYREKCJE PRYMARNE DO MIDPUNKTÓW RADIXU"
         Else
             lw = "t" : lblAspekt.Text = "TRANZYTY DO MIDPUNKTÓW RADIXU"
         End If
@@ -115,7 +118,7 @@ Partial Public Class frmMidpunkty
             dgvTabela.Rows(dgvTabela.Rows.Count - 1).DefaultCellStyle.BackColor = w(9)
         Next
         lp = dgvTabela.Rows.Count
-        Cursor = Cursors.Default
+        frmAstrolog.Cursor = Cursors.Default
     End Sub
 
 End Class
