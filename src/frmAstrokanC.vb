@@ -39,9 +39,13 @@ Partial Public Class frmAstrokanC
         ' sfera computes rek and ygrek of every body and lc, its table goes to a page not shown.
         Dim gra As Boolean = grafik
         grafik = False : AktForm = 1
+        ' That page is not kept either: with druknum1 at 0 hprint writes nothing to the open copy of
+        ' the map (druk0.prn, opened for reading when frm1 replays it: "Bad file mode").
+        Dim nr As Byte = druknum1 : druknum1 = 0
         Using bmp As New Bitmap(1300, 1000), gr As Graphics = Graphics.FromImage(bmp)
             sfera(gr)
         End Using
+        druknum1 = nr
         grafik = gra
         Dim chwila As New DateTime(y, m, d)
         chwila = chwila.AddHours(g + f / 60 + skd / 3600)

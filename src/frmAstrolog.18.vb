@@ -61,14 +61,16 @@ Partial Public Class frmAstrolog
         mapkol = True
         mnuKonturowa.Checked = False
         mnuKolorowana.Checked = True
-        Refresh()
+        ' The map in frm1 is drawn again (kopiaFormy reloads it with mapkol); Mono repaints no MDI
+        ' child when the main window is refreshed.
+        frm1.Refresh()
     End Sub
 
     Private Sub mnuKonturowa_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuKonturowa.Click
         mapkol = False
         mnuKolorowana.Checked = False
         mnuKonturowa.Checked = True
-        Refresh()
+        frm1.Refresh()
     End Sub
 
     Private Sub Panel1_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Panel1.Paint

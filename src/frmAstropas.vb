@@ -8,6 +8,15 @@ Partial Public Class frmAstropas
 
     Private ReadOnly nazwy() As String = {"Słońce", "Księżyc", "Merkury", "Wenus", "Mars", "Ceres", "Jowisz", "Saturn", "Uran", "Neptun", "Pluton", "Eris"}
 
+    Public Sub New()
+        InitializeComponent()
+        ' Under Mono, MdiParent set once the window exists (as Load sets it) leaves that first
+        ' window over the top of the map, and the strip shown again after Powrót (its labels of
+        ' the clicked point) is another window under it. Set before the window exists, it leaves
+        ' none, as in frmMiastaMR.
+        Me.MdiParent = frmAstrolog
+    End Sub
+
     Private Sub frmAstropas_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.MdiParent = frmAstrolog
         If wybraneTlo = Color.FromArgb(64, 64, 64) Then Me.BackgroundImage = Nothing Else Me.BackColor = Color.FromArgb(16, 16, 32)
