@@ -51,11 +51,12 @@ Partial Public Class frmMidpunkty
         ' The main window shows the wait: under Mono a cursor set on this form while its Load gives it
         ' to the main window as an MDI child reaches the window it leaves (NullReferenceException).
         frmAstrolog.Cursor = Cursors.WaitCursor
-        ' Secondary progressions (aw "2") and primary directions (aw "1"), as progresje takes them.
+        ' Secondary progressions (aw "2") and primary directions (aw "1") with the key of a degree a
+        ' year (iws, as the set's directions take it), as progresje reads them.
         If horoskop = "progrMid" Then
             lw = "o" : aw = "2" : lblAspekt.Text = "PROGRESJE SEKUNDARNE DO MIDPUNKTÓW RADIXU"
         ElseIf horoskop = "dyrekMid" Then
-            lw = "j" : aw = "1" : lblAspekt.Text = "DYREKCJE PRYMARNE DO MIDPUNKTÓW RADIXU"
+            lw = "j" : aw = "1" : iws = 1 : lblAspekt.Text = "DYREKCJE PRYMARNE DO MIDPUNKTÓW RADIXU"
         Else
             lw = "t" : lblAspekt.Text = "TRANZYTY DO MIDPUNKTÓW RADIXU"
         End If
