@@ -167,6 +167,8 @@ Partial Module Proced
         If horoskop = "zegar" Or horoskop = "tranzegar" Or horoskop = "wektor" Or horoskop = "tranzyty" Then
             datybiez() : czasgw() : domy("") : pozycje("")
         End If
+        ' The transit clock's head names its moment, which moves with the clock.
+        If horoskop = "tranzegar" Then osoba2 = databiez
         If okresowe = "t" Or lw = "@" Then graf("", graph) : Exit Sub
         If Right(horoskop, 9) = "mundoskop" Then mundoskop(graph) : Exit Sub
         If horoskop = "wedyjska" Then wedyjska(graph) : Exit Sub
@@ -181,8 +183,10 @@ Partial Module Proced
         hprint("", graph)
         strefka(20, graph)
         ' The transit chart names its radix under the moment, as the transit mundoscope does; osobaA
-        ' leaves in ow the row where the transit houses and the planets' columns start.
+        ' leaves in ow the row where the transit houses and the planets' columns start. The transit
+        ' clock names it in the rows above its houses (zegar).
         If horoskop = "tranzyty" Then hprint("", graph) : hprint("      &", graph) : hprint("", graph) : osobaA(graph)
+        If horoskop = "tranzegar" Then hprint("", graph) : osobaA(graph)
         hlocate(1, 34 - 43 * CShort(orient And Not drukuj))
         wstawLogo(graph)
         If horoskop = "tranzyty" Then hlocate(ow, 1) : drukujDomy(1, graph)

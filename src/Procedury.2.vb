@@ -165,6 +165,8 @@ ee2:    frmAstrolog.imgLupa.Visible = ((horoskop = "zegar") Or (horoskop = "kont
         frmAstrolog.mnuDruk.Enabled = True : frmAstrolog.mnuKopia.Enabled = True : frmAstrolog.mnuObraz.Enabled = True
         frmAstrolog.mnuMenu.Visible = True : frmAstrolog.mnuCzas.Visible = True
         frmAstrolog.mnuZegarAuto.Visible = Not frmZegar.Visible
+        ' frm1's timer moves the clock on with the minute (Timer1_Tick stops it before each redraw).
+        frm1.Timer1.Start()
     End Sub
 
     '*************************************************************

@@ -189,7 +189,7 @@ ObslugaBledu:
         horoskop = "tranzOkres" : ctr = 3 : blokspis = True : Me.Hide() : frmMenuHide() : frmDane.Show() : wpiszPodtytuł() : MyBase.Show()
     End Sub
     Private Sub mnuZegarTranzytowy_Click(sender As Object, e As EventArgs) Handles mnuZegarTranzytowy.Click
-        horoskop = "tranzegar" : ctr = 3 : blokspis = True : Me.Hide() : frmMenuHide() : frmDane.Show() : wpiszPodtytuł() : MyBase.Show()
+        horoskop = "tranzegar" : ctr = 3 : lw = "t" : blokspis = True : Me.Hide() : frmMenuHide() : frmDane.Show() : wpiszPodtytuł() : MyBase.Show()
     End Sub
     Private Sub mnuMundoskopTranzytowy_Click(sender As Object, e As EventArgs) Handles mnuMundoskopTranzytowy.Click
         If formFrm1 Then

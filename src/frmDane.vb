@@ -170,9 +170,9 @@ Partial Friend Class frmDane
 			If horoskop = "wektor" Then nieradix = "Wektor chwili"
 			frmMiastaDMR.Show()
 		ElseIf ctr = 3 Then
-			' The transit chart keeps the two rings cmdWykreslHoroskop set (wprowadz resets typ): radix
-			' A inside, the moment of frmMiastaDMR outside (glowka2 computes it).
-			If horoskop = "tranzyty" Then nieradix = "Tranzyty" : typ = 2
+			' The transit chart and the transit clock keep the two rings cmdWykreslHoroskop set (wprowadz
+			' resets typ): radix A inside, the moment of frmMiastaDMR outside (glowka2 computes it).
+			If horoskop = "tranzyty" Or horoskop = "tranzegar" Then nieradix = "Tranzyty" : typ = 2
 			frmMiastaDMR.Show()
 		Else
 			wloz = True
