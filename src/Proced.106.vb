@@ -187,6 +187,9 @@ Partial Module Proced
         ' clock names it in the rows above its houses (zegar).
         If horoskop = "tranzyty" Then hprint("", graph) : hprint("      &", graph) : hprint("", graph) : osobaA(graph)
         If horoskop = "tranzegar" Then hprint("", graph) : osobaA(graph)
+        ' A searched transit names the moment found (konplan leaves it in osoba2); the radix
+        ' houses and the planets' columns start under it (glowka3, from ow).
+        If Left(horoskop, 7) = "szukAsp" Then hprint("", graph) : hprint(osoba2, graph) : hprint("", graph) : ow = wiersz
         hlocate(1, 34 - 43 * CShort(orient And Not drukuj))
         wstawLogo(graph)
         If horoskop = "tranzyty" Then hlocate(ow, 1) : drukujDomy(1, graph)

@@ -230,11 +230,11 @@ ObslugaBledu:
             Me.Hide()
             wczytajMenu(0)
         End If
-        horoskop = "szukAspPla" : blokspis = True : Me.Hide() : frmMenuHide() : ctr = 3
+        horoskop = "szukAspPla" : blokspis = True : Me.Hide() : frmMenuHide() : ctr = 3 : lw = "t" : aw = "4"
         frmDane.Show() : wpiszPodtytuł() : MyBase.Show()
     End Sub
     Private Sub mnuSzukAspDom_Click(sender As Object, e As EventArgs) Handles mnuSzukAspDom.Click
-        horoskop = "szukAspDom" : ctr = 3 : blokspis = True : Me.Hide() : frmMenuHide() : frmDane.Show() : wpiszPodtytuł() : MyBase.Show()
+        horoskop = "szukAspDom" : ctr = 3 : lw = "t" : aw = "5" : blokspis = True : Me.Hide() : frmMenuHide() : frmDane.Show() : wpiszPodtytuł() : MyBase.Show()
     End Sub
     Private Sub menuForm_ItemClicked(sender As Object, e As ToolStripItemClickedEventArgs) Handles menuForm.ItemClicked
         ' Any menu click sets gFlag to 1, except in the figury and dyspozytorzy views.

@@ -350,6 +350,8 @@ Partial Public Class frmAstrolog
     Private Sub mnuTabAspPla_Click(sender As Object, e As System.EventArgs) Handles mnuTabAspPla.Click
         horoskop = "krysztalyPla"
         ctr = 0
+        lw = "t"
+        aw = "4"
         blokspis = True
         hide()
         frmMenuHide()
@@ -361,6 +363,8 @@ Partial Public Class frmAstrolog
     Private Sub mnuTabAspDom_Click(sender As Object, e As System.EventArgs) Handles mnuTabAspDom.Click
         horoskop = "krysztalyDom"
         ctr = 0
+        lw = "t"
+        aw = "5"
         blokspis = True
         hide()
         frmMenuHide()

@@ -145,8 +145,10 @@ Partial Friend Class frmDane
 			frmAspektyG.Show()
 		ElseIf horoskop = "kalendarzTranzyt" Then
 			frmKalendarz.Show()
-		ElseIf Strings.Left(horoskop, 9) = "krysztaly" Then
-			frmLeonowe.Show()
+		ElseIf Strings.Left(horoskop, 9) = "krysztaly" Or Strings.Left(horoskop, 7) = "szukAsp" Then
+			' The planet (or cusp) and aspect are chosen next; frmSzukanie then asks the years of
+			' the table or the place and start of the search.
+			frmSzukanie.Show()
 		ElseIf horoskop = "progrPryRze" Or horoskop = "progrPryZod" Or horoskop = "progrPryFie" Then
 			frmProgresje.Show()
 		ElseIf horoskop = "figuryTranzyt" Then
