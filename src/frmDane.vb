@@ -144,7 +144,8 @@ Partial Friend Class frmDane
 		ElseIf horoskop = "aspektyGraficzne" Or horoskop = "domyGraficzne" Then
 			frmAspektyG.Show()
 		ElseIf horoskop = "kalendarzTranzyt" Then
-			frmKalendarz.Show()
+			' The place and month of the calendar are asked next, as for the ephemeris calendar.
+			frmMiastaMR.Show()
 		ElseIf Strings.Left(horoskop, 9) = "krysztaly" Or Strings.Left(horoskop, 7) = "szukAsp" Then
 			' The planet (or cusp) and aspect are chosen next; frmSzukanie then asks the years of
 			' the table or the place and start of the search.
