@@ -141,15 +141,15 @@ Public Class RadixTests
         dane.cmdWykreslHoroskop.PerformClick() : Application.DoEvents()
     End Sub
 
-    ' Kalendarz tranzytowy: the data form hands the person on to the month calendar.
+    ' Kalendarz tranzytowy: the data form hands the person on to the place and month of the
+    ' calendar (frmMiastaMR, which opens frmKalendarz).
     <Fact>
     Public Sub TransitCalendarOpensFromTheDataForm()
         Start()
         Forma("frmAstrolog").Show()
         horoskop = "kalendarzTranzyt" : ctr = 0 : aw = "16" : blokspis = True : horoskopbiezacy = False
         WpiszProbnego(Forma("frmDane"))
-        Dim kalendarz As frmKalendarz = Forma("frmKalendarz")
-        Assert.True(kalendarz.Visible)
+        Assert.True(CType(Forma("frmMiastaMR"), Form).Visible)
         Assert.False(CType(Forma("frm1"), Form).Visible)
     End Sub
 
