@@ -196,12 +196,13 @@ Module Roboczy
 
         ' Current list (Spisy.txt) and the orb table of the current set (Zakres\zakres.txt).
         spistemat(0) = WczytajLinie(sciezka0 & "Spisy.txt", "Demo")
-        ' The thematic lists are the person files osoby\<spis>.dat, the working files aside.
+        ' The thematic lists are the person files osoby\<spis>.dat, the collective list zbiorczy
+        ' among them, the working files aside.
         spistem = 0
         If IO.Directory.Exists(sciezka0 & "osoby") Then
             For Each plik As String In IO.Directory.GetFiles(sciezka0 & "osoby", "*.dat").OrderBy(Function(n) n)
                 Dim nazwa As String = IO.Path.GetFileNameWithoutExtension(plik)
-                If Array.IndexOf({"zbiorczy", "selekt", "roboczy"}, LCase(nazwa)) < 0 Then
+                If Array.IndexOf({"selekt", "roboczy"}, LCase(nazwa)) < 0 Then
                     spistem += 1 : spistemat(spistem) = nazwa
                 End If
             Next

@@ -2,7 +2,7 @@ Partial Friend Class frmDane
     Inherits System.Windows.Forms.Form
 
     Private Sub cmdUsunOsobe_Click(ByVal sender As System.Object, _
-                                 ByVal e As System.EventArgs)
+                                 ByVal e As System.EventArgs) Handles cmdUsunOsobe.Click
         ' Deletion is allowed only for data loaded from a topical list.
         If osobyWczyt = 0 Or spb = 1 Then
             MsgBox("Usunąć można jedynie dane wprowadzone ze spisu tematycznego", vbExclamation, "Usuwanie danych horoskopowych")

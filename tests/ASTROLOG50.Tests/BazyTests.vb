@@ -17,11 +17,13 @@ Public Class BazyTests
         DataFilesTests.DaneObok()
         Roboczy.porownaj()
         Dim osoby As String = Application.StartupPath & "/osoby/"
-        File.Copy(osoby & "zbiorczy.dat", osoby & "Znajomi.dat", True)
         My.Forms.frmAstrolog.Show() : My.Forms.frmAstrolog.Timer1.Stop()
         skalaX = 1 : skalaY = 1 : skalaF = 1
-        ' the list table as the start-up gives it, with a current list other than Demo
-        spistemat(0) = "zbiorczy" : spistem = 2 : spistemat(1) = "zbiorczy" : spistemat(2) = "Znajomi"
+        ' the lists of a fresh copy (Demo, zbiorczy, Znajomi), with the collective list chosen as
+        ' the current one in the data form: the demo refuses every action while Demo is current or
+        ' stands in pane A or B
+        Assert.Equal({"Demo", "zbiorczy", "Znajomi"}, spistemat.Skip(1).Take(spistem))
+        spistemat(0) = "zbiorczy"
         Dim f As frmBazy = My.Forms.frmBazy
         ' an error in Load would otherwise close every form (Application.Exit under Mono)
         Dim blad As String = ""
@@ -34,11 +36,12 @@ Public Class BazyTests
         odpowiedz.Start()
 
         f.optSpisB.Checked = True
+        f.cboSpisB.Text = "Znajomi"
         f.cmdUtworzSpis.PerformClick()
         f.txtSpisB.Text = "Próbna"
         f.cmdPotwierdz.PerformClick()
         Assert.True(File.Exists(osoby & "Próbna.dat"))
-        Assert.Equal("Próbna", spistemat(3))
+        Assert.Equal("Próbna", spistemat(4))
 
         f.cboSpisB.Text = "Próbna"
         f.optSpisA.Checked = True
@@ -53,10 +56,9 @@ Public Class BazyTests
         f.txtSpisB.Text = "Próbna"
         f.cmdPotwierdz.PerformClick()
         Assert.False(File.Exists(osoby & "Próbna.dat"))
-        Assert.Equal(2, CInt(spistem))
+        Assert.Equal(3, CInt(spistem))
         odpowiedz.Stop()
         f.Close()
-        File.Delete(osoby & "Znajomi.dat")
         My.Forms.frmAstrolog.Timer1.Stop() : My.Forms.frmAstrolog.Hide()
     End Sub
 End Class
