@@ -13,8 +13,10 @@ Partial Module Proced
         If zapisDOC = True Then
             sciezynka = Application.StartupPath + "\Opisy_Word\"
         Else
+            ' The picture and PDF folders are written with "/": the path goes to libgdiplus
+            ' (Bitmap.Save) or to the printer, which the path mapping of Mono does not reach.
             If forma <> "Frm1" Then
-                sciezynka = Application.StartupPath + "\Obrazy\" + formDruk
+                sciezynka = Application.StartupPath + "/Obrazy/" + formDruk
                 ' Leaving here skips both the name composition and the extension switch below. For
                 ' any form other than Frm1 the result is just the Obrazy folder plus formDruk,
                 ' whatever lw and horoskop hold.
@@ -30,9 +32,9 @@ Partial Module Proced
                     sciezynka = Application.StartupPath + "\Kopie ekranowe\" & Right(DateTime.Now.Year, 2) & Mid(ng, 2 * Now.Month + 1, 2) & Mid(ng, 2 * Now.Day + 1, 2) & "_" & Mid(ng, 2 * Now.Hour + 1, 2) & Mid(ng, 2 * Now.Minute + 1, 2) & Mid(ng, 2 * Now.Second + 1, 2) & " "
                 Else
                     If pdf = True Then
-                        sciezynka = Application.StartupPath + "\Obrazy_pdf\"
+                        sciezynka = Application.StartupPath + "/Obrazy_pdf/"
                     Else
-                        sciezynka = Application.StartupPath + "\Obrazy\"
+                        sciezynka = Application.StartupPath + "/Obrazy/"
                     End If
                     If lupa = True Then
                         sciezynka = sciezynka + "LUPA "

@@ -399,7 +399,7 @@ Partial Public Class frmAstrolog
                 If zapisPDF = True Then
                     ' The PDF file is named after formDruk and placed in Obrazy_pdf, replacing any
                     ' earlier file of that name.
-                    sciezynka = Application.StartupPath & "\Obrazy_pdf\" & formDruk & ".pdf"
+                    sciezynka = Application.StartupPath & "/Obrazy_pdf/" & formDruk & ".pdf"
                 Else
                     frmDruk.SaveFileDialog1.InitialDirectory = Application.StartupPath & "\Obrazy_pdf\"
                 End If

@@ -374,7 +374,7 @@ Partial Public Class frmAstrolog
             Else
                 ' The form PDF goes to the Obrazy_pdf folder next to the program and is named
                 ' after formDruk.
-                If pdf And zapisPDF Then sciezynka = Application.StartupPath & "\Obrazy_pdf\" & formDruk & ".pdf"
+                If pdf And zapisPDF Then sciezynka = Application.StartupPath & "/Obrazy_pdf/" & formDruk & ".pdf"
                 With frmDruk.PrintDocument1
                     .PrinterSettings.PrinterName = pr
                     .PrintController = New System.Drawing.Printing.StandardPrintController()

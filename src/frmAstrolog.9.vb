@@ -51,7 +51,7 @@ Partial Public Class frmAstrolog
             End With
         Else
             ' Other forms get their PDF path from formDruk under Obrazy_pdf, not from sciezkaPDF.
-            If zapisPDF Then sciezynka = Application.StartupPath & "\Obrazy_pdf\" & formDruk & ".pdf"
+            If zapisPDF Then sciezynka = Application.StartupPath & "/Obrazy_pdf/" & formDruk & ".pdf"
             frmDruk.PrintDocument1.PrinterSettings.PrinterName = Dodruku
             With frmDruk.PrintDocument1
                 .PrinterSettings.PrinterName = Dodruku

@@ -243,9 +243,9 @@ Partial Public Class frmBazy
                 ' With zapisPDF the output goes to a fixed file name built from the list name.
                 ' Otherwise only the folder path is given.
                 If zapisPDF Then
-                    sciezynka = Application.StartupPath & "\Obrazy_pdf\Spis tematyczny skrócony " & Deklar.wyraz & ".pdf"
+                    sciezynka = Application.StartupPath & "/Obrazy_pdf/Spis tematyczny skrócony " & Deklar.wyraz & ".pdf"
                 Else
-                    sciezynka = Application.StartupPath & "\Obrazy_pdf\"
+                    sciezynka = Application.StartupPath & "/Obrazy_pdf/"
                 End If
                 With frmDruk.PrintDocument1
                     'drukuję do pliku
