@@ -39,7 +39,7 @@ Partial Friend Class frmDane
 
         ' An unknown birth time is set to noon and the chart is drawn without houses. Seconds are
         ' reset only when they are in use.
-        Czas.Text = "12:00"
+        Czas.Value = Date.Parse("12:00")
         g = 12
         f = 0
         If liczSekundy = True Then skd = 0

@@ -288,11 +288,11 @@ nastepny:
 
         zegczas()
         strefazap = sc
-        Data.Text = Now().ToString("d")
+        Data.Value = Date.Parse(Now().ToString("d"))
         If liczSekundy = True Then
-            Czas.Text = Now().ToString("HH:mm:ss")
+            Czas.Value = Date.Parse(Now().ToString("HH:mm:ss"))
         Else
-            Czas.Text = Now().ToString("HH:mm")
+            Czas.Value = Date.Parse(Now().ToString("HH:mm"))
         End If
         txtMiasto.Text = mt
         txtPanstwo.Text = ptw

@@ -127,7 +127,7 @@ sk_usa2:
                 Rename(Application.StartupPath & "\Miasta.dat", Application.StartupPath & "\Miasta.old")
                 ' The work file must be closed before it can take the name Miasta.dat.
                 FileClose(roboczy)
-                Rename(Application.StartupPath & "\roboczy.dat", Application.StartupPath & "\Miasta.dat")
+                Rename(Application.StartupPath & "\Roboczy.dat", Application.StartupPath & "\Miasta.dat")
 
                 '....... close
                 MsgBox("Miejscowość " & nazwaMiasta & " została usunięta z pliku miasta.dat", 64, "Usunięcie miejscowości ze spisu miast polskich")

@@ -11,7 +11,7 @@ Partial Public Class frmHorarna
         ' Record count is the file length over the 179-byte record length used by every FileOpen
         ' here. The Double quotient is rounded by CShort, so a trailing partial record rounds
         ' rather than truncates.
-        LastRecord = CShort(FileLen("osoby\Horarne.txt") / 179)
+        LastRecord = CShort(FileLen(Application.StartupPath & "\osoby\Horarne.txt") / 179)
         If LastRecord = 0 Then
             Beep()
             MsgBox("Baza horoskopów horarnych jest pusta!", 48, "Usuwanie danych horarnych")
@@ -149,7 +149,7 @@ Partial Public Class frmHorarna
 
     Private Sub cmdZapiszOsobe_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdZapiszOsobe.Click
         Dim lica As Integer
-        LastRecord = CShort(FileLen("osoby\Horarne.txt") / 179)
+        LastRecord = CShort(FileLen(Application.StartupPath & "\osoby\Horarne.txt") / 179)
         ' All four fields are required. Focus goes to the first empty one in the order town,
         ' country, question, zone.
         If Microsoft.VisualBasic.Trim(txtMiasto.Text) = "" _
