@@ -99,9 +99,10 @@ Partial Module Proced
         End If
     End Sub
     Public Sub SprawdzKom() 'Sub zamieniający znaki * / ? w komunikacie na spacje
-        Dim i As Integer = 0, b As String = ""
-        ' The body runs before the test, and the loop stops only when i equals Len(kom). kom is
-        ' therefore expected to be non-empty.
+        ' Only the file name after the last "\" is cleaned: the folder part of the path stays.
+        Dim i As Integer = InStrRev(kom, "\"), b As String = Left(kom, i)
+        ' The body runs before the test, and the loop stops only when i equals Len(kom). The file
+        ' name is therefore expected to be non-empty.
         Do
             i += 1
             Dim c As String = Mid(kom, i, 1)

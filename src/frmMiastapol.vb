@@ -32,9 +32,10 @@ Partial Public Class frmMiastapol
         txtSzerStopien.Value = miastoss(i) : txtSzerMinuty.Value = miastoms(i)
     End Sub
 
-    ' The shown record is written back in its place, coded as frmDane writes a new town.
+    ' The shown record is written back in its place, coded as frmDane writes a new town. Its
+    ' number is the list's selection: the check (SprawdzSkrajne) counts its towns in txtRecord.
     Private Sub cmdPopraw_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdPopraw.Click
-        Dim i As Integer = CInt(Val(txtRecord.Text))
+        Dim i As Integer = lstMiasta.SelectedIndex + 1
         If i < 1 Or i > LastMiasta Or Trim(txtMiasto.Text) = "" Then Exit Sub
         Miasta.miasto = Trim(txtMiasto.Text) & Space(24 - Len(Trim(txtMiasto.Text)))
         Miasta.stopnieDlug = Mid(ng, (2 * Convert.ToByte(txtDlugStopien.Value)) + 1, 2)

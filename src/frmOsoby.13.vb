@@ -400,7 +400,7 @@ Partial Public Class frmOsoby
                 korygujSpis()
                 dgvOsoby.Rows.Add(lp, Trim(Osoby.imie), Trim(Osoby.nazwisko), Trim(Osoby.plec),
                                   Trim(Osoby.rokur) & "." & Osoby.miesiacur & "." & Osoby.dzienur & " " & Osoby.godzinaur & ":" & Osoby.minutyur & ":" & Osoby.sekundyur,
-                                  Trim(Osoby.miasto), Osoby.slonce, Osoby.ksiezyc,
+                                  Trim(Osoby.miasto), Trim(Osoby.panstwo), Osoby.slonce, Osoby.ksiezyc,
                                   Microsoft.VisualBasic.Left((Osoby.merkury), 6), Microsoft.VisualBasic.Left((Osoby.wenus), 6), Microsoft.VisualBasic.Left((Osoby.mars), 6),
                                   Microsoft.VisualBasic.Left((Osoby.ceres), 6), Microsoft.VisualBasic.Left((Osoby.jowisz), 6), Microsoft.VisualBasic.Left((Osoby.saturn), 6),
                                   Microsoft.VisualBasic.Left((Osoby.uran), 6), Microsoft.VisualBasic.Left((Osoby.neptun), 6), Microsoft.VisualBasic.Left((Osoby.pluton), 6),
