@@ -221,12 +221,12 @@ Zawalce:
     Private Sub Transfer4_Click(sender As System.Object, e As System.EventArgs) Handles mnuTransfer4.Click
         Dim osoby As String = Application.StartupPath & "\osoby"
         Dim kopia As String = Application.StartupPath & "\Kopia"
-        Dim koment As String = Application.StartupPath & "\Koment"
+        Dim koment As String = Application.StartupPath & "\koment"
         Dim osoby_E As String = Application.StartupPath & "\Osoby_Excel"
         Dim opisy As String = Application.StartupPath & "\Opisy"
         Dim opisy_W As String = Application.StartupPath & "\Opisy_Word"
         Dim obrazy As String = Application.StartupPath & "\Obrazy"
-        Dim obrazy_P As String = Application.StartupPath & "\Obrazy_PDF"
+        Dim obrazy_P As String = Application.StartupPath & "\Obrazy_pdf"
         Dim zakres As String = Application.StartupPath & "\Zakres"
         Dim backup As String = Application.StartupPath & "\Backup"
         Dim iPytKopia As Integer
@@ -284,7 +284,7 @@ Zawalce:
             Me.Text = tytuł & "      Kopiowanie pików programowych folderu Backup do folderu Kopia"
 
             FileCopy(Application.StartupPath & "\domy.txt", kopia & "\domy.txt")
-            FileCopy(Application.StartupPath & "\spisy.txt", kopia & "\spisy.txt")
+            FileCopy(Application.StartupPath & "\Spisy.txt", kopia & "\spisy.txt")
             FileCopy(Application.StartupPath & "\ustaw.txt", kopia & "\ustaw.txt")
             FileCopy(Application.StartupPath & "\wedyjska.txt", kopia & "\wedyjska.txt")
             FileCopy(Application.StartupPath & "\władztwo.txt", kopia & "\władztwo.txt")
@@ -343,7 +343,7 @@ Zawalce:
             Me.Text = tytuł & "      Kopiowanie plików programowych folderu AStrolog do folderu Backup"
 
             FileCopy(backup & "\domy.txt", Application.StartupPath & "\domy.txt")
-            FileCopy(backup & "\spisy.txt", Application.StartupPath & "\spisy.txt")
+            FileCopy(backup & "\spisy.txt", Application.StartupPath & "\Spisy.txt")
             FileCopy(backup & "\ustaw.txt", Application.StartupPath & "\ustaw.txt")
             FileCopy(backup & "\wedyjska.txt", Application.StartupPath & "\wedyjska.txt")
             FileCopy(backup & "\władztwo.txt", Application.StartupPath & "\władztwo.txt")
