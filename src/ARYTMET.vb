@@ -91,7 +91,7 @@ Partial Public Class frmWładztwo
         iDruk(9) = iDruk(0)
 
         WczytajWladztwo()
-        frmAstrolog.Hide()
+        ' The main window stays shown: under Mono a form shown while it is hidden stays hidden.
         Me.Close()
         blokklik = True
         frmUstawienia.Show()
@@ -171,12 +171,11 @@ Partial Public Class frmWładztwo
             MsgBox("W tej chwili wybranych jest powyżej 4 z 6 dodatkowych obiektów, które moga być wyświetlane w horoskopach" + vbNewLine + "Wejdź do wyboru wyświetlanych obiektów w ustawieniach menu i zminiejsz ich liczbę", MsgBoxStyle.Exclamation, "Wybór wyświetlanych obiektów")
             Me.Close()
             blokklik = True
-            frmAstrolog.Hide()
             frmObiekty.Show()
         Else
+            ' The main window stays shown, as in cmdAnuluj_Click.
             Me.Close()
             blokklik = True
-            frmAstrolog.Hide()
             frmUstawienia.Show()
         End If
 

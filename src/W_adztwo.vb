@@ -38,13 +38,12 @@ Partial Public Class frmWładztwo
     Friend WithEvents lblWładztwo As Label
 
     ''' <summary>
-    ''' Declared without bounds, so each of these four arrays must be sized to at least 12 elements
-    ''' (indices 0 to 11) before inicjujPlanety runs.
+    ''' The four arrays hold 12 elements (indices 0 to 11), which inicjujPlanety fills.
     ''' </summary>
-    Dim txtDS1() As TextBox
-    Dim txtDS2() As TextBox
-    Dim txtDS3() As TextBox
-    Dim txtDS3a() As TextBox
+    Dim txtDS1(11) As TextBox
+    Dim txtDS2(11) As TextBox
+    Dim txtDS3(11) As TextBox
+    Dim txtDS3a(11) As TextBox
 
     ''' <summary>
     ''' Puts a new empty TextBox at indices 0 to 11 of all four arrays, replacing whatever each slot

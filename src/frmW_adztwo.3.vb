@@ -4,18 +4,26 @@ Partial Public Class frmWładztwo
     ''' <summary>
     ''' blokuj gates the first-stretch block and suppresses applying the layout while it is True.
     ''' </summary>
-    Dim blokuj As Boolean
+    Dim blokuj As Boolean = True
     Dim skalaFormy As Boolean
     Dim wejscie As Boolean
     ''' <summary>
     ''' Design-time left, width, top, height and font size of every scaled control. These are the
-    ''' base that every rescale multiplies, so they are never overwritten by scaled values.
+    ''' base that every rescale multiplies, so they are never overwritten by scaled values:
+    ''' slots 0 to 72 the form's controls, 73 to 84 the planet buttons.
     ''' </summary>
-    Dim kartaL() As Integer
-    Dim kartaW() As Integer
-    Dim kartaT() As Integer 'oryginalna skala, pozycja i rozmiar kontrolki na formie
-    Dim kartaH() As Integer
-    Dim kartaF() As Single
+    Dim kartaL(84) As Integer
+    Dim kartaW(84) As Integer
+    Dim kartaT(84) As Integer 'oryginalna skala, pozycja i rozmiar kontrolki na formie
+    Dim kartaH(84) As Integer
+    Dim kartaF(84) As Single
+
+    Public Sub New()
+        InitializeComponent()
+        ' Set before the window exists, as in frmMiastaMR.New, so that under Mono no window of the
+        ' closed form is left over the settings form it returns to.
+        Me.MdiParent = frmAstrolog
+    End Sub
 
     ''' <summary>
     ''' Clicking the second exaltation box of sign 11 toggles an entry. A filled box is cleared, and

@@ -80,15 +80,16 @@ Partial Public Class frmZakres
         WypełnijTabelke()
     End Sub
 
-    ' Tables 0 to 2 hold one orb per pair, so the mirrored cell takes the same value.
+    ' Tables 0 to 2 hold one orb per pair, so the mirrored cell takes the same value. The grid is
+    ' not rebuilt while its edit ends (a reentrant call): the two cells take the value.
     Private Sub grdZakres_CellEndEdit(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles grdZakres.CellEndEdit
         Dim k As Integer = cboRodzaj.SelectedIndex, a As Integer = cboAspekt.SelectedIndex + 1
         Dim i As Integer = e.RowIndex + 1, j As Integer = e.ColumnIndex + 1
         Dim v As Integer = CInt(Val(grdZakres.Rows(e.RowIndex).Cells(e.ColumnIndex).Value))
         If v < 0 Or v > 99 Then v = zasp(k, i, j, a)
         zasp(k, i, j, a) = CByte(v)
-        If k < 3 Then zasp(k, j, i, a) = CByte(v)
-        WypełnijTabelke()
+        grdZakres.Rows(i - 1).Cells(j - 1).Value = v.ToString
+        If k < 3 Then zasp(k, j, i, a) = CByte(v) : grdZakres.Rows(j - 1).Cells(i - 1).Value = v.ToString
     End Sub
 
     Private Sub cmdOK_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdOK.Click
