@@ -97,4 +97,18 @@ Partial Module Proced
         Next wzor
     End Sub
 
+    ''' <summary>
+    ''' The page of a print job (PrintPage of frm1, frmDruk and frmLupa). Mono's printer page (the
+    ''' PostScript page of libgdiplus) places text in points whatever the page unit, and lines and
+    ''' frames in the page unit, hundredths of an inch: text stood 1.39 times farther out than the
+    ''' lines, and text in a layout rectangle (the cells of a table) was clipped away. There the
+    ''' page is set in points scaled to hundredths of an inch, where both meet. A preview page and
+    ''' Windows keep the page as it is.
+    ''' </summary>
+    Public Sub stronaWydruku(ByVal sender As Object, ByVal graph As Graphics)
+        If Type.GetType("Mono.Runtime") Is Nothing OrElse CType(sender, Printing.PrintDocument).PrintController.IsPreview Then Exit Sub
+        graph.PageUnit = GraphicsUnit.Point
+        graph.ScaleTransform(0.72F, 0.72F)
+    End Sub
+
 End Module

@@ -222,6 +222,7 @@ ErrHandler:
 
     End Sub
     Public Sub PrintDocument1_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
+        stronaWydruku(sender, e.Graphics)
         ' tlo is changed only for the printed page and restored at the end. Mono output forces a
         ' plain background and kolor 0.
         tlo_old = tlo

@@ -70,6 +70,7 @@ Partial Public Class frmDruk
 
 
     Private Sub PrintDocument1_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
+        stronaWydruku(sender, e.Graphics)
         strings.Alignment = StringAlignment.Center
         strings.LineAlignment = StringAlignment.Center
         If horoskop = "pusty" Then strings1.Alignment = StringAlignment.Center Else strings1.Alignment = StringAlignment.Near

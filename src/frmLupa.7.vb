@@ -98,6 +98,7 @@ Partial Public Class frmLupa
     End Sub
 
     Private Sub PrintDocument1_PrintPage(sender As Object, e As PrintPageEventArgs) Handles PrintDocument1.PrintPage
+        stronaWydruku(sender, e.Graphics)
         ' tlo is saved here and restored after drawing, so a monochrome printout does not change
         ' the on-screen background.
         tlo_old = tlo
