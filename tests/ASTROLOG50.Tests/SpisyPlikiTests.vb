@@ -1,0 +1,287 @@
+Imports System.IO
+Imports System.Threading
+
+' Lists, towns, files and the settings dialogs on a fresh copy (issue 24; issue 25 item 1): each
+' job clicked from the program's start through its own handlers. The data files are the copies
+' beside the test host (DataFilesTests.DaneObok); what a test adds there it takes away again.
+Public Class SpisyPlikiTests
+    Inherits TranzytKontaktBaza
+
+    ' Answers each message box with its first button (Tak / OK), as a user confirming, and keeps
+    ' its title and buttons.
+    Private Shared ReadOnly komunikaty As New List(Of String)
+    Private WithEvents odpowiedz As New System.Windows.Forms.Timer With {.Interval = 100, .Enabled = True}
+    Private Sub odpowiedz_Tick(sender As Object, e As EventArgs) Handles odpowiedz.Tick
+        For Each okno As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If okno.GetType().Name.Contains("MessageBox") Then
+                komunikaty.Add(okno.Text & ": " & String.Join(" ", okno.Controls.OfType(Of Button).Select(Function(c) c.Text)))
+                okno.Controls.OfType(Of Button).OrderBy(Function(b) b.Left).First().PerformClick()
+            End If
+        Next
+    End Sub
+
+    Public Sub New()
+        AddHandler Application.ThreadException, Sub(s, e) If Not TypeOf e.Exception Is ObjectDisposedException Then Throw e.Exception
+    End Sub
+
+    Private Shared Sub Czekaj()
+        For i As Integer = 1 To 10
+            Application.DoEvents() : Thread.Sleep(20)
+        Next
+        CType(Forma("frmAstrolog"), frmAstrolog).Timer1.Stop()
+    End Sub
+
+    Private Shared Function Plik(ByVal nazwa As String) As String
+        Return Path.Combine(Application.StartupPath, nazwa)
+    End Function
+
+    ' The list of a combo box as the program fills it on its drop-down, then the item picked (its
+    ' selection raised again when the drop-down left it selected).
+    Private Shared Sub Wybierz(ByVal lista As ComboBox, ByVal poczatek As String)
+        Dim zdarzenie = Function(nazwa As String) GetType(ComboBox).GetMethod(nazwa, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        zdarzenie("OnDropDown").Invoke(lista, {EventArgs.Empty})
+        Dim i As Integer = lista.Items.Cast(Of Object).ToList().FindIndex(Function(o) o.ToString().StartsWith(poczatek))
+        If lista.SelectedIndex = i Then zdarzenie("OnSelectedIndexChanged").Invoke(lista, {EventArgs.Empty}) Else lista.SelectedIndex = i
+        Czekaj()
+    End Sub
+
+    ' Item 1 and issue 25 item 1: on a fresh copy the collective list stands among the lists of the
+    ' data form; a person typed in is saved into it (Zapisz Dane) and deleted again (Usuń Dane).
+    <Fact>
+    Public Sub ZbiorczyPrzyjmujeIUsuwaOsobe()
+        Start(Function(f) f.mnuRadix)
+        Dim dane = CType(Forma("frmDane"), frmDane)
+        Dim zbiorczy As String = Plik("osoby/zbiorczy.dat"), przed As Byte() = File.ReadAllBytes(zbiorczy)
+        Assert.Contains("zbiorczy", dane.cboSpisy.Items.Cast(Of String))
+        dane.cboSpisy.SelectedItem = "zbiorczy" : Czekaj()
+        Assert.Equal("zbiorczy", spistemat(0))
+        dane.txtImie.Text = "Jan" : dane.txtNazwisko.Text = "Nowak" : dane.txtPlec.Text = "m"
+        dane.Data.Value = New DateTime(1990, 5, 15) : dane.Czas.Value = New DateTime(1990, 5, 15, 10, 30, 0)
+        dane.txtMiasto.Text = "Kraków" : dane.txtPanstwo.Text = "Polska"
+        dane.txtDlugStopien.Value = 19 : dane.txtDlugMinuty.Value = 56 : dane.txtWE.Text = "E"
+        dane.txtSzerStopien.Value = 50 : dane.txtSzerMinuty.Value = 4 : dane.txtNS.Text = "N"
+        dane.txtStrefa.Text = "2" : dane.cboDomy.Text = "Placidus"
+        dane.cmdZapiszOsobe.PerformClick() : Czekaj()
+        Assert.Equal(przed.Length + 270, CInt(FileLen(zbiorczy)))
+        Wybierz(dane.cboOsoby, "Nowak")
+        Assert.Equal("Jan", dane.txtImie.Text)
+        dane.cmdUsunOsobe.PerformClick() : Czekaj()
+        Assert.Contains("Usunięcie danych horoskopowych: OK", komunikaty)
+        Assert.Equal(przed, File.ReadAllBytes(zbiorczy))
+        dane.Hide()
+    End Sub
+
+    ' Item 2: Obraz of Anna's radix lands in Obrazy/ under the chart's name, and the name the print
+    ' handlers give the PDF of the same chart lies in Obrazy_pdf/.
+    <Fact>
+    Public Sub ObrazIPdfLezaWSwoichFolderach()
+        Dim glowne = Start(Function(f) f.mnuRadix)
+        Dim dane = CType(Forma("frmDane"), frmDane)
+        Wybierz(dane.cboOsoby, "Testowa")
+        dane.cmdWykreslHoroskop.PerformClick() : Czekaj()
+        Assert.True(CType(Forma("frm1"), frm1).Visible, String.Join(" | ", komunikaty) & " " & dane.txtImie.Text)
+        zapisPDF = True
+        glowne.mnuObraz.PerformClick() : Czekaj()
+        Dim obraz As String = Plik("Obrazy/Radix Testowa Anna 27-09-1982 12-12 Wrocław.png")
+        Assert.True(File.Exists(obraz), String.Join(", ", komunikaty))
+        File.Delete(obraz)
+        pdf = True : sciezkaPDF()
+        Assert.Equal(Plik("Obrazy_pdf/Radix Testowa Anna 27-09-1982 12-12 Wrocław.pdf"), sciezynka)
+        pdf = False
+    End Sub
+
+    ' Item 3: Horoskop > Horarny, a question asked in Wrocław in 2025 is saved (Zapisz Dane) into
+    ' osoby\Horarne.txt and deleted again (Usuń Dane).
+    <Fact>
+    Public Sub HorarnyZapisujeIUsuwaPytanie()
+        iDruk(9) = 0
+        Start(Function(f) f.mnuHorarny) : Czekaj()
+        Dim hor = CType(Forma("frmHorarna"), frmHorarna)
+        hor.txtPytanie.Text = "Czy dostanę tę pracę?"
+        hor.Data.Value = New Date(2025, 6, 15) : hor.Czas.Value = New Date(2025, 6, 15, 14, 0, 0)
+        Wybierz(hor.cboMiasta, "Wrocław")
+        hor.cmdZapiszOsobe.PerformClick() : Czekaj()
+        Assert.Equal(179L, FileLen(Plik("osoby/Horarne.txt")))
+        Assert.EndsWith("Czy dostanę tę pracę?   [1]", hor.cboHorarne.Text)
+        hor.cmdUsunOsobe.PerformClick() : Czekaj()
+        Assert.Equal(0L, FileLen(Plik("osoby/Horarne.txt")))
+        Assert.Contains("Usunięcie danych horarnych: OK", komunikaty)
+        hor.Hide()
+    End Sub
+
+    ' Item 4: a town added in the data form (Zapisz Miasto) and deleted again (Usuń Miasto) leaves
+    ' Miasta.dat as it was.
+    <Fact>
+    Public Sub MiastoDopisaneIUsunieteZostawiaMiastaDat()
+        Start(Function(f) f.mnuRadix)
+        Dim dane = CType(Forma("frmDane"), frmDane)
+        Dim przed As Byte() = File.ReadAllBytes(Plik("Miasta.dat"))
+        dane.cmdNoweMiasto.PerformClick() : Czekaj()
+        ' the place as the new-town entry leaves it: coordinates typed, zone and zone table found
+        dane.txtMiasto.Text = "Testowo"
+        dane.txtDlugStopien.Value = 21 : dane.txtDlugMinuty.Value = 31
+        dane.txtSzerStopien.Value = 52 : dane.txtSzerMinuty.Value = 14
+        dane.txtStrefa.Text = "1" : dane.txtTablica.Text = "3" : lm = 21 + 31 / 60 : bm = 52 + 14 / 60
+        dane.cmdZapiszMiasto.PerformClick() : Czekaj()
+        Assert.Equal(przed.Length + 35, CInt(FileLen(Plik("Miasta.dat"))))
+        Wybierz(dane.cboMiasta, "Testowo")
+        dane.cmdUsunMiasto.PerformClick() : Czekaj()
+        Assert.Contains("Usunięcie miejscowości ze spisu miast polskich: OK", komunikaty)
+        Assert.Equal(przed, File.ReadAllBytes(Plik("Miasta.dat")))
+        dane.Hide()
+    End Sub
+
+    ' Item 5: "nieznany" gives noon with no houses; "komputera" the computer's date and time in the
+    ' clock town of zegar.txt (Warszawa).
+    <Fact>
+    Public Sub NieznanyIKomputeraWypelniajaFormularz()
+        Start(Function(f) f.mnuRadix)
+        Dim dane = CType(Forma("frmDane"), frmDane)
+        dane.cmdCzasNieokreślony.PerformClick()
+        Assert.Equal(12, dane.Czas.Value.Hour) : Assert.Equal(0, dane.Czas.Value.Minute)
+        Assert.Equal("Bez domów", dane.cboDomy.Text)
+        dane.cmdCzasZegarowy.PerformClick()
+        Assert.Equal(Today, dane.Data.Value.Date)
+        Assert.True(Math.Abs((dane.Czas.Value.TimeOfDay - Now.TimeOfDay).TotalMinutes) < 2, dane.Czas.Value.ToString)
+        Assert.Equal("Warszawa", dane.txtMiasto.Text)
+        Assert.Equal("1", dane.txtStrefa.Text)
+        dane.Hide()
+    End Sub
+
+    ' Spisy > Dane horoskopowe on the collective list: Zmień on Próbny Adam with a comment, then
+    ' Potwierdź.
+    Private Function ZmienAdamaZKomentarzem() As frmOsoby
+        Start(Function(f) f.mnuOsoby)
+        Dim o = CType(Forma("frmOsoby"), frmOsoby)
+        o.cboSpisy.SelectedItem = "zbiorczy" : Czekaj()
+        o.dgvOsoby.CurrentCell = o.dgvOsoby.Rows(2).Cells(1)
+        GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(o.dgvOsoby, {New DataGridViewCellEventArgs(1, 2)})
+        Czekaj()
+        o.cmdZmien.PerformClick()
+        o.txtKomentarz.Text = "urodzony w nocy"
+        o.cmdOK.PerformClick() : Czekaj()
+        Return o
+    End Function
+
+    ' Item 6: the comment is written in koment\ under the person's name; only its file name is
+    ' cleaned of * / ?.
+    <Fact>
+    Public Sub KomentarzZmianyWFolderzeKoment()
+        Dim o = ZmienAdamaZKomentarzem()
+        Dim kom As String = Plik("koment/Próbny Adam 03-12-1985 03-41-00 Kraków")
+        Assert.True(File.Exists(kom), String.Join(", ", Directory.GetFiles(Plik("koment"))))
+        Assert.Equal("urodzony w nocy", File.ReadAllLines(kom)(0))
+        File.Delete(kom)
+        o.Hide()
+    End Sub
+
+    ' Item 7: after Zmień the rebuilt grid keeps its country column, the planets in their own.
+    <Fact>
+    Public Sub PoZmianieSiatkaMaKolumnePanstwa()
+        Dim o = ZmienAdamaZKomentarzem()
+        Dim wiersz = o.dgvOsoby.Rows(2)
+        Assert.Equal("Kraków", wiersz.Cells("miejscowość").Value)
+        Assert.Equal("Polska", wiersz.Cells("państwo").Value)
+        Assert.Equal(Osoby.slonce, wiersz.Cells("Słońce").Value)
+        File.Delete(Plik("koment/Próbny Adam 03-12-1985 03-41-00 Kraków"))
+        o.Hide()
+    End Sub
+
+    ' Item 8: Spis miejscowości polskich, Sprawdź spis and then Popraw write the town shown
+    ' (Elbląg, record 5), not the last one the check counted.
+    <Fact>
+    Public Sub PoprawPoSprawdzeniuPiszeWybranaMiejscowosc()
+        Start(Function(f) f.mnuMiasta) : Czekaj()
+        Dim przed As Byte() = File.ReadAllBytes(Plik("Miasta.dat"))
+        Dim spis = CType(Forma("frmMiastapol"), frmMiastapol)
+        spis.lstMiasta.SelectedIndex = Array.FindIndex(miasto, Function(n) n IsNot Nothing AndAlso Trim(n) = "Elbląg") - 1
+        spis.txtSzerMinuty.Value = 11
+        spis.cmdSprawdz.PerformClick()
+        Assert.Equal(CInt(LastMiasta).ToString, spis.txtRecord.Text)
+        spis.cmdPopraw.PerformClick()
+        Dim po As Byte() = File.ReadAllBytes(Plik("Miasta.dat"))
+        Dim zmienione = Enumerable.Range(0, po.Length).Where(Function(i) po(i) <> przed(i)).Select(Function(i) i \ 35 + 1).Distinct().ToList()
+        Assert.Equal({5}, zmienione)
+        LastRecord = LastMiasta : TransformujMiasta()
+        Assert.Equal("Elbląg", Trim(miasto(5))) : Assert.Equal(11, CInt(miastoms(5)))
+        File.WriteAllBytes(Plik("Miasta.dat"), przed)
+        spis.Hide()
+    End Sub
+
+    ' Item 9: on a fresh copy, what Archiwizacja put in Backup\ is read back by Wczytanie z folderu
+    ' Backup (the settings file ustaw.txt among them), the files of the moment kept in Kopia\.
+    <Fact>
+    Public Sub WczytanieZBackupOdtwarzaZarchiwizowane()
+        Dim glowne = Start(Function(f) f.mnuBackup) : Czekaj()
+        CType(Forma("frmBackup"), frmBackup).cmdOK.PerformClick()
+        File.WriteAllText(Plik("zegar.txt"), "Kraków,p,19,56,E,50,4,N,1,141,Polska")
+        glowne.mnuTransfer4.PerformClick() : Czekaj()
+        Assert.Contains("Kopiowanie archiwizacyjnych plików z folderu Backup Astrologa: OK", komunikaty)
+        Assert.StartsWith("Warszawa,", File.ReadAllText(Plik("zegar.txt")))
+        Assert.Equal(File.ReadAllText(Plik("Backup/ustaw.txt")), File.ReadAllText(Plik("ustaw.txt")))
+        Assert.True(File.Exists(Plik("Kopia/ustaw.txt")))
+        Assert.Equal("Demo", Trim(File.ReadAllLines(Plik("Kopia/spisy.txt"))(0)))
+        Directory.Delete(Plik("Backup"), True) : Directory.Delete(Plik("Kopia"), True)
+    End Sub
+
+    ' Item 10: Ustawienia > Zakres aspektów, an orb typed into a cell and Enter keeps the grid: the
+    ' orb and its mirrored pair take the value; OK writes the set.
+    <Fact>
+    Public Sub ZakresEnterPrzyjmujeOrb()
+        Start(Function(f) f.mnuUstawieniaUzytkownika) : Czekaj()
+        Dim zbior As String = Plik("Zakres/" & zakresdat & ".dat"), przed As Byte() = File.ReadAllBytes(zbior)
+        CType(Forma("frmUstawienia"), frmUstawienia).cmdZakres.PerformClick() : Czekaj()
+        Dim z = CType(Forma("frmZakres"), frmZakres)
+        z.grdZakres.CurrentCell = z.grdZakres.Rows(1).Cells(4)
+        z.grdZakres.BeginEdit(True)
+        z.grdZakres.EditingControl.Text = "6"
+        ' the Enter key, as the grid takes it from the edited cell
+        GetType(DataGridView).GetMethod("ProcessDialogKey", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(z.grdZakres, {Keys.Enter})
+        Czekaj()
+        Assert.Equal(6, CInt(zasp(0, 2, 5, 1))) : Assert.Equal(6, CInt(zasp(0, 5, 2, 1)))
+        Assert.Equal("6", z.grdZakres.Rows(4).Cells(1).Value)
+        z.cmdOK.PerformClick() : Czekaj()
+        Assert.NotEqual(przed, File.ReadAllBytes(zbior))
+        File.WriteAllBytes(zbior, przed)
+    End Sub
+
+    ' Item 10: Ustawienia > władztwo Definiowane opens the rulership table; Anuluj gives back the
+    ' settings form and the rulership chosen before.
+    <Fact>
+    Public Sub WladztwoDefiniowaneOtwieraIAnulujWraca()
+        Start(Function(f) f.mnuUstawieniaUzytkownika) : Czekaj()
+        Dim u = CType(Forma("frmUstawienia"), frmUstawienia)
+        Dim przed As Short = iDruk(9)
+        u.optDefiniowane.PerformClick() : Czekaj()
+        Dim w = CType(Forma("frmWładztwo"), frmWładztwo)
+        Assert.True(w.Visible)
+        Assert.Equal(3, CInt(iDruk(9)))
+        Assert.Equal(Mid(pla, 1, 1), w.txtDS14.Text)
+        w.cmdAnuluj.PerformClick() : Czekaj()
+        Assert.True(u.Visible)
+        Assert.Equal(przed, iDruk(9))
+    End Sub
+
+    ' Item 11: the printed person list (Spisy > Dane horoskopowe, Druk) shows the names in its
+    ' cells: the column of the surnames holds ink in each of the three rows.
+    <Fact>
+    Public Sub DrukSpisuPokazujeNazwiska()
+        Start(Function(f) f.mnuOsoby) : Czekaj()
+        Dim druk = CType(Forma("frmDruk"), frmDruk)
+        Dim podglad As New Printing.PreviewPrintController
+        wierszPocz = 0 : nrStrony = 0
+        druk.PrintDocument1.PrintController = podglad
+        druk.PrintDocument1.Print()
+        Dim strona As Bitmap = CType(podglad.GetPreviewPageInfo()(0).Image, Bitmap)
+        ' the surname column: x(2)..x(3), rows of 20 from y0 = 40
+        For w As Integer = 1 To 3
+            Dim tusz As Integer = 0
+            For px As Integer = 122 To 218
+                For py As Integer = 42 + 20 * w To 58 + 20 * w
+                    If strona.GetPixel(px, py).GetBrightness() < 0.5 Then tusz += 1
+                Next
+            Next
+            Assert.True(tusz > 20, "wiersz " & w & ": " & tusz)
+        Next
+    End Sub
+End Class
