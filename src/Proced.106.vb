@@ -200,6 +200,8 @@ Partial Module Proced
                                                                  End Sub))
             Exit Sub
         End If
+        ' The transit clock's head names its moment, which moves with the clock.
+        If horoskop = "tranzegar" Then osoba2 = databiez
         If okresowe = "t" Or lw = "@" Then graf("", graph) : Exit Sub
         If Right(horoskop, 9) = "mundoskop" Then mundoskop(graph) : Exit Sub
         If horoskop = "wedyjska" Then wedyjska(graph) : Exit Sub
@@ -214,8 +216,13 @@ Partial Module Proced
         hprint("", graph)
         strefka(20, graph)
         ' The transit chart names its radix under the moment, as the transit mundoscope does; osobaA
-        ' leaves in ow the row where the transit houses and the planets' columns start.
+        ' leaves in ow the row where the transit houses and the planets' columns start. The transit
+        ' clock names it in the rows above its houses (zegar).
         If horoskop = "tranzyty" Or horoskop = "planetoidyTran" Then hprint("", graph) : hprint("      &", graph) : hprint("", graph) : osobaA(graph)
+        If horoskop = "tranzegar" Then hprint("", graph) : osobaA(graph)
+        ' A searched transit names the moment found (konplan leaves it in osoba2); the radix
+        ' houses and the planets' columns start under it (glowka3, from ow).
+        If Left(horoskop, 7) = "szukAsp" Then hprint("", graph) : hprint(osoba2, graph) : hprint("", graph) : ow = wiersz
         ' The radix planetoids, Arabic parts and stars list the positions below the head as well.
         If horoskop = "planetoidy" Or lw = "q" Or lw = "g" Then ow = wiersz
         If Left(horoskop, 6) = "profek" Or horoskop = "antiscia" Or horoskop = "syzygia" Then hprint("", graph) : osobaA(graph)

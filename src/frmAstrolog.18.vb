@@ -352,6 +352,8 @@ Partial Public Class frmAstrolog
     Private Sub mnuTabAspPla_Click(sender As Object, e As System.EventArgs) Handles mnuTabAspPla.Click
         horoskop = "krysztalyPla"
         ctr = 0
+        lw = "t"
+        aw = "4"
         blokspis = True
         hide()
         frmMenuHide()
@@ -363,6 +365,8 @@ Partial Public Class frmAstrolog
     Private Sub mnuTabAspDom_Click(sender As Object, e As System.EventArgs) Handles mnuTabAspDom.Click
         horoskop = "krysztalyDom"
         ctr = 0
+        lw = "t"
+        aw = "5"
         blokspis = True
         hide()
         frmMenuHide()
