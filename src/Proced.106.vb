@@ -67,6 +67,15 @@ Partial Module Proced
             x(k) = x(k) - 360 * Int(x(k) / 360)
             x((k + 5) Mod 12 + 1) = x(k) + 180 - 360 * Int((x(k) + 180) / 360)
         Next
+        ' The chart of the lunar nodes (lw "w", or a stored one read as a radix) has twelve houses
+        ' of 30° from the North Node, counted backwards as Planet and kolko count them, with or
+        ' without a time of birth.
+        If lw = "w" Or lw = "r" And daneImie = "Węzły księżycowe" Then
+            wezel()
+            For k As Short = 1 To 12
+                x(k) = omd - 30 * (k - 1) - 360 * Int((omd - 30 * (k - 1)) / 360)
+            Next
+        End If
     End Sub
 
     ' Ecliptic longitude rising over the horizon of pole fi when the meridian stands at RA th.

@@ -487,6 +487,8 @@ Partial Public Class frmAstrolog
 
     Private Sub mnuWęzłyKsiężycowe_Click(sender As Object, e As EventArgs) Handles mnuWęzłyKsiężycowe.Click
         horoskop = "węzły księżycowe"
+        ' lw "w": the houses from the node (domy), counted backwards (Planet, kolko).
+        lw = "w"
         ctr = 1
         blokspis = False
         Me.Hide()

@@ -175,6 +175,15 @@ Partial Friend Class frmDane
 			If horoskop = "tranzyty" Then nieradix = "Tranzyty" : typ = 2
 			frmMiastaDMR.Show()
 		Else
+			' The chart of the lunar nodes takes its houses from the node (wprowadz computes them
+			' with lw "r") and its name, as the stored ones have it.
+			If lw = "w" Then domy("") : nieradix = "Węzły księżycowe"
+			' The persona of body bewu: the moment the Sun first comes back to its natal place after
+			' the birth (konplan), as Zestaw 6 finds it.
+			If horoskop = "persona" Then
+				kszu = 1 : lszu = CByte(bewu) : ld = 1 : ekon = 1 : ebad = 1 : nr = 0
+				konplan("konplabis") : czasgw() : domy("") : pozycje("") : nieradix = "Persona"
+			End If
 			wloz = True
 			frm1.Show()
 			wpiszTytuł()

@@ -1,0 +1,76 @@
+' Horoskop > Węzłów księżycowych, Poczęciowy, Osobowości planetarnej, Efemerydalny, Przestrzeń
+' lokalna, Relacyjny and Kontaktowy > Wektor chwili, clicked from a fresh start and driven through
+' their forms (frmDane, frmInfo, frmMiastaDMR, frmMiasta) to the chart drawn in frm1.
+Public MustInherit Class RodzajeBaza
+    Inherits TranzytKontaktBaza
+
+    ' A sample person typed into the data form as the Demo list gives it (place, zone, zone table),
+    ' then Wykreśl.
+    Protected Shared Sub Osoba(ByVal kto As String)
+        Dim p As Object() = New Dictionary(Of String, Object()) From {
+            {"Anna", {"Testowa", New DateTime(1982, 9, 27, 12, 12, 0), "Wrocław", 17, 2, 51, 7, "1"}},
+            {"Barbara", {"Demowska", New DateTime(1987, 3, 12, 7, 23, 34), "Warszawa", 21, 1, 52, 14, "3"}},
+            {"Adam", {"Próbny", New DateTime(1985, 12, 3, 3, 41, 0), "Kraków", 19, 56, 50, 4, "141"}}}(kto)
+        Dim dane = CType(Forma("frmDane"), frmDane)
+        Assert.True(dane.Visible)
+        dane.txtImie.Text = kto : dane.txtNazwisko.Text = p(0)
+        dane.Data.Value = CDate(p(1)).Date : dane.Czas.Value = p(1)
+        dane.txtMiasto.Text = p(2) : dane.txtPanstwo.Text = "Polska"
+        dane.txtDlugStopien.Value = p(3) : dane.txtDlugMinuty.Value = p(4) : dane.txtWE.Text = "E"
+        dane.txtSzerStopien.Value = p(5) : dane.txtSzerMinuty.Value = p(6) : dane.txtNS.Text = "N"
+        dane.txtStrefa.Text = "1" : dane.txtTablica.Text = p(7) : dane.cboDomy.Text = "Placidus"
+        lm = p(3) + p(4) / 60 : bm = p(5) + p(6) / 60
+        dane.cmdWykreslHoroskop.PerformClick() : Application.DoEvents()
+    End Sub
+
+    ' The moment and its place in the date form, then OK.
+    Protected Shared Sub Chwila(ByVal miasto As String, ByVal dl As Integer, ByVal dlm As Integer, ByVal sz As Integer, ByVal szm As Integer, ByVal chwila As DateTime, ByVal strefa As String)
+        Dim dmr = CType(Forma("frmMiastaDMR"), frmMiastaDMR)
+        Assert.True(dmr.Visible)
+        dmr.txtMiasto.Text = miasto : dmr.txtDlugStopien.Value = dl : dmr.txtDlugMinuty.Value = dlm
+        dmr.txtSzerStopien.Value = sz : dmr.txtSzerMinuty.Value = szm : dmr.txtStrefa.Text = strefa
+        dmr.Data.Value = chwila.Date : dmr.Czas.Value = chwila
+        dmr.cmdOK.PerformClick() : Application.DoEvents()
+    End Sub
+End Class
+
+Public Class WezlyKsiezycoweTests
+    Inherits RodzajeBaza
+
+    ' Demowska Barbara: the planets of her radix in twelve houses of 30° laid backwards from the
+    ' North Node, the first cusp on the node.
+    <Fact>
+    Public Sub DomyOdWezlaWstecz()
+        Start(Function(f) f.mnuWęzłyKsiężycowe)
+        Osoba("Barbara")
+        Dim wykres = Narysowany()
+        Assert.Equal("w", lw)
+        Assert.Equal("Węzły księżycowe", nieradix)
+        Assert.Equal(sA(1), s1(1))
+        Assert.True(Roznica(xx1(1), s1(15)) < 0.000001, "wierzchołek 1 " & xx1(1) & ", węzeł " & s1(15))
+        Assert.True(Roznica(xx1(1), xA(1)) > 1)
+        For k As Integer = 2 To 12
+            Assert.True(Roznica(xx1(k), s1(15) - 30 * (k - 1)) < 0.000001, "wierzchołek " & k & ": " & xx1(k))
+        Next
+        wykres.Hide()
+    End Sub
+End Class
+
+Public Class OsobowosciPlanetarnejTests
+    Inherits RodzajeBaza
+
+    ' Testowa Anna, Księżyc: the persona is the chart of the Sun's first passage over her natal Moon
+    ' after the birth.
+    <Fact>
+    Public Sub PersonaKsiezycaToSlonceNaKsiezycuRadix()
+        Start(Function(f) f.mnuPersonaKsiężyc)
+        Osoba("Anna")
+        Dim wykres = Narysowany()
+        Assert.Equal("persona", horoskop)
+        Assert.Equal("Persona", nieradix)
+        Assert.True(Roznica(s(1), sA(2)) < 0.01, "Słońce " & s(1) & ", Księżyc radix " & sA(2))
+        Assert.InRange(jd - jdA, 1, 366)
+        wykres.Hide()
+    End Sub
+End Class
+
