@@ -171,9 +171,10 @@ Partial Module Proced
     ''' here; views without a wheel are dispatched to their drawing routines.
     ''' </summary>
     Public Sub glowka2(ByVal graph As Graphics)
-        ' The transit chart is recomputed too: its moment may have been stepped (ZrobKrok). The
-        ' head prints the moment from databiez.
-        If horoskop = "zegar" Or horoskop = "tranzegar" Or horoskop = "wektor" Or horoskop = "tranzyty" Then
+        ' The transit and the ephemeris chart are recomputed too: their moment may have been
+        ' stepped (ZrobKrok). The head prints the moment from databiez. frmInfo leaves the moment
+        ' and place of the conception for this.
+        If horoskop = "zegar" Or horoskop = "tranzegar" Or horoskop = "wektor" Or horoskop = "tranzyty" Or horoskop = "horefemer" Or horoskop = "poczęcie" Then
             datybiez() : czasgw() : domy("") : pozycje("")
         End If
         If okresowe = "t" Or lw = "@" Then graf("", graph) : Exit Sub

@@ -343,6 +343,8 @@ Partial Public Class frmAstrolog
         ' The chart type is set before the input form opens, because the subtitle written next
         ' depends on the current state.
         horoskop = "poczęcie"
+        ' lw "#": solar (frmInfo) searches the Moon's passages and the head prints the conception.
+        lw = "#"
         ctr = 1
         ' A conception chart leaves blokspis False. The horary entry sets it True.
         blokspis = False

@@ -24,6 +24,13 @@ Partial Public Class frmInfo
 
     Dim jp, jdp, g0p As Double
     Dim skalaFormy As Boolean
+
+    Public Sub New()
+        InitializeComponent()
+        ' Set before the window exists, as in frmMiastaMR.New: the form closes itself (cmdOK).
+        Me.MdiParent = frmAstrolog
+    End Sub
+
     Private Sub obliczWstepnie()
         ' Restores the birth data saved on Load. Every run overwrites y, m, d, g and f, so a
         ' repeated calculation would otherwise start from the last candidate.

@@ -56,6 +56,35 @@ Public Class WezlyKsiezycoweTests
     End Sub
 End Class
 
+Public Class PoczeciowyTests
+    Inherits RodzajeBaza
+
+    ' Próbny Adam born on term, conceived in Kraków: frmInfo's steps (term, first time, place,
+    ' second time) rectify the birth so that the Moon of the conception stands on the Ascendant of
+    ' the birth, and Wykreśl horoskop draws the chart of the conception about 273 days before it.
+    <Fact>
+    Public Sub KsiezycPoczeciaNaAscendencieUrodzenia()
+        Start(Function(f) f.mnuPoczęciowy)
+        Osoba("Adam")
+        Dim info = CType(Forma("frmInfo"), frmInfo)
+        Assert.True(info.Visible)
+        info.cmdNext.PerformClick() : Application.DoEvents()
+        info.cmdNext.PerformClick() : Application.DoEvents()
+        info.txtMiasto.Text = "Kraków" : info.txtTablica.Text = "141"
+        info.txtDlugStopien.Value = 19 : info.txtDlugMinuty.Value = 56 : info.txtSzerStopien.Value = 50 : info.txtSzerMinuty.Value = 4
+        info.cmdNext.PerformClick() : Application.DoEvents()
+        info.cmdNext.PerformClick() : Application.DoEvents()
+        Assert.True(info.cmdOK.Enabled)
+        info.cmdOK.PerformClick() : Application.DoEvents()
+        Dim wykres = Narysowany()
+        Assert.Equal("#", lw)
+        Assert.Equal("Kraków", mt)
+        Assert.True(Roznica(s(2), xA(1)) < 0.1 Or Roznica(s(2), xA(7)) < 0.1, "Księżyc poczęcia " & s(2) & ", Ascendent " & xA(1))
+        Assert.InRange(jdA - jd, 250, 300)
+        wykres.Hide()
+    End Sub
+End Class
+
 Public Class OsobowosciPlanetarnejTests
     Inherits RodzajeBaza
 
@@ -70,6 +99,25 @@ Public Class OsobowosciPlanetarnejTests
         Assert.Equal("Persona", nieradix)
         Assert.True(Roznica(s(1), sA(2)) < 0.01, "Słońce " & s(1) & ", Księżyc radix " & sA(2))
         Assert.InRange(jd - jdA, 1, 366)
+        wykres.Hide()
+    End Sub
+End Class
+
+Public Class EfemerydalnyTests
+    Inherits RodzajeBaza
+
+    ' Gdańsk, 15.12.2025 12:00 CET: the planets and houses of that moment (the Sun about 23°42'
+    ' Sagittarius), not 0° Aries with no cusps.
+    <Fact>
+    Public Sub EfemerydalnyLiczyChwile()
+        Start(Function(f) f.mnuEfemerydalny)
+        Chwila("Gdańsk", 18, 39, 54, 21, New DateTime(2025, 12, 15, 12, 0, 0), "1")
+        Dim wykres = Narysowany()
+        Assert.Equal("Gdańsk", mt)
+        Assert.True(Roznica(s1(1), 263.7) < 1, "Słońce " & s1(1))
+        Assert.True(Roznica(s1(2), s1(1)) > 1)
+        Assert.Equal(xx1(1), s1(13))
+        Assert.True(Roznica(xx1(1), xx1(10)) > 30, "Ascendent " & xx1(1) & ", MC " & xx1(10))
         wykres.Hide()
     End Sub
 End Class
