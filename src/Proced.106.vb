@@ -201,6 +201,8 @@ Partial Module Proced
         ' contact charts join A and B (and C) the same way (the contact clock does it in zegar).
         If horoskop = "wektor" Then lw = "k"
         If horoskop = "wektor" Or Left(horoskop, 7) = "kontakt" And horoskop <> "kontaktzegar" Then kontakt(graph)
+        ' Przestrzeń lokalna (lw "e"): the azimuths and heights of the chart under the head.
+        If lw = "e" Then przestrz(graph)
     End Sub
 
     ''' <summary>

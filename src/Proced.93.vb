@@ -141,7 +141,7 @@ Partial Module Proced
                 frm1.Refresh() : Exit Sub
             End If
         ElseIf lw = "e" Then
-            horoskop = "przestrzeń" : czasgw() : domy("") : pozycje("")
+            horoskop = "przestrzen" : czasgw() : domy("") : pozycje("")
             osoba1 = "" : datybiez() : osoba2 = databiez
             osoba3 = mt : If Trim(ptw) <> "Polska" Then osoba3 = mt & " " & Trim(ptw)
             frm1.Refresh() : Exit Sub

@@ -412,6 +412,8 @@ Zawalce:
     End Sub
     Private Sub mnuPrzestrzen_Click_(sender As System.Object, e As System.EventArgs) Handles mnuPrzestrzen.Click
         horoskop = "przestrzen"
+        ' lw "e": glowka hands the chart to glowka2, which draws the local space (przestrz).
+        lw = "e"
         ctr = 1
         blokspis = True
         Me.Hide()

@@ -122,3 +122,46 @@ Public Class EfemerydalnyTests
     End Sub
 End Class
 
+Public Class PrzestrzenLokalnaTests
+    Inherits RodzajeBaza
+
+    ' Próbny Adam: przestrz turns the positions into the local sky (right ascension, declination,
+    ' azimuth and height); the Moon's right ascension and declination follow from its longitude and
+    ' latitude.
+    Private Shared Sub Przestrzen()
+        Start(Function(f) f.mnuPrzestrzen)
+        Osoba("Adam")
+        Narysowany()
+        Assert.Equal("e", lw)
+        Dim lam = s(2) * Math.PI / 180, bet = va(2) * Math.PI / 180
+        Dim ra = Math.Atan2(Math.Sin(lam) * Math.Cos(eps) - Math.Tan(bet) * Math.Sin(eps), Math.Cos(lam)) * 180 / Math.PI
+        Assert.True(Roznica(rek(2), ra) < 0.001, "rektascensja " & rek(2) & " zamiast " & ra)
+        Assert.True(Math.Abs(ygrek(2) - Math.Asin(Math.Sin(bet) * Math.Cos(eps) + Math.Cos(bet) * Math.Sin(eps) * Math.Sin(lam)) * 180 / Math.PI) < 0.001)
+    End Sub
+
+    <Fact>
+    Public Sub PrzestrzenLiczyNieboMiejsca()
+        Przestrzen()
+        CType(Forma("frm1"), frm1).Hide()
+    End Sub
+
+    ' A step (Zmień krok: 1 hour, Krok) keeps the kind: the title and the step form read "przestrzen".
+    <Fact>
+    Public Sub KrokZostajeWPrzestrzeni()
+        Przestrzen()
+        Dim glowne = CType(Forma("frmAstrolog"), frmAstrolog)
+        Dim ra As Double = rek(2)
+        glowne.mnuZmiana.PerformClick() : Application.DoEvents()
+        Dim ramka = CType(Forma("frmRamka"), frmRamka)
+        ramka.optGodzina.Checked = True : ramka.nudKrok.Value = 1
+        ramka.cmdOK.PerformClick() : Application.DoEvents()
+        glowne.mnuKrok.PerformClick() : Application.DoEvents()
+        Narysowany()
+        Assert.Equal("przestrzen", horoskop)
+        Assert.Equal(4, CInt(g))
+        Assert.Contains("PRZESTRZEŃ LOKALNA", glowne.Text)
+        Assert.True(Roznica(rek(2), ra) > 0.2, "rektascensja Księżyca " & rek(2))
+        CType(Forma("frm1"), frm1).Hide()
+    End Sub
+End Class
+
