@@ -77,6 +77,9 @@ Partial Public Class frmMiasta
     ''' </summary>
     Private Sub cmdOK_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdOK.Click
         If Not wybierzMiasto(cboMiasta, "miasta") Then Exit Sub
+        ' The relation chart: the moment midway between the two births (relacja) at this place, as
+        ' Zestaw 6 computes it.
+        If horoskop = "relacja" Then relacja() : datybiez() : osoba2 = databiez : czasgw() : domy("") : pozycje("")
         Me.Close()
         frmAstrolog.Hide()
         wloz = True

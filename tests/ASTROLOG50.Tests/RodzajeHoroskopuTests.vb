@@ -165,3 +165,35 @@ Public Class PrzestrzenLokalnaTests
     End Sub
 End Class
 
+Public Class RelacyjnyTests
+    Inherits RodzajeBaza
+
+    ' Testowa Anna (A) and Próbny Adam (B) through the memory panel, Bydgoszcz as the place: the
+    ' chart of the moment midway between the two births (30.04.1984), the Sun about 10° Taurus.
+    <Fact>
+    Public Sub RelacjaLezyMiedzyUrodzinami()
+        Start(Function(f) f.mnuRelacyjny)
+        Dim dane = CType(Forma("frmDane"), frmDane)
+        For Each osoba As String() In {({"A", "Testowa"}), ({"B", "Próbny"})}
+            If osoba(0) = "B" Then dane.optPamiecB.Checked = True
+            GetType(ComboBox).GetMethod("OnDropDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(dane.cboOsoby, {EventArgs.Empty})
+            ' The list opens on its first row: another row first, so that Testowa is chosen anew.
+            dane.cboOsoby.SelectedIndex = 1
+            dane.cboOsoby.SelectedIndex = dane.cboOsoby.Items.Cast(Of Object).ToList().FindIndex(Function(o) o.ToString().StartsWith(osoba(1)))
+            dane.cboOsoby.DroppedDown = False : Application.DoEvents()
+            dane.cmdWprowadzDane.PerformClick() : Application.DoEvents()
+        Next
+        dane.cmdWykreslHoroskop.PerformClick() : Application.DoEvents()
+        Dim miasta = CType(Forma("frmMiasta"), frmMiasta)
+        Assert.True(miasta.Visible)
+        miasta.cboMiasta.Text = "Bydgoszcz" : miasta.cmdOK.PerformClick() : Application.DoEvents()
+        Dim wykres = Narysowany()
+        Assert.Equal("n", lw)
+        Assert.Equal("Bydgoszcz", mt)
+        Assert.Equal(1982, CInt(yyA)) : Assert.Equal(1985, CInt(yyB))
+        Assert.True(Math.Abs(jd - (jdA + jdB) / 2) < 1 / 1440, "chwila " & jd)
+        Assert.True(Roznica(s1(1), 40.6) < 1, "Słońce " & s1(1))
+        wykres.Hide()
+    End Sub
+End Class
+
