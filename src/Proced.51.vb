@@ -175,7 +175,9 @@ Partial Module Proced
                 Else
                     hprint(osobaB2, graph)
                 End If
-                If horoskop = "kontaktTrzy" Then
+                ' The triple chart names its third person too; its three births have no common
+                ' place (mt is C's birthplace).
+                If horoskop = "kontaktTrzy" Or horoskop = "potrojny" Then
                     hprint(" & ", graph)
                     If Trim(osobaC1) <> "" Then
                         hprint(osobaC1, graph)
@@ -184,7 +186,7 @@ Partial Module Proced
                     End If
                 End If
                 hprint("", graph)
-                hprint(mt, graph)
+                If horoskop <> "potrojny" Then hprint(mt, graph)
             Else
                 If Trim(osobaA1) <> "" Then
                     hprint(osobaA1, graph)

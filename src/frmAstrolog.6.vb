@@ -456,6 +456,8 @@ Partial Public Class frmAstrolog
         horoskop = "wektor"
         ctr = 5
         lw = "t"
+        ' kontakt takes the means on the shorter arc for bw "1", "4" and "5".
+        bw = "4"
         blokspis = False
         Me.Hide()
         frmMenuHide()
@@ -467,6 +469,7 @@ Partial Public Class frmAstrolog
         horoskop = "kontaktzegar"
         ctr = 5
         lw = "k"
+        bw = "5"
         blokspis = True
         Me.Hide()
         frmMenuHide()

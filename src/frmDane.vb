@@ -167,7 +167,7 @@ Partial Friend Class frmDane
 			frmBiorezonans.Show()
 		ElseIf horoskop = "wektor" Or horoskop = "kontaktzegar" Then
 			' The moment (or the clock's start) and its place are asked for next.
-			If horoskop = "wektor" Then nieradix = "Wektor chwili"
+			If horoskop = "wektor" Then nieradix = "Wektor chwili" Else nieradix = "Zegar kontaktowy"
 			frmMiastaDMR.Show()
 		ElseIf ctr = 3 Then
 			' The transit chart keeps the two rings cmdWykreslHoroskop set (wprowadz resets typ): radix

@@ -61,6 +61,7 @@ Public Class KontaktoweMenuTests
         Assert.True(wykres.Visible)
         wykres.Refresh() : Application.DoEvents()
         Assert.Contains("HOROSKOP KONTAKTOWY ZEGAROWY", glowne.Text)
+        Assert.Equal("Zegar kontaktowy", nieradix)
         Assert.Equal("Warszawa", mt)
         Assert.Equal(2025, CInt(y))
         Dim wektor As Double = s(1)

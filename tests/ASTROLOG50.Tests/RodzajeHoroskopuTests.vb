@@ -197,3 +197,26 @@ Public Class RelacyjnyTests
     End Sub
 End Class
 
+Public Class WektorChwiliLukTests
+    Inherits RodzajeBaza
+
+    ' Demowska Barbara and the moment 15.07.2025 12:00 CEST in Gdynia: every point is the middle of
+    ' the shorter arc between her radix and the moment (the Sun about 22° Taurus, not Scorpio), from
+    ' a fresh start, whatever bw an earlier chart left.
+    <Fact>
+    Public Sub WektorNaKrotszymLuku()
+        Start(Function(f) f.mnuWektorChwili)
+        Osoba("Barbara")
+        Chwila("Gdynia", 18, 32, 54, 31, New DateTime(2025, 7, 15, 12, 0, 0), "2")
+        Narysowany()
+        Dim wektor(5) As Double
+        For k As Integer = 1 To 5 : wektor(k) = s(k) : Next
+        czasgw() : pozycje("")
+        For k As Integer = 1 To 5
+            Dim luk As Double = (s(k) - sA(k) + 540) Mod 360 - 180
+            Assert.True(Roznica(wektor(k), sA(k) + luk / 2) < 0.01, "punkt " & k & ": " & wektor(k))
+        Next
+        Assert.True(Roznica(wektor(1), 52.1) < 1, "Słońce " & wektor(1))
+        CType(Forma("frm1"), frm1).Hide()
+    End Sub
+End Class
