@@ -189,7 +189,7 @@ ObslugaBledu:
         horoskop = "tranzOkres" : ctr = 3 : blokspis = True : Me.Hide() : frmMenuHide() : frmDane.Show() : wpiszPodtytuł() : MyBase.Show()
     End Sub
     Private Sub mnuZegarTranzytowy_Click(sender As Object, e As EventArgs) Handles mnuZegarTranzytowy.Click
-        horoskop = "tranzegar" : ctr = 3 : blokspis = True : Me.Hide() : frmMenuHide() : frmDane.Show() : wpiszPodtytuł() : MyBase.Show()
+        horoskop = "tranzegar" : ctr = 3 : lw = "t" : blokspis = True : Me.Hide() : frmMenuHide() : frmDane.Show() : wpiszPodtytuł() : MyBase.Show()
     End Sub
     Private Sub mnuMundoskopTranzytowy_Click(sender As Object, e As EventArgs) Handles mnuMundoskopTranzytowy.Click
         If formFrm1 Then
@@ -230,11 +230,11 @@ ObslugaBledu:
             Me.Hide()
             wczytajMenu(0)
         End If
-        horoskop = "szukAspPla" : blokspis = True : Me.Hide() : frmMenuHide() : ctr = 3
+        horoskop = "szukAspPla" : blokspis = True : Me.Hide() : frmMenuHide() : ctr = 3 : lw = "t" : aw = "4"
         frmDane.Show() : wpiszPodtytuł() : MyBase.Show()
     End Sub
     Private Sub mnuSzukAspDom_Click(sender As Object, e As EventArgs) Handles mnuSzukAspDom.Click
-        horoskop = "szukAspDom" : ctr = 3 : blokspis = True : Me.Hide() : frmMenuHide() : frmDane.Show() : wpiszPodtytuł() : MyBase.Show()
+        horoskop = "szukAspDom" : ctr = 3 : lw = "t" : aw = "5" : blokspis = True : Me.Hide() : frmMenuHide() : frmDane.Show() : wpiszPodtytuł() : MyBase.Show()
     End Sub
     Private Sub menuForm_ItemClicked(sender As Object, e As ToolStripItemClickedEventArgs) Handles menuForm.ItemClicked
         ' Any menu click sets gFlag to 1, except in the figury and dyspozytorzy views.
