@@ -2409,11 +2409,13 @@ Partial Class frmAstrolog
         menuHarmon.TabIndex = 14
         menuHarmon.Visible = False
         ' mnuRadixHarm
+        mnuRadixHarm.ForeColor = Color.Gold
         mnuRadixHarm.Name = "mnuRadixHarm"
         mnuRadixHarm.Size = New Size(174, 24)
         mnuRadixHarm.Text = "Horoskop harmoniczny"
         ' mnuTranzytyHarmoniczne
         mnuTranzytyHarmoniczne.DropDownItems.AddRange(New ToolStripItem() {mnuTranHarm, mnuTranOkresHarm})
+        mnuTranzytyHarmoniczne.ForeColor = Color.Gold
         mnuTranzytyHarmoniczne.Name = "mnuTranzytyHarmoniczne"
         mnuTranzytyHarmoniczne.Size = New Size(172, 24)
         mnuTranzytyHarmoniczne.Text = "Tranzyty harmonicznne"
@@ -2429,6 +2431,7 @@ Partial Class frmAstrolog
         mnuTranOkresHarm.Text = "Okresowe tranzyty harmoniczne"
         ' mnuDyrekcjeHarmoniczne
         mnuDyrekcjeHarmoniczne.DropDownItems.AddRange(New ToolStripItem() {mnuDyrekPryHarm, mnuDyrekOkresPryHarm, mnuDyrekSolHarm, mnuDyrekOkresSolHarm})
+        mnuDyrekcjeHarmoniczne.ForeColor = Color.Gold
         mnuDyrekcjeHarmoniczne.Name = "mnuDyrekcjeHarmoniczne"
         mnuDyrekcjeHarmoniczne.Size = New Size(167, 24)
         mnuDyrekcjeHarmoniczne.Text = "Dyrekcje harmoniczne"
@@ -2449,10 +2452,12 @@ Partial Class frmAstrolog
         mnuDyrekOkresSolHarm.Size = New Size(404, 24)
         mnuDyrekOkresSolHarm.Text = "Okresowe dyrekcje harmoniczne łuku solarnego"
         ' mnuPartnerHarm
+        mnuPartnerHarm.ForeColor = Color.Gold
         mnuPartnerHarm.Name = "mnuPartnerHarm"
         mnuPartnerHarm.Size = New Size(155, 24)
         mnuPartnerHarm.Text = "Horoskop partnerski"
         ' mnuMenuHarm
+        mnuMenuHarm.ForeColor = Color.Gold
         mnuMenuHarm.Name = "mnuMenuHarm"
         mnuMenuHarm.ShowShortcutKeys = False
         mnuMenuHarm.Size = New Size(58, 24)

@@ -169,6 +169,23 @@ Partial Friend Class frmDane
 			' The moment (or the clock's start) and its place are asked for next.
 			If horoskop = "wektor" Then nieradix = "Wektor chwili"
 			frmMiastaDMR.Show()
+		ElseIf Strings.Left(horoskop, 6) = "harmon" Then
+			' As dwa does for the harmonic comparison: lw "h", hw from the option (< 1 or > 1), har
+			' from the box. The transit moment (frmMiastaDMR) and the direction date (frmDMRP) are
+			' asked first; both call ZrobHarmon then.
+			lw = "h"
+			If razy = "n" Then hw = "1" Else hw = "2" : har = CShort(txtHarmon1.Value)
+			If horoskop = "harmontra" Then
+				frmMiastaDMR.Show()
+			ElseIf Strings.Left(horoskop, 9) = "harmondyr" Then
+				frmDMRP.Show()
+			Else
+				nieradix = "Harmoniczna"
+				ZrobHarmon()
+				wloz = True
+				frm1.Show()
+				wpiszTytuł()
+			End If
 		ElseIf ctr = 3 Then
 			' The transit chart keeps the two rings cmdWykreslHoroskop set (wprowadz resets typ): radix
 			' A inside, the moment of frmMiastaDMR outside (glowka2 computes it).
