@@ -772,6 +772,7 @@ Partial Public Class frmAstrolog
         ' optPrzez. The non-periodic items re-enable optPrzez but leave optRazy checked.
         okresowe = "t"
         horoskop = "okresharmontra"
+        lw = "t"
         frmDane.cmdDiagramHarm.Enabled = False
         frmDane.optRazy.Checked = True
         frmDane.optPrzez.Enabled = False
@@ -807,6 +808,7 @@ Partial Public Class frmAstrolog
         odkryj = ""
         okresowe = "t"
         horoskop = "okresharmondyrpry"
+        lw = "j" : aw = "1" : iws = 1
 
 
         frmDane.cmdDiagramHarm.Enabled = False
@@ -820,6 +822,7 @@ Partial Public Class frmAstrolog
         odkryj = ""
         okresowe = "t"
         horoskop = "okresharmondyrsol"
+        lw = "j" : aw = "2"
 
         frmDane.cmdDiagramHarm.Enabled = False
         frmDane.optRazy.Checked = True

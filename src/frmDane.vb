@@ -169,6 +169,8 @@ Partial Friend Class frmDane
 			' The moment (or the clock's start) and its place are asked for next.
 			If horoskop = "wektor" Then nieradix = "Wektor chwili"
 			frmMiastaDMR.Show()
+		ElseIf Strings.Left(horoskop, 11) = "okresharmon" Then
+			frmHarmontra.Show()
 		ElseIf Strings.Left(horoskop, 6) = "harmon" Then
 			' As dwa does for the harmonic comparison: lw "h", hw from the option (< 1 or > 1), har
 			' from the box. The transit moment (frmMiastaDMR) and the direction date (frmDMRP) are

@@ -99,3 +99,38 @@ Public Class DyrekcjaHarmonicznaTests
         wykres.Hide()
     End Sub
 End Class
+
+Public Class OkresoweHarmoniczneTests
+    Inherits HarmoniczneBaza
+
+    ' The options form of a periodic harmonic kind, its graphic presentation over 12 years from the
+    ' year it offers, then OK: frm1 draws the curves of the chosen planets (from Jupiter on) over
+    ' those years.
+    Private Shared Sub Wykres(ByVal pozycja As Func(Of frmAstrolog, ToolStripMenuItem), ByVal nazwisko As String)
+        Harmoniczny(pozycja, nazwisko, 2)
+        Dim h = CType(Forma("frmHarmontra"), frmHarmontra)
+        Assert.True(h.Visible)
+        h.optPrezentacjaGraficzna.Checked = True : h.optPrezentacjaGraficzna.PerformClick()
+        h.opt12letni.Checked = True : h.opt12letni.PerformClick()
+        Dim rok As Integer = h.DataP.Value.Year
+        h.cmdOk.PerformClick() : Application.DoEvents()
+        Narysowany()
+        Assert.Equal(rok, CInt(ytd))
+        Assert.Equal(rok + 11, CInt(yk))
+        Assert.Equal(7, CInt(pew))
+        Dim krzywa = Enumerable.Range(0, 577).Select(Function(o) t(pew, o)).ToList()
+        Assert.True(krzywa.Max() - krzywa.Min() > 10, "Jowisz " & krzywa.Min() & " - " & krzywa.Max())
+    End Sub
+
+    <Fact>
+    Public Sub OkresoweTranzytyHarmoniczneRysujaKrzywe()
+        Wykres(Function(f) f.mnuTranOkresHarm, "Testowa")
+        Assert.Equal("t", lw)
+    End Sub
+
+    <Fact>
+    Public Sub OkresoweDyrekcjeHarmoniczneRysujaKrzywe()
+        Wykres(Function(f) f.mnuDyrekOkresPryHarm, "Próbny")
+        Assert.Equal("j", lw)
+    End Sub
+End Class
