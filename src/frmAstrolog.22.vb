@@ -566,6 +566,7 @@ Partial Class frmAstrolog
     Private Sub mnuJonas_Click(sender As Object, e As EventArgs) Handles mnuJonas.Click
 
         horoskop = "jonas"
+        lw = "@"
         ctr = 1
         blokspis = True
 

@@ -137,6 +137,8 @@ Partial Friend Class frmDane
 		nieradixA = nieradix
 		Me.Hide()
 		frmAstrolog.Hide()
+		' The Jonas cycle starts on the program's year; Następny and Poprzedni step yp from there.
+		If horoskop = "jonas" Then y = CInt(Mid(ng, 41, 2) & Mid(ng, 51, 2)) : yp = y
 		If horoskop = "poczęcie" Then
 			frmInfo.Show()
 		ElseIf horoskop = "tranzOkres" Or horoskop = "tranzOkresDyr" Or horoskop = "midpunktyTra" Or horoskop = "planetoidyOkres" Or horoskop = "progrOkresSek" Or horoskop = "progrOkresTer" Or Strings.Left(horoskop, 10) = "dyrekOkres" Then

@@ -134,3 +134,27 @@ Public Class OkresoweHarmoniczneTests
         Assert.Equal("j", lw)
     End Sub
 End Class
+
+Public Class CyklJonasaTests
+    Inherits HarmoniczneBaza
+
+    ' Biocykle > Cykl Jonasa of Testowa Anna: the year 2025 of the days on which the Moon stands to
+    ' the Sun as at her birth; the table ends at the first such day of the next year. Następny and
+    ' Poprzedni step a year.
+    <Fact>
+    Public Sub CyklJonasaSzukaKataUrodzeniaIKrokuje()
+        Dim glowne = Start(Function(f) f.mnuJonas)
+        Osoba("Testowa").cmdWykreslHoroskop.PerformClick() : Application.DoEvents()
+        Dim wykres = Narysowany()
+        Assert.Equal("jonas", odkryj)
+        Assert.Equal(2025, CInt(yp))
+        Dim kat As Double = (sA(2) - sA(1) + 360) Mod 360
+        Assert.True(Math.Abs((s(2) - s(1) + 360) Mod 360 - kat) < 0.1, "kąt " & (s(2) - s(1)) & " zamiast " & kat)
+        Assert.Equal(2026, CInt(y)) : Assert.Equal(1, CInt(m))
+        glowne.mnuNastepny.PerformClick() : Application.DoEvents()
+        Assert.Equal(2026, CInt(yp)) : Assert.Equal(2027, CInt(y))
+        glowne.mnuPoprzedni.PerformClick() : Application.DoEvents()
+        Assert.Equal(2025, CInt(yp)) : Assert.Equal(2026, CInt(y))
+        wykres.Hide()
+    End Sub
+End Class
