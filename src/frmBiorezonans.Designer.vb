@@ -338,13 +338,13 @@ Partial Class frmBiorezonans
         Me.dgvTabela1.RowHeadersVisible = False
         Me.dgvTabela1.RowHeadersWidth = 4
         Me.dgvTabela1.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
+        Me.colPlaneta.MinimumWidth = 2
         Me.dgvTabela1.Size = New System.Drawing.Size(380, 300)
         Me.dgvTabela1.TabIndex = 1
         DataGridViewCellStyle5.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
         DataGridViewCellStyle5.Font = New System.Drawing.Font("Arial", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
         Me.colPlaneta.DefaultCellStyle = DataGridViewCellStyle5
         Me.colPlaneta.HeaderText = "Planeta"
-        Me.colPlaneta.MinimumWidth = 2
         Me.colPlaneta.Name = "colPlaneta"
         Me.colPlaneta.ReadOnly = True
         Me.colPlaneta.Width = 2

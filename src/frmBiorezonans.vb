@@ -22,25 +22,25 @@ Partial Public Class frmBiorezonans
     Friend WithEvents dgvTabela2 As DataGridView
 
     ''' <summary>
-    ''' Arrays declared without bounds are Nothing until ReDim or assignment. Indexing them or
-    ''' calling UBound before then throws NullReferenceException. Class-level Dim makes these fields
-    ''' Private, the same as the Private fields further down.
+    ''' The positions of the bodies 1 to 19 and the layout slots 0 to 235 (wczytajDaneLocal).
+    ''' Class-level Dim makes these fields Private, the same as the Private fields further down.
     ''' </summary>
-    Dim pozPla() As String
-    Dim kartaL() As Integer
-    Dim kartaW() As Integer
-    Dim kartaT() As Integer
-    Dim kartaH() As Integer
+    Dim pozPla(19) As String
+    Dim kartaL(235) As Integer
+    Dim kartaW(235) As Integer
+    Dim kartaT(235) As Integer
+    Dim kartaH(235) As Integer
     ''' <summary>
     ''' kartaF is Single, unlike the Integer arrays beside it. It holds about seven significant
     ''' digits, so fractional values stored here lose precision that a Double would keep.
     ''' </summary>
-    Dim kartaF() As Single
+    Dim kartaF(235) As Single
     ''' <summary>
     ''' heksagramy, hexagramy and hexagram are three separate fields. Option Explicit does not catch
-    ''' code that uses the wrong one, so check each reference by its exact spelling.
+    ''' code that uses the wrong one, so check each reference by its exact spelling. heksagramy holds
+    ''' the 64 gates of the wheel in 2-character slots, 5.625 degrees each from 330.125 (gate 55).
     ''' </summary>
-    Dim heksagramy As String
+    Dim heksagramy As String = "55376322362517215142 32724 223 820163545121552395362563133 7 42959406447 64618485732502844 1431434 9 526111058385461604119134930"
     Dim hexagramy As String
     Dim hexagram As String
     Dim bramy As String
@@ -88,20 +88,19 @@ Partial Public Class frmBiorezonans
     Dim tone As Double
     Dim base As Double
 
-    Dim para() As String
-    Dim defin() As String
+    Dim para(9) As String
+    Dim defin(4) As String
     Dim TypHD As String
     ''' <summary>
     ''' Class-level Booleans start as False, so each flag reads False until code sets it.
     ''' </summary>
     Private ok As Boolean
     ''' <summary>
-    ''' Both arrays are Nothing until sized. centrum is two-dimensional, so ReDim Preserve on it can
-    ''' change only the last dimension. Resizing the first dimension that way throws, and a plain
-    ''' ReDim discards the existing values.
+    ''' The centres 1 to 9 and the channels joining two of them. blokuj starts True, as in the
+    ''' sibling forms, so the first wczytajDaneLocal records the layout the Resize handlers scale.
     ''' </summary>
-    Private centro(), centrum(,) As Boolean
-    Private blokuj As Boolean
+    Private centro(9), centrum(9, 9) As Boolean
+    Private blokuj As Boolean = True
     Private skalaFormy As Boolean
     Private wejscie As Boolean
     Private wypełnij As Boolean

@@ -166,6 +166,9 @@ Partial Friend Class frmDane
 		ElseIf horoskop = "dyrekMid" Or horoskop = "progrMid" Then
 			frmMidpunkty.Show()
 		ElseIf horoskop = "biorezonans" Then
+			' wczytajPlanety starts from the saved copy of the birth moment, as frmInfo keeps it.
+			dpam = d : mpam = m : ypam = y : gpam = g : fpam = f : If liczSekundy Then skdpam = skd Else skdpam = 0
+			scpam = sc
 			frmBiorezonans.Show()
 		ElseIf horoskop = "wektor" Or horoskop = "kontaktzegar" Then
 			' The moment (or the clock's start) and its place are asked for next.

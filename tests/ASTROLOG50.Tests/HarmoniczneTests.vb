@@ -158,3 +158,23 @@ Public Class CyklJonasaTests
         wykres.Hide()
     End Sub
 End Class
+
+Public Class HumanDesignTests
+    Inherits HarmoniczneBaza
+
+    ' Biocykle > Human Design of Demowska Barbara: her birth (Sun 351.1°, gate 22) and the design
+    ' moment 88° of the Sun earlier (15.12.1986, Sun 263.1°, gate 11) fill the two tables.
+    <Fact>
+    Public Sub HumanDesignLiczyBramyUrodzeniaIWcielenia()
+        Start(Function(f) f.mnuBiorezonans)
+        Osoba("Demowska").cmdWykreslHoroskop.PerformClick() : Application.DoEvents()
+        Dim hd = CType(Forma("frmBiorezonans"), frmBiorezonans)
+        Assert.True(hd.Visible)
+        Assert.StartsWith("12.03.1987", hd.lblData.Text)
+        Assert.StartsWith("15.12.1986", hd.lblDataW.Text)
+        Assert.Equal("22", Trim(hd.dgvTabela2.Rows(0).Cells(3).Value.ToString()))
+        Assert.Equal("11", Trim(hd.dgvTabela1.Rows(0).Cells(3).Value.ToString()))
+        Assert.Contains("22", hd.txtBramy.Text)
+        hd.Hide()
+    End Sub
+End Class
