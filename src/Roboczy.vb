@@ -36,12 +36,6 @@ Module Roboczy
         Next
         ' Week days in 12-character slots from Sunday (dt = 0).
         dzienTyg = "niedziela   poniedziałekwtorek     środa       czwartek    piątek      sobota      "
-        ' Month names in 11-character slots from January, their lengths in miesiaclen (two digits
-        ' each), as the period forms and heads read them.
-        miesiac = "" : miesiaclen = ""
-        For Each nazwa As String In {"styczeń", "luty", "marzec", "kwiecień", "maj", "czerwiec", "lipiec", "sierpień", "wrzesień", "październik", "listopad", "grudzień"}
-            miesiac = miesiac & LSet(nazwa, 11) : miesiaclen = miesiaclen & Format(Len(nazwa), "00")
-        Next
         ' Symbol-font characters: planets 1 to 15, signs 1 to 12, main aspects 1 to 7.
         pla = "!2#$%&'()*+,/01"
         zzod = "6789:;<=>?AB"
