@@ -167,6 +167,8 @@ Partial Module Proced
         If horoskop = "zegar" Or horoskop = "tranzegar" Or horoskop = "wektor" Or horoskop = "tranzyty" Then
             datybiez() : czasgw() : domy("") : pozycje("")
         End If
+        ' The transit clock's head names its moment, which moves with the clock.
+        If horoskop = "tranzegar" Then osoba2 = databiez
         ' The Jonas cycle (lw "@") is a yearly table with its own head.
         If lw = "@" Then jonas(graph) : Exit Sub
         If okresowe = "t" Then graf("", graph) : Exit Sub
@@ -185,8 +187,13 @@ Partial Module Proced
         ' The harmonic wheel lists its positions from the row under the head (drukujPlanety, ow).
         If lw = "h" Then ow = wiersz
         ' The transit chart names its radix under the moment, as the transit mundoscope does; osobaA
-        ' leaves in ow the row where the transit houses and the planets' columns start.
+        ' leaves in ow the row where the transit houses and the planets' columns start. The transit
+        ' clock names it in the rows above its houses (zegar).
         If horoskop = "tranzyty" Then hprint("", graph) : hprint("      &", graph) : hprint("", graph) : osobaA(graph)
+        If horoskop = "tranzegar" Then hprint("", graph) : osobaA(graph)
+        ' A searched transit names the moment found (konplan leaves it in osoba2); the radix
+        ' houses and the planets' columns start under it (glowka3, from ow).
+        If Left(horoskop, 7) = "szukAsp" Then hprint("", graph) : hprint(osoba2, graph) : hprint("", graph) : ow = wiersz
         hlocate(1, 34 - 43 * CShort(orient And Not drukuj))
         wstawLogo(graph)
         If horoskop = "tranzyty" Then hlocate(ow, 1) : drukujDomy(1, graph)

@@ -146,9 +146,12 @@ Partial Friend Class frmDane
 		ElseIf horoskop = "aspektyGraficzne" Or horoskop = "domyGraficzne" Then
 			frmAspektyG.Show()
 		ElseIf horoskop = "kalendarzTranzyt" Then
-			frmKalendarz.Show()
-		ElseIf Strings.Left(horoskop, 9) = "krysztaly" Then
-			frmLeonowe.Show()
+			' The place and month of the calendar are asked next, as for the ephemeris calendar.
+			frmMiastaMR.Show()
+		ElseIf Strings.Left(horoskop, 9) = "krysztaly" Or Strings.Left(horoskop, 7) = "szukAsp" Then
+			' The planet (or cusp) and aspect are chosen next; frmSzukanie then asks the years of
+			' the table or the place and start of the search.
+			frmSzukanie.Show()
 		ElseIf horoskop = "progrPryRze" Or horoskop = "progrPryZod" Or horoskop = "progrPryFie" Then
 			frmProgresje.Show()
 		ElseIf horoskop = "figuryTranzyt" Then
@@ -194,9 +197,9 @@ Partial Friend Class frmDane
 				wpiszTytuł()
 			End If
 		ElseIf ctr = 3 Then
-			' The transit chart keeps the two rings cmdWykreslHoroskop set (wprowadz resets typ): radix
-			' A inside, the moment of frmMiastaDMR outside (glowka2 computes it).
-			If horoskop = "tranzyty" Then nieradix = "Tranzyty" : typ = 2
+			' The transit chart and the transit clock keep the two rings cmdWykreslHoroskop set (wprowadz
+			' resets typ): radix A inside, the moment of frmMiastaDMR outside (glowka2 computes it).
+			If horoskop = "tranzyty" Or horoskop = "tranzegar" Then nieradix = "Tranzyty" : typ = 2
 			frmMiastaDMR.Show()
 		Else
 			wloz = True
