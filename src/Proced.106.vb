@@ -179,7 +179,9 @@ Partial Module Proced
         End If
         ' The transit clock's head names its moment, which moves with the clock.
         If horoskop = "tranzegar" Then osoba2 = databiez
-        If okresowe = "t" Or lw = "@" Then graf("", graph) : Exit Sub
+        ' The Jonas cycle (lw "@") is a yearly table with its own head.
+        If lw = "@" Then jonas(graph) : Exit Sub
+        If okresowe = "t" Then graf("", graph) : Exit Sub
         If Right(horoskop, 9) = "mundoskop" Then mundoskop(graph) : Exit Sub
         If horoskop = "wedyjska" Then wedyjska(graph) : Exit Sub
         If lw = "v" Then jestastro = True : wczytajMape(1, graph) : astrokar(graph) : Exit Sub
@@ -192,6 +194,8 @@ Partial Module Proced
         podglowka(graph)
         hprint("", graph)
         strefka(20, graph)
+        ' The harmonic wheel lists its positions from the row under the head (drukujPlanety, ow).
+        If lw = "h" Then ow = wiersz
         ' The transit chart names its radix under the moment, as the transit mundoscope does; osobaA
         ' leaves in ow the row where the transit houses and the planets' columns start. The transit
         ' clock names it in the rows above its houses (zegar).
