@@ -67,6 +67,15 @@ Partial Module Proced
             x(k) = x(k) - 360 * Int(x(k) / 360)
             x((k + 5) Mod 12 + 1) = x(k) + 180 - 360 * Int((x(k) + 180) / 360)
         Next
+        ' The chart of the lunar nodes (lw "w", or a stored one read as a radix) has twelve houses
+        ' of 30° from the North Node, counted backwards as Planet and kolko count them, with or
+        ' without a time of birth.
+        If lw = "w" Or lw = "r" And daneImie = "Węzły księżycowe" Then
+            wezel()
+            For k As Short = 1 To 12
+                x(k) = omd - 30 * (k - 1) - 360 * Int((omd - 30 * (k - 1)) / 360)
+            Next
+        End If
     End Sub
 
     ' Ecliptic longitude rising over the horizon of pole fi when the meridian stands at RA th.
@@ -165,9 +174,10 @@ Partial Module Proced
     ''' here; views without a wheel are dispatched to their drawing routines.
     ''' </summary>
     Public Sub glowka2(ByVal graph As Graphics)
-        ' The transit chart is recomputed too: its moment may have been stepped (ZrobKrok). The
-        ' head prints the moment from databiez.
-        If horoskop = "zegar" Or horoskop = "tranzegar" Or horoskop = "wektor" Or horoskop = "tranzyty" Or horoskop = "planetoidyTran" Then
+        ' The transit and the ephemeris chart are recomputed too: their moment may have been
+        ' stepped (ZrobKrok). The head prints the moment from databiez. frmInfo leaves the moment
+        ' and place of the conception for this.
+        If horoskop = "zegar" Or horoskop = "tranzegar" Or horoskop = "wektor" Or horoskop = "tranzyty" Or horoskop = "horefemer" Or horoskop = "poczęcie" Or horoskop = "planetoidyTran" Then
             datybiez() : czasgw() : domy("") : pozycje("")
         End If
         ' The profection of the year ysol (radix A in whole-sign houses from the Ascendant's sign),
@@ -202,7 +212,9 @@ Partial Module Proced
         End If
         ' The transit clock's head names its moment, which moves with the clock.
         If horoskop = "tranzegar" Then osoba2 = databiez
-        If okresowe = "t" Or lw = "@" Then graf("", graph) : Exit Sub
+        ' The Jonas cycle (lw "@") is a yearly table with its own head.
+        If lw = "@" Then jonas(graph) : Exit Sub
+        If okresowe = "t" Then graf("", graph) : Exit Sub
         If Right(horoskop, 9) = "mundoskop" Then mundoskop(graph) : Exit Sub
         If horoskop = "wedyjska" Then wedyjska(graph) : Exit Sub
         If lw = "v" Then jestastro = True : wczytajMape(1, graph) : astrokar(graph) : Exit Sub
@@ -215,6 +227,8 @@ Partial Module Proced
         podglowka(graph)
         hprint("", graph)
         strefka(20, graph)
+        ' The harmonic wheel lists its positions from the row under the head (drukujPlanety, ow).
+        If lw = "h" Then ow = wiersz
         ' The transit chart names its radix under the moment, as the transit mundoscope does; osobaA
         ' leaves in ow the row where the transit houses and the planets' columns start. The transit
         ' clock names it in the rows above its houses (zegar).
@@ -242,6 +256,8 @@ Partial Module Proced
         ' contact charts join A and B (and C) the same way (the contact clock does it in zegar).
         If horoskop = "wektor" Then lw = "k"
         If horoskop = "wektor" Or Left(horoskop, 7) = "kontakt" And horoskop <> "kontaktzegar" Then kontakt(graph)
+        ' Przestrzeń lokalna (lw "e"): the azimuths and heights of the chart under the head.
+        If lw = "e" Then przestrz(graph)
     End Sub
 
     ''' <summary>

@@ -137,6 +137,8 @@ Partial Friend Class frmDane
 		nieradixA = nieradix
 		Me.Hide()
 		frmAstrolog.Hide()
+		' The Jonas cycle starts on the program's year; Następny and Poprzedni step yp from there.
+		If horoskop = "jonas" Then y = CInt(Mid(ng, 41, 2) & Mid(ng, 51, 2)) : yp = y
 		If horoskop = "poczęcie" Then
 			frmInfo.Show()
 		ElseIf horoskop = "tranzOkres" Or horoskop = "tranzOkresDyr" Or horoskop = "midpunktyTra" Or horoskop = "planetoidyOkres" Or horoskop = "arabskieOkres" Or horoskop = "progrOkresSek" Or horoskop = "progrOkresTer" Or Strings.Left(horoskop, 10) = "dyrekOkres" Then
@@ -166,10 +168,13 @@ Partial Friend Class frmDane
 			' The moment of the transits, progressions or directions to the midpoints is asked first.
 			frmMiastaDMR.Show()
 		ElseIf horoskop = "biorezonans" Then
+			' wczytajPlanety starts from the saved copy of the birth moment, as frmInfo keeps it.
+			dpam = d : mpam = m : ypam = y : gpam = g : fpam = f : If liczSekundy Then skdpam = skd Else skdpam = 0
+			scpam = sc
 			frmBiorezonans.Show()
 		ElseIf horoskop = "wektor" Or horoskop = "kontaktzegar" Then
 			' The moment (or the clock's start) and its place are asked for next.
-			If horoskop = "wektor" Then nieradix = "Wektor chwili"
+			If horoskop = "wektor" Then nieradix = "Wektor chwili" Else nieradix = "Zegar kontaktowy"
 			frmMiastaDMR.Show()
 		ElseIf horoskop = "profekcja" Then
 			' The year of the profection (and the place of its solar return) is asked next.
@@ -183,12 +188,40 @@ Partial Friend Class frmDane
 			wloz = True
 			frm1.Show()
 			wpiszTytuł()
+		ElseIf Strings.Left(horoskop, 11) = "okresharmon" Then
+			frmHarmontra.Show()
+		ElseIf Strings.Left(horoskop, 6) = "harmon" Then
+			' As dwa does for the harmonic comparison: lw "h", hw from the option (< 1 or > 1), har
+			' from the box. The transit moment (frmMiastaDMR) and the direction date (frmDMRP) are
+			' asked first; both call ZrobHarmon then.
+			lw = "h"
+			If razy = "n" Then hw = "1" Else hw = "2" : har = CShort(txtHarmon1.Value)
+			If horoskop = "harmontra" Then
+				frmMiastaDMR.Show()
+			ElseIf Strings.Left(horoskop, 9) = "harmondyr" Then
+				frmDMRP.Show()
+			Else
+				nieradix = "Harmoniczna"
+				ZrobHarmon()
+				wloz = True
+				frm1.Show()
+				wpiszTytuł()
+			End If
 		ElseIf ctr = 3 Then
 			' The transit chart and the transit clock keep the two rings cmdWykreslHoroskop set (wprowadz
 			' resets typ): radix A inside, the moment of frmMiastaDMR outside (glowka2 computes it).
 			If horoskop = "tranzyty" Or horoskop = "tranzegar" Or horoskop = "planetoidyTran" Then nieradix = "Tranzyty" : typ = 2
 			frmMiastaDMR.Show()
 		Else
+			' The chart of the lunar nodes takes its houses from the node (wprowadz computes them
+			' with lw "r") and its name, as the stored ones have it.
+			If lw = "w" Then domy("") : nieradix = "Węzły księżycowe"
+			' The persona of body bewu: the moment the Sun first comes back to its natal place after
+			' the birth (konplan), as Zestaw 6 finds it.
+			If horoskop = "persona" Then
+				kszu = 1 : lszu = CByte(bewu) : ld = 1 : ekon = 1 : ebad = 1 : nr = 0
+				konplan("konplabis") : czasgw() : domy("") : pozycje("") : nieradix = "Persona"
+			End If
 			wloz = True
 			frm1.Show()
 			wpiszTytuł()
