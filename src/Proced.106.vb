@@ -167,9 +167,18 @@ Partial Module Proced
         If horoskop = "zegar" Or horoskop = "tranzegar" Or horoskop = "wektor" Or horoskop = "tranzyty" Then
             datybiez() : czasgw() : domy("") : pozycje("")
         End If
+        ' Następny / Poprzedni of an aspect search move the date a day and leave the search for
+        ' the next or previous exact aspect to the chart.
+        If partra = "konplaelekt" And Not wyliczone Then partra = "" : konplan("konplaelekt") : wyliczone = True
         If okresowe = "t" Or lw = "@" Then graf("", graph) : Exit Sub
         If Right(horoskop, 9) = "mundoskop" Then mundoskop(graph) : Exit Sub
         If horoskop = "wedyjska" Then wedyjska(graph) : Exit Sub
+        ' The dynamic ephemerides and aspects, the planetary crystal (lines and table of an
+        ' ephemeris aspect) and the elective analysis write their own heads.
+        If horoskop = "efemedyn" Then efemedyn(graph) : Exit Sub
+        If horoskop = "aspefedyn" Then aspefedyn(graph) : Exit Sub
+        If horoskop = "krysztaly" Then rysujWielobok(graph) : Exit Sub
+        If horoskop = "pusty" And odkryj = "Elekcja" Then frmElekcja.eleOK(graph) : Exit Sub
         If lw = "v" Then jestastro = True : wczytajMape(1, graph) : astrokar(graph) : Exit Sub
         ' The yearly Agnihotra and rising/setting tables and the monthly tattwa table write their
         ' own heads.
@@ -183,10 +192,13 @@ Partial Module Proced
         ' The transit chart names its radix under the moment, as the transit mundoscope does; osobaA
         ' leaves in ow the row where the transit houses and the planets' columns start.
         If horoskop = "tranzyty" Then hprint("", graph) : hprint("      &", graph) : hprint("", graph) : osobaA(graph)
+        If horoskop = "elekcja" Then ow = wiersz
         hlocate(1, 34 - 43 * CShort(orient And Not drukuj))
         wstawLogo(graph)
         If horoskop = "tranzyty" Then hlocate(ow, 1) : drukujDomy(1, graph)
         If horoskop = "zegar" Or horoskop = "tranzegar" Or horoskop = "kontaktzegar" Then zegar(graph)
+        ' The elective chart: its houses, positions, wheel and analysis under the head.
+        If horoskop = "elekcja" Then hlocate(ow, 1) : frmElekcja.eleOK(graph)
         ' The moment vector: the chart of the moment (computed above) is joined with radix A; the
         ' contact charts join A and B (and C) the same way (the contact clock does it in zegar).
         If horoskop = "wektor" Then lw = "k"

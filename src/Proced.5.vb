@@ -19,6 +19,8 @@ Partial Module Proced
         Dim i As Integer
         Dim z As Integer = Len(databiez + mt) + 8
         Dim x2 As Double
+        ' The grid rows run down to ij (36 + 30 a row), past the Byte range of the shared kol.
+        Dim kol As Integer
         If orient = True And drukuj = False Then AktForm = 3
         ' In screen landscape mode the row is 4 - 3 = 1; the column centres text of length z.
         hlocate(4 + 3 * (orient = True And drukuj = False), 49 - z / 2)

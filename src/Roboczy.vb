@@ -61,6 +61,9 @@ Module Roboczy
         Next i
         ' Names of the points 1 to 18 in 7-character slots.
         planetyy = "Słońce Księżyc" & "MerkuryWenus  Mars   Ceres  Jowisz Saturn Uran   Neptun Pluton Eris   Asc    MC     Węzeł  Lilith Chiron Węzeł  "
+        ' The step of the spherical and dynamic ephemeris charts (mnuKrok, Space): a day, until
+        ' Zmień krok (frmRamka) sets another.
+        kroksfe = 1 : jednsfe = "d" : jedsfe = "dzień"
 
         ' VSOP87D series of the planets (rows 1 to 8), Moon terms and Pluto terms.
         WczytajPetle()

@@ -16,6 +16,8 @@ Partial Public Class frmEfemerydy
             Me.BackColor = Color.FromArgb(16, 16, 32)
         End If
         If kopiuj = False Then
+            ' Poprzedni / Następny step the month of the table that odkryj names.
+            odkryj = "efemerydy"
             wyrazOpa = "start"
             frmAstrolog.Opacity = 0
             frmAstrolog.Timer1.Start()

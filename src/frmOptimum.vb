@@ -39,11 +39,13 @@ Partial Public Class frmOptimum
         ' The periods are in GMT, so the chosen moment is given in GMT too.
         y = txtCzas.Value.Year : m = txtCzas.Value.Month : d = txtCzas.Value.Day
         g = txtCzas.Value.Hour : f = txtCzas.Value.Minute : skd = 0 : sc = "0"
+        osoba1 = "" : datybiez() : osoba2 = databiez
         bw = "optimum"
         horoskop = "elekcja"
         lw = "z"
         aw = "12"
         odkryj = "Elekcja"
+        elekrok = 12
         typ = 1
         Me.Hide()
         frmAstrolog.Hide()
