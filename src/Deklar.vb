@@ -989,5 +989,6 @@ Module Deklar
     Public z(18) As Double
     Public zac(5, 80) As Double
     Public zacStr(80) As String
-    Public tabpl1(100), tabpl2(100), tabas(100) As Byte
+    ' The magnifier's table rows: up to 20 x 20 pairs of a two-chart wheel.
+    Public tabpl1(400), tabpl2(400), tabas(400) As Byte
 End Module

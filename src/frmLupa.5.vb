@@ -186,7 +186,8 @@ Partial Public Class frmLupa
         If horoskop = "zegar" Or horoskop = "kontaktzegar" Or horoskop = "tranzegar" Or horoskop = "doradixu" And aw = "l" Then
             frm1.Timer1.Stop()
             frmAstrolog.Hide()
-            Timer1.Start()
+            ' Only a clock follows the present: a relocation to the radix keeps its moment.
+            If horoskop <> "doradixu" Then Timer1.Start()
         End If
         If foremka = "GwiazdOpis" Then frmGwiazdOpis.Visible = False
 

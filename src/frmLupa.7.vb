@@ -431,8 +431,9 @@ Partial Public Class frmLupa
         frm1.SaveFileDialog1.Filter = "mapa bitowa (*.png)|*.png|(*.bmp)|*.bmp"
         frm1.SaveFileDialog1.InitialDirectory = Application.StartupPath & "\Obrazy\"
         frm1.SaveFileDialog1.FileName = nazwaPliku
+        ' The window is copied before the dialog opens over it (as frmAstrolog's Obraz does).
+        Dim image As Bitmap = frmAstrolog.GetDecoratedFormImage()
         If frm1.SaveFileDialog1.ShowDialog = DialogResult.OK Then
-            Dim image As Bitmap = frmAstrolog.GetDecoratedFormImage()
             ' Only the last three characters are compared, and case matters. Any name not ending
             ' in "png" is saved as BMP.
             If Strings.Right(frm1.SaveFileDialog1.FileName, 3) = "png" Then

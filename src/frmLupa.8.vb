@@ -10,7 +10,7 @@ Partial Public Class frmLupa
     ''' </summary>
     Private Sub rysuj(ByVal graph As Graphics)
         Dim st0 As Double = 0.78350514
-        Dim i, g1, g2 As Short
+        Dim i As Short
         ' The lupa's positions are those of the single-chart window (AktForm 1), kept for frm1.
         Dim aktPam As Short = AktForm
         AktForm = 1
@@ -63,18 +63,9 @@ Partial Public Class frmLupa
                 If dgvTabela.Rows.Count >= lp Then rysujLinie(graph)
             Else
                 If typ = 1 Then stb = 90 - xx1(1) Else esb = 90 - xx2(1)
-                For g1 = 1 To 20
-                    For g2 = 1 To 20
-                        If tabAsp(g1, g2) > 0 And s1(g1) < 1000 And s1(g2) < 1000 And Not (typ = 1 And g2 >= g1) Then
-                            kredka(16 + 4 * CShort(tabAsp(g1, g2) = 2 Or tabAsp(g1, g2) = 3 Or tabAsp(g1, g2) = 5) + 5 * CShort(tabAsp(g1, g2) = 4 Or tabAsp(g1, g2) = 6 Or tabAsp(g1, g2) = 7))
-                            If typ = 1 Then
-                                hline(m0 - fnx(o4, stb + s1(g1)), n0 + fny(o4, stb + s1(g1)), m0 - fnx(o4, stb + s1(g2)), n0 + fny(o4, stb + s1(g2)), graph)
-                            Else
-                                hline(m0 - fnx(o4, esb + s1(g1)), n0 + fny(o4, esb + s1(g1)), m0 - fnx(o4, esb + s2(g2)), n0 + fny(o4, esb + s2(g2)), graph)
-                            End If
-                        End If
-                    Next
-                Next
+                ' All the lines, as frm1 draws them; with lupa set linieAspektow also records each
+                ' aspect in tabAsp, from which the table (tabelka) and its chosen lines are read.
+                linieAspektow(graph)
             End If
         End If
         barwa = atrament
