@@ -167,6 +167,9 @@ Partial Module Proced
         If horoskop = "zegar" Or horoskop = "tranzegar" Or horoskop = "wektor" Or horoskop = "tranzyty" Then
             datybiez() : czasgw() : domy("") : pozycje("")
         End If
+        ' An eclipse or a phase chosen in its list (Horoskop, Następny, Poprzedni): the chart of
+        ' that moment, the moment in the head.
+        If (horoskop = "zacma" Or horoskop = "fazy") And odkryj = "" Then datybiez() : osoba2 = databiez : czasgw() : domy("") : pozycje("")
         ' Następny / Poprzedni of an aspect search move the date a day and leave the search for
         ' the next or previous exact aspect to the chart.
         If partra = "konplaelekt" And Not wyliczone Then partra = "" : konplan("konplaelekt") : wyliczone = True

@@ -304,6 +304,9 @@ Partial Module Proced
         ' Each printed eclipse fills row lp of zac with the day of jd, g, f, the type lk and skd.
         zac(1, lp) = Int(jd + 0.5) : zac(2, lp) = gp
         zac(3, lp) = fp : zac(4, lp) = lk : zac(5, lp) = skd
+        ' zac keeps the hour in universal time, as fazy keeps its phases and as a chosen eclipse is
+        ' read back (sc "0", SprawdzStrefe(2)): the zone datakal(5) added (sc) is taken off.
+        zac(2, lp) = (gp - Val(sc) + 24) Mod 24
         ' After row 25 on a landscape screen, the first block is closed, the origin shifts
         ' 550*skalaX to the right and the header is redrawn, so rows continue in a second block.
         ' trans and bmtx record the shift.

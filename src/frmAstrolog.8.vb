@@ -126,8 +126,7 @@ Partial Public Class frmAstrolog
             SprawdzStrefe(2)
             wloz = True
             wpiszTytuł()
-            frm1.Refresh()
-            Exit Sub
+            ' The end of this Sub closes the list and shows the chart of the chosen row in frm1.
         ElseIf horoskop = "doradixu" Then
             blokspis = True
             menuHide()
@@ -245,6 +244,8 @@ Partial Public Class frmAstrolog
                 aw = "h"
             End If
             dom = 1 : derel = 0
+            ' The chart's own cusps, kept in vader when the derivation began (mnuDerywacja).
+            For a As Byte = 1 To 12 : x(a) = vader(a) : Next
         End If
         odkryj = "" : wpiszTytuł()
         wloz = True

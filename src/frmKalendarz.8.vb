@@ -35,7 +35,8 @@ Partial Public Class frmKalendarz
     ''' Finds the new moon, first quarter, full moon and last quarter of month mp: the elongation of
     ''' the Moon is followed in steps of 6 hours and each crossing of a multiple of 90 degrees is
     ''' halved down to the minute. Each phase goes on its local day into zac (day, hour, minute,
-    ''' phase 0-3; lpzac of them) and into TABKDRUK / TABKDATA / TABKRODZ (kind 3 + phase).
+    ''' phase 0-3; lpzac of them) and, unless an eclipse has the day, into TABKDRUK / TABKDATA /
+    ''' TABKRODZ (kind 3 + phase).
     ''' </summary>
     Private Sub obliczFazy()
         Dim nazwa() As String = {"Nów ", "I kwadra ", "Pełnia ", "III kwadra "}
@@ -57,16 +58,20 @@ Partial Public Class frmKalendarz
                 If y = yp And m = mp Then
                     lpzac += 1
                     zac(1, lpzac) = d : zac(2, lpzac) = g : zac(3, lpzac) = f : zac(4, lpzac) = faza
-                    For j = 1 To 12
-                        If TABKDRUK(d, j) = Nothing Then
-                            TABKDRUK(d, j) = nazwa(faza)
-                            TABKDATA(d, j) = Mid(ng, 2 * g + 1, 2) & ":" & Mid(ng, 2 * f + 1, 2)
-                            TABKRODZ(d, j) = 3 + faza
-                            TABKDRUK(d, 0) = (Val(TABKDRUK(d, 0)) + 1).ToString
-                            Exit For
-                        End If
-                    Next
-                    wpisDnia(d) = wpisDnia(d) + 1
+                    ' On an eclipse day (the eclipse holds the day's first entry) the eclipse takes
+                    ' the phase's place in the cell, as rysujTabele draws it.
+                    If Not (TABKDRUK(d, 1) <> Nothing And TABKRODZ(d, 1) < 3) Then
+                        For j = 1 To 12
+                            If TABKDRUK(d, j) = Nothing Then
+                                TABKDRUK(d, j) = nazwa(faza)
+                                TABKDATA(d, j) = Mid(ng, 2 * g + 1, 2) & ":" & Mid(ng, 2 * f + 1, 2)
+                                TABKRODZ(d, j) = 3 + faza
+                                TABKDRUK(d, 0) = (Val(TABKDRUK(d, 0)) + 1).ToString
+                                Exit For
+                            End If
+                        Next
+                        wpisDnia(d) = wpisDnia(d) + 1
+                    End If
                 End If
             End If
             e0 = e1

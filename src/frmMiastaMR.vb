@@ -47,6 +47,9 @@ Partial Public Class frmMiastaMR
         m = Data.Value.Month : d = 1 : g = 0 : f = 0 : skd = 0
         ' mnuKontynuacja steps the tables on from these.
         yp = y : mp = m : ypo = y : mpo = m
+        ' The zone table of the place, which the chart of a chosen eclipse or phase takes back
+        ' (mnuHoroskop) to give the moment in the place's time.
+        tetkatra = tetka
         zmiana = "n" : SprawdzStrefe(1)
         unic = 1
         osoba1 = "" : datybiez() : osoba2 = databiez

@@ -47,7 +47,7 @@ Partial Public Class frmZacmienia
 
     ''' <summary>Fills the grid from rows 1..lpzac of zac(); the row colour gives the kind.</summary>
     Private Sub wypelnij()
-        Dim ya As Integer = y, ma As Integer = m, da As Integer = d, jda As Double = jd
+        Dim ya As Integer = y, ma As Integer = m, da As Integer = d, jda As Double = jd, ga As Integer = g, fa As Integer = f, sca As String = sc
         Dim lk0 As Integer, n As Integer, t(2) As String, czas As String
         If aw = "6" Then
             lblFazy1.Text = "ZAĆMIENIA KSIĘŻYCA"
@@ -63,8 +63,10 @@ Partial Public Class frmZacmienia
         lblAyanamsa.Text = If(ved, "ayanamsa " & frmEfemerydy.pozycja(aya, False), "")
         dgvTabela.Rows.Clear()
         For i As Integer = 1 To lpzac
+            ' zac holds universal time; the row shows the place's time, as the chart of the row does.
             jd = zac(1, i) : datakal(2)
-            czas = String.Format("{0:00}:{1:00}", zac(2, i), zac(3, i))
+            g = zac(2, i) : f = zac(3, i) : sc = "0" : zmiana = "u" : SprawdzStrefe(2)
+            czas = String.Format("{0:00}:{1:00}", g, f)
             lk0 = CInt(zac(4, i))
             ' Lunar kinds are 1..3 (penumbral, partial, total), solar ones 0..2 (partial,
             ' annular, total); the column of the kind is marked.
@@ -86,7 +88,7 @@ Partial Public Class frmZacmienia
             End If
         Next
         lpzac = n
-        y = ya : m = ma : d = da : jd = jda
+        y = ya : m = ma : d = da : jd = jda : g = ga : f = fa : sc = sca
     End Sub
 
     ''' <summary>A chosen row becomes the moment that mnuHoroskop and mnuNastepny chart.</summary>
