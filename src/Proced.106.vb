@@ -187,6 +187,9 @@ Partial Module Proced
         ' own heads.
         If lw = "f" And (aw = "9" Or aw = "15") Then agnihotra(graph) : Exit Sub
         If lw = "f" And aw = "11" Then tattwy(graph) : Exit Sub
+        ' The elective chart's head names its moment (badajJałowy leaves databiez at the end of the
+        ' Moon's void course).
+        If horoskop = "elekcja" Then datybiez()
         hName("Arial") : hSize(9) : kredka(16)
         hlocate(1, 1 - 6 * CShort(orient And Not drukuj))
         podglowka(graph)

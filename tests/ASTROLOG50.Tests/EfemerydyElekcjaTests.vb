@@ -1,0 +1,282 @@
+' The ephemeris charts of issue 23 (dynamic ephemerides, the planetary crystal, Poprzedni and
+' Następny, the elective analysis, the magnifier), issue 25 (the chosen optimum's chart) and
+' issue 26 (a chosen eclipse as a chart, the ephemeris calendar, Horoskop after a derivation),
+' each from the program's start through its menus and forms. A class for each job, so that each
+' starts from the program's start.
+Public MustInherit Class EfemerydyBaza
+    Inherits TranzytKontaktBaza
+
+    ' Under Mono a closed dialog's window may still get a paint message; the program drops that
+    ' error (ApplicationEvents.vb), as these tests do. Any other error ends the test.
+    Private Shared obsluga As Boolean
+    Public Sub New()
+        If obsluga Then Exit Sub
+        AddHandler Application.ThreadException, Sub(s, e) If Not TypeOf e.Exception Is ObjectDisposedException Then Throw e.Exception
+        obsluga = True
+    End Sub
+
+    Protected Shared Sub Klik(ByVal siatka As DataGridView, ByVal wiersz As Integer)
+        GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(siatka, {New DataGridViewCellEventArgs(1, wiersz)})
+        Application.DoEvents()
+    End Sub
+
+    ' A place and moment typed into frmMiastaDMR, then OK.
+    Protected Shared Sub Warszawa(ByVal chwila As DateTime)
+        Dim dmr = CType(Forma("frmMiastaDMR"), frmMiastaDMR)
+        Assert.True(dmr.Visible)
+        dmr.txtMiasto.Text = "Warszawa" : dmr.txtDlugStopien.Value = 21 : dmr.txtDlugMinuty.Value = 1
+        dmr.txtSzerStopien.Value = 52 : dmr.txtSzerMinuty.Value = 13 : dmr.txtStrefa.Text = "1"
+        dmr.Data.Value = chwila.Date : dmr.Czas.Value = chwila
+        dmr.cmdOK.PerformClick() : Application.DoEvents()
+    End Sub
+
+    ' A town and month chosen in frmMiastaMR, then OK.
+    Protected Shared Sub Miesiac(ByVal miasto As String, ByVal miesiacRoku As Integer)
+        Dim mr = CType(Forma("frmMiastaMR"), frmMiastaMR)
+        mr.cboMiasta.Text = miasto : mr.Data.Value = New Date(2025, miesiacRoku, 1)
+        mr.cmdOK.PerformClick() : Application.DoEvents()
+    End Sub
+
+    ' Testowa Anna typed into frmDane (as HoroskopTranzytowyTests does) and drawn as a radix.
+    Protected Shared Function RadixAnny() As frm1
+        Start(Function(f) f.mnuRadix)
+        Dim dane = CType(Forma("frmDane"), frmDane)
+        dane.txtImie.Text = "Anna" : dane.txtNazwisko.Text = "Testowa"
+        dane.Data.Value = New DateTime(1982, 9, 27) : dane.Czas.Value = New DateTime(1982, 9, 27, 12, 12, 0)
+        dane.txtMiasto.Text = "Wrocław" : dane.txtPanstwo.Text = "Polska"
+        dane.txtDlugStopien.Value = 17 : dane.txtDlugMinuty.Value = 2 : dane.txtWE.Text = "E"
+        dane.txtSzerStopien.Value = 51 : dane.txtSzerMinuty.Value = 7 : dane.txtNS.Text = "N"
+        dane.txtStrefa.Text = "1" : dane.cboDomy.Text = "Placidus"
+        lm = 17 + 2 / 60 : bm = 51 + 7 / 60
+        dane.cmdWykreslHoroskop.PerformClick() : Application.DoEvents()
+        Return Narysowany()
+    End Function
+
+    ' The main window's fade-in and what it starts when it ends (a table's calculation).
+    Protected Shared Sub Rozjasnienie()
+        Dim zegar = Stopwatch.StartNew()
+        Dim glowne = CType(Forma("frmAstrolog"), frmAstrolog)
+        While glowne.Timer1.Enabled And zegar.ElapsedMilliseconds < 60000
+            Application.DoEvents() : Threading.Thread.Sleep(5)
+        End While
+    End Sub
+End Class
+
+Public Class EfemerydyDynamiczneTests
+    Inherits EfemerydyBaza
+
+    ' Aspekty efemerydalne > Dynamiczne, 15.12.2025 12:00 Warszawa: a grid row for each body in
+    ' its sign down to ij (aspefedyn); Space steps the chart a day on.
+    <Fact>
+    Public Sub AspektyDynamiczneRysujaSieIKroczaSpacja()
+        Start(Function(f) f.mnuAspektyEfemDynam)
+        Warszawa(New DateTime(2025, 12, 15, 12, 0, 0))
+        Dim wykres = Narysowany()
+        Assert.InRange(CInt(ik1), 12, 15)
+        Assert.Equal(36 + 30 * ik1, CInt(ij))
+        Assert.True(Roznica(s(1), 263.7) < 0.5, "Słońce " & s(1))
+        GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(wykres, {New KeyPressEventArgs(" "c)})
+        wykres.Refresh() : Application.DoEvents()
+        Assert.Equal(16, CInt(d))
+        Assert.True(Roznica(s(1), 264.7) < 0.5, "Słońce " & s(1))
+        wykres.Hide()
+    End Sub
+End Class
+
+Public Class KrysztalyTests
+    Inherits EfemerydyBaza
+
+    ' Tabela i linie aspektów efemerydalnych, the Sun conjunct the Moon in 2025: the wheel's path
+    ' and the table of the twelve new Moons (rysujWielobok), from 29.01.2025 12:36 UT.
+    <Fact>
+    Public Sub KoniunkcjeSlonca_IKsiezyca2025()
+        Dim glowne = Start(Function(f) f.mnuKrysztaly)
+        Dim szukanie = CType(Forma("frmSzukanie"), frmSzukanie)
+        szukanie.txtDataP.Value = 2025 : szukanie.txtDataK.Value = 2025
+        szukanie.optPlatra0.Checked = True : szukanie.optAspekt0.Checked = True : szukanie.optPlarad1.Checked = True
+        ' The toolbar's time field shows each aspect as it is found, and is cleared at the end.
+        Dim daty As New List(Of String)
+        AddHandler glowne.mnuCzas.TextChanged, Sub() daty.Add(glowne.mnuCzas.Text)
+        szukanie.cmdOK.PerformClick() : Application.DoEvents()
+        Narysowany().Hide()
+        Assert.Equal("krysztaly", horoskop)
+        Assert.Equal(11, CInt(lp))
+        Assert.Contains(daty, Function(t) t IsNot Nothing AndAlso t.StartsWith("29.01.2025") AndAlso t.Contains("12:3"))
+        Assert.Contains(daty, Function(t) t IsNot Nothing AndAlso t.StartsWith("20.12.2025") AndAlso t.Contains("01:4"))
+    End Sub
+End Class
+
+Public Class EfemerydyTabelaryczneNastepnyTests
+    Inherits EfemerydyBaza
+
+    ' Efemerydy planetarne > Tabelaryczne for 10.2025, then Następny and Poprzedni step the month.
+    <Fact>
+    Public Sub NastepnyIPoprzedniZmieniajaMiesiac()
+        Dim glowne = Start(Function(f) f.mnuTabelaryczne)
+        Dim mr = CType(Forma("frmMR"), frmMR)
+        mr.Data.Value = New Date(2025, 10, 1)
+        mr.cmdOK.PerformClick() : Application.DoEvents()
+        Assert.Equal("październik 2025", CType(Forma("frmEfemerydy"), frmEfemerydy).lblData.Text)
+        ' The table is closed and shown again (its Load computes the month). Under Mono the closed
+        ' window keeps asking to be painted, so no message loop runs after it here.
+        glowne.mnuNastepny.PerformClick()
+        Assert.Equal("listopad 2025", CType(Forma("frmEfemerydy"), frmEfemerydy).lblData.Text)
+        glowne.mnuPoprzedni.PerformClick() : glowne.mnuPoprzedni.PerformClick()
+        Dim tabela = CType(Forma("frmEfemerydy"), frmEfemerydy)
+        Assert.Equal("wrzesień 2025", tabela.lblData.Text)
+        ' The Sun of 1 September 2025, 0h UT: 08°50' Virgo.
+        Assert.Equal("08°50' Pan", CStr(tabela.dgvTabela.Rows(0).Cells(1).Value))
+    End Sub
+End Class
+
+Public Class SzukanieAspektuNastepnyTests
+    Inherits EfemerydyBaza
+
+    ' Szukanie aspektu, the Sun conjunct the Moon from 15.12.2025 in Warszawa: the new Moon of
+    ' 20.12.2025 01:43 UT, Następny the next one (18.01.2026 19:52 UT), Poprzedni back. (A place
+    ' typed without a zone table keeps universal time.)
+    <Fact>
+    Public Sub NastepnyIPoprzedniSzukajaKolejnegoAspektu()
+        Dim glowne = Start(Function(f) f.mnuAspektyEfem)
+        CType(Forma("frmSzukanie"), frmSzukanie).cmdOK.PerformClick() : Application.DoEvents()
+        Warszawa(New DateTime(2025, 12, 15, 12, 0, 0))
+        Narysowany()
+        Assert.Equal({2025, 12, 20, 43}, {CInt(y), CInt(m), CInt(d), CInt(f)})
+        glowne.mnuNastepny.PerformClick() : Narysowany()
+        Assert.Equal({2026, 1, 18, 52}, {CInt(y), CInt(m), CInt(d), CInt(f)})
+        Assert.True(Roznica(s(1), s(2)) < 0.05, "Słońce " & s(1) & ", Księżyc " & s(2))
+        glowne.mnuPoprzedni.PerformClick() : Narysowany().Hide()
+        Assert.Equal({2025, 12, 20}, {CInt(y), CInt(m), CInt(d)})
+    End Sub
+End Class
+
+Public Class AnalizaElekcyjnaTests
+    Inherits EfemerydyBaza
+
+    ' Elekcja, a marriage in 12.2025 in Białystok with the void Moon only: the analysis in the form
+    ' finds 15 periods; Analiza elekcyjna writes it in frm1, through the whole chain of eleOK
+    ' (elekrok 12 when it is complete; the button sets it to 0).
+    <Fact>
+    Public Sub AnalizaElekcyjnaRysujeSieWOknieHoroskopu()
+        Start(Function(f) f.mnuElekcja)
+        Dim elekcja = CType(Forma("frmElekcja"), frmElekcja)
+        elekcja.cmdOK.PerformClick() : Application.DoEvents()
+        Miesiac("Białystok", 12)
+        Assert.Equal(15, CInt(ele))
+        elekcja.cmdHoroskop.PerformClick()
+        Assert.Equal(0, CInt(elekrok))
+        Narysowany().Hide()
+        Assert.Equal("Elekcja", odkryj)
+        Assert.Equal(12, CInt(elekrok))
+        Assert.Equal(15, CInt(ele))
+    End Sub
+End Class
+
+Public Class OptimumHoroskopTests
+    Inherits EfemerydyBaza
+
+    ' Elekcja > Wybierz optimum, period 11 (22.12.2025 15:53 - 24.12.2025 21:42 UT) > Horoskop:
+    ' the elective chart of its middle, 23.12.2025 18:48 UT, the Sun at 2° Capricorn.
+    <Fact>
+    Public Sub HoroskopOptimumToKoloWybranejChwili()
+        Start(Function(f) f.mnuElekcja)
+        Dim elekcja = CType(Forma("frmElekcja"), frmElekcja)
+        elekcja.cmdOK.PerformClick() : Application.DoEvents()
+        Miesiac("Białystok", 12)
+        elekcja.cmdWybór.PerformClick() : Application.DoEvents()
+        Dim optimum = CType(Forma("frmOptimum"), frmOptimum)
+        Klik(optimum.dgvOkresy, 10)
+        optimum.cmdHoroskop.PerformClick() : Application.DoEvents()
+        Narysowany().Hide()
+        Assert.Equal({2025, 12, 23, 18}, {CInt(y), CInt(m), CInt(d), CInt(g)})
+        Assert.InRange(CInt(f), 47, 49)
+        Assert.True(Roznica(s1(1), 272.2) < 0.3, "Słońce " & s1(1))
+    End Sub
+End Class
+
+Public Class LupaDoRadixuTests
+    Inherits EfemerydyBaza
+
+    ' Testowa Anna relocated to Warszawa, Do radixu, then the magnifier: its aspect lines fill
+    ' the table (all pairs of the two wheels, past 100 rows), the Sun's conjunction with itself at
+    ' orb 0 first; its clock does not run, so the chart keeps its moment.
+    <Fact>
+    Public Sub LupaTabelaAspektowIMomentHoroskopu()
+        Dim wykres = RadixAnny()
+        Dim glowne = CType(Forma("frmAstrolog"), frmAstrolog)
+        glowne.mnuRelokacja.PerformClick()
+        Dim relokacja = CType(Forma("frmRelokacja"), frmRelokacja)
+        relokacja.cboMiasta.Text = "Warszawa" : relokacja.cmdOK.PerformClick() : Application.DoEvents()
+        glowne.mnuDoradixu.PerformClick() : Narysowany()
+        Dim lupa = CType(Forma("frmLupa"), frmLupa)
+        glowne.imgLupa.PerformClick() : Application.DoEvents()
+        lupa.Refresh() : Application.DoEvents()
+        Assert.False(lupa.Timer1.Enabled)
+        lupa.mnuTabelkaTak.PerformClick() : Application.DoEvents()
+        Assert.InRange(lupa.dgvTabela.Rows.Count, 101, 400)
+        Assert.Equal(1, CInt(tabAsp(1, 1)))
+        Assert.Equal("0", CStr(lupa.dgvTabela.Rows(0).Cells(4).Value))
+        lupa.Close() : Application.DoEvents()
+        Assert.Equal({1982, 9, 27, 12, 12}, {CInt(y), CInt(m), CInt(d), CInt(g), CInt(f)})
+    End Sub
+End Class
+
+Public Class ZacmienieHoroskopTests
+    Inherits EfemerydyBaza
+
+    ' Zaćmienia Słońca from 2025 in Białystok, the first row (29.03.2025 11:48) and Horoskop: the
+    ' chart of that moment in frm1, the Sun and the Moon together near 9° Aries.
+    <Fact>
+    Public Sub WybraneZacmienieToHoroskopJegoChwili()
+        Dim glowne = Start(Function(f) f.mnuZacSlonca)
+        Miesiac("Białystok", 1)
+        Rozjasnienie()
+        Dim lista = CType(Forma("frmZacmienia"), frmZacmienia)
+        Assert.Equal("29.03.2025", CStr(lista.dgvTabela.Rows(0).Cells(1).Value))
+        Assert.Equal("11:48", CStr(lista.dgvTabela.Rows(0).Cells(2).Value))
+        Klik(lista.dgvTabela, 0)
+        glowne.mnuHoroskop.PerformClick() : Application.DoEvents()
+        Narysowany().Hide()
+        Assert.False(lista.Visible)
+        Assert.StartsWith("29.03.2025  11:48", databiez)
+        Assert.True(Roznica(s1(1), 9) < 0.2 And Roznica(s1(2), 9) < 0.2, "Słońce " & s1(1) & ", Księżyc " & s1(2))
+    End Sub
+End Class
+
+Public Class KalendarzEfemerydalnyTests
+    Inherits EfemerydyBaza
+
+    ' Kalendarz efemerydalny 03.2025 Białystok: the lunar eclipse of 14.03 holds the cell alone
+    ' (the full Moon's label lay on it); Kontynuacja gives April, its full Moon on 13.04.
+    <Fact>
+    Public Sub ZacmienieBezFazyIKontynuacja()
+        Dim glowne = Start(Function(f) f.mnuKalendarzEfem)
+        Miesiac("Białystok", 3)
+        Rozjasnienie()
+        Assert.Equal("Zaćm.Ks. ", TABKDRUK(14, 1))
+        Assert.DoesNotContain("Pełnia ", Enumerable.Range(1, 12).Select(Function(j) TABKDRUK(14, j)))
+        glowne.mnuKontynuacja.PerformClick() : Application.DoEvents()
+        Assert.Equal(4, CInt(mp))
+        Assert.Contains("Pełnia ", Enumerable.Range(1, 12).Select(Function(j) TABKDRUK(13, j)))
+    End Sub
+End Class
+
+Public Class DerywacjaHoroskopTests
+    Inherits EfemerydyBaza
+
+    ' Derywacja of Testowa Anna's radix from house 7, then Horoskop: the radix cusps again, in the
+    ' wheel and in what Figury and Sabiańskie read (xx1).
+    <Fact>
+    Public Sub HoroskopPoDerywacjiMaDomyRadixu()
+        RadixAnny()
+        Dim radix() As Double = xx1.Clone()
+        Dim glowne = CType(Forma("frmAstrolog"), frmAstrolog)
+        glowne.mnuDerywacja.PerformClick() : Application.DoEvents()
+        Dim derywacja = CType(Forma("frmDerywacje"), frmDerywacje)
+        derywacja.cboDom.SelectedIndex = 6 : derywacja.cmdOK.PerformClick()
+        Narysowany()
+        Assert.Equal(radix(7), xx1(1))
+        glowne.mnuHoroskop.PerformClick() : Narysowany().Hide()
+        Assert.Equal(radix.Skip(1).Take(12), xx1.Skip(1).Take(12))
+    End Sub
+End Class
