@@ -41,11 +41,13 @@ Public Class KalendarzDrukTests
     Public Sub MiesiacBiodynamiczny()
         Dim f As New frmKalendarz()
         f.ObliczKalendarz()
-        Dim oczekiwane = {({14, 1, 6 * 60 + 59}), ({29, 2, 10 * 60 + 47}), ({6, 4, 16 * 60 + 31}), ({14, 5, 6 * 60 + 54}),
-                          ({22, 6, 11 * 60 + 29}), ({29, 3, 10 * 60 + 58}), ({1, 7, 21 * 60 + 17}), ({17, 8, 16 * 60 + 37}), ({30, 7, 5 * 60 + 26})}
+        Dim oczekiwane = {({14, 1, 6 * 60 + 59}), ({29, 2, 10 * 60 + 47}), ({6, 4, 16 * 60 + 31}),
+                          ({22, 6, 11 * 60 + 29}), ({1, 7, 21 * 60 + 17}), ({17, 8, 16 * 60 + 37}), ({30, 7, 5 * 60 + 26})}
         For Each o In oczekiwane
             Assert.InRange(wpis(o(0), o(1)), o(2) - 5, o(2) + 5)
         Next
+        ' The eclipse days hold the eclipse in place of the full and the new Moon.
+        Assert.Equal({-1, -1}, {wpis(14, 5), wpis(29, 3)})
         Assert.StartsWith("KALENDARZ BIODYNAMICZNY", f.lblKalendarz.Text)
         ' The Moon culminates about 50 minutes later each day, so one day of the month has none.
         Assert.Equal(100, CInt(tabKul(16, 1)))
