@@ -175,7 +175,9 @@ Partial Module Proced
         ' Następny / Poprzedni of an aspect search move the date a day and leave the search for
         ' the next or previous exact aspect to the chart.
         If partra = "konplaelekt" And Not wyliczone Then partra = "" : konplan("konplaelekt") : wyliczone = True
-        If okresowe = "t" Or lw = "@" Then graf("", graph) : Exit Sub
+        ' The Jonas cycle (lw "@") is a yearly table with its own head.
+        If lw = "@" Then jonas(graph) : Exit Sub
+        If okresowe = "t" Then graf("", graph) : Exit Sub
         If Right(horoskop, 9) = "mundoskop" Then mundoskop(graph) : Exit Sub
         If horoskop = "wedyjska" Then wedyjska(graph) : Exit Sub
         ' The dynamic ephemerides and aspects, the planetary crystal (lines and table of an
@@ -197,6 +199,8 @@ Partial Module Proced
         podglowka(graph)
         hprint("", graph)
         strefka(20, graph)
+        ' The harmonic wheel lists its positions from the row under the head (drukujPlanety, ow).
+        If lw = "h" Then ow = wiersz
         ' The transit chart names its radix under the moment, as the transit mundoscope does; osobaA
         ' leaves in ow the row where the transit houses and the planets' columns start. The transit
         ' clock names it in the rows above its houses (zegar).
