@@ -212,16 +212,31 @@ Partial Module Proced
         End If
         ' The transit clock's head names its moment, which moves with the clock.
         If horoskop = "tranzegar" Then osoba2 = databiez
+        ' An eclipse or a phase chosen in its list (Horoskop, Następny, Poprzedni): the chart of
+        ' that moment, the moment in the head.
+        If (horoskop = "zacma" Or horoskop = "fazy") And odkryj = "" Then datybiez() : osoba2 = databiez : czasgw() : domy("") : pozycje("")
+        ' Następny / Poprzedni of an aspect search move the date a day and leave the search for
+        ' the next or previous exact aspect to the chart.
+        If partra = "konplaelekt" And Not wyliczone Then partra = "" : konplan("konplaelekt") : wyliczone = True
         ' The Jonas cycle (lw "@") is a yearly table with its own head.
         If lw = "@" Then jonas(graph) : Exit Sub
         If okresowe = "t" Then graf("", graph) : Exit Sub
         If Right(horoskop, 9) = "mundoskop" Then mundoskop(graph) : Exit Sub
         If horoskop = "wedyjska" Then wedyjska(graph) : Exit Sub
+        ' The dynamic ephemerides and aspects, the planetary crystal (lines and table of an
+        ' ephemeris aspect) and the elective analysis write their own heads.
+        If horoskop = "efemedyn" Then efemedyn(graph) : Exit Sub
+        If horoskop = "aspefedyn" Then aspefedyn(graph) : Exit Sub
+        If horoskop = "krysztaly" Then rysujWielobok(graph) : Exit Sub
+        If horoskop = "pusty" And odkryj = "Elekcja" Then frmElekcja.eleOK(graph) : Exit Sub
         If lw = "v" Then jestastro = True : wczytajMape(1, graph) : astrokar(graph) : Exit Sub
         ' The yearly Agnihotra and rising/setting tables and the monthly tattwa table write their
         ' own heads.
         If lw = "f" And (aw = "9" Or aw = "15") Then agnihotra(graph) : Exit Sub
         If lw = "f" And aw = "11" Then tattwy(graph) : Exit Sub
+        ' The elective chart's head names its moment (badajJałowy leaves databiez at the end of the
+        ' Moon's void course).
+        If horoskop = "elekcja" Then datybiez()
         hName("Arial") : hSize(9) : kredka(16)
         hlocate(1, 1 - 6 * CShort(orient And Not drukuj))
         podglowka(graph)
@@ -240,6 +255,7 @@ Partial Module Proced
         ' The radix planetoids, Arabic parts and stars list the positions below the head as well.
         If horoskop = "planetoidy" Or lw = "q" Or lw = "g" Then ow = wiersz
         If Left(horoskop, 6) = "profek" Or horoskop = "antiscia" Or horoskop = "syzygia" Then hprint("", graph) : osobaA(graph)
+        If horoskop = "elekcja" Then ow = wiersz
         hlocate(1, 34 - 43 * CShort(orient And Not drukuj))
         wstawLogo(graph)
         If horoskop = "tranzyty" Or horoskop = "planetoidyTran" Then hlocate(ow, 1) : drukujDomy(1, graph)
@@ -252,6 +268,8 @@ Partial Module Proced
             If horoskop = "antiscia" Then tabelaAntiscii(graph) Else tabelaProfekcji(graph)
         End If
         If horoskop = "syzygia" Then lw = "r" : glowka3(graph) : lw = "f"
+        ' The elective chart: its houses, positions, wheel and analysis under the head.
+        If horoskop = "elekcja" Then hlocate(ow, 1) : frmElekcja.eleOK(graph)
         ' The moment vector: the chart of the moment (computed above) is joined with radix A; the
         ' contact charts join A and B (and C) the same way (the contact clock does it in zegar).
         If horoskop = "wektor" Then lw = "k"
