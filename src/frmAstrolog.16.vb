@@ -17,6 +17,22 @@ Partial Public Class frmAstrolog
                 Timer1.Enabled = False
             End If
             If frmWinieta.Visible Then frmWinieta.Hide()
+            ' Under Mono a handler's Hide and Show of this window raise no Deactivate and no
+            ' Activated, as Windows does: Deactivate stops the menu's orbit animation, Activated
+            ' (below) sizes this window for what it shows.
+            frmAstrolog_Deactivate(sender, e)
+        Else
+            ' Under Mono a child window shown while this window was hidden waits for it to show
+            ' again (IsVisiblePending), but Mono then shows only the children that have no window
+            ' yet, and after Activated: those shown before (frmDane from the menu the second
+            ' time) are lost. All are shown here, before Activated, as Windows shows them.
+            Dim okna As Reflection.FieldInfo = GetType(Form).GetField("window_manager", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+            For Each okno As Form In MdiChildren
+                Dim wm As Object = okna?.GetValue(okno)
+                Dim czeka As Reflection.PropertyInfo = wm?.GetType().GetProperty("IsVisiblePending", Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                If czeka IsNot Nothing AndAlso CBool(czeka.GetValue(wm)) Then czeka.SetValue(wm, False) : okno.Show()
+            Next
+            frmAstrolog_Activated(sender, e)
         End If
     End Sub
 

@@ -14,8 +14,10 @@ Partial Class frmAstrolog
     End Sub
 
     Private Sub frmAstrolog_Resize(sender As Object, e As EventArgs) Handles Me.Resize
-        ' Not while InitializeComponent sizes the window: the child forms are not made then.
-        If Visible And Not blokResize Then znajdzSkale()
+        ' Not while InitializeComponent sizes the window: the child forms are not made then. Only
+        ' maximized (lupka), as frm1_Resize: otherwise each form keeps its own size, and under Mono
+        ' a late report of an earlier size of this window would cut the chart to it.
+        If Visible And Not blokResize And WindowState = FormWindowState.Maximized Then znajdzSkale()
     End Sub
 
     Private Sub mnuPersona_Click(sender As Object, e As EventArgs) Handles mnuPersonaKsiężyc.Click, mnuPersonaMerkury.Click,
