@@ -24,6 +24,8 @@ Partial Public Class frm1
     ''' </summary>
     Public Sub New()
         InitializeComponent()
+        ' Set before the window exists, as in frmMiastaMR.New.
+        Me.MdiParent = frmAstrolog
     End Sub
 
     ' Pointer over a point of the wheel: its name, position and decan ruler in lblLeon. The wheel

@@ -8,6 +8,12 @@ Partial Public Class frmAspektyG
     ' The table window that filled itself for the next entry while the loop ran.
     Private Shared nowaTabela As Form
 
+    Public Sub New()
+        InitializeComponent()
+        ' Set before the window exists, as in frmMiastaMR.New; a copy (Kopia) stays a free window.
+        If Not kopiuj Then Me.MdiParent = frmAstrolog
+    End Sub
+
     Private Sub frmAspektyG_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If Me Is My.Forms.frmAspektyG Then Me.MdiParent = frmAstrolog
         forma = "AspektyG"

@@ -14,8 +14,9 @@ Partial Public Class frmAstrolog
         Call Shell("zrodla.bat", AppWinStyle.MinimizedFocus)
     End Sub
     Private Sub mnuInnyAspekt_Click(sender As Object, e As EventArgs) Handles mnuInnyAspekt.Click
-        Me.Hide()
+        ' frm1 first: under Mono a child window's Hide while this window is hidden is lost.
         frm1.Hide()
+        Me.Hide()
         wpiszPodtytuł()
         frmSzukanie.Show()
         ' This window is shown again after the search window opens.

@@ -186,6 +186,12 @@ Partial Public Class frmBiorytmy
 
     End Sub
 
+    Public Sub New()
+        InitializeComponent()
+        ' Set before the window exists, as in frmMiastaMR.New.
+        Me.MdiParent = frmAstrolog
+    End Sub
+
     Private Sub frmBiorytmy_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         MdiParent = frmAstrolog
         If wybraneTlo = Color.FromArgb(64, 64, 64) Then

@@ -214,6 +214,11 @@ Partial Friend Class frmDane
         skalaFormy = lupka
 
     End Sub
+    Public Sub New()
+        InitializeComponent()
+        ' Set before the window exists, as in frmMiastaMR.New.
+        MdiParent = frmAstrolog
+    End Sub
     Private Sub frmDane_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Load
 
         MdiParent = frmAstrolog

@@ -51,6 +51,8 @@ Partial Public Class frmEdytor
         formEdyt = False
         frmAstrolog.Opacity = 1
         menuTak()
+        ' Opened from the main menu (mnuEdytor hid its menus), the editor returns to the menu.
+        If horoskop = "edytor" Then wczytajMenu(1)
         frmAstrolog.Show()
         Me.Close()
     End Sub

@@ -223,6 +223,13 @@ Partial Friend Class frmProjekt
         lst12s.Visible = chkDomy.Checked : lbl12s.Visible = chkDomy.Checked : lst12m.Visible = chkDomy.Checked : lbl12m.Visible = chkDomy.Checked : lst12z.Visible = chkDomy.Checked
     End Sub
 
+    Public Sub New()
+        InitializeComponent()
+        ' A child window of the main one, as every data form, its Activated placing it at 0, 0
+        ' there; set before the window exists, as in frmMiastaMR.New.
+        Me.MdiParent = frmAstrolog
+    End Sub
+
     Private Sub frmProjekt_Activated(ByVal sender As Object,
                                     ByVal e As EventArgs) Handles Me.Activated
         ' The form always opens at the top-left corner and is sized from the main form.

@@ -513,6 +513,12 @@ Partial Public Class frmSzukanie
         ustaw()
     End Sub
 
+    Public Sub New()
+        InitializeComponent()
+        ' Set before the window exists, as in frmMiastaMR.New.
+        Me.MdiParent = frmAstrolog
+    End Sub
+
     Private Sub frmSzukanie_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim optPlatra() As System.Windows.Forms.RadioButton = {Me.optPlatra0, Me.optPlatra1,
            Me.optPlatra2, Me.optPlatra3, Me.optPlatra4, Me.optPlatra5, Me.optPlatra6, Me.optPlatra7, Me.optPlatra8, Me.optPlatra9, Me.optPlatra10, Me.optPlatra11,
