@@ -8,6 +8,12 @@ Partial Public Class frmBackup
     Private ReadOnly foldery() As String = {"Osoby", "Koment", "Osoby_Excel", "Opisy", "Opisy_Word", "Obrazy", "Obrazy_PDF", "Zakres"}
     Private ReadOnly pliki() As String = {"domy.txt", "spisy.txt", "ustaw.txt", "wedyjska.txt", "władztwo.txt", "zegar.txt", "miasta.dat"}
 
+    Public Sub New()
+        InitializeComponent()
+        ' Set before the window exists, as in frmMiastaMR.New.
+        Me.MdiParent = frmAstrolog
+    End Sub
+
     Private Sub frmBackup_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.MdiParent = frmAstrolog
         If wybraneTlo = Color.FromArgb(64, 64, 64) Then Me.BackgroundImage = Nothing Else Me.BackColor = Color.FromArgb(16, 16, 32)
@@ -18,7 +24,8 @@ Partial Public Class frmBackup
             If Znajdz(f, True) <> "" Then lstFoldery.Items.Add(f, True)
         Next
         lblStan.Text = ""
-        wyrazOpa = If(wyrazOpa = "backup", wyrazOpa, "start") : frmAstrolog.Opacity = 0 : frmAstrolog.Timer1.Start()
+        ' From Koniec (wyrazOpa "backup") no fade: Timer1 would fade the main window out with this one.
+        If wyrazOpa <> "backup" Then wyrazOpa = "start" : frmAstrolog.Opacity = 0 : frmAstrolog.Timer1.Start()
     End Sub
 
     ' The data names are written in either case beside the program (osoby, Koment ...).

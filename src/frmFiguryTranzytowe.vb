@@ -2,6 +2,12 @@ Partial Public Class frmFiguryTranzytowe
     Inherits System.Windows.Forms.Form
     Dim skalaFormy As Boolean
 
+    Public Sub New()
+        InitializeComponent()
+        ' Set before the window exists, as in frmMiastaMR.New.
+        Me.MdiParent = frmAstrolog
+    End Sub
+
     ''' <summary>
     ''' Choice of the bodies, the figure kinds and the period for the search of planetary figures
     ''' (horoskop "figuryEfem" from mnuFiguryEfem, "figuryTranzyt" from the data form). OK sets

@@ -2,6 +2,12 @@ Partial Public Class frmLeonowe
     Inherits System.Windows.Forms.Form
     Dim skalaFormy As Boolean
 
+    Public Sub New()
+        InitializeComponent()
+        ' Set before the window exists, as in frmMiastaMR.New; a copy (Kopia) stays a free window.
+        If Not kopiuj Then Me.MdiParent = frmAstrolog
+    End Sub
+
     ''' <summary>
     ''' One window for the Moon tables of a month: Leo's lunar days, houses and bands
     ''' (horoskop Leondoby / Leondomy / Leonpasma, bw "Leonowe"; the same numbers that
@@ -146,6 +152,8 @@ Partial Public Class frmLeonowe
         Loop
         lp = dgvTabela.Rows.Count
         wiersznum = lp
+        ' As badajJałowy leaves it: Kontynuacja and Nowy of this table read it.
+        odkryj = "DKW"
     End Sub
 
     ''' <summary>Length of a period of dni days in hours and minutes, e.g. 52:42.</summary>

@@ -461,6 +461,12 @@ Partial Public Class frmPlanety
     Private Sub frmPlanety_Deactivate(sender As System.Object, e As System.EventArgs) Handles Me.Deactivate
         skalaFormy = lupka
     End Sub
+    Public Sub New()
+        InitializeComponent()
+        ' Set before the window exists, as in frmMiastaMR.New.
+        Me.MdiParent = frmAstrolog
+    End Sub
+
     Private Sub frmPlanety_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         MdiParent = frmAstrolog
         ' With the dark grey theme the background image is dropped; otherwise the image stays and

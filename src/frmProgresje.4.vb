@@ -402,6 +402,12 @@ dalej:
 dalej:
     End Sub
 
+    Public Sub New()
+        InitializeComponent()
+        ' Set before the window exists, as in frmMiastaMR.New; a copy (Kopia) stays a free window.
+        If Not kopiuj Then Me.MdiParent = frmAstrolog
+    End Sub
+
     Private Sub frmProgresje_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         'aby okno zachowywało się jak pozostałe okna MDI
         If Me Is My.Forms.frmProgresje Then Me.MdiParent = frmAstrolog

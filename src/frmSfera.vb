@@ -6,6 +6,12 @@ Partial Public Class frmSfera
     ' for the light or the heavy planets. Proced.sfera computes the positions (grafik True) and
     ' refreshes this form; each step of ZrobKrok does the same.
 
+    Public Sub New()
+        InitializeComponent()
+        ' Set before the window exists, as in frmMiastaMR.New; a copy (Kopia) stays a free window.
+        If Not kopiuj Then Me.MdiParent = frmAstrolog
+    End Sub
+
     Private Sub frmSfera_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If Me Is My.Forms.frmSfera Then Me.MdiParent = frmAstrolog
         forma = "Sfera"
@@ -41,6 +47,12 @@ Partial Public Class frmSfera
         AktForm = 1
         rysujOrbity(e.Graphics)
         skalaX = sx : skalaY = sy
+    End Sub
+
+    Private Sub frmSfera_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
+        ' Shown again by another Orbity item, whose frmMenuHide hid the chart toolbar that Load
+        ' showed the first time.
+        If Visible Then frmAstrolog.menuForm.Visible = True
     End Sub
 
     Private Sub frmSfera_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize

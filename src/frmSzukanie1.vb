@@ -6,6 +6,12 @@ Partial Public Class frmSzukanie1
     Friend aspekty(7) As Boolean
     Friend orbWiele, jdOd, jdDo As Double
 
+    Public Sub New()
+        InitializeComponent()
+        ' Set before the window exists, as in frmMiastaMR.New.
+        Me.MdiParent = frmAstrolog
+    End Sub
+
     ''' <summary>
     ''' Choice of the planets, aspects, orb and period of "Szukanie grup aspektów" (horoskop
     ''' "wieleplanet", from mnuWielePlanet and back from frmSzukacz by mnuNowy). OK sets pewuEfem()
