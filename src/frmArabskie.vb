@@ -2,6 +2,12 @@ Partial Public Class frmArabskie
     Inherits System.Windows.Forms.Form
     Dim skalaFormy As Boolean
 
+    Public Sub New()
+        InitializeComponent()
+        ' Set before the window exists, as in frmMiastaMR.New; a copy (Kopia) stays a free window.
+        If Not kopiuj Then Me.MdiParent = frmAstrolog
+    End Sub
+
     ''' <summary>
     ''' The Arabic parts of the catalogue (ara, arapkt, read at start from Arabskie.txt) for the
     ''' radix of memory A, with their aspects to the radix bodies sA() (horoskop "arabskieTab",

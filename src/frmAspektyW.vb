@@ -14,6 +14,12 @@ Partial Public Class frmAspektyW
         Dim retro As Boolean
     End Structure
 
+    Public Sub New()
+        InitializeComponent()
+        ' Set before the window exists, as in frmMiastaMR.New; a copy (Kopia) stays a free window.
+        If Not kopiuj Then Me.MdiParent = frmAstrolog
+    End Sub
+
     Private Sub frmAspektyW_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If Me Is My.Forms.frmAspektyW Then Me.MdiParent = frmAstrolog
         forma = "AspektyW"

@@ -2,6 +2,12 @@ Partial Public Class frmFigury
     Inherits System.Windows.Forms.Form
     Dim skalaFormy As Boolean
 
+    Public Sub New()
+        InitializeComponent()
+        ' Set before the window exists, as in frmMiastaMR.New; a copy (Kopia) stays a free window.
+        If Not kopiuj Then Me.MdiParent = frmAstrolog
+    End Sub
+
     ''' <summary>
     ''' Planetary figures of the period chosen in frmFiguryTranzytowe, one row per figure with the
     ''' moments it starts and ends (horoskop "figuryEfem" or "figuryTranzyt"). obliczFigury runs

@@ -3,6 +3,12 @@ Partial Public Class frmFirdaria
 
     Private skalaFormy As Boolean
 
+    Public Sub New()
+        InitializeComponent()
+        ' Set before the window exists, as in frmMiastaMR.New; a copy (Kopia) stays a free window.
+        If Not kopiuj Then Me.MdiParent = frmAstrolog
+    End Sub
+
     Private Sub frmFirdaria_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If Me Is My.Forms.frmFirdaria Then Me.MdiParent = frmAstrolog
         forma = "Firdaria"

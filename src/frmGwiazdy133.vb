@@ -2,6 +2,12 @@ Partial Public Class frmGwiazdy133
     Inherits System.Windows.Forms.Form
     Dim skalaFormy As Boolean
 
+    Public Sub New()
+        InitializeComponent()
+        ' Set before the window exists, as in frmMiastaMR.New; a copy (Kopia) stays a free window.
+        If Not kopiuj Then Me.MdiParent = frmAstrolog
+    End Sub
+
     ''' <summary>
     ''' The 135 fixed stars and nebulae of the long catalogue (wczytajGwiazdy) at the birth moment
     ''' of memory A, with their aspects to the radix bodies sA() (horoskop "gwiazdy133"). A click

@@ -162,6 +162,12 @@ Partial Public Class frmMiastaDMR
         End If
     End Sub
 
+    Public Sub New()
+        InitializeComponent()
+        ' Set before the window exists, as in frmMiastaMR.New.
+        Me.MdiParent = frmAstrolog
+    End Sub
+
     Public Sub frmMiastaDMR_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.MdiParent = frmAstrolog
         Deklar.forma = "MiastaDMR"

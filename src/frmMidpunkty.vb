@@ -3,6 +3,12 @@ Partial Public Class frmMidpunkty
 
     Private skalaFormy As Boolean
 
+    Public Sub New()
+        InitializeComponent()
+        ' Set before the window exists, as in frmMiastaMR.New; a copy (Kopia) stays a free window.
+        If Not kopiuj Then Me.MdiParent = frmAstrolog
+    End Sub
+
     Private Sub frmMidpunkty_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If Me Is My.Forms.frmMidpunkty Then Me.MdiParent = frmAstrolog
         forma = "Midpunkty"

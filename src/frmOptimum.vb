@@ -2,6 +2,12 @@ Partial Public Class frmOptimum
     Inherits System.Windows.Forms.Form
     Dim skalaFormy As Boolean
 
+    Public Sub New()
+        InitializeComponent()
+        ' Set before the window exists, as in frmMiastaMR.New.
+        Me.MdiParent = frmAstrolog
+    End Sub
+
     ''' <summary>
     ''' Choice of the optimal date and time after the electional analysis (frmElekcja.cmdWybór,
     ''' elekrok 12): the favourable periods ela(i)..elb(i), i = 1..ele, that the analysis left. A

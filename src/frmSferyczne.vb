@@ -2,6 +2,12 @@ Partial Public Class frmSferyczne
     Inherits System.Windows.Forms.Form
     Dim skalaFormy As Boolean
 
+    Public Sub New()
+        InitializeComponent()
+        ' Set before the window exists, as in frmMiastaMR.New; a copy (Kopia) stays a free window.
+        If Not kopiuj Then Me.MdiParent = frmAstrolog
+    End Sub
+
     ''' <summary>
     ''' Heliocentric / horizontal and geocentric / equatorial coordinates of the planets at the
     ''' moment y, m, d, g, f for the place lm, bm (horoskop "sfera", grafik False). Proced.ZrobKrok

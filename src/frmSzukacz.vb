@@ -7,6 +7,12 @@ Partial Public Class frmSzukacz
         Dim pocz, kon As Double
     End Structure
 
+    Public Sub New()
+        InitializeComponent()
+        ' Set before the window exists, as in frmMiastaMR.New; a copy (Kopia) stays a free window.
+        If Not kopiuj Then Me.MdiParent = frmAstrolog
+    End Sub
+
     ''' <summary>
     ''' Result of "Szukanie grup aspektów" (horoskop "wieleplanet"): the times when the planet
     ''' pairs chosen in frmSzukanie1 are in aspect within the orb, or, with orbuj set, the times
