@@ -67,6 +67,22 @@ Public Class GraphicFormsTests
         Assert.True(Math.Abs(z(3) - przed) > 30, "Merkury " & przed & " -> " & z(3))
     End Sub
 
+    ' A second Orbity choice while the orbits are shown: the other set is drawn and the chart
+    ' toolbar (Krok, Orbity, Powrót) stays.
+    <Fact>
+    Public Sub DrugiWyborOrbitZostawiaPasekWykresu()
+        UstawSfere()
+        Dim astrolog As frmAstrolog = Okno("frmAstrolog")
+        astrolog.mnuOrbityHelioLekkie.PerformClick() : Application.DoEvents()
+        Dim wykres As frmSfera = Okno("frmSfera")
+        Assert.True(wykres.Visible)
+        astrolog.mnuOrbityGeoCiezkie.PerformClick() : Application.DoEvents()
+        Assert.True(wykres.Visible)
+        Assert.Equal("geo", wyraz) : Assert.False(lekkie)
+        Assert.Contains("G E O C E N T R Y C Z N E", astrolog.Text)
+        Assert.True(astrolog.menuForm.Visible And astrolog.mnuPowrot.Visible And astrolog.mnuOrbity.Visible)
+    End Sub
+
     ' Orbity, heliocentric light planets: each body is drawn on its circle at its heliocentric
     ' longitude (Mercury on the first circle, the Earth on the third opposite the Sun's longitude).
     <Fact>

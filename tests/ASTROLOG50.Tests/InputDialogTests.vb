@@ -195,6 +195,30 @@ Public Class InputDialogTests
         Assert.True(pokazany("frm1"))
     End Sub
 
+    ' Jałowy bieg Księżyca: Nowy on the table asks for the month and town again (it opened the
+    ' data form), as for the other month tables.
+    <Fact>
+    Public Sub Nowy_JalowyBiegPytaOMiesiacIMiasto()
+        Dim fa = glowne()
+        fa.mnuPusty.PerformClick()
+        Dim fo As frmMiastaMR = Formy("frmMiastaMR")
+        fo.cboMiasta.Text = "Warszawa" : fo.Data.Value = New Date(2025, 12, 1)
+        fo.cmdOK.PerformClick()
+        Dim tabela As frmLeonowe = Formy("frmLeonowe")
+        Assert.True(tabela.Visible)
+        ' The table is computed once the main window has faded in.
+        Dim zegar = Stopwatch.StartNew()
+        While tabela.dgvTabela.Rows.Count = 0 And zegar.ElapsedMilliseconds < 30000
+            Application.DoEvents() : Threading.Thread.Sleep(20)
+        End While
+        Assert.Equal("JAŁOWY BIEG KSIĘŻYCA", tabela.lblLeonowe.Text)
+        ' The first void of December 2025: from the Moon's square to Jupiter to its entry into Aries.
+        Assert.StartsWith("01.12 19:16", CStr(tabela.dgvTabela.Rows(0).Cells(1).Value))
+        fa.mnuNowy.PerformClick()
+        Assert.True(pokazany("frmMiastaMR"))
+        Assert.False(Formy("frmDane").Visible)
+    End Sub
+
     ' Nowy on the table's toolbar asks for the place again; the table is then shown anew (under
     ' Mono a hidden window shown while the main window is hidden stayed hidden).
     <Fact>

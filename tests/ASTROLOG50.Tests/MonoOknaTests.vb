@@ -2,7 +2,7 @@ Imports System.Globalization
 Imports System.Threading
 
 ' Windows under Mono: the horary form's Load runs once, a screen copy is a free window, the
-' world map lies where the pointer reads it.
+' world map lies where the pointer reads it, Koniec shows the archive form.
 Public Class MonoOknaTests
     ' Answers each message box with its button and counts the boxes shown.
     Private Shared ReadOnly komunikaty As New HashSet(Of Form)
@@ -69,5 +69,22 @@ Public Class MonoOknaTests
             Next
             Assert.True(ciemne > 100, ciemne.ToString)
         End Using
+    End Sub
+
+    ' Koniec, answered that the data are to be archived first: the archive form shows in the main
+    ' window (it faded out with the main window) and lists the data folders to copy.
+    <Fact>
+    Public Sub KoniecZArchiwizacjaPokazujeArchiwum()
+        komunikaty.Clear() : wyrazOpa = ""
+        ' As at the end of the main window's fade-in, which the test does not wait for.
+        My.Forms.frmAstrolog.menuAstrolog2.Enabled = True
+        My.Forms.frmAstrolog.mnuExit.PerformClick() : Czekaj()
+        Assert.Equal(1, komunikaty.Count)
+        Dim archiwum As frmBackup = My.Forms.frmBackup
+        Assert.True(archiwum.Visible And archiwum.IsMdiChild)
+        Assert.Equal(1.0, My.Forms.frmAstrolog.Opacity)
+        Assert.Equal("backup", wyrazOpa)
+        Assert.Contains("Osoby", archiwum.lstFoldery.CheckedItems.Cast(Of String))
+        archiwum.Hide() : wyrazOpa = ""
     End Sub
 End Class

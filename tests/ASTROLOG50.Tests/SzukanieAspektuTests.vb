@@ -8,11 +8,8 @@ Public MustInherit Class SzukanieAspektuBaza
     ' button in conjunction with the radix Sun.
     Protected Shared Function Wybierz(ByVal pozycja As Func(Of frmAstrolog, ToolStripMenuItem), ByVal planeta As Func(Of frmSzukanie, RadioButton)) As frmSzukanie
         Start(pozycja)
-        Dim dane = CType(Forma("frmDane"), frmDane)
-        GetType(ComboBox).GetMethod("OnDropDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(dane.cboOsoby, {EventArgs.Empty})
-        dane.cboOsoby.SelectedIndex = dane.cboOsoby.Items.Cast(Of Object).ToList().FindIndex(Function(o) o.ToString().StartsWith("Demowska"))
-        dane.cboOsoby.DroppedDown = False : Application.DoEvents()
-        dane.cmdWykreslHoroskop.PerformClick() : Application.DoEvents()
+        WybierzOsobe("Demowska")
+        CType(Forma("frmDane"), frmDane).cmdWykreslHoroskop.PerformClick() : Application.DoEvents()
         Dim okno = CType(Forma("frmSzukanie"), frmSzukanie)
         Assert.True(okno.Visible)
         planeta(okno).Checked = True

@@ -33,6 +33,20 @@ Public MustInherit Class TranzytKontaktBaza
         Return glowne
     End Function
 
+    ' A person of the Demo list picked in the data form, as the user picks it.
+    Protected Shared Sub WybierzOsobe(ByVal nazwisko As String)
+        Dim dane = CType(Forma("frmDane"), frmDane)
+        GetType(ComboBox).GetMethod("OnDropDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(dane.cboOsoby, {EventArgs.Empty})
+        Dim i As Integer = dane.cboOsoby.Items.Cast(Of Object).ToList().FindIndex(Function(o) o.ToString().StartsWith(nazwisko))
+        ' The loaded list stands on its first person already: a click on it picks it again.
+        If dane.cboOsoby.SelectedIndex = i Then
+            GetType(ComboBox).GetMethod("OnSelectedIndexChanged", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(dane.cboOsoby, {EventArgs.Empty})
+        Else
+            dane.cboOsoby.SelectedIndex = i
+        End If
+        dane.cboOsoby.DroppedDown = False : Application.DoEvents()
+    End Sub
+
     Protected Shared Function Narysowany() As frm1
         Dim f = CType(Forma("frm1"), frm1)
         Assert.True(f.Visible)
