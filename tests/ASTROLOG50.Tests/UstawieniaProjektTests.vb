@@ -2,6 +2,9 @@
 Public Class UstawieniaProjektTests
 
     Public Sub New()
+        ' As the program's UnhandledException handler does: under Mono the closed settings form's
+        ' window still gets messages, which reach the disposed form.
+        AddHandler Application.ThreadException, Sub(s, e) If Not TypeOf e.Exception Is ObjectDisposedException Then Throw e.Exception
         Issue5Formy.Start()
     End Sub
 
