@@ -22,6 +22,7 @@ Partial Public Class frmAstrolog
     End Sub
     Private Sub mnuMidpunktyRad_Click(sender As System.Object, e As System.EventArgs) Handles mnuMidpunktyRad.Click
         horoskop = "midpunktyRad"
+        lw = "m" : aw = "1"
         ctr = 3
         blokspis = True
         Me.Hide()
@@ -32,6 +33,7 @@ Partial Public Class frmAstrolog
     End Sub
     Private Sub mnuMidpunktyTra_Click(sender As System.Object, e As System.EventArgs) Handles mnuMidpunktyTra.Click
         horoskop = "midpunktyTra"
+        lw = "m"
         ctr = 3
         blokspis = True
         Me.Hide()
@@ -772,6 +774,7 @@ Partial Public Class frmAstrolog
         ' optPrzez. The non-periodic items re-enable optPrzez but leave optRazy checked.
         okresowe = "t"
         horoskop = "okresharmontra"
+        lw = "t"
         frmDane.cmdDiagramHarm.Enabled = False
         frmDane.optRazy.Checked = True
         frmDane.optPrzez.Enabled = False
@@ -807,6 +810,7 @@ Partial Public Class frmAstrolog
         odkryj = ""
         okresowe = "t"
         horoskop = "okresharmondyrpry"
+        lw = "j" : aw = "1" : iws = 1
 
 
         frmDane.cmdDiagramHarm.Enabled = False
@@ -820,6 +824,7 @@ Partial Public Class frmAstrolog
         odkryj = ""
         okresowe = "t"
         horoskop = "okresharmondyrsol"
+        lw = "j" : aw = "2"
 
         frmDane.cmdDiagramHarm.Enabled = False
         frmDane.optRazy.Checked = True
