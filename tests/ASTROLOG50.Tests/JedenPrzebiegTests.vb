@@ -62,6 +62,7 @@ Public Class JedenPrzebiegTests
         ' The next conjunction of the Sun and the Moon from 15.12.2025: the new Moon of 20.12.2025.
         glowne.mnuMenu.PerformClick() : glowne.mnuAspektyEfem.PerformClick() : Application.DoEvents()
         Dim szukanie = Pokazany(Of frmSzukanie)("frmSzukanie")
+        szukanie.optPlatra0.Checked = True : szukanie.optPlarad1.Checked = True : szukanie.optAspekt0.Checked = True
         szukanie.cmdOK.PerformClick() : Application.DoEvents()
         dmr = Pokazany(Of frmMiastaDMR)("frmMiastaDMR")
         dmr.Data.Value = New DateTime(2025, 12, 15) : dmr.Czas.Value = New DateTime(2025, 12, 15, 12, 0, 0)
