@@ -141,6 +141,19 @@ Module Roboczy
         orient = iDruk(18) = 0 : lupOrient = orient
         ' The astrocartography map first drawn, until a region is chosen from its menu.
         astromapa = "Świat"
+        ' Charts, not periodic tables, as wczytajMenu leaves it (the chart toolbar offers Krok only
+        ' then); the steps of the stepped charts (Krok, Space, the keys), one unit each until Zmień
+        ' krok sets another: a day for transits and the sphere, a month for progressions and
+        ' directions; Krok ciągły steps once a second (jakszybko, in seconds); primary directions
+        ' move 1° a year (iws, the unit vector of frmWektor and frmPlanety).
+        okresowe = "n"
+        kroktra = 1 : jedntra = "d" : jedtra = "dzień"
+        kroksfe = 1 : jednsfe = "d" : jedsfe = "dzień"
+        krokpro = 1 : jednpro = "m" : jedpro = "mies."
+        krokdyr = 1 : jedndyr = "m" : jeddyr = "mies."
+        kroksol = 1 : jednsol = "m" : jedsol = "mies."
+        jakszybko = 1
+        iws = 1
         aspdom = iDruk(19) = 1
         centruj = iDruk(20) = 1
         asma = iDruk(21) = 1
