@@ -11,8 +11,8 @@ Partial Public Class frmProgresje
     ''' 17–28 in fraAspekty and 29–49 in fraPlanety. Each Resize handler offsets into these arrays,
     ''' so list order must match.
     ''' </summary>
-    Private kartaL(), kartaW(), kartaT(), kartaH() As Integer
-    Private kartaF() As Single
+    Private kartaL(49), kartaW(49), kartaT(49), kartaH(49) As Integer
+    Private kartaF(49) As Single
 
     Private Sub frmProgresje_Resize(sender As Object, e As EventArgs) Handles Me.Resize
         Dim Kontrole() As Control = {picLogo, lblProgresje, lblPlanety, lblDomy, lblData, lblCzas, lblOsoba,
