@@ -183,9 +183,19 @@ Partial Module Proced
         ' The transit chart names its radix under the moment, as the transit mundoscope does; osobaA
         ' leaves in ow the row where the transit houses and the planets' columns start.
         If horoskop = "tranzyty" Then hprint("", graph) : hprint("      &", graph) : hprint("", graph) : osobaA(graph)
+        If okresowe = "n" And (lw = "o" Or lw = "j") Then hprint("", graph) : osobaA(graph)
         hlocate(1, 34 - 43 * CShort(orient And Not drukuj))
         wstawLogo(graph)
         If horoskop = "tranzyty" Then hlocate(ow, 1) : drukujDomy(1, graph)
+        ' Progressions and directions: the date kept in ypro.. (frmMiastaDMR, or a step of ZrobKrok)
+        ' is progressed for radix A's place, as zapTyp does it for Progresje porównawcze and dorysuj
+        ' for the continuous steps; the date's zone (scpro) comes back for the head.
+        If okresowe = "n" And (lw = "o" Or lw = "j") Then
+            y = ypro : m = mpro : d = dpro : g = gpro : f = fpro : lm = lmA : bm = bmA
+            If lw = "o" And aw = "1" Then Gouchon(graph) Else progresje()
+            If lw = "o" And (aw = "2" Or aw = "3") Then czasgw() : domy("") : pozycje("")
+            sc = scpro
+        End If
         If horoskop = "zegar" Or horoskop = "tranzegar" Or horoskop = "kontaktzegar" Then zegar(graph)
         ' The moment vector: the chart of the moment (computed above) is joined with radix A; the
         ' contact charts join A and B (and C) the same way (the contact clock does it in zegar).

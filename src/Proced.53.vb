@@ -357,6 +357,9 @@ Partial Module Proced
             badd()
             datybiez()
             If lw = "o" And (aw = "2" Or aw = "3") Then kome1 = "Przeliczony czas progresji: " & databiez & " UT"
+            ' The progressed moment is in universal time, for the Sun of the solar arc below and for
+            ' the chart the callers compute from it.
+            sc = "0"
         End If
 
         If lw = "j" Or Right(horoskop, 12) = "harmondyrpry" Or Right(horoskop, 12) = "harmondyrsol" Then

@@ -93,12 +93,14 @@ Partial Public Class frmAspektyW
 
     ''' <summary>
     ''' Positions of the bodies chosen in pewu on the date y, m, d, g, f: transits (lw "t" and
-    ''' "f"), progressions (lw "o") or directions (lw "j") in s(), in the same steps as
-    ''' frmKalendarz.szukajAspekty. For "tranzOkresDyr" the directed positions go to padyr and the
-    ''' transits to s.
+    ''' "f"), progressions (lw "o", Gouchon's for "progrOkresPryGou") or directions (lw "j") in s(),
+    ''' in the same steps as frmKalendarz.szukajAspekty. For "tranzOkresDyr" the directed positions
+    ''' go to padyr and the transits to s.
     ''' </summary>
     Friend Shared Sub pozycjeDnia()
-        If lw = "o" Or lw = "j" Then
+        If horoskop = "progrOkresPryGou" Then
+            Gouchon(graph)
+        ElseIf lw = "o" Or lw = "j" Then
             progresje()
             If horoskop = "tranzOkresDyr" Then
                 For kk As Short = 1 To 17

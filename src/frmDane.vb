@@ -137,9 +137,27 @@ Partial Friend Class frmDane
 		nieradixA = nieradix
 		Me.Hide()
 		frmAstrolog.Hide()
+		' Progressions (lw "o": aw 1 Gouchon, 2 secondary, 3 tertiary, 4 to 6 the primary tables of
+		' frmProgresje) and directions (lw "j": aw 1 primary, 2 solar arc), as wybierzHoroskop and the
+		' chart menu's Horoskop (frmAstrolog.mnuHoroskop_Click) name them.
+		If horoskop = "progrPryGou" Or horoskop = "progrOkresPryGou" Or horoskop = "dyrekPry" Or horoskop = "dyrekOkresPry" Or horoskop = "tranzOkresDyr" Then
+			aw = "1"
+		ElseIf horoskop = "progrSek" Or horoskop = "progrOkresSek" Or horoskop = "dyrekSol" Or horoskop = "dyrekOkresSol" Then
+			aw = "2"
+		ElseIf horoskop = "progrTer" Or horoskop = "progrOkresTer" Then
+			aw = "3"
+		ElseIf horoskop = "progrPryRze" Then
+			aw = "4"
+		ElseIf horoskop = "progrPryZod" Then
+			aw = "5"
+		ElseIf horoskop = "progrPryFie" Then
+			aw = "6"
+		End If
+		If Strings.Left(horoskop, 5) = "progr" And horoskop <> "progrMid" Then lw = "o"
+		If Strings.Left(horoskop, 5) = "dyrek" And horoskop <> "dyrekMid" Or horoskop = "tranzOkresDyr" Then lw = "j"
 		If horoskop = "poczęcie" Then
 			frmInfo.Show()
-		ElseIf horoskop = "tranzOkres" Or horoskop = "tranzOkresDyr" Or horoskop = "midpunktyTra" Or horoskop = "planetoidyOkres" Or horoskop = "progrOkresSek" Or horoskop = "progrOkresTer" Or Strings.Left(horoskop, 10) = "dyrekOkres" Then
+		ElseIf horoskop = "tranzOkres" Or horoskop = "tranzOkresDyr" Or horoskop = "midpunktyTra" Or horoskop = "planetoidyOkres" Or Strings.Left(horoskop, 10) = "progrOkres" Or Strings.Left(horoskop, 10) = "dyrekOkres" Then
 			frmPlanety.Show()
 		ElseIf horoskop = "aspektyGraficzne" Or horoskop = "domyGraficzne" Then
 			frmAspektyG.Show()
@@ -173,6 +191,11 @@ Partial Friend Class frmDane
 			' The transit chart keeps the two rings cmdWykreslHoroskop set (wprowadz resets typ): radix
 			' A inside, the moment of frmMiastaDMR outside (glowka2 computes it).
 			If horoskop = "tranzyty" Then nieradix = "Tranzyty" : typ = 2
+			frmMiastaDMR.Show()
+		ElseIf horoskop = "progrPryGou" Or horoskop = "progrSek" Or horoskop = "progrTer" Or horoskop = "dyrekPry" Or horoskop = "dyrekSol" Then
+			' The progressed or directed chart: radix A inside, outside the chart of the date that
+			' frmMiastaDMR asks for (its lw "o"/"j" branch keeps it in ypro.., glowka2 progresses it).
+			typ = 2
 			frmMiastaDMR.Show()
 		Else
 			wloz = True
