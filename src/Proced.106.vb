@@ -162,9 +162,9 @@ Partial Module Proced
     ''' here; views without a wheel are dispatched to their drawing routines.
     ''' </summary>
     Public Sub glowka2(ByVal graph As Graphics)
-        ' The transit chart is recomputed too: its moment may have been stepped (ZrobKrok). The
-        ' head prints the moment from databiez.
-        If horoskop = "zegar" Or horoskop = "tranzegar" Or horoskop = "wektor" Or horoskop = "tranzyty" Then
+        ' The transit chart and the returns are recomputed too: their moment may have been stepped
+        ' (ZrobKrok, Następny, Poprzedni). The head prints the moment from databiez.
+        If horoskop = "zegar" Or horoskop = "tranzegar" Or horoskop = "wektor" Or horoskop = "tranzyty" Or Right(horoskop, 6) = "ariusz" Then
             datybiez() : czasgw() : domy("") : pozycje("")
         End If
         If okresowe = "t" Or lw = "@" Then graf("", graph) : Exit Sub
@@ -179,6 +179,8 @@ Partial Module Proced
         hlocate(1, 1 - 6 * CShort(orient And Not drukuj))
         podglowka(graph)
         hprint("", graph)
+        ' A return names its moment above the zone, as the magnifier's head does.
+        If Right(horoskop, 6) = "ariusz" Then hprint(databiez, graph) : hprint("", graph)
         strefka(20, graph)
         ' The transit chart names its radix under the moment, as the transit mundoscope does; osobaA
         ' leaves in ow the row where the transit houses and the planets' columns start.

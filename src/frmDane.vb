@@ -197,6 +197,24 @@ Partial Friend Class frmDane
 			' frmMiastaDMR asks for (its lw "o"/"j" branch keeps it in ypro.., glowka2 progresses it).
 			typ = 2
 			frmMiastaDMR.Show()
+		ElseIf Strings.Right(horoskop, 6) = "ariusz" Then
+			' The return of the demo's event year (ng's 2025, as frmMiastaDMR takes it): the Sun's of
+			' that year, the Moon's after the first of this month, the planet's (bewu, konplan's
+			' conjunction to its radix place) after the first of the year, found as wybierzHoroskop
+			' finds them; glowka2 computes the chart of the moment and Następny/Poprzedni step it.
+			y = CInt(Mid(ng, 41, 2) & Mid(ng, 51, 2)) : m = Now.Month : d = 1 : g = 0 : f = 0 : skd = 0
+			If horoskop = "solariusz" Then
+				lw = "s" : ysol = y : nieradix = "Solariusz" : solar("")
+			ElseIf horoskop = "lunariusz" Then
+				lw = "l" : nieradix = "Lunariusz" : solar("")
+			Else
+				lw = "t" : aw = "4" : bw = bewu : nieradix = "Planetariusz" : sc = "0" : m = 1
+				kszu = CByte(bewu) : lszu = kszu : ld = 1 : ekon = 1 : ebad = 1 : nr = 0
+				konplan("konplabis")
+			End If
+			wloz = True
+			frm1.Show()
+			wpiszTytuł()
 		Else
 			wloz = True
 			frm1.Show()
