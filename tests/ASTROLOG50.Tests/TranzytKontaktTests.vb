@@ -33,6 +33,16 @@ Public MustInherit Class TranzytKontaktBaza
         Return glowne
     End Function
 
+    ' An entry of a list picked as the user picks it: the list drops down (its DropDown event loads
+    ' it), the entry starting with the text is chosen (another one first if it is already shown).
+    Protected Shared Sub Wybierz(ByVal lista As ComboBox, ByVal poczatek As String)
+        GetType(ComboBox).GetMethod("OnDropDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(lista, {EventArgs.Empty})
+        Dim i As Integer = lista.Items.Cast(Of Object).ToList().FindIndex(Function(o) o.ToString().StartsWith(poczatek))
+        If lista.SelectedIndex = i Then lista.SelectedIndex = (i + 1) Mod lista.Items.Count
+        lista.SelectedIndex = i
+        lista.DroppedDown = False : Application.DoEvents()
+    End Sub
+
     Protected Shared Function Narysowany() As frm1
         Dim f = CType(Forma("frm1"), frm1)
         Assert.True(f.Visible)
@@ -86,9 +96,7 @@ Public Class KontaktPunktyTests
         Dim dane = CType(Forma("frmDane"), frmDane)
         For Each osoba As String() In {({"A", "Demowska"}), ({"B", "Próbny"})}
             If osoba(0) = "B" Then dane.optPamiecB.Checked = True
-            GetType(ComboBox).GetMethod("OnDropDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(dane.cboOsoby, {EventArgs.Empty})
-            dane.cboOsoby.SelectedIndex = dane.cboOsoby.Items.Cast(Of Object).ToList().FindIndex(Function(o) o.ToString().StartsWith(osoba(1)))
-            dane.cboOsoby.DroppedDown = False : Application.DoEvents()
+            Wybierz(dane.cboOsoby, osoba(1))
             dane.cmdWprowadzDane.PerformClick() : Application.DoEvents()
         Next
         dane.cmdWykreslHoroskop.PerformClick() : Application.DoEvents()
