@@ -67,6 +67,15 @@ Partial Module Proced
             x(k) = x(k) - 360 * Int(x(k) / 360)
             x((k + 5) Mod 12 + 1) = x(k) + 180 - 360 * Int((x(k) + 180) / 360)
         Next
+        ' The chart of the lunar nodes (lw "w", or a stored one read as a radix) has twelve houses
+        ' of 30° from the North Node, counted backwards as Planet and kolko count them, with or
+        ' without a time of birth.
+        If lw = "w" Or lw = "r" And daneImie = "Węzły księżycowe" Then
+            wezel()
+            For k As Short = 1 To 12
+                x(k) = omd - 30 * (k - 1) - 360 * Int((omd - 30 * (k - 1)) / 360)
+            Next
+        End If
     End Sub
 
     ' Ecliptic longitude rising over the horizon of pole fi when the meridian stands at RA th.
@@ -162,12 +171,17 @@ Partial Module Proced
     ''' here; views without a wheel are dispatched to their drawing routines.
     ''' </summary>
     Public Sub glowka2(ByVal graph As Graphics)
-        ' The transit chart and the returns are recomputed too: their moment may have been stepped
-        ' (ZrobKrok, Następny, Poprzedni). The head prints the moment from databiez.
-        If horoskop = "zegar" Or horoskop = "tranzegar" Or horoskop = "wektor" Or horoskop = "tranzyty" Or Right(horoskop, 6) = "ariusz" Then
+        ' The transit and the ephemeris chart and the returns are recomputed too: their moment may
+        ' have been stepped (ZrobKrok, Następny, Poprzedni). The head prints the moment from
+        ' databiez. frmInfo leaves the moment and place of the conception for this.
+        If horoskop = "zegar" Or horoskop = "tranzegar" Or horoskop = "wektor" Or horoskop = "tranzyty" Or horoskop = "horefemer" Or horoskop = "poczęcie" Or Right(horoskop, 6) = "ariusz" Then
             datybiez() : czasgw() : domy("") : pozycje("")
         End If
-        If okresowe = "t" Or lw = "@" Then graf("", graph) : Exit Sub
+        ' The transit clock's head names its moment, which moves with the clock.
+        If horoskop = "tranzegar" Then osoba2 = databiez
+        ' The Jonas cycle (lw "@") is a yearly table with its own head.
+        If lw = "@" Then jonas(graph) : Exit Sub
+        If okresowe = "t" Then graf("", graph) : Exit Sub
         If Right(horoskop, 9) = "mundoskop" Then mundoskop(graph) : Exit Sub
         If horoskop = "wedyjska" Then wedyjska(graph) : Exit Sub
         If lw = "v" Then jestastro = True : wczytajMape(1, graph) : astrokar(graph) : Exit Sub
@@ -182,10 +196,17 @@ Partial Module Proced
         ' A return names its moment above the zone, as the magnifier's head does.
         If Right(horoskop, 6) = "ariusz" Then hprint(databiez, graph) : hprint("", graph)
         strefka(20, graph)
+        ' The harmonic wheel lists its positions from the row under the head (drukujPlanety, ow).
+        If lw = "h" Then ow = wiersz
         ' The transit chart names its radix under the moment, as the transit mundoscope does; osobaA
-        ' leaves in ow the row where the transit houses and the planets' columns start.
+        ' leaves in ow the row where the transit houses and the planets' columns start. The transit
+        ' clock names it in the rows above its houses (zegar).
         If horoskop = "tranzyty" Then hprint("", graph) : hprint("      &", graph) : hprint("", graph) : osobaA(graph)
         If okresowe = "n" And (lw = "o" Or lw = "j") Then hprint("", graph) : osobaA(graph)
+        If horoskop = "tranzegar" Then hprint("", graph) : osobaA(graph)
+        ' A searched transit names the moment found (konplan leaves it in osoba2); the radix
+        ' houses and the planets' columns start under it (glowka3, from ow).
+        If Left(horoskop, 7) = "szukAsp" Then hprint("", graph) : hprint(osoba2, graph) : hprint("", graph) : ow = wiersz
         hlocate(1, 34 - 43 * CShort(orient And Not drukuj))
         wstawLogo(graph)
         If horoskop = "tranzyty" Then hlocate(ow, 1) : drukujDomy(1, graph)
@@ -203,6 +224,8 @@ Partial Module Proced
         ' contact charts join A and B (and C) the same way (the contact clock does it in zegar).
         If horoskop = "wektor" Then lw = "k"
         If horoskop = "wektor" Or Left(horoskop, 7) = "kontakt" And horoskop <> "kontaktzegar" Then kontakt(graph)
+        ' Przestrzeń lokalna (lw "e"): the azimuths and heights of the chart under the head.
+        If lw = "e" Then przestrz(graph)
     End Sub
 
     ''' <summary>

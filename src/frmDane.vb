@@ -155,6 +155,8 @@ Partial Friend Class frmDane
 		End If
 		If Strings.Left(horoskop, 5) = "progr" And horoskop <> "progrMid" Then lw = "o"
 		If Strings.Left(horoskop, 5) = "dyrek" And horoskop <> "dyrekMid" Or horoskop = "tranzOkresDyr" Then lw = "j"
+		' The Jonas cycle starts on the program's year; Następny and Poprzedni step yp from there.
+		If horoskop = "jonas" Then y = CInt(Mid(ng, 41, 2) & Mid(ng, 51, 2)) : yp = y
 		If horoskop = "poczęcie" Then
 			frmInfo.Show()
 		ElseIf horoskop = "tranzOkres" Or horoskop = "tranzOkresDyr" Or horoskop = "midpunktyTra" Or horoskop = "planetoidyOkres" Or Strings.Left(horoskop, 10) = "progrOkres" Or Strings.Left(horoskop, 10) = "dyrekOkres" Then
@@ -162,9 +164,12 @@ Partial Friend Class frmDane
 		ElseIf horoskop = "aspektyGraficzne" Or horoskop = "domyGraficzne" Then
 			frmAspektyG.Show()
 		ElseIf horoskop = "kalendarzTranzyt" Then
-			frmKalendarz.Show()
-		ElseIf Strings.Left(horoskop, 9) = "krysztaly" Then
-			frmLeonowe.Show()
+			' The place and month of the calendar are asked next, as for the ephemeris calendar.
+			frmMiastaMR.Show()
+		ElseIf Strings.Left(horoskop, 9) = "krysztaly" Or Strings.Left(horoskop, 7) = "szukAsp" Then
+			' The planet (or cusp) and aspect are chosen next; frmSzukanie then asks the years of
+			' the table or the place and start of the search.
+			frmSzukanie.Show()
 		ElseIf horoskop = "progrPryRze" Or horoskop = "progrPryZod" Or horoskop = "progrPryFie" Then
 			frmProgresje.Show()
 		ElseIf horoskop = "figuryTranzyt" Then
@@ -182,15 +187,37 @@ Partial Friend Class frmDane
 		ElseIf horoskop = "dyrekMid" Or horoskop = "progrMid" Then
 			frmMidpunkty.Show()
 		ElseIf horoskop = "biorezonans" Then
+			' wczytajPlanety starts from the saved copy of the birth moment, as frmInfo keeps it.
+			dpam = d : mpam = m : ypam = y : gpam = g : fpam = f : If liczSekundy Then skdpam = skd Else skdpam = 0
+			scpam = sc
 			frmBiorezonans.Show()
 		ElseIf horoskop = "wektor" Or horoskop = "kontaktzegar" Then
 			' The moment (or the clock's start) and its place are asked for next.
-			If horoskop = "wektor" Then nieradix = "Wektor chwili"
+			If horoskop = "wektor" Then nieradix = "Wektor chwili" Else nieradix = "Zegar kontaktowy"
 			frmMiastaDMR.Show()
+		ElseIf Strings.Left(horoskop, 11) = "okresharmon" Then
+			frmHarmontra.Show()
+		ElseIf Strings.Left(horoskop, 6) = "harmon" Then
+			' As dwa does for the harmonic comparison: lw "h", hw from the option (< 1 or > 1), har
+			' from the box. The transit moment (frmMiastaDMR) and the direction date (frmDMRP) are
+			' asked first; both call ZrobHarmon then.
+			lw = "h"
+			If razy = "n" Then hw = "1" Else hw = "2" : har = CShort(txtHarmon1.Value)
+			If horoskop = "harmontra" Then
+				frmMiastaDMR.Show()
+			ElseIf Strings.Left(horoskop, 9) = "harmondyr" Then
+				frmDMRP.Show()
+			Else
+				nieradix = "Harmoniczna"
+				ZrobHarmon()
+				wloz = True
+				frm1.Show()
+				wpiszTytuł()
+			End If
 		ElseIf ctr = 3 Then
-			' The transit chart keeps the two rings cmdWykreslHoroskop set (wprowadz resets typ): radix
-			' A inside, the moment of frmMiastaDMR outside (glowka2 computes it).
-			If horoskop = "tranzyty" Then nieradix = "Tranzyty" : typ = 2
+			' The transit chart and the transit clock keep the two rings cmdWykreslHoroskop set (wprowadz
+			' resets typ): radix A inside, the moment of frmMiastaDMR outside (glowka2 computes it).
+			If horoskop = "tranzyty" Or horoskop = "tranzegar" Then nieradix = "Tranzyty" : typ = 2
 			frmMiastaDMR.Show()
 		ElseIf horoskop = "progrPryGou" Or horoskop = "progrSek" Or horoskop = "progrTer" Or horoskop = "dyrekPry" Or horoskop = "dyrekSol" Then
 			' The progressed or directed chart: radix A inside, outside the chart of the date that
@@ -216,6 +243,15 @@ Partial Friend Class frmDane
 			frm1.Show()
 			wpiszTytuł()
 		Else
+			' The chart of the lunar nodes takes its houses from the node (wprowadz computes them
+			' with lw "r") and its name, as the stored ones have it.
+			If lw = "w" Then domy("") : nieradix = "Węzły księżycowe"
+			' The persona of body bewu: the moment the Sun first comes back to its natal place after
+			' the birth (konplan), as Zestaw 6 finds it.
+			If horoskop = "persona" Then
+				kszu = 1 : lszu = CByte(bewu) : ld = 1 : ekon = 1 : ebad = 1 : nr = 0
+				konplan("konplabis") : czasgw() : domy("") : pozycje("") : nieradix = "Persona"
+			End If
 			wloz = True
 			frm1.Show()
 			wpiszTytuł()
