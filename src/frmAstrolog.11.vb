@@ -221,8 +221,9 @@ Partial Public Class frmAstrolog
                     ' Solar returns advance by one year. Other returns move to day 28 or to day 1
                     ' of the next month. With wd = 31, a day up to 4 becomes 28, and day 5 or
                     ' later becomes day 1 of the following month.
+                    ' The solar return's year is kept in ysol too, which its head and Zestaw 6 read.
                     If lw = "s" Or (lw = "t" And horoskop = "doradixu" And bw = "1") Then
-                        y += ebad
+                        y += ebad : ysol = y
                     Else
                         Call verdat()
                         If d <= wd - 27 Then

@@ -123,7 +123,7 @@ Partial Public Class frmAstrolog
             End If
             ' One year back for lw = "s", or for a doradixu transit with bw = "1". Otherwise a day
             ' of 29 or more becomes 1, and anything else steps one month back.
-            If lw = "s" Or lw = "t" And horoskop = "doradixu" And bw = "1" Then : y = y + ebad
+            If lw = "s" Or lw = "t" And horoskop = "doradixu" And bw = "1" Then : y = y + ebad : ysol = y
             ElseIf d >= 29 Then : d = 1
             Else : m = m - 1 : Call badm()
             End If : zmiana = "h" : Call solar("") : frm1.Refresh() : Exit Sub

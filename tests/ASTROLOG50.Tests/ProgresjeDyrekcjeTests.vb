@@ -23,7 +23,7 @@ Public MustInherit Class ProgresjeBaza
     ' A message box is answered and kept, so that the test ends and can say so.
     Private Sub odpowiedz_Tick(sender As Object, e As EventArgs) Handles odpowiedz.Tick
         For Each okno As Form In Application.OpenForms.Cast(Of Form).ToList()
-            If okno.GetType().Name.Contains("MessageBox") Then komunikaty.Add(okno.Text) : okno.Controls.OfType(Of Button).First().PerformClick()
+            If okno.GetType().Name.Contains("MessageBox") Then komunikaty.Add(okno.Text & ": " & CStr(okno.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.GetValue(okno))) : okno.Controls.OfType(Of Button).First().PerformClick()
         Next
     End Sub
 
@@ -330,12 +330,15 @@ Public Class PlanetariuszeTests
         BezBledow()
     End Sub
 
-    ' Zestaw 6 on a Solariusz chart, Demowska Barbara: the six returns of 2025 to 2030 on the sheet.
+    ' Zestaw 6 on a Solariusz chart, Demowska Barbara, moved on to 2026 by Następny: the six returns
+    ' of 2026 to 2031 on the sheet.
     <Fact>
     Public Sub Zestaw6Solariuszy()
         Dim glowne = Dane(Function(f) f.mnuSolariusz, "Demowska")
         Narysowany()
         Assert.StartsWith("11.03.2025", databiez)
+        glowne.mnuNastepny.PerformClick() : Application.DoEvents()
+        Assert.Equal(2026, ysol)
         glowne.mnuZestaw6.PerformClick()
         Dim arkusz = CType(Forma("frmZestawienie"), frmZestawienie)
         Dim koniec As Date = Date.Now.AddSeconds(60)
@@ -343,8 +346,7 @@ Public Class PlanetariuszeTests
             Application.DoEvents() : Threading.Thread.Sleep(20)
         Loop
         Assert.True(arkusz.Visible)
-        Assert.Equal(2030, ysol)
-        Assert.StartsWith("11.03.2030", databiez)
+        Assert.Equal(2031, ysol) : Assert.Equal(2031, CInt(y))
         Assert.True(Roznica(s(1), sA(1)) < 0.001, "Słońce " & s(1))
         Assert.NotNull(bitmapa6)
         BezBledow()
