@@ -402,6 +402,14 @@ dalej:
 dalej:
     End Sub
 
+    Public Sub New()
+        InitializeComponent()
+        ' As frmMiastaMR: under Mono, MdiParent set once the window exists (as Load sets it) leaves
+        ' that first window behind, and the pointer over it ended in a NullReferenceException in
+        ' Mono's SetCursor. A copy (mnuKopia sets kopiuj first) stays a free window.
+        If Not kopiuj Then Me.MdiParent = frmAstrolog
+    End Sub
+
     Private Sub frmProgresje_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         'aby okno zachowywało się jak pozostałe okna MDI
         If Me Is My.Forms.frmProgresje Then Me.MdiParent = frmAstrolog
