@@ -242,7 +242,7 @@ Partial Public Class frmAspektyW
         Dim planety As String = ""
         If lw = "o" Then
             fo.Controls("lblAspekt").Text = "ASPEKTY PROGRESYWNE "
-        ElseIf lw = "j" Then
+        ElseIf lw = "j" And horoskop <> "tranzOkresDyr" Then
             fo.Controls("lblAspekt").Text = "ASPEKTY DYREKCYJNE "
         ElseIf lw = "f" Then
             fo.Controls("lblAspekt").Text = "ASPEKTY EFEMERYDALNE "

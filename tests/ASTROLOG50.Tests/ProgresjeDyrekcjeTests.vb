@@ -271,6 +271,7 @@ Public Class DyrekcjeTests
         planety.data.Value = New Date(2025, 1, 1)
         planety.cmdOk.PerformClick()
         Dim tab = Tabela("frmAspektyK")
+        Assert.Equal("ASPEKTY TRANZYTOWE ", Forma("frmAspektyK").Controls("lblAspekt").Text)
         Assert.Equal(" DO DYREKCJI", Forma("frmAspektyK").Controls("lblAspekt1").Text)
         Assert.True(tab.Rows.Count > 0)
         BezBledow()
