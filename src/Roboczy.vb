@@ -44,6 +44,9 @@ Module Roboczy
         ' "dA" and "dB" read them), signs 1 to 12, aspects 1 to 7 (Mid(kk4, k + 1, 1) for k = 0 to 6).
         ' The signs leave out d, h and w, which stand as letters beside these in the same font.
         pla4 = "ABCDEFGHIJKLMNOPQR"
+        ' The six planetoids (Ceres, Pallas, Juno, Vesta, Chiron, Eris) in their lists, as the
+        ' wheel draws them (Proced.99).
+        planetoidy = "&RST1,"
         zzod4 = "abcefgijklmn"
         kk4 = "opqrstu"
         ' Month names in 11-character slots (Mid(miesiac, 11 * m - 10, 11)) and their lengths in
@@ -74,6 +77,9 @@ Module Roboczy
         Next i
         ' Names of the points 1 to 18 in 7-character slots.
         planetyy = "Słońce Księżyc" & "MerkuryWenus  Mars   Ceres  Jowisz Saturn Uran   Neptun Pluton Eris   Asc    MC     Węzeł  Lilith Chiron Węzeł  "
+        ' The step of the spherical and dynamic ephemeris charts (mnuKrok, Space): a day, until
+        ' Zmień krok (frmRamka) sets another.
+        kroksfe = 1 : jednsfe = "d" : jedsfe = "dzień"
 
         ' VSOP87D series of the planets (rows 1 to 8), Moon terms and Pluto terms.
         WczytajPetle()
@@ -197,11 +203,11 @@ Module Roboczy
         władPam = iDruk(9)
         wczytajUstawWed()
 
-        ' The Arabic parts (Arabskie.txt), a line each: the 7-character code that obliczArabskie
+        ' The Arabic parts (PunktyArabskie.txt), a line each: the 7-character code that obliczArabskie
         ' reads into ara() and, from character 9, the name into arapkt(); slots past the file
         ' stay empty.
-        If IO.File.Exists(sciezka0 & "Arabskie.txt") Then
-            Dim linie() As String = IO.File.ReadAllLines(sciezka0 & "Arabskie.txt")
+        If IO.File.Exists(sciezka0 & "PunktyArabskie.txt") Then
+            Dim linie() As String = IO.File.ReadAllLines(sciezka0 & "PunktyArabskie.txt")
             For i = 1 To Math.Min(linie.Length, 460)
                 ara(i) = Left(linie(i - 1), 7) : arapkt(i) = Trim(Mid(linie(i - 1), 9))
             Next i

@@ -159,7 +159,7 @@ Partial Friend Class frmDane
 		If horoskop = "jonas" Then y = CInt(Mid(ng, 41, 2) & Mid(ng, 51, 2)) : yp = y
 		If horoskop = "poczęcie" Then
 			frmInfo.Show()
-		ElseIf horoskop = "tranzOkres" Or horoskop = "tranzOkresDyr" Or horoskop = "midpunktyTra" Or horoskop = "planetoidyOkres" Or Strings.Left(horoskop, 10) = "progrOkres" Or Strings.Left(horoskop, 10) = "dyrekOkres" Then
+		ElseIf horoskop = "tranzOkres" Or horoskop = "tranzOkresDyr" Or horoskop = "midpunktyTra" Or horoskop = "planetoidyOkres" Or horoskop = "arabskieOkres" Or Strings.Left(horoskop, 10) = "progrOkres" Or Strings.Left(horoskop, 10) = "dyrekOkres" Then
 			frmPlanety.Show()
 		ElseIf horoskop = "aspektyGraficzne" Or horoskop = "domyGraficzne" Then
 			frmAspektyG.Show()
@@ -182,10 +182,9 @@ Partial Friend Class frmDane
 			frmArabskie.Show()
 		ElseIf horoskop = "gwiazdyPrecesja" Then
 			frmAspektyW.Show()
-		ElseIf horoskop = "zestaw" Or horoskop = "tranzMid" Then
+		ElseIf horoskop = "zestaw" Or horoskop = "tranzMid" Or horoskop = "progrMid" Or horoskop = "dyrekMid" Then
+			' The moment of the transits, progressions or directions to the midpoints is asked first.
 			frmMiastaDMR.Show()
-		ElseIf horoskop = "dyrekMid" Or horoskop = "progrMid" Then
-			frmMidpunkty.Show()
 		ElseIf horoskop = "biorezonans" Then
 			' wczytajPlanety starts from the saved copy of the birth moment, as frmInfo keeps it.
 			dpam = d : mpam = m : ypam = y : gpam = g : fpam = f : If liczSekundy Then skdpam = skd Else skdpam = 0
@@ -195,6 +194,18 @@ Partial Friend Class frmDane
 			' The moment (or the clock's start) and its place are asked for next.
 			If horoskop = "wektor" Then nieradix = "Wektor chwili" Else nieradix = "Zegar kontaktowy"
 			frmMiastaDMR.Show()
+		ElseIf horoskop = "profekcja" Then
+			' The year of the profection (and the place of its solar return) is asked next.
+			frmMiastaMR.Show()
+		ElseIf horoskop = "midpunktyRad" Or horoskop = "planetoidy" Or horoskop = "arabskieRad" Or horoskop = "gwiazdy38" Then
+			' Drawn from radix A at once (the radix midpoints ask no moment). The planetoids (pa), the
+			' Arabic parts (parab) and the 38 stars (pa) form the outer ring round radix A (typ 2).
+			If horoskop <> "midpunktyRad" Then typ = 2
+			If horoskop = "arabskieRad" Then arabskie()
+			If horoskop = "gwiazdy38" Then aw = "1" : wczytajGwiazdy() : gwiazdy()
+			wloz = True
+			frm1.Show()
+			wpiszTytuł()
 		ElseIf Strings.Left(horoskop, 11) = "okresharmon" Then
 			frmHarmontra.Show()
 		ElseIf Strings.Left(horoskop, 6) = "harmon" Then
@@ -217,7 +228,7 @@ Partial Friend Class frmDane
 		ElseIf ctr = 3 Then
 			' The transit chart and the transit clock keep the two rings cmdWykreslHoroskop set (wprowadz
 			' resets typ): radix A inside, the moment of frmMiastaDMR outside (glowka2 computes it).
-			If horoskop = "tranzyty" Or horoskop = "tranzegar" Then nieradix = "Tranzyty" : typ = 2
+			If horoskop = "tranzyty" Or horoskop = "tranzegar" Or horoskop = "planetoidyTran" Then nieradix = "Tranzyty" : typ = 2
 			frmMiastaDMR.Show()
 		ElseIf horoskop = "progrPryGou" Or horoskop = "progrSek" Or horoskop = "progrTer" Or horoskop = "dyrekPry" Or horoskop = "dyrekSol" Then
 			' The progressed or directed chart: radix A inside, outside the chart of the date that
