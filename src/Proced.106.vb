@@ -174,10 +174,10 @@ Partial Module Proced
     ''' here; views without a wheel are dispatched to their drawing routines.
     ''' </summary>
     Public Sub glowka2(ByVal graph As Graphics)
-        ' The transit and the ephemeris chart are recomputed too: their moment may have been
-        ' stepped (ZrobKrok). The head prints the moment from databiez. frmInfo leaves the moment
-        ' and place of the conception for this.
-        If horoskop = "zegar" Or horoskop = "tranzegar" Or horoskop = "wektor" Or horoskop = "tranzyty" Or horoskop = "horefemer" Or horoskop = "poczęcie" Or horoskop = "planetoidyTran" Then
+        ' The transit and the ephemeris chart and the returns are recomputed too: their moment may
+        ' have been stepped (ZrobKrok, Następny, Poprzedni). The head prints the moment from
+        ' databiez. frmInfo leaves the moment and place of the conception for this.
+        If horoskop = "zegar" Or horoskop = "tranzegar" Or horoskop = "wektor" Or horoskop = "tranzyty" Or horoskop = "horefemer" Or horoskop = "poczęcie" Or horoskop = "planetoidyTran" Or Right(horoskop, 6) = "ariusz" Then
             datybiez() : czasgw() : domy("") : pozycje("")
         End If
         ' The profection of the year ysol (radix A in whole-sign houses from the Ascendant's sign),
@@ -241,6 +241,8 @@ Partial Module Proced
         hlocate(1, 1 - 6 * CShort(orient And Not drukuj))
         podglowka(graph)
         hprint("", graph)
+        ' A return names its moment above the zone, as the magnifier's head does.
+        If Right(horoskop, 6) = "ariusz" Then hprint(databiez, graph) : hprint("", graph)
         strefka(20, graph)
         ' The harmonic wheel lists its positions from the row under the head (drukujPlanety, ow).
         If lw = "h" Then ow = wiersz
@@ -248,6 +250,7 @@ Partial Module Proced
         ' leaves in ow the row where the transit houses and the planets' columns start. The transit
         ' clock names it in the rows above its houses (zegar).
         If horoskop = "tranzyty" Or horoskop = "planetoidyTran" Then hprint("", graph) : hprint("      &", graph) : hprint("", graph) : osobaA(graph)
+        If okresowe = "n" And (lw = "o" Or lw = "j") Then hprint("", graph) : osobaA(graph)
         If horoskop = "tranzegar" Then hprint("", graph) : osobaA(graph)
         ' A searched transit names the moment found (konplan leaves it in osoba2); the radix
         ' houses and the planets' columns start under it (glowka3, from ow).
@@ -259,6 +262,15 @@ Partial Module Proced
         hlocate(1, 34 - 43 * CShort(orient And Not drukuj))
         wstawLogo(graph)
         If horoskop = "tranzyty" Or horoskop = "planetoidyTran" Then hlocate(ow, 1) : drukujDomy(1, graph)
+        ' Progressions and directions: the date kept in ypro.. (frmMiastaDMR, or a step of ZrobKrok)
+        ' is progressed for radix A's place, as zapTyp does it for Progresje porównawcze and dorysuj
+        ' for the continuous steps; the date's zone (scpro) comes back for the head.
+        If okresowe = "n" And (lw = "o" Or lw = "j") Then
+            y = ypro : m = mpro : d = dpro : g = gpro : f = fpro : lm = lmA : bm = bmA
+            If lw = "o" And aw = "1" Then Gouchon(graph) Else progresje()
+            If lw = "o" And (aw = "2" Or aw = "3") Then czasgw() : domy("") : pozycje("")
+            sc = scpro
+        End If
         If horoskop = "zegar" Or horoskop = "tranzegar" Or horoskop = "kontaktzegar" Then zegar(graph)
         ' glowka draws no wheel for these: the profection and antiscia charts come with their tables
         ' of dignities, the syzygy as a radix (as animodar draws its radix; with lw "f" the eclipse
