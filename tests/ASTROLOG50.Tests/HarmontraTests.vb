@@ -3,6 +3,8 @@ Public Class HarmontraTests
     <Fact>
     Public Sub OkStartsTheChartWithTheChosenOptions()
         My.Forms.frmAstrolog.Show() : My.Forms.frmAstrolog.Timer1.Stop()
+        ' the start-up values, as the main window sets them once it shows (porownaj)
+        If Not sprawdz Then DataFilesTests.DaneObok() : Roboczy.porownaj() : sprawdz = True
         horoskop = "okresharmontra" : lw = "t" : skalaX = 1 : skalaY = 1 : skalaF = 1
         MiesiaceTestowe()
         Dim f As frmHarmontra = My.Forms.frmHarmontra
