@@ -336,6 +336,9 @@ Partial Module Proced
                         czasgw()
                         domy("")
                         pozycje("")
+                        ' Named as the other mode names it below (the Else here is never reached: the head
+                        ' printed the name of the chart drawn before, Radix).
+                        nieradix = "Tranzyty harmoniczne"
                     ElseIf Left(horoskop, 9) = "harmondyr" Then
                         ' "pry" sets aw to "1" and iws to 1, and "sol" sets aw to "2". progresje
                         ' is called after either.

@@ -25,12 +25,15 @@ Partial Public Class frmAstrolog
             ' Under Mono a child window shown while this window was hidden waits for it to show
             ' again (IsVisiblePending), but Mono then shows only the children that have no window
             ' yet, and after Activated: those shown before (frmDane from the menu the second
-            ' time) are lost. All are shown here, before Activated, as Windows shows them.
+            ' time) are lost. All are shown here, before Activated, as Windows shows them, and
+            ' each raises its Activated, as a child shown on Windows does (Mono raises it only for
+            ' a new window: frmDane kept the layout of the kind before, without the harmonic panel).
             Dim okna As Reflection.FieldInfo = GetType(Form).GetField("window_manager", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+            Dim aktywuj As Reflection.MethodInfo = GetType(Form).GetMethod("OnActivated", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
             For Each okno As Form In MdiChildren
                 Dim wm As Object = okna?.GetValue(okno)
                 Dim czeka As Reflection.PropertyInfo = wm?.GetType().GetProperty("IsVisiblePending", Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-                If czeka IsNot Nothing AndAlso CBool(czeka.GetValue(wm)) Then czeka.SetValue(wm, False) : okno.Show()
+                If czeka IsNot Nothing AndAlso CBool(czeka.GetValue(wm)) Then czeka.SetValue(wm, False) : okno.Show() : aktywuj.Invoke(okno, {EventArgs.Empty})
             Next
             frmAstrolog_Activated(sender, e)
         End If

@@ -257,6 +257,8 @@ Partial Friend Class frmDane
 			' The chart of the lunar nodes takes its houses from the node (wprowadz computes them
 			' with lw "r") and its name, as the stored ones have it.
 			If lw = "w" Then domy("") : nieradix = "Węzły księżycowe"
+			' The local space names its chart in the head (podglowka), not the kind drawn before.
+			If horoskop = "przestrzen" Then nieradix = "Przestrzeń lokalna"
 			' The persona of body bewu: the moment the Sun first comes back to its natal place after
 			' the birth (konplan), as Zestaw 6 finds it.
 			If horoskop = "persona" Then

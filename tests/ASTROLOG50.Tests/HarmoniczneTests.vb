@@ -76,6 +76,27 @@ Public Class TranzytowyHarmonicznyTests
         Assert.True(Roznica(sB(1), 83.7) < 1, "Słońce tranzytowe " & sB(1))
         wykres.Hide()
     End Sub
+
+    ' The same by "< 1" (each longitude times 2): the head names the harmonic transits, not the
+    ' Radix the person's pick left (the transit Sun of 263.7° lies at 167.4°).
+    <Fact>
+    Public Sub TranzytyHarmoniczneRazyNazywajaWykres()
+        Dim glowne = Start(Function(f) f.mnuHarmon)
+        glowne.mnuTranHarm.PerformClick() : Application.DoEvents()
+        Dim dane = Osoba("Próbny")
+        dane.txtHarmon1.Value = 2
+        dane.optPrzez.PerformClick()
+        dane.cmdWykreslHoroskop.PerformClick() : Application.DoEvents()
+        Dim dmr = CType(Forma("frmMiastaDMR"), frmMiastaDMR)
+        dmr.txtMiasto.Text = "Warszawa" : dmr.txtDlugStopien.Value = 21 : dmr.txtDlugMinuty.Value = 1
+        dmr.txtSzerStopien.Value = 52 : dmr.txtSzerMinuty.Value = 13 : dmr.txtStrefa.Text = "1"
+        dmr.Data.Value = New DateTime(2025, 12, 15) : dmr.Czas.Value = New DateTime(2025, 12, 15, 12, 0, 0)
+        dmr.cmdOK.PerformClick()
+        Dim wykres = Narysowany()
+        Assert.Equal("Tranzyty harmoniczne", nieradix)
+        Assert.True(Roznica(s(1), 167.4) < 1, "Słońce tranzytowe " & s(1))
+        wykres.Hide()
+    End Sub
 End Class
 
 Public Class DyrekcjaHarmonicznaTests

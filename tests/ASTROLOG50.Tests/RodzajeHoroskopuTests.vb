@@ -133,6 +133,8 @@ Public Class PrzestrzenLokalnaTests
         Osoba("Adam")
         Narysowany()
         Assert.Equal("e", lw)
+        ' The head names the local space, not the Radix the person's pick left.
+        Assert.Equal("Przestrzeń lokalna", nieradix)
         Dim lam = s(2) * Math.PI / 180, bet = va(2) * Math.PI / 180
         Dim ra = Math.Atan2(Math.Sin(lam) * Math.Cos(eps) - Math.Tan(bet) * Math.Sin(eps), Math.Cos(lam)) * 180 / Math.PI
         Assert.True(Roznica(rek(2), ra) < 0.001, "rektascensja " & rek(2) & " zamiast " & ra)
