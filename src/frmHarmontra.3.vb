@@ -257,13 +257,6 @@ Partial Public Class frmHarmontra
         blokHarmon = 2
     End Sub
 
-    Public Sub New()
-        InitializeComponent()
-        ' Set before the window exists, as in frmMiastaMR.New: set in Load, under Mono the first
-        ' window stayed (black) over the data form of the next job (Wektor chwili after the graph).
-        Me.MdiParent = frmAstrolog
-    End Sub
-
     Private Sub frmHarmontra_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         MdiParent = frmAstrolog
         forma = "Harmontra" : skalaFormy = lupka
