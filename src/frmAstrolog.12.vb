@@ -181,9 +181,10 @@ Partial Public Class frmAstrolog
             aw = "1"
 
         ElseIf (horoskop = "horefemer" Or horoskop = "elekcja") And bw = "optimum" Then
+            ' frm1 first: under Mono a child window's Hide while this window is hidden is lost.
+            frm1.Hide()
             Me.Hide()
             menuForm.Hide()
-            frm1.Hide()
             frmOptimum.Show()
             Me.Show()
 
@@ -197,9 +198,9 @@ Partial Public Class frmAstrolog
             Me.Show()
 
         ElseIf horoskop = "elekcja" Or bw = "anelek" Then
+            frm1.Hide()
             Me.Hide()
             menuForm.Hide()
-            frm1.Hide()
             frmElekcja.Show()
             Me.Show()
 

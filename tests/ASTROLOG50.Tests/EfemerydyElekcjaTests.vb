@@ -1,4 +1,4 @@
-' The ephemeris charts of issue 23 (dynamic ephemerides, the planetary crystal, Poprzedni and
+﻿' The ephemeris charts of issue 23 (dynamic ephemerides, the planetary crystal, Poprzedni and
 ' Następny, the elective analysis, the magnifier), issue 25 (the chosen optimum's chart) and
 ' issue 26 (a chosen eclipse as a chart, the ephemeris calendar, Horoskop after a derivation),
 ' each from the program's start through its menus and forms. A class for each job, so that each
@@ -187,10 +187,14 @@ Public Class OptimumHoroskopTests
         Dim optimum = CType(Forma("frmOptimum"), frmOptimum)
         Klik(optimum.dgvOkresy, 10)
         optimum.cmdHoroskop.PerformClick() : Application.DoEvents()
-        Narysowany().Hide()
+        Narysowany()
         Assert.Equal({2025, 12, 23, 18}, {CInt(y), CInt(m), CInt(d), CInt(g)})
         Assert.InRange(CInt(f), 47, 49)
         Assert.True(Roznica(s1(1), 272.2) < 0.3, "Słońce " & s1(1))
+        ' Powrót: the list of periods again, no longer under the chart.
+        CType(Forma("frmAstrolog"), frmAstrolog).mnuPowrot.PerformClick()
+        Assert.True(optimum.Visible)
+        Assert.NotEqual(Color.White.ToArgb(), NaEkranie(optimum.cmdHoroskop).ToArgb())
     End Sub
 End Class
 

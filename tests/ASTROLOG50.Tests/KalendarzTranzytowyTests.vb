@@ -1,4 +1,4 @@
-' Issue 23 item 7: Tranzyty > Kalendarz tranzytowy, clicked from a fresh start: the data form,
+﻿' Issue 23 item 7: Tranzyty > Kalendarz tranzytowy, clicked from a fresh start: the data form,
 ' then the place and month (frmMiastaMR), then the calendar of that month of 2025.
 Public Class KalendarzTranzytowyTests
     Inherits TranzytKontaktBaza
@@ -35,5 +35,10 @@ Public Class KalendarzTranzytowyTests
         Assert.NotEmpty(wpisy)
         ' Each entry: an optional retrograde mark, then planet, aspect and radix point.
         Assert.All(wpisy, Sub(w) Assert.Matches("^(""| ) ?[A-R][o-u][A-R]", w))
+        ' Nowy: the data form again for the next person, not covered by the calendar's window.
+        CType(Forma("frmAstrolog"), frmAstrolog).mnuNowy.PerformClick()
+        Assert.True(dane.Visible)
+        Dim kolor = NaEkranie(dane.cboOsoby)
+        Assert.True(kolor.GetBrightness() > 0.3, kolor.ToString)
     End Sub
 End Class

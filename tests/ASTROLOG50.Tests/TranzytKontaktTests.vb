@@ -1,4 +1,4 @@
-Imports System.Globalization
+﻿Imports System.Globalization
 Imports System.Threading
 
 ' Tranzyty > Horoskop tranzytowy, Horoskop > Kontaktowy > Po krótszym łuku and the plain Zegar,
@@ -62,6 +62,16 @@ Public MustInherit Class TranzytKontaktBaza
         Assert.True(f.Visible)
         f.Refresh() : Application.DoEvents()
         Return f
+    End Function
+
+    ' The colour the screen shows at a point of a control: a window left by a closed form lies over
+    ' it as a black rectangle.
+    Protected Shared Function NaEkranie(ByVal kontrolka As Control) As Color
+        Application.DoEvents() : Thread.Sleep(300) : Application.DoEvents()
+        Using bmp As New Bitmap(1, 1), gr As Graphics = Graphics.FromImage(bmp)
+            gr.CopyFromScreen(kontrolka.PointToScreen(New Point(kontrolka.Width \ 2, kontrolka.Height \ 2)), Point.Empty, New Size(1, 1))
+            Return bmp.GetPixel(0, 0)
+        End Using
     End Function
 End Class
 
