@@ -187,6 +187,8 @@ Partial Friend Class frmDane
                 bm = CDbl(txtSzerStopien.Value + txtSzerMinuty.Value / 60)
                 'Przejście do wyznaczenia czasu strefowego
                 If okinfo = 2 Then
+                    ' The Polish entry skips the country box, whose Leave sets ptw for ZnajdzTetke.
+                    ptw = Trim(txtPanstwo.Text)
                     ZnajdzTetke()
                     zmiana = "n"
                     If Akcept = False Then

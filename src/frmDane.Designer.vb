@@ -17,7 +17,7 @@ Partial Class frmDane
 		Me.lblPamiec = New System.Windows.Forms.Label
 		Me.cboOsoby = New System.Windows.Forms.ComboBox
 		Me.cboBiezacaPamiec = New System.Windows.Forms.ComboBox
-		Me.txtDlugMinuty = New System.Windows.Forms.NumericUpDown
+		Me.txtDlugMinuty = New PoleLiczbowe
 		Me.fraDaneMiast = New System.Windows.Forms.Panel
 		Me.cmdInfo = New System.Windows.Forms.Button
 		Me.txtCzasStrefowy = New System.Windows.Forms.Label
@@ -28,11 +28,11 @@ Partial Class frmDane
 		Me.lblSepSzerMinuty = New System.Windows.Forms.TextBox
 		Me.lblSepSzerStopien = New System.Windows.Forms.TextBox
 		Me.lblSepDlugStopien = New System.Windows.Forms.TextBox
-		Me.txtDlugStopien = New System.Windows.Forms.NumericUpDown
+		Me.txtDlugStopien = New PoleLiczbowe
 		Me.txtStrefa = New System.Windows.Forms.TextBox
 		Me.chkGMT = New System.Windows.Forms.CheckBox
-		Me.txtSzerMinuty = New System.Windows.Forms.NumericUpDown
-		Me.txtSzerStopien = New System.Windows.Forms.NumericUpDown
+		Me.txtSzerMinuty = New PoleLiczbowe
+		Me.txtSzerStopien = New PoleLiczbowe
 		Me.txtNS = New System.Windows.Forms.TextBox
 		Me.txtWE = New System.Windows.Forms.TextBox
 		Me.txtMiasto = New System.Windows.Forms.TextBox

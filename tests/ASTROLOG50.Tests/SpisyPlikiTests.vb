@@ -7,15 +7,17 @@ Imports System.Threading
 Public Class SpisyPlikiTests
     Inherits TranzytKontaktBaza
 
-    ' Answers each message box with its first button (Tak / OK), as a user confirming, and keeps
-    ' its title and buttons.
+    ' Answers each message box with its first button (Tak / OK), as a user confirming, or with its
+    ' last (Nie) when its title stands in nieDla, and keeps its title and buttons.
     Private Shared ReadOnly komunikaty As New List(Of String)
+    Private Shared ReadOnly nieDla As New List(Of String)
     Private WithEvents odpowiedz As New System.Windows.Forms.Timer With {.Interval = 100, .Enabled = True}
     Private Sub odpowiedz_Tick(sender As Object, e As EventArgs) Handles odpowiedz.Tick
         For Each okno As Form In Application.OpenForms.Cast(Of Form).ToList()
             If okno.GetType().Name.Contains("MessageBox") Then
                 komunikaty.Add(okno.Text & ": " & String.Join(" ", okno.Controls.OfType(Of Button).Select(Function(c) c.Text)))
-                okno.Controls.OfType(Of Button).OrderBy(Function(b) b.Left).First().PerformClick()
+                Dim przyciski = okno.Controls.OfType(Of Button).OrderBy(Function(b) b.Left)
+                If nieDla.Remove(okno.Text) Then przyciski.Last().PerformClick() Else przyciski.First().PerformClick()
             End If
         Next
     End Sub
@@ -43,6 +45,11 @@ Public Class SpisyPlikiTests
         Dim i As Integer = lista.Items.Cast(Of Object).ToList().FindIndex(Function(o) o.ToString().StartsWith(poczatek))
         If lista.SelectedIndex = i Then zdarzenie("OnSelectedIndexChanged").Invoke(lista, {EventArgs.Empty}) Else lista.SelectedIndex = i
         Czekaj()
+    End Sub
+
+    ' An event of a control as the focus raises it (OnEnter, OnLeave).
+    Private Shared Sub Zdarzenie(ByVal c As Control, ByVal nazwa As String)
+        GetType(Control).GetMethod(nazwa, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
     End Sub
 
     ' Item 1 and issue 25 item 1: on a fresh copy the collective list stands among the lists of the
@@ -109,19 +116,25 @@ Public Class SpisyPlikiTests
         hor.Hide()
     End Sub
 
-    ' Item 4: a town added in the data form (Zapisz Miasto) and deleted again (Usuń Miasto) leaves
-    ' Miasta.dat as it was.
+    ' Item 4: a town typed by hand after Nowe Miasto: leaving its name offers the new town (the
+    ' coordinate boxes are empty); answered Nie, the coordinates typed and the latitude left find
+    ' the zone table of the nearest listed town (Warszawa: table 3, zone 1). Zapisz Miasto adds it,
+    ' Usuń Miasto deletes it again and leaves Miasta.dat as it was.
     <Fact>
     Public Sub MiastoDopisaneIUsunieteZostawiaMiastaDat()
         Start(Function(f) f.mnuRadix)
         Dim dane = CType(Forma("frmDane"), frmDane)
         Dim przed As Byte() = File.ReadAllBytes(Plik("Miasta.dat"))
         dane.cmdNoweMiasto.PerformClick() : Czekaj()
-        ' the place as the new-town entry leaves it: coordinates typed, zone and zone table found
         dane.txtMiasto.Text = "Testowo"
-        dane.txtDlugStopien.Value = 21 : dane.txtDlugMinuty.Value = 31
-        dane.txtSzerStopien.Value = 52 : dane.txtSzerMinuty.Value = 14
-        dane.txtStrefa.Text = "1" : dane.txtTablica.Text = "3" : lm = 21 + 31 / 60 : bm = 52 + 14 / 60
+        nieDla.Add("WPROWADZANIE NOWEJ MIEJSCOWOŚCI")
+        Zdarzenie(dane.txtMiasto, "OnLeave")
+        Assert.DoesNotContain("WPROWADZANIE NOWEJ MIEJSCOWOŚCI", nieDla)
+        dane.txtDlugStopien.Text = "21" : Zdarzenie(dane.txtDlugStopien, "OnLeave")
+        dane.txtDlugMinuty.Text = "31"
+        dane.txtSzerStopien.Text = "52" : Zdarzenie(dane.txtSzerStopien, "OnLeave")
+        Zdarzenie(dane.txtSzerMinuty, "OnEnter") : dane.txtSzerMinuty.Text = "14" : Zdarzenie(dane.txtSzerMinuty, "OnLeave")
+        Assert.Equal("3", dane.txtTablica.Text) : Assert.Equal("1", dane.txtStrefa.Text)
         dane.cmdZapiszMiasto.PerformClick() : Czekaj()
         Assert.Equal(przed.Length + 35, CInt(FileLen(Plik("Miasta.dat"))))
         Wybierz(dane.cboMiasta, "Testowo")
