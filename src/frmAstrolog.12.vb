@@ -134,13 +134,15 @@ Partial Public Class frmAstrolog
 
             Else
                 astrokarta()
+                ' The strip stands under the map at the foot of frm1, as frm1_Activated places it
+                ' (in the main window's own place it lay off the map).
                 If orient = False Then
-                    frmAstropas.Top = Me.Bottom - frmAstropas.Height
-                    frmAstropas.Left = Me.Left
+                    frmAstropas.Top = frm1.Bottom - frmAstropas.Height
+                    frmAstropas.Left = frm1.Left
                     frmAstropas.Show()
                 Else
-                    frmAstropasH.Top = Me.Top
-                    frmAstropasH.Left = Me.Left + Me.Width - frmAstropasH.Width
+                    frmAstropasH.Top = frm1.Top
+                    frmAstropasH.Left = frm1.Left + frm1.Width - frmAstropasH.Width
                     frmAstropasH.Show()
                 End If
                 bw = "powrót"

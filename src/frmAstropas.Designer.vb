@@ -139,6 +139,8 @@ Partial Public Class frmAstropas
         Me.MaximizeBox = False
         Me.MinimizeBox = False
         Me.Name = "frmAstropas"
+        ' The place its openers give before Show (the foot of frm1) holds only for a manual start position.
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
         Me.ResumeLayout(False)
 
     End Sub

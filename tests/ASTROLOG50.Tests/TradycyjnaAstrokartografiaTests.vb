@@ -146,18 +146,42 @@ Public Class AnimodarTests
     End Sub
 End Class
 
-' Astrokartografia: the radix, Powrót to the map; Rodzaj mapy > Konturowa draws the map again,
-' Analiza > Szukanie czasu lists the passages of the planets' lines over a town.
+' Astrokartografia: the radix and Powrót to the map, with the strip at the foot of frm1; Rodzaj
+' mapy > Konturowa draws the map again, Analiza > Szukanie czasu lists the passages of the planets'
+' lines over a town.
 Public Class AstrokartografiaTests
     Inherits WykresDemoBaza
 
-    <Fact>
-    Public Sub MapaKonturowaISzukanieCzasu()
+    ' The radix of Testowa Anna, then Powrót: the map and its strip.
+    Private Shared Function MapaPoPowrocie() As frm1
         Osoba(Function(f) f.mnuAstrokar, "Testowa")
         Narysowany()
         My.Forms.frmAstrolog.mnuPowrot.PerformClick() : Czekaj()
-        Dim mapa = Narysowany()
         Assert.Equal("v", lw)
+        Return Narysowany()
+    End Function
+
+    Private Shared Function Przed(ByVal okno As Form, ByVal mapa As frm1) As Boolean
+        Dim mdi = My.Forms.frmAstrolog.Controls.OfType(Of MdiClient)().First()
+        Return mdi.Controls.GetChildIndex(okno) < mdi.Controls.GetChildIndex(mapa)
+    End Function
+
+    ' Powrót: the strip stands at the foot of frm1, under the map, as frm1_Activated places it, and
+    ' nothing stands over the map (the strip stood at its top and the radix stayed painted round it).
+    <Fact>
+    Public Sub PowrotStawiaPasekPodMapa()
+        Dim mapa = MapaPoPowrocie()
+        Dim pas = CType(Forma("frmAstropas"), frmAstropas)
+        Assert.True(pas.Visible)
+        Assert.Equal(mapa.Bottom - pas.Height, pas.Top)
+        Assert.Equal(mapa.Left, pas.Left)
+        Assert.True(Przed(pas, mapa))
+        Assert.Empty(bledy)
+    End Sub
+
+    <Fact>
+    Public Sub MapaKonturowaISzukanieCzasu()
+        Dim mapa = MapaPoPowrocie()
         Dim malowania As Integer = 0
         AddHandler mapa.Paint, Sub() malowania += 1
         My.Forms.frmAstrolog.mnuKonturowa.PerformClick() : Czekaj()
