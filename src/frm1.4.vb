@@ -77,6 +77,10 @@ Partial Public Class frm1
                         frmAstropas.lblPołożenie.Text = databiez & "     " & frmAstrolog.mnuCzas.Text
                         frmAstropas.lblPlanety.Refresh()
                         frmAstropas.lblKolko.Refresh()
+                        ' Under Mono the press raises frm1 (its activation by the click) over the
+                        ' strip, with no Activated event when frm1 was already active: the strip is
+                        ' raised again so that its houses and planets are seen.
+                        frmAstropas.BringToFront()
                     Else
 
                         frmAstropasH.lblMiasta1.Visible = False
@@ -104,6 +108,7 @@ Partial Public Class frm1
                         End If
                         frmAstropasH.lblPlanety.Refresh()
                         frmAstropasH.lblKolko.Refresh()
+                        frmAstropasH.BringToFront()
                     End If
 
                     bw = bwzap

@@ -146,9 +146,9 @@ Public Class AnimodarTests
     End Sub
 End Class
 
-' Astrokartografia: the radix and Powrót to the map, with the strip at the foot of frm1; Rodzaj
-' mapy > Konturowa draws the map again, Analiza > Szukanie czasu lists the passages of the planets'
-' lines over a town.
+' Astrokartografia: the radix and Powrót to the map, with the strip at the foot of frm1; a press on
+' the map shows the houses and planets of that place in the strip; Rodzaj mapy > Konturowa draws
+' the map again, Analiza > Szukanie czasu lists the passages of the planets' lines over a town.
 Public Class AstrokartografiaTests
     Inherits WykresDemoBaza
 
@@ -160,6 +160,22 @@ Public Class AstrokartografiaTests
         Assert.Equal("v", lw)
         Return Narysowany()
     End Function
+
+    ' A press of the left button on the map where the pointer stands over the place at longitude
+    ' dl and latitude sz (astroMove leaves them in x0, y0), as the window gets it from the user;
+    ' Mono reads the button from its pointer state. Then the release.
+    Private Shared Sub Nacisnij(ByVal mapa As frm1, ByVal dl As Double, ByVal sz As Double, ByVal puszczenie As Action)
+        Dim stan = GetType(Form).Assembly.GetType("System.Windows.Forms.XplatUIX11").GetField("MouseState", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic)
+        Dim okno = GetType(Form).GetMethod("WndProc", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+        x0 = dl : y0 = sz
+        stan.SetValue(Nothing, MouseButtons.Left)
+        okno.Invoke(mapa, {Message.Create(mapa.Handle, &H201, New IntPtr(1), New IntPtr(200 << 16 Or 300))})
+        Czekaj()
+        puszczenie()
+        stan.SetValue(Nothing, MouseButtons.None)
+        okno.Invoke(mapa, {Message.Create(mapa.Handle, &H202, IntPtr.Zero, New IntPtr(200 << 16 Or 300))})
+        Czekaj()
+    End Sub
 
     Private Shared Function Przed(ByVal okno As Form, ByVal mapa As frm1) As Boolean
         Dim mdi = My.Forms.frmAstrolog.Controls.OfType(Of MdiClient)().First()
@@ -176,6 +192,27 @@ Public Class AstrokartografiaTests
         Assert.Equal(mapa.Bottom - pas.Height, pas.Top)
         Assert.Equal(mapa.Left, pas.Left)
         Assert.True(Przed(pas, mapa))
+        Assert.Empty(bledy)
+    End Sub
+
+    ' A press on Wrocław: the strip, in front of the map, shows the houses of that place at the
+    ' birth moment (the radix houses of Testowa Anna, born there) and the planets of the moment.
+    <Fact>
+    Public Sub KlikNaMapiePokazujeDomyIPlanety()
+        Dim mapa = MapaPoPowrocie()
+        Dim pas = CType(Forma("frmAstropas"), frmAstropas)
+        Nacisnij(mapa, 17 + 2 / 60, 51 + 7 / 60,
+                 Sub()
+                     Assert.True(Przed(pas, mapa))
+                     Assert.True(pas.lblDomy.Visible And pas.lblPlanety.Visible And pas.lblKolko.Visible)
+                     Assert.Equal("Położenie domów - Placidus", pas.lblMapa.Text)
+                     For i As Integer = 1 To 12
+                         Assert.True(Roznica(x(i), xA(i)) < 0.01, "dom " & i & " " & x(i) & " " & xA(i))
+                     Next
+                     Assert.Equal(sA(1), s(1))
+                 End Sub)
+        ' The release gives the strip back to the towns near the pointer.
+        Assert.True(pas.lblMiasta1.Visible And Not pas.lblDomy.Visible)
         Assert.Empty(bledy)
     End Sub
 
