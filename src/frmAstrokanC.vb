@@ -6,7 +6,8 @@ Partial Public Class frmAstrokanC
     ' times from the chart moment on when each planet's MC, IC, Asc and Dsc line passes it. The
     ' hour angle there is lc + długość - lm - rek (as in frmAstrokanM); the line passes when it
     ' reaches 0 (MC), 180 (IC), -H0 (Asc) or +H0 (Dsc), cos H0 = -tg(latitude) tg(declination),
-    ' and the hour angle grows by 15 * 1.00273790935 degrees an hour of local time.
+    ' and the hour angle grows by 15 * 1.00273790935 degrees an hour of local time less the
+    ' body's own motion in right ascension.
 
     Private ReadOnly katy() As String = {"MC", "IC", "Asc", "Dsc"}
 
@@ -36,33 +37,46 @@ Partial Public Class frmAstrokanC
     ' Fills lstCzasy with the passages over the place at longitude dl and latitude sz.
     Friend Sub szukaj(ByVal dl As Double, ByVal sz As Double)
         lstCzasy.Items.Clear()
-        ' sfera computes rek and ygrek of every body and lc, its table goes to a page not shown.
+        ' sfera computes rek and ygrek of every body and lc (at lm) in its graphic mode, which prints
+        ' no table, as in frmAstrokanM (its table mode sets lm back to the chart's place after lc was
+        ' taken at a clicked point of the map: every time was off by the difference). It runs a day
+        ' after the chart moment, then at the moment, which the map keeps.
         Dim gra As Boolean = grafik
-        grafik = False : AktForm = 1
-        ' That page is not kept either: with druknum1 at 0 hprint writes nothing to the open copy of
-        ' the map (druk0.prn, opened for reading when frm1 replays it: "Bad file mode").
-        Dim nr As Byte = druknum1 : druknum1 = 0
-        Using bmp As New Bitmap(1300, 1000), gr As Graphics = Graphics.FromImage(bmp)
-            sfera(gr)
-        End Using
-        druknum1 = nr
-        grafik = gra
+        grafik = True
         Dim chwila As New DateTime(y, m, d)
+        Dim rekDnia(20), ygrekDnia(22) As Double
+        For dzien As Integer = 1 To 0 Step -1
+            Dim data As DateTime = chwila.AddDays(dzien)
+            y = data.Year : m = data.Month : d = data.Day
+            Using bmp As New Bitmap(10, 10), gr As Graphics = Graphics.FromImage(bmp)
+                sfera(gr)
+            End Using
+            If dzien = 1 Then rekDnia = CType(rek.Clone(), Double()) : ygrekDnia = CType(ygrek.Clone(), Double())
+        Next
+        grafik = gra
         chwila = chwila.AddHours(g + f / 60 + skd / 3600)
         For a As Integer = 1 To 11
             If a = 6 Then Continue For
             Dim h As Double = lc + dl - lm - rek(a)
+            ' The body's right ascension and declination move on as they do over that day, so its
+            ' hour angle grows by 15 * 1.00273790935 degrees an hour less its own motion.
+            Dim ruch As Double = rekDnia(a) - rek(a) - 360 * Math.Floor((rekDnia(a) - rek(a) + 180) / 360)
             For Each kat As String In katy
-                Dim cel As Double = 0
-                If kat = "IC" Then cel = 180
-                If kat = "Asc" Or kat = "Dsc" Then
-                    Dim c As Double = -Math.Tan(sz * q) * Math.Tan(ygrek(a) * q)
-                    If Math.Abs(c) > 1 Then Continue For
-                    cel = Math.Acos(c) / q
-                    If kat = "Asc" Then cel = -cel
-                End If
-                Dim droga As Double = cel - h - 360 * Math.Floor((cel - h) / 360)
-                Dim czas As DateTime = chwila.AddHours(droga / 15 / 1.00273790935)
+                Dim godziny As Double = 0
+                For przyblizenie As Integer = 1 To 2
+                    Dim cel As Double = 0
+                    If kat = "IC" Then cel = 180
+                    If kat = "Asc" Or kat = "Dsc" Then
+                        Dim c As Double = -Math.Tan(sz * q) * Math.Tan((ygrek(a) + (ygrekDnia(a) - ygrek(a)) * godziny / 24) * q)
+                        If Math.Abs(c) > 1 Then godziny = -1 : Exit For
+                        cel = Math.Acos(c) / q
+                        If kat = "Asc" Then cel = -cel
+                    End If
+                    Dim droga As Double = cel - h - 360 * Math.Floor((cel - h) / 360)
+                    godziny = droga / (15 * 1.00273790935 - ruch / 24)
+                Next
+                If godziny < 0 Then Continue For
+                Dim czas As DateTime = chwila.AddHours(godziny)
                 lstCzasy.Items.Add(Trim(Mid(planetyy, 7 * a - 6, 7)) & " " & kat & "   " & Format(czas, "dd.MM.yyyy HH:mm"))
             Next
         Next

@@ -216,9 +216,12 @@ Public Class AstrokartografiaTests
         Assert.Empty(bledy)
     End Sub
 
+    ' After a press on another place (the Urals), Konturowa and Szukanie czasu for Wrocław: the Sun
+    ' next culminates there on 28.09.1982 at 11:42 CET.
     <Fact>
     Public Sub MapaKonturowaISzukanieCzasu()
         Dim mapa = MapaPoPowrocie()
+        Nacisnij(mapa, 58, 55, Sub() Assert.Equal(58.0, lm))
         Dim malowania As Integer = 0
         AddHandler mapa.Paint, Sub() malowania += 1
         My.Forms.frmAstrolog.mnuKonturowa.PerformClick() : Czekaj()
@@ -227,8 +230,11 @@ Public Class AstrokartografiaTests
         My.Forms.frmAstrolog.mnuAstrokanC.PerformClick() : Czekaj()
         Dim szukanie = CType(Forma("frmAstrokanC"), frmAstrokanC)
         Assert.True(szukanie.Visible)
+        Assert.Equal("Wrocław", szukanie.cboMiasto.Text)
         szukanie.cmdSzukaj.PerformClick() : Czekaj()
-        Assert.Contains(szukanie.lstCzasy.Items.Cast(Of Object), Function(o) o.ToString().StartsWith("Słońce MC"))
+        Dim slonce As String = szukanie.lstCzasy.Items.Cast(Of Object).Select(Function(o) o.ToString()).Single(Function(t) t.StartsWith("Słońce MC"))
+        Dim czas As Date = Date.ParseExact(slonce.Substring(slonce.Length - 16), "dd.MM.yyyy HH:mm", Nothing)
+        Assert.InRange(czas, New Date(1982, 9, 28, 11, 41, 0), New Date(1982, 9, 28, 11, 44, 0))
         Assert.Empty(bledy)
     End Sub
 End Class
