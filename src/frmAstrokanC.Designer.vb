@@ -85,6 +85,7 @@ Partial Public Class frmAstrokanC
         Me.MaximizeBox = False
         Me.MinimizeBox = False
         Me.Name = "frmAstrokanC"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
         Me.ResumeLayout(False)
 
     End Sub

@@ -11,6 +11,14 @@ Partial Public Class frmAstrokanC
 
     Private ReadOnly katy() As String = {"MC", "IC", "Asc", "Dsc"}
 
+    Public Sub New()
+        InitializeComponent()
+        ' Shown again from the map's Analiza menu: under Mono, MdiParent set once the window exists
+        ' (as Load sets it) leaves that first window behind, over the map; set here it leaves none,
+        ' as in frmMiastaMR.
+        Me.MdiParent = frmAstrolog
+    End Sub
+
     Private Sub frmAstrokanC_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.MdiParent = frmAstrolog
         forma = "AstrokanC"
@@ -84,8 +92,13 @@ Partial Public Class frmAstrokanC
 
     Private Sub cmdExit_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdExit.Click
         Me.Close()
+        ' Back to the map with its odkryj, as mnuPowrot returns to it (the pointer and the presses
+        ' answer only to "astropas"), with its toolbar, which frm1_Activated shows (Mono shows the
+        ' map again without activating it, where Windows activates it), and the strip in front.
+        odkryj = odkryjold
         frm1.Show()
-        If orient Then frmAstropasH.Show() Else frmAstropas.Show()
+        frm1.Activate()
+        If orient Then frmAstropasH.Show() : frmAstropasH.BringToFront() Else frmAstropas.Show() : frmAstropas.BringToFront()
     End Sub
 
 End Class

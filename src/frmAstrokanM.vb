@@ -10,6 +10,14 @@ Partial Public Class frmAstrokanM
 
     Private ReadOnly katy() As String = {"MC", "IC", "Asc", "Dsc"}
 
+    Public Sub New()
+        InitializeComponent()
+        ' Shown again from the map's Analiza menu: under Mono, MdiParent set once the window exists
+        ' (as Load sets it) leaves that first window behind, over the map; set here it leaves none,
+        ' as in frmMiastaMR.
+        Me.MdiParent = frmAstrolog
+    End Sub
+
     Private Sub frmAstrokanM_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.MdiParent = frmAstrolog
         forma = "AstrokanM"
@@ -64,8 +72,11 @@ Partial Public Class frmAstrokanM
 
     Private Sub cmdExit_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdExit.Click
         Me.Close()
+        ' The map comes back with its toolbar, which frm1_Activated shows (Mono shows the map
+        ' again without activating it, where Windows activates it), and the strip in front of it.
         frm1.Show()
-        If orient Then frmAstropasH.Show() Else frmAstropas.Show()
+        frm1.Activate()
+        If orient Then frmAstropasH.Show() : frmAstropasH.BringToFront() Else frmAstropas.Show() : frmAstropas.BringToFront()
     End Sub
 
 End Class

@@ -235,6 +235,12 @@ Public Class AstrokartografiaTests
         Dim slonce As String = szukanie.lstCzasy.Items.Cast(Of Object).Select(Function(o) o.ToString()).Single(Function(t) t.StartsWith("Słońce MC"))
         Dim czas As Date = Date.ParseExact(slonce.Substring(slonce.Length - 16), "dd.MM.yyyy HH:mm", Nothing)
         Assert.InRange(czas, New Date(1982, 9, 28, 11, 41, 0), New Date(1982, 9, 28, 11, 44, 0))
+        ' Wyjście: back to the map with its toolbar and strip, and with the odkryj to which the
+        ' pointer and the presses on the map answer (frm1_MouseMove, frm1_MouseUp).
+        szukanie.cmdExit.PerformClick() : Czekaj()
+        Assert.True(odkryj = "" Or odkryj = "astropas", odkryj)
+        Assert.True(My.Forms.frmAstrolog.menuForm.Visible And My.Forms.frmAstrolog.mnuAnaliza.Visible)
+        Assert.True(Przed(Forma("frmAstropas"), mapa))
         Assert.Empty(bledy)
     End Sub
 End Class
