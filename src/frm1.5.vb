@@ -104,6 +104,9 @@ Partial Public Class frm1
 
     Private Sub frm1_VisibleChanged(sender As Object, e As EventArgs) Handles Me.VisibleChanged
         If gwiazda(0) And Not Me.Visible Then frmGwiazdOpis.Close()
+        ' Under Mono the map shown again from the data form (Nowy, which clears odkryj) raises no
+        ' Activated, where Windows activates it: frm1_Activated shows its strip.
+        If Me.Visible And lw = "v" And odkryj = "" Then frm1_Activated(sender, e)
     End Sub
 
     Private Sub frm1_ChangeUICues(sender As Object, e As UICuesEventArgs) Handles Me.ChangeUICues

@@ -148,7 +148,8 @@ End Class
 
 ' Astrokartografia: the radix and Powrót to the map, with the strip at the foot of frm1; a press on
 ' the map shows the houses and planets of that place in the strip; Rodzaj mapy > Konturowa draws
-' the map again, Analiza > Szukanie czasu lists the passages of the planets' lines over a town.
+' the map again, Analiza > Szukanie czasu lists the passages of the planets' lines over a town;
+' Nowy draws the map of another person.
 Public Class AstrokartografiaTests
     Inherits WykresDemoBaza
 
@@ -241,6 +242,22 @@ Public Class AstrokartografiaTests
         Assert.True(odkryj = "" Or odkryj = "astropas", odkryj)
         Assert.True(My.Forms.frmAstrolog.menuForm.Visible And My.Forms.frmAstrolog.mnuAnaliza.Visible)
         Assert.True(Przed(Forma("frmAstropas"), mapa))
+        Assert.Empty(bledy)
+    End Sub
+
+    ' Nowy from the map, Demowska Barbara, Wykreśl: her map comes with the strip, in front of it,
+    ' and a press on Warszawa, where she was born, shows her radix houses.
+    <Fact>
+    Public Sub NowyPokazujePasek()
+        Dim mapa = MapaPoPowrocie()
+        My.Forms.frmAstrolog.mnuNowy.PerformClick() : Czekaj()
+        WybierzOsobe("Demowska")
+        CType(Forma("frmDane"), frmDane).cmdWykreslHoroskop.PerformClick() : Czekaj()
+        Assert.Equal("v", lw)
+        Dim pas = CType(Forma("frmAstropas"), frmAstropas)
+        Assert.True(pas.Visible And Przed(pas, mapa))
+        Assert.Equal(mapa.Bottom - pas.Height, pas.Top)
+        Nacisnij(mapa, 21 + 1 / 60, 52 + 14 / 60, Sub() Assert.True(pas.lblDomy.Visible And Roznica(x(10), xA(10)) < 0.01, "MC " & x(10) & " " & xA(10)))
         Assert.Empty(bledy)
     End Sub
 End Class
