@@ -20,9 +20,11 @@ Partial Public Class frmZestawienie
     End Sub
 
     ' Closing the sheet that ended a set brings back the main window with its menu, as
-    ' mnuMenuHarm returns to it.
+    ' mnuMenuHarm returns to it; the chart a set of returns started from (Zest6) is closed, as
+    ' Menu closes it, so it no longer lies over the forms of the next job.
     Private Sub frmZestawienie_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles Me.FormClosed
         If frmAstrolog.Visible Then Exit Sub
+        frm1.Close()
         frmAstrolog.Text = "ASTROLOG 5.0 DEMO"
         frmMenuShow()
         forma = Nothing

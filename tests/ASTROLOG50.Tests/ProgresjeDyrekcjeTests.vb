@@ -248,6 +248,26 @@ Public Class DyrekcjeTests
         BezBledow()
     End Sub
 
+    ' Solariusz of Demowska Barbara, Nowy, Powróć do Menu, then Dyrekcje łuku solarnego > Horoskop
+    ' dyrekcyjny for the person kept in the data form: the directed chart is headed by the radix it
+    ' directs (its head and ring B read "Radix"), not by the return drawn before.
+    <Fact>
+    Public Sub DyrekcyjnyPoSolariuszu()
+        Dim glowne = Dane(Function(f) f.mnuSolariusz, "Demowska")
+        Narysowany()
+        Assert.Equal("Solariusz", nieradix)
+        glowne.mnuNowy.PerformClick() : Application.DoEvents()
+        Dim formularz = CType(Forma("frmDane"), frmDane)
+        formularz.cmdWyjscie.PerformClick() : Application.DoEvents()
+        glowne.mnuHorDyrekSol.PerformClick() : Application.DoEvents()
+        formularz.cmdWykreslHoroskop.PerformClick() : Application.DoEvents()
+        Data(New DateTime(2025, 6, 1, 12, 0, 0), "Gdańsk")
+        Narysowany()
+        Assert.Equal("j", lw) : Assert.Equal(1987, CInt(yyA))
+        Assert.Equal("Radix", nieradix) : Assert.Equal("Radix", nieradixA)
+        BezBledow()
+    End Sub
+
     ' Dyrekcje prymarne > Dyrekcje okresowe (Testowa Anna) and Tranzyty do dyrekcji (Próbny Adam):
     ' the directed aspects to the radix, and the transits to the directed points, of 2025.
     <Fact>
@@ -336,7 +356,7 @@ Public Class PlanetariuszeTests
     <Fact>
     Public Sub Zestaw6Solariuszy()
         Dim glowne = Dane(Function(f) f.mnuSolariusz, "Demowska")
-        Narysowany()
+        Dim wykres = Narysowany()
         Assert.StartsWith("11.03.2025", databiez)
         glowne.mnuNastepny.PerformClick() : Application.DoEvents()
         Assert.Equal(2026, ysol)
@@ -350,6 +370,10 @@ Public Class PlanetariuszeTests
         Assert.Equal(2031, ysol) : Assert.Equal(2031, CInt(y))
         Assert.True(Roznica(s(1), sA(1)) < 0.001, "Słońce " & s(1))
         Assert.NotNull(bitmapa6)
+        ' Closing the sheet returns to the menu and closes the chart the set started from, which
+        ' otherwise lay over the data form of the next job.
+        arkusz.Close() : Application.DoEvents()
+        Assert.Equal("menu", horoskop) : Assert.False(wykres.Visible)
         BezBledow()
     End Sub
 End Class
