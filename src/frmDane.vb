@@ -232,8 +232,9 @@ Partial Friend Class frmDane
 			frmMiastaDMR.Show()
 		ElseIf horoskop = "progrPryGou" Or horoskop = "progrSek" Or horoskop = "progrTer" Or horoskop = "dyrekPry" Or horoskop = "dyrekSol" Then
 			' The progressed or directed chart: radix A inside, outside the chart of the date that
-			' frmMiastaDMR asks for (its lw "o"/"j" branch keeps it in ypro.., glowka2 progresses it).
-			typ = 2
+			' frmMiastaDMR asks for (its lw "o"/"j" branch keeps it in ypro.., glowka2 progresses it),
+			' headed by the kind of the form's record, not by a return drawn before for the same person.
+			typ = 2 : nieradix = nieradixc : nieradixA = nieradix
 			frmMiastaDMR.Show()
 		ElseIf Strings.Right(horoskop, 6) = "ariusz" Then
 			' The return of the demo's event year (ng's 2025, as frmMiastaDMR takes it): the Sun's of
