@@ -4,6 +4,13 @@ Partial Public Class frmFazy
     ' Load may run twice when MdiParent is set; the table is computed once.
     Dim zlecone As Boolean
 
+    Public Sub New()
+        InitializeComponent()
+        ' Set before the window exists, as in frmMiastaMR.New: the list shown again (Tabela, Powrót)
+        ' leaves no first window (black) over the chart; a copy (Kopia) stays a free window.
+        If Not kopiuj Then Me.MdiParent = frmAstrolog
+    End Sub
+
     ''' <summary>
     ''' Moon phases of the year y. Proced.fazy finds them and keeps each one in zacStr(row) (date
     ''' text), zac(0, row) (Moon longitude) and zac(1..5, row), lpzac rows; like frmZacmienia, a
@@ -36,7 +43,11 @@ Partial Public Class frmFazy
         Dim gr As Graphics = Graphics.FromImage(bmp)
         Cursor = Cursors.WaitCursor
         lw = "f" : aw = "10" : m = 1 : d = 1
+        ' With druknum1 at 0 hprint writes nothing to druk0.prn, which frm1 may hold open for
+        ' reading since it last replayed a chart ("Bad file mode", an empty list), as frmAstrokanC.
+        Dim nr As Byte = druknum1 : druknum1 = 0
         fazy("fazy", gr)
+        druknum1 = nr
         gr.Dispose() : bmp.Dispose()
         wypelnij()
         menuHide() : przyciski() : menuShow()

@@ -4,6 +4,13 @@ Partial Public Class frmZacmienia
     ' Load may run twice when MdiParent is set; the table is computed once.
     Dim zlecone As Boolean
 
+    Public Sub New()
+        InitializeComponent()
+        ' Set before the window exists, as in frmMiastaMR.New: the list shown again (Tabela, Powrót)
+        ' leaves no first window (black) over the chart; a copy (Kopia) stays a free window.
+        If Not kopiuj Then Me.MdiParent = frmAstrolog
+    End Sub
+
     ''' <summary>
     ''' Table of the solar (aw = "7") or lunar (aw = "6") eclipses of 20 years from y. Proced.zacma
     ''' finds them and keeps each one in zac(1..5, row) and their count in lpzac; the grid shows
@@ -38,7 +45,11 @@ Partial Public Class frmZacmienia
         Dim gr As Graphics = Graphics.FromImage(bmp)
         Cursor = Cursors.WaitCursor
         lw = "f" : zw = aw
+        ' With druknum1 at 0 hprint writes nothing to druk0.prn, which frm1 may hold open for
+        ' reading since it last replayed a chart ("Bad file mode", an empty list), as frmAstrokanC.
+        Dim nr As Byte = druknum1 : druknum1 = 0
         zacma("zacma", gr)
+        druknum1 = nr
         gr.Dispose() : bmp.Dispose()
         wypelnij()
         menuHide() : przyciski() : menuShow()

@@ -225,7 +225,9 @@ Public Class ZacmienieHoroskopTests
     Inherits EfemerydyBaza
 
     ' Zaćmienia Słońca from 2025 in Białystok, the first row (29.03.2025 11:48) and Horoskop: the
-    ' chart of that moment in frm1, the Sun and the Moon together near 9° Aries.
+    ' chart of that moment in frm1, the Sun and the Moon together near 9° Aries. The chart repainted
+    ' from its kept copy (druk0.prn read), Tabela computes the list again beside it, and its third
+    ' row (17.02.2026 13:13) is charted as well: the Sun and the Moon near 28°50' Aquarius.
     <Fact>
     Public Sub WybraneZacmienieToHoroskopJegoChwili()
         Dim glowne = Start(Function(f) f.mnuZacSlonca)
@@ -236,10 +238,20 @@ Public Class ZacmienieHoroskopTests
         Assert.Equal("11:48", CStr(lista.dgvTabela.Rows(0).Cells(2).Value))
         Klik(lista.dgvTabela, 0)
         glowne.mnuHoroskop.PerformClick() : Application.DoEvents()
-        Narysowany().Hide()
+        Dim wykres = Narysowany()
         Assert.False(lista.Visible)
         Assert.StartsWith("29.03.2025  11:48", databiez)
         Assert.True(Roznica(s1(1), 9) < 0.2 And Roznica(s1(2), 9) < 0.2, "Słońce " & s1(1) & ", Księżyc " & s1(2))
+        wykres.Refresh() : Application.DoEvents()
+        glowne.mnuPowrot.PerformClick() : Application.DoEvents()
+        Rozjasnienie()
+        lista = CType(Forma("frmZacmienia"), frmZacmienia)
+        Assert.Equal("17.02.2026", CStr(lista.dgvTabela.Rows(2).Cells(1).Value))
+        Klik(lista.dgvTabela, 2)
+        glowne.mnuHoroskop.PerformClick() : Application.DoEvents()
+        Narysowany().Hide()
+        Assert.StartsWith("17.02.2026  13:13", databiez)
+        Assert.True(Roznica(s1(1), 328.83) < 0.2 And Roznica(s1(2), 328.83) < 0.2, "Słońce " & s1(1) & ", Księżyc " & s1(2))
     End Sub
 End Class
 
