@@ -38,7 +38,8 @@ Public Class EphemerisTablesTests
         Warszawa(2025, 1, 1)
         horoskop = "zacma" : odkryj = "zacma" : lw = "f" : aw = "6" : bw = "" : zw = "6"
         Dim fo As frmZacmienia = Forma(Of frmZacmienia)()
-        fo.Show()
+        ' The list is a child of the main window (its MdiParent, set in Sub New), shown with it.
+        Forma(Of frmAstrolog)().Show() : fo.Show()
         Application.DoEvents()
         ' The total lunar eclipses of 14 March 2025 (max 06:58 UT) and 7 September 2025 open
         ' the 20-year table.
@@ -60,7 +61,8 @@ Public Class EphemerisTablesTests
         Warszawa(2025, 1, 1)
         horoskop = "fazy" : odkryj = "fazy" : lw = "f" : aw = "10" : bw = ""
         Dim fo As frmFazy = Forma(Of frmFazy)()
-        fo.Show()
+        ' The list is a child of the main window (its MdiParent, set in Sub New), shown with it.
+        Forma(Of frmAstrolog)().Show() : fo.Show()
         Application.DoEvents()
         ' The new Moon of 29 January 2025, 12:36 UT.
         Dim now = fo.dgvTabela.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells(2).Value) = "nów")
