@@ -8,6 +8,12 @@ Partial Public Class frmAnimacja
 
     Private dzien As Date
 
+    Public Sub New()
+        InitializeComponent()
+        ' Set before the window exists, as in frmMiastaMR.New.
+        Me.MdiParent = frmAstrolog
+    End Sub
+
     Private Sub frmAnimacja_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.MdiParent = frmAstrolog
         forma = "Animacja" : horoskop = "pomoc"

@@ -10,6 +10,12 @@ Partial Public Class frmAstrokanC
 
     Private ReadOnly katy() As String = {"MC", "IC", "Asc", "Dsc"}
 
+    Public Sub New()
+        InitializeComponent()
+        ' Set before the window exists, as in frmMiastaMR.New.
+        Me.MdiParent = frmAstrolog
+    End Sub
+
     Private Sub frmAstrokanC_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.MdiParent = frmAstrolog
         forma = "AstrokanC"

@@ -10,6 +10,12 @@ Partial Public Class frmBiorezonans
         skalaFormy = lupka
     End Sub
 
+    Public Sub New()
+        InitializeComponent()
+        ' Set before the window exists, as in frmMiastaMR.New; a copy (Kopia) stays a free window.
+        If Not kopiuj Then Me.MdiParent = frmAstrolog
+    End Sub
+
     Private Sub frmBiorezonans_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         If Me Is My.Forms.frmBiorezonans Then MdiParent = frmAstrolog
         forma = "Human Design"

@@ -5,6 +5,12 @@ Partial Public Class frmDerywacje
     ' cusps x() turned from the copy vader() that mnuDerywacja keeps, and the chart is drawn again
     ' as aw "e" ("derywacja: dom n"). Dom 1 gives the chart back as it was.
 
+    Public Sub New()
+        InitializeComponent()
+        ' Set before the window exists, as in frmMiastaMR.New.
+        Me.MdiParent = frmAstrolog
+    End Sub
+
     Private Sub frmDerywacje_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.MdiParent = frmAstrolog
         If wybraneTlo = Color.FromArgb(64, 64, 64) Then Me.BackgroundImage = Nothing Else Me.BackColor = Color.MidnightBlue

@@ -5,6 +5,12 @@ Partial Public Class frmDynam
     ' of the moving chart, WybranaPlaneta(tpd, n), that the drawing and the lists take (Proced.17,
     ' 19, 29). OK draws the chart again.
 
+    Public Sub New()
+        InitializeComponent()
+        ' Set before the window exists, as in frmMiastaMR.New.
+        Me.MdiParent = frmAstrolog
+    End Sub
+
     Private Sub frmDynam_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.MdiParent = frmAstrolog
         If wybraneTlo = Color.FromArgb(64, 64, 64) Then Me.BackgroundImage = Nothing Else Me.BackColor = Color.MidnightBlue

@@ -2,6 +2,12 @@ Partial Public Class frmEfemerydy
     Inherits System.Windows.Forms.Form
     Dim skalaFormy As Boolean
 
+    Public Sub New()
+        InitializeComponent()
+        ' Set before the window exists, as in frmMiastaMR.New; a copy (Kopia) stays a free window.
+        If Not kopiuj Then Me.MdiParent = frmAstrolog
+    End Sub
+
     ''' <summary>
     ''' Positions of the planets at 0h UT on each day of month m of year y (lw "f", aw "1",
     ''' horoskop "planetyTab"). mnuNastepny / mnuPoprzedni close it, step m and show it again.

@@ -666,6 +666,12 @@ l1:
 
     End Sub
 
+    Public Sub New()
+        InitializeComponent()
+        ' Set before the window exists, as in frmMiastaMR.New.
+        Me.MdiParent = frmAstrolog
+    End Sub
+
     Private Sub FrmElekcja_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         MdiParent = frmAstrolog
 

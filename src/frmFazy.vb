@@ -4,6 +4,12 @@ Partial Public Class frmFazy
     ' Load may run twice when MdiParent is set; the table is computed once.
     Dim zlecone As Boolean
 
+    Public Sub New()
+        InitializeComponent()
+        ' Set before the window exists, as in frmMiastaMR.New; a copy (Kopia) stays a free window.
+        If Not kopiuj Then Me.MdiParent = frmAstrolog
+    End Sub
+
     ''' <summary>
     ''' Moon phases of the year y. Proced.fazy finds them and keeps each one in zacStr(row) (date
     ''' text), zac(0, row) (Moon longitude) and zac(1..5, row), lpzac rows; like frmZacmienia, a

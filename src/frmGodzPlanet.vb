@@ -2,6 +2,12 @@ Partial Public Class frmGodzPlanet
     Inherits System.Windows.Forms.Form
     Dim skalaFormy As Boolean
 
+    Public Sub New()
+        InitializeComponent()
+        ' Set before the window exists, as in frmMiastaMR.New; a copy (Kopia) stays a free window.
+        If Not kopiuj Then Me.MdiParent = frmAstrolog
+    End Sub
+
     ''' <summary>
     ''' Planetary hours of each day of month m of year y at the place lm, bm: a row for the 12
     ''' hours from sunrise to sunset and a row for the 12 from sunset to the next sunrise, each

@@ -2,6 +2,12 @@ Partial Public Class frmGwiazdy
     Inherits System.Windows.Forms.Form
     Dim skalaFormy As Boolean
 
+    Public Sub New()
+        InitializeComponent()
+        ' Set before the window exists, as in frmMiastaMR.New; a copy (Kopia) stays a free window.
+        If Not kopiuj Then Me.MdiParent = frmAstrolog
+    End Sub
+
     ''' <summary>
     ''' Spherical coordinates of the 135 fixed stars of the long catalogue (wczytajGwiazdy) for
     ''' the moment y, m, d, g, f at the place lm, bm (horoskop "gwiazdySfer"): the catalogue

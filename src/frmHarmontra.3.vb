@@ -257,6 +257,12 @@ Partial Public Class frmHarmontra
         blokHarmon = 2
     End Sub
 
+    Public Sub New()
+        InitializeComponent()
+        ' Set before the window exists, as in frmMiastaMR.New.
+        Me.MdiParent = frmAstrolog
+    End Sub
+
     Private Sub frmHarmontra_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         MdiParent = frmAstrolog
         forma = "Harmontra" : skalaFormy = lupka

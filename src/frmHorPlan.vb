@@ -4,6 +4,12 @@ Partial Public Class frmHorPlan
     ' Planets (the Moon always) and the semisextile of the horary aspect table frmHorarna.horasp,
     ' which reads these boxes. OK draws the table again, as mnuAspekty does.
 
+    Public Sub New()
+        InitializeComponent()
+        ' Set before the window exists, as in frmMiastaMR.New.
+        Me.MdiParent = frmAstrolog
+    End Sub
+
     Private Sub frmHorPlan_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.MdiParent = frmAstrolog
         If wybraneTlo = Color.FromArgb(64, 64, 64) Then Me.BackgroundImage = Nothing Else Me.BackColor = Color.MidnightBlue

@@ -170,6 +170,12 @@ Partial Public Class frmKalendarz
         End If
     End Sub
 
+    Public Sub New()
+        InitializeComponent()
+        ' Set before the window exists, as in frmMiastaMR.New; a copy (Kopia) stays a free window.
+        If Not kopiuj Then Me.MdiParent = frmAstrolog
+    End Sub
+
     Private Sub frmKalendarz_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         If Me Is My.Forms.frmKalendarz Then Me.MdiParent = frmAstrolog
         forma = "Kalendarz"

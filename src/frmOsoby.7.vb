@@ -333,6 +333,12 @@ Partial Public Class frmOsoby
 
     End Sub
 
+    Public Sub New()
+        InitializeComponent()
+        ' Set before the window exists, as in frmMiastaMR.New; a copy (Kopia) stays a free window.
+        If Not kopiuj Then Me.MdiParent = frmAstrolog
+    End Sub
+
     Private Sub frmOsoby_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         If Me Is My.Forms.frmOsoby Then Me.MdiParent = frmAstrolog

@@ -5,6 +5,12 @@ Partial Public Class frmRamka
     ' option of the current unit jedn after Show; OK writes krok, jedn and jed back into the set
     ' of the chart type, the set that mnuKrok_VisibleChanged reads again.
 
+    Public Sub New()
+        InitializeComponent()
+        ' Set before the window exists, as in frmMiastaMR.New.
+        Me.MdiParent = frmAstrolog
+    End Sub
+
     Private Sub frmRamka_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.MdiParent = frmAstrolog
         If wybraneTlo = Color.FromArgb(64, 64, 64) Then Me.BackgroundImage = Nothing Else Me.BackColor = Color.MidnightBlue

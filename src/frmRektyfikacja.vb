@@ -6,6 +6,12 @@ Partial Public Class frmRektyfikacja
     ' Proced.dorysuj calls in place of a step while rektkol is on, shows the time, the Ascendant,
     ' the MC and the small wheel of that moment here.
 
+    Public Sub New()
+        InitializeComponent()
+        ' Set before the window exists, as in frmMiastaMR.New.
+        Me.MdiParent = frmAstrolog
+    End Sub
+
     Private Sub frmRektyfikacja_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.MdiParent = frmAstrolog
         If wybraneTlo = Color.FromArgb(64, 64, 64) Then Me.BackgroundImage = Nothing Else Me.BackColor = Color.MidnightBlue

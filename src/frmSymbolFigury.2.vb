@@ -81,6 +81,12 @@ Partial Public Class frmSymbolFigury
         If skalaX > skalaY Then skalaF = skalaY Else skalaF = skalaX
     End Sub
 
+    Public Sub New()
+        InitializeComponent()
+        ' Set before the window exists, as in frmMiastaMR.New.
+        Me.MdiParent = frmAstrolog
+    End Sub
+
     Private Sub frmSymbolFigury_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.MdiParent = frmAstrolog
         ' The dark grey theme shows no picture. Any other theme gets a dark blue back color.

@@ -2,6 +2,12 @@ Partial Public Class frmTattwy
     Inherits System.Windows.Forms.Form
     Dim skalaFormy As Boolean
 
+    Public Sub New()
+        InitializeComponent()
+        ' Set before the window exists, as in frmMiastaMR.New; a copy (Kopia) stays a free window.
+        If Not kopiuj Then Me.MdiParent = frmAstrolog
+    End Sub
+
     ''' <summary>
     ''' The 60 tattva periods of 24 minutes from sunrise of day y, m, d at the place lm, bm, as in
     ''' Proced.tattwy: ether, air, fire, water and earth in turn, five to a row. mnuKontynuacja

@@ -3,6 +3,12 @@ Partial Class frmUstawienia
 
     Private załadowany As Boolean
 
+    Public Sub New()
+        InitializeComponent()
+        ' Set before the window exists, as in frmMiastaMR.New.
+        Me.MdiParent = frmAstrolog
+    End Sub
+
     Private Sub frmUstawienia_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         MdiParent = frmAstrolog
         ' Under Mono the line above makes the window anew and runs Load once more inside it: the

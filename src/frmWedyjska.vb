@@ -8,6 +8,12 @@ Partial Public Class frmWedyjska
     ' as frmUstawienia sets them. Zapisz writes wedyjska.txt in its format and draws the chart
     ' again; the other entries of wed() stay.
 
+    Public Sub New()
+        InitializeComponent()
+        ' Set before the window exists, as in frmMiastaMR.New.
+        Me.MdiParent = frmAstrolog
+    End Sub
+
     Private Sub frmWedyjska_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.MdiParent = frmAstrolog
         formaPam = forma : forma = "Wedyjska"

@@ -4,6 +4,12 @@ Partial Public Class frmZacmienia
     ' Load may run twice when MdiParent is set; the table is computed once.
     Dim zlecone As Boolean
 
+    Public Sub New()
+        InitializeComponent()
+        ' Set before the window exists, as in frmMiastaMR.New; a copy (Kopia) stays a free window.
+        If Not kopiuj Then Me.MdiParent = frmAstrolog
+    End Sub
+
     ''' <summary>
     ''' Table of the solar (aw = "7") or lunar (aw = "6") eclipses of 20 years from y. Proced.zacma
     ''' finds them and keeps each one in zac(1..5, row) and their count in lpzac; the grid shows
