@@ -386,6 +386,7 @@ Partial Class frmArabskie
         Me.ClientSize = New System.Drawing.Size(990, 664)
         Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.dgvTabela, Me.lblOsoba, Me.lblAspekt, Me.lblNocne, Me.lblOrb, Me.lblAyanamsa, Me.lblFormuła, Me.lblLegenda})
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
         Me.Name = "frmArabskie"
         Me.Text = "Punkty arabskie"
         CType(Me.dgvTabela, System.ComponentModel.ISupportInitialize).EndInit()

@@ -1212,6 +1212,7 @@ Partial Class frmAspektyG
         Me.Controls.Add(Me.dgvTabela2)
         Me.Controls.Add(Me.dgvTabela1)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
         Me.MaximizeBox = False
         Me.Name = "frmAspektyG"
         Me.ShowIcon = False

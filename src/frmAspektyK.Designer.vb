@@ -398,6 +398,7 @@ Partial Class frmAspektyK
         Me.Controls.Add(Me.lblAspekt)
         Me.Controls.Add(Me.dgvTabela)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
         Me.MaximizeBox = False
         Me.Name = "frmAspektyK"
         Me.ShowIcon = False

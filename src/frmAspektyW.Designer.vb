@@ -227,6 +227,7 @@ Partial Class frmAspektyW
         Me.Controls.Add(Me.lblAspekt)
         Me.Controls.Add(Me.dgvTabela)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
         Me.MaximizeBox = False
         Me.Name = "frmAspektyW"
         Me.ShowIcon = False

@@ -82,6 +82,7 @@ Partial Public Class frmAstrokanC
         Me.Controls.Add(Me.lstCzasy)
         Me.Controls.Add(Me.cmdExit)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
         Me.MaximizeBox = False
         Me.MinimizeBox = False
         Me.Name = "frmAstrokanC"

@@ -207,6 +207,7 @@ Partial Class frmEfemerydy
         Me.Controls.Add(Me.lblAyanamsa)
         Me.Controls.Add(Me.dgvTabela)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
         Me.MaximizeBox = False
         Me.Name = "frmEfemerydy"
         CType(Me.dgvTabela, System.ComponentModel.ISupportInitialize).EndInit()

@@ -126,6 +126,7 @@ Partial Class frmFazy
         Me.Controls.Add(Me.lblCopy)
         Me.Controls.Add(Me.dgvTabela)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
         Me.MaximizeBox = False
         Me.Name = "frmFazy"
         CType(Me.dgvTabela, System.ComponentModel.ISupportInitialize).EndInit()

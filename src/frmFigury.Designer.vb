@@ -160,6 +160,7 @@ Partial Class frmFigury
         Me.ClientSize = New System.Drawing.Size(990, 640)
         Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.dgvFigury, Me.lblFigury, Me.lblAspekty, Me.lblCzas, Me.lblOsoba, Me.lblIleFigur, Me.lblAyanamsa})
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
         Me.Name = "frmFigury"
         Me.Text = "Figury planetarne"
         CType(Me.dgvFigury, System.ComponentModel.ISupportInitialize).EndInit()

@@ -411,6 +411,7 @@ Partial Class frmFiguryTranzytowe
         Me.ClientSize = New System.Drawing.Size(990, 480)
         Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.fraPlanety, Me.fraFigury, Me.fraOkres, Me.cmdOK, Me.cmdAnuluj})
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
         Me.Name = "frmFiguryTranzytowe"
         Me.Text = "Figury planetarne"
         CType(Me.txtRok, System.ComponentModel.ISupportInitialize).EndInit()

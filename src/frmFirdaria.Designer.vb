@@ -134,6 +134,7 @@ Partial Class frmFirdaria
         Me.Controls.Add(Me.lblFirdaria)
         Me.Controls.Add(Me.dgvTabela)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
         Me.MaximizeBox = False
         Me.Name = "frmFirdaria"
         Me.ShowIcon = False

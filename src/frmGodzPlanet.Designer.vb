@@ -181,6 +181,7 @@ Partial Class frmGodzPlanet
         Me.Controls.Add(Me.lblData)
         Me.Controls.Add(Me.dgvTabela)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
         Me.MaximizeBox = False
         Me.Name = "frmGodzPlanet"
         CType(Me.dgvTabela, System.ComponentModel.ISupportInitialize).EndInit()

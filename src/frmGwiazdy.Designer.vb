@@ -256,6 +256,7 @@ Partial Class frmGwiazdy
         Me.Controls.Add(Me.lblJD)
         Me.Controls.Add(Me.dgvGwiazdy)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
         Me.MaximizeBox = False
         Me.Name = "frmGwiazdy"
         CType(Me.dgvGwiazdy, System.ComponentModel.ISupportInitialize).EndInit()

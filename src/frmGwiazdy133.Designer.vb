@@ -274,6 +274,7 @@ Partial Class frmGwiazdy133
         Me.ClientSize = New System.Drawing.Size(990, 640)
         Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.dgvTabela, Me.lblOsoba, Me.lblOrb, Me.lblAyanamsa})
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
         Me.Name = "frmGwiazdy133"
         Me.Text = "135 gwiazd i mgławic"
         CType(Me.dgvTabela, System.ComponentModel.ISupportInitialize).EndInit()

@@ -268,6 +268,7 @@ Partial Class frmLeonowe
         Me.Controls.Add(Me.dgvTabela)
         Me.Controls.Add(Me.dgvNakshatry)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
         Me.MaximizeBox = False
         Me.Name = "frmLeonowe"
         CType(Me.dgvTabela, System.ComponentModel.ISupportInitialize).EndInit()

@@ -191,6 +191,7 @@ Partial Class frmMidpunkty
         Me.Controls.Add(Me.lblAspekt)
         Me.Controls.Add(Me.dgvTabela)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
         Me.MaximizeBox = False
         Me.Name = "frmMidpunkty"
         Me.ShowIcon = False

@@ -120,6 +120,7 @@ Partial Class frmOptimum
         Me.ClientSize = New System.Drawing.Size(990, 600)
         Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.dgvOkresy, Me.lblTytul, Me.lblCzas, Me.cmdHoroskop, Me.txtCzas})
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
         Me.Name = "frmOptimum"
         Me.Text = "Wybór optymalnej daty"
         CType(Me.dgvOkresy, System.ComponentModel.ISupportInitialize).EndInit()

@@ -272,6 +272,7 @@ Partial Class frmSferyczne
         Me.Controls.Add(Me.dgvSferaHelio)
         Me.Controls.Add(Me.dgvSferaGeo)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
         Me.MaximizeBox = False
         Me.Name = "frmSferyczne"
         CType(Me.dgvSferaHelio, System.ComponentModel.ISupportInitialize).EndInit()

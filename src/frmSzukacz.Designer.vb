@@ -148,6 +148,7 @@ Partial Class frmSzukacz
         Me.ClientSize = New System.Drawing.Size(990, 640)
         Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.dgvSzukPlanet, Me.lblLeonowe, Me.lblCzas, Me.lblAyanamsa})
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
         Me.Name = "frmSzukacz"
         Me.Text = "Szukanie grup aspektów"
         CType(Me.dgvSzukPlanet, System.ComponentModel.ISupportInitialize).EndInit()

@@ -345,6 +345,7 @@ Partial Class frmSzukanie1
         Me.ClientSize = New System.Drawing.Size(990, 500)
         Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.lblPlanety, Me.lblAspekty, Me.lblOrb, Me.lblOd, Me.lblDo, Me.cmdOK, Me.cmdAnuluj, Me.chkPlaneta1, Me.chkPlaneta2, Me.chkPlaneta3, Me.chkPlaneta4, Me.chkPlaneta5, Me.chkPlaneta6, Me.chkPlaneta7, Me.chkPlaneta8, Me.chkPlaneta9, Me.chkPlaneta10, Me.chkPlaneta11, Me.chkPlaneta12, Me.chkPlaneta15, Me.chkPlaneta16, Me.chkPlaneta17, Me.chkAspekt1, Me.chkAspekt2, Me.chkAspekt3, Me.chkAspekt4, Me.chkAspekt5, Me.chkAspekt6, Me.chkAspekt7, Me.txtOrb, Me.txtDataP, Me.txtDataK, Me.chkGrupy})
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
         Me.Name = "frmSzukanie1"
         Me.Text = "Szukanie grup aspektów"
         Me.ResumeLayout(False)

@@ -144,6 +144,7 @@ Partial Class frmTattwy
         Me.Controls.Add(Me.lblCzas)
         Me.Controls.Add(Me.dgvTabela)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
         Me.MaximizeBox = False
         Me.Name = "frmTattwy"
         CType(Me.dgvTabela, System.ComponentModel.ISupportInitialize).EndInit()

@@ -154,6 +154,7 @@ Partial Public Class frmWedyjska
         Me.Controls.Add(Me.cmdOK)
         Me.Controls.Add(Me.cmdExit)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
         Me.MaximizeBox = False
         Me.MinimizeBox = False
         Me.Name = "frmWedyjska"

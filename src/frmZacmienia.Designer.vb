@@ -166,6 +166,7 @@ Partial Class frmZacmienia
         Me.Controls.Add(Me.lblCopy)
         Me.Controls.Add(Me.dgvTabela)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
         Me.MaximizeBox = False
         Me.Name = "frmZacmienia"
         CType(Me.dgvTabela, System.ComponentModel.ISupportInitialize).EndInit()
