@@ -23,6 +23,13 @@ Public Class EphemerisTablesTests
         wczytane = True
     End Sub
 
+    ' The main window shown after the table, as the menu handlers show it: the table, an MDI child
+    ' of it, is shown with it (its Load computes the table).
+    Private Shared Sub Glowne()
+        Dim glowne As frmAstrolog = Forma(Of frmAstrolog)()
+        glowne.Show() : glowne.Timer1.Stop()
+    End Sub
+
     Private Shared Sub Warszawa(ByVal rok As Integer, ByVal miesiac As Integer, ByVal dzien As Integer)
         q = Math.PI / 180 : pi = Math.PI : pi2 = 2 * Math.PI
         ng = String.Concat(Enumerable.Range(0, 100).Select(Function(i) i.ToString("00")))
@@ -38,7 +45,7 @@ Public Class EphemerisTablesTests
         Warszawa(2025, 1, 1)
         horoskop = "zacma" : odkryj = "zacma" : lw = "f" : aw = "6" : bw = "" : zw = "6"
         Dim fo As frmZacmienia = Forma(Of frmZacmienia)()
-        fo.Show()
+        fo.Show() : Glowne()
         Application.DoEvents()
         ' The total lunar eclipses of 14 March 2025 (max 06:58 UT) and 7 September 2025 open
         ' the 20-year table.
@@ -60,7 +67,7 @@ Public Class EphemerisTablesTests
         Warszawa(2025, 1, 1)
         horoskop = "fazy" : odkryj = "fazy" : lw = "f" : aw = "10" : bw = ""
         Dim fo As frmFazy = Forma(Of frmFazy)()
-        fo.Show()
+        fo.Show() : Glowne()
         Application.DoEvents()
         ' The new Moon of 29 January 2025, 12:36 UT.
         Dim now = fo.dgvTabela.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells(2).Value) = "nów")

@@ -13,6 +13,10 @@ Public Class HarmontraTests
         Application.DoEvents()
         RemoveHandler Application.ThreadException, zapisz
         Assert.True(blad = "", blad)
+        ' The first activation takes the data form's harmonic and orb (24, 0°05'); a wider orb is
+        ' capped for the 5th harmonic.
+        Assert.Equal(My.Forms.frmDane.lblMinuty.Value, f.lblMinuty.Value)
+        f.lblStopnie.Value = 1
         f.txtHarmon1.Value = 5
         Assert.Equal(5, CInt(har))
         Assert.Equal(40, CInt(f.lblMinuty.Value))

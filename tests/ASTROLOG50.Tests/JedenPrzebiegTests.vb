@@ -161,6 +161,22 @@ Public Class JedenPrzebiegTests
         Next
     End Sub
 
+    ' Nowy on the yearly table of transits to the natal planets, then Barbara: her table fills the
+    ' main window from its corner as Adam's did (Mono placed each new table 22 px lower and to the
+    ' right, cut off under scroll bars).
+    <Fact>
+    Public Sub TabelaPoNowyOdRoguOkna()
+        Dim glowne = Start(Function(f) f.mnuRoczne)
+        WybierzOsobe("Próbny") : Pokazany(Of frmDane)("frmDane").cmdWykreslHoroskop.PerformClick() : Application.DoEvents()
+        Assert.Equal(Point.Empty, Pokazany(Of frmAspektyG)("frmAspektyG").Location)
+        glowne.mnuNowy.PerformClick() : Application.DoEvents()
+        WybierzOsobe("Demowska") : Pokazany(Of frmDane)("frmDane").cmdWykreslHoroskop.PerformClick() : Application.DoEvents()
+        Dim tabela = Pokazany(Of frmAspektyG)("frmAspektyG")
+        Assert.Contains("Demowska", tabela.lblOsobaA.Text)
+        Assert.Equal(Point.Empty, tabela.Location)
+        Assert.Empty(bledy)
+    End Sub
+
     ' Osobowości planetarnej (Mars): the data form shows without the main menu's orbit animation
     ' over it, and draws the chart of the planet chosen.
     <Fact>

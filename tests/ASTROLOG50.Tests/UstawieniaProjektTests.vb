@@ -21,6 +21,8 @@ Public Class UstawieniaProjektTests
     Public Sub SystemDomowAkceptujIAnuluj()
         Dim plikDomy As String = IO.Path.Combine(Application.StartupPath, "domy.txt")
         IO.File.WriteAllText(plikDomy, "Placidus" & vbCrLf)
+        ' The settings form is shown in the main window, as the menu shows it.
+        Issue5Formy.Forma("frmAstrolog").Show()
         Dim u As frmUstawienia = Issue5Formy.Forma("frmUstawienia")
         u.Show() : Application.DoEvents()
         Assert.True(u.optPlacidus.Checked)
