@@ -13,9 +13,7 @@ Partial Public Class frmAstrokanC
 
     Public Sub New()
         InitializeComponent()
-        ' Shown again from the map's Analiza menu: under Mono, MdiParent set once the window exists
-        ' (as Load sets it) leaves that first window behind, over the map; set here it leaves none,
-        ' as in frmMiastaMR.
+        ' Set before the window exists, as in frmMiastaMR.New.
         Me.MdiParent = frmAstrolog
     End Sub
 

@@ -6,8 +6,7 @@ Partial Public Class frmZacmienia
 
     Public Sub New()
         InitializeComponent()
-        ' Set before the window exists, as in frmMiastaMR.New: the list shown again (Tabela, Powrót)
-        ' leaves no first window (black) over the chart; a copy (Kopia) stays a free window.
+        ' Set before the window exists, as in frmMiastaMR.New; a copy (Kopia) stays a free window.
         If Not kopiuj Then Me.MdiParent = frmAstrolog
     End Sub
 
