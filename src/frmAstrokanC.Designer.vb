@@ -82,9 +82,11 @@ Partial Public Class frmAstrokanC
         Me.Controls.Add(Me.lstCzasy)
         Me.Controls.Add(Me.cmdExit)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
         Me.MaximizeBox = False
         Me.MinimizeBox = False
         Me.Name = "frmAstrokanC"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
         Me.ResumeLayout(False)
 
     End Sub

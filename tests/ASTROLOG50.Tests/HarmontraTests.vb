@@ -3,6 +3,8 @@ Public Class HarmontraTests
     <Fact>
     Public Sub OkStartsTheChartWithTheChosenOptions()
         My.Forms.frmAstrolog.Show() : My.Forms.frmAstrolog.Timer1.Stop()
+        ' the start-up values, as the main window sets them once it shows (porownaj)
+        If Not sprawdz Then DataFilesTests.DaneObok() : Roboczy.porownaj() : sprawdz = True
         horoskop = "okresharmontra" : lw = "t" : skalaX = 1 : skalaY = 1 : skalaF = 1
         MiesiaceTestowe()
         Dim f As frmHarmontra = My.Forms.frmHarmontra
@@ -13,6 +15,10 @@ Public Class HarmontraTests
         Application.DoEvents()
         RemoveHandler Application.ThreadException, zapisz
         Assert.True(blad = "", blad)
+        ' The first activation takes the data form's harmonic and orb (24, 0°05'); a wider orb is
+        ' capped for the 5th harmonic.
+        Assert.Equal(My.Forms.frmDane.lblMinuty.Value, f.lblMinuty.Value)
+        f.lblStopnie.Value = 1
         f.txtHarmon1.Value = 5
         Assert.Equal(5, CInt(har))
         Assert.Equal(40, CInt(f.lblMinuty.Value))
