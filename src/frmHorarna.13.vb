@@ -87,6 +87,8 @@ Partial Public Class frmHorarna
                 ' The table lookup runs only when okinfo is 2. After success okinfo becomes 0, so
                 ' leaving the field again does not repeat it.
                 If okinfo = 2 Then
+                    ' The Polish entry skips the country box, whose Leave sets ptw for ZnajdzTetke.
+                    ptw = Trim(txtPanstwo.Text)
                     ZnajdzTetke()
                     zmiana = "n"
                     If Akcept = False Then

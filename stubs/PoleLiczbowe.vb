@@ -1,7 +1,8 @@
-' Stand-in for the empty NumericUpDown of Windows Forms on .NET (the coordinate boxes of frmDane).
+' Stand-in for the empty NumericUpDown of Windows Forms on .NET (the coordinate boxes of frmDane and
+' frmHorarna).
 ' On .NET a NumericUpDown whose Text is set empty stays empty, also when it loses the focus or its
-' Value is read, until a new Value is set; the data form empties its coordinate boxes for a new
-' town and tests their empty Text (txtMiasto_Leave, txtSzerMinuty_Leave, txtStrefa_Enter ...).
+' Value is read, until a new Value is set; the data forms empty their coordinate boxes for a new
+' town and test their empty Text (txtMiasto_Leave, txtSzerMinuty_Leave, txtStrefa_Enter ...).
 ' Mono's NumericUpDown writes its Value back into the box at once: here it rewrites the text, as
 ' .NET does, only after a new Value or while the box holds text.
 Friend Class PoleLiczbowe
