@@ -1,5 +1,5 @@
-' Stand-in for the empty NumericUpDown of Windows Forms on .NET (the coordinate boxes of frmDane and
-' frmHorarna).
+' Stand-in for the empty NumericUpDown of Windows Forms on .NET (the coordinate boxes of frmDane,
+' frmHorarna and frmMiastaDMR).
 ' On .NET a NumericUpDown whose Text is set empty stays empty, also when it loses the focus or its
 ' Value is read, until a new Value is set; the data forms empty their coordinate boxes for a new
 ' town and test their empty Text (txtMiasto_Leave, txtSzerMinuty_Leave, txtStrefa_Enter ...).
