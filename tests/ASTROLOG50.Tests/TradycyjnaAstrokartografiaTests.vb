@@ -146,18 +146,83 @@ Public Class AnimodarTests
     End Sub
 End Class
 
-' Astrokartografia: the radix, Powrót to the map; Rodzaj mapy > Konturowa draws the map again,
-' Analiza > Szukanie czasu lists the passages of the planets' lines over a town.
+' Astrokartografia: the radix and Powrót to the map, with the strip at the foot of frm1; a press on
+' the map shows the houses and planets of that place in the strip; Rodzaj mapy > Konturowa draws
+' the map again, Analiza > Szukanie czasu lists the passages of the planets' lines over a town;
+' Nowy draws the map of another person.
 Public Class AstrokartografiaTests
     Inherits WykresDemoBaza
 
-    <Fact>
-    Public Sub MapaKonturowaISzukanieCzasu()
+    ' The radix of Testowa Anna, then Powrót: the map and its strip.
+    Private Shared Function MapaPoPowrocie() As frm1
         Osoba(Function(f) f.mnuAstrokar, "Testowa")
         Narysowany()
         My.Forms.frmAstrolog.mnuPowrot.PerformClick() : Czekaj()
-        Dim mapa = Narysowany()
         Assert.Equal("v", lw)
+        Return Narysowany()
+    End Function
+
+    ' A press of the left button on the map where the pointer stands over the place at longitude
+    ' dl and latitude sz (astroMove leaves them in x0, y0), as the window gets it from the user;
+    ' Mono reads the button from its pointer state. Then the release.
+    Private Shared Sub Nacisnij(ByVal mapa As frm1, ByVal dl As Double, ByVal sz As Double, ByVal puszczenie As Action)
+        Dim stan = GetType(Form).Assembly.GetType("System.Windows.Forms.XplatUIX11").GetField("MouseState", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic)
+        Dim okno = GetType(Form).GetMethod("WndProc", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+        x0 = dl : y0 = sz
+        stan.SetValue(Nothing, MouseButtons.Left)
+        okno.Invoke(mapa, {Message.Create(mapa.Handle, &H201, New IntPtr(1), New IntPtr(200 << 16 Or 300))})
+        Czekaj()
+        puszczenie()
+        stan.SetValue(Nothing, MouseButtons.None)
+        okno.Invoke(mapa, {Message.Create(mapa.Handle, &H202, IntPtr.Zero, New IntPtr(200 << 16 Or 300))})
+        Czekaj()
+    End Sub
+
+    Private Shared Function Przed(ByVal okno As Form, ByVal mapa As frm1) As Boolean
+        Dim mdi = My.Forms.frmAstrolog.Controls.OfType(Of MdiClient)().First()
+        Return mdi.Controls.GetChildIndex(okno) < mdi.Controls.GetChildIndex(mapa)
+    End Function
+
+    ' Powrót: the strip stands at the foot of frm1, under the map, as frm1_Activated places it, and
+    ' nothing stands over the map (the strip stood at its top and the radix stayed painted round it).
+    <Fact>
+    Public Sub PowrotStawiaPasekPodMapa()
+        Dim mapa = MapaPoPowrocie()
+        Dim pas = CType(Forma("frmAstropas"), frmAstropas)
+        Assert.True(pas.Visible)
+        Assert.Equal(mapa.Bottom - pas.Height, pas.Top)
+        Assert.Equal(mapa.Left, pas.Left)
+        Assert.True(Przed(pas, mapa))
+        Assert.Empty(bledy)
+    End Sub
+
+    ' A press on Wrocław: the strip, in front of the map, shows the houses of that place at the
+    ' birth moment (the radix houses of Testowa Anna, born there) and the planets of the moment.
+    <Fact>
+    Public Sub KlikNaMapiePokazujeDomyIPlanety()
+        Dim mapa = MapaPoPowrocie()
+        Dim pas = CType(Forma("frmAstropas"), frmAstropas)
+        Nacisnij(mapa, 17 + 2 / 60, 51 + 7 / 60,
+                 Sub()
+                     Assert.True(Przed(pas, mapa))
+                     Assert.True(pas.lblDomy.Visible And pas.lblPlanety.Visible And pas.lblKolko.Visible)
+                     Assert.Equal("Położenie domów - Placidus", pas.lblMapa.Text)
+                     For i As Integer = 1 To 12
+                         Assert.True(Roznica(x(i), xA(i)) < 0.01, "dom " & i & " " & x(i) & " " & xA(i))
+                     Next
+                     Assert.Equal(sA(1), s(1))
+                 End Sub)
+        ' The release gives the strip back to the towns near the pointer.
+        Assert.True(pas.lblMiasta1.Visible And Not pas.lblDomy.Visible)
+        Assert.Empty(bledy)
+    End Sub
+
+    ' After a press on another place (the Urals), Konturowa and Szukanie czasu for Wrocław: the Sun
+    ' next culminates there on 28.09.1982 at 11:42 CET.
+    <Fact>
+    Public Sub MapaKonturowaISzukanieCzasu()
+        Dim mapa = MapaPoPowrocie()
+        Nacisnij(mapa, 58, 55, Sub() Assert.Equal(58.0, lm))
         Dim malowania As Integer = 0
         AddHandler mapa.Paint, Sub() malowania += 1
         My.Forms.frmAstrolog.mnuKonturowa.PerformClick() : Czekaj()
@@ -166,8 +231,33 @@ Public Class AstrokartografiaTests
         My.Forms.frmAstrolog.mnuAstrokanC.PerformClick() : Czekaj()
         Dim szukanie = CType(Forma("frmAstrokanC"), frmAstrokanC)
         Assert.True(szukanie.Visible)
+        Assert.Equal("Wrocław", szukanie.cboMiasto.Text)
         szukanie.cmdSzukaj.PerformClick() : Czekaj()
-        Assert.Contains(szukanie.lstCzasy.Items.Cast(Of Object), Function(o) o.ToString().StartsWith("Słońce MC"))
+        Dim slonce As String = szukanie.lstCzasy.Items.Cast(Of Object).Select(Function(o) o.ToString()).Single(Function(t) t.StartsWith("Słońce MC"))
+        Dim czas As Date = Date.ParseExact(slonce.Substring(slonce.Length - 16), "dd.MM.yyyy HH:mm", Nothing)
+        Assert.InRange(czas, New Date(1982, 9, 28, 11, 41, 0), New Date(1982, 9, 28, 11, 44, 0))
+        ' Wyjście: back to the map with its toolbar and strip, and with the odkryj to which the
+        ' pointer and the presses on the map answer (frm1_MouseMove, frm1_MouseUp).
+        szukanie.cmdExit.PerformClick() : Czekaj()
+        Assert.True(odkryj = "" Or odkryj = "astropas", odkryj)
+        Assert.True(My.Forms.frmAstrolog.menuForm.Visible And My.Forms.frmAstrolog.mnuAnaliza.Visible)
+        Assert.True(Przed(Forma("frmAstropas"), mapa))
+        Assert.Empty(bledy)
+    End Sub
+
+    ' Nowy from the map, Demowska Barbara, Wykreśl: her map comes with the strip, in front of it,
+    ' and a press on Warszawa, where she was born, shows her radix houses.
+    <Fact>
+    Public Sub NowyPokazujePasek()
+        Dim mapa = MapaPoPowrocie()
+        My.Forms.frmAstrolog.mnuNowy.PerformClick() : Czekaj()
+        WybierzOsobe("Demowska")
+        CType(Forma("frmDane"), frmDane).cmdWykreslHoroskop.PerformClick() : Czekaj()
+        Assert.Equal("v", lw)
+        Dim pas = CType(Forma("frmAstropas"), frmAstropas)
+        Assert.True(pas.Visible And Przed(pas, mapa))
+        Assert.Equal(mapa.Bottom - pas.Height, pas.Top)
+        Nacisnij(mapa, 21 + 1 / 60, 52 + 14 / 60, Sub() Assert.True(pas.lblDomy.Visible And Roznica(x(10), xA(10)) < 0.01, "MC " & x(10) & " " & xA(10)))
         Assert.Empty(bledy)
     End Sub
 End Class
