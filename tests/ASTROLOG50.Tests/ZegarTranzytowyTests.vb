@@ -16,7 +16,7 @@ Public Class ZegarTranzytowyTests
         dane.cmdWykreslHoroskop.PerformClick() : Application.DoEvents()
         Dim dmr = CType(Forma("frmMiastaDMR"), frmMiastaDMR)
         Assert.True(dmr.Visible)
-        dmr.txtMiasto.Text = "Bydgoszcz" : dmr.txtDlugStopien.Value = 18 : dmr.txtDlugMinuty.Value = 0
+        dmr.txtMiasto.Text = "Bydgoszcz" : dmr.txtDlugStopien.Value = 18 : dmr.txtDlugMinuty.Text = "0"
         dmr.txtSzerStopien.Value = 53 : dmr.txtSzerMinuty.Value = 7 : dmr.txtStrefa.Text = "1"
         dmr.cmdOK.PerformClick()
         Dim wykres = Narysowany()
