@@ -17,9 +17,12 @@ Partial Module Proced
         Dim wej2(153, 7), wej1(153, 7), wyj1(153, 7), pozKon(153, 7), wyj2(153, 7) As Double
         Dim wykres(17), wykresdekli(17) As Boolean
 
-        ' The plot's scales across (m) and down (n): one unit a pixel, as the labels' columns (7
-        ' units) and rows (5.5 units) take them; hline and hlocate apply the zoom.
-        stm = 1 : stn = 1
+        ' The plot's scales across (m) and down (n), as its labels (columns of 7 units, rows of 5.5)
+        ' place them: the month names stand under months 0.9 of a unit wide ("grudzień" at column
+        ' 112, "miesiąc" after December at 124), and the zodiac signs 7.22 rows apart for 30° with
+        ' the day and month labels (rows 103-106) under the baseline. hline and hlocate apply the
+        ' zoom.
+        stm = 0.9 : stn = 7.22 * 5.5 / 30
 
         ' This runs before label 1, so it applies to every entry. Setting ostrz in advance for
         ' 6, 11, 12 and 17 keeps those bodies from raising the out-of-range warning later.
@@ -759,7 +762,8 @@ Partial Module Proced
                     ' s(13) and s(14) take x(1) and x(10), reduced the same way.
                     ObliczAscendent() : s(13) = x(1) - 360 / har * Int(x(1) * har / 360) : s(14) = x(10) - 360 / har * Int(x(10) * har / 360)
                 Else
-                    domy("")
+                    ' The curves run from the transiting cusp czas (1 Asc, 10 MC) to each radix body.
+                    domy("") : spl = x(czas)
                 End If
             ElseIf horoskop = "cykle" Then
                 pozycjeDekli()
@@ -1173,7 +1177,7 @@ Partial Module Proced
                                 Next
                             End If
                         Else
-                            domy("")
+                            domy("") : spl = x(czas)
                         End If
                     Else
                         datajul() : gdwa() : uni()

@@ -186,7 +186,7 @@ ObslugaBledu:
         horoskop = "figuryTranzyt" : ctr = 3 : blokspis = True : Me.Hide() : frmMenuHide() : frmDane.Show() : wpiszPodtytuł() : MyBase.Show()
     End Sub
     Private Sub mnuTranzytyOkresowe_Click(sender As Object, e As EventArgs) Handles mnuTranzytyOkresowe.Click
-        horoskop = "tranzOkres" : ctr = 3 : blokspis = True : Me.Hide() : frmMenuHide() : frmDane.Show() : wpiszPodtytuł() : MyBase.Show()
+        horoskop = "tranzOkres" : ctr = 3 : lw = "t" : blokspis = True : Me.Hide() : frmMenuHide() : frmDane.Show() : wpiszPodtytuł() : MyBase.Show()
     End Sub
     Private Sub mnuZegarTranzytowy_Click(sender As Object, e As EventArgs) Handles mnuZegarTranzytowy.Click
         horoskop = "tranzegar" : ctr = 3 : lw = "t" : blokspis = True : Me.Hide() : frmMenuHide() : frmDane.Show() : wpiszPodtytuł() : MyBase.Show()
