@@ -67,6 +67,15 @@ Partial Module Proced
             x(k) = x(k) - 360 * Int(x(k) / 360)
             x((k + 5) Mod 12 + 1) = x(k) + 180 - 360 * Int((x(k) + 180) / 360)
         Next
+        ' The chart of the lunar nodes (lw "w", or a stored one read as a radix) has twelve houses
+        ' of 30° from the North Node, counted backwards as Planet and kolko count them, with or
+        ' without a time of birth.
+        If lw = "w" Or lw = "r" And daneImie = "Węzły księżycowe" Then
+            wezel()
+            For k As Short = 1 To 12
+                x(k) = omd - 30 * (k - 1) - 360 * Int((omd - 30 * (k - 1)) / 360)
+            Next
+        End If
     End Sub
 
     ' Ecliptic longitude rising over the horizon of pole fi when the meridian stands at RA th.
@@ -157,47 +166,128 @@ Partial Module Proced
         frmAstrolog.Text = "ASTROLOG 5.0 DEMO      " & tytuł
     End Sub
 
+    ''' <summary>True while animodar draws and asks (frm1_Paint).</summary>
+    Friend wAnimodarze As Boolean
+
     ''' <summary>
     ''' Chart header (glowka draws the wheel with glowka3 afterwards). Live charts are recomputed
     ''' here; views without a wheel are dispatched to their drawing routines.
     ''' </summary>
     Public Sub glowka2(ByVal graph As Graphics)
-        ' The transit chart is recomputed too: its moment may have been stepped (ZrobKrok). The
-        ' head prints the moment from databiez.
-        If horoskop = "zegar" Or horoskop = "tranzegar" Or horoskop = "wektor" Or horoskop = "tranzyty" Then
+        ' The transit and the ephemeris chart and the returns are recomputed too: their moment may
+        ' have been stepped (ZrobKrok, Następny, Poprzedni). The head prints the moment from
+        ' databiez. frmInfo leaves the moment and place of the conception for this.
+        If horoskop = "zegar" Or horoskop = "tranzegar" Or horoskop = "wektor" Or horoskop = "tranzyty" Or horoskop = "horefemer" Or horoskop = "poczęcie" Or horoskop = "planetoidyTran" Or Right(horoskop, 6) = "ariusz" Then
             datybiez() : czasgw() : domy("") : pozycje("")
+        End If
+        ' The profection of the year ysol (radix A in whole-sign houses from the Ascendant's sign),
+        ' its solar return at the place asked (the profection's solar chart, round radix A) and the
+        ' antiscia (radix A mirrored over the solstice points, round radix A), as the set's charts
+        ' compute them; the syzygy before birth (syzygia leaves aw "4").
+        If Left(horoskop, 6) = "profek" Or horoskop = "antiscia" Then
+            typ = 2 + CShort(horoskop = "profekcja")
+            If horoskop = "profeksol" Then
+                y = ysol : solar("") : y = ypro : m = mpro : d = dpro : g = gpro : f = fpro : skd = spro : sc = scpro
+                datybiez() : czasgw() : ObliczAscendent() : pozycje("")
+            Else
+                For p As Short = 0 To 20
+                    s(p) = sA(p) : If horoskop = "antiscia" Then s(p) = 180 - sA(p) - 360 * Int((180 - sA(p)) / 360)
+                Next
+            End If
+            For p As Short = 1 To 12
+                x(p) = xA(p) : If horoskop <> "antiscia" Then x(p) = 30 * (Int(xA(1) / 30) + p - 1) - 360 * Int((Int(xA(1) / 30) + p - 1) / 12)
+            Next
+            profekcja()
+        End If
+        If horoskop = "syzygia" Then syzygia() : aw = "19" : datybiez() : osoba2 = databiez
+        ' Animodar asks its questions while frm1 paints; under Mono each closed message box repaints
+        ' frm1 at once, inside this paint, and frm1_Paint leaves those repaints out. A rectified chart
+        ' (animodar leaves a radix) is drawn once this paint is over.
+        If lw = "f" And aw = "20" Then
+            wAnimodarze = True : animodar(graph) : wAnimodarze = False
+            If horoskop = "radix" Then frm1.BeginInvoke(New Action(Sub()
+                                                                     wloz = True : frm1.Refresh()
+                                                                 End Sub))
+            Exit Sub
         End If
         ' The transit clock's head names its moment, which moves with the clock.
         If horoskop = "tranzegar" Then osoba2 = databiez
-        If okresowe = "t" Or lw = "@" Then graf("", graph) : Exit Sub
+        ' An eclipse or a phase chosen in its list (Horoskop, Następny, Poprzedni): the chart of
+        ' that moment, the moment in the head.
+        If (horoskop = "zacma" Or horoskop = "fazy") And odkryj = "" Then datybiez() : osoba2 = databiez : czasgw() : domy("") : pozycje("")
+        ' Następny / Poprzedni of an aspect search move the date a day and leave the search for
+        ' the next or previous exact aspect to the chart.
+        If partra = "konplaelekt" And Not wyliczone Then partra = "" : konplan("konplaelekt") : wyliczone = True
+        ' The Jonas cycle (lw "@") is a yearly table with its own head.
+        If lw = "@" Then jonas(graph) : Exit Sub
+        If okresowe = "t" Then graf("", graph) : Exit Sub
         If Right(horoskop, 9) = "mundoskop" Then mundoskop(graph) : Exit Sub
         If horoskop = "wedyjska" Then wedyjska(graph) : Exit Sub
+        ' The dynamic ephemerides and aspects, the planetary crystal (lines and table of an
+        ' ephemeris aspect) and the elective analysis write their own heads.
+        If horoskop = "efemedyn" Then efemedyn(graph) : Exit Sub
+        If horoskop = "aspefedyn" Then aspefedyn(graph) : Exit Sub
+        If horoskop = "krysztaly" Then rysujWielobok(graph) : Exit Sub
+        If horoskop = "pusty" And odkryj = "Elekcja" Then frmElekcja.eleOK(graph) : Exit Sub
         If lw = "v" Then jestastro = True : wczytajMape(1, graph) : astrokar(graph) : Exit Sub
         ' The yearly Agnihotra and rising/setting tables and the monthly tattwa table write their
         ' own heads.
         If lw = "f" And (aw = "9" Or aw = "15") Then agnihotra(graph) : Exit Sub
         If lw = "f" And aw = "11" Then tattwy(graph) : Exit Sub
+        ' The elective chart's head names its moment (badajJałowy leaves databiez at the end of the
+        ' Moon's void course).
+        If horoskop = "elekcja" Then datybiez()
         hName("Arial") : hSize(9) : kredka(16)
         hlocate(1, 1 - 6 * CShort(orient And Not drukuj))
         podglowka(graph)
         hprint("", graph)
+        ' A return names its moment above the zone, as the magnifier's head does.
+        If Right(horoskop, 6) = "ariusz" Then hprint(databiez, graph) : hprint("", graph)
         strefka(20, graph)
+        ' The harmonic wheel lists its positions from the row under the head (drukujPlanety, ow).
+        If lw = "h" Then ow = wiersz
         ' The transit chart names its radix under the moment, as the transit mundoscope does; osobaA
         ' leaves in ow the row where the transit houses and the planets' columns start. The transit
         ' clock names it in the rows above its houses (zegar).
-        If horoskop = "tranzyty" Then hprint("", graph) : hprint("      &", graph) : hprint("", graph) : osobaA(graph)
+        If horoskop = "tranzyty" Or horoskop = "planetoidyTran" Then hprint("", graph) : hprint("      &", graph) : hprint("", graph) : osobaA(graph)
+        If okresowe = "n" And (lw = "o" Or lw = "j") Then hprint("", graph) : osobaA(graph)
         If horoskop = "tranzegar" Then hprint("", graph) : osobaA(graph)
         ' A searched transit names the moment found (konplan leaves it in osoba2); the radix
         ' houses and the planets' columns start under it (glowka3, from ow).
         If Left(horoskop, 7) = "szukAsp" Then hprint("", graph) : hprint(osoba2, graph) : hprint("", graph) : ow = wiersz
+        ' The radix planetoids, Arabic parts and stars list the positions below the head as well.
+        If horoskop = "planetoidy" Or lw = "q" Or lw = "g" Then ow = wiersz
+        If Left(horoskop, 6) = "profek" Or horoskop = "antiscia" Or horoskop = "syzygia" Then hprint("", graph) : osobaA(graph)
+        If horoskop = "elekcja" Then ow = wiersz
         hlocate(1, 34 - 43 * CShort(orient And Not drukuj))
         wstawLogo(graph)
-        If horoskop = "tranzyty" Then hlocate(ow, 1) : drukujDomy(1, graph)
+        If horoskop = "tranzyty" Or horoskop = "planetoidyTran" Then hlocate(ow, 1) : drukujDomy(1, graph)
+        ' Progressions and directions: the date kept in ypro.. (frmMiastaDMR, or a step of ZrobKrok)
+        ' is progressed for radix A's place, as zapTyp does it for Progresje porównawcze and dorysuj
+        ' for the continuous steps; the date's zone (scpro) comes back for the head.
+        If okresowe = "n" And (lw = "o" Or lw = "j") Then
+            y = ypro : m = mpro : d = dpro : g = gpro : f = fpro : lm = lmA : bm = bmA
+            If lw = "o" And aw = "1" Then Gouchon(graph) Else progresje()
+            If lw = "o" And (aw = "2" Or aw = "3") Then czasgw() : domy("") : pozycje("")
+            sc = scpro
+        End If
         If horoskop = "zegar" Or horoskop = "tranzegar" Or horoskop = "kontaktzegar" Then zegar(graph)
+        ' glowka draws no wheel for these: the profection and antiscia charts come with their tables
+        ' of dignities, the syzygy as a radix (as animodar draws its radix; with lw "f" the eclipse
+        ' check of the wheel would list the eclipses of 20 years).
+        If Left(horoskop, 6) = "profek" Or horoskop = "antiscia" Then
+            zapTyp() : kolko(graph)
+            If horoskop = "antiscia" Then tabelaAntiscii(graph) Else tabelaProfekcji(graph)
+        End If
+        If horoskop = "syzygia" Then lw = "r" : glowka3(graph) : lw = "f"
+        ' The elective chart: its houses, positions, wheel and analysis under the head.
+        If horoskop = "elekcja" Then hlocate(ow, 1) : frmElekcja.eleOK(graph)
         ' The moment vector: the chart of the moment (computed above) is joined with radix A; the
         ' contact charts join A and B (and C) the same way (the contact clock does it in zegar).
         If horoskop = "wektor" Then lw = "k"
         If horoskop = "wektor" Or Left(horoskop, 7) = "kontakt" And horoskop <> "kontaktzegar" Then kontakt(graph)
+        ' Przestrzeń lokalna (lw "e"): the azimuths and heights of the chart under the head.
+        If lw = "e" Then przestrz(graph)
     End Sub
 
     ''' <summary>

@@ -2,8 +2,14 @@ Partial Public Class frmArabskie
     Inherits System.Windows.Forms.Form
     Dim skalaFormy As Boolean
 
+    Public Sub New()
+        InitializeComponent()
+        ' Set before the window exists, as in frmMiastaMR.New; a copy (Kopia) stays a free window.
+        If Not kopiuj Then Me.MdiParent = frmAstrolog
+    End Sub
+
     ''' <summary>
-    ''' The Arabic parts of the catalogue (ara, arapkt, read at start from Arabskie.txt) for the
+    ''' The Arabic parts of the catalogue (ara, arapkt, read at start from PunktyArabskie.txt) for the
     ''' radix of memory A, with their aspects to the radix bodies sA() (horoskop "arabskieTab",
     ''' lw "q"). A click on a row selects or frees the part (arab(i), cells 0 and 1 red);
     ''' mnuHoroskop then draws the selection on the radix. frmDruk.arabskie prints the rows and

@@ -137,9 +137,29 @@ Partial Friend Class frmDane
 		nieradixA = nieradix
 		Me.Hide()
 		frmAstrolog.Hide()
+		' Progressions (lw "o": aw 1 Gouchon, 2 secondary, 3 tertiary, 4 to 6 the primary tables of
+		' frmProgresje) and directions (lw "j": aw 1 primary, 2 solar arc), as wybierzHoroskop and the
+		' chart menu's Horoskop (frmAstrolog.mnuHoroskop_Click) name them.
+		If horoskop = "progrPryGou" Or horoskop = "progrOkresPryGou" Or horoskop = "dyrekPry" Or horoskop = "dyrekOkresPry" Or horoskop = "tranzOkresDyr" Then
+			aw = "1"
+		ElseIf horoskop = "progrSek" Or horoskop = "progrOkresSek" Or horoskop = "dyrekSol" Or horoskop = "dyrekOkresSol" Then
+			aw = "2"
+		ElseIf horoskop = "progrTer" Or horoskop = "progrOkresTer" Then
+			aw = "3"
+		ElseIf horoskop = "progrPryRze" Then
+			aw = "4"
+		ElseIf horoskop = "progrPryZod" Then
+			aw = "5"
+		ElseIf horoskop = "progrPryFie" Then
+			aw = "6"
+		End If
+		If Strings.Left(horoskop, 5) = "progr" And horoskop <> "progrMid" Then lw = "o"
+		If Strings.Left(horoskop, 5) = "dyrek" And horoskop <> "dyrekMid" Or horoskop = "tranzOkresDyr" Then lw = "j"
+		' The Jonas cycle starts on the program's year; Następny and Poprzedni step yp from there.
+		If horoskop = "jonas" Then y = CInt(Mid(ng, 41, 2) & Mid(ng, 51, 2)) : yp = y
 		If horoskop = "poczęcie" Then
 			frmInfo.Show()
-		ElseIf horoskop = "tranzOkres" Or horoskop = "tranzOkresDyr" Or horoskop = "midpunktyTra" Or horoskop = "planetoidyOkres" Or horoskop = "progrOkresSek" Or horoskop = "progrOkresTer" Or Strings.Left(horoskop, 10) = "dyrekOkres" Then
+		ElseIf horoskop = "tranzOkres" Or horoskop = "tranzOkresDyr" Or horoskop = "midpunktyTra" Or horoskop = "planetoidyOkres" Or horoskop = "arabskieOkres" Or Strings.Left(horoskop, 10) = "progrOkres" Or Strings.Left(horoskop, 10) = "dyrekOkres" Then
 			frmPlanety.Show()
 		ElseIf horoskop = "aspektyGraficzne" Or horoskop = "domyGraficzne" Then
 			frmAspektyG.Show()
@@ -162,22 +182,87 @@ Partial Friend Class frmDane
 			frmArabskie.Show()
 		ElseIf horoskop = "gwiazdyPrecesja" Then
 			frmAspektyW.Show()
-		ElseIf horoskop = "zestaw" Or horoskop = "tranzMid" Then
+		ElseIf horoskop = "zestaw" Or horoskop = "tranzMid" Or horoskop = "progrMid" Or horoskop = "dyrekMid" Then
+			' The moment of the transits, progressions or directions to the midpoints is asked first.
 			frmMiastaDMR.Show()
-		ElseIf horoskop = "dyrekMid" Or horoskop = "progrMid" Then
-			frmMidpunkty.Show()
 		ElseIf horoskop = "biorezonans" Then
+			' wczytajPlanety starts from the saved copy of the birth moment, as frmInfo keeps it.
+			dpam = d : mpam = m : ypam = y : gpam = g : fpam = f : If liczSekundy Then skdpam = skd Else skdpam = 0
+			scpam = sc
 			frmBiorezonans.Show()
 		ElseIf horoskop = "wektor" Or horoskop = "kontaktzegar" Then
 			' The moment (or the clock's start) and its place are asked for next.
-			If horoskop = "wektor" Then nieradix = "Wektor chwili"
+			If horoskop = "wektor" Then nieradix = "Wektor chwili" Else nieradix = "Zegar kontaktowy"
 			frmMiastaDMR.Show()
+		ElseIf horoskop = "profekcja" Then
+			' The year of the profection (and the place of its solar return) is asked next.
+			frmMiastaMR.Show()
+		ElseIf horoskop = "midpunktyRad" Or horoskop = "planetoidy" Or horoskop = "arabskieRad" Or horoskop = "gwiazdy38" Then
+			' Drawn from radix A at once (the radix midpoints ask no moment). The planetoids (pa), the
+			' Arabic parts (parab) and the 38 stars (pa) form the outer ring round radix A (typ 2).
+			If horoskop <> "midpunktyRad" Then typ = 2
+			If horoskop = "arabskieRad" Then arabskie()
+			If horoskop = "gwiazdy38" Then aw = "1" : wczytajGwiazdy() : gwiazdy()
+			wloz = True
+			frm1.Show()
+			wpiszTytuł()
+		ElseIf Strings.Left(horoskop, 11) = "okresharmon" Then
+			frmHarmontra.Show()
+		ElseIf Strings.Left(horoskop, 6) = "harmon" Then
+			' As dwa does for the harmonic comparison: lw "h", hw from the option (< 1 or > 1), har
+			' from the box. The transit moment (frmMiastaDMR) and the direction date (frmDMRP) are
+			' asked first; both call ZrobHarmon then.
+			lw = "h"
+			If razy = "n" Then hw = "1" Else hw = "2" : har = CShort(txtHarmon1.Value)
+			If horoskop = "harmontra" Then
+				frmMiastaDMR.Show()
+			ElseIf Strings.Left(horoskop, 9) = "harmondyr" Then
+				frmDMRP.Show()
+			Else
+				nieradix = "Harmoniczna"
+				ZrobHarmon()
+				wloz = True
+				frm1.Show()
+				wpiszTytuł()
+			End If
 		ElseIf ctr = 3 Then
 			' The transit chart and the transit clock keep the two rings cmdWykreslHoroskop set (wprowadz
 			' resets typ): radix A inside, the moment of frmMiastaDMR outside (glowka2 computes it).
-			If horoskop = "tranzyty" Or horoskop = "tranzegar" Then nieradix = "Tranzyty" : typ = 2
+			If horoskop = "tranzyty" Or horoskop = "tranzegar" Or horoskop = "planetoidyTran" Then nieradix = "Tranzyty" : typ = 2
 			frmMiastaDMR.Show()
+		ElseIf horoskop = "progrPryGou" Or horoskop = "progrSek" Or horoskop = "progrTer" Or horoskop = "dyrekPry" Or horoskop = "dyrekSol" Then
+			' The progressed or directed chart: radix A inside, outside the chart of the date that
+			' frmMiastaDMR asks for (its lw "o"/"j" branch keeps it in ypro.., glowka2 progresses it).
+			typ = 2
+			frmMiastaDMR.Show()
+		ElseIf Strings.Right(horoskop, 6) = "ariusz" Then
+			' The return of the demo's event year (ng's 2025, as frmMiastaDMR takes it): the Sun's of
+			' that year, the Moon's after the first of this month, the planet's (bewu, konplan's
+			' conjunction to its radix place) after the first of the year, found as wybierzHoroskop
+			' finds them; glowka2 computes the chart of the moment and Następny/Poprzedni step it.
+			y = CInt(Mid(ng, 41, 2) & Mid(ng, 51, 2)) : m = Now.Month : d = 1 : g = 0 : f = 0 : skd = 0
+			If horoskop = "solariusz" Then
+				lw = "s" : ysol = y : nieradix = "Solariusz" : solar("")
+			ElseIf horoskop = "lunariusz" Then
+				lw = "l" : nieradix = "Lunariusz" : solar("")
+			Else
+				lw = "t" : aw = "4" : bw = bewu : nieradix = "Planetariusz" : sc = "0" : m = 1
+				kszu = CByte(bewu) : lszu = kszu : ld = 1 : ekon = 1 : ebad = 1 : nr = 0
+				konplan("konplabis")
+			End If
+			wloz = True
+			frm1.Show()
+			wpiszTytuł()
 		Else
+			' The chart of the lunar nodes takes its houses from the node (wprowadz computes them
+			' with lw "r") and its name, as the stored ones have it.
+			If lw = "w" Then domy("") : nieradix = "Węzły księżycowe"
+			' The persona of body bewu: the moment the Sun first comes back to its natal place after
+			' the birth (konplan), as Zestaw 6 finds it.
+			If horoskop = "persona" Then
+				kszu = 1 : lszu = CByte(bewu) : ld = 1 : ekon = 1 : ebad = 1 : nr = 0
+				konplan("konplabis") : czasgw() : domy("") : pozycje("") : nieradix = "Persona"
+			End If
 			wloz = True
 			frm1.Show()
 			wpiszTytuł()

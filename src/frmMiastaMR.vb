@@ -47,6 +47,9 @@ Partial Public Class frmMiastaMR
         m = Data.Value.Month : d = 1 : g = 0 : f = 0 : skd = 0
         ' mnuKontynuacja steps the tables on from these.
         yp = y : mp = m : ypo = y : mpo = m
+        ' The zone table of the place, which the chart of a chosen eclipse or phase takes back
+        ' (mnuHoroskop) to give the moment in the place's time.
+        tetkatra = tetka
         zmiana = "n" : SprawdzStrefe(1)
         unic = 1
         osoba1 = "" : datybiez() : osoba2 = databiez
@@ -74,9 +77,9 @@ Partial Public Class frmMiastaMR
         ElseIf Strings.Left(horoskop, 9) = "kalendarz" Then
             frmKalendarz.Show()
         Else
-            ' Risings and settings, Agnihotra, tattwas, biodynamics and the solar profection are
-            ' drawn in frm1.
-            If Strings.Left(horoskop, 6) = "profek" Then ysol = y : solar("")
+            ' Risings and settings, Agnihotra, tattwas, biodynamics and the profection of the year
+            ' (glowka2 computes its solar return) are drawn in frm1.
+            If Strings.Left(horoskop, 6) = "profek" Then ysol = y
             wloz = True
             frm1.Show()
         End If

@@ -2,6 +2,12 @@ Partial Public Class frmOptimum
     Inherits System.Windows.Forms.Form
     Dim skalaFormy As Boolean
 
+    Public Sub New()
+        InitializeComponent()
+        ' Set before the window exists, as in frmMiastaMR.New.
+        Me.MdiParent = frmAstrolog
+    End Sub
+
     ''' <summary>
     ''' Choice of the optimal date and time after the electional analysis (frmElekcja.cmdWybór,
     ''' elekrok 12): the favourable periods ela(i)..elb(i), i = 1..ele, that the analysis left. A
@@ -39,11 +45,13 @@ Partial Public Class frmOptimum
         ' The periods are in GMT, so the chosen moment is given in GMT too.
         y = txtCzas.Value.Year : m = txtCzas.Value.Month : d = txtCzas.Value.Day
         g = txtCzas.Value.Hour : f = txtCzas.Value.Minute : skd = 0 : sc = "0"
+        osoba1 = "" : datybiez() : osoba2 = databiez
         bw = "optimum"
         horoskop = "elekcja"
         lw = "z"
         aw = "12"
         odkryj = "Elekcja"
+        elekrok = 12
         typ = 1
         Me.Hide()
         frmAstrolog.Hide()
