@@ -91,7 +91,7 @@ Partial Module Proced
     ''' </summary>
     Public Sub aspekty()
         Dim i, k, f1, ile As Short
-        Dim odch, najm As Double
+        Dim najm As Double
         ile = 20 - 4 * CShort(aspdom And bezdom <> "t")
         For i = 1 To ile
             For k = 1 To ile
@@ -99,13 +99,7 @@ Partial Module Proced
                 If i = k Or s(i) >= 1000 Or s(k) >= 1000 Then Continue For
                 t(i, k) = Math.Abs(s(i) - s(k)) : If t(i, k) > 180 Then t(i, k) = 360 - t(i, k)
                 u(i, k) = Math.Abs(w(i) - w(k)) : If u(i, k) > 180 Then u(i, k) = 360 - u(i, k)
-                najm = 1000
-                For f1 = 1 To 18
-                    odch = Math.Abs(t(i, k) - KatAspektu(f1))
-                    If zasp(wh, i, k, f1) > 0 And odch <= zasp(wh, i, k, f1) And odch < najm Then
-                        najm = odch : av(i, k) = f1
-                    End If
-                Next f1
+                av(i, k) = najblizszyAspekt(s(i), s(k), wh, i, k, najm)
                 If av(i, k) > 0 Then
                     ay(i, k) = Int(najm)
                     dasp = KatAspektu(av(i, k))
@@ -114,7 +108,34 @@ Partial Module Proced
                 End If
             Next k
         Next i
+        ' The transits' aspects, computed first (l 0, in szukanieFigur with the transit orbs wh 3, in
+        ' aspclick for a transit chart): avtra(i, k) of transiting point i (s) to radix point k (sA),
+        ' trasp(f) the pairs of aspect f (the two codes, two characters each) and avrad(i, k) between
+        ' the radix points, as the transit figures read them (FiguryTranzytoweDuze, FiguryTranzytoweMale).
+        If l = 0 And (wh = 3 Or horoskop = "figuryTranzyt") Then
+            For f1 = 1 To 18 : trasp(f1) = "" : Next
+            For i = 1 To 18
+                For k = 1 To 18
+                    avtra(i, k) = najblizszyAspekt(s(i), sA(k), wh, i, k, najm)
+                    If avtra(i, k) > 0 Then trasp(avtra(i, k)) &= Right(Str(i), 2) & Right(Str(k), 2)
+                    avrad(i, k) = If(i = k, 0, najblizszyAspekt(sA(i), sA(k), 0, i, k, najm))
+                Next k
+            Next i
+        End If
     End Sub
+
+    ' Code (1 to 18) of the closest aspect between the longitudes a and b within the orbs
+    ' zasp(zestaw, i, k, aspect), 0 for none or a missing point (1000); najm its distance from exact.
+    Private Function najblizszyAspekt(ByVal a As Double, ByVal b As Double, ByVal zestaw As Short, ByVal i As Short, ByVal k As Short, ByRef najm As Double) As Short
+        Dim odl As Double = Math.Abs(a - b), odch As Double
+        najm = 1000
+        If a >= 1000 Or b >= 1000 Then Return 0
+        If odl > 180 Then odl = 360 - odl
+        For f1 As Short = 1 To 18
+            odch = Math.Abs(odl - KatAspektu(f1))
+            If zasp(zestaw, i, k, f1) > 0 And odch <= zasp(zestaw, i, k, f1) And odch < najm Then najm = odch : najblizszyAspekt = f1
+        Next
+    End Function
 
     ' Aspect angle for code f: 0..180 step 30 for 1..7, then 36, 72, 108, 144, 360/7, 45, 40,
     ' 135, 20, 80 and 100 (the order of aspkont).
