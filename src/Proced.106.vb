@@ -87,19 +87,21 @@ Partial Module Proced
     ''' <summary>
     ''' Aspects between the points of s(): av(i,k) the aspect code 1 to 18 (as in aspkont), ay(i,k)
     ''' the whole degrees of orb and gr(i,k) the applying mark from aspel. The orbs come from
-    ''' zasp(wh, i, k, aspect); an orb of 0 switches the aspect off.
+    ''' zasp(wh, i, k, aspect); an orb of 0 switches the aspect off. zapTyp's comparison (typ 1
+    ''' for a moment) takes each person's own aspects from s1 and w1, where it puts that person.
     ''' </summary>
     Public Sub aspekty()
         Dim i, k, f1, ile As Short
         Dim najm As Double
+        Dim ps() As Double = If(horoskop = "partner" And typ = 1, s1, s), pw() As Double = If(horoskop = "partner" And typ = 1, w1, w)
         ile = 20 - 4 * CShort(aspdom And bezdom <> "t")
         For i = 1 To ile
             For k = 1 To ile
                 av(i, k) = 0 : ay(i, k) = 0 : gr(i, k) = 0
-                If i = k Or s(i) >= 1000 Or s(k) >= 1000 Then Continue For
-                t(i, k) = Math.Abs(s(i) - s(k)) : If t(i, k) > 180 Then t(i, k) = 360 - t(i, k)
-                u(i, k) = Math.Abs(w(i) - w(k)) : If u(i, k) > 180 Then u(i, k) = 360 - u(i, k)
-                av(i, k) = najblizszyAspekt(s(i), s(k), wh, i, k, najm)
+                If i = k Or ps(i) >= 1000 Or ps(k) >= 1000 Then Continue For
+                t(i, k) = Math.Abs(ps(i) - ps(k)) : If t(i, k) > 180 Then t(i, k) = 360 - t(i, k)
+                u(i, k) = Math.Abs(pw(i) - pw(k)) : If u(i, k) > 180 Then u(i, k) = 360 - u(i, k)
+                av(i, k) = najblizszyAspekt(ps(i), ps(k), wh, i, k, najm)
                 If av(i, k) > 0 Then
                     ay(i, k) = Int(najm)
                     dasp = KatAspektu(av(i, k))
@@ -109,16 +111,17 @@ Partial Module Proced
             Next k
         Next i
         ' The transits' aspects, computed first (l 0, in szukanieFigur with the transit orbs wh 3, in
-        ' aspclick for a transit chart): avtra(i, k) of transiting point i (s) to radix point k (sA),
-        ' trasp(f) the pairs of aspect f (the two codes, two characters each) and avrad(i, k) between
-        ' the radix points, as the transit figures read them (FiguryTranzytoweDuze, FiguryTranzytoweMale).
-        If l = 0 And (wh = 3 Or horoskop = "figuryTranzyt") Then
+        ' aspclick for a transit chart, and for a comparison with its orbs wh 2, s holding person B):
+        ' avtra(i, k) of transiting point i (s) to radix point k (sA), trasp(f) the pairs of aspect
+        ' f (the two codes, two characters each) and avrad(i, k) between the radix points (for a
+        ' comparison zapTyp sets it), as the transit figures read them (FiguryTranzytoweDuze, FiguryTranzytoweMale).
+        If l = 0 And (typ > 1 And (wh = 3 Or horoskop = "partner") Or horoskop = "figuryTranzyt") Then
             For f1 = 1 To 18 : trasp(f1) = "" : Next
             For i = 1 To 18
                 For k = 1 To 18
                     avtra(i, k) = najblizszyAspekt(s(i), sA(k), wh, i, k, najm)
                     If avtra(i, k) > 0 Then trasp(avtra(i, k)) &= Right(Str(i), 2) & Right(Str(k), 2)
-                    avrad(i, k) = If(i = k, 0, najblizszyAspekt(sA(i), sA(k), 0, i, k, najm))
+                    If horoskop <> "partner" Then avrad(i, k) = If(i = k, 0, najblizszyAspekt(sA(i), sA(k), 0, i, k, najm))
                 Next k
             Next i
         End If

@@ -593,7 +593,8 @@ Partial Class frmAstrolog
     End Sub
     Private Sub mnuZakres_Click(sender As Object, e As EventArgs) Handles mnuZakres.Click
 
-        ' Flips zz on each click, then repaints frm1 with odkryj set to "figury".
+        ' Flips zz on each click, then repaints frm1 with odkryj set to "figury"; zapTyp takes each
+        ' person's own aspects (avrad, avpam) with the orbs zz chooses.
         If zz = False Then
 
             zz = True
@@ -605,6 +606,7 @@ Partial Class frmAstrolog
         End If
 
         odkryj = "figury"
+        zapTyp()
         wloz = True
         frm1.Refresh()
 

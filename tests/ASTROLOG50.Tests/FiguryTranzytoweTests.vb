@@ -42,3 +42,39 @@ Public Class FiguryTranzytoweTests
         lista.Hide()
     End Sub
 End Class
+
+' Issue 25 item 8: Horoskop > Porównawczy, Demowska Barbara (A) and Testowa Anna (B) through the
+' memory panel, then the chart's Figury page and its "Zmień Orby Rad." item.
+Public Class FiguryPorownawczeTests
+    Inherits TranzytKontaktBaza
+
+    ' The page lists the figures of B's points with A's: among them the grand trine of Anna's Asc
+    ' (12° Sagittarius) with Barbara's Moon (13° Leo) and North Node (13° Aries). "Zmień Orby Rad."
+    ' takes each person's own aspects with the transit orbs (set 4 of Zakres, here all 0) and back.
+    <Fact>
+    Public Sub FiguryPorownawczeIZmianaOrbow()
+        Dim glowne = Start(Function(f) f.menuAstrolog1.Items.OfType(Of ToolStripMenuItem)().Single(Function(i) i.Text = "Horoskop").DropDownItems.OfType(Of ToolStripMenuItem)().Single(Function(i) i.Text = "Porównawczy"))
+        Dim dane = CType(Forma("frmDane"), frmDane)
+        For Each osoba As String() In {({"A", "Demowska"}), ({"B", "Testowa"})}
+            If osoba(0) = "B" Then dane.optPamiecB.Checked = True
+            Wybierz(dane.cboOsoby, osoba(1))
+            dane.cmdWprowadzDane.PerformClick() : Application.DoEvents()
+        Next
+        dane.cmdWykreslHoroskop.PerformClick() : Application.DoEvents()
+        Dim wykres = Narysowany()
+        glowne.mnuFigury.PerformClick() : Application.DoEvents()
+        Dim trygon As Func(Of Boolean) = Function() Enumerable.Range(1, lz).Any(Function(n) figpla(n) = "wielki trygon" And figtra(n) = "13" And figrad(n) = " 215")
+        Dim wszystkie As Integer = lz
+        Assert.True(wszystkie > 100, "figur: " & wszystkie)
+        Assert.True(trygon())
+        Assert.True(glowne.mnuZakres.Visible)
+        For f1 As Integer = 1 To 18 : For i As Integer = 1 To 27 : For k As Integer = 1 To 27 : zasp(3, i, k, f1) = 0 : Next : Next : Next
+        glowne.mnuZakres.PerformClick() : Application.DoEvents()
+        Assert.InRange(CInt(lz), 1, wszystkie - 100)
+        Assert.False(trygon())
+        glowne.mnuZakres.PerformClick() : Application.DoEvents()
+        Assert.Equal(wszystkie, CInt(lz))
+        Assert.True(trygon())
+        wykres.Hide()
+    End Sub
+End Class
