@@ -11,7 +11,8 @@ Partial Public Class frmAspektyG
     Public Sub New()
         InitializeComponent()
         ' Set before the window exists, as in frmMiastaMR.New; a copy (Kopia) stays a free window.
-        If Not kopiuj Then Me.MdiParent = frmAstrolog
+        ' A table of a set (Zestaw 6, set B, which sets kopiuj to fill it at once) is no copy.
+        If Not kopiuj Or zestaw > 0 Then Me.MdiParent = frmAstrolog
     End Sub
 
     Private Sub frmAspektyG_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load

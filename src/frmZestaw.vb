@@ -27,6 +27,13 @@ Partial Public Class frmZestaw
     Private ReadOnly planety() As String = {"Słońce", "Księżyc", "Merkury", "Wenus", "Mars", "Ceres", "Jowisz", "Saturn", "Uran",
                                             "Neptun", "Pluton", "Eris"}
 
+    Public Sub New()
+        InitializeComponent()
+        ' Set before the window exists, as in frmMiastaMR.New: a set chosen again in one run left
+        ' the first window (black) over the data form and the place form.
+        Me.MdiParent = frmAstrolog
+    End Sub
+
     Private Sub frmZestaw_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.MdiParent = frmAstrolog
         forma = "Zestaw"

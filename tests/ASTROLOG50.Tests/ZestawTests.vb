@@ -137,4 +137,29 @@ Public Class ZestawTests
         Assert.Equal("kontaktKrotTra", horoskop)
     End Sub
 
+    ' Set B: the transits' table of the year and their aspect grid (frmAspektyG), then the tables of
+    ' the secondary progressions and of the primary directions (frmAspektyW): each panel is the
+    ' picture of its own table, so the grid's full red cells stand in panel 2 alone.
+    <Fact>
+    Public Sub ZestawB_KazdyPanelZeSwojejTabeli()
+        ustawZestaw(6, "B", 0, 2, 3, 6)
+        Dim arkusz = uruchom()
+        Assert.Empty(bledyPetli)
+        Assert.Equal(0, CInt(zestaw))
+        Dim czerwone = Function(obraz As Bitmap) As Integer
+                           Dim ile As Integer = 0
+                           For px As Integer = 0 To obraz.Width - 1 Step 2
+                               For py As Integer = 0 To obraz.Height - 1 Step 2
+                                   Dim c = obraz.GetPixel(px, py)
+                                   If c.R > 200 And c.G < 60 And c.B < 60 Then ile += 1
+                               Next
+                           Next
+                           Return ile
+                       End Function
+        Assert.True(czerwone(bitmapa2) > 100, "siatka " & czerwone(bitmapa2))
+        For Each obraz As Bitmap In {bitmapa1, bitmapa3, bitmapa4}
+            Assert.Equal(0, czerwone(obraz))
+        Next
+    End Sub
+
 End Class
