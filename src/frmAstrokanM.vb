@@ -10,6 +10,12 @@ Partial Public Class frmAstrokanM
 
     Private ReadOnly katy() As String = {"MC", "IC", "Asc", "Dsc"}
 
+    Public Sub New()
+        InitializeComponent()
+        ' Set before the window exists, as in frmMiastaMR.New.
+        Me.MdiParent = frmAstrolog
+    End Sub
+
     Private Sub frmAstrokanM_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.MdiParent = frmAstrolog
         forma = "AstrokanM"
@@ -64,8 +70,11 @@ Partial Public Class frmAstrokanM
 
     Private Sub cmdExit_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdExit.Click
         Me.Close()
+        ' The map comes back with its toolbar, which frm1_Activated shows (Mono shows the map
+        ' again without activating it, where Windows activates it), and the strip in front of it.
         frm1.Show()
-        If orient Then frmAstropasH.Show() Else frmAstropas.Show()
+        frm1.Activate()
+        If orient Then frmAstropasH.Show() : frmAstropasH.BringToFront() Else frmAstropas.Show() : frmAstropas.BringToFront()
     End Sub
 
 End Class
