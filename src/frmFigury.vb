@@ -54,7 +54,11 @@ Partial Public Class frmFigury
         dgvFigury.Rows.Clear()
         If horoskop = "figuryTranzyt" Then
             wyliczone = False
+            ' With druknum1 at 0 hprint writes nothing to druk0.prn, which frm1 may hold open for
+            ' reading since it last replayed a chart ("Bad file mode"), as frmZacmienia.
+            Dim nr As Byte = druknum1 : druknum1 = 0
             szukanieFigur(gr)
+            druknum1 = nr
             n = If(lp > 1000, lp, la)
             For k = 1 To Math.Min(n, 1000)
                 nazwa(k) = wyrazPla(k) : plan(k) = wyrazTra(k) : rad(k) = wyrazRad(k)

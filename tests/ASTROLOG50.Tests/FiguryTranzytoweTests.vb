@@ -1,4 +1,4 @@
-' Issue 23 item 6: Tranzyty > Szukanie figur tranzytowych, clicked from a fresh start: the data
+' Issue 23 item 6: Tranzyty > Szukanie figur tranzytowych, after a radix: the data
 ' form (Testowa Anna from the Demo list), frmFiguryTranzytowe (bodies, figures, period), then the
 ' list of frmFigury, which the end of the main window's fade fills (obliczFigury, szukanieFigur).
 Public Class FiguryTranzytoweTests
@@ -9,13 +9,14 @@ Public Class FiguryTranzytoweTests
     ' (1°-3° Aquarius) with Anna's Sun (4° Libra) and Chiron, present from the first day.
     <Fact>
     Public Sub SzukanieFigurListujeFiguryRoku()
-        Start(Function(f) f.mnuFiguryTranzytowe)
+        ' Her radix first, repainted (frm1 replays it from druk0.prn), then Menu and the search.
+        Dim glowne = Start(Function(f) f.mnuRadix)
         Dim dane = CType(Forma("frmDane"), frmDane)
-        GetType(ComboBox).GetMethod("OnDropDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(dane.cboOsoby, {EventArgs.Empty})
-        ' The list starts on Testowa Anna: another person first, so that choosing her fills the form.
-        dane.cboOsoby.SelectedIndex = 1
-        dane.cboOsoby.SelectedIndex = dane.cboOsoby.Items.Cast(Of Object).ToList().FindIndex(Function(o) o.ToString().StartsWith("Testowa"))
-        dane.cboOsoby.DroppedDown = False : Application.DoEvents()
+        Wybierz(dane.cboOsoby, "Testowa")
+        dane.cmdWykreslHoroskop.PerformClick() : Application.DoEvents()
+        Narysowany().Refresh() : Application.DoEvents()
+        glowne.mnuMenu.PerformClick() : glowne.mnuFiguryTranzytowe.PerformClick() : Application.DoEvents()
+        Wybierz(dane.cboOsoby, "Testowa")
         dane.cmdWykreslHoroskop.PerformClick() : Application.DoEvents()
         Dim okno = CType(Forma("frmFiguryTranzytowe"), frmFiguryTranzytowe)
         Assert.True(okno.Visible)
