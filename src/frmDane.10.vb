@@ -38,11 +38,12 @@ Partial Friend Class frmDane
     Private Sub cmdCzasNieokreślony_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdCzasNieokreślony.Click
 
         ' An unknown birth time is set to noon and the chart is drawn without houses. Seconds are
-        ' reset only when they are in use.
-        Czas.Value = Date.Parse("12:00")
+        ' reset only when they are in use. g and f come first: Czas_ValueChanged takes a minute 0
+        ' after f = 59 for a step of one minute and would move the hour on.
         g = 12
         f = 0
         If liczSekundy = True Then skd = 0
+        Czas.Value = Date.Parse("12:00")
         cboDomy.Text = "Bez domów"
         bezdom = "t"
 

@@ -150,6 +150,8 @@ Public Class SpisyPlikiTests
     Public Sub NieznanyIKomputeraWypelniajaFormularz()
         Start(Function(f) f.mnuRadix)
         Dim dane = CType(Forma("frmDane"), frmDane)
+        ' Typed at a minute 59 (the form's time after Nowe Dane at hh:59): noon all the same.
+        dane.Czas.Value = Today.AddHours(10).AddMinutes(59) : g = 10 : f = 59
         dane.cmdCzasNieokreślony.PerformClick()
         Assert.Equal(12, dane.Czas.Value.Hour) : Assert.Equal(0, dane.Czas.Value.Minute)
         Assert.Equal("Bez domów", dane.cboDomy.Text)
