@@ -200,14 +200,14 @@ Partial Public Class frmBazy
         ' again.
         BazaNum = FreeFile()
         ' spistemat(0) selects the list that is reopened for the main menu.
-        bazadat = "\osoby\" & spistemat(0) & ".dat" ' utworzenie rekordu bazy danych na podstawie aktualnego spisu
+        bazadat = Application.StartupPath & "\osoby\" & spistemat(0) & ".dat" ' utworzenie rekordu bazy danych na podstawie aktualnego spisu
         ' 270 is the record length in bytes, and the record count below divides by the same value,
         ' so both must change together. Opening in Random mode creates a missing file, so FileLen
         ' on the next line finds the file.
-        FileOpen(BazaNum, System.Windows.Forms.Application.StartupPath & bazadat, OpenMode.Random, OpenAccess.ReadWrite, OpenShare.Shared, 270) ' na tym w praktyce kończy się wybór osoby
+        FileOpen(BazaNum, bazadat, OpenMode.Random, OpenAccess.ReadWrite, OpenShare.Shared, 270) ' na tym w praktyce kończy się wybór osoby
         ' The file length divided by the record length gives the record count, for example 2700
         ' bytes / 270 = 10 records.
-        LastRecord = FileLen(System.Windows.Forms.Application.StartupPath & bazadat) / 270
+        LastRecord = FileLen(bazadat) / 270
         ' An empty list still reports one record, so CurrentRecord = 1 points at a valid position.
         If LastRecord = 0 Then LastRecord = 1 ' na wypadek próby założenia nowego spisu bez uprzedniego wprowadzania osób
         CurrentRecord = 1

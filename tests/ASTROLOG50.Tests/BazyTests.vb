@@ -61,4 +61,29 @@ Public Class BazyTests
         f.Close()
         My.Forms.frmAstrolog.Timer1.Stop() : My.Forms.frmAstrolog.Hide()
     End Sub
+
+    ' Issue 31 item 1: a person picked in Horoskop > Radix, Spisy tematyczne closed with Zamknij, then
+    ' Radix again: the next person picked fills the data form from the reopened list.
+    <Fact>
+    Public Sub PoZamknieciuSpisowOsobaWypelniaDane()
+        DataFilesTests.DaneObok()
+        Roboczy.porownaj()
+        Dim glowne = My.Forms.frmAstrolog, dane = My.Forms.frmDane
+        glowne.Show()
+        While Not sprawdz
+            Application.DoEvents()
+        End While
+        Dim wybierz = Sub(nazwisko As String)
+                          glowne.mnuRadix.PerformClick() : Application.DoEvents()
+                          GetType(ComboBox).GetMethod("OnDropDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(dane.cboOsoby, {EventArgs.Empty})
+                          dane.cboOsoby.SelectedIndex = dane.cboOsoby.Items.Cast(Of Object).ToList().FindIndex(Function(o) o.ToString().StartsWith(nazwisko))
+                      End Sub
+        wybierz("Demowska")
+        Assert.Equal("Warszawa", dane.txtMiasto.Text)
+        glowne.mnuBazy.PerformClick() : Application.DoEvents()
+        My.Forms.frmBazy.cmdZamknij.PerformClick() : Application.DoEvents()
+        wybierz("Testowa")
+        Assert.Equal("Wrocław", dane.txtMiasto.Text)
+        dane.Hide() : glowne.Timer1.Stop() : glowne.Hide()
+    End Sub
 End Class
