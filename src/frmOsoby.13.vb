@@ -132,6 +132,7 @@ Partial Public Class frmOsoby
                         SprawdzKom()
                         FileOpen(FileNum, kom, OpenMode.Output)
                         PrintLine(FileNum, (txtKomentarz.Text))
+                        Osoby.koment = "t"
                         FileClose(FileNum)
                         FileNum = 0
                     Else
@@ -293,7 +294,7 @@ Partial Public Class frmOsoby
                     End If
 
                     If Osoby.koment = "t" Then
-                        Kill(Application.StartupPath + "\koment\" & (Trim(Osoby.nazwisko)) & " " & (Trim(Osoby.imie)) & " " & Osoby.dzienur & "-" & Osoby.miesiacur & "-" & Trim(Osoby.rokur) & " " & Osoby.godzinaur & "-" & Osoby.minutyur & "-" & Osoby.sekundyur & " " & (Osoby.miasto))
+                        Kill(Application.StartupPath + "\koment\" & (Trim(Osoby.nazwisko)) & " " & (Trim(Osoby.imie)) & " " & Osoby.dzienur & "-" & Osoby.miesiacur & "-" & Trim(Osoby.rokur) & " " & Osoby.godzinaur & "-" & Osoby.minutyur & "-" & Osoby.sekundyur & " " & (Trim(Osoby.miasto)))
                     End If
 
                     ' Osoby is reloaded from the current list, because the combined-list loop left

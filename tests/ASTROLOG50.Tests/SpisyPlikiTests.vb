@@ -299,4 +299,21 @@ Public Class SpisyPlikiTests
             Assert.True(tusz > 20, "wiersz " & w & ": " & tusz)
         Next
     End Sub
+
+    ' Issue 31 item 2: the comment added by Zmień shows when Adam is chosen again in the grid; Usuń
+    ' of Adam then deletes his comment file.
+    <Fact>
+    Public Sub KomentarzZmianyWidacPoPonownymWyborze()
+        Dim o = ZmienAdamaZKomentarzem()
+        For Each w As Integer In {0, 2}
+            o.dgvOsoby.CurrentCell = o.dgvOsoby.Rows(w).Cells(1)
+            GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(o.dgvOsoby, {New DataGridViewCellEventArgs(1, w)})
+        Next
+        Assert.Equal("Adam", o.txtImie.Text)
+        Assert.Equal("urodzony w nocy", Trim(o.txtKomentarz.Text))
+        o.cmdUsun.PerformClick()
+        o.cmdOK.PerformClick() : Czekaj()
+        Assert.False(File.Exists(Plik("koment/Próbny Adam 03-12-1985 03-41-00 Kraków")))
+        o.Hide()
+    End Sub
 End Class
