@@ -385,6 +385,7 @@ Partial Public Class frmOsoby
             ToolStripOsoby.Items.Clear()
             ' The record count is taken again, because a deletion has shortened the file.
             LastRecord = FileLen(Application.StartupPath + "\osoby\" & spis0 & ".dat") / 270
+            wiersznum = LastRecord
 
             If BazaNum = 0 Then
                 BazaNum = FreeFile()

@@ -316,4 +316,26 @@ Public Class SpisyPlikiTests
         Assert.False(File.Exists(Plik("koment/Próbny Adam 03-12-1985 03-41-00 Kraków")))
         o.Hide()
     End Sub
+
+    ' Issue 31 item 3: Usuń of Barbara from the collective list, then the list printed: the two
+    ' persons left, with no row read past the grid.
+    <Fact>
+    Public Sub DrukPoUsunieciuOsoby()
+        Start(Function(f) f.mnuOsoby)
+        Dim o = CType(Forma("frmOsoby"), frmOsoby)
+        Dim zbiorczy As String = Plik("osoby/zbiorczy.dat"), przed As Byte() = File.ReadAllBytes(zbiorczy)
+        o.cboSpisy.SelectedItem = "zbiorczy" : Czekaj()
+        o.dgvOsoby.CurrentCell = o.dgvOsoby.Rows(1).Cells(1)
+        GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(o.dgvOsoby, {New DataGridViewCellEventArgs(1, 1)})
+        o.cmdUsun.PerformClick()
+        o.cmdOK.PerformClick() : Czekaj()
+        Assert.Equal(przed.Length - 270, CInt(FileLen(zbiorczy)))
+        Dim druk = CType(Forma("frmDruk"), frmDruk)
+        wierszPocz = 0 : nrStrony = 0
+        druk.PrintDocument1.PrintController = New Printing.PreviewPrintController
+        druk.PrintDocument1.Print()
+        Assert.Equal(2, CInt(ij))
+        File.WriteAllBytes(zbiorczy, przed)
+        o.Hide()
+    End Sub
 End Class
