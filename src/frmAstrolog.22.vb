@@ -338,6 +338,7 @@ Partial Class frmAstrolog
 
         End If
 
+        lupKopia = 0
         Call wybierzHoroskop(graph)
 
     End Sub

@@ -163,3 +163,29 @@ Public Class ZestawTests
     End Sub
 
 End Class
+
+' Zestaw 6 on the Solariusz chart, clicked as the user clicks it (ProgresjeBaza's helpers).
+Public Class Zestaw6SolariuszyTests
+    Inherits ProgresjeBaza
+
+    ' Solariusz of Demowska Barbara and Zestaw 6, the sheet closed, then a new Solariusz and
+    ' Zestaw 6 again in the same run: each series draws its six returns, 2025 to 2030.
+    <Fact>
+    Public Sub DwaZestawy6WJednymPrzebiegu()
+        For seria As Integer = 1 To 2
+            Dim glowne = Dane(Function(f) f.mnuSolariusz, "Demowska")
+            Narysowany()
+            Assert.Equal(2025, ysol)
+            glowne.mnuZestaw6.PerformClick()
+            Dim arkusz = CType(Forma("frmZestawienie"), frmZestawienie)
+            Dim koniec As Date = Date.Now.AddSeconds(60)
+            Do While Not arkusz.Visible And Date.Now < koniec
+                Application.DoEvents() : Threading.Thread.Sleep(20)
+            Loop
+            Assert.True(arkusz.Visible, "seria " & seria)
+            Assert.Equal(2030, ysol)
+            arkusz.Close() : Application.DoEvents()
+        Next
+        BezBledow()
+    End Sub
+End Class
