@@ -470,6 +470,7 @@ Partial Public Class frmAstrolog
     ''' </summary>
     Private Sub mnuTrzyletnie_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuTrzyletnie.Click
         lw = "t"
+        For p As Short = 1 To 18 : pewu(p) = p > 6 And p < 13 : Next
         horoskop = "aspektyGraficzne"
         bw = "3"
         ctr = 3
@@ -483,6 +484,7 @@ Partial Public Class frmAstrolog
 
     Private Sub mnuRoczne_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuRoczne.Click
         lw = "t"
+        For p As Short = 1 To 18 : pewu(p) = p > 6 And p < 13 : Next
         horoskop = "aspektyGraficzne"
         ctr = 3
         bw = "1"
@@ -675,6 +677,7 @@ Partial Public Class frmAstrolog
 #Region "ROCZNE MIEI=SIECZNE  TRANZYTY!!!" 'tab6 PILLARSSzukaniey
     Private Sub mnuMiesięczne_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuMiesięczne.Click
         lw = "t"
+        For p As Short = 1 To 18 : pewu(p) = p < 7 And p <> 2 : Next
         horoskop = "aspektyGraficzne"
         ctr = 3
         bw = "2"

@@ -323,3 +323,26 @@ Public Class AspektyTablesTests
     End Sub
 
 End Class
+
+' Tranzyty > Tabela aspektów do planet natalnych, clicked as the user clicks it.
+Public Class TabelaAspektowDoPlanetTests
+    Inherits ProgresjeBaza
+
+    ' Demowska Barbara, the three tables in one run, each after a table of the other planets: the
+    ' monthly one lists the light planets (Sun, Mercury to Ceres, without the Moon), the yearly and
+    ' three-year ones the heavy planets (Jupiter to Eris).
+    <Fact>
+    Public Sub KazdaTabelaSwoichPlanet()
+        Dim tabele As (Func(Of frmAstrolog, ToolStripMenuItem), String, String)() = {(Function(f) f.mnuMiesięczne, "2", "ACDEF"),
+            (Function(f) f.mnuTrzyletnie, "3", "GHIJKL"), (Function(f) f.mnuMiesięczne, "2", "ACDEF"), (Function(f) f.mnuRoczne, "1", "GHIJKL")}
+        For Each rodzaj In tabele
+            Dim glowne = Start(rodzaj.Item1)
+            WybierzOsobe("Demowska") : CType(Forma("frmDane"), frmDane).cmdWykreslHoroskop.PerformClick() : Application.DoEvents()
+            Dim siatka = CType(Forma("frmAspektyG").Controls.Find("dgvTabela" & rodzaj.Item2, True)(0), DataGridView)
+            Dim planety = siatka.Rows.Cast(Of DataGridViewRow)().Select(Function(r) Left(CStr(r.Cells(1).Value), 1)).Distinct().ToList()
+            Assert.True(planety.Contains(Left(rodzaj.Item3, 1)) And planety.All(Function(p) rodzaj.Item3.Contains(p)), rodzaj.Item3 & ": " & String.Join("", planety))
+            glowne.mnuMenu.PerformClick() : Application.DoEvents()
+        Next
+        BezBledow()
+    End Sub
+End Class
