@@ -29,7 +29,7 @@ Partial Public Class frmAstrolog
         frm1.Close()
         gFlag = 0
         If frmEdytor.Visible Then frmEdytor.Close()
-        If okresowe = "t" Then
+        If okresowe = "t" And Mid(horoskop, 1, 11) <> "okresharmon" Then
             If horoskop = "aspektyGraficzne" Or horoskop = "domyGraficzne" Then
                 frmAspektyG.Close()
             Else

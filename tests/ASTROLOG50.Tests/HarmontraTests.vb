@@ -52,3 +52,30 @@ Public Class HarmontraTests
         Next
     End Sub
 End Class
+
+' Okresowe tranzyty harmoniczne of Testowa Anna, harmonic 5, in the yearly table of the calendar year.
+Public Class HarmontraTabelaTests
+    Inherits HarmoniczneBaza
+
+    Private Shared Function Tabela(ByVal rok As Integer) As frmAspektyW
+        Harmoniczny(Function(f) f.mnuTranOkresHarm, "Testowa", 5)
+        Dim h = CType(Forma("frmHarmontra"), frmHarmontra)
+        Assert.True(h.Visible And h.optRok.Checked And h.optKalendarzowy.Checked)
+        h.Data.Value = New Date(rok, 1, 1)
+        h.cmdOk.PerformClick() : Application.DoEvents()
+        Dim t = CType(Forma("frmAspektyW"), frmAspektyW)
+        Assert.True(t.Visible)
+        Return t
+    End Function
+
+    ' Menu after the table closes it, and the next harmonic job shows its data form and options.
+    <Fact>
+    Public Sub MenuZamykaTabele()
+        Dim t = Tabela(2025)
+        Dim glowne = CType(Forma("frmAstrolog"), frmAstrolog)
+        glowne.mnuMenu.PerformClick() : Application.DoEvents()
+        Assert.True(t.IsDisposed, "tabela po Menu")
+        Harmoniczny(Function(f) f.mnuTranOkresHarm, "Testowa", 5)
+        Assert.True(Forma("frmHarmontra").Visible)
+    End Sub
+End Class
