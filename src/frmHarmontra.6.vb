@@ -540,6 +540,8 @@ Partial Public Class frmHarmontra
         ' handler returns without looping.
         DzienTygodnia.Value = Data.Value
         blokdat = False
+        ' The end of the period (the year's or month's last day) follows the new date.
+        SprawdzDaty()
 
     End Sub
 

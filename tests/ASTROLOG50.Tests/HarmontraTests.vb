@@ -68,6 +68,15 @@ Public Class HarmontraTabelaTests
         Return t
     End Function
 
+    ' The year chosen in "wybrany rok początkowy" is the table's year (the end year stayed the one
+    ' the form offered).
+    <Fact>
+    Public Sub WybranyRokJestRokiemTabeli()
+        Tabela(2025)
+        Assert.Equal(New Date(2025, 1, 1), New Date(yp, mp, dp))
+        Assert.Equal(New Date(2025, 12, 31), New Date(yk, mk, dk))
+    End Sub
+
     ' Menu after the table closes it, and the next harmonic job shows its data form and options.
     <Fact>
     Public Sub MenuZamykaTabele()
