@@ -26,7 +26,8 @@ Partial Public Class frmAstrolog
     ''' </summary>
     Private Sub mnuMenu_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuMenu.Click
         Me.Hide()
-        frm1.Close()
+        ' A clock's timer (zegar) outlives the closed chart window: it stops with it.
+        frm1.Timer1.Stop() : frm1.Close()
         gFlag = 0
         If frmEdytor.Visible Then frmEdytor.Close()
         If okresowe = "t" Then

@@ -40,3 +40,25 @@ Public Class ZegarTranzytowyTests
         wykres.Hide()
     End Sub
 End Class
+
+' Issue 30 item 1: a chart drawn after a clock chart stays on its date (the clock's frm1.Timer1 went on
+' stepping it).
+Public Class PoZegarzeTests
+    Inherits ProgresjeBaza
+
+    ' Zegar, Menu, then Barbara's transits for 27.12.2025 in Gdańsk: still on its date after 3 s.
+    <Fact>
+    Public Sub PoZegarzeTranzytyStojaNaSwojejDacie()
+        Start(Function(f) f.mnuZegary).mnuMenu.PerformClick()
+        Dane(Function(f) f.mnuHoroskopTranzytowy, "Demowska")
+        Data(New DateTime(2025, 12, 27, 12, 0, 0), "Gdańsk")
+        Narysowany()
+        Dim przed As String = databiez
+        Dim zegar = Stopwatch.StartNew()
+        While zegar.ElapsedMilliseconds < 3000
+            Application.DoEvents() : Threading.Thread.Sleep(20)
+        End While
+        Assert.Equal(przed, databiez)
+        BezBledow()
+    End Sub
+End Class
