@@ -103,7 +103,8 @@ Partial Module Proced
             osoba1 = Nothing : datybiez() : osoba2 = databiez
             ' The first step while the menu reads "Zatrzymaj" switches to continuous mode. The
             ' forms are resized unless lupka is set, then centred. With pixX 1920 and width 810,
-            ' Left is 555.
+            ' Left is 555. The chart is painted after this tick: its paint waits in getCiagly for
+            ' the next ticks, which do not come while this one runs.
             If odkryj = "" And frmAstrolog.mnuCiagly.Text = "Zatrzymaj" Then
                 odkryj = "ciagly"
                 If lupka = False Then
@@ -111,7 +112,7 @@ Partial Module Proced
                     frmAstrolog.Height = 610 : frmAstrolog.Width = 810
                 End If
                 frmAstrolog.Left = (pixX - frmAstrolog.Width) / 2 : frmAstrolog.Top = (pixY - frmAstrolog.Height) / 2
-                frm1.Refresh() : Exit Sub
+                frm1.Invalidate() : Exit Sub
             ElseIf odkryj <> "ciagly" Then
                 frm1.Refresh() : Exit Sub
             End If

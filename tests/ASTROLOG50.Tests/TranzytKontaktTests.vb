@@ -156,3 +156,21 @@ Public Class ZegarMiejsceTests
         wykres.Hide()
     End Sub
 End Class
+
+' Issue 30 item 2: Krok ciągły on a transit chart steps on, date after date, until Zatrzymaj (it
+' stepped once and then stood still).
+Public Class KrokCiaglyTranzytowTests
+    Inherits ProgresjeBaza
+
+    ' Testowa Anna's transits for 21.03.2025 in Gdańsk, Krok ciągły for 4.5 s: a day a second.
+    <Fact>
+    Public Sub KrokCiaglyIdzieDzienPoDniu()
+        Dim glowne = Dane(Function(f) f.mnuHoroskopTranzytowy, "Testowa")
+        Data(New DateTime(2025, 3, 21, 12, 0, 0), "Gdańsk")
+        Narysowany()
+        Dim przed As New Date(2025, m, d)
+        KrokCiagly(glowne, 4500)
+        Assert.True((New Date(2025, m, d) - przed).Days >= 3, przed & " - " & databiez)
+        BezBledow()
+    End Sub
+End Class
