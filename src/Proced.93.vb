@@ -137,7 +137,7 @@ Partial Module Proced
                     frmAstrolog.Height = 610 : frmAstrolog.Width = 810
                 End If
                 frmAstrolog.Left = (pixX - frmAstrolog.Width) / 2 : frmAstrolog.Top = (pixY - frmAstrolog.Height) / 2
-                frm1.Refresh() : Exit Sub
+                frm1.Invalidate() : Exit Sub
             ElseIf odkryj <> "ciagly" Then
                 frm1.Refresh() : Exit Sub
             End If
@@ -155,7 +155,7 @@ Partial Module Proced
                     frmAstrolog.Height = 610 : frmAstrolog.Width = 810
                 End If
                 frmAstrolog.Left = (pixX - frmAstrolog.Width) / 2 : frmAstrolog.Top = (pixY - frmAstrolog.Height) / 2
-                frm1.Refresh() : Exit Sub
+                frm1.Invalidate() : Exit Sub
             ElseIf odkryj <> "ciagly" Then
                 frm1.Refresh() : Exit Sub
             End If

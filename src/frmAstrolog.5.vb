@@ -26,8 +26,7 @@ Partial Public Class frmAstrolog
     ''' </summary>
     Private Sub mnuMenu_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuMenu.Click
         Me.Hide()
-        ' A clock's timer (zegar) outlives the closed chart window: it stops with it.
-        frm1.Timer1.Stop() : frm1.Close()
+        frm1.Close()
         gFlag = 0
         If frmEdytor.Visible Then frmEdytor.Close()
         If okresowe = "t" And Mid(horoskop, 1, 11) <> "okresharmon" Then
