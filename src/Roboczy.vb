@@ -41,14 +41,15 @@ Module Roboczy
         zzod = "6789:;<=>?AB"
         kk = "CDEFGHI"
         ' The same in the font Astrolog4: points 1 to 18 (A the Sun, B the Moon, as the Arabic parts'
-        ' "dA" and "dB" read them), signs 1 to 12, aspects 1 to 7 (Mid(kk4, k + 1, 1) for k = 0 to 6).
-        ' The signs leave out d, h and w, which stand as letters beside these in the same font.
+        ' "dA" and "dB" read them), signs 1 to 12, aspects 1 to 15 in the codes of the aspect lines
+        ' (Proced.40: 13 the semi-square, 15 the sesquiquadrate, which the magnifier's table reads).
+        ' The signs leave out d, h and w, the aspects w, which stand as letters beside these in the same font.
         pla4 = "ABCDEFGHIJKLMNOPQR"
         ' The six planetoids (Ceres, Pallas, Juno, Vesta, Chiron, Eris) in their lists, as the
         ' wheel draws them (Proced.99).
         planetoidy = "&RST1,"
         zzod4 = "abcefgijklmn"
-        kk4 = "opqrstu"
+        kk4 = "opqrstuvxyz{|}~"
         ' Month names in 11-character slots (Mid(miesiac, 11 * m - 10, 11)) and their lengths in
         ' two-character slots (Mid(miesiaclen, 2 * m - 1, 2)).
         miesiac = "" : miesiaclen = ""

@@ -45,3 +45,24 @@ Public Class LupaTests
         lupa.Close()
     End Sub
 End Class
+
+' Issue 30 item 4: the magnifier of Anna's radix (Testowa Anna 27.09.1982 12:12 Wrocław), as the
+' chart's toolbar opens it, with its aspect table (Tabelka): every row names its aspect, the
+' semi-squares (13) and sesquiquadrates (15) of the aspect lines too.
+Public Class LupaTabelaTests
+    Inherits TranzytKontaktBaza
+
+    <Fact>
+    Public Sub TabelaAspektowMaZnakWKazdymWierszu()
+        Dim glowne = Start(Function(f) f.mnuRadix)
+        WybierzOsobe("Testowa")
+        CType(Forma("frmDane"), frmDane).cmdWykreslHoroskop.PerformClick() : Application.DoEvents()
+        Narysowany()
+        glowne.imgLupa.PerformClick() : Application.DoEvents()
+        Dim lupa = CType(Forma("frmLupa"), frmLupa)
+        lupa.mnuTabelkaTak.PerformClick() : Application.DoEvents()
+        Assert.Contains(tabas.Take(lp + 1).Skip(1), Function(k) k = 13 Or k = 15)
+        Assert.All(lupa.dgvTabela.Rows.Cast(Of DataGridViewRow)(), Sub(r) Assert.Equal(1, Len(CStr(r.Cells(2).Value))))
+        lupa.Close()
+    End Sub
+End Class
