@@ -267,6 +267,8 @@ Partial Module Proced
         hprint("", graph)
         ' A return names its moment above the zone, as the magnifier's head does.
         If Right(horoskop, 6) = "ariusz" Then hprint(databiez, graph) : hprint("", graph)
+        ' The clock names its town (zegar.txt, or Zmień Miejscowość) under its moment.
+        If horoskop = "zegar" Then hprint(mt, graph) : hprint("", graph)
         strefka(20, graph)
         ' The harmonic wheel lists its positions from the row under the head (drukujPlanety, ow).
         If lw = "h" Then ow = wiersz

@@ -132,8 +132,9 @@ Partial Public Class frmAstrolog
         juld = False
         blokspis = True
         typ = 1
-        ' The clock starts at the present moment, in the town kept in zegar.txt.
-        zegczas()
+        ' The clock starts at the present moment, in the town kept in zegar.txt; its head names the
+        ' clock, not the chart or the person of the job before.
+        zegczas() : nieradix = "Zegar astrologiczny" : osoba1 = ""
         ' gFlag is set to 1 here, and in this class only mnuMenuHarm_Click resets it to 0.
         gFlag = 1
         Me.Hide()
