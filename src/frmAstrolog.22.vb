@@ -687,7 +687,9 @@ Partial Class frmAstrolog
         sgr = sg
         mpor = mpol
         odkryj = ""
-        frmRelokacja.Show()
+        ' In front of the chart: Mono shows the dialog again under it as the first MDI child, where
+        ' BringToFront alone does nothing, so it is sent back first.
+        frmRelokacja.Show() : frmRelokacja.SendToBack() : frmRelokacja.BringToFront()
 
     End Sub
     Private Sub mnuRektyfWłasna_Click(sender As Object, e As EventArgs) Handles mnuRektyfWłasna.Click

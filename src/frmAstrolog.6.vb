@@ -518,7 +518,9 @@ Partial Public Class frmAstrolog
         End If
         odkryj = ""
         wyraz = "powrót"
-        frmDerywacje.Show()
+        ' In front of the chart: Mono shows the dialog again under it as the first MDI child, where
+        ' BringToFront alone does nothing, so it is sent back first.
+        frmDerywacje.Show() : frmDerywacje.SendToBack() : frmDerywacje.BringToFront()
     End Sub
 
 End Class

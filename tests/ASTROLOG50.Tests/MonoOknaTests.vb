@@ -88,3 +88,24 @@ Public Class MonoOknaTests
         archiwum.Hide() : wyrazOpa = ""
     End Sub
 End Class
+
+' Derywacja, Horoskop, Derywacja: the dialog, shown again, lies in front of the chart.
+Public Class DerywacjaPonownieTests
+    Inherits EfemerydyBaza
+
+    <Fact>
+    Public Sub DrugaDerywacjaPrzedWykresem()
+        RadixAnny()
+        Dim radix() As Double = xx1.Clone()
+        Dim glowne = CType(Forma("frmAstrolog"), frmAstrolog)
+        Dim fo = CType(Forma("frmDerywacje"), frmDerywacje)
+        For Each numer As Integer In {7, 4}
+            glowne.mnuDerywacja.PerformClick()
+            Assert.Equal(fo.BackColor.ToArgb(), NaEkranie(fo).ToArgb())
+            fo.cboDom.SelectedIndex = numer - 1 : fo.cmdOK.PerformClick()
+            Narysowany()
+            Assert.Equal(radix(numer), xx1(1))
+            glowne.mnuHoroskop.PerformClick() : Narysowany()
+        Next
+    End Sub
+End Class

@@ -58,3 +58,22 @@ Public Class ZacmieniaRelokacjaTests
         fo.cmdExit.PerformClick()
     End Sub
 End Class
+
+' Radix, Relokacja, Radix, Relokacja in a run: the dialog, shown again, lies in front of the chart
+' and relocates it.
+Public Class RelokacjaPonownieTests
+    Inherits EfemerydyBaza
+
+    <Fact>
+    Public Sub DrugaRelokacjaPrzedWykresem()
+        For Each nowe As String In {"Gdańsk", "Kraków"}
+            RadixAnny()
+            CType(Forma("frmAstrolog"), frmAstrolog).mnuRelokacja.PerformClick()
+            Dim fo = CType(Forma("frmRelokacja"), frmRelokacja)
+            Assert.Equal(fo.cboMiasta.BackColor.ToArgb(), NaEkranie(fo.cboMiasta).ToArgb())
+            Wybierz(fo.cboMiasta, nowe) : fo.cmdOK.PerformClick()
+            Narysowany()
+        Next
+        Assert.Equal(19 + 56 / 60, lm, 3)
+    End Sub
+End Class
