@@ -220,7 +220,7 @@ ObslugaBledu:
         End If : Me.Text = "ASTROLOG 5.0 DEMO      " & tytuł
         ' A relocation chart opens frmRelokacja unless rektzeg is set. The other path clears
         ' rektzeg.
-        If lw = "r" And Not rektzeg Then : frmRelokacja.Show()
+        If lw = "r" And Not rektzeg Then : frmRelokacja.Show() : frmRelokacja.SendToBack() : frmRelokacja.BringToFront()
         Else : rektzeg = False : frm1.Hide() : menuForm.Hide() : Me.Hide() : frmMiasta.Show() : MyBase.Show()
         End If
     End Sub
