@@ -29,7 +29,8 @@ Partial Public Class frmRelokacja
 
     ''' <summary>
     ''' Moves the radix to the new place: the radix sidereal time is shifted by the change of
-    ''' longitude, as mnuHoroskop does for aw "l", and the chart is drawn again.
+    ''' longitude, as mnuHoroskop does for aw "l", the houses are computed for the new place and
+    ''' the chart is drawn again.
     ''' </summary>
     Private Sub cmdOK_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdOK.Click
         If Not frmMiasta.wybierzMiasto(cboMiasta, "relokacja") Then Exit Sub
@@ -37,6 +38,7 @@ Partial Public Class frmRelokacja
         aw = "l" : derel = 1 : AktForm = 1
         lc = lcrad - lr + lm
         lc = lc - 360# * Int(lc / 360#)
+        domy("")
         wloz = True
         wpiszTytuł()
         frm1.Refresh()

@@ -77,3 +77,33 @@ Public Class RelokacjaPonownieTests
         Assert.Equal(19 + 56 / 60, lm, 3)
     End Sub
 End Class
+
+' Relokacja of Testowa Anna to Kraków: the houses are those of her birth's moment at Kraków (the
+' radix of that moment typed with Kraków's place into the data form, drawn after it), the planets
+' stay.
+Public Class RelokacjaDomyTests
+    Inherits EfemerydyBaza
+
+    <Fact>
+    Public Sub RelokacjaLiczyDomyNowegoMiejsca()
+        RadixAnny()
+        Dim planety = s.Take(11).ToArray(), asc = x(1)
+        CType(Forma("frmAstrolog"), frmAstrolog).mnuRelokacja.PerformClick()
+        Dim fo = CType(Forma("frmRelokacja"), frmRelokacja)
+        Wybierz(fo.cboMiasta, "Kraków") : fo.cmdOK.PerformClick()
+        Narysowany()
+        Dim domy = {x(1), x(10)}
+        Assert.Equal(planety, s.Take(11).ToArray())
+        Assert.True(Roznica(asc, domy(0)) > 0.5, "Asc " & domy(0))
+        Start(Function(f) f.mnuRadix)
+        Dim dane = CType(Forma("frmDane"), frmDane)
+        dane.txtImie.Text = "Anna" : dane.txtNazwisko.Text = "Testowa"
+        dane.Data.Value = New DateTime(1982, 9, 27) : dane.Czas.Value = New DateTime(1982, 9, 27, 12, 12, 0)
+        dane.txtMiasto.Text = "Kraków" : dane.txtDlugStopien.Value = 19 : dane.txtDlugMinuty.Value = 56
+        dane.txtSzerStopien.Value = 50 : dane.txtSzerMinuty.Value = 4 : dane.txtStrefa.Text = "1"
+        lm = 19 + 56 / 60 : bm = 50 + 4 / 60
+        dane.cmdWykreslHoroskop.PerformClick() : Application.DoEvents()
+        Narysowany()
+        Assert.Equal(x(1), domy(0), 3) : Assert.Equal(x(10), domy(1), 3)
+    End Sub
+End Class
