@@ -458,7 +458,6 @@ Partial Public Class frmOsoby
         cboDomy.BackColor = wybraneDane
         cboDomy.Enabled = False
         wyswietlOsobe()
-        konwersjaSpisu = True
         cmdPrzegladaj.Enabled = False
         cmdOK.Enabled = False
         cmdUsun.Enabled = True

@@ -86,4 +86,38 @@ Public Class BazyTests
         Assert.Equal("Wrocław", dane.txtMiasto.Text)
         dane.Hide() : glowne.Timer1.Stop() : glowne.Hide()
     End Sub
+
+    ' Issue 34 item 1: the collective list chosen in the data form, Zmień of Adam confirmed in Spisy >
+    ' Dane horoskopowe, Menu, Radix: a new person typed in is saved without the list dropped down.
+    <Fact>
+    Public Sub PoZmianieWSpisieNowaOsobaZapisana()
+        DataFilesTests.DaneObok()
+        Roboczy.porownaj()
+        Dim glowne = My.Forms.frmAstrolog, dane = My.Forms.frmDane
+        Dim zbiorczy As String = Application.StartupPath & "/osoby/zbiorczy.dat", przed As Byte() = File.ReadAllBytes(zbiorczy)
+        glowne.Show()
+        While Not sprawdz
+            Application.DoEvents()
+        End While
+        odpowiedz.Start()
+        glowne.mnuRadix.PerformClick() : Application.DoEvents()
+        dane.cboSpisy.SelectedItem = "zbiorczy" : dane.cmdWyjscie.PerformClick() : Application.DoEvents()
+        glowne.mnuOsoby.PerformClick() : Application.DoEvents()
+        Dim o = My.Forms.frmOsoby
+        o.dgvOsoby.CurrentCell = o.dgvOsoby.Rows(2).Cells(1)
+        GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(o.dgvOsoby, {New DataGridViewCellEventArgs(1, 2)})
+        o.cmdZmien.PerformClick() : o.cmdOK.PerformClick() : Application.DoEvents()
+        glowne.mnuMenu.PerformClick() : glowne.mnuRadix.PerformClick() : Application.DoEvents()
+        dane.txtImie.Text = "Jan" : dane.txtNazwisko.Text = "Nowak" : dane.txtPlec.Text = "m"
+        dane.Data.Value = New DateTime(1980, 5, 12) : dane.Czas.Value = New DateTime(1980, 5, 12, 10, 30, 0)
+        dane.txtMiasto.Text = "Kraków" : dane.txtPanstwo.Text = "Polska"
+        dane.txtDlugStopien.Value = 19 : dane.txtDlugMinuty.Value = 56 : dane.txtWE.Text = "E"
+        dane.txtSzerStopien.Value = 50 : dane.txtSzerMinuty.Value = 4 : dane.txtNS.Text = "N"
+        dane.txtStrefa.Text = "1" : dane.cboDomy.Text = "Placidus"
+        dane.cmdZapiszOsobe.PerformClick() : Application.DoEvents()
+        Assert.Equal(przed.Length + 270, CInt(FileLen(zbiorczy)))
+        odpowiedz.Stop()
+        File.WriteAllBytes(zbiorczy, przed)
+        dane.Hide() : glowne.Timer1.Stop() : glowne.Hide()
+    End Sub
 End Class
