@@ -327,6 +327,7 @@ Partial Public Class frmAstrolog
         ' bw is cleared and easp set to 0, so values left by a previous item do not carry over
         ' into cycles.
         bw = ""
+        aspefem = False
         tabele = 2
         Me.Hide()
         frmMenuHide()

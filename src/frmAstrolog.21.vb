@@ -364,6 +364,7 @@ Partial Public Class frmAstrolog
         cww = "n"
         easp = 0
         bw = ""
+        aspefem = False
         tabele = 2
         Me.Hide()
         frmMenuHide()

@@ -296,3 +296,19 @@ Public Class DerywacjaHoroskopTests
         Assert.Equal(radix.Skip(1).Take(12), xx1.Skip(1).Take(12))
     End Sub
 End Class
+
+Public Class CyklePoAspektachTests
+    Inherits EfemerydyBaza
+
+    ' Aspekty efemerydalne > Graficzne, Anuluj, then Cykle deklinacyjne: the planets of the cycles
+    ' can be chosen, as after a fresh start (the aspects' aspefem does not carry over).
+    <Fact>
+    Public Sub CykleDeklinacyjnePoAspektachMajaWyborPlanet()
+        Dim glowne = Start(Function(f) f.mnuAspektyEfemGraf)
+        CType(Forma("frmPlanety"), frmPlanety).cmdAnuluj.PerformClick() : Application.DoEvents()
+        glowne.mnuCykle.PerformClick() : Application.DoEvents()
+        Dim planety = CType(Forma("frmPlanety"), frmPlanety)
+        Assert.True(planety.Visible)
+        Assert.True(planety.fraPlanetyWybrane.Enabled)
+    End Sub
+End Class
