@@ -48,6 +48,7 @@ Partial Public Class frmOptimum
         osoba1 = "" : datybiez() : osoba2 = databiez
         bw = "optimum"
         horoskop = "elekcja"
+        nieradix = "Horoskop elekcyjny"
         lw = "z"
         aw = "12"
         odkryj = "Elekcja"

@@ -312,3 +312,25 @@ Public Class CyklePoAspektachTests
         Assert.True(planety.fraPlanetyWybrane.Enabled)
     End Sub
 End Class
+
+Public Class OptimumPoRadixieTests
+    Inherits EfemerydyBaza
+
+    ' Testowa Anna's radix, Menu, then Elekcja > Wybierz optimum > Horoskop: the elective chart is
+    ' headed by its own kind (podglowka prints nieradix), not "Radix".
+    <Fact>
+    Public Sub HoroskopElekcyjnyPoRadixieNazywaSiebie()
+        RadixAnny()
+        Dim glowne = CType(Forma("frmAstrolog"), frmAstrolog)
+        glowne.mnuMenu.PerformClick() : Application.DoEvents()
+        glowne.mnuElekcja.PerformClick() : Application.DoEvents()
+        Dim elekcja = CType(Forma("frmElekcja"), frmElekcja)
+        elekcja.cmdOK.PerformClick() : Application.DoEvents()
+        Miesiac("Białystok", 12)
+        elekcja.cmdWybór.PerformClick() : Application.DoEvents()
+        CType(Forma("frmOptimum"), frmOptimum).cmdHoroskop.PerformClick() : Application.DoEvents()
+        Narysowany().Hide()
+        Assert.Equal("elekcja", horoskop)
+        Assert.Equal("Horoskop elekcyjny", nieradix)
+    End Sub
+End Class
