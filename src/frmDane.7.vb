@@ -114,8 +114,9 @@ Partial Class frmDane
     Sub wprowadzA()
         Me.Cursor = Cursors.WaitCursor
 
-        ' With spb = 1 the current chart is drawn instead of reading the form.
-        If spb = 1 Then wykreslbiezacy() Else wprowadz()
+        ' With spb = 1 the current chart is drawn instead of reading the form; the form's chart is
+        ' of the kind of its record (nieradixc), not of a chart (a return) drawn before.
+        If spb = 1 Then wykreslbiezacy() Else nieradix = nieradixc : wprowadz()
 
         If horoskop = "tranzyty" Or horoskop = "szukAspPla" Or horoskop = "szukAspDom" Or horoskop = "figuryTranzyt" Or horoskop = "persona" Then
             ' If aspdom is True, CInt gives -1, so 24 entries are copied.

@@ -222,3 +222,24 @@ Public Class WektorChwiliLukTests
         CType(Forma("frm1"), frm1).Hide()
     End Sub
 End Class
+
+Public Class PlanetoidyPoPlanetariuszuTests
+    Inherits RodzajeBaza
+
+    ' Planetariusz > Wenus for Testowa Anna, Menu, then Planetoidy radix for Anna kept in the data
+    ' form: the chart is headed by the kind of the form's record (podglowka prints nieradix), not by
+    ' the return drawn before.
+    <Fact>
+    Public Sub PlanetoidyRadixPoPlanetariuszuToRadix()
+        Dim glowne = Start(Function(f) f.mnuPlanetaWenus)
+        Osoba("Anna")
+        Narysowany()
+        Assert.Equal("Planetariusz", nieradix)
+        glowne.mnuMenu.PerformClick() : Application.DoEvents()
+        glowne.mnuPlanetoidyRad.PerformClick() : Application.DoEvents()
+        CType(Forma("frmDane"), frmDane).cmdWykreslHoroskop.PerformClick() : Application.DoEvents()
+        Narysowany().Hide()
+        Assert.Equal("planetoidy", horoskop)
+        Assert.Equal("Radix", nieradix)
+    End Sub
+End Class
