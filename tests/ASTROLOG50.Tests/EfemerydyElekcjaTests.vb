@@ -296,3 +296,41 @@ Public Class DerywacjaHoroskopTests
         Assert.Equal(radix.Skip(1).Take(12), xx1.Skip(1).Take(12))
     End Sub
 End Class
+
+Public Class CyklePoAspektachTests
+    Inherits EfemerydyBaza
+
+    ' Aspekty efemerydalne > Graficzne, Anuluj, then Cykle deklinacyjne: the planets of the cycles
+    ' can be chosen, as after a fresh start (the aspects' aspefem does not carry over).
+    <Fact>
+    Public Sub CykleDeklinacyjnePoAspektachMajaWyborPlanet()
+        Dim glowne = Start(Function(f) f.mnuAspektyEfemGraf)
+        CType(Forma("frmPlanety"), frmPlanety).cmdAnuluj.PerformClick() : Application.DoEvents()
+        glowne.mnuCykle.PerformClick() : Application.DoEvents()
+        Dim planety = CType(Forma("frmPlanety"), frmPlanety)
+        Assert.True(planety.Visible)
+        Assert.True(planety.fraPlanetyWybrane.Enabled)
+    End Sub
+End Class
+
+Public Class OptimumPoRadixieTests
+    Inherits EfemerydyBaza
+
+    ' Testowa Anna's radix, Menu, then Elekcja > Wybierz optimum > Horoskop: the elective chart is
+    ' headed by its own kind (podglowka prints nieradix), not "Radix".
+    <Fact>
+    Public Sub HoroskopElekcyjnyPoRadixieNazywaSiebie()
+        RadixAnny()
+        Dim glowne = CType(Forma("frmAstrolog"), frmAstrolog)
+        glowne.mnuMenu.PerformClick() : Application.DoEvents()
+        glowne.mnuElekcja.PerformClick() : Application.DoEvents()
+        Dim elekcja = CType(Forma("frmElekcja"), frmElekcja)
+        elekcja.cmdOK.PerformClick() : Application.DoEvents()
+        Miesiac("Białystok", 12)
+        elekcja.cmdWybór.PerformClick() : Application.DoEvents()
+        CType(Forma("frmOptimum"), frmOptimum).cmdHoroskop.PerformClick() : Application.DoEvents()
+        Narysowany().Hide()
+        Assert.Equal("elekcja", horoskop)
+        Assert.Equal("Horoskop elekcyjny", nieradix)
+    End Sub
+End Class
