@@ -74,6 +74,8 @@ Partial Module Proced
             czasgw()
             domy("")
         End If
+        ' As in glowka2, the date's zone (scpro) comes back after the progressed moment in UT.
+        If lw = "j" Or lw = "o" Then sc = scpro
 
         If typ = 2 Then
             If lw = "o" And aw <> "1" Then

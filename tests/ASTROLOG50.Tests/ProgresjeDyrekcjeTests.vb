@@ -113,6 +113,28 @@ Public Class ProgresjeTests
         wykres.Hide()
     End Sub
 
+    ' Issue 34: the same chart for 15.12.2025 12:00 in Białystok, a day's step back, Krok ciągły and
+    ' Zatrzymaj: the date keeps its zone (CET), and the steps on to 03.12.2025 give the Moon of a
+    ' chart drawn afresh for that date (in universal time its progressed moment was a minute later).
+    <Fact>
+    Public Sub SekundarneKrokCiaglyZachowujeStrefe()
+        Dim glowne = Dane(Function(f) f.mnuHorProgSek, "Testowa")
+        Data(New DateTime(2025, 12, 15, 12, 0, 0), "Białystok")
+        Dim wykres = Narysowany()
+        Klawisz(wykres, "d"c) : Klawisz(wykres, "-"c)
+        KrokCiagly(glowne, 3000)
+        Assert.Equal("1", sc)
+        Do While dpro > 3 : Klawisz(wykres, " "c) : Loop
+        Dim ksiezyc As Double = s1(2)
+        glowne.mnuNowy.PerformClick() : Application.DoEvents()
+        CType(Forma("frmDane"), frmDane).cmdWykreslHoroskop.PerformClick() : Application.DoEvents()
+        Data(New DateTime(2025, 12, 3, 12, 0, 0), "Białystok")
+        Narysowany()
+        Assert.Equal(s1(2), ksiezyc, 6)
+        BezBledow()
+        wykres.Hide()
+    End Sub
+
     ' Tercjarne > Horoskop progresywny, Próbny Adam for 15.06.2025 in Kraków: the progressed moment
     ' is birth plus a day for each lunar month (27.32166 days) since birth, in universal time.
     <Fact>
