@@ -478,6 +478,8 @@ Partial Friend Class frmProjekt
 			Deklar.s(14) = 0
 		End If
 		
+		' A projected chart has no motion: no planet keeps the R or S (ka) of the chart before.
+		For aa = 1 To 18 : ka(aa) = 0 : Next
 		' These globals are set before wpiszTytuł and before the chart form is shown.
 		AktForm = 1
 		typ = 1

@@ -92,4 +92,37 @@ Public Class UstawieniaProjektTests
             Issue5Formy.Forma("frmAstrolog").Close()
         End Try
     End Sub
+
+    ' Issue 34: Projektowany after the radix of Demowska Barbara, who has retrograde planets: the
+    ' projected chart, her radix positions typed in, marks none "R" (the radix's ka stayed).
+    <Fact>
+    Public Sub ProjektPoRadixieBezRetrogradacji()
+        Try
+            Dim glowne As frmAstrolog = Issue5Formy.Forma("frmAstrolog")
+            glowne.Show() : glowne.mnuRadix.PerformClick() : Application.DoEvents()
+            Dim dane As frmDane = Issue5Formy.Forma("frmDane")
+            GetType(ComboBox).GetMethod("OnDropDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(dane.cboOsoby, {EventArgs.Empty})
+            dane.cboOsoby.SelectedIndex = dane.cboOsoby.FindString("Demowska")
+            dane.cmdWykreslHoroskop.PerformClick() : Application.DoEvents()
+            Issue5Formy.Forma("frm1").Refresh()
+            Assert.Contains(CByte(1), ka)
+            glowne.mnuMenu.PerformClick() : glowne.mnuProjektowany.PerformClick() : Application.DoEvents()
+            Dim p As frmProjekt = Issue5Formy.Forma("frmProjekt")
+            p.txtImieNazwisko.Text = "Demowska Barbara"
+            For Each pole In {({1, 128}), ({2, 129}), ({3, 130}), ({4, 131}), ({5, 132}), ({7, 133}), ({8, 134}), ({9, 135}), ({10, 136}), ({11, 137})}
+                CType(p.fraPlanety.Controls("lst" & pole(1) & "s"), DomainUpDown).Text = CInt(Int(s(pole(0)) Mod 30)).ToString("00")
+                CType(p.fraPlanety.Controls("lst" & pole(1) & "m"), DomainUpDown).Text = "00"
+                CType(p.fraPlanety.Controls("lst" & pole(1) & "z"), DomainUpDown).SelectedIndex = Int(s(pole(0)) / 30)
+            Next
+            p.lblPlaneta6.Checked = False : p.lblPlaneta12.Checked = False
+            p.cmdOK.PerformClick() : Application.DoEvents()
+            Assert.Equal("Projekt", nieradix)
+            Assert.DoesNotContain(CByte(1), ka)
+        Finally
+            ' The main window closes as the program closes it itself (wyraz1 "close"), without the
+            ' question it asks the user.
+            wyraz1 = "close"
+            Issue5Formy.Forma("frmAstrolog").Close()
+        End Try
+    End Sub
 End Class
