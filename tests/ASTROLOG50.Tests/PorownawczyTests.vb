@@ -34,4 +34,48 @@ Public Class PorownawczyTests
         Assert.Equal(1987, CInt(yyA)) : Assert.Equal(1985, CInt(yyB))
         wyraz1 = "close" : glowne.Close()
     End Sub
+
+    ' Issue 34 item 3: Anna (A) and Barbara (B) as the first chart of the run, then Zegar, Menu
+    ' and the comparison again: the list of A starts under the head (its zone line) at the same
+    ' row both times (drukujPlanety starts it from ow; the chart's record in druk0.prn).
+    <Fact>
+    Public Sub ListyPozycjiPodGlowkaNiezaleznieOdZadaniaPrzed()
+        Thread.CurrentThread.CurrentCulture = New CultureInfo("pl-PL")
+        DataFilesTests.DaneObok()
+        Dim glowne = My.Forms.frmAstrolog
+        glowne.Show()
+        Dim zegar = Stopwatch.StartNew()
+        While Not sprawdz And zegar.ElapsedMilliseconds < 30000
+            Application.DoEvents() : Thread.Sleep(10)
+        End While
+        Dim wiersze As New List(Of Single)
+        For Each poZegarze As Boolean In {False, True}
+            If poZegarze Then glowne.mnuZegary.PerformClick() : Application.DoEvents() : glowne.mnuMenu.PerformClick() : Application.DoEvents()
+            glowne.mnuPorównawczy.PerformClick() : Application.DoEvents()
+            Dim f As frmDane = My.Forms.frmDane
+            For Each osoba As String() In {({"A", "Testowa"}), ({"B", "Demowska"})}
+                If osoba(0) = "A" Then f.optPamiecA.Checked = True Else f.optPamiecB.Checked = True
+                GetType(ComboBox).GetMethod("OnDropDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.cboOsoby, {EventArgs.Empty})
+                Dim i As Integer = f.cboOsoby.Items.Cast(Of Object).ToList().FindIndex(Function(o) o.ToString().StartsWith(osoba(1)))
+                ' The loaded list stands on Anna already: another entry first, then hers.
+                If f.cboOsoby.SelectedIndex = i Then f.cboOsoby.SelectedIndex = i + 1
+                f.cboOsoby.SelectedIndex = i
+                f.cboOsoby.DroppedDown = False : Application.DoEvents()
+                f.cmdWprowadzDane.PerformClick() : Application.DoEvents()
+            Next
+            f.cmdWykreslHoroskop.PerformClick() : Application.DoEvents()
+            ' The repaint replays the chart from druk0.prn, which the full draw wrote.
+            My.Forms.frm1.Refresh() : Application.DoEvents()
+            Dim zapis As String()
+            Using plik As New IO.FileStream(IO.Path.Combine(Application.StartupPath, "druk0.prn"), IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.ReadWrite), czytnik As New IO.StreamReader(plik, Text.Encoding.Default)
+                zapis = czytnik.ReadToEnd().Split({vbCrLf, vbLf}, StringSplitOptions.RemoveEmptyEntries)
+            End Using
+            Dim y As Func(Of String, Single) = Function(p) CSng(Val(zapis.First(Function(w) w.StartsWith(p)).Split(","c).Last()))
+            Assert.True(y("print,A~-~") > y("print,czas~"), "lista A na y " & y("print,A~-~") & ", strefa na y " & y("print,czas~"))
+            wiersze.Add(y("print,A~-~"))
+            glowne.mnuMenu.PerformClick() : Application.DoEvents()
+        Next
+        Assert.Equal(wiersze(0), wiersze(1))
+        wyraz1 = "close" : glowne.Close()
+    End Sub
 End Class
