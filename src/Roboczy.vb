@@ -36,8 +36,8 @@ Module Roboczy
         Next
         ' Week days in 12-character slots from Sunday (dt = 0).
         dzienTyg = "niedziela   poniedziałekwtorek     środa       czwartek    piątek      sobota      "
-        ' Symbol-font characters: planets 1 to 15, signs 1 to 12, main aspects 1 to 7.
-        pla = "!2#$%&'()*+,/01"
+        ' Symbol-font characters: points 1 to 18 (as pla4), signs 1 to 12, main aspects 1 to 7.
+        pla = "!2#$%&'()*+,/01345"
         zzod = "6789:;<=>?AB"
         kk = "CDEFGHI"
         ' The same in the font Astrolog4: points 1 to 18 (A the Sun, B the Moon, as the Arabic parts'

@@ -37,7 +37,8 @@ Public Class PorownawczyTests
 
     ' Issue 34 item 3: Anna (A) and Barbara (B) as the first chart of the run, then Zegar, Menu
     ' and the comparison again: the list of A starts under the head (its zone line) at the same
-    ' row both times (drukujPlanety starts it from ow; the chart's record in druk0.prn).
+    ' row both times (drukujPlanety starts it from ow; the chart's record in druk0.prn), and the
+    ' grid of aspects labels all its rows.
     <Fact>
     Public Sub ListyPozycjiPodGlowkaNiezaleznieOdZadaniaPrzed()
         Thread.CurrentThread.CurrentCulture = New CultureInfo("pl-PL")
@@ -73,6 +74,9 @@ Public Class PorownawczyTests
             Dim y As Func(Of String, Single) = Function(p) CSng(Val(zapis.First(Function(w) w.StartsWith(p)).Split(","c).Last()))
             Assert.True(y("print,A~-~") > y("print,czas~"), "lista A na y " & y("print,A~-~") & ", strefa na y " & y("print,czas~"))
             wiersze.Add(y("print,A~-~"))
+            ' The grid of aspects between A and B heads its column and its row 17 (Chiron) with the
+            ' point's symbol (pla) as the others: the row no longer moves down without its label.
+            Assert.Equal(2, zapis.Count(Function(w) w.StartsWith("print,4,Astrolog1")))
             glowne.mnuMenu.PerformClick() : Application.DoEvents()
         Next
         Assert.Equal(wiersze(0), wiersze(1))
