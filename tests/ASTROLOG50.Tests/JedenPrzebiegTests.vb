@@ -191,4 +191,23 @@ Public Class JedenPrzebiegTests
         Assert.Contains("OSOBOWOŚCI PLANETARNEJ - MARS", glowne.Text)
         Assert.Empty(bledy)
     End Sub
+
+    ' Osobowości planetarnej (Mars) of Anna, then Odtwórz horoskop ze spisu bieżącego: the Persona
+    ' entry comes back as Mars's persona chart (its record kept "Persona" alone: error 5).
+    <Fact>
+    Public Sub OsobowoscPlanetarnaOdtworzonaZeSpisuBiezacego()
+        Dim glowne = Start(Function(f) f.mnuPersonaMars)
+        WybierzOsobe("Testowa") : Pokazany(Of frmDane)("frmDane").cmdWykreslHoroskop.PerformClick() : Application.DoEvents()
+        Narysowany()
+        glowne.mnuMenu.PerformClick() : glowne.mnuSpisBiezacy.PerformClick() : Application.DoEvents()
+        Dim dane = Pokazany(Of frmDane)("frmDane")
+        GetType(ComboBox).GetMethod("OnDropDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(dane.cboBiezacaPamiec, {EventArgs.Empty})
+        dane.cboBiezacaPamiec.SelectedIndex = dane.cboBiezacaPamiec.Items.Count - 1
+        Assert.Equal("Persona Mars", dane.txtImie.Text)
+        dane.cmdWykreslHoroskop.PerformClick() : Application.DoEvents()
+        Narysowany()
+        Assert.Equal(5, CInt(lszu))
+        Assert.Empty(komunikaty.Tytuly)
+        Assert.Empty(bledy)
+    End Sub
 End Class
