@@ -329,7 +329,7 @@ Partial Module Proced
             BiezacyRecord = 0
         End If
         With Biezacy
-            .nieradix = nieradix : .dataplik = If(horoskop = "persona", Trim(Mid(planetyy, 7 * Val(bewu) - 6, 7)), dataplik) : .nazwisko = daneNazwisko : .imie = daneImie : .plec = plec
+            .nieradix = If(horoskop = "persona", "Persona " & Trim(Mid(planetyy, 7 * Val(bewu) - 6, 7)), nieradix) : .dataplik = dataplik : .nazwisko = daneNazwisko : .imie = daneImie : .plec = plec
             .komentarz = komentarz : .rok = y.ToString : .miesiac = Format(m, "00") : .dzien = Format(d, "00")
             .godzina = Format(g, "00") : .minuty = Format(f, "00") : .sekundy = Format(skd, "00")
             .miasto = mt : .panstwo = ptw : .stopnieDlug = l1m.ToString : .minutyDlug = l2m.ToString : .dlugGeog = dg
