@@ -28,7 +28,7 @@ Partial Class frmAstrolog
             mnuPersonaMars, mnuPersonaCeres, mnuPersonaJowisz, mnuPersonaSaturn, mnuPersonaUran, mnuPersonaNeptun,
             mnuPersonaPluton, mnuPersonaEris}, sender))
         lw = "f" : aw = "4" : odkryj = "" : typ = 1
-        horoskop = "persona" : nieradix = "Persona"
+        horoskop = "persona" : nieradix = "Persona" : blokspis = False
         wpiszPodtytuł()
         frm1.Hide()
         menuForm.Hide()

@@ -192,11 +192,15 @@ Public Class JedenPrzebiegTests
         Assert.Empty(bledy)
     End Sub
 
-    ' Osobowości planetarnej (Mars) of Anna, then Odtwórz horoskop ze spisu bieżącego: the Persona
-    ' entry comes back as Mars's persona chart (its record kept "Persona" alone: error 5).
+    ' Osobowości planetarnej (Mars) of Anna after a job that keeps its charts out of the current
+    ' list (Horoskop tranzytowy, left at its data form), then Odtwórz horoskop ze spisu bieżącego:
+    ' the Persona entry is in the list (blokspis) and comes back as Mars's persona chart (its record
+    ' kept "Persona" alone: error 5).
     <Fact>
     Public Sub OsobowoscPlanetarnaOdtworzonaZeSpisuBiezacego()
-        Dim glowne = Start(Function(f) f.mnuPersonaMars)
+        Dim glowne = Start(Function(f) f.mnuHoroskopTranzytowy)
+        Pokazany(Of frmDane)("frmDane").cmdWyjscie.PerformClick() : Application.DoEvents()
+        glowne.mnuPersonaMars.PerformClick() : Application.DoEvents()
         WybierzOsobe("Testowa") : Pokazany(Of frmDane)("frmDane").cmdWykreslHoroskop.PerformClick() : Application.DoEvents()
         Narysowany()
         glowne.mnuMenu.PerformClick() : glowne.mnuSpisBiezacy.PerformClick() : Application.DoEvents()
