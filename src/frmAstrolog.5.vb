@@ -120,12 +120,10 @@ Partial Public Class frmAstrolog
             End If
             ' The person list file is reopened with a fixed 270-byte record length. The record
             ' length must match the one used to write the file, or record reads are misaligned.
-            If konwersjaSpisu = False Then
-                BazaNum = FreeFile()
-                FileOpen(BazaNum, Application.StartupPath & "\osoby\" & _
-                spistemat(0) & ".dat", OpenMode.Random, OpenAccess.ReadWrite, OpenShare.Shared, 270)
-                OkreślZmianę()
-            End If
+            BazaNum = FreeFile()
+            FileOpen(BazaNum, Application.StartupPath & "\osoby\" & _
+            spistemat(0) & ".dat", OpenMode.Random, OpenAccess.ReadWrite, OpenShare.Shared, 270)
+            OkreślZmianę()
             frmOsoby.Close() : Me.Hide()
         ElseIf horoskop = "elekcja" Or horoskop = "pusty" Then
             If elekrok = 12 Then frmOptimum.Close()

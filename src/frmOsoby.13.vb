@@ -458,6 +458,7 @@ Partial Public Class frmOsoby
         cboDomy.BackColor = wybraneDane
         cboDomy.Enabled = False
         wyswietlOsobe()
+        konwersjaSpisu = True
         cmdPrzegladaj.Enabled = False
         cmdOK.Enabled = False
         cmdUsun.Enabled = True

@@ -120,4 +120,44 @@ Public Class BazyTests
         File.WriteAllBytes(zbiorczy, przed)
         dane.Hide() : glowne.Timer1.Stop() : glowne.Hide()
     End Sub
+
+    ' Issue 37 item 1: Adam of the collective list read into the data form's drop-down, Usuń of Adam
+    ' confirmed in Spisy > Dane horoskopowe, Menu, Radix: the drop-down is read again without him, and
+    ' a new person typed in is saved.
+    <Fact>
+    Public Sub PoUsunieciuWSpisieListaOsobWczytanaOdNowa()
+        DataFilesTests.DaneObok()
+        Roboczy.porownaj()
+        Dim glowne = My.Forms.frmAstrolog, dane = My.Forms.frmDane
+        Dim zbiorczy As String = Application.StartupPath & "/osoby/zbiorczy.dat", przed As Byte() = File.ReadAllBytes(zbiorczy)
+        glowne.Show()
+        While Not sprawdz
+            Application.DoEvents()
+        End While
+        odpowiedz.Start()
+        glowne.mnuRadix.PerformClick() : Application.DoEvents()
+        dane.cboSpisy.SelectedItem = "zbiorczy"
+        GetType(ComboBox).GetMethod("OnDropDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(dane.cboOsoby, {EventArgs.Empty})
+        Assert.Contains(dane.cboOsoby.Items.Cast(Of Object), Function(x) x.ToString().StartsWith("Próbny"))
+        dane.cmdWyjscie.PerformClick() : Application.DoEvents()
+        glowne.mnuOsoby.PerformClick() : Application.DoEvents()
+        Dim o = My.Forms.frmOsoby
+        o.dgvOsoby.CurrentCell = o.dgvOsoby.Rows(2).Cells(1)
+        GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(o.dgvOsoby, {New DataGridViewCellEventArgs(1, 2)})
+        o.cmdUsun.PerformClick() : o.cmdOK.PerformClick() : Application.DoEvents()
+        Assert.Equal(przed.Length - 270, CInt(FileLen(zbiorczy)))
+        glowne.mnuMenu.PerformClick() : glowne.mnuRadix.PerformClick() : Application.DoEvents()
+        Assert.DoesNotContain(dane.cboOsoby.Items.Cast(Of Object), Function(x) x.ToString().StartsWith("Próbny"))
+        dane.txtImie.Text = "Jan" : dane.txtNazwisko.Text = "Nowak" : dane.txtPlec.Text = "m"
+        dane.Data.Value = New DateTime(1980, 5, 12) : dane.Czas.Value = New DateTime(1980, 5, 12, 10, 30, 0)
+        dane.txtMiasto.Text = "Kraków" : dane.txtPanstwo.Text = "Polska"
+        dane.txtDlugStopien.Value = 19 : dane.txtDlugMinuty.Value = 56 : dane.txtWE.Text = "E"
+        dane.txtSzerStopien.Value = 50 : dane.txtSzerMinuty.Value = 4 : dane.txtNS.Text = "N"
+        dane.txtStrefa.Text = "1" : dane.cboDomy.Text = "Placidus"
+        dane.cmdZapiszOsobe.PerformClick() : Application.DoEvents()
+        Assert.Equal(przed.Length, CInt(FileLen(zbiorczy)))
+        odpowiedz.Stop()
+        File.WriteAllBytes(zbiorczy, przed)
+        dane.Hide() : glowne.Timer1.Stop() : glowne.Hide()
+    End Sub
 End Class
