@@ -45,7 +45,8 @@ Partial Public Class frmAstrolog
             End If
             Call menuTak()
         Else
-            frmRamka.Show()
+            ' In front of the chart, as mnuRelokacja_Click shows frmRelokacja (README).
+            frmRamka.Show() : frmRamka.SendToBack() : frmRamka.BringToFront()
             ' The option checked in frmRamka matches the current unit: d, m, r, g or f. Any other
             ' value leaves every option as it was.
             If jedn = "d" Then : frmRamka.optDzien.Checked = True
@@ -248,7 +249,7 @@ ObslugaBledu:
         horoskop = "progrOkresTer" : ctr = 1 : blokspis = True : Me.Hide() : frmMenuHide() : frmDane.Show() : wpiszPodtytuł() : MyBase.Show()
     End Sub
     Private Sub mnuWyborPlanet_Click(sender As Object, e As EventArgs) Handles mnuWyborPlanet.Click
-        Call menuNie() : frmDynam.Show()
+        Call menuNie() : frmDynam.Show() : frmDynam.SendToBack() : frmDynam.BringToFront()
     End Sub
 
     Private Sub mnuTranzytyDoDyrekcji_Click(sender As Object, e As EventArgs) Handles mnuTranzytyDoDyrekcji.Click
@@ -268,7 +269,7 @@ ObslugaBledu:
         horoskop = "dyrekPry" : blokspis = True : blokspis = False : Me.Hide() : frmMenuHide() : ctr = 1 : frmDane.Show() : wpiszPodtytuł() : MyBase.Show()
     End Sub
     Private Sub mnuWektor_Click(sender As Object, e As EventArgs) Handles mnuWektor.Click
-        frmWektor.Show()
+        frmWektor.Show() : frmWektor.SendToBack() : frmWektor.BringToFront()
     End Sub
     Private Sub mnuDyrekOkres_Click(sender As Object, e As EventArgs) Handles mnuDyrekOkres.Click
         horoskop = "dyrekOkresPry" : ctr = 1 : blokspis = True : Me.Hide() : frmMenuHide() : frmDane.Show() : wpiszPodtytuł() : MyBase.Show()

@@ -109,3 +109,68 @@ Public Class DerywacjaPonownieTests
         Next
     End Sub
 End Class
+
+' Progresje > Sekundarne > Horoskop progresywny, Zmień krok twice: the dialog, shown again, lies in
+' front of the chart, and its OK gives the toolbar back.
+Public Class ZmianaKrokuPonownieTests
+    Inherits ProgresjeBaza
+
+    <Fact>
+    Public Sub DrugaZmianaKrokuPrzedWykresem()
+        Dim glowne = Dane(Function(f) f.mnuHorProgSek, "Testowa")
+        Data(New DateTime(2025, 12, 15, 12, 0, 0), "Białystok")
+        Narysowany()
+        Dim fo = CType(Forma("frmRamka"), frmRamka)
+        For Each krok As Integer In {2, 3}
+            glowne.mnuZmiana.PerformClick()
+            Assert.Equal(fo.BackColor.ToArgb(), NaEkranie(fo).ToArgb())
+            fo.nudKrok.Value = krok : fo.cmdOK.PerformClick() : Application.DoEvents()
+        Next
+        Assert.Equal("Krok: 3 mies.", glowne.mnuKrok.Text)
+        Assert.True(glowne.mnuMenu.Enabled)
+        BezBledow()
+    End Sub
+End Class
+
+' Tranzyty > Horoskop tranzytowy, Wybór planet twice: the dialog, shown again, lies in front of
+' the chart, and its OK draws the chart with the planets kept.
+Public Class WyborPlanetPonownieTests
+    Inherits ProgresjeBaza
+
+    <Fact>
+    Public Sub DrugiWyborPlanetPrzedWykresem()
+        Dim glowne = Dane(Function(f) f.mnuHoroskopTranzytowy, "Testowa")
+        Data(New DateTime(2025, 12, 15, 12, 0, 0), "Warszawa")
+        Narysowany()
+        Dim fo = CType(Forma("frmDynam"), frmDynam)
+        For Each planeta As Integer In {10, 9}
+            glowne.mnuWyborPlanet.PerformClick()
+            Assert.Equal(fo.BackColor.ToArgb(), NaEkranie(fo.lblDynam).ToArgb())
+            fo.lstPlanety.SetItemChecked(planeta - 1, False) : fo.cmdOK.PerformClick() : Narysowany()
+        Next
+        Assert.False(WybranaPlaneta(tpd, 9) Or WybranaPlaneta(tpd, 10))
+        Assert.True(glowne.mnuMenu.Enabled)
+        BezBledow()
+    End Sub
+End Class
+
+' Dyrekcje prymarne > Horoskop dyrekcyjny, Wektor twice: the dialog, shown again, lies in front of
+' the chart, and its OK draws the chart with the new arc.
+Public Class WektorPonownieTests
+    Inherits ProgresjeBaza
+
+    <Fact>
+    Public Sub DrugiWektorPrzedWykresem()
+        Dim glowne = Dane(Function(f) f.mnuHorDyrekPry, "Próbny")
+        Data(New DateTime(2025, 6, 15, 12, 0, 0), "Kraków")
+        Narysowany()
+        Dim fo = CType(Forma("frmWektor"), frmWektor)
+        For Each luk As Decimal In {1.5D, 2D}
+            glowne.mnuWektor.PerformClick()
+            Assert.Equal(fo.BackColor.ToArgb(), NaEkranie(fo).ToArgb())
+            fo.nudWektor.Value = luk : fo.cmdOK.PerformClick() : Narysowany()
+        Next
+        Assert.Equal(2.0F, iws)
+        BezBledow()
+    End Sub
+End Class
