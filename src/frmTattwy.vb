@@ -28,6 +28,8 @@ Partial Public Class frmTattwy
             frmAstrolog.Timer1.Start()
         End If
         kopiuj = False
+        ' The day of the table, which mnuKontynuacja steps on from.
+        yp = y : mp = m : dp = d
         obliczTattwy()
         menuHide()
         frmAstrolog.mnuKontynuacja.Visible = True

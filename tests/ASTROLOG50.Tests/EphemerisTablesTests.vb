@@ -246,3 +246,21 @@ Public Class EphemerisTablesTests
         Assert.Equal("ubywający", dom15.Cells(5).Value)
     End Sub
 End Class
+
+Public Class TattwyDzienneKontynuacjaTests
+    Inherits EfemerydyBaza
+
+    ' Astrolog. Wedyjska > Tattwy dzienne, 15.12.2025 Warszawa, then Kontynuacja twice: the next
+    ' day each time.
+    <Fact>
+    Public Sub KontynuacjaKroczyDzien()
+        Dim glowne = Start(Function(f) f.mnuTattwyDzienne)
+        Warszawa(New DateTime(2025, 12, 15))
+        Rozjasnienie()
+        Assert.Equal("15.12.2025", CType(Forma("frmTattwy"), frmTattwy).lblData.Text)
+        glowne.mnuKontynuacja.PerformClick() : Rozjasnienie()
+        Assert.Equal("16.12.2025", CType(Forma("frmTattwy"), frmTattwy).lblData.Text)
+        glowne.mnuKontynuacja.PerformClick() : Rozjasnienie()
+        Assert.Equal("17.12.2025", CType(Forma("frmTattwy"), frmTattwy).lblData.Text)
+    End Sub
+End Class
