@@ -496,9 +496,12 @@ Err_cboMiasta_Click:
         spis2 = "osoby"
 
         ' The list is reloaded when another base is selected, when nothing has been loaded, when
-        ' the text starts with " alfabetyczny", or when bazka is 0.
-        If bazaWczyt(1) <> bazka Or bazaWczyt(1) = 0 Or Microsoft.VisualBasic.Left(cboOsoby.Text, 13) = " alfabetyczny" Or bazka = 0 Then
+        ' the text starts with " alfabetyczny", when bazka is 0, or when osobyWczyt is 0 (the
+        ' Biorytmy and Projektowany forms zero it as they clear their own lists, and the restore
+        ' from Archiwizacja or Backup). It is emptied first, as the loads only add.
+        If bazaWczyt(1) <> bazka Or bazaWczyt(1) = 0 Or Microsoft.VisualBasic.Left(cboOsoby.Text, 13) = " alfabetyczny" Or bazka = 0 Or osobyWczyt = 0 Then
             osobyWczyt = 2
+            cboOsoby.Items.Clear()
             matka = "dane"
 
             ' chkSort decides whether the sorted list is loaded.

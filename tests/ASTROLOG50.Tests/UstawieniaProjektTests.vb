@@ -125,4 +125,41 @@ Public Class UstawieniaProjektTests
             Issue5Formy.Forma("frmAstrolog").Close()
         End Try
     End Sub
+
+    ' Issue 37: Radix of a person picked from the list, Projektowany (positions typed, chart drawn),
+    ' Menu, Radix again: the list, read again, holds the three persons once, and a pick of Demowska
+    ' Barbara fills the form with her data (frmProjekt's Load had zeroed the shared osobyWczyt).
+    <Fact>
+    Public Sub RadixPoProjektowanymWybieraOsobe()
+        Try
+            Dim rozwin = GetType(ComboBox).GetMethod("OnDropDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+            Dim glowne As frmAstrolog = Issue5Formy.Forma("frmAstrolog")
+            glowne.Show() : glowne.mnuRadix.PerformClick() : Application.DoEvents()
+            Dim dane As frmDane = Issue5Formy.Forma("frmDane")
+            rozwin.Invoke(dane.cboOsoby, {EventArgs.Empty})
+            dane.cboOsoby.SelectedIndex = dane.cboOsoby.FindString("Próbny")
+            dane.cmdWykreslHoroskop.PerformClick() : Application.DoEvents()
+            glowne.mnuMenu.PerformClick() : glowne.mnuProjektowany.PerformClick() : Application.DoEvents()
+            Dim p As frmProjekt = Issue5Formy.Forma("frmProjekt")
+            p.txtImieNazwisko.Text = "Próbny Adam"
+            For Each pole In {({1, 128}), ({2, 129}), ({3, 130}), ({4, 131}), ({5, 132}), ({7, 133}), ({8, 134}), ({9, 135}), ({10, 136}), ({11, 137})}
+                CType(p.fraPlanety.Controls("lst" & pole(1) & "s"), DomainUpDown).Text = CInt(Int(s(pole(0)) Mod 30)).ToString("00")
+                CType(p.fraPlanety.Controls("lst" & pole(1) & "m"), DomainUpDown).Text = "00"
+                CType(p.fraPlanety.Controls("lst" & pole(1) & "z"), DomainUpDown).SelectedIndex = Int(s(pole(0)) / 30)
+            Next
+            p.lblPlaneta6.Checked = False : p.lblPlaneta12.Checked = False
+            p.cmdOK.PerformClick() : Application.DoEvents()
+            Assert.Equal("Projekt", nieradix)
+            glowne.mnuMenu.PerformClick() : glowne.mnuRadix.PerformClick() : Application.DoEvents()
+            dane = Issue5Formy.Forma("frmDane")
+            rozwin.Invoke(dane.cboOsoby, {EventArgs.Empty})
+            Assert.Equal(3, dane.cboOsoby.Items.Count)
+            dane.cboOsoby.SelectedIndex = dane.cboOsoby.FindString("Demowska")
+            Assert.Equal("Demowska", Trim(dane.txtNazwisko.Text))
+            Assert.Equal("Barbara", Trim(dane.txtImie.Text))
+        Finally
+            wyraz1 = "close"
+            Issue5Formy.Forma("frmAstrolog").Close()
+        End Try
+    End Sub
 End Class
