@@ -245,7 +245,9 @@ Partial Public Class frmAstrolog
             frm1.Refresh()
         End If
         menuNie()
-        frmHorPlan.Show()
+        ' In front of the chart: shown again, Mono keeps it under it as the first MDI child, so it is
+        ' sent back first (as mnuRelokacja_Click).
+        frmHorPlan.Show() : frmHorPlan.SendToBack() : frmHorPlan.BringToFront()
     End Sub
 
 #End Region

@@ -1,0 +1,30 @@
+' Issue 37 item 3: the chart toolbar's dialogs, opened again over the chart in the same run, lie in
+' front of it.
+
+' Horoskop > Horarny (Gdańsk, 15.12.2025 12:00), Wybór aspektów, OK (the aspect table), Horoskop,
+' Wybór aspektów: the aspect choice, shown again, lies in front of the chart.
+Public Class WyborAspektowPonownieTests
+    Inherits EfemerydyBaza
+
+    <Fact>
+    Public Sub DrugiWyborAspektowPrzedWykresem()
+        ' The traditional rulership, set after the start has read the settings: no suggestion box.
+        Dim glowne = Start(Function(f)
+                               iDruk(9) = 0
+                               Return f.mnuHorarny
+                           End Function)
+        Dim hor = CType(Forma("frmHorarna"), frmHorarna)
+        hor.txtPytanie.Text = "Czy dostanę tę pracę?"
+        hor.Data.Value = New Date(2025, 12, 15) : hor.Czas.Value = New Date(2025, 12, 15, 12, 0, 0)
+        Wybierz(hor.cboMiasta, "Gdańsk")
+        hor.cmdWykreslHoroskop.PerformClick() : Narysowany()
+        Dim fo = CType(Forma("frmHorPlan"), frmHorPlan)
+        For i As Integer = 1 To 2
+            glowne.mnuWyborAspektow.PerformClick()
+            Assert.Equal(fo.BackColor.ToArgb(), NaEkranie(fo).ToArgb())
+            fo.cmdOK.PerformClick() : Narysowany()
+            Assert.Equal("aspektyHor", odkryj)
+            glowne.mnuHoroskop.PerformClick() : Narysowany()
+        Next
+    End Sub
+End Class
