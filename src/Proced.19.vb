@@ -275,6 +275,16 @@ Partial Module Proced
 
                     x1 = s1(n)
                     karet = kka1(n)
+                    ' fi is the house of the planet among the cusps xx1, as Planet finds it for a
+                    ' single chart (da, its sign, is set below): the dispositors' graph by houses
+                    ' and its Kontynuacja read both.
+                    If n < 13 Then
+                        Dim i As Integer
+                        For i = 1 To 12
+                            If s1(n) - xx1(1) - 360 * Int((s1(n) - xx1(1)) / 360) < xx1(i) - xx1(1) - 360 * Int((xx1(i) - xx1(1)) / 360) Then Exit For
+                        Next i
+                        fi(n) = CByte(i - 1)
+                    End If
 
                     ' The print mode is 4 for asteroid charts and 3 otherwise.
                     drukujPozycje(n, 3 - CShort(Left(horoskop, 10) = "planetoidy"), graph)

@@ -135,6 +135,26 @@ Public Class ProgresjeTests
         wykres.Hide()
     End Sub
 
+    ' Dyspozytorzy of the chart toolbar on the secondary progressed chart of Testowa Anna (15.12.2025
+    ' 12:00, Białystok): both graphs, by signs and by houses, paint without an error. The error
+    ' came back after each OK as the chart repainted: the chart is hidden at the first message, so
+    ' that the test ends and says so.
+    <Fact>
+    Public Sub SekundarneDyspozytorzy()
+        Dim glowne = Dane(Function(f) f.mnuHorProgSek, "Testowa")
+        Data(New DateTime(2025, 12, 15, 12, 0, 0), "Białystok")
+        Dim wykres = Narysowany()
+        Using wyjscie As New Timer With {.Interval = 50, .Enabled = True}
+            AddHandler wyjscie.Tick, Sub() If komunikaty.Count > 0 Then wykres.Hide()
+            glowne.mnuDyspozytorzy.PerformClick() : Application.DoEvents()
+        End Using
+        Assert.Empty(komunikaty)
+        Narysowany()
+        Assert.Equal("dyspozytorzy", odkryj)
+        BezBledow()
+        wykres.Hide()
+    End Sub
+
     ' Tercjarne > Horoskop progresywny, Próbny Adam for 15.06.2025 in Kraków: the progressed moment
     ' is birth plus a day for each lunar month (27.32166 days) since birth, in universal time.
     <Fact>
