@@ -91,30 +91,13 @@ Public Class BazyTests
     ' Dane horoskopowe, Menu, Radix: a new person typed in is saved without the list dropped down.
     <Fact>
     Public Sub PoZmianieWSpisieNowaOsobaZapisana()
-        DataFilesTests.DaneObok()
-        Roboczy.porownaj()
         Dim glowne = My.Forms.frmAstrolog, dane = My.Forms.frmDane
-        Dim zbiorczy As String = Application.StartupPath & "/osoby/zbiorczy.dat", przed As Byte() = File.ReadAllBytes(zbiorczy)
-        glowne.Show()
-        While Not sprawdz
-            Application.DoEvents()
-        End While
-        odpowiedz.Start()
-        glowne.mnuRadix.PerformClick() : Application.DoEvents()
+        Dim zbiorczy As String = Application.StartupPath & "/osoby/zbiorczy.dat", przed As Byte() = Radix(zbiorczy)
         dane.cboSpisy.SelectedItem = "zbiorczy" : dane.cmdWyjscie.PerformClick() : Application.DoEvents()
-        glowne.mnuOsoby.PerformClick() : Application.DoEvents()
-        Dim o = My.Forms.frmOsoby
-        o.dgvOsoby.CurrentCell = o.dgvOsoby.Rows(2).Cells(1)
-        GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(o.dgvOsoby, {New DataGridViewCellEventArgs(1, 2)})
+        Dim o = SpisyAdam()
         o.cmdZmien.PerformClick() : o.cmdOK.PerformClick() : Application.DoEvents()
         glowne.mnuMenu.PerformClick() : glowne.mnuRadix.PerformClick() : Application.DoEvents()
-        dane.txtImie.Text = "Jan" : dane.txtNazwisko.Text = "Nowak" : dane.txtPlec.Text = "m"
-        dane.Data.Value = New DateTime(1980, 5, 12) : dane.Czas.Value = New DateTime(1980, 5, 12, 10, 30, 0)
-        dane.txtMiasto.Text = "Kraków" : dane.txtPanstwo.Text = "Polska"
-        dane.txtDlugStopien.Value = 19 : dane.txtDlugMinuty.Value = 56 : dane.txtWE.Text = "E"
-        dane.txtSzerStopien.Value = 50 : dane.txtSzerMinuty.Value = 4 : dane.txtNS.Text = "N"
-        dane.txtStrefa.Text = "1" : dane.cboDomy.Text = "Placidus"
-        dane.cmdZapiszOsobe.PerformClick() : Application.DoEvents()
+        NowakJanZapisany(dane)
         Assert.Equal(przed.Length + 270, CInt(FileLen(zbiorczy)))
         odpowiedz.Stop()
         File.WriteAllBytes(zbiorczy, przed)
@@ -126,28 +109,49 @@ Public Class BazyTests
     ' a new person typed in is saved.
     <Fact>
     Public Sub PoUsunieciuWSpisieListaOsobWczytanaOdNowa()
-        DataFilesTests.DaneObok()
-        Roboczy.porownaj()
         Dim glowne = My.Forms.frmAstrolog, dane = My.Forms.frmDane
-        Dim zbiorczy As String = Application.StartupPath & "/osoby/zbiorczy.dat", przed As Byte() = File.ReadAllBytes(zbiorczy)
-        glowne.Show()
-        While Not sprawdz
-            Application.DoEvents()
-        End While
-        odpowiedz.Start()
-        glowne.mnuRadix.PerformClick() : Application.DoEvents()
+        Dim zbiorczy As String = Application.StartupPath & "/osoby/zbiorczy.dat", przed As Byte() = Radix(zbiorczy)
         dane.cboSpisy.SelectedItem = "zbiorczy"
         GetType(ComboBox).GetMethod("OnDropDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(dane.cboOsoby, {EventArgs.Empty})
         Assert.Contains(dane.cboOsoby.Items.Cast(Of Object), Function(x) x.ToString().StartsWith("Próbny"))
         dane.cmdWyjscie.PerformClick() : Application.DoEvents()
-        glowne.mnuOsoby.PerformClick() : Application.DoEvents()
-        Dim o = My.Forms.frmOsoby
-        o.dgvOsoby.CurrentCell = o.dgvOsoby.Rows(2).Cells(1)
-        GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(o.dgvOsoby, {New DataGridViewCellEventArgs(1, 2)})
+        Dim o = SpisyAdam()
         o.cmdUsun.PerformClick() : o.cmdOK.PerformClick() : Application.DoEvents()
         Assert.Equal(przed.Length - 270, CInt(FileLen(zbiorczy)))
         glowne.mnuMenu.PerformClick() : glowne.mnuRadix.PerformClick() : Application.DoEvents()
         Assert.DoesNotContain(dane.cboOsoby.Items.Cast(Of Object), Function(x) x.ToString().StartsWith("Próbny"))
+        NowakJanZapisany(dane)
+        Assert.Equal(przed.Length, CInt(FileLen(zbiorczy)))
+        odpowiedz.Stop()
+        File.WriteAllBytes(zbiorczy, przed)
+        dane.Hide() : glowne.Timer1.Stop() : glowne.Hide()
+    End Sub
+
+    ' The start and Horoskop > Radix, the answering of message boxes on; the list file as it was.
+    Private Function Radix(ByVal zbiorczy As String) As Byte()
+        DataFilesTests.DaneObok()
+        Roboczy.porownaj()
+        Dim przed As Byte() = File.ReadAllBytes(zbiorczy)
+        My.Forms.frmAstrolog.Show()
+        While Not sprawdz
+            Application.DoEvents()
+        End While
+        odpowiedz.Start()
+        My.Forms.frmAstrolog.mnuRadix.PerformClick() : Application.DoEvents()
+        Return przed
+    End Function
+
+    ' Spisy > Dane horoskopowe with Próbny Adam, the third row, clicked.
+    Private Shared Function SpisyAdam() As frmOsoby
+        My.Forms.frmAstrolog.mnuOsoby.PerformClick() : Application.DoEvents()
+        Dim o = My.Forms.frmOsoby
+        o.dgvOsoby.CurrentCell = o.dgvOsoby.Rows(2).Cells(1)
+        GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(o.dgvOsoby, {New DataGridViewCellEventArgs(1, 2)})
+        Return o
+    End Function
+
+    ' Nowak Jan 12.05.1980 10:30 Kraków typed into the data form, then Zapisz Dane.
+    Private Shared Sub NowakJanZapisany(ByVal dane As frmDane)
         dane.txtImie.Text = "Jan" : dane.txtNazwisko.Text = "Nowak" : dane.txtPlec.Text = "m"
         dane.Data.Value = New DateTime(1980, 5, 12) : dane.Czas.Value = New DateTime(1980, 5, 12, 10, 30, 0)
         dane.txtMiasto.Text = "Kraków" : dane.txtPanstwo.Text = "Polska"
@@ -155,9 +159,5 @@ Public Class BazyTests
         dane.txtSzerStopien.Value = 50 : dane.txtSzerMinuty.Value = 4 : dane.txtNS.Text = "N"
         dane.txtStrefa.Text = "1" : dane.cboDomy.Text = "Placidus"
         dane.cmdZapiszOsobe.PerformClick() : Application.DoEvents()
-        Assert.Equal(przed.Length, CInt(FileLen(zbiorczy)))
-        odpowiedz.Stop()
-        File.WriteAllBytes(zbiorczy, przed)
-        dane.Hide() : glowne.Timer1.Stop() : glowne.Hide()
     End Sub
 End Class

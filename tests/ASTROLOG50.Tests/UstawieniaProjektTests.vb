@@ -107,15 +107,7 @@ Public Class UstawieniaProjektTests
             Issue5Formy.Forma("frm1").Refresh()
             Assert.Contains(CByte(1), ka)
             glowne.mnuMenu.PerformClick() : glowne.mnuProjektowany.PerformClick() : Application.DoEvents()
-            Dim p As frmProjekt = Issue5Formy.Forma("frmProjekt")
-            p.txtImieNazwisko.Text = "Demowska Barbara"
-            For Each pole In {({1, 128}), ({2, 129}), ({3, 130}), ({4, 131}), ({5, 132}), ({7, 133}), ({8, 134}), ({9, 135}), ({10, 136}), ({11, 137})}
-                CType(p.fraPlanety.Controls("lst" & pole(1) & "s"), DomainUpDown).Text = CInt(Int(s(pole(0)) Mod 30)).ToString("00")
-                CType(p.fraPlanety.Controls("lst" & pole(1) & "m"), DomainUpDown).Text = "00"
-                CType(p.fraPlanety.Controls("lst" & pole(1) & "z"), DomainUpDown).SelectedIndex = Int(s(pole(0)) / 30)
-            Next
-            p.lblPlaneta6.Checked = False : p.lblPlaneta12.Checked = False
-            p.cmdOK.PerformClick() : Application.DoEvents()
+            Projektowany("Demowska Barbara")
             Assert.Equal("Projekt", nieradix)
             Assert.DoesNotContain(CByte(1), ka)
         Finally
@@ -140,15 +132,7 @@ Public Class UstawieniaProjektTests
             dane.cboOsoby.SelectedIndex = dane.cboOsoby.FindString("Próbny")
             dane.cmdWykreslHoroskop.PerformClick() : Application.DoEvents()
             glowne.mnuMenu.PerformClick() : glowne.mnuProjektowany.PerformClick() : Application.DoEvents()
-            Dim p As frmProjekt = Issue5Formy.Forma("frmProjekt")
-            p.txtImieNazwisko.Text = "Próbny Adam"
-            For Each pole In {({1, 128}), ({2, 129}), ({3, 130}), ({4, 131}), ({5, 132}), ({7, 133}), ({8, 134}), ({9, 135}), ({10, 136}), ({11, 137})}
-                CType(p.fraPlanety.Controls("lst" & pole(1) & "s"), DomainUpDown).Text = CInt(Int(s(pole(0)) Mod 30)).ToString("00")
-                CType(p.fraPlanety.Controls("lst" & pole(1) & "m"), DomainUpDown).Text = "00"
-                CType(p.fraPlanety.Controls("lst" & pole(1) & "z"), DomainUpDown).SelectedIndex = Int(s(pole(0)) / 30)
-            Next
-            p.lblPlaneta6.Checked = False : p.lblPlaneta12.Checked = False
-            p.cmdOK.PerformClick() : Application.DoEvents()
+            Projektowany("Próbny Adam")
             Assert.Equal("Projekt", nieradix)
             glowne.mnuMenu.PerformClick() : glowne.mnuRadix.PerformClick() : Application.DoEvents()
             dane = Issue5Formy.Forma("frmDane")
@@ -161,5 +145,19 @@ Public Class UstawieniaProjektTests
             wyraz1 = "close"
             Issue5Formy.Forma("frmAstrolog").Close()
         End Try
+    End Sub
+
+    ' Projektowany: the radix positions just drawn (s) typed in whole degrees of their signs for the
+    ' person, Ceres and Eris left out, then OK.
+    Private Shared Sub Projektowany(ByVal osoba As String)
+        Dim p As frmProjekt = Issue5Formy.Forma("frmProjekt")
+        p.txtImieNazwisko.Text = osoba
+        For Each pole In {({1, 128}), ({2, 129}), ({3, 130}), ({4, 131}), ({5, 132}), ({7, 133}), ({8, 134}), ({9, 135}), ({10, 136}), ({11, 137})}
+            CType(p.fraPlanety.Controls("lst" & pole(1) & "s"), DomainUpDown).Text = CInt(Int(s(pole(0)) Mod 30)).ToString("00")
+            CType(p.fraPlanety.Controls("lst" & pole(1) & "m"), DomainUpDown).Text = "00"
+            CType(p.fraPlanety.Controls("lst" & pole(1) & "z"), DomainUpDown).SelectedIndex = Int(s(pole(0)) / 30)
+        Next
+        p.lblPlaneta6.Checked = False : p.lblPlaneta12.Checked = False
+        p.cmdOK.PerformClick() : Application.DoEvents()
     End Sub
 End Class
