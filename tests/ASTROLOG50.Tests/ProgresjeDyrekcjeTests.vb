@@ -122,7 +122,7 @@ Public Class ProgresjeTests
         Data(New DateTime(2025, 12, 15, 12, 0, 0), "Białystok")
         Dim wykres = Narysowany()
         Klawisz(wykres, "d"c) : Klawisz(wykres, "-"c)
-        KrokCiagly(glowne, 3000)
+        KrokCiagly(glowne, 3500)
         Assert.Equal("1", sc)
         Do While dpro > 3 : Klawisz(wykres, " "c) : Loop
         Dim ksiezyc As Double = s1(2)
