@@ -181,12 +181,14 @@ Partial Module Proced
     End Sub
 
     ''' <summary>
-    ''' Title of the chart window: the subtitle of the chart type and the person or event.
+    ''' Title of the chart window: the subtitle of the chart type and the person or event; the
+    ''' biorhythms name the person of their form (the pair A and B of the partner views).
     ''' </summary>
     Public Sub wpiszTytuł()
         wpiszPodtytuł()
         tytuł = podtytuł
         If Trim(osoba1) <> "" And typ = 1 Then tytuł = tytuł & "   " & Trim(osoba1)
+        If horoskop = "biorytmy" Then tytuł = podtytuł & "   " & Trim(If(bior < 3, frmBiorytmy.txtImie.Text & " " & frmBiorytmy.txtNazwisko.Text, frmBiorytmy.osoba1bior & " - " & frmBiorytmy.osoba2bior))
         frmAstrolog.Text = "ASTROLOG 5.0 DEMO      " & tytuł
     End Sub
 

@@ -9,7 +9,7 @@ Partial Public Class frmBiorytmy
     Private oyold(3), pyold(3) As Single
     Private nf As Short
     Private fzbior, psbior, inbior, wlbior, fz1bior, ps1bior, in1bior, fz2bior, ps2bior, in2bior As String
-    Private osobabior, osoba1bior, osoba2bior, databior, data1bior, data2bior As String
+    Friend osobabior, osoba1bior, osoba2bior, databior, data1bior, data2bior As String
 
     ''' <summary>
     ''' Draws the page chosen by bior: 1 is one person's month, 2 one person's year, 3 two partners'

@@ -1,5 +1,7 @@
 ' Biorhythms: the curves of a sample person for a month of 2025.
 Public Class BiorytmyTests
+    Inherits TranzytKontaktBaza
+
     <Fact>
     Public Sub DrawsTheMonthCurvesOfASamplePerson()
         ' colour theme, ink and pen as the start-up settings give them
@@ -36,5 +38,19 @@ Public Class BiorytmyTests
         End Using
         Assert.Equal("Testowa Anna", nazwimiebior)
         f.Close()
+    End Sub
+
+    ' Issue 40 item 4: Biocykle > Biorytmy of Testowa Anna for March 2025 right after a Radix of
+    ' Demowska Barbara: the window title names Anna, whose curves are drawn, not the radix person.
+    <Fact>
+    Public Sub TytulNazywaOsobeBiorytmow()
+        Dim glowne = Start(Function(f) f.mnuRadix)
+        WybierzOsobe("Demowska") : CType(Forma("frmDane"), frmDane).cmdWykreslHoroskop.PerformClick() : Application.DoEvents()
+        glowne.mnuMenu.PerformClick() : glowne.mnuBiorytmy.PerformClick() : Application.DoEvents()
+        Dim okno = CType(Forma("frmBiorytmy"), frmBiorytmy)
+        okno.DataAktualna.Value = New Date(2025, 3, 1)
+        Wybierz(okno.cboOsoby, "Testowa")
+        okno.cmdWykreslBiorytmy.PerformClick() : Narysowany()
+        Assert.EndsWith("BIORYTMY   Anna Testowa", glowne.Text)
     End Sub
 End Class
