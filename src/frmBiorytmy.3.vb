@@ -343,10 +343,6 @@ Partial Public Class frmBiorytmy
         cboOsoby.Focus()
     End Sub
 
-    Private Sub Kalendarz_DateChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DateRangeEventArgs) Handles Kalendarz.DateChanged
-        Data.Value = Kalendarz.SelectionStart
-    End Sub
-
     Private Sub cboSpisy_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboSpisy.SelectedIndexChanged
         'zmiana spisu danych osobowych'
         wyraz = cboSpisy.Text

@@ -166,7 +166,7 @@ Partial Public Class frmBiorytmy
             If m < 12 Then
                 Data.Value = New Date(y, m + 1, 1)
             Else
-                ' Exit Sub leaves d, m, y, Kalendarz and DzienTygodnia at the old date.
+                ' Exit Sub leaves d, m, y and DzienTygodnia at the old date.
                 Beep()
                 Exit Sub
             End If
@@ -189,9 +189,8 @@ Partial Public Class frmBiorytmy
                 Data.Value = New Date(y - 1, 12, d)
             End If
         End If
-        ' Assigning Data.Value above re-enters this handler. The nested call syncs the calendar,
-        ' weekday and globals for the final date.
-        Kalendarz.SetDate(Data.Value)
+        ' Assigning Data.Value above re-enters this handler. The nested call syncs the weekday and
+        ' globals for the final date.
         DzienTygodnia.Value = Data.Value
         d = Data.Value.Day
         m = Data.Value.Month

@@ -53,4 +53,15 @@ Public Class BiorytmyTests
         okno.cmdWykreslBiorytmy.PerformClick() : Narysowany()
         Assert.EndsWith("BIORYTMY   Anna Testowa", glowne.Text)
     End Sub
+
+    ' Biocykle > Biorytmy, Testowa Anna picked, then the period changed to March 2025: the calendar
+    ' of the period no longer writes the period's date into Anna's birth date, which the curves read.
+    <Fact>
+    Public Sub ZmianaOkresuZostawiaDateUrodzenia()
+        Start(Function(f) f.mnuBiorytmy)
+        Dim okno = CType(Forma("frmBiorytmy"), frmBiorytmy)
+        Wybierz(okno.cboOsoby, "Testowa")
+        okno.DataAktualna.Value = New Date(2025, 3, 1) : Application.DoEvents()
+        Assert.Equal(New Date(1982, 9, 27), okno.Data.Value)
+    End Sub
 End Class
