@@ -238,8 +238,8 @@ Partial Module Proced
     End Sub
     ''' <summary>
     ''' With elekt = 0, copies the chart state into the *pam variables. Otherwise it restores the
-    ''' state from them. A restore only returns what the last save stored. Only indices 1 to 20 and
-    ''' 1 to 27 are copied, never index 0.
+    ''' state from them. A restore only returns what the last save stored. Indices 1 to 20 and 1 to
+    ''' 27 are copied, and index 0 of s (the lot).
     ''' </summary>
     Public Sub schowek()
         If elekt = 0 Then
@@ -258,6 +258,7 @@ Partial Module Proced
                 kapam(i) = ka(i)
                 pewupam(i) = pewu(i)
             Next i
+            spam(0) = s(0)
             ypam = y
             mpam = m
             dpam = d
@@ -287,6 +288,7 @@ Partial Module Proced
                 ka(i) = kapam(i)
                 pewu(i) = pewupam(i)
             Next i
+            s(0) = spam(0)
             y = ypam
             m = mpam
             d = dpam

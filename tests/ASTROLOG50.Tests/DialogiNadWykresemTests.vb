@@ -27,4 +27,28 @@ Public Class WyborAspektowPonownieTests
             glowne.mnuHoroskop.PerformClick() : Narysowany()
         Next
     End Sub
+
+    ' The lot L of 15.12.2025 23:18 in Gdańsk (Asc + Sun - Moon, a night chart) stays 06°55' Scorpio
+    ' after Wybór aspektów, OK (the table ASPEKTY HORARNE) and Horoskop: the table's searches
+    ' compute the lot of other moments.
+    <Fact>
+    Public Sub LosPoTabeliAspektow()
+        Dim glowne = Start(Function(f)
+                               iDruk(9) = 0
+                               Return f.mnuHorarny
+                           End Function)
+        Dim hor = CType(Forma("frmHorarna"), frmHorarna)
+        hor.txtPytanie.Text = "Czy dostanę tę pracę?"
+        ' The time goes through 12:30: the form starts at the clock's time, and from hour 0 it takes
+        ' a step to 23 h for an hour back, to the day before.
+        hor.Data.Value = New Date(2025, 12, 15) : hor.Czas.Value = New Date(2025, 12, 15, 12, 30, 0)
+        hor.Czas.Value = New Date(2025, 12, 15, 23, 18, 0)
+        Wybierz(hor.cboMiasta, "Gdańsk")
+        hor.cmdWykreslHoroskop.PerformClick() : Narysowany()
+        Assert.InRange(s(18), 216.9, 216.95)
+        glowne.mnuWyborAspektow.PerformClick()
+        CType(Forma("frmHorPlan"), frmHorPlan).cmdOK.PerformClick() : Narysowany()
+        glowne.mnuHoroskop.PerformClick() : Narysowany()
+        Assert.InRange(s(18), 216.9, 216.95)
+    End Sub
 End Class
