@@ -6,10 +6,18 @@ Partial Module Proced
     ''' Prints the aspect searched for in frmSzukanie on the current line: the aspect ld, the
     ''' glyph of planet kszu, then "z"/"i"/"do" and the glyph of planet lszu, or "do domu" and
     ''' the house lszu. par 0 writes the aspect name as podglowka's titles are written; any
-    ''' other par writes it in capitals, as the magnifier's header does.
+    ''' other par writes it in capitals, as the magnifier's header does. A searched ingress
+    ''' (horoskop "ingresy") prints the glyph of planet kszu, "w" and the glyph of sign lszu.
     ''' </summary>
     Public Sub szukanyString(ByVal par As Integer, ByVal graph As Graphics)
         Dim zw As String = "Koniunkcja Półsekstyl Sekstyl Kwadratura Trygon Kwinkunks Opozycja Półkwintyl Kwintyl Tredecyl Bikwintyl Septyl Półkwadratura Nonagon Półtorakwadratura"
+        If horoskop = "ingresy" Then
+            hName("Astrolog1") : barwa2(kszu) : hprint(Mid(pla, kszu, 1), graph)
+            hName("Arial") : kredka(16) : hprint(" w ", graph)
+            hName("Astrolog1") : kredka(1) : hprint(Mid(zzod, lszu, 1), graph)
+            hName("Arial") : kredka(16) : hprint("", graph)
+            Exit Sub
+        End If
         zw = Split(zw)(ld - 1)
         If par <> 0 Then zw = UCase(zw)
         hName("Arial") : hprint(zw & " ", graph)

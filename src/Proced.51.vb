@@ -37,7 +37,7 @@ Partial Module Proced
             szukanyString(0, graph)
 
         ElseIf lw = "f" And Right(nieradix, 10) = "planetarny" Then
-            hprint("Szukany aspekt planetarny", graph)
+            If horoskop = "ingresy" Then hprint("Szukany ingres planetarny", graph) Else hprint("Szukany aspekt planetarny", graph)
             hprint("", graph)
 
             szukanyString(0, graph)

@@ -1,8 +1,8 @@
 ﻿' The ephemeris charts of issue 23 (dynamic ephemerides, the planetary crystal, Poprzedni and
-' Następny, the elective analysis, the magnifier), issue 25 (the chosen optimum's chart) and
-' issue 26 (a chosen eclipse as a chart, the ephemeris calendar, Horoskop after a derivation),
-' each from the program's start through its menus and forms. A class for each job, so that each
-' starts from the program's start.
+' Następny, the elective analysis, the magnifier), issue 25 (the chosen optimum's chart),
+' issue 26 (a chosen eclipse as a chart, the ephemeris calendar, Horoskop after a derivation) and
+' issue 40 (the head of Szukanie ingresu), each from the program's start through its menus and
+' forms. A class for each job, so that each starts from the program's start.
 Public MustInherit Class EfemerydyBaza
     Inherits TranzytKontaktBaza
 
@@ -332,5 +332,39 @@ Public Class OptimumPoRadixieTests
         Narysowany().Hide()
         Assert.Equal("elekcja", horoskop)
         Assert.Equal("Horoskop elekcyjny", nieradix)
+    End Sub
+End Class
+
+Public Class SzukanieIngresuTests
+    Inherits EfemerydyBaza
+
+    ' Szukanie ingresu, the Sun into Capricorn from 15.12.2025 in Warszawa: 21.12.2025 15:03 UT.
+    ' The head's second line names the planet and the sign, "! w ?" under the title, not an aspect
+    ' ("Koniunkcja ! z *", over half as long as the title).
+    <Fact>
+    Public Sub IngresSlonecaNazywaPlaneteIZnak()
+        Start(Function(f) f.mnuIngresy)
+        Dim szukanie = CType(Forma("frmSzukanie"), frmSzukanie)
+        szukanie.optZnak9.Checked = True
+        szukanie.cmdOK.PerformClick() : Application.DoEvents()
+        Warszawa(New DateTime(2025, 12, 15, 12, 0, 0))
+        Dim wykres = Narysowany()
+        Assert.Equal({2025, 12, 21, 15, 3}, {CInt(y), CInt(m), CInt(d), CInt(g), CInt(f)})
+        ' The left and right end of the ink of each line of the head, left of the wheel.
+        Dim linie As New List(Of Integer())
+        Using obraz As New Bitmap(wykres.ClientSize.Width, wykres.ClientSize.Height)
+            wykres.DrawToBitmap(obraz, New Rectangle(0, 0, obraz.Width, obraz.Height))
+            Dim wLinii As Boolean = False
+            For py As Integer = 0 To 120
+                Dim rzad As Integer = py
+                Dim x = Enumerable.Range(0, obraz.Width \ 3 - 10).Where(Function(px) obraz.GetPixel(px, rzad).GetBrightness() < 0.8).ToArray()
+                If x.Length = 0 Then wLinii = False : Continue For
+                If Not wLinii Then linie.Add({x.First(), x.Last()}) : wLinii = True
+                linie.Last()(0) = Math.Min(linie.Last()(0), x.First()) : linie.Last()(1) = Math.Max(linie.Last()(1), x.Last())
+            Next
+        End Using
+        wykres.Hide()
+        Dim tytul = linie(0)(1) - linie(0)(0), ingres = linie(1)(1) - linie(1)(0)
+        Assert.True(ingres < tytul / 4, "tytuł " & tytul & ", ingres " & ingres)
     End Sub
 End Class
