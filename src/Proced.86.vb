@@ -188,6 +188,12 @@ Partial Module Proced
             nazwimie = wyraz2 + " " + wyraz1
             imie = wyraz1
             nazwis = wyraz2
+            ' The radix is computed from its data as wprowadz computes a person of a list: the
+            ' later jobs on this record read its sidereal time and moment (lcrad, jdrad, jcpro),
+            ' its obliquity and its planets' latitudes, right ascensions and declinations.
+            Dim bwRadix As String = bw : bw = "*" : Dim lwRadix As String = lw : lw = "r" : typ = 1
+            czasgw() : domy("") : pozycje("")
+            bw = bwRadix : lw = lwRadix
             jd = Val(Biezacy.datajulianska.Replace(",", "."))
 
         ElseIf Left(Trim(Biezacy.nieradix), 9) = "Progresje" Then

@@ -437,6 +437,37 @@ Public Class ProgresjePrymarneTests
         Assert.StartsWith("26.03.1987", progresje.dgvTabela.Rows(0).Cells(1).Value.ToString())
         BezBledow()
     End Sub
+
+    ' Issue 40: Radix of Testowa Anna, Nowy, Radix of Próbny Adam, Menu, Horoskop > Odtwórz horoskop
+    ' ze spisu bieżącego, Anna's Radix entry, then Menu, Prymarne > zodiakalne for the record the data
+    ' form holds: the Sun's and the Moon's table is the one of Anna picked from the list (it took the
+    ' sidereal time, the moment and the declinations of Adam's chart, computed last).
+    <Fact>
+    Public Sub ZodiakalneOdtworzonegoRadixuJakZeSpisu()
+        Dim glowne = Dane(Function(f) f.mnuRadix, "Testowa")
+        Narysowany()
+        Dim formularz = CType(Forma("frmDane"), frmDane)
+        glowne.mnuNowy.PerformClick() : Application.DoEvents()
+        Wybierz(formularz.cboOsoby, "Próbny") : formularz.cmdWykreslHoroskop.PerformClick() : Application.DoEvents()
+        Narysowany()
+        glowne.mnuMenu.PerformClick() : glowne.mnuSpisBiezacy.PerformClick() : Application.DoEvents()
+        Wybierz(formularz.cboBiezacaPamiec, "Radix  Testowa")
+        formularz.cmdWykreslHoroskop.PerformClick() : Application.DoEvents()
+        Narysowany()
+        Dim tabela = Function(osoba As String)
+                         glowne.mnuMenu.PerformClick() : glowne.mnuProgPryZodiakalne.PerformClick() : Application.DoEvents()
+                         If osoba <> "" Then Wybierz(formularz.cboOsoby, osoba)
+                         formularz.cmdWykreslHoroskop.PerformClick() : Application.DoEvents()
+                         Dim progresje = CType(Forma("frmProgresje"), frmProgresje)
+                         progresje.chkPlaneta0.Checked = True : progresje.chkPlaneta1.Checked = True
+                         progresje.cmdOk.PerformClick() : Application.DoEvents()
+                         Assert.True(progresje.dgvTabela.Rows.Count > 10)
+                         Return String.Join(vbLf, progresje.dgvTabela.Rows.Cast(Of DataGridViewRow).Select(Function(w) w.Cells(1).Value & " " & w.Cells(2).Value & " " & w.Cells(3).Value))
+                     End Function
+        Dim odtworzone As String = tabela("")
+        Assert.Equal(tabela("Testowa"), odtworzone)
+        BezBledow()
+    End Sub
 End Class
 
 Public Class KrokTranzytowTests
