@@ -121,7 +121,9 @@ Partial Public Class frmHorarna
         Call hName("Arial") : Call hprint(" planety z", graph) : Call hlocate(5, 83.5) : Call hprint("gwiazdą stałą", graph)
 
         ' Slot 18 reads s(0) and slots 13 and 14 are refilled from xx1, so the loop over 1..18
-        ' sees current positions for them.
+        ' sees current positions for them. Slot 18 gets its south node back at the end: the wheel
+        ' and the antiscia of the next drawing of this chart read it there.
+        Dim wezelPoludniowy As Double = s(18)
         s(18) = s(0)
 
         s(13) = xx1(1) : s(14) = xx1(10)
@@ -566,6 +568,7 @@ Partial Public Class frmHorarna
 
             End If
         Next k
+        s(18) = wezelPoludniowy
 
     End Sub
 

@@ -45,10 +45,19 @@ Public Class WyborAspektowPonownieTests
         hor.Czas.Value = New Date(2025, 12, 15, 23, 18, 0)
         Wybierz(hor.cboMiasta, "Gdańsk")
         hor.cmdWykreslHoroskop.PerformClick() : Narysowany()
-        Assert.InRange(s(18), 216.9, 216.95)
+        Assert.InRange(s(0), 216.9, 216.95)
         glowne.mnuWyborAspektow.PerformClick()
         CType(Forma("frmHorPlan"), frmHorPlan).cmdOK.PerformClick() : Narysowany()
         glowne.mnuHoroskop.PerformClick() : Narysowany()
-        Assert.InRange(s(18), 216.9, 216.95)
+        Assert.InRange(s(0), 216.9, 216.95)
+    End Sub
+
+    ' The same chart drawn again after the aspect table: the wheel's point 18, the south node
+    ' (glyph "3"), stays opposite the north node at 13°01' Virgo, as on the first drawing, and not
+    ' on the lot L, which the table of positions reads in slot 18.
+    <Fact>
+    Public Sub WezelPoludniowyPoTabeliAspektow()
+        LosPoTabeliAspektow()
+        Assert.True(Roznica(s1(18), s1(15) + 180) < 0.01, "Węzeł południowy " & s1(18))
     End Sub
 End Class
