@@ -78,6 +78,8 @@ Module Roboczy
         Next i
         ' Names of the points 1 to 18 in 7-character slots.
         planetyy = "Słońce Księżyc" & "MerkuryWenus  Mars   Ceres  Jowisz Saturn Uran   Neptun Pluton Eris   Asc    MC     Węzeł  Lilith Chiron Węzeł  "
+        ' Names of the signs 1 to 12 (nominative) in 10-character slots.
+        znakZodiaku = "Baran     Byk       Bliźnięta Rak       Lew       Panna     Waga      Skorpion  Strzelec  KoziorożecWodnik    Ryby      "
 
         ' VSOP87D series of the planets (rows 1 to 8), Moon terms and Pluto terms.
         WczytajPetle()

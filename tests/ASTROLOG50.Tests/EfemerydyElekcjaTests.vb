@@ -1,8 +1,9 @@
 ﻿' The ephemeris charts of issue 23 (dynamic ephemerides, the planetary crystal, Poprzedni and
 ' Następny, the elective analysis, the magnifier), issue 25 (the chosen optimum's chart),
 ' issue 26 (a chosen eclipse as a chart, the ephemeris calendar, Horoskop after a derivation) and
-' issue 40 (the head of Szukanie ingresu), each from the program's start through its menus and
-' forms. A class for each job, so that each starts from the program's start.
+' issue 40 (the head and the file name of Szukanie ingresu), each from the
+' program's start through its menus and forms. A class for each job, so that each starts from the
+' program's start.
 Public MustInherit Class EfemerydyBaza
     Inherits TranzytKontaktBaza
 
@@ -366,5 +367,22 @@ Public Class SzukanieIngresuTests
         wykres.Hide()
         Dim tytul = linie(0)(1) - linie(0)(0), ingres = linie(1)(1) - linie(1)(0)
         Assert.True(ingres < tytul / 4, "tytuł " & tytul & ", ingres " & ingres)
+    End Sub
+
+    ' The same ingress saved by Obraz: the file takes the job's name, the planet and the sign
+    ' (znakZodiaku), not "Słońce-" alone.
+    <Fact>
+    Public Sub ObrazIngresuNazywaZnak()
+        Dim glowne = Start(Function(f) f.mnuIngresy)
+        CType(Forma("frmSzukanie"), frmSzukanie).optZnak9.Checked = True
+        CType(Forma("frmSzukanie"), frmSzukanie).cmdOK.PerformClick() : Application.DoEvents()
+        Warszawa(New DateTime(2025, 12, 15, 12, 0, 0))
+        Narysowany()
+        zapisPDF = True
+        Using New Issue5Komunikaty
+            glowne.mnuObraz.PerformClick()
+        End Using
+        IO.File.Delete(sciezynka)
+        Assert.Equal("Ingres planetarny Słońce-Koziorożec 21-12-2025 15-03 Warszawa.png", IO.Path.GetFileName(sciezynka))
     End Sub
 End Class
