@@ -2,6 +2,7 @@ Partial Public Class frmMiastaDMR
     Inherits System.Windows.Forms.Form
 
     Private Sub cboMiasta_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboMiasta.SelectedIndexChanged
+        On Error GoTo Err_cboMiasta_Click
         nom = 2
         tetetka = Nothing
         txtStrefa.ReadOnly = True
@@ -88,6 +89,7 @@ Partial Public Class frmMiastaDMR
         End If
         nom = 0
         cmdOK.Focus()
+Err_cboMiasta_Click:
     End Sub
     Private Sub fraKomunikat_Resize(sender As Object, e As EventArgs) Handles fraKomunikat.Resize
         ' Every Resize while blokuj is False multiplies the label and font by the scale again, so

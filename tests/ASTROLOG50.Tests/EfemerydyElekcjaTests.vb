@@ -1,7 +1,7 @@
 ﻿' The ephemeris charts of issue 23 (dynamic ephemerides, the planetary crystal, Poprzedni and
 ' Następny, the elective analysis, the magnifier), issue 25 (the chosen optimum's chart),
 ' issue 26 (a chosen eclipse as a chart, the ephemeris calendar, Horoskop after a derivation) and
-' issue 40 (the head and the file name of Szukanie ingresu), each from the
+' issue 40 (the head, the file name and the town list of Szukanie ingresu), each from the
 ' program's start through its menus and forms. A class for each job, so that each starts from the
 ' program's start.
 Public MustInherit Class EfemerydyBaza
@@ -384,5 +384,20 @@ Public Class SzukanieIngresuTests
         End Using
         IO.File.Delete(sciezynka)
         Assert.Equal("Ingres planetarny Słońce-Koziorożec 21-12-2025 15-03 Warszawa.png", IO.Path.GetFileName(sciezynka))
+    End Sub
+
+    ' "Warszawa" typed into the town list of the event's form (its first key loads the list, whose
+    ' first entry replaces the text) and Enter: no entry is picked (the list's entries end in their
+    ' record number) and the program goes on; a pick from the list then fills the place.
+    <Fact>
+    Public Sub EnterPoWpisanymMiescie()
+        Start(Function(f) f.mnuIngresy)
+        CType(Forma("frmSzukanie"), frmSzukanie).cmdOK.PerformClick() : Application.DoEvents()
+        Dim dmr = CType(Forma("frmMiastaDMR"), frmMiastaDMR)
+        Dim klawisz = Sub(znak As Char) GetType(ComboBox).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(dmr.cboMiasta, {New KeyPressEventArgs(znak)})
+        klawisz("W"c) : dmr.cboMiasta.Text = "Warszawa" : klawisz(ChrW(13))
+        Application.DoEvents()
+        Wybierz(dmr.cboMiasta, "Warszawa")
+        Assert.Equal({"Warszawa", "21"}, {dmr.txtMiasto.Text, dmr.txtDlugStopien.Text})
     End Sub
 End Class
