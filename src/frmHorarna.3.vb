@@ -128,6 +128,12 @@ Partial Public Class frmHorarna
 
         s(13) = xx1(1) : s(14) = xx1(10)
 
+        ' The score of each row (ocena, mutual reception) reads the signs of bodies 1..12 of the
+        ' rows below it as well, so all of them are this chart's before the first row.
+        For k = 1 To 12
+            da(k) = Int(s(k) / 30) + 1
+        Next k
+
         ij = 0
         For k = 1 To 18
             If Not (k = 6 And Not wysCer Or k = 12 And Not wysEri Or k = 16 And Not wysCzK Or k = 17 And Not wysChi) Then

@@ -65,4 +65,30 @@ Public Class HorarnaTests
         Assert.Equal("aspektyHor", odkryj)
         Assert.Equal(0, konty)
     End Sub
+
+    ' Gdańsk 15.12.2025 23:18 as the run's first chart: "ocena siły wg Lilly" of the planets
+    ' (druk0.prn, column 49) are those of this chart with the rulership table read at the start
+    ' (single, with Ceres and Eris). Each row's mutual reception reads the signs of the rows below it
+    ' too, which were 0 (an empty second rulership) before the fix: Sun, Mercury, Venus, Mars, Saturn
+    ' and Uranus had 5 too many, the Moon 5 by sign instead of 4 by exaltation with Uranus.
+    <Fact>
+    Public Sub OcenaSilyPierwszegoWykresu()
+        iDruk(9) = 0
+        My.Forms.frmAstrolog.mnuHorarny.PerformClick() : Czekaj()
+        Dim hor As frmHorarna = My.Forms.frmHorarna
+        hor.txtPytanie.Text = "Czy dostanę tę pracę?"
+        hor.Data.Value = New Date(2025, 12, 15) : hor.Czas.Value = New Date(2025, 12, 15, 12, 30, 0)
+        hor.Czas.Value = New Date(2025, 12, 15, 23, 18, 0)
+        hor.cboMiasta.DroppedDown = True : Czekaj() : hor.cboMiasta.DroppedDown = False
+        hor.cboMiasta.Text = hor.cboMiasta.Items.Cast(Of Object).First(Function(o) o.ToString.StartsWith("Gdańsk")).ToString : Czekaj()
+        hor.cmdWykreslHoroskop.PerformClick() : Czekaj()
+        My.Forms.frm1.Refresh() : Czekaj()
+        Dim oceny As New List(Of Integer)
+        Using plik As New IO.FileStream(IO.Path.Combine(Application.StartupPath, "druk0.prn"), IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.ReadWrite), czytnik As New IO.StreamReader(plik, Text.Encoding.Default)
+            For Each w As String() In czytnik.ReadToEnd().Split({vbCrLf, vbLf}, StringSplitOptions.RemoveEmptyEntries).Select(Function(z) z.Split(","c))
+                If w(0) = "print" AndAlso w(2) = "Arial" AndAlso Val(w(3)) = 8.5 AndAlso Val(w(8)) = 343 Then oceny.Add(CInt(w(1).Replace("~", "")))
+            Next
+        End Using
+        Assert.Equal({0, 5, -4, -3, 4, 13, 13, 11, 2, 18, 4, -2}, oceny.Take(12))
+    End Sub
 End Class
