@@ -215,6 +215,7 @@ msg:
     End Sub
 
     Private Sub cboMiasta_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboMiasta.SelectedIndexChanged
+        On Error GoTo Err_cboMiasta_Click
         nom = 2
         If okinfo = 0 Then schowajMiasto()
         ' The record number is read from the brackets at the end of the item text. Example:
@@ -268,6 +269,7 @@ msg:
         nom = 0
         If txtPytanie.Text = Nothing Then txtPytanie.Focus() : Exit Sub
         cmdWykreslHoroskop.Focus()
+Err_cboMiasta_Click:
     End Sub
     '------------------------------------------------------------------
     ' SPRAWDZANIE ZNAKÓW WPISYWANYCH W TXTPANSTWO

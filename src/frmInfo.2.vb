@@ -560,6 +560,7 @@ Partial Public Class frmInfo
 		' While the city list loads, miastaWczyt is 2, so selection changes fired by filling the
 		' combo are ignored.
 		If miastaWczyt = 2 Then Exit Sub
+		On Error GoTo Err_cboMiasta_Click
 		tetetka = Nothing
 		If okinfo = 0 Then
 			schowajMiasto()
@@ -609,7 +610,7 @@ Partial Public Class frmInfo
 			tetkazap = tetka
 			okinfo = 0
 		End If
-		
+Err_cboMiasta_Click:
 	End Sub
 
 	Private Sub cmdMiasto_Click(sender As Object, e As EventArgs) Handles cmdMiasto.Click

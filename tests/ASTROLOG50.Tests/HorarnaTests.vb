@@ -91,4 +91,16 @@ Public Class HorarnaTests
         End Using
         Assert.Equal({0, 5, -4, -3, 4, 13, 13, 11, 2, 18, 4, -2}, oceny.Take(12))
     End Sub
+
+    ' A town typed into the list (no "[n]" at its end) and Enter: no entry is picked and the form
+    ' goes on (an ArgumentException before); a pick from the list then fills the place.
+    <Fact>
+    Public Sub EnterPoWpisanymMiescie()
+        My.Forms.frmAstrolog.mnuHorarny.PerformClick() : Czekaj()
+        Dim hor As frmHorarna = My.Forms.frmHorarna
+        Dim klawisz = Sub(znak As Char) GetType(ComboBox).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(hor.cboMiasta, {New KeyPressEventArgs(znak)})
+        klawisz("G"c) : hor.cboMiasta.Text = "Gdańsk" : klawisz(ChrW(13)) : Czekaj()
+        hor.cboMiasta.Text = hor.cboMiasta.Items.Cast(Of Object).First(Function(o) o.ToString.StartsWith("Gdańsk")).ToString : Czekaj()
+        Assert.Equal({"Gdańsk", "18"}, {hor.txtMiasto.Text, hor.txtDlugStopien.Text})
+    End Sub
 End Class

@@ -83,6 +83,19 @@ Public Class PoczeciowyTests
         Assert.InRange(jdA - jd, 250, 300)
         wykres.Hide()
     End Sub
+
+    ' The place of the conception typed into frmInfo's town list and Enter: no entry is picked and
+    ' the form goes on (an ArgumentException before); a pick from the list then fills the place.
+    <Fact>
+    Public Sub EnterPoWpisanymMiescie()
+        Start(Function(f) f.mnuPoczęciowy)
+        Osoba("Adam")
+        Dim info = CType(Forma("frmInfo"), frmInfo)
+        Dim klawisz = Sub(znak As Char) GetType(ComboBox).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(info.cboMiasta, {New KeyPressEventArgs(znak)})
+        klawisz("K"c) : info.cboMiasta.Text = "Kraków" : klawisz(ChrW(13)) : Application.DoEvents()
+        info.cboMiasta.Text = info.cboMiasta.Items.Cast(Of Object).First(Function(o) o.ToString.StartsWith("Kraków")).ToString : Application.DoEvents()
+        Assert.Equal({"Kraków", "19"}, {info.txtMiasto.Text, info.txtDlugStopien.Text})
+    End Sub
 End Class
 
 Public Class OsobowosciPlanetarnejTests
