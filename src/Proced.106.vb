@@ -324,18 +324,24 @@ Partial Module Proced
     ''' frmDane's cboBiezacaPamiec.
     ''' </summary>
     Public Sub spisbiezacy()
-        Dim liczba = Function(v As Double) CStr(v)
+        ' The numbers are written with a decimal point (Str), which Val reads whole.
+        Dim liczba = Function(v As Double) Trim(Str(v))
+        ' A secondary or tertiary progressed chart is kept as such: its kind, its key's letter
+        ' (dataplik), its moment in universal time and the note progresje gives it (kome1), as the
+        ' data form and wykreslbiezacy read a Progresje record back.
+        Dim progresja As Boolean = lw = "o" And (aw = "2" Or aw = "3")
         If BiezNum = 0 Then
             BiezNum = CByte(FreeFile())
             FileOpen(BiezNum, Application.StartupPath & "\Biezacy.dat", OpenMode.Random, OpenAccess.ReadWrite, OpenShare.Shared, Len(Biezacy))
             BiezacyRecord = 0
         End If
         With Biezacy
-            .nieradix = If(horoskop = "persona", "Persona " & Trim(Mid(planetyy, 7 * Val(bewu) - 6, 7)), nieradix) : .dataplik = dataplik : .nazwisko = daneNazwisko : .imie = daneImie : .plec = plec
-            .komentarz = komentarz : .rok = y.ToString : .miesiac = Format(m, "00") : .dzien = Format(d, "00")
+            .nieradix = If(horoskop = "persona", "Persona " & Trim(Mid(planetyy, 7 * Val(bewu) - 6, 7)), If(progresja, "Progresje " & If(aw = "2", "sekundarne", "tercjarne"), nieradix))
+            .dataplik = If(progresja, Left(kluczSekTer, 1), dataplik) : .nazwisko = daneNazwisko : .imie = daneImie : .plec = plec
+            .komentarz = If(progresja, kome1, komentarz) : .rok = y.ToString : .miesiac = Format(m, "00") : .dzien = Format(d, "00")
             .godzina = Format(g, "00") : .minuty = Format(f, "00") : .sekundy = Format(skd, "00")
             .miasto = mt : .panstwo = ptw : .stopnieDlug = l1m.ToString : .minutyDlug = l2m.ToString : .dlugGeog = dg
-            .stopnieSzer = b1m.ToString : .minutySzer = b2m.ToString : .szerGeog = sg : .strefa = sc : .tetka = tetka
+            .stopnieSzer = b1m.ToString : .minutySzer = b2m.ToString : .szerGeog = sg : .strefa = If(progresja, "0", sc) : .tetka = tetka
             .planeta0 = liczba(s(1)) : .planeta1 = liczba(s(2)) : .planeta2 = liczba(s(3)) : .planeta3 = liczba(s(4))
             .planeta4 = liczba(s(5)) : .planeta5 = liczba(s(6)) : .planeta6 = liczba(s(7)) : .planeta7 = liczba(s(8))
             .planeta8 = liczba(s(9)) : .planeta9 = liczba(s(10)) : .planeta10 = liczba(s(11)) : .planeta11 = liczba(s(12))
@@ -354,7 +360,7 @@ Partial Module Proced
             .dom0 = liczba(x(1)) : .dom1 = liczba(x(2)) : .dom2 = liczba(x(3)) : .dom3 = liczba(x(4)) : .dom4 = liczba(x(5))
             .dom5 = liczba(x(6)) : .dom6 = liczba(x(7)) : .dom7 = liczba(x(8)) : .dom8 = liczba(x(9)) : .dom9 = liczba(x(10))
             .dom10 = liczba(x(11)) : .dom11 = liczba(x(12))
-            .uni = unic.ToString : .ved = If(ved, "t", "n") : .datajulianska = liczba(jd) : .nachylenieEkl = liczba(ekl)
+            .uni = unic.ToString : .ved = If(ved, "T", "F") : .datajulianska = liczba(jd) : .nachylenieEkl = liczba(ekl)
             .datajulrad = liczba(jpro) : .czasgwiazdowyrad = liczba(lcrad) : .osobaSpis = spis
             .osobaA1 = osobaA1 : .osobaA2 = osobaA2 : .osobaA3 = osobaA3
             .osobaA1pam = osobaA1pam : .osobaA2pam = osobaA2pam : .osobaA3pam = osobaA3pam
@@ -362,7 +368,7 @@ Partial Module Proced
         End With
         BiezacyRecord += 1
         FilePut(BiezNum, Biezacy, BiezacyRecord)
-        frmDane.cboBiezacaPamiec.Items.Add(Trim(nieradix) & "  " & Trim(daneNazwisko) & "  " & Trim(daneImie) & "  " & Format(d, "00") & "." & Format(m, "00") & "." & y & "  " & Format(g, "00") & ":" & Format(f, "00") & ":" & Format(skd, "00") & "  " & mt & "  [" & BiezacyRecord & "]")
+        frmDane.cboBiezacaPamiec.Items.Add(Trim(If(progresja, Biezacy.nieradix, nieradix)) & "  " & Trim(daneNazwisko) & "  " & Trim(daneImie) & "  " & Format(d, "00") & "." & Format(m, "00") & "." & y & "  " & Format(g, "00") & ":" & Format(f, "00") & ":" & Format(skd, "00") & "  " & mt & "  [" & BiezacyRecord & "]")
     End Sub
 
     ''' <summary>

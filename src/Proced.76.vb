@@ -228,6 +228,9 @@ Partial Module Proced
         forma = Nothing
         wyliczone = False
         horoskopbiezacy = False
+        ' The dataplik of a record restored from the current list (a progression's key) is not the
+        ' next chart's: its head and its own record would take it.
+        dataplik = Nothing
         frmDane.cmdWykreslHoroskop.Text = "Wykreśl horoskop"
         frmAstrolog.Text = "ASTROLOG 5.0 DEMO"
         ' Only par = 1 returns to the main menu. Other values reset state without showing it.

@@ -193,6 +193,8 @@ Partial Module Proced
             ' its obliquity and its planets' latitudes, right ascensions and declinations.
             Dim bwRadix As String = bw : bw = "*" : Dim lwRadix As String = lw : lw = "r" : typ = 1
             czasgw() : domy("") : pozycje("")
+            ' Computed in the zodiac now in use: the conversion below is for stored positions.
+            Biezacy.ved = If(ved, "T", "F")
             bw = bwRadix : lw = lwRadix
             jd = Val(Biezacy.datajulianska.Replace(",", "."))
 

@@ -155,6 +155,82 @@ Public Class ProgresjeTests
         wykres.Hide()
     End Sub
 
+    ' Issue 40: Horoskop progresywny of Testowa Anna for 15.12.2025 12:00 in Białystok, Menu, Odtwórz
+    ' horoskop ze spisu bieżącego and its entry: the progressed chart comes back, its planets and
+    ' cusps at its moment in universal time (the entry was a radix of that moment in zone 1,
+    ' computed anew, and matched neither ring).
+    <Fact>
+    Public Sub SekundarneOdtworzoneZeSpisuBiezacego()
+        Dim glowne = Dane(Function(f) f.mnuHorProgSek, "Testowa")
+        Data(New DateTime(2025, 12, 15, 12, 0, 0), "Białystok")
+        Narysowany()
+        Dim planety = s1.Clone(), domy = xx1.Clone()
+        Dim formularz = CType(Forma("frmDane"), frmDane)
+        glowne.mnuMenu.PerformClick() : glowne.mnuSpisBiezacy.PerformClick() : Application.DoEvents()
+        Wybierz(formularz.cboBiezacaPamiec, "Progresje sekundarne")
+        formularz.cmdWykreslHoroskop.PerformClick() : Application.DoEvents()
+        Narysowany()
+        Assert.Equal("0", sc)
+        For i As Integer = 1 To 12
+            Assert.True(Roznica(planety(i), s1(i)) < 0.01 And Roznica(domy(i), xx1(i)) < 0.01, i & ": " & s1(i) & " " & xx1(i))
+        Next
+        BezBledow()
+    End Sub
+
+    ' Issue 40: the same chart for Wrocław restored, then Menu and Horoskop progresywny for the
+    ' record the data form holds, for the same date: the progressed ring is Anna's again, with the
+    ' cusps of the first chart (her radix's sidereal time, kept in the record, lost its fraction).
+    <Fact>
+    Public Sub SekundarneOdtworzonegoRekorduTeSameDomy()
+        Dim glowne = Dane(Function(f) f.mnuHorProgSek, "Testowa")
+        Data(New DateTime(2025, 12, 15, 12, 0, 0), "Wrocław")
+        Narysowany()
+        Dim domy = xx1.Clone()
+        Dim formularz = CType(Forma("frmDane"), frmDane)
+        glowne.mnuMenu.PerformClick() : glowne.mnuSpisBiezacy.PerformClick() : Application.DoEvents()
+        Wybierz(formularz.cboBiezacaPamiec, "Progresje sekundarne")
+        formularz.cmdWykreslHoroskop.PerformClick() : Application.DoEvents()
+        Narysowany()
+        glowne.mnuMenu.PerformClick() : glowne.mnuHorProgSek.PerformClick() : Application.DoEvents()
+        formularz.cmdWykreslHoroskop.PerformClick() : Application.DoEvents()
+        Data(New DateTime(2025, 12, 15, 12, 0, 0), "Wrocław")
+        Narysowany()
+        For i As Integer = 1 To 12
+            Assert.True(Roznica(domy(i), xx1(i)) < 0.01, i & ": " & xx1(i) & " zamiast " & domy(i))
+        Next
+        BezBledow()
+    End Sub
+
+    ' Issue 40: the same chart for Wrocław drawn in the tropical zodiac, Ustawienia > the sidereal
+    ' one (Lahiri), the chart again, then the first restored: it comes back sidereal, as the second
+    ' (its record's zodiac was never read, so it came back tropical).
+    <Fact>
+    Public Sub SekundarneOdtworzoneWZodiakuUstawien()
+        Dim glowne = Dane(Function(f) f.mnuHorProgSek, "Testowa")
+        Data(New DateTime(2025, 12, 15, 12, 0, 0), "Wrocław")
+        Narysowany()
+        glowne.mnuMenu.PerformClick() : glowne.mnuUstawieniaUzytkownika.PerformClick() : Application.DoEvents()
+        Dim ustawienia = CType(Forma("frmUstawienia"), frmUstawienia)
+        ustawienia.optSyderyczny.Checked = True : Application.DoEvents()
+        ustawienia.cmdAkceptuj.PerformClick() : Application.DoEvents()
+        Assert.True(ved)
+        glowne.mnuHorProgSek.PerformClick() : Application.DoEvents()
+        Dim formularz = CType(Forma("frmDane"), frmDane)
+        Wybierz(formularz.cboOsoby, "Testowa") : formularz.cmdWykreslHoroskop.PerformClick() : Application.DoEvents()
+        Data(New DateTime(2025, 12, 15, 12, 0, 0), "Wrocław")
+        Narysowany()
+        Dim planety = s1.Clone()
+        glowne.mnuMenu.PerformClick() : glowne.mnuSpisBiezacy.PerformClick() : Application.DoEvents()
+        Wybierz(formularz.cboBiezacaPamiec, "Progresje sekundarne")
+        Assert.EndsWith("[1]", formularz.cboBiezacaPamiec.Text)
+        formularz.cmdWykreslHoroskop.PerformClick() : Application.DoEvents()
+        Narysowany()
+        For i As Integer = 1 To 12
+            Assert.True(Roznica(planety(i), s1(i)) < 0.01, i & ": " & s1(i) & " zamiast " & planety(i))
+        Next
+        Assert.Empty(bledy)
+    End Sub
+
     ' Tercjarne > Horoskop progresywny, Próbny Adam for 15.06.2025 in Kraków: the progressed moment
     ' is birth plus a day for each lunar month (27.32166 days) since birth, in universal time.
     <Fact>
