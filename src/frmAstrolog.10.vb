@@ -362,6 +362,8 @@ Partial Public Class frmAstrolog
         ' A horary chart sets blokspis True, unlike conception entry.
         blokspis = True
         ctr = 1
+        ' Not from a pick in the data form's current list (spb, which Zapisz miasto reads).
+        spb = 0
         Me.Hide()
         frmMenuHide()
         frmHorarna.Show()

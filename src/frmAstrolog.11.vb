@@ -8,6 +8,8 @@ Partial Public Class frmAstrolog
         ctr = 0
         blokspis = False
         nieradix = "Horoskop efemerydalny"
+        ' Not from a pick in the data form's current list (spb, which Powrót and the toolbar read).
+        spb = 0
         lw = "r"
         aw = "f"
 

@@ -345,6 +345,8 @@ Partial Public Class frmAstrolog
         aw = "4"
         typ = 1
         nieradix = "Aspekt planetarny"
+        ' Not from a pick in the data form's current list (spb, which Powrót and the toolbar read).
+        spb = 0
 
         horoskop = "aspekty"
         ' ekon and ebad are reset to 1 each time the aspect or ingress search is opened.

@@ -123,6 +123,9 @@ Partial Public Class frmAstrolog
             zmiana = "u"
             tetka = tetkatra
             ojciec = "miastaMR"
+            ' The chart comes from the table, not from a pick in the data form's current list
+            ' (spb, which Powrót and the toolbar read).
+            spb = 0
             SprawdzStrefe(2)
             wloz = True
             wpiszTytuł()

@@ -214,4 +214,35 @@ Public Class JedenPrzebiegTests
         Assert.Empty(komunikaty.Tytuly)
         Assert.Empty(bledy)
     End Sub
+
+    ' Issue 40: Radix of Testowa Anna restored from the current list, Menu, Zaćmienia Słońca from
+    ' January 2025 in Białystok and the chart of the first: its toolbar offers Do radixu and Tabela,
+    ' which leads back to the eclipses, as in a run with no restore (the data form's pick in the
+    ' current list held for the eclipse: Powrót led to the data form).
+    <Fact>
+    Public Sub ZacmieniePoOdtworzeniuWracaDoTabeli()
+        Dim glowne = Start(Function(f) f.mnuRadix)
+        Dim dane = Pokazany(Of frmDane)("frmDane")
+        WybierzOsobe("Testowa") : dane.cmdWykreslHoroskop.PerformClick() : Application.DoEvents()
+        Narysowany()
+        glowne.mnuMenu.PerformClick() : glowne.mnuSpisBiezacy.PerformClick() : Application.DoEvents()
+        TranzytKontaktBaza.Wybierz(dane.cboBiezacaPamiec, "Radix") : dane.cmdWykreslHoroskop.PerformClick() : Application.DoEvents()
+        Narysowany()
+        glowne.mnuMenu.PerformClick() : glowne.mnuZacSlonca.PerformClick() : Application.DoEvents()
+        Dim mr = Pokazany(Of frmMiastaMR)("frmMiastaMR")
+        mr.cboMiasta.Text = "Białystok" : mr.Data.Value = New Date(2025, 1, 1) : mr.cmdOK.PerformClick()
+        Dim zegar = Stopwatch.StartNew()
+        While glowne.Timer1.Enabled And zegar.ElapsedMilliseconds < 60000
+            Application.DoEvents() : Threading.Thread.Sleep(5)
+        End While
+        Dim lista = Pokazany(Of frmZacmienia)("frmZacmienia")
+        GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(lista.dgvTabela, {New DataGridViewCellEventArgs(1, 0)})
+        glowne.mnuHoroskop.PerformClick() : Application.DoEvents()
+        Narysowany()
+        Assert.Equal("Tabela", glowne.mnuPowrot.Text) : Assert.True(glowne.mnuDoradixu.Visible)
+        glowne.mnuPowrot.PerformClick() : Application.DoEvents()
+        Assert.False(dane.Visible)
+        Pokazany(Of frmZacmienia)("frmZacmienia")
+        Assert.Empty(bledy)
+    End Sub
 End Class
