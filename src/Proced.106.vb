@@ -365,6 +365,13 @@ Partial Module Proced
             .osobaA1 = osobaA1 : .osobaA2 = osobaA2 : .osobaA3 = osobaA3
             .osobaA1pam = osobaA1pam : .osobaA2pam = osobaA2pam : .osobaA3pam = osobaA3pam
             .osobaB1 = osobaB1 : .osobaB2 = osobaB2 : .osobaB3 = osobaB3
+            ' A searched aspect keeps its planets and aspect, an ingress its planet and sign, two
+            ' digits each, as OkreślDataplik reads them back (kszu, ld, lszu), and the lines of its
+            ' head (not memory A's), which wykreslbiezacy reads back from osobaA1..3 for these kinds.
+            If horoskop = "aspekty" Or horoskop = "ingresy" Then
+                .dataplik = Format(kszu, "00") & If(horoskop = "aspekty", Format(ld, "00"), "") & Format(lszu, "00")
+                .osobaA1 = osoba1 : .osobaA2 = osoba2 : .osobaA3 = osoba3
+            End If
         End With
         BiezacyRecord += 1
         FilePut(BiezNum, Biezacy, BiezacyRecord)

@@ -1,9 +1,9 @@
 ﻿' The ephemeris charts of issue 23 (dynamic ephemerides, the planetary crystal, Poprzedni and
 ' Następny, the elective analysis, the magnifier), issue 25 (the chosen optimum's chart),
 ' issue 26 (a chosen eclipse as a chart, the ephemeris calendar, Horoskop after a derivation) and
-' issue 40 (the head, the file name and the town list of Szukanie ingresu), each from the
-' program's start through its menus and forms. A class for each job, so that each starts from the
-' program's start.
+' issue 40 (the head, the file name, the town list and the restored record of Szukanie ingresu),
+' each from the program's start through its menus and forms. A class for each job, so that each
+' starts from the program's start.
 Public MustInherit Class EfemerydyBaza
     Inherits TranzytKontaktBaza
 
@@ -384,6 +384,30 @@ Public Class SzukanieIngresuTests
         End Using
         IO.File.Delete(sciezynka)
         Assert.Equal("Ingres planetarny Słońce-Koziorożec 21-12-2025 15-03 Warszawa.png", IO.Path.GetFileName(sciezynka))
+    End Sub
+
+    ' The same ingress, Menu, Odtwórz horoskop ze spisu bieżącego and its entry: the data form names
+    ' the planet and the sign, and the chart comes back at its moment, with its positions and the
+    ' lines of its head (the record's dataplik was empty, CByte("") stopped the pick and left the
+    ' place empty; its head's lines were memory A's).
+    <Fact>
+    Public Sub IngresOdtworzonyZeSpisuBiezacego()
+        Dim glowne = Start(Function(f) f.mnuIngresy)
+        CType(Forma("frmSzukanie"), frmSzukanie).optZnak9.Checked = True
+        CType(Forma("frmSzukanie"), frmSzukanie).cmdOK.PerformClick() : Application.DoEvents()
+        Warszawa(New DateTime(2025, 12, 15, 12, 0, 0))
+        Narysowany()
+        Dim planety = s1.Clone(), glowka = {databiez, osoba2, osoba3}
+        glowne.mnuMenu.PerformClick() : glowne.mnuSpisBiezacy.PerformClick() : Application.DoEvents()
+        Dim dane = CType(Forma("frmDane"), frmDane)
+        Wybierz(dane.cboBiezacaPamiec, "Ingres planetarny")
+        Assert.Equal({"Słońca w Koziorożca", "Warszawa"}, {dane.txtNazwisko.Text, dane.txtMiasto.Text})
+        dane.cmdWykreslHoroskop.PerformClick() : Application.DoEvents()
+        Narysowany().Hide()
+        Assert.Equal(glowka, {databiez, osoba2, osoba3})
+        For i As Integer = 1 To 12
+            Assert.True(Roznica(planety(i), s1(i)) < 0.01, i & ": " & s1(i) & " zamiast " & planety(i))
+        Next
     End Sub
 
     ' "Warszawa" typed into the town list of the event's form (its first key loads the list, whose
