@@ -49,6 +49,8 @@ Partial Public Class frmFazy
         druknum1 = nr
         gr.Dispose() : bmp.Dispose()
         wypelnij()
+        ' The grid shows its first row chosen; Horoskop charts that row until another is clicked.
+        lfazy = 1 : lfazyold = lfazy
         menuHide() : przyciski() : menuShow()
         Cursor = Cursors.Default
     End Sub

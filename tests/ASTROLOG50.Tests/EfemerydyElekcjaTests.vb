@@ -258,6 +258,25 @@ Public Class ZacmienieHoroskopTests
         Assert.StartsWith("17.02.2026  13:13", databiez)
         Assert.True(Roznica(s1(1), 328.83) < 0.2 And Roznica(s1(2), 328.83) < 0.2, "Słońce " & s1(1) & ", Księżyc " & s1(2))
     End Sub
+
+    ' Issue 43: the row the table shows chosen, with no click, is the row Horoskop charts: the first
+    ' row on the run's first table, a clicked row after Tabela, the first row again in the table
+    ' Tabela shows anew after that row's chart.
+    <Fact>
+    Public Sub HoroskopBezKliknieciaToPokazanyWiersz()
+        Dim glowne = Start(Function(f) f.mnuZacSlonca)
+        Miesiac("Białystok", 1)
+        For Each wiersz As Integer In {-1, 1, -1}
+            Rozjasnienie()
+            Dim lista = CType(Forma("frmZacmienia"), frmZacmienia)
+            If wiersz >= 0 Then lista.dgvTabela.CurrentCell = lista.dgvTabela.Rows(wiersz).Cells(1) : Klik(lista.dgvTabela, wiersz)
+            Dim oczekiwany = CStr(lista.dgvTabela.CurrentRow.Cells(1).Value) & "  " & CStr(lista.dgvTabela.CurrentRow.Cells(2).Value)
+            glowne.mnuHoroskop.PerformClick() : Application.DoEvents()
+            Narysowany()
+            Assert.StartsWith(oczekiwany, databiez)
+            glowne.mnuPowrot.PerformClick() : Application.DoEvents()
+        Next
+    End Sub
 End Class
 
 Public Class KalendarzEfemerydalnyTests
