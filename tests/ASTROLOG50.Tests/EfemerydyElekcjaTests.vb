@@ -27,7 +27,7 @@ Public MustInherit Class EfemerydyBaza
         Assert.True(dmr.Visible)
         dmr.txtMiasto.Text = "Warszawa" : dmr.txtDlugStopien.Value = 21 : dmr.txtDlugMinuty.Value = 1
         dmr.txtSzerStopien.Value = 52 : dmr.txtSzerMinuty.Value = 13 : dmr.txtStrefa.Text = "1"
-        dmr.Data.Value = chwila.Date : dmr.Czas.Value = chwila
+        dmr.Data.Value = chwila.Date : UstawCzas(dmr.Czas, chwila)
         dmr.cmdOK.PerformClick() : Application.DoEvents()
     End Sub
 

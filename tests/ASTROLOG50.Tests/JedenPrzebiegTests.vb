@@ -53,7 +53,7 @@ Public Class JedenPrzebiegTests
         Dim dmr = Pokazany(Of frmMiastaDMR)("frmMiastaDMR")
         dmr.txtMiasto.Text = "Warszawa" : dmr.txtDlugStopien.Value = 21 : dmr.txtDlugMinuty.Value = 1
         dmr.txtSzerStopien.Value = 52 : dmr.txtSzerMinuty.Value = 13 : dmr.txtStrefa.Text = "1"
-        dmr.Data.Value = New DateTime(2025, 12, 15) : dmr.Czas.Value = New DateTime(2025, 12, 15, 12, 0, 0)
+        dmr.Data.Value = New DateTime(2025, 12, 15) : UstawCzas(dmr.Czas, New DateTime(2025, 12, 15, 12, 0, 0))
         dmr.cmdOK.PerformClick()
         Narysowany()
         Assert.True(Roznica(s1(1), 263.7) < 1, "Słońce tranzytowe " & s1(1))
@@ -65,7 +65,7 @@ Public Class JedenPrzebiegTests
         szukanie.optPlatra0.Checked = True : szukanie.optPlarad1.Checked = True : szukanie.optAspekt0.Checked = True
         szukanie.cmdOK.PerformClick() : Application.DoEvents()
         dmr = Pokazany(Of frmMiastaDMR)("frmMiastaDMR")
-        dmr.Data.Value = New DateTime(2025, 12, 15) : dmr.Czas.Value = New DateTime(2025, 12, 15, 12, 0, 0)
+        dmr.Data.Value = New DateTime(2025, 12, 15) : UstawCzas(dmr.Czas, New DateTime(2025, 12, 15, 12, 0, 0))
         dmr.cmdOK.PerformClick()
         Narysowany()
         Assert.Equal(New Date(2025, 12, 20), New Date(y, m, d))

@@ -27,7 +27,7 @@ Public Class KontaktoweMenuTests
         Assert.True(dmr.Visible)
         dmr.txtMiasto.Text = "Warszawa" : dmr.txtDlugStopien.Value = 21 : dmr.txtDlugMinuty.Value = 1
         dmr.txtSzerStopien.Value = 52 : dmr.txtSzerMinuty.Value = 13 : dmr.txtStrefa.Text = "1"
-        dmr.Data.Value = New DateTime(2025, 12, 15) : dmr.Czas.Value = New DateTime(2025, 12, 15, 12, 0, 0)
+        dmr.Data.Value = New DateTime(2025, 12, 15) : UstawCzas(dmr.Czas, New DateTime(2025, 12, 15, 12, 0, 0))
         dmr.cmdOK.PerformClick()
     End Sub
 

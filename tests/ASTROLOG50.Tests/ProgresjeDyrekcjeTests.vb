@@ -42,7 +42,7 @@ Public MustInherit Class ProgresjeBaza
         Dim dmr = CType(Forma("frmMiastaDMR"), frmMiastaDMR)
         Assert.True(dmr.Visible)
         Wybierz(dmr.cboMiasta, miasto)
-        dmr.Data.Value = chwila.Date : dmr.Czas.Value = chwila
+        dmr.Data.Value = chwila.Date : UstawCzas(dmr.Czas, chwila)
         dmr.cmdOK.PerformClick()
     End Sub
 

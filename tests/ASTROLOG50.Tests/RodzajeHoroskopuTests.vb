@@ -29,7 +29,7 @@ Public MustInherit Class RodzajeBaza
         Assert.True(dmr.Visible)
         dmr.txtMiasto.Text = miasto : dmr.txtDlugStopien.Value = dl : dmr.txtDlugMinuty.Value = dlm
         dmr.txtSzerStopien.Value = sz : dmr.txtSzerMinuty.Value = szm : dmr.txtStrefa.Text = strefa
-        dmr.Data.Value = chwila.Date : dmr.Czas.Value = chwila
+        dmr.Data.Value = chwila.Date : UstawCzas(dmr.Czas, chwila)
         dmr.cmdOK.PerformClick() : Application.DoEvents()
     End Sub
 End Class

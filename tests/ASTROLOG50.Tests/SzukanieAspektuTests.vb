@@ -31,7 +31,7 @@ Public Class SzukanieAspektuTests
         Assert.True(dmr.Visible)
         dmr.txtMiasto.Text = "Gdańsk" : dmr.txtDlugStopien.Value = 18 : dmr.txtDlugMinuty.Value = 39
         dmr.txtSzerStopien.Value = 54 : dmr.txtSzerMinuty.Value = 21 : dmr.txtStrefa.Text = "1"
-        dmr.Data.Value = New DateTime(2025, 3, 1) : dmr.Czas.Value = New DateTime(2025, 3, 1, 0, 0, 0)
+        dmr.Data.Value = New DateTime(2025, 3, 1) : UstawCzas(dmr.Czas, New DateTime(2025, 3, 1, 0, 0, 0))
         dmr.cmdOK.PerformClick()
         Dim wykres = Narysowany()
         Assert.Equal(1, CInt(kszu)) : Assert.Equal(1, CInt(lszu))

@@ -16,6 +16,15 @@ Public MustInherit Class TranzytKontaktBaza
         Return CType(formy.GetType().GetProperty(nazwa).GetValue(formy), Form)
     End Function
 
+    ' A time set in the time box of the date form (frmMiastaDMR). Its Czas_ValueChanged takes a
+    ' change of one minute across the hour (59 to 00) or of one hour across midnight as a step of
+    ' the box's arrows and carries it on, and the box opens on the clock's time: at a clock's minute
+    ' 59, 12:00 set at once became 13:00. The time goes through 12:30 of its day first, which is no
+    ' such step from any time, nor to any.
+    Protected Shared Sub UstawCzas(ByVal czas As DateTimePicker, ByVal chwila As DateTime)
+        czas.Value = chwila.Date.AddHours(12).AddMinutes(30) : czas.Value = chwila
+    End Sub
+
     Protected Shared Function Roznica(ByVal a As Double, ByVal b As Double) As Double
         Dim r As Double = Math.Abs(a - b) Mod 360
         Return Math.Min(r, 360 - r)
@@ -96,7 +105,7 @@ Public Class HoroskopTranzytowyTests
         Assert.True(dmr.Visible)
         dmr.txtMiasto.Text = "Warszawa" : dmr.txtDlugStopien.Value = 21 : dmr.txtDlugMinuty.Value = 1
         dmr.txtSzerStopien.Value = 52 : dmr.txtSzerMinuty.Value = 13 : dmr.txtStrefa.Text = "1"
-        dmr.Data.Value = New DateTime(2025, 12, 15) : dmr.Czas.Value = New DateTime(2025, 12, 15, 12, 0, 0)
+        dmr.Data.Value = New DateTime(2025, 12, 15) : UstawCzas(dmr.Czas, New DateTime(2025, 12, 15, 12, 0, 0))
         dmr.cmdOK.PerformClick()
         Dim wykres = Narysowany()
         Assert.Equal(2, CInt(typ))

@@ -56,7 +56,7 @@ Public Class TranzytyAscTests
         Assert.True(dmr.Visible)
         dmr.txtMiasto.Text = "Gdańsk" : dmr.txtDlugStopien.Value = 18 : dmr.txtDlugMinuty.Value = 39
         dmr.txtSzerStopien.Value = 54 : dmr.txtSzerMinuty.Value = 21 : dmr.txtStrefa.Text = "1"
-        dmr.Data.Value = New DateTime(2025, 12, 15) : dmr.Czas.Value = New DateTime(2025, 12, 15, 0, 0, 0)
+        dmr.Data.Value = New DateTime(2025, 12, 15) : UstawCzas(dmr.Czas, New DateTime(2025, 12, 15, 0, 0, 0))
         dmr.cmdOK.PerformClick()
         Dim wykres = Narysowany()
         Assert.Equal(6, CInt(cykl)) : Assert.Equal(1, CInt(czas))
