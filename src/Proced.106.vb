@@ -185,7 +185,11 @@ Partial Module Proced
     ''' biorhythms name the person of their form (the pair A and B of the partner views).
     ''' </summary>
     Public Sub wpiszTytuł()
+        ' wpiszPodtytuł names a "doradixu" chart by its base kind for the data form (Nowy); the
+        ' title, written at every paint, leaves the chart's kind as it is.
+        Dim rodzaj As String = horoskop
         wpiszPodtytuł()
+        horoskop = rodzaj
         tytuł = podtytuł
         If Trim(osoba1) <> "" And typ = 1 Then tytuł = tytuł & "   " & Trim(osoba1)
         If horoskop = "biorytmy" Then tytuł = podtytuł & "   " & Trim(If(bior < 3, frmBiorytmy.txtImie.Text & " " & frmBiorytmy.txtNazwisko.Text, frmBiorytmy.osoba1bior & " - " & frmBiorytmy.osoba2bior))
