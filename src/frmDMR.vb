@@ -19,7 +19,6 @@ Partial Public Class frmDMR
         If lupka = False Then frmAstrolog.Width = 1010 : frmAstrolog.Height = 710
         Left = 0 : Top = 0 : Width = frmAstrolog.Width - 20 : Height = frmAstrolog.Height - 43
         Dim rok As Integer = CInt(Mid(ng, 41, 2) & Mid(ng, 51, 2))
-        Data.MinDate = New Date(rok, 1, 1) : Data.MaxDate = New Date(rok, 12, 31)
         Data.Value = New Date(rok, Now.Month, Now.Day)
         wyrazOpa = "startResize" : frmAstrolog.Opacity = 0 : frmAstrolog.Timer1.Start()
     End Sub

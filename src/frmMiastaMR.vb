@@ -25,9 +25,8 @@ Partial Public Class frmMiastaMR
         If lupka = False Then frmAstrolog.Width = 1010 : frmAstrolog.Height = 710
         Left = 0 : Top = 0 : Width = frmAstrolog.Width - 20 : Height = frmAstrolog.Height - 43
         cboMiasta.BackColor = wybraneMiasta
-        ' Only the months of the demo year, kept in ng as in frmMiastaDMR, can be chosen.
+        ' This month of the demo year, kept in ng; OK takes the year from ng, as frmMiastaDMR does.
         Dim rok As Integer = CInt(Mid(ng, 41, 2) & Mid(ng, 51, 2))
-        Data.MinDate = New Date(rok, 1, 1) : Data.MaxDate = New Date(rok, 12, 31)
         Data.Value = New Date(rok, Now.Month, 1)
         wyrazOpa = "startResize" : frmAstrolog.Opacity = 0 : frmAstrolog.Timer1.Start()
     End Sub

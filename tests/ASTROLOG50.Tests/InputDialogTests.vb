@@ -240,4 +240,28 @@ Public Class InputDialogTests
         Assert.True(pokazany("frm1"))
     End Sub
 
+    ' Issue 46, item 3: Up on the month part at 12.2025 and Down at 01.2025, as Mono's DateTimePicker
+    ' takes the keys, threw past the demo year's MaxDate; OK reads the month the box shows, in 2025.
+    <Theory>
+    <InlineData("mnuRetroPlanet", "frmMR")>
+    <InlineData("mnuFazy", "frmMiastaMR")>
+    <InlineData("mnuGwiazdSfer", "frmDMR")>
+    <InlineData("mnuDyrekPryHarm", "frmDMRP")>
+    Public Sub MiesiacZaKrancemRoku_BezWyjatku(ByVal pozycja As String, ByVal nazwa As String)
+        Dim fa = glowne()
+        CType(GetType(frmAstrolog).GetProperty(pozycja, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).GetValue(fa), ToolStripMenuItem).PerformClick()
+        Dim fo = Formy(nazwa), data As DateTimePicker = fo.Controls("Data")
+        fo.Show()
+        Dim klawisz = Sub(k As Keys) GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(data, {New KeyEventArgs(k)})
+        ' The first part, then the month part after the day.
+        klawisz(Keys.Right) : If nazwa.StartsWith("frmDMR") Then klawisz(Keys.Right)
+        data.Value = New Date(2025, 12, 1) : klawisz(Keys.Up)
+        Assert.Equal(1, data.Value.Month)
+        data.Value = New Date(2025, 1, 1) : klawisz(Keys.Down)
+        Assert.Equal(12, data.Value.Month)
+        If nazwa = "frmMiastaMR" Then fo.Controls("cboMiasta").Text = "Warszawa"
+        CType(fo.Controls("cmdOK"), Button).PerformClick()
+        Assert.Equal(2025, y) : Assert.Equal(12, m)
+    End Sub
+
 End Class
