@@ -242,9 +242,9 @@ Partial Module Proced
         End If
         ' The transit clock's head names its moment, which moves with the clock.
         If horoskop = "tranzegar" Then osoba2 = databiez
-        ' An eclipse or a phase chosen in its list (Horoskop, Następny, Poprzedni): the chart of
-        ' that moment, the moment in the head.
-        If (horoskop = "zacma" Or horoskop = "fazy") And odkryj = "" Then datybiez() : osoba2 = databiez : czasgw() : domy("") : pozycje("")
+        ' An eclipse or a phase chosen in its list (Horoskop, Następny, Poprzedni), alone or round a
+        ' radix (Do radixu, "tranefem"): the chart of that moment, the moment in the head.
+        If (horoskop = "zacma" Or horoskop = "fazy") And odkryj = "" Or horoskop = "tranefem" Then datybiez() : osoba2 = databiez : czasgw() : domy("") : pozycje("")
         ' Następny / Poprzedni of an aspect search move the date a day and leave the search for
         ' the next or previous exact aspect to the chart.
         If partra = "konplaelekt" And Not wyliczone Then partra = "" : konplan("konplaelekt") : wyliczone = True
@@ -278,10 +278,11 @@ Partial Module Proced
         strefka(20, graph)
         ' The harmonic wheel and the comparison list their positions under the head (drukujPlanety, ow).
         If lw = "h" Or lw = "p" Then ow = wiersz
-        ' The transit chart names its radix under the moment, as the transit mundoscope does; osobaA
-        ' leaves in ow the row where the transit houses and the planets' columns start. The transit
-        ' clock names it in the rows above its houses (zegar).
-        If horoskop = "tranzyty" Or horoskop = "planetoidyTran" Then hprint("", graph) : hprint("      &", graph) : hprint("", graph) : osobaA(graph)
+        ' The transit chart (and an eclipse or a phase round a radix) names its radix under the
+        ' moment, as the transit mundoscope does; osobaA leaves in ow the row where the transit
+        ' houses and the planets' columns start. The transit clock names it in the rows above its
+        ' houses (zegar).
+        If horoskop = "tranzyty" Or horoskop = "planetoidyTran" Or horoskop = "tranefem" Then hprint("", graph) : hprint("      &", graph) : hprint("", graph) : osobaA(graph)
         If okresowe = "n" And (lw = "o" Or lw = "j") Then hprint("", graph) : osobaA(graph)
         If horoskop = "tranzegar" Then hprint("", graph) : osobaA(graph)
         ' A searched transit names the moment found (konplan leaves it in osoba2); the radix
@@ -293,7 +294,7 @@ Partial Module Proced
         If horoskop = "elekcja" Then ow = wiersz
         hlocate(1, 34 - 43 * CShort(orient And Not drukuj))
         wstawLogo(graph)
-        If horoskop = "tranzyty" Or horoskop = "planetoidyTran" Then hlocate(ow, 1) : drukujDomy(1, graph)
+        If horoskop = "tranzyty" Or horoskop = "planetoidyTran" Or horoskop = "tranefem" Then hlocate(ow, 1) : drukujDomy(1, graph)
         ' Progressions and directions: the date kept in ypro.. (frmMiastaDMR, or a step of ZrobKrok)
         ' is progressed for radix A's place, as zapTyp does it for Progresje porównawcze and dorysuj
         ' for the continuous steps; the date's zone (scpro) comes back for the head.

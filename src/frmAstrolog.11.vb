@@ -78,13 +78,13 @@ Partial Public Class frmAstrolog
         jest = 1
         blokspis = True
 
-        ' An eclipse or moon-phase chart is turned into transits to the natal chart. The current
-        ' date, time and zone are saved into the "po" variables before frmDane collects the natal
-        ' data.
+        ' An eclipse or moon-phase chart is turned into transits to the natal chart (lw "t"). Its
+        ' date, time, zone and place are saved into the "po" variables before frmDane collects the
+        ' natal data; frmDane.jeden draws them round it.
         If horoskop = "zacma" Or horoskop = "fazy" Then
             odkryj = horoskop : horoskop = "tranefem"
-            ctr = 3
-            zw = aw : mtpo = mt : ptwpo = ptw
+            ctr = 3 : lw = "t"
+            zw = aw : podmiasto()
             ypo = y : mpo = m : dpo = d : gpo = g : fpo = f
             ' Seconds are kept only when liczSekundy is on. Otherwise a zero is stored, so the
             ' saved time carries no leftover seconds.
@@ -98,8 +98,10 @@ Partial Public Class frmAstrolog
             If zacmik = False Then
                 frmZacmienia.Close()
             End If
-            Me.Hide()
+            ' frm1 first, as Nowy does: under Mono a child hidden in the hidden main window shows again
+            ' with it, over the data form.
             frm1.Hide()
+            Me.Hide()
             frmDane.Show()
             wpiszPodtytuł()
             Me.Show()

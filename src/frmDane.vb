@@ -225,6 +225,19 @@ Partial Friend Class frmDane
 				frm1.Show()
 				wpiszTytuł()
 			End If
+		ElseIf horoskop = "tranefem" Then
+			' The eclipse or the phase that Do radixu kept (frmAstrolog.mnuDoradixu_Click) round radix A,
+			' as the transits of a return's Do radixu: its moment and place come back for the head, as
+			' frmMiastaDMR leaves a transit's; glowka2 computes its chart (as after Następny).
+			nieradix = "Tranzyty" : typ = 2
+			y = ypo : m = mpo : d = dpo : g = gpo : f = fpo : skd = skdpo : sc = scpo : unic = unicpo
+			powmiasto() : osoba1 = "" : osoba3 = mt
+			' Nowy clears odkryj, which names the kind to the legend, the toolbar and Następny (zw, as Tabela
+			' reads it).
+			If zw = "10" Then odkryj = "fazy" Else odkryj = "zacma"
+			wloz = True
+			frm1.Show()
+			wpiszTytuł()
 		ElseIf ctr = 3 Then
 			' The transit chart and the transit clock keep the two rings cmdWykreslHoroskop set (wprowadz
 			' resets typ): radix A inside, the moment of frmMiastaDMR outside (glowka2 computes it).

@@ -277,6 +277,26 @@ Public Class ZacmienieHoroskopTests
             glowne.mnuPowrot.PerformClick() : Application.DoEvents()
         Next
     End Sub
+
+    ' Issue 46: the first eclipse's chart, Do radixu: the data form without the chart over it; Testowa
+    ' Anna, Wykreśl: no moment is asked, the eclipse of 29.03.2025 round her radix; Następny the one of
+    ' 21.09.2025 round the same radix.
+    <Fact>
+    Public Sub DoRadixuZacmienieWokolRadixu()
+        Dim glowne = Start(Function(f) f.mnuZacSlonca)
+        Miesiac("Białystok", 1)
+        Rozjasnienie()
+        glowne.mnuHoroskop.PerformClick() : Narysowany()
+        glowne.mnuDoradixu.PerformClick() : Application.DoEvents()
+        Assert.False(Forma("frm1").Visible)
+        WybierzOsobe("Testowa")
+        CType(Forma("frmDane"), frmDane).cmdWykreslHoroskop.PerformClick() : Application.DoEvents()
+        Assert.False(Forma("frmMiastaDMR").Visible)
+        Narysowany()
+        Assert.True(Roznica(s1(1), 8.99) < 0.01 And Roznica(s2(1), 184.02) < 0.01, "Słońce " & s1(1) & ", radix " & s2(1))
+        glowne.mnuNastepny.PerformClick() : Narysowany()
+        Assert.True(Roznica(s1(1), 179.08) < 0.01 And Roznica(s2(1), 184.02) < 0.01, "Słońce " & s1(1) & ", radix " & s2(1))
+    End Sub
 End Class
 
 Public Class KalendarzEfemerydalnyTests
