@@ -207,7 +207,7 @@ Partial Module Proced
         ' The transit and the ephemeris chart and the returns are recomputed too: their moment may
         ' have been stepped (ZrobKrok, Następny, Poprzedni). The head prints the moment from
         ' databiez. frmInfo leaves the moment and place of the conception for this.
-        If horoskop = "zegar" Or horoskop = "tranzegar" Or horoskop = "wektor" Or horoskop = "tranzyty" Or horoskop = "horefemer" Or horoskop = "poczęcie" Or horoskop = "planetoidyTran" Or Right(horoskop, 6) = "ariusz" Then
+        If horoskop = "zegar" Or horoskop = "tranzegar" Or horoskop = "wektor" Or horoskop = "tranzyty" Or horoskop = "horefemer" Or horoskop = "poczęcie" Or horoskop = "planetoidyTran" Or Right(horoskop, 6) = "ariusz" Or lw = "t" And horoskop = "doradixu" Then
             datybiez() : czasgw() : domy("") : pozycje("")
         End If
         ' The profection of the year ysol (radix A in whole-sign houses from the Ascendant's sign),
@@ -278,10 +278,10 @@ Partial Module Proced
         strefka(20, graph)
         ' The harmonic wheel and the comparison list their positions under the head (drukujPlanety, ow).
         If lw = "h" Or lw = "p" Then ow = wiersz
-        ' The transit chart names its radix under the moment, as the transit mundoscope does; osobaA
-        ' leaves in ow the row where the transit houses and the planets' columns start. The transit
-        ' clock names it in the rows above its houses (zegar).
-        If horoskop = "tranzyty" Or horoskop = "planetoidyTran" Then hprint("", graph) : hprint("      &", graph) : hprint("", graph) : osobaA(graph)
+        ' The transit chart, and a return round the radix, name their radix under the moment, as
+        ' the transit mundoscope does; osobaA leaves in ow the row where the transit houses and the
+        ' planets' columns start. The transit clock names it in the rows above its houses (zegar).
+        If horoskop = "tranzyty" Or horoskop = "planetoidyTran" Or lw = "t" And horoskop = "doradixu" Then hprint("", graph) : hprint("      &", graph) : hprint("", graph) : osobaA(graph)
         If okresowe = "n" And (lw = "o" Or lw = "j") Then hprint("", graph) : osobaA(graph)
         If horoskop = "tranzegar" Then hprint("", graph) : osobaA(graph)
         ' A searched transit names the moment found (konplan leaves it in osoba2); the radix

@@ -189,6 +189,8 @@ sekundyZnalezione:
             zmiana = "u"
             SprawdzStrefe(2)
         End If
+        ' A return round the radix names its moment in the head (osoba2), as konplan does.
+        If lw = "t" And horoskop = "doradixu" Then datybiez() : osoba2 = databiez
         If horoskop = "profeksol" Then  'liczy pozycję Słońca dla profeksji
             ypro = CShort(y)
             mpro = CShort(m)

@@ -131,7 +131,8 @@ Partial Public Class frmAstrolog
         End Select
         If Strings.Right(horoskop, 6) = "ariusz" Or horoskop = "persona" Then
             lw = "t" : aw = "1"
-            nieradix = "Tranzyty"
+            ' The head names the chart's moment (osoba2), as the transit chart does.
+            nieradix = "Tranzyty" : osoba2 = databiez
         End If
 
         ' The previous chart kind is kept in odkryj before horoskop becomes "doradixu".

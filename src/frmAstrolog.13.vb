@@ -115,9 +115,9 @@ Partial Public Class frmAstrolog
         ' And binds tighter than Or, so this reads: horoskop ends in "ariusz" (solariusz,
         ' lunariusz, planetariusz), or lw = "t" with doradixu.
         If Strings.Right(horoskop, 6) = "ariusz" Or lw = "t" And horoskop = "doradixu" Then : ebad = -1
-            ' This means planetariusz, or doradixu with Val(bwpam) > 2. Val gives 0 for
+            ' This means planetariusz, or doradixu with Val(bw) > 2. Val gives 0 for
             ' non-numeric text.
-            If horoskop = "planetariusz" Or horoskop = "doradixu" And Val(bwpam) > 2 Then
+            If horoskop = "planetariusz" Or horoskop = "doradixu" And Val(bw) > 2 Then
                 ekon = 2 : d = d - 1 : Call badd() : zmiana = "h" : aw = "4"
                 ' CByte throws if bw is not a whole number from 0 to 255.
                 kszu = CByte(bw) : lszu = CByte(bw) : Call konplan("konplaelekt") : frm1.Refresh() : Exit Sub

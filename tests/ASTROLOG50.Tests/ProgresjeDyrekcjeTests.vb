@@ -1,4 +1,4 @@
-' Progresje, Dyrekcje, Planetariusze (Solariusz, Lunariusz, the planets) and the stepping of a
+﻿' Progresje, Dyrekcje, Planetariusze (Solariusz, Lunariusz, the planets) and the stepping of a
 ' transit chart, clicked from a fresh start: the person picked from the Demo list of the data form,
 ' the date and town picked in frmMiastaDMR, and the chart, the table or the return drawn. No message
 ' box and no error may come up on the way.
@@ -466,6 +466,44 @@ Public Class PlanetariuszeTests
         glowne.mnuNastepny.PerformClick() : Application.DoEvents()
         Assert.True(New Date(y, m, d) > pierwszy.AddDays(300), "następny " & databiez)
         Assert.True(Roznica(s1(5), sA(5)) < 0.01, "Mars " & s1(5))
+        BezBledow()
+    End Sub
+
+    ' Issue 46: Do radixu of Anna's Solariusz: the return of 26.09.2025 22:46 round her radix, its
+    ' moment in the head; Następny the next return recomputed, Poprzedni back, Horoskop the return.
+    <Fact>
+    Public Sub SolariuszDoRadixu()
+        Dim glowne = Dane(Function(f) f.mnuSolariusz, "Testowa")
+        Narysowany()
+        Dim ksiezyc As Double = s1(2)
+        glowne.mnuDoradixu.PerformClick() : Narysowany()
+        Assert.Equal("doradixu", horoskop) : Assert.Equal(sA(1), s2(1))
+        Assert.StartsWith("26.09.2025  22:46", osoba2)
+        glowne.mnuNastepny.PerformClick() : Narysowany()
+        Assert.StartsWith("27.09.2026  04:36", osoba2)
+        Assert.True(Roznica(s1(1), sA(1)) < 0.001, "Słońce " & s1(1))
+        Assert.True(Roznica(s1(2), ksiezyc) > 1, "Księżyc " & s1(2))
+        glowne.mnuPoprzedni.PerformClick() : Narysowany()
+        Assert.StartsWith("26.09.2025  22:46", osoba2)
+        Assert.True(Roznica(s1(2), ksiezyc) < 0.001, "Księżyc " & s1(2))
+        glowne.mnuHoroskop.PerformClick() : Narysowany()
+        Assert.Equal("solariusz", horoskop) : Assert.Equal(1, CInt(typ))
+        Assert.StartsWith("26.09.2025  22:46", databiez)
+        BezBledow()
+    End Sub
+
+    ' Issue 46: Do radixu of Anna's Planetariusz of Merkury: Następny gives the next return round
+    ' the radix, Poprzedni the one before it again, Mercury at its radix place.
+    <Fact>
+    Public Sub PlanetariuszDoRadixuPoprzedni()
+        Dim glowne = Dane(Function(f) f.mnuPlanetaMerkury, "Testowa")
+        Narysowany()
+        glowne.mnuDoradixu.PerformClick() : Narysowany()
+        glowne.mnuNastepny.PerformClick() : Narysowany()
+        Assert.StartsWith("19.09.2026  07:42", osoba2)
+        glowne.mnuPoprzedni.PerformClick() : Narysowany()
+        Assert.StartsWith("26.09.2025  12:43", osoba2)
+        Assert.True(Roznica(s1(3), sA(3)) < 0.01, "Merkury " & s1(3))
         BezBledow()
     End Sub
 
