@@ -133,7 +133,9 @@ Partial Public Class frmAstrolog
         ElseIf horoskop = "doradixu" Then
             blokspis = True
             menuHide()
-            typ = 1
+            ' The progressed and directed charts are two rings, radix inside, as the data form
+            ' draws them (typ 2); the others are single charts.
+            typ = 1 - (lw = "o" Or lw = "j")
             If lw = "t" Then
                 If odkryjold = "persona" Then
                     lw = "f"

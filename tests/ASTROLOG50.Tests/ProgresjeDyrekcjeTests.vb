@@ -320,6 +320,25 @@ Public Class ProgresjeTests
         Assert.True(barwne > 100, "barwne " & barwne)
         BezBledow()
     End Sub
+
+    ' Issue 46: Horoskop progresywny of Testowa Anna for 15.06.2025 12:00 in Wrocław, Do radixu, Krok (a
+    ' month on), Horoskop: the progressed chart of 15.07 again, radix inside (the paint turned the chart
+    ' into the base kind, Krok drew that with no Horoskop offered; Horoskop drew the progressed ring alone).
+    <Fact>
+    Public Sub SekundarneDoRadixuIHoroskop()
+        Dim glowne = Dane(Function(f) f.mnuHorProgSek, "Testowa")
+        Data(New DateTime(2025, 6, 15, 12, 0, 0), "Wrocław")
+        Narysowany()
+        glowne.mnuDoradixu.PerformClick() : Narysowany()
+        glowne.mnuKrok.PerformClick() : Narysowany()
+        Dim slonce As Double = s1(1)
+        Assert.Equal(7, CInt(mpro)) : Assert.True(glowne.mnuHoroskop.Available)
+        glowne.mnuHoroskop.PerformClick() : Narysowany()
+        Assert.Equal("progrSek", horoskop) : Assert.Equal(2, CInt(typ))
+        Assert.Equal(slonce, s1(1), 6) : Assert.Equal(sA(1), s2(1))
+        Assert.True(glowne.mnuDoradixu.Available)
+        BezBledow()
+    End Sub
 End Class
 
 Public Class DyrekcjeTests
