@@ -127,6 +127,9 @@ Partial Public Class frmAstrolog
                     End If
                 ElseIf lw = "#" Then
                     wkd = True
+                ElseIf horoskop = "persona" Then
+                    ' Horoskop, the legend, the toolbar and Nowy know a persona's Do radixu by odkryjold.
+                    odkryjold = horoskop
                 End If
         End Select
         If Strings.Right(horoskop, 6) = "ariusz" Or horoskop = "persona" Then

@@ -140,6 +140,9 @@ Partial Public Class frmAstrolog
                 If odkryjold = "persona" Then
                     lw = "f"
                     nieradix = "Persona"
+                    ' Cleared, so that Horoskop after Figury, Dyspozytorzy ... of the persona keeps its
+                    ' moment (the odkryjold "persona" branch above sets the birth's, yyA).
+                    odkryjold = ""
                 ElseIf bw = "1" Then
                     lw = "s"
                     nieradix = "Solariusz"

@@ -114,6 +114,24 @@ Public Class OsobowosciPlanetarnejTests
         Assert.InRange(jd - jdA, 1, 366)
         wykres.Hide()
     End Sub
+
+    ' Issue 46: the same persona, Do radixu (round her radix, with no Następny), Horoskop: the persona
+    ' again, not a Planetariusz; Figury and Horoskop keep its moment (19.01.1983), not her birth's.
+    <Fact>
+    Public Sub PersonaDoRadixuIHoroskop()
+        Dim glowne = Start(Function(f) f.mnuPersonaKsiężyc)
+        Osoba("Anna")
+        Dim wykres = Narysowany()
+        Dim slonce As Double = s(1)
+        glowne.mnuDoradixu.PerformClick() : Narysowany()
+        Assert.Equal(2, CInt(typ)) : Assert.False(glowne.mnuNastepny.Available)
+        glowne.mnuHoroskop.PerformClick() : Narysowany()
+        Assert.Equal("persona", horoskop) : Assert.Equal("Persona", nieradix) : Assert.Equal(1, CInt(typ))
+        Assert.Equal(slonce, s(1), 6)
+        glowne.mnuFigury.PerformClick() : glowne.mnuHoroskop.PerformClick() : Narysowany()
+        Assert.Equal(1983, CInt(y))
+        wykres.Hide()
+    End Sub
 End Class
 
 Public Class EfemerydalnyTests
