@@ -187,7 +187,8 @@ Partial Module Proced
                     frmAstrolog.mnuInterpretuj.Visible = opistran And nieradixA = "Radix" And Not blokInterpret And (odkryj = "" Or odkryj = "figury" Or odkryj = "figtra") _
                         Or opissabian And odkryj = "sabiany"
                 Else
-                    frmAstrolog.mnuDoradixu.Visible = spb <> 1 And okresowe = "n" And odkryj <> "dyspozytorzy" And odkryj <> "figury" And odkryj <> "sabiany" And odkryj <> "stopLeon" And odkryj <> "figtra"
+                    ' The midpoint tables (progrMid, dyrekMid: frmMidpunkty) are to the radix already.
+                    frmAstrolog.mnuDoradixu.Visible = spb <> 1 And okresowe = "n" And odkryj <> "dyspozytorzy" And odkryj <> "figury" And odkryj <> "sabiany" And odkryj <> "stopLeon" And odkryj <> "figtra" And Right(horoskop, 3) <> "Mid"
                     ' Besides the dispositor continuation, the second group offers continuation
                     ' only when rw = 2 for period tables of transits, progressions and directions.
                     frmAstrolog.mnuKontynuacja.Visible = (bezdom = "n" And odkryj = "dyspozytorzy" And gFlag = 1) Or (rw = 2 And (horoskop = "tranzOkresDyr" Or Left(horoskop, 10) = "progrOkres" Or Left(horoskop, 10) = "dyrekOkres"))

@@ -433,6 +433,18 @@ Public Class DyrekcjeTests
         Assert.True(tab.Rows.Count > 0)
         BezBledow()
     End Sub
+
+    ' Issue 46: Midpunkty dyrekcji prymarnych do radixu, Testowa Anna for 15.06.2025 in Wrocław: the
+    ' table, to the radix already, offers Krok and no Do radixu (it left the table as it was, Krok then
+    ' stepped no table, Nowy opened the data form of Horoskop dyrekcyjny under the table).
+    <Fact>
+    Public Sub MidpunktyDyrekcjiBezDoRadixu()
+        Dim glowne = Dane(Function(f) f.mnuMidDyr, "Testowa")
+        Data(New DateTime(2025, 6, 15, 12, 0, 0), "Wrocław")
+        Assert.True(Forma("frmMidpunkty").Visible)
+        Assert.True(glowne.mnuKrok.Available) : Assert.False(glowne.mnuDoradixu.Available)
+        BezBledow()
+    End Sub
 End Class
 
 Public Class PlanetariuszeTests
