@@ -73,6 +73,8 @@ Partial Public Class frmAstrolog
                 lw = "f"
                 aw = "4"
                 odkryj = ""
+                ' Cleared as Horoskop clears it: the persona drawn next is no Do radixu.
+                odkryjold = ""
                 typ = 1
                 horoskop = "persona"
                 nieradix = "Persona"

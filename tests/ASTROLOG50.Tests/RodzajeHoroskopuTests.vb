@@ -116,7 +116,8 @@ Public Class OsobowosciPlanetarnejTests
     End Sub
 
     ' Issue 46: the same persona, Do radixu (round her radix, with no Następny), Horoskop: the persona
-    ' again, not a Planetariusz; Figury and Horoskop keep its moment (19.01.1983), not her birth's.
+    ' again, not a Planetariusz; Figury and Horoskop keep its moment (19.01.1983), not her birth's, as
+    ' after Do radixu, Nowy and Wykreśl.
     <Fact>
     Public Sub PersonaDoRadixuIHoroskop()
         Dim glowne = Start(Function(f) f.mnuPersonaKsiężyc)
@@ -130,6 +131,10 @@ Public Class OsobowosciPlanetarnejTests
         Assert.Equal(slonce, s(1), 6)
         glowne.mnuFigury.PerformClick() : glowne.mnuHoroskop.PerformClick() : Narysowany()
         Assert.Equal(1983, CInt(y))
+        glowne.mnuDoradixu.PerformClick() : glowne.mnuNowy.PerformClick() : Application.DoEvents()
+        CType(Forma("frmDane"), frmDane).cmdWykreslHoroskop.PerformClick() : Application.DoEvents()
+        glowne.mnuFigury.PerformClick() : glowne.mnuHoroskop.PerformClick() : Narysowany()
+        Assert.Equal("persona", horoskop) : Assert.Equal(1983, CInt(y))
         wykres.Hide()
     End Sub
 End Class
