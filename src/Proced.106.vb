@@ -276,8 +276,9 @@ Partial Module Proced
         ' The clock names its town (zegar.txt, or Zmień Miejscowość) under its moment.
         If horoskop = "zegar" Then hprint(mt, graph) : hprint("", graph)
         strefka(20, graph)
-        ' The harmonic wheel and the comparison list their positions under the head (drukujPlanety, ow).
-        If lw = "h" Or lw = "p" Then ow = wiersz
+        ' The harmonic wheel, the comparison and the conception's Do radixu list their positions under
+        ' the head (drukujPlanety, ow).
+        If lw = "h" Or lw = "p" Or lw = "#" Then ow = wiersz
         ' The transit chart names its radix under the moment, as the transit mundoscope does; osobaA
         ' leaves in ow the row where the transit houses and the planets' columns start. The transit
         ' clock names it in the rows above its houses (zegar).

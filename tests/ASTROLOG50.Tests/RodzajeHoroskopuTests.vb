@@ -96,6 +96,33 @@ Public Class PoczeciowyTests
         info.cboMiasta.Text = info.cboMiasta.Items.Cast(Of Object).First(Function(o) o.ToString.StartsWith("Kraków")).ToString : Application.DoEvents()
         Assert.Equal({"Kraków", "19"}, {info.txtMiasto.Text, info.txtDlugStopien.Text})
     End Sub
+
+    ' Issue 46: the same conception, Do radixu: the list of the radix positions starts under the head
+    ' (its zone line; the chart's record in druk0.prn), not over its date; Horoskop leads back.
+    <Fact>
+    Public Sub DoRadixuListaPodGlowka()
+        Dim glowne = Start(Function(f) f.mnuPoczęciowy)
+        Osoba("Adam")
+        Dim info = CType(Forma("frmInfo"), frmInfo)
+        info.cmdNext.PerformClick() : Application.DoEvents()
+        info.cmdNext.PerformClick() : Application.DoEvents()
+        info.txtMiasto.Text = "Kraków" : info.txtTablica.Text = "141"
+        info.txtDlugStopien.Value = 19 : info.txtDlugMinuty.Value = 56 : info.txtSzerStopien.Value = 50 : info.txtSzerMinuty.Value = 4
+        info.cmdNext.PerformClick() : Application.DoEvents()
+        info.cmdNext.PerformClick() : Application.DoEvents()
+        info.cmdOK.PerformClick() : Application.DoEvents()
+        Dim wykres = Narysowany()
+        glowne.mnuDoradixu.PerformClick() : Narysowany()
+        Dim zapis As String()
+        Using plik As New IO.FileStream(IO.Path.Combine(Application.StartupPath, "druk0.prn"), IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.ReadWrite), czytnik As New IO.StreamReader(plik, Text.Encoding.Default)
+            zapis = czytnik.ReadToEnd().Split({vbCrLf, vbLf}, StringSplitOptions.RemoveEmptyEntries)
+        End Using
+        Dim y As Func(Of String, Single) = Function(p) CSng(Val(zapis.First(Function(w) w.StartsWith(p)).Split(","c).Last()))
+        Assert.True(y("print,pozycje~radixowe") > y("print,czas~"), "lista na y " & y("print,pozycje~radixowe") & ", strefa na y " & y("print,czas~"))
+        glowne.mnuHoroskop.PerformClick() : Narysowany()
+        Assert.Equal("poczęcie", horoskop)
+        wykres.Hide()
+    End Sub
 End Class
 
 Public Class OsobowosciPlanetarnejTests
