@@ -133,11 +133,16 @@ Partial Public Class frmAstrolog
         ElseIf horoskop = "doradixu" Then
             blokspis = True
             menuHide()
-            typ = 1
+            ' The progressed and directed charts are two rings, radix inside, as the data form
+            ' draws them (typ 2); the others are single charts.
+            typ = 1 - (lw = "o" Or lw = "j")
             If lw = "t" Then
                 If odkryjold = "persona" Then
                     lw = "f"
                     nieradix = "Persona"
+                    ' Cleared, so that Horoskop after Figury, Dyspozytorzy ... of the persona keeps its
+                    ' moment (the odkryjold "persona" branch above sets the birth's, yyA).
+                    odkryjold = ""
                 ElseIf bw = "1" Then
                     lw = "s"
                     nieradix = "Solariusz"

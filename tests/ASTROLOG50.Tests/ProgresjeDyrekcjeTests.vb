@@ -320,6 +320,25 @@ Public Class ProgresjeTests
         Assert.True(barwne > 100, "barwne " & barwne)
         BezBledow()
     End Sub
+
+    ' Issue 46: Horoskop progresywny of Testowa Anna for 15.06.2025 12:00 in Wrocław, Do radixu, Krok (a
+    ' month on), Horoskop: the progressed chart of 15.07 again, radix inside (the paint turned the chart
+    ' into the base kind, Krok drew that with no Horoskop offered; Horoskop drew the progressed ring alone).
+    <Fact>
+    Public Sub SekundarneDoRadixuIHoroskop()
+        Dim glowne = Dane(Function(f) f.mnuHorProgSek, "Testowa")
+        Data(New DateTime(2025, 6, 15, 12, 0, 0), "Wrocław")
+        Narysowany()
+        glowne.mnuDoradixu.PerformClick() : Narysowany()
+        glowne.mnuKrok.PerformClick() : Narysowany()
+        Dim slonce As Double = s1(1)
+        Assert.Equal(7, CInt(mpro)) : Assert.True(glowne.mnuHoroskop.Available)
+        glowne.mnuHoroskop.PerformClick() : Narysowany()
+        Assert.Equal("progrSek", horoskop) : Assert.Equal(2, CInt(typ))
+        Assert.Equal(slonce, s1(1), 6) : Assert.Equal(sA(1), s2(1))
+        Assert.True(glowne.mnuDoradixu.Available)
+        BezBledow()
+    End Sub
 End Class
 
 Public Class DyrekcjeTests
@@ -412,6 +431,18 @@ Public Class DyrekcjeTests
         Assert.Equal("ASPEKTY TRANZYTOWE ", Forma("frmAspektyK").Controls("lblAspekt").Text)
         Assert.Equal(" DO DYREKCJI", Forma("frmAspektyK").Controls("lblAspekt1").Text)
         Assert.True(tab.Rows.Count > 0)
+        BezBledow()
+    End Sub
+
+    ' Issue 46: Midpunkty dyrekcji prymarnych do radixu, Testowa Anna for 15.06.2025 in Wrocław: the
+    ' table, to the radix already, offers Krok and no Do radixu (it left the table as it was, Krok then
+    ' stepped no table, Nowy opened the data form of Horoskop dyrekcyjny under the table).
+    <Fact>
+    Public Sub MidpunktyDyrekcjiBezDoRadixu()
+        Dim glowne = Dane(Function(f) f.mnuMidDyr, "Testowa")
+        Data(New DateTime(2025, 6, 15, 12, 0, 0), "Wrocław")
+        Assert.True(Forma("frmMidpunkty").Visible)
+        Assert.True(glowne.mnuKrok.Available) : Assert.False(glowne.mnuDoradixu.Available)
         BezBledow()
     End Sub
 End Class

@@ -96,6 +96,33 @@ Public Class PoczeciowyTests
         info.cboMiasta.Text = info.cboMiasta.Items.Cast(Of Object).First(Function(o) o.ToString.StartsWith("Kraków")).ToString : Application.DoEvents()
         Assert.Equal({"Kraków", "19"}, {info.txtMiasto.Text, info.txtDlugStopien.Text})
     End Sub
+
+    ' Issue 46: the same conception, Do radixu: the list of the radix positions starts under the head
+    ' (its zone line; the chart's record in druk0.prn), not over its date; Horoskop leads back.
+    <Fact>
+    Public Sub DoRadixuListaPodGlowka()
+        Dim glowne = Start(Function(f) f.mnuPoczęciowy)
+        Osoba("Adam")
+        Dim info = CType(Forma("frmInfo"), frmInfo)
+        info.cmdNext.PerformClick() : Application.DoEvents()
+        info.cmdNext.PerformClick() : Application.DoEvents()
+        info.txtMiasto.Text = "Kraków" : info.txtTablica.Text = "141"
+        info.txtDlugStopien.Value = 19 : info.txtDlugMinuty.Value = 56 : info.txtSzerStopien.Value = 50 : info.txtSzerMinuty.Value = 4
+        info.cmdNext.PerformClick() : Application.DoEvents()
+        info.cmdNext.PerformClick() : Application.DoEvents()
+        info.cmdOK.PerformClick() : Application.DoEvents()
+        Dim wykres = Narysowany()
+        glowne.mnuDoradixu.PerformClick() : Narysowany()
+        Dim zapis As String()
+        Using plik As New IO.FileStream(IO.Path.Combine(Application.StartupPath, "druk0.prn"), IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.ReadWrite), czytnik As New IO.StreamReader(plik, Text.Encoding.Default)
+            zapis = czytnik.ReadToEnd().Split({vbCrLf, vbLf}, StringSplitOptions.RemoveEmptyEntries)
+        End Using
+        Dim y As Func(Of String, Single) = Function(p) CSng(Val(zapis.First(Function(w) w.StartsWith(p)).Split(","c).Last()))
+        Assert.True(y("print,pozycje~radixowe") > y("print,czas~"), "lista na y " & y("print,pozycje~radixowe") & ", strefa na y " & y("print,czas~"))
+        glowne.mnuHoroskop.PerformClick() : Narysowany()
+        Assert.Equal("poczęcie", horoskop)
+        wykres.Hide()
+    End Sub
 End Class
 
 Public Class OsobowosciPlanetarnejTests
@@ -112,6 +139,29 @@ Public Class OsobowosciPlanetarnejTests
         Assert.Equal("Persona", nieradix)
         Assert.True(Roznica(s(1), sA(2)) < 0.01, "Słońce " & s(1) & ", Księżyc radix " & sA(2))
         Assert.InRange(jd - jdA, 1, 366)
+        wykres.Hide()
+    End Sub
+
+    ' Issue 46: the same persona, Do radixu (round her radix, with no Następny), Horoskop: the persona
+    ' again, not a Planetariusz; Figury and Horoskop keep its moment (19.01.1983), not her birth's, as
+    ' after Do radixu, Nowy and Wykreśl.
+    <Fact>
+    Public Sub PersonaDoRadixuIHoroskop()
+        Dim glowne = Start(Function(f) f.mnuPersonaKsiężyc)
+        Osoba("Anna")
+        Dim wykres = Narysowany()
+        Dim slonce As Double = s(1)
+        glowne.mnuDoradixu.PerformClick() : Narysowany()
+        Assert.Equal(2, CInt(typ)) : Assert.False(glowne.mnuNastepny.Available)
+        glowne.mnuHoroskop.PerformClick() : Narysowany()
+        Assert.Equal("persona", horoskop) : Assert.Equal("Persona", nieradix) : Assert.Equal(1, CInt(typ))
+        Assert.Equal(slonce, s(1), 6)
+        glowne.mnuFigury.PerformClick() : glowne.mnuHoroskop.PerformClick() : Narysowany()
+        Assert.Equal(1983, CInt(y))
+        glowne.mnuDoradixu.PerformClick() : glowne.mnuNowy.PerformClick() : Application.DoEvents()
+        CType(Forma("frmDane"), frmDane).cmdWykreslHoroskop.PerformClick() : Application.DoEvents()
+        glowne.mnuFigury.PerformClick() : glowne.mnuHoroskop.PerformClick() : Narysowany()
+        Assert.Equal("persona", horoskop) : Assert.Equal(1983, CInt(y))
         wykres.Hide()
     End Sub
 End Class
