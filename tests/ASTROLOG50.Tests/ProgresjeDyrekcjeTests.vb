@@ -1,4 +1,4 @@
-﻿' Progresje, Dyrekcje, Planetariusze (Solariusz, Lunariusz, the planets) and the stepping of a
+' Progresje, Dyrekcje, Planetariusze (Solariusz, Lunariusz, the planets) and the stepping of a
 ' transit chart, clicked from a fresh start: the person picked from the Demo list of the data form,
 ' the date and town picked in frmMiastaDMR, and the chart, the table or the return drawn. No message
 ' box and no error may come up on the way.
