@@ -59,11 +59,8 @@ End Class
 Public Class PoczeciowyTests
     Inherits RodzajeBaza
 
-    ' Próbny Adam born on term, conceived in Kraków: frmInfo's steps (term, first time, place,
-    ' second time) rectify the birth so that the Moon of the conception stands on the Ascendant of
-    ' the birth, and Wykreśl horoskop draws the chart of the conception about 273 days before it.
-    <Fact>
-    Public Sub KsiezycPoczeciaNaAscendencieUrodzenia()
+    ' Próbny Adam born on term, conceived in Kraków, through frmInfo's steps to the chart.
+    Private Function PoczecieAdama() As frm1
         Start(Function(f) f.mnuPoczęciowy)
         Osoba("Adam")
         Dim info = CType(Forma("frmInfo"), frmInfo)
@@ -76,7 +73,15 @@ Public Class PoczeciowyTests
         info.cmdNext.PerformClick() : Application.DoEvents()
         Assert.True(info.cmdOK.Enabled)
         info.cmdOK.PerformClick() : Application.DoEvents()
-        Dim wykres = Narysowany()
+        Return Narysowany()
+    End Function
+
+    ' Próbny Adam born on term, conceived in Kraków: frmInfo's steps (term, first time, place,
+    ' second time) rectify the birth so that the Moon of the conception stands on the Ascendant of
+    ' the birth, and Wykreśl horoskop draws the chart of the conception about 273 days before it.
+    <Fact>
+    Public Sub KsiezycPoczeciaNaAscendencieUrodzenia()
+        Dim wykres = PoczecieAdama()
         Assert.Equal("#", lw)
         Assert.Equal("Kraków", mt)
         Assert.True(Roznica(s(2), xA(1)) < 0.1 Or Roznica(s(2), xA(7)) < 0.1, "Księżyc poczęcia " & s(2) & ", Ascendent " & xA(1))
@@ -101,17 +106,8 @@ Public Class PoczeciowyTests
     ' (its zone line; the chart's record in druk0.prn), not over its date; Horoskop leads back.
     <Fact>
     Public Sub DoRadixuListaPodGlowka()
-        Dim glowne = Start(Function(f) f.mnuPoczęciowy)
-        Osoba("Adam")
-        Dim info = CType(Forma("frmInfo"), frmInfo)
-        info.cmdNext.PerformClick() : Application.DoEvents()
-        info.cmdNext.PerformClick() : Application.DoEvents()
-        info.txtMiasto.Text = "Kraków" : info.txtTablica.Text = "141"
-        info.txtDlugStopien.Value = 19 : info.txtDlugMinuty.Value = 56 : info.txtSzerStopien.Value = 50 : info.txtSzerMinuty.Value = 4
-        info.cmdNext.PerformClick() : Application.DoEvents()
-        info.cmdNext.PerformClick() : Application.DoEvents()
-        info.cmdOK.PerformClick() : Application.DoEvents()
-        Dim wykres = Narysowany()
+        Dim wykres = PoczecieAdama()
+        Dim glowne = CType(Forma("frmAstrolog"), frmAstrolog)
         glowne.mnuDoradixu.PerformClick() : Narysowany()
         Dim zapis As String()
         Using plik As New IO.FileStream(IO.Path.Combine(Application.StartupPath, "druk0.prn"), IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.ReadWrite), czytnik As New IO.StreamReader(plik, Text.Encoding.Default)
