@@ -251,8 +251,8 @@ Partial Public Class frmWładztwo
             txtDS10.Text = ""
         Else
             ' A planet rules at most two signs, one slot in ds row 1 and one in row 2. Refuse if
-            ' its row-2 slot already holds sign 1 or both slots are taken.
-            If ds(2, j + 1) = 1 Then
+            ' either slot already holds sign 1 or both slots are taken.
+            If ds(1, j + 1) = 1 Or ds(2, j + 1) = 1 Then
                 MsgBox("Wpisywana planeta jest już władcą tego znaku", MsgBoxStyle.Exclamation, "Definiowanie władztwa planetarnego")
                 txtDS10.Text = ""
             ElseIf ds(1, j + 1) > 0 And ds(2, j + 1) > 0 Then
@@ -290,7 +290,7 @@ Partial Public Class frmWładztwo
             End If
             txtDS11.Text = ""
         Else
-            If ds(2, j + 1) = 2 Then
+            If ds(1, j + 1) = 2 Or ds(2, j + 1) = 2 Then
                 MsgBox("Wpisywana planeta jest już władcą tego znaku", MsgBoxStyle.Exclamation, "Definiowanie władztwa planetarnego")
                 txtDS11.Text = ""
             ElseIf ds(1, j + 1) > 0 And ds(2, j + 1) > 0 Then
@@ -326,7 +326,7 @@ Partial Public Class frmWładztwo
             End If
             txtDS12.Text = ""
         Else
-            If ds(2, j + 1) = 3 Then
+            If ds(1, j + 1) = 3 Or ds(2, j + 1) = 3 Then
                 MsgBox("Wpisywana planeta jest już władcą tego znaku", MsgBoxStyle.Exclamation, "Definiowanie władztwa planetarnego")
                 txtDS12.Text = ""
             ElseIf ds(1, j + 1) > 0 And ds(2, j + 1) > 0 Then

@@ -277,6 +277,25 @@ Public Class SpisyPlikiTests
         Assert.Equal(przed, iDruk(9))
     End Sub
 
+    ' Item 10: in the custom rulership table the Sun, holding sign 1 in its row-1 slot (set through
+    ' the second column), is refused by the empty first-column box of sign 1.
+    <Fact>
+    Public Sub WladztwoWlasneNieDajeZnakuDwukrotnie()
+        Start(Function(f) f.mnuUstawieniaUzytkownika) : Czekaj()
+        CType(Forma("frmUstawienia"), frmUstawienia).optDefiniowane.PerformClick() : Czekaj()
+        Dim w = CType(Forma("frmWładztwo"), frmWładztwo)
+        w.optPlaneta1.Checked = True : w.optPlaneta0.Checked = True
+        For Each pole In {w.txtDS14, w.txtDS10, w.txtDS21, w.txtDS20}
+            If pole.Text <> "" Then Zdarzenie(pole, "OnClick")
+        Next
+        Zdarzenie(w.txtDS21, "OnClick") : Zdarzenie(w.txtDS20, "OnClick") : Zdarzenie(w.txtDS21, "OnClick")
+        Assert.Equal(Mid(pla, 1, 1), w.txtDS20.Text)
+        Zdarzenie(w.txtDS10, "OnClick") : Czekaj()
+        Assert.Equal("", w.txtDS10.Text)
+        Assert.Equal(0, CInt(ds(2, 1)))
+        w.cmdAnuluj.PerformClick() : Czekaj()
+    End Sub
+
     ' Item 11: the printed person list (Spisy > Dane horoskopowe, Druk) shows the names in its
     ' cells: the column of the surnames holds ink in each of the three rows.
     <Fact>
