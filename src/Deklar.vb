@@ -243,7 +243,7 @@ Module Deklar
         <VBFixedString(2)> Public ip As String
     End Structure
     Public ProjektOld As ProjektOldInfo
-    Public objProO As [ValueType] = Projekt
+    Public objProO As [ValueType] = ProjektOld
 
     ''' <summary>
     ''' 182 characters per record. It is ProjektOldInfo with sekundy inserted after minuty, so every
