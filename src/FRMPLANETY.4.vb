@@ -63,6 +63,7 @@ Partial Public Class frmPlanety
         If lw = "o" And aw = "2" Then
             chkPlaneta1.Enabled = Not (bezdomA = "t")
             chkPlaneta14.Enabled = False
+            chkPlaneta14.Checked = False
             optPlaneta1.Enabled = Not (bezdomA = "t")
             optPlaneta14.Checked = False
             chkPlaneta8.Enabled = False
@@ -276,13 +277,13 @@ Partial Public Class frmPlanety
             fraPrezentacjaTabelaryczna.Enabled = True
             fraPrezentacjaGraficzna.Enabled = False
             fraPlanetyWybrane.Enabled = True
-            chkKwadrat.Enabled = (horoskop <> "progrOkresPry")
+            chkKwadrat.Enabled = (Strings.Left(horoskop, 13) <> "progrOkresPry")
             fraZakresCzasu.Enabled = ((lw = "o") Or (lw = "j" And horoskop <> "tranzOkresDyr"))
             ' The period frame is enabled when the range frame is disabled, or when the period
             ' option is chosen within it.
             fraOkresCzasu.Enabled = ((fraZakresCzasu.Enabled = False) Or (optOkresCzasu.Checked = True))
             fraCyklOkres.Enabled = True
-            fraAspektyTabelaryczne.Enabled = horoskop <> "progrPryOkres"
+            fraAspektyTabelaryczne.Enabled = Strings.Left(horoskop, 13) <> "progrOkresPry"
 
             optKolumnowa.Enabled = (lw = "t" Or horoskop = "tranzOkresDyr" Or (lw = "o" And aw = "2"))
 
