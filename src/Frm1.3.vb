@@ -82,6 +82,7 @@ Partial Public Class frm1
                     wyrazOpa = "meta"
                     koniec()
                 End If
+                Exit Sub
             End If
         Else
             ' At 1280 px wide or more and under 1000 px high, the forms switch to horizontal.
