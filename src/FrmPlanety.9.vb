@@ -152,20 +152,20 @@ Partial Public Class frmPlanety
     End Sub
     Private Sub fraCykl_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles fraCykl.Resize
         If blokuj = True Then Exit Sub
-        ' Slots 66 to 71, shortest cycle first.
+        ' Slots 64 to 69, shortest cycle first.
         Dim opisy() As Control = {optDzienny, optMiesięczny, optRoczny, opt12letni, opt25letni, opt100letni} : Dim i As Int16
         For i = 0 To 5
-            opisy(i).Left = kartaL(i + 66) * Deklar.skalaX : opisy(i).Top = kartaT(i + 66) * Deklar.skalaY : opisy(i).Width = kartaW(i + 66) * Deklar.skalaX : opisy(i).Height = kartaH(i + 66) * Deklar.skalaY
-            opisy(i).Font = New System.Drawing.Font(opisy(i).Font.Name, kartaF(i + 66) * Deklar.skalaY, opisy(i).Font.Style, opisy(i).Font.Unit)
+            opisy(i).Left = kartaL(i + 64) * Deklar.skalaX : opisy(i).Top = kartaT(i + 64) * Deklar.skalaY : opisy(i).Width = kartaW(i + 64) * Deklar.skalaX : opisy(i).Height = kartaH(i + 64) * Deklar.skalaY
+            opisy(i).Font = New System.Drawing.Font(opisy(i).Font.Name, kartaF(i + 64) * Deklar.skalaY, opisy(i).Font.Style, opisy(i).Font.Unit)
         Next
     End Sub
     Private Sub fraWektor_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles fraWektor.Resize
         If blokuj = True Then Exit Sub
-        ' Slots 39 to 43, in the order listed.
+        ' Slots 37 to 41, in the order listed.
         Dim opisy() As Control = {optJednostkowy, optIndywidualny, optInny, txtWektor, lblWektor} : Dim i As Int16
         For i = 0 To 4
-            opisy(i).Left = kartaL(i + 39) * Deklar.skalaX : opisy(i).Top = kartaT(i + 39) * Deklar.skalaY : opisy(i).Width = kartaW(i + 39) * Deklar.skalaX : opisy(i).Height = kartaH(i + 39) * Deklar.skalaY
-            opisy(i).Font = New System.Drawing.Font(opisy(i).Font.Name, kartaF(i + 39) * Deklar.skalaY, opisy(i).Font.Style, opisy(i).Font.Unit)
+            opisy(i).Left = kartaL(i + 37) * Deklar.skalaX : opisy(i).Top = kartaT(i + 37) * Deklar.skalaY : opisy(i).Width = kartaW(i + 37) * Deklar.skalaX : opisy(i).Height = kartaH(i + 37) * Deklar.skalaY
+            opisy(i).Font = New System.Drawing.Font(opisy(i).Font.Name, kartaF(i + 37) * Deklar.skalaY, opisy(i).Font.Style, opisy(i).Font.Unit)
         Next
     End Sub
 
