@@ -37,7 +37,7 @@ Partial Module Proced
                     zasp(kk, 19, 20, pp) = zasp(kk, 13, 14, pp)
                     zasp(kk, 20, 19, pp) = zasp(kk, 13, 14, pp)
                     For jj = 21 To 27
-                        zasp(kk, 0, jj, pp) = zasp(kk, 13, jj, pp)
+                        zasp(kk, 20, jj, pp) = zasp(kk, 13, jj, pp)
                         zasp(kk, 19, jj, pp) = zasp(kk, 13, jj, pp)
                     Next jj
                     For jj = 21 To 27
