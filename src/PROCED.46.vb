@@ -187,7 +187,7 @@ Partial Module Proced
             If zecik = 61 Then
                 wyraz = "dA"
             ElseIf zecik = 62 Then
-                wyraz = "dB 'dyspozytor Księżyca"
+                wyraz = "dB" 'dyspozytor Księżyca
             ElseIf zecik = 73 Then
                 wyraz = "w" & Mid(pla4, 13, 1)
             ElseIf zecik = 74 Then
