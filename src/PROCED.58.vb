@@ -327,9 +327,12 @@ Partial Module Proced
             End If
 
         Catch ex As Exception
-            ' This repeated call is not guarded. If it throws again, that exception leaves the
-            ' function, and Finally still runs first.
-            WshNetwork.SetDefaultPrinter(strPrinterName)
+            ' If this repeated call throws again, that exception is ignored and the function
+            ' returns False after Finally runs.
+            Try
+                WshNetwork.SetDefaultPrinter(strPrinterName)
+            Catch
+            End Try
             SetDefaultPrinter = False
         Finally
             WshNetwork = Nothing
