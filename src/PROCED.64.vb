@@ -391,7 +391,7 @@ Partial Module Proced
         If horoskop = "animodar" Then
             If terEgip Then
                 wyraz1 = term1
-                wyraz2 = term3
+                wyraz2 = term2
             Else
                 wyraz1 = term3
                 wyraz2 = term4
@@ -403,7 +403,8 @@ Partial Module Proced
                 lk = lk + CInt(Mid(wyraz1, 2 * i - 1, 2))
                 If lk > zet0 Then Exit For
             Next
-            lk1 = CInt(Mid(wyraz2, 2 * i - 1, 2))
+            ' One ruler digit per term: digits 1 to 3 are planets 3 to 5, digits 4 and 5 are 7 and 8.
+            lk1 = CInt(Mid(wyraz2, i, 1)) : lk1 = lk1 - (lk1 > 3) + 2
             ' One digit per 10 degrees: zet0 = 45 reads the 5th character.
             lk2 = CInt(Mid(wyrazSyz0, Int(zet0 / 10) + 1, 1))
             lk3 = 0 : lk4 = 0
