@@ -38,6 +38,7 @@ Partial Module Proced
         ' A true comparison converts to -1, so AktForm = 2 shifts y by -462 and AktForm = 3 shifts
         ' x by -600 * skalaX.
         Dim y As Single = CSng((fnhcsrlin + 462 * CShort(AktForm = 2) + bm.Height * 0.1 * skalaX * 12.89 / 16.0 - 11 * skalaY) / 5.5) / skalaY
+        bm.Dispose()
 
         x = CSng(((fnhpos + 600 * skalaX * CInt(AktForm = 3)) / 7 - 0.6 * skalaF))
         x /= skalaX
