@@ -29,39 +29,39 @@ Partial Module Proced
                                 zasp(d, a, b, c) = zasp(d, 15, b, c)
                             ElseIf a = 19 And b = 20 Or a = 20 And b = 19 Then
                                 If c < 2 Then
-                                    zasp(wh, a, b, c) = zasp(wh, 13, 14, c)
+                                    zasp(d, a, b, c) = zasp(d, 13, 14, c)
                                 Else
-                                    zasp(wh, a, b, c) = zasp(wh, 14, 14, c)
+                                    zasp(d, a, b, c) = zasp(d, 14, 14, c)
                                 End If
                             ElseIf b = 19 Or b = 20 Then
-                                zasp(wh, a, b, c) = zasp(wh, a, 13, c)
+                                zasp(d, a, b, c) = zasp(d, a, 13, c)
                             ElseIf a = 19 Or a = 20 Then
-                                zasp(wh, a, b, c) = zasp(wh, 13, b, c)
+                                zasp(d, a, b, c) = zasp(d, 13, b, c)
                             ElseIf a > 20 And a < 25 And b > 20 And b < 25 Then
                                 If c < 2 Then
-                                    zasp(wh, a, b, c) = zasp(wh, 13, 14, c)
+                                    zasp(d, a, b, c) = zasp(d, 13, 14, c)
                                 Else
-                                    zasp(wh, a, b, c) = zasp(wh, 14, 14, c)
+                                    zasp(d, a, b, c) = zasp(d, 14, 14, c)
                                 End If
                             ElseIf b > 20 And b < 24 Then
-                                zasp(wh, a, b, c) = zasp(wh, a, 14, c)
+                                zasp(d, a, b, c) = zasp(d, a, 14, c)
                             ElseIf a > 20 And a < 24 Then
-                                zasp(wh, a, b, c) = zasp(wh, 14, b, c)
+                                zasp(d, a, b, c) = zasp(d, 14, b, c)
                             ElseIf a > 24 And b > 24 Then
                                 If c < 2 Then
-                                    zasp(wh, a, b, c) = zasp(wh, 6, 12, c)
+                                    zasp(d, a, b, c) = zasp(d, 6, 12, c)
                                 Else
-                                    zasp(wh, a, b, c) = zasp(wh, 17, 17, c)
+                                    zasp(d, a, b, c) = zasp(d, 17, 17, c)
                                 End If
                             ElseIf b > 24 Then
-                                zasp(wh, a, b, c) = zasp(wh, a, 17, c)
+                                zasp(d, a, b, c) = zasp(d, a, 17, c)
                             ElseIf a > 24 Then
-                                zasp(wh, a, b, c) = zasp(wh, 17, b, c)
+                                zasp(d, a, b, c) = zasp(d, 17, b, c)
                             End If
                         Else
                             ' From c = 16 up, entries copy column 14, which is filled earlier in
                             ' the c loop.
-                            zasp(wh, a, b, c) = zasp(wh, a, b, 14)
+                            zasp(d, a, b, c) = zasp(d, a, b, 14)
                         End If
                     Next b
                 Next a

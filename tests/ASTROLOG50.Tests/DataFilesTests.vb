@@ -106,6 +106,16 @@ Public Class DataFilesTests
         Assert.Equal(0.0F, kondom)
     End Sub
 
+    ' zakres.dat: the points past 18 take their orbs from 13 in the slice of every chart type.
+    <Fact>
+    Public Sub EphemerisOrbsOfPointsPast18FillEachSlice()
+        zakres()
+        For d As Integer = 0 To 4
+            Assert.True(zasp(d, 13, 4, 3) > 0)
+            Assert.Equal(zasp(d, 13, 4, 3), zasp(d, 19, 4, 3))
+        Next
+    End Sub
+
     ' The icon drawn in the chart headers (hIkona) and an interpretation text that frmEdytor opens
     ' for a sample chart.
     <Fact>
