@@ -108,6 +108,8 @@ pppp:
                 ' The font is 16 when two rings share the space and 18 otherwise.
                 hSize(18 + 2 * (typ > 1))
                 rysujPlanety(ps, graph)
+            Else
+                pl(ps) = 1000
             End If
 
         Next ps
