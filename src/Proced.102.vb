@@ -145,7 +145,7 @@ Partial Module Proced
                     s(3) = s(3) + 180 - 360 * Int((s(3) + 180) / 360)
                 End If
             End If
-            If Math.Abs(s(4) - s(1)) > 28 And Math.Abs(s(4) - s(1)) < 332 Then
+            If Math.Abs(s(4) - s(1)) > 47 And Math.Abs(s(4) - s(1)) < 313 Then
                 zet0 = s(4) - 120 - 360 * Int((s(4) - 120) / 360)
                 zet = s(4) + 120 - 360 * Int((s(4) + 120) / 360)
                 If Math.Abs(zet0 - s(1)) < 47 Or Math.Abs(zet0 - s(1)) > 313 Then            ' seskwadrat
