@@ -115,7 +115,7 @@ Partial Module Proced
                 ' data already present in the main file.
                 If Not File.Exists(sciezka & "\" & Path.GetFileNameWithoutExtension(dep) & ".dat") And Not File.Exists(sciezka & "\" & Path.GetFileNameWithoutExtension(dep) & ".da") Then
                     FileCopy(sciezka & "\" & Path.GetFileNameWithoutExtension(dep) & ".old", sciezka & "\" & Path.GetFileNameWithoutExtension(dep) & ".dat")
-                ElseIf FileLen(sciezka & "\" & Path.GetFileNameWithoutExtension(dep) & ".dat") = 0 Then
+                ElseIf File.Exists(sciezka & "\" & Path.GetFileNameWithoutExtension(dep) & ".dat") AndAlso FileLen(sciezka & "\" & Path.GetFileNameWithoutExtension(dep) & ".dat") = 0 Then
                     FileCopy(sciezka & "\" & Path.GetFileNameWithoutExtension(dep) & ".old", sciezka & "\" & Path.GetFileNameWithoutExtension(dep) & ".dat")
                 End If
             End If
