@@ -96,6 +96,7 @@ Partial Module Proced
                End If
                kolpis.DashStyle = Drawing2D.DashStyle.Solid
                graph.DrawLine(kolpis, x1, y1, x2, y2)
+               kolpis.Dispose()
             Case "lindot"
                Input(druknum1, x1)
                Input(druknum1, y1)
@@ -112,6 +113,7 @@ Partial Module Proced
                End If
                kolpis.DashStyle = Drawing2D.DashStyle.Dot
                graph.DrawLine(kolpis, x1, y1, x2, y2)
+               kolpis.Dispose()
             Case "linprzer"
                Input(druknum1, x1)
                Input(druknum1, y1)
@@ -128,6 +130,7 @@ Partial Module Proced
                End If
                kolpis.DashStyle = Drawing2D.DashStyle.Dash
                graph.DrawLine(kolpis, x1, y1, x2, y2)
+               kolpis.Dispose()
             Case "prostokatpelny"
                Input(druknum1, x1)
                Input(druknum1, y1)
@@ -155,7 +158,9 @@ Partial Module Proced
                   barwa = Color.FromArgb(br1, bg1, bb1)
                End If
                ' x1, y1 must be the top-left corner, as only the size uses Abs.
-               graph.FillRectangle(New SolidBrush(barwa), New Rectangle(x1, y1, Abs(x2 - x1), Abs(y2 - y1)))
+               Using pedzel As New SolidBrush(barwa)
+                  graph.FillRectangle(pedzel, New Rectangle(x1, y1, Abs(x2 - x1), Abs(y2 - y1)))
+               End Using
 
             Case "prostokatpusty"
                Input(druknum1, x1)
@@ -172,6 +177,7 @@ Partial Module Proced
                   kolpis = New Pen(Color.FromArgb(br1, bg1, bb1), gr)
                End If
                graph.DrawRectangle(kolpis, New Rectangle(x1, y1, Abs(x2 - x1), Abs(y2 - y1)))
+               kolpis.Dispose()
             Case "okrag"
                Input(druknum1, w_long)
                Input(druknum1, w_lat)
@@ -196,6 +202,7 @@ Partial Module Proced
                ' Here R is both width and height from the top-left corner (w_long, w_lat), a
                ' diameter, whereas "fill", "pie" and "clear" use R as a radius around a centre.
                graph.DrawEllipse(kolpis, w_long, w_lat, R, R)
+               kolpis.Dispose()
             Case "obraz"
                Input(druknum1, sciezka)
                Input(druknum1, w_long)
@@ -204,6 +211,7 @@ Partial Module Proced
                Dim image As New Bitmap(sciezka)
                ' R scales the image, e.g. R = 0.5 draws a 200x100 bitmap at 100x50.
                graph.DrawImage(image, w_long, w_lat, image.Width * R, image.Height * R)
+               image.Dispose()
             Case "fill"
                Input(druknum1, w_long)
                Input(druknum1, w_lat)
@@ -369,7 +377,9 @@ Partial Module Proced
                   barwa = Color.FromArgb(br1, bg1, bb1)
                End If
 
-               graph.DrawString(d_line_end, New Font(fontName, fontSize, fontStyl), New SolidBrush(barwa), New PointF(fnhpos, fnhcsrlin))
+               Using czcionka As New Font(fontName, fontSize, fontStyl), pedzel As New SolidBrush(barwa)
+                  graph.DrawString(d_line_end, czcionka, pedzel, New PointF(fnhpos, fnhcsrlin))
+               End Using
          End Select
          'czyta dopuki nie ma końca pliku
       Loop Until EOF(druknum1)
