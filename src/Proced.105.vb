@@ -59,7 +59,9 @@ Partial Module Proced
             o = o * skalaY
         End If
         grubosc = 2
-        graph.DrawEllipse(New Pen(barwa, grubosc), CInt(m - o), CInt(n - o), CInt(2 * o), CInt(2 * o))
+        Using pioro As New Pen(barwa, grubosc)
+            graph.DrawEllipse(pioro, CInt(m - o), CInt(n - o), CInt(2 * o), CInt(2 * o))
+        End Using
         ' Leaves the shared width at 1 whatever it was before the call.
         grubosc = 1
 
@@ -84,7 +86,9 @@ Partial Module Proced
             ' skalaY 2, skalaX 1 gives top 195, not 190.
             m = m * skalaX : n = n * skalaY + o * (skalaY - skalaX)
             If o = 1 Then 'zapobieganie zanikowi
-                graph.DrawEllipse(New Pen(barwa, grubosc), CInt(m), CInt(n), CInt(2 * o), CInt(2 * o))
+                Using p As New Pen(barwa, grubosc)
+                    graph.DrawEllipse(p, CInt(m), CInt(n), CInt(2 * o), CInt(2 * o))
+                End Using
                 If odkryj <> "ciagly" And druknum1 > 0 And Not lupa And Not drukuj And Not (lw = "v" And blokujMysze = "klik") And Not (horoskop = "sfera" And grafik Or horoskop = "pomoc") Then
                     Print(druknum1, "okrag," & Str(m + bmtx) & "," & Str(n + bmty) & "," & Str(2 * o) & "," & Str(barwa.R) & "," & Str(barwa.G) & "," & Str(barwa.B) & "," & Str(CInt(grubosc - (2 - grubosc) * (o = 1))) & vbCrLf)
                 End If
@@ -98,20 +102,24 @@ Partial Module Proced
                     grubosc = grubosc * skalaX
                 End If
             End If
-            graph.DrawEllipse(New Pen(barwa, grubosc), CInt(m), CInt(n), CInt(2 * o), CInt(2 * o))
+            Using pioro As New Pen(barwa, grubosc)
+                graph.DrawEllipse(pioro, CInt(m), CInt(n), CInt(2 * o), CInt(2 * o))
+            End Using
             If odkryj <> "ciagly" And druknum1 > 0 And Not lupa And Not drukuj And Not (lw = "v" And blokujMysze = "klik") And Not (horoskop = "sfera" And grafik Or horoskop = "pomoc") Then
                 Print(druknum1, "okrag," & Str(m + bmtx) & "," & Str(n + bmty) & "," & Str(2 * o) & "," & Str(barwa.R) & "," & Str(barwa.G) & "," & Str(barwa.B) & "," & Str(CInt(grubosc - (2 - grubosc) * (o = 1))) & vbCrLf)
             End If
             grubosc = 1
         Else
+            ' With o = 1 the width works out to 2; otherwise it is grubosc.
+            Dim pioro As New Pen(barwa, grubosc - (2 - grubosc) * (o = 1))
             If AktForm = 1 Then
-                ' With o = 1 the width works out to 2; otherwise it is grubosc.
-                graph.DrawEllipse(New Pen(barwa, grubosc - (2 - grubosc) * (o = 1)), CInt(m + 7 - o), CInt(n + 11 - o), CInt(2 * o), CInt(2 * o))
+                graph.DrawEllipse(pioro, CInt(m + 7 - o), CInt(n + 11 - o), CInt(2 * o), CInt(2 * o))
             ElseIf AktForm = 2 Then
-                graph.DrawEllipse(New Pen(barwa, grubosc - (2 - grubosc) * (o = 1)), CInt(m + 7 - o), CInt((n + 11) + 462 - o), CInt(2 * o), CInt(2 * o))
+                graph.DrawEllipse(pioro, CInt(m + 7 - o), CInt((n + 11) + 462 - o), CInt(2 * o), CInt(2 * o))
             ElseIf AktForm = 3 Then
-                graph.DrawEllipse(New Pen(barwa, grubosc - (2 - grubosc) * (o = 1)), CInt(m + 7 + 600 - o), CInt(n + 11 - o), CInt(2 * o), CInt(2 * o))
+                graph.DrawEllipse(pioro, CInt(m + 7 + 600 - o), CInt(n + 11 - o), CInt(2 * o), CInt(2 * o))
             End If
+            pioro.Dispose()
         End If
         ' The lupka branch writes its own record above, so it is left out here.
         If odkryj <> "ciagly" And druknum1 > 0 And Not lupa And Not drukuj And Not (lw = "v" And blokujMysze = "klik") And Not (horoskop = "sfera" And grafik Or horoskop = "pomoc" Or lupka) Then
