@@ -111,6 +111,7 @@ Partial Module Proced
                 End If
             Next
         Next
+        smax1 = sm : smax2 = smm
         wyraz = ""
         ' The pattern is chosen by the largest gap first and then by the second.
         If sm >= 240 Then
