@@ -55,7 +55,7 @@ Partial Module Proced
                         barwa = Color.Lime
                     Else
                         hForeColor(2 * kolor)
-                        barwa = Color.Lime
+                        barwa = Color.Green
                     End If
                 Case 5
                     hForeColor(12 * kolor)
@@ -126,10 +126,8 @@ Partial Module Proced
                         barwa = Color.Red
                     Else
                         hForeColor(4 * kolor)
-                        barwa = Color.Red
+                        barwa = Color.Maroon
                     End If
-                    hForeColor(12 * kolor)
-                    barwa = Color.Maroon
                 Case 14
                     If tlo = 3 Or tlo = 5 Or tlo = 6 Then
                         hForeColor(9 * kolor)
