@@ -118,13 +118,13 @@ Partial Module Proced
 
         ' Signs repeat in a cycle of four: 1,5,9 / 2,6,10 / 3,7,11 / 4,8,12.
         If k = 1 Or k = 5 Or k = 9 Then
-            wyraz0 = "Ow"
+            wyraz0 = "^"
         ElseIf k = 2 Or k = 6 Or k = 10 Then
-            wyraz0 = "Ko"
+            wyraz0 = "_"
         ElseIf k = 3 Or k = 7 Or k = 11 Then
-            wyraz0 = "Kw"
+            wyraz0 = "\"
         ElseIf k = 4 Or k = 8 Or k = 12 Then
-            wyraz0 = "Li"
+            wyraz0 = "]"
         End If
 
 
