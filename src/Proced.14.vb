@@ -7,7 +7,7 @@ Partial Module Proced
 
 
         skl = CSng((y - 2000.05) * 13.4223)
-        skl = CSng(-Int(skl) - 0.5)
+        skl = CSng(Int(skl) - 0.5)
 
         ' The body never assigns y; the loop relies on the called routines moving y past yp.
         Do While y <= yp
@@ -130,7 +130,7 @@ Partial Module Proced
         Next n1
         ' Treats the string as a ring: when both ends are "0", the zeros at the end and at the
         ' start form one run. For "00100" the straight scan gives 2 and the joined run gives 4.
-        If Left(wyraz4, 1) = "0" And Right(wyraz4, 1) = "0" And num3 > 0 Then
+        If Left(wyraz4, 1) = "0" And Right(wyraz4, 1) = "0" And num3 > 0 And num3 <> Len(wyraz3) / 2 Then
             licz = 0
             For n1 = CShort(Len(wyraz3) / 2) To 1 Step -1
                 If Mid(wyraz4, n1, 1) <> "0" Then Exit For
