@@ -245,7 +245,7 @@ Partial Module Proced
             wybranyKol = 16761024
             WybranyKolor = Color.FromArgb(192, 192, 255)
         ElseIf kol = 9 Then
-            wybranyKol = 16769279
+            wybranyKol = 16761087
             WybranyKolor = Color.FromArgb(255, 192, 255)
         ElseIf kol = 10 Then
             ' Values 10 to 12 leave wybranyKol unchanged; any other value of kol changes neither
