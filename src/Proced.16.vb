@@ -279,7 +279,7 @@ Partial Module Proced
 			deklar.dte = -20 + 32 * (t ^ 2)
 		ElseIf b < 500 Then  ' This year uses a polynomial between 500 BC and 500 AD
 			t = h / 100
-			deklar.dte = 10583.6 - 1015.01 * (t) + 33.78311 * (t ^ 2) - 5.952053 * (t ^ 3) - 0.1798452 * (t ^ 4) + 0.022174192 * (t ^ 5) + 0.0090316521 * (t ^ 6)
+			deklar.dte = 10583.6 - 1014.41 * (t) + 33.78311 * (t ^ 2) - 5.952053 * (t ^ 3) - 0.1798452 * (t ^ 4) + 0.022174192 * (t ^ 5) + 0.0090316521 * (t ^ 6)
 		ElseIf b < 1600 Then  ' This year uses a polynomial between 500 AD and 1600 AD
 			t = (h - 1000) / 100
 			deklar.dte = 1574.2 - 556.01 * (t) + 71.23472 * (t ^ 2) + 0.319781 * (t ^ 3) - 0.8503463 * (t ^ 4) - 0.005050998 * (t ^ 5) + 0.0083572073 * (t ^ 6)
