@@ -201,8 +201,8 @@ cont108:
                 If lupka Then
                     srX = (m0 + 7) * skalaX
                     srY = (n0 + 11) * skalaY
-                    o1 = o1 * skalaX
-                    af = New Rectangle(srX - o1, srY - o1, 2 * o1, 2 * o1)
+                    promien = o1 * skalaX
+                    af = New Rectangle(srX - promien, srY - promien, 2 * promien, 2 * promien)
                 Else
                     af = New Rectangle(m0 + 7 - o1, n0 + 11 - o1, 2 * o1, 2 * o1)
                 End If
