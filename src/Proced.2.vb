@@ -451,7 +451,7 @@ Partial Module Proced
             End If
 
             If wyrazLong = Nothing Then
-                If lk4 > 0 And lk4 <> lk1 And lk4 <> lk2 And lk4 <> lk1 And lk4 <> ik1 And lk4 <> ik2 And lk4 <> ik3 Then
+                If lk4 > 0 And lk4 <> lk1 And lk4 <> lk2 And lk4 <> lk3 And lk4 <> ik1 And lk4 <> ik2 And lk4 <> ik3 Then
                     ik = lk4
                     If ds(1, ik) = da(ik) Or ds(2, ik) = da(ik) Then
                         wyrazLong = wyrazLong & ik.ToString
@@ -464,7 +464,7 @@ Partial Module Proced
                         & Trim(Mid(planetyAnimodar, 10 * da(ik) - 9, 10))
                     Else
                         For i As Short = 1 To 8
-                            If i <> 6 And (ds(1, i) = da(lk4) Or ds(2, i) = da(lk4)) Then
+                            If i <> 6 And (ds(1, i) = da(lk4) Or ds(2, i) = da(lk4)) And (ds(1, i) = da(i) Or ds(2, i) = da(i)) Then
                                 wyrazLong = wyrazLong & i.ToString
                                 wiadomosc2(i) = "Animodarem jest " & Trim(Mid(planetyy, 7 * i - 6, 7)) & ", planeta będąca władcą znaku, w którym się znajduje w " & Int(s(i) - 30 * (da(i) - 1) + 1).ToString & "° " _
                                 & Trim(Mid(planetyAnimodar, 10 * da(i) - 9, 10)) & ", władca znaku, w którym znajduje się planeta wywyższona w znaku Syzygii " & Trim(Mid(planetyy, 7 * lk4 - 6, 7))
@@ -475,7 +475,7 @@ Partial Module Proced
 
                         If wyrazLong = Nothing Then
                             For i As Short = 1 To 8
-                                If i <> 6 And ds(3, i) = da(lk4) Then
+                                If i <> 6 And (ds(1, i) = da(lk4) Or ds(2, i) = da(lk4)) And ds(3, i) = da(i) Then
                                     wyrazLong = wyrazLong & i.ToString
                                     wiadomosc2(i) = "Animodarem jest " & Trim(Mid(planetyy, 7 * i - 6, 7)) & ", planeta wywyższona w znaku, w którym się znajduje w " & Int(s(i) - 30 * (da(i) - 1) + 1).ToString & "° " _
                                     & Trim(Mid(planetyAnimodar, 10 * da(i) - 9, 10)) & ", władca znaku, w którym znajduje się planeta wywyższona w znaku Syzygii " & Trim(Mid(planetyy, 7 * lk4 - 6, 7))
