@@ -1000,7 +1000,7 @@ Partial Module Proced
                             plant(nr, 2) = Mid(wyraz3, 7, 2) & "XX" & Mid(wyraz3, 15, 2)
                             plant(nr, 3) = Mid(wyraz3, 5, 2) & "XXXX" & Mid(wyraz3, 17, 2)
                             plant(nr, 4) = Mid(wyraz3, 3, 2) & "XX" & Mid(wyraz3, 19, 2)
-                            plant(nr, 5) = Mid(wyraz3, 1, 1)
+                            plant(nr, 5) = Mid(wyraz3, 1, 2)
                             wyraz1 = "43235"
                             wyraz2 = "67875"
                         ElseIf odwrót(nr) = "n" Then
