@@ -379,7 +379,7 @@ Ponownie:
                                                 wyraz1 = Mid(plant(nc, ijk1), 2 * ijk2 - 1, 2)
                                                 l2 = wyraz1
                                                 If l2 <> l0 And a(l2) = 1 Then
-                                                    If wla(l0) = l1 Then
+                                                    If wla(l2) = l1 Then
                                                         If wspx(nc, l2) < zeta0 Then
                                                             zeta0 = wspx(nc, l2)
                                                         ElseIf wspx(nc, l2) > zeta Then
@@ -514,7 +514,7 @@ Ponownie:
                                                         a(l2) = 1
                                                         lk2 = lk2 + 1
 
-                                                    ElseIf (odstL > (2 * skok + 3) Or odstP > (skok + 3)) And (ileplanet(l2) > 1 And ileplanet(l0) > 0 Or ileplanet(l0) > 1 And ileplanet(l2) > 0) Then
+                                                    ElseIf (odstL > (2 * skok + 3) Or odstP > (2 * skok + 3)) And (ileplanet(l2) > 1 And ileplanet(l0) > 0 Or ileplanet(l0) > 1 And ileplanet(l2) > 0) Then
                                                         ' Comparisons give -1 for True. So this moves 2 *
                                                         ' skok left when odstL >= odstP and right otherwise,
                                                         ' toward the wider free side. For example, odstL 30
@@ -552,7 +552,7 @@ Ponownie:
                                                         ' outer sibling lies at least skok + 3 from l0.
                                                         If (zeta0 <= (wspx(nc, l0) - skok - 3) And zeta0 > 0) Or (zeta >= (wspx(nc, l0) + skok + 3) And zeta > 0) Then
 
-                                                            If zeta0 - (skok * przesungraf(nc)) >= ((skok * (przesungraf(nc) + poziom(nc) + 1)) - zeta) Then
+                                                            If zeta0 - (skok * przesungraf(nc)) >= ((skok * (przesungraf(nc) + szero(nc) + 1)) - zeta) Then
                                                                 wspx(nc, l2) = zeta0 - skok
                                                             Else
                                                                 wspx(nc, l2) = zeta + skok
@@ -590,7 +590,7 @@ Ponownie:
                                                                 jk = jk + 1
                                                                 ' The remaining siblings are placed at steps across
                                                                 ' the free span from x - odstL to x + odstP.
-                                                                wspx(nc, l2) = wspx(nc, l0) - odstL + jk * (odstP + odstL) / (ileplanet(l1) - lk2 + 1)
+                                                                wspx(nc, l2) = wspx(nc, l0) - odstL + jk * (odstP + odstL) / (ileplanet(l1) - lk2 + jk)
                                                                 zet = zet + wspx(nc, l2)
                                                                 k2 = l2
                                                                 SprawdzMiejsce(nc)
