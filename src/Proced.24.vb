@@ -5,8 +5,8 @@ Partial Module Proced
     ''' longitude, so 0° sits at y 420 and 360° at y 60.
     ''' </summary>
     Sub efemgraf(ByVal j As Short, ByVal igraf As Short, ByVal graph As Graphics)
-        Dim q As Integer
-        Dim h As Single
+        Static q As Integer
+        Static h As Single
         Dim n As Double
         Dim ka As Short
         Dim kp As Byte
@@ -149,7 +149,7 @@ Partial Module Proced
                                 ' If this label falls within one column of the previous one (h),
                                 ' it is lifted 1.75 × (q + 1) rows above row 102.5 so the two do
                                 ' not overlap.
-                                hlocate(102.5 + 1.75 * (q + 1) * (stm * (ha1 + ha2 * (igraf - 1 + p)) / 7.0# + 0.75 - h < 1), stm * (ha1 + ha2 * (igraf - 1 + p)) / 7.0# + 0.25)
+                                hlocate(102.5 + 1.75 * (q + 1) * (stm * (ha1 + ha2 * (igraf - 1 + p)) / 7.0# + 0.75 - h < 1), stm * (ha1 + ha2 * (igraf - 1 + p)) / 7.0# + 0.75)
                                 If Left(horoskop, 11) <> "okresharmon" Then
                                     barwa1(1 + rk)
                                     hprint(Mid(kk, 1 + rk, 1), graph)
