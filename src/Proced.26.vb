@@ -112,7 +112,7 @@ ab1:            For k = 1 To i - 1
                             kredka(12) : hline(mi / 15, ni / 15, mj / 15, nj / 15, graph)
                         ElseIf av(i, fig(j)) = 14 And (l0 = 19 Or l0 = 20 Or l0 = 21 Or l0 = 23) Then
                             kredka(10) : hline(mi / 15, ni / 15, mj / 15, nj / 15, graph)
-                        ElseIf av(i, fig(j)) = 15 And l0 = 15 Or l0 = 24 Then
+                        ElseIf av(i, fig(j)) = 15 And (l0 = 15 Or l0 = 24) Then
                             kredka(12) : hline(mi / 15, ni / 15, mj / 15, nj / 15, graph)
                         ElseIf av(i, fig(j)) = 16 And (l0 = 19 Or l0 = 21) Then
                             kredka(10) : hline(mi / 15, ni / 15, mj / 15, nj / 15, graph)
