@@ -62,7 +62,7 @@ Partial Module Proced
 
             If lz = 1 Then
                 hprint(Str(lz) & " figura planetarna", graph)
-            ElseIf (lz - 10 * Int(lz / 10)) = 2 Or (lz - 10 * Int(lz / 10)) = 3 Or (lz - 10 * Int(lz / 10)) = 4 Then
+            ElseIf ((lz - 10 * Int(lz / 10)) = 2 Or (lz - 10 * Int(lz / 10)) = 3 Or (lz - 10 * Int(lz / 10)) = 4) And Not ((lz - 100 * Int(lz / 100)) >= 12 And (lz - 100 * Int(lz / 100)) <= 14) Then
                 hprint(Str(lz) & " figury planetarne", graph)
             Else
                 hprint(Str(lz) & " figur planetarnych", graph)
