@@ -236,7 +236,7 @@ l20:
                                 End If
                             Next i3
                             For i4 = 1 To maks
-                                maks2 = maks + 0.5 * (tab(i4) = 3 Or tab(i4) = 4)
+                                maks2 = maks2 + 1 + 0.5 * (tab(i4) = 3 Or tab(i4) = 4)
                             Next i4
                             If maks2 >= 3 Then
                                 l0 = 1
@@ -721,9 +721,11 @@ l26:
                         If horoskop <> "figuryEfem" Then
                             figkolko(graph)
                             If odkryj = "" Then Exit Sub
-                        Else
+                        ElseIf horoskop = "figuryEfem" And chkFigura_fig(5) Then
                             figpla(l1) = "krzyż"
                             zbierzPlanety()
+                        Else
+                            l1 = l1 - 1
                         End If
                         ' In chart mode this pruning runs only when wyrazOpt is "krzyż" and ufp is
                         ' off. In ephemeris mode it runs only when box 4 is ticked. T-squares
@@ -742,7 +744,7 @@ l26:
                                         End If
                                     Next i2
                                 Next i1
-                                If j = 3 Then
+                                If j < 3 Then
                                     tab(w1) = 1
                                 End If
                             Next w1
@@ -1212,6 +1214,9 @@ l50:
                         Next w2
                     Next w1
                     j = 0
+                    For w1 = 1 To ileProst
+                        flagi(w1) = 1
+                    Next w1
                     For w1 = 1 To l
                         If tab(w1) Then
                             j = j + 1
@@ -1233,11 +1238,11 @@ l50:
                         If flagi(w1) Then
                             j = j + 1
                             For i1 = 1 To 4
-                                pl(2, i1, j) = pl(2, i1, w1)
+                                pl(3, i1, j) = pl(3, i1, w1)
                             Next i1
                         End If
                     Next w1
-                    ile4 = j
+                    ileProst = j
                 End If
                 ' Kites are reported only when more than three members survive and at least two
                 ' candidates remain. l0 = 12.
