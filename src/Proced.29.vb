@@ -81,7 +81,7 @@ Partial Module Proced
                 avrad(p1, 6) = 0 : avrad(6, p1) = 0 : avtra(p1, 6) = 0
             End If
             If Not figEri Then
-                avrad(p1, 12) = 0 : avrad(12, p1) = 12 : avtra(p1, 12) = 0
+                avrad(p1, 12) = 0 : avrad(12, p1) = 0 : avtra(p1, 12) = 0
             End If
             If Not figAscMC Then
                 avrad(p1, 13) = 0 : avrad(p1, 14) = 0 : avrad(13, p1) = 0 : avrad(14, p1) = 0
@@ -198,7 +198,7 @@ Partial Module Proced
                 For p2 = 1 To Len(trasp(1)) / 4
                     lp = lp + 1
                     If lp > 1000 Then
-                        ReDim figtra(lp), figrad(lp), figpla(lp), x3(lp)
+                        ReDim Preserve figtra(lp), figrad(lp), figpla(lp), x3(lp)
                     End If
                     jk = Mid(trasp(1), 4 * p2 - 3, 2) : j0 = Mid(trasp(1), 4 * p2 - 1, 2)
                     ' Str puts a leading space before non-negative numbers, so Right(Str(3), 2) is
@@ -337,13 +337,13 @@ Partial Module Proced
                         l0 = Mid(trasp(5), 4 * n2 - 3, 2) : m0 = Mid(trasp(5), 4 * n2 - 1, 2)
                         If jk = l0 And avrad(j0, m0) = 6 Then
                             lp = lp + 1
-                            If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                            If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                             figpla(lp) = "trójkąt dynamiczny" : figtra(lp) = Right(Str(jk), 2)
                             figrad(lp) = Right(Str(j0), 2) & Right(Str(m0), 2)
                         End If
                         If j0 = m0 And av(jk, l0) = 6 Then
                             lp = lp + 1
-                            If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                            If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                             figpla(lp) = "trójkąt dynamiczny" : figtra(lp) = Right(Str(jk), 2) & Right(Str(l0), 2)
                             figrad(lp) = Right(Str(j0), 2)
                         End If
@@ -358,13 +358,13 @@ Partial Module Proced
                         l0 = Mid(trasp(6), 4 * n2 - 3, 2) : m0 = Mid(trasp(6), 4 * n2 - 1, 2)
                         If jk = l0 And avrad(j0, m0) = 4 Then
                             lp = lp + 1
-                            If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                            If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                             figpla(lp) = "trójkąt dynamiczny" : figtra(lp) = Right(Str(jk), 2)
                             figrad(lp) = Right(Str(j0), 2) & Right(Str(m0), 2)
                         End If
                         If j0 = m0 And av(jk, l0) = 4 Then
                             lp = lp + 1
-                            If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                            If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                             figpla(lp) = "trójkąt dynamiczny" : figtra(lp) = Right(Str(jk), 2) & Right(Str(l0), 2)
                             figrad(lp) = Right(Str(j0), 2)
                         End If
@@ -379,13 +379,13 @@ Partial Module Proced
                         l0 = Mid(trasp(6), 4 * n2 - 3, 2) : m0 = Mid(trasp(6), 4 * n2 - 1, 2)
                         If j0 = m0 And av(jk, l0) = 5 Then
                             lp = lp + 1
-                            If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                            If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                             figpla(lp) = "trójkąt dynamiczny" : figtra(lp) = Right(Str(jk), 2) & Right(Str(l0), 2)
                             figrad(lp) = Right(Str(j0), 2)
                         End If
                         If jk = l0 And avrad(j0, m0) = 5 Then
                             lp = lp + 1
-                            If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                            If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                             figpla(lp) = "trójkąt dynamiczny" : figtra(lp) = Right(Str(jk), 2)
                             figrad(lp) = Right(Str(j0), 2) & Right(Str(m0), 2)
                         End If
@@ -411,7 +411,7 @@ Partial Module Proced
                             If j0 = m0 And j0 = o0 And Not jk = l0 And Not jk = n0 And Not l0 = n0 _
                             And av(jk, l0) = 3 And av(l0, n0) = 7 And av(jk, n0) = 5 Then
                                 lp = lp + 1
-                                If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                                If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                                 figpla(lp) = "trapez"
                                 figtra(lp) = Right(Str(jk), 2) & Right(Str(l0), 2) & Right(Str(n0), 2)
                                 figrad(lp) = Right(Str(j0), 2)
@@ -419,7 +419,7 @@ Partial Module Proced
                             If jk = l0 And jk = n0 And Not j0 = m0 And Not j0 = o0 And Not m0 = o0 _
                             And avrad(j0, m0) = 3 And avrad(m0, o0) = 7 And avrad(j0, o0) = 5 Then
                                 lp = lp + 1
-                                If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                                If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                                 figpla(lp) = "trapez"
                                 figtra(lp) = Right(Str(jk), 2)
                                 figrad(lp) = Right(Str(j0), 2) & Right(Str(m0), 2) & Right(Str(o0), 2)
@@ -433,7 +433,7 @@ Partial Module Proced
                                 If j0 = m0 And j0 = o0 And Not jk = l0 And Not jk = n0 And Not l0 = n0 _
                                 And av(jk, l0) = 3 And av(l0, n0) = 3 Then
                                     lp = lp + 1
-                                    If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                                    If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                                     figpla(lp) = "trapez"
                                     figtra(lp) = Right(Str(jk), 2) & Right(Str(l0), 2) & Right(Str(n0), 2)
                                     figrad(lp) = Right(Str(j0), 2)
@@ -441,7 +441,7 @@ Partial Module Proced
                                 If jk = l0 And jk = n0 And Not j0 = m0 And Not j0 = o0 And Not m0 = o0 _
                                 And avrad(j0, m0) = 3 And avrad(m0, o0) = 3 Then
                                     lp = lp + 1
-                                    If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                                    If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                                     figpla(lp) = "trapez"
                                     figtra(lp) = Right(Str(jk), 2)
                                     figrad(lp) = Right(Str(j0), 2) & Right(Str(m0), 2) & Right(Str(o0), 2)
@@ -467,7 +467,7 @@ Partial Module Proced
                                 If j0 = m0 And Not jk = l0 And o0 = q0 And Not j0 = o0 And jk = n0 And l0 = p0 _
                                 And av(jk, l0) = 3 And avrad(j0, o0) = 7 Then
                                     lp = lp + 1
-                                    If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                                    If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                                     figpla(lp) = "trapez"
                                     figtra(lp) = Right(Str(jk), 2) & Right(Str(l0), 2)
                                     figrad(lp) = Right(Str(j0), 2) & Right(Str(o0), 2)
@@ -481,7 +481,7 @@ Partial Module Proced
                                     If j0 = m0 And Not jk = l0 And o0 = q0 And Not j0 = o0 And jk = n0 And l0 = p0 _
                                     And av(jk, l0) = 3 And avrad(j0, o0) = 3 Then
                                         lp = lp + 1
-                                        If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                                        If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                                         figpla(lp) = "trapez"
                                         figtra(lp) = Right(Str(jk), 2) & Right(Str(l0), 2)
                                         figrad(lp) = Right(Str(j0), 2) & Right(Str(o0), 2)
@@ -506,13 +506,13 @@ Partial Module Proced
                         l0 = Mid(trasp(7), 4 * n2 - 3, 2) : m0 = Mid(trasp(7), 4 * n2 - 1, 2)
                         If jk = l0 And avrad(j0, m0) = 4 Then
                             lp = lp + 1
-                            If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                            If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                             figpla(lp) = "półkrzyż" : figtra(lp) = Right(Str(jk), 2)
                             figrad(lp) = Right(Str(j0), 2) & Right(Str(m0), 2)
                         End If
                         If j0 = m0 And av(jk, l0) = 4 Then
                             lp = lp + 1
-                            If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                            If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                             figpla(lp) = "półkrzyż" : figtra(lp) = Right(Str(jk), 2) & Right(Str(l0), 2)
                             figrad(lp) = Right(Str(j0), 2)
                         End If
@@ -524,13 +524,13 @@ Partial Module Proced
                         l0 = Mid(trasp(4), 4 * n2 - 3, 2) : m0 = Mid(trasp(4), 4 * n2 - 1, 2)
                         If jk = l0 And avrad(j0, m0) = 7 Then
                             lp = lp + 1
-                            If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                            If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                             figpla(lp) = "półkrzyż" : figtra(lp) = Right(Str(jk), 2)
                             figrad(lp) = Right(Str(j0), 2) & Right(Str(m0), 2)
                         End If
                         If j0 = m0 And av(jk, l0) = 7 Then
                             lp = lp + 1
-                            If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                            If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                             figpla(lp) = "półkrzyż" : figtra(lp) = Right(Str(jk), 2) & Right(Str(l0), 2)
                             figrad(lp) = Right(Str(j0), 2)
                         End If
@@ -554,7 +554,7 @@ Partial Module Proced
                             If j0 = m0 And j0 = o0 And Not jk = l0 And Not jk = n0 And Not l0 = n0 _
                             And av(jk, l0) = 4 And av(l0, n0) = 4 And av(jk, n0) = 7 Then
                                 lp = lp + 1
-                                If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                                If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                                 figpla(lp) = "krzyż"
                                 figtra(lp) = Right(Str(jk), 2) & Right(Str(l0), 2) & Right(Str(n0), 2)
                                 figrad(lp) = Right(Str(j0), 2)
@@ -562,7 +562,7 @@ Partial Module Proced
                             If jk = l0 And jk = n0 And Not j0 = m0 And Not j0 = o0 And Not m0 = o0 _
                             And avrad(j0, m0) = 4 And avrad(m0, o0) = 4 And avrad(j0, o0) = 7 Then
                                 lp = lp + 1
-                                If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                                If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                                 figpla(lp) = "krzyż"
                                 figtra(lp) = Right(Str(jk), 2)
                                 figrad(lp) = Right(Str(j0), 2) & Right(Str(m0), 2) & Right(Str(o0), 2)
@@ -585,7 +585,7 @@ Partial Module Proced
                                 If j0 = m0 And Not jk = l0 And o0 = q0 And Not j0 = o0 And jk = n0 And l0 = p0 _
                                 And av(jk, l0) = 7 And avrad(j0, o0) = 7 Then
                                     lp = lp + 1
-                                    If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                                    If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                                     figpla(lp) = "krzyż"
                                     figtra(lp) = Right(Str(jk), 2) & Right(Str(l0), 2)
                                     figrad(lp) = Right(Str(j0), 2) & Right(Str(o0), 2)
@@ -600,7 +600,7 @@ Partial Module Proced
                                     If j0 = o0 And Not jk = l0 And m0 = q0 And Not j0 = m0 And jk = n0 And l0 = p0 _
                                     And av(jk, l0) = 4 And avrad(j0, m0) = 4 Then
                                         lp = lp + 1
-                                        If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                                        If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                                         figpla(lp) = "krzyż"
                                         figtra(lp) = Right(Str(jk), 2) & Right(Str(l0), 2)
                                         figrad(lp) = Right(Str(j0), 2) & Right(Str(m0), 2)
@@ -624,13 +624,13 @@ Partial Module Proced
                         ' points at avrad 5, or one natal point with two transit points at av 5.
                         If jk = l0 And avrad(j0, m0) = 5 Then
                             lp = lp + 1
-                            If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                            If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                             figpla(lp) = "wielki trygon" : figtra(lp) = Right(Str(jk), 2)
                             figrad(lp) = Right(Str(j0), 2) & Right(Str(m0), 2)
                         End If
                         If j0 = m0 And av(jk, l0) = 5 Then
                             lp = lp + 1
-                            If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                            If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                             figpla(lp) = "wielki trygon" : figtra(lp) = Right(Str(jk), 2) & Right(Str(l0), 2)
                             figrad(lp) = Right(Str(j0), 2)
                         End If
@@ -655,7 +655,7 @@ Partial Module Proced
                             For n3 = 1 To 18
                                 If av(jk, n3) = 7 Then
                                     lp = lp + 1
-                                    If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                                    If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                                     figpla(lp) = "bumerang" : figtra(lp) = Right(Str(jk), 2) & Right(Str(n3), 2)
                                     figrad(lp) = Right(Str(j0), 2) & Right(Str(m0), 2) : wyraz = "bumerang"
                                 End If
@@ -665,14 +665,14 @@ Partial Module Proced
                             For n3 = 1 To Len(trasp(7)) / 4
                                 If jk = CByte(Mid(trasp(7), 4 * n3 - 3, 2)) Then
                                     lp = lp + 1
-                                    If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                                    If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                                     figpla(lp) = "bumerang" : figtra(lp) = Right(Str(jk), 2)
                                     figrad(lp) = Right(Str(j0), 2) & Right(Str(m0), 2) & Mid(trasp(7), 4 * n3 - 1, 2) : wyraz = "bumerang"
                                 End If
                             Next n3
                             If wyraz = "" Then
                                 lp = lp + 1
-                                If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                                If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                                 figpla(lp) = "palec boży" : figtra(lp) = Right(Str(jk), 2)
                                 figrad(lp) = Right(Str(j0), 2) & Right(Str(m0), 2)
                             End If
@@ -682,7 +682,7 @@ Partial Module Proced
                             For n3 = 1 To Len(trasp(7)) / 4
                                 If j0 = Val(Mid(trasp(7), 4 * n3 - 1, 2)) Then
                                     lp = lp + 1
-                                    If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                                    If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                                     figpla(lp) = "bumerang"
                                     figtra(lp) = Right(Str(jk), 2) & Right(Str(l0), 2) & Mid(trasp(7), 4 * n3 - 3, 2)
                                     figrad(lp) = Right(Str(j0), 2) : wyraz = "bumerang"
@@ -691,14 +691,14 @@ Partial Module Proced
                             For n3 = 1 To 18
                                 If avrad(j0, n3) = 7 Then
                                     lp = lp + 1
-                                    If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                                    If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                                     figpla(lp) = "bumerang" : figtra(lp) = Right(Str(jk), 2) & Right(Str(l0), 2)
                                     figrad(lp) = Right(Str(j0), 2) & Right(Str(n3), 2) : wyraz = "bumerang"
                                 End If
                             Next n3
                             If wyraz = "" Then
                                 lp = lp + 1
-                                If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                                If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                                 figpla(lp) = "palec boży" : figtra(lp) = Right(Str(jk), 2) & Right(Str(l0), 2)
                                 figrad(lp) = Right(Str(j0), 2)
                             End If
@@ -717,7 +717,7 @@ Partial Module Proced
                                 For n3 = 1 To Len(trasp(7)) / 4
                                     If m0 = CByte(Mid(trasp(7), 4 * n3 - 1, 2)) Then
                                         lp = lp + 1
-                                        If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                                        If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                                         figpla(lp) = "bumerang" : figtra(lp) = Right(Str(jk), 2) & Mid(trasp(7), 4 * n3 - 3, 2)
                                         figrad(lp) = Right(Str(j0), 2) & Right(Str(m0), 2) : wyraz = "bumerang"
                                     End If
@@ -725,14 +725,14 @@ Partial Module Proced
                                 For n3 = 1 To 18
                                     If avrad(m0, n3) = 7 Then
                                         lp = lp + 1
-                                        If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                                        If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                                         figpla(lp) = "bumerang" : figtra(lp) = Right(Str(jk), 2)
                                         figrad(lp) = Right(Str(j0), 2) & Right(Str(m0), 2) & Right(Str(n3), 2) : wyraz = "bumerang"
                                     End If
                                 Next n3
                                 If wyraz = "" Then
                                     lp = lp + 1
-                                    If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                                    If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                                     figpla(lp) = "palec boży" : figtra(lp) = Right(Str(jk), 2)
                                     figrad(lp) = Right(Str(j0), 2) & Right(Str(m0), 2)
                                 End If
@@ -742,7 +742,7 @@ Partial Module Proced
                                 For n3 = 1 To 18
                                     If av(l0, n3) = 7 Then
                                         lp = lp + 1
-                                        If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                                        If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                                         figpla(lp) = "bumerang"
                                         figtra(lp) = Right(Str(jk), 2) & Right(Str(l0), 2) & Right(Str(n3), 2)
                                         figrad(lp) = Right(Str(j0), 2) : wyraz = "bumerang"
@@ -751,14 +751,14 @@ Partial Module Proced
                                 For n3 = 1 To Len(trasp(7)) / 4
                                     If l0 = CByte(Mid(trasp(7), 4 * n3 - 3, 2)) Then
                                         lp = lp + 1
-                                        If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                                        If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                                         figpla(lp) = "bumerang" : figtra(lp) = Right(Str(jk), 2) & Right(Str(l0), 2)
                                         figrad(lp) = Right(Str(j0), 2) & Mid(trasp(7), 4 * n3 - 1, 2) : wyraz = "bumerang"
                                     End If
                                 Next n3
                                 If wyraz = "" Then
                                     lp = lp + 1
-                                    If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                                    If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                                     figpla(lp) = "palec boży" : figtra(lp) = Right(Str(jk), 2) & Right(Str(l0), 2)
                                     figrad(lp) = Right(Str(j0), 2)
                                 End If
@@ -805,7 +805,7 @@ Partial Module Proced
                             If j0 = m0 And j0 = o0 And m0 = o0 And Not jk = l0 And Not jk = n0 And Not l0 = n0 _
                             And av(jk, l0) = 5 And av(l0, n0) = 5 And av(jk, n0) = 5 Then
                                 lp = lp + 1
-                                If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                                If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                                 figpla(lp) = "latawiec"
                                 figtra(lp) = Right(Str(jk), 2) & Right(Str(l0), 2) & Right(Str(n0), 2)
                                 figrad(lp) = Right(Str(j0), 2)
@@ -813,7 +813,7 @@ Partial Module Proced
                             If jk = l0 And jk = n0 And l0 = n0 And Not j0 = m0 And Not j0 = o0 And Not m0 = o0 _
                             And avrad(j0, m0) = 5 And avrad(m0, o0) = 5 And avrad(j0, o0) = 5 Then
                                 lp = lp + 1
-                                If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                                If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                                 figpla(lp) = "latawiec"
                                 figtra(lp) = Right(Str(jk), 2)
                                 figrad(lp) = Right(Str(j0), 2) & Right(Str(m0), 2) & Right(Str(o0), 2)
@@ -825,7 +825,7 @@ Partial Module Proced
                                 If Not n1 = n3 And j0 = m0 And j0 = o0 And m0 = o0 And Not jk = l0 And Not jk = n0 And Not l0 = n0 _
                                 And av(jk, l0) = 3 And av(l0, n0) = 5 Then
                                     lp = lp + 1
-                                    If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                                    If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                                     figpla(lp) = "latawiec"
                                     figtra(lp) = Right(Str(jk), 2) & Right(Str(l0), 2) & Right(Str(n0), 2)
                                     figrad(lp) = Right(Str(j0), 2)
@@ -835,7 +835,7 @@ Partial Module Proced
                                     If j0 = m0 And o0 = q0 And jk = n0 And l0 = p0 And Not jk = l0 _
                                     And av(jk, l0) = 5 And avrad(j0, o0) = 3 Then
                                         lp = lp + 1
-                                        If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                                        If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                                         figpla(lp) = "latawiec"
                                         figtra(lp) = Right(Str(jk), 2) & Right(Str(l0), 2)
                                         figrad(lp) = Right(Str(j0), 2) & Right(Str(o0), 2)
@@ -857,7 +857,7 @@ Partial Module Proced
                             If j0 = m0 And j0 = o0 And m0 = o0 And Not jk = l0 And Not jk = n0 And Not l0 = n0 _
                             And av(jk, l0) = 3 And av(l0, n0) = 3 Then
                                 lp = lp + 1
-                                If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                                If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                                 figpla(lp) = "latawiec"
                                 figtra(lp) = Right(Str(jk), 2) & Right(Str(l0), 2) & Right(Str(n0), 2)
                                 figrad(lp) = Right(Str(j0), 2)
@@ -865,7 +865,7 @@ Partial Module Proced
                             If jk = l0 And jk = n0 And l0 = n0 And Not j0 = m0 And Not j0 = o0 And Not m0 = o0 _
                             And avrad(j0, m0) = 3 And avrad(m0, o0) = 3 Then
                                 lp = lp + 1
-                                If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                                If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                                 figpla(lp) = "latawiec"
                                 figtra(lp) = Right(Str(jk), 2)
                                 figrad(lp) = Right(Str(j0), 2) & Right(Str(m0), 2) & Right(Str(o0), 2)
@@ -876,7 +876,7 @@ Partial Module Proced
                                     If j0 = m0 And o0 = q0 And Not jk = l0 And jk = n0 And l0 = p0 _
                                     And av(jk, l0) = 3 And avrad(j0, o0) = 5 Then
                                         lp = lp + 1
-                                        If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                                        If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                                         figpla(lp) = "latawiec"
                                         figtra(lp) = Right(Str(jk), 2) & Right(Str(l0), 2)
                                         figrad(lp) = Right(Str(j0), 2) & Right(Str(o0), 2)
@@ -898,7 +898,7 @@ Partial Module Proced
                             If Not j0 = m0 And Not j0 = o0 And Not m0 = o0 And jk = l0 And jk = n0 And l0 = n0 _
                             And avrad(j0, m0) = 3 And avrad(m0, o0) = 5 Then
                                 lp = lp + 1
-                                If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                                If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                                 figpla(lp) = "latawiec"
                                 figtra(lp) = Right(Str(jk), 2)
                                 figrad(lp) = Right(Str(j0), 2) & Right(Str(m0), 2) & Right(Str(o0), 2)
@@ -917,7 +917,7 @@ Partial Module Proced
                 ls = lp
                 For n1 = 1 To Len(trasp(3)) / 4
                     lp = lp + 1
-                    If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                    If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                     jk = Mid(trasp(3), 4 * n1 - 3, 2) : j0 = Mid(trasp(3), 4 * n1 - 1, 2)
                     figtra(lp) = Mid(trasp(3), 4 * n1 - 3, 2) : figrad(lp) = Mid(trasp(3), 4 * n1 - 1, 2)
                     ' The start is whichever of transit longitude s(jk) and natal longitude sA(j0)
@@ -1008,7 +1008,7 @@ Partial Module Proced
                             Exit For
                         End If
                     Next krok
-                    If i = 6 And wyraz <> "" And (zet0 > zet And Math.Abs(zet - zet0) < 180 Or zet0 < zet And Math.Abs(zet0 - zet) > 180) Then
+                    If krok = 6 And wyraz <> "" And (zet0 > zet And Math.Abs(zet - zet0) < 180 Or zet0 < zet And Math.Abs(zet0 - zet) > 180) Then
                         If wyraz = "tranzyt" And wyraz0 = "tranzyt" And av(l, jk) = 3 And avtra(l, j0) = 5 Then
                             figpla(lp) = "wielki sekstyl"
                         ElseIf wyraz = "tranzyt" And wyraz0 = "radix" And avtra(l, j0) = 3 And av(l, jk) = 5 Then
@@ -1079,7 +1079,7 @@ Partial Module Proced
                                 If Not jk = l0 And Not l0 = n0 And Not jk = n0 And j0 = m0 And m0 = o0 And j0 = o0 _
                                 And av(jk, n0) = 3 And av(l0, n0) = 5 And av(jk, l0) = 7 Then
                                     lp = lp + 1
-                                    If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                                    If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                                     figpla(lp) = "mistyczny prostokąt"
                                     figtra(lp) = Right(Str(jk), 2) & Right(Str(l0), 2) & Right(Str(n0), 2)
                                     figrad(lp) = Right(Str(j0), 2)
@@ -1087,7 +1087,7 @@ Partial Module Proced
                                 If Not j0 = m0 And Not m0 = o0 And Not j0 = o0 And jk = l0 And l0 = n0 And jk = n0 _
                                 And avrad(j0, o0) = 3 And avrad(m0, o0) = 5 And avrad(j0, m0) = 7 Then
                                     lp = lp + 1
-                                    If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                                    If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                                     figpla(lp) = "mistyczny prostokąt"
                                     figtra(lp) = Right(Str(jk), 2)
                                     figrad(lp) = Right(Str(j0), 2) & Right(Str(m0), 2) & Right(Str(o0), 2)
@@ -1104,10 +1104,10 @@ Partial Module Proced
                                 If j0 = m0 And o0 = q0 And jk = n0 And l0 = p0 And Not j0 = o0 And Not jk = l0 _
                                 And av(jk, l0) = 7 And avrad(j0, o0) = 7 Then
                                     lp = lp + 1
-                                    If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                                    If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                                     figpla(lp) = "mistyczny prostokąt"
-                                    figtra(lp) = Right(Str(jk), 2)
-                                    figrad(lp) = Right(Str(j0), 2) & Right(Str(m0), 2) & Right(Str(o0), 2)
+                                    figtra(lp) = Right(Str(jk), 2) & Right(Str(l0), 2)
+                                    figrad(lp) = Right(Str(j0), 2) & Right(Str(o0), 2)
                                 End If
                             Next n4
                         Next n3
@@ -1129,7 +1129,7 @@ Partial Module Proced
                                 If jk = n0 And l0 = p0 And Not jk = l0 And j0 = m0 And o0 = q0 _
                                 And av(jk, l0) = 3 And avrad(j0, o0) = 3 Then
                                     lp = lp + 1
-                                    If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                                    If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                                     figpla(lp) = "mistyczny prostokąt"
                                     figtra(lp) = Right(Str(jk), 2) & Right(Str(l0), 2)
                                     figrad(lp) = Right(Str(j0), 2) & Right(Str(o0), 2)
@@ -1152,7 +1152,7 @@ Partial Module Proced
                                 If jk = n0 And l0 = p0 And Not jk = l0 And j0 = m0 And o0 = q0 _
                                 And av(jk, l0) = 5 And avrad(j0, o0) = 5 Then
                                     lp = lp + 1
-                                    If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                                    If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                                     figpla(lp) = "mistyczny prostokąt"
                                     figtra(lp) = Right(Str(jk), 2) & Right(Str(l0), 2)
                                     figrad(lp) = Right(Str(j0), 2) & Right(Str(o0), 2)
@@ -1176,13 +1176,13 @@ Partial Module Proced
                         ' 5 and 7 with value 3, and lists 3 and 7 with value 5.
                         If jk = l0 And avrad(j0, m0) = 7 Then
                             lp = lp + 1
-                            If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                            If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                             figpla(lp) = "trójkąt syntetyczny" : figtra(lp) = Right(Str(jk), 2)
                             figrad(lp) = Right(Str(j0), 2) & Right(Str(m0), 2)
                         End If
                         If j0 = m0 And av(jk, l0) = 7 Then
                             lp = lp + 1
-                            If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                            If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                             figpla(lp) = "trójkąt syntetyczny" : figtra(lp) = Right(Str(jk), 2) & Right(Str(l0), 2)
                             figrad(lp) = Right(Str(j0), 2)
                         End If
@@ -1197,13 +1197,13 @@ Partial Module Proced
                         l0 = Mid(trasp(7), 4 * n2 - 3, 2) : m0 = Mid(trasp(7), 4 * n2 - 1, 2)
                         If jk = l0 And avrad(j0, m0) = 3 Then
                             lp = lp + 1
-                            If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                            If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                             figpla(lp) = "trójkąt syntetyczny" : figtra(lp) = Right(Str(jk), 2)
                             figrad(lp) = Right(Str(j0), 2) & Right(Str(m0), 2)
                         End If
                         If j0 = m0 And av(jk, l0) = 3 Then
                             lp = lp + 1
-                            If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                            If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                             figpla(lp) = "trójkąt syntetyczny" : figtra(lp) = Right(Str(jk), 2) & Right(Str(l0), 2)
                             figrad(lp) = Right(Str(j0), 2)
                         End If
@@ -1218,13 +1218,13 @@ Partial Module Proced
                         l0 = Mid(trasp(7), 4 * n2 - 3, 2) : m0 = Mid(trasp(7), 4 * n2 - 1, 2)
                         If jk = l0 And avrad(j0, m0) = 5 Then
                             lp = lp + 1
-                            If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                            If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                             figpla(lp) = "trójkąt syntetyczny" : figtra(lp) = Right(Str(jk), 2)
                             figrad(lp) = Right(Str(j0), 2) & Right(Str(m0), 2)
                         End If
                         If j0 = m0 And av(jk, l0) = 5 Then
                             lp = lp + 1
-                            If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                            If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                             figpla(lp) = "trójkąt syntetyczny" : figtra(lp) = Right(Str(jk), 2) & Right(Str(l0), 2)
                             figrad(lp) = Right(Str(j0), 2)
                         End If
@@ -1244,13 +1244,13 @@ Partial Module Proced
                         ' points. Second loop: two list-3 pairs with value 5 between them.
                         If jk = l0 And avrad(j0, m0) = 3 Then
                             lp = lp + 1
-                            If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                            If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                             figpla(lp) = "bisekstyl" : figtra(lp) = Right(Str(jk), 2)
                             figrad(lp) = Right(Str(j0), 2) & Right(Str(m0), 2)
                         End If
                         If j0 = m0 And av(jk, l0) = 3 Then
                             lp = lp + 1
-                            If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                            If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                             figpla(lp) = "bisekstyl" : figtra(lp) = Right(Str(jk), 2) & Right(Str(l0), 2)
                             figrad(lp) = Right(Str(j0), 2)
                         End If
@@ -1263,13 +1263,13 @@ Partial Module Proced
                         l0 = Mid(trasp(3), 4 * n2 - 3, 2) : m0 = Mid(trasp(3), 4 * n2 - 1, 2)
                         If jk = l0 And avrad(j0, m0) = 5 Then
                             lp = lp + 1
-                            If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                            If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                             figpla(lp) = "bisekstyl" : figtra(lp) = Right(Str(jk), 2)
                             figrad(lp) = Right(Str(j0), 2) & Right(Str(m0), 2)
                         End If
                         If j0 = m0 And av(jk, l0) = 5 Then
                             lp = lp + 1
-                            If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                            If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                             figpla(lp) = "bisekstyl" : figtra(lp) = Right(Str(jk), 2) & Right(Str(l0), 2)
                             figrad(lp) = Right(Str(j0), 2)
                         End If
