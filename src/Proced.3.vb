@@ -7,7 +7,7 @@ Partial Module Proced
         Dim c(20) As Double
         Dim a(20, 20) As Double
         Dim ak As Byte
-        For i = 1 To 18
+        For i = 1 To 20
             If s1(i) < 1000 Then
                 c(i) = 180 - s1(i)
                 ' Reflects each position about the 90/270 axis and wraps it into 0..360. Example:
@@ -384,7 +384,7 @@ Partial Module Proced
         Next ii
         kredka(16)
         hline(1, 1, 1, 442, graph)
-        hline(146, 1, 142, 442, graph)
+        hline(146, 1, 146, 442, graph)
         hline(246, 1, 246, 442, graph)
         hline(308, 1, 308, 442, graph)
         For ii = 1 To (17 - nn)
@@ -422,7 +422,7 @@ Partial Module Proced
                 If lw = "h" Or lw = "j" Or lw = "o" And (aw = "1" Or aw = "4" Or aw = "5") Then
                     badajUkłady(graph)
                     If ved Then wykreslAyanamse(graph)
-                ElseIf lw <> "%" And lw <> "k" And horoskop <> "kontaktzegar Then" Then
+                ElseIf lw <> "%" And lw <> "k" And horoskop <> "kontaktzegar" Then
                     badajZacme(graph)
                     If jałowy = 1 Or jałowy = 3 Or jałowy = 5 Or jałowy = 7 Then badajJałowy(graph)
                     ' godzplan is skipped when lw = "o" and for "Progresje" charts with lw = "r".
