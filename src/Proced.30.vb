@@ -19,6 +19,7 @@ Partial Module Proced
         ' slot lp.
         Dim zap(1000) As String
         Dim krok As Short
+        Dim rodzaj As String = ""
         'Uwaga sekwencja figur jest inna niż trójwymiarowa
         '(sekwencja figur musi być odpowiednio zmieniona przy dodawaniu nowych figur)
         If Not (gFlag = 2 Or odkryj = "figtra") Then
@@ -45,9 +46,9 @@ Partial Module Proced
                             If l11 = l12 And avrad(l7, l6) = 15 Then
                                 lp = lp + 1
                                 If lp > 1000 Then
-                                    ReDim figpla(lp)
-                                    ReDim figtra(lp)
-                                    ReDim figrad(lp)
+                                    ReDim Preserve figpla(lp)
+                                    ReDim Preserve figtra(lp)
+                                    ReDim Preserve figrad(lp)
                                 End If
                                 figpla(lp) = "palec diabła"
                                 ' Right(Str(n), 2) gives every planet a two-character code
@@ -58,12 +59,12 @@ Partial Module Proced
                                 figrad(lp) = Right(Str(l7), 2) + Right(Str(l6), 2)
                             End If
                             'tranzyt na tranzytowym połączeniu
-                            If l7 = l6 And av(l11, l12) = 4 Then
+                            If l7 = l6 And av(l11, l12) = 15 Then
                                 lp = lp + 1
                                 If lp > 1000 Then
-                                    ReDim figpla(lp)
-                                    ReDim figtra(lp)
-                                    ReDim figrad(lp)
+                                    ReDim Preserve figpla(lp)
+                                    ReDim Preserve figtra(lp)
+                                    ReDim Preserve figrad(lp)
                                 End If
                                 figpla(lp) = "palec diabła"
                                 figtra(lp) = Right(Str(l11), 2) + Right(Str(l12), 2)
@@ -83,9 +84,9 @@ Partial Module Proced
                             If l11 = l12 And avrad(l7, l6) = 4 Then
                                 lp = lp + 1
                                 If lp > 1000 Then
-                                    ReDim figpla(lp)
-                                    ReDim figtra(lp)
-                                    ReDim figrad(lp)
+                                    ReDim Preserve figpla(lp)
+                                    ReDim Preserve figtra(lp)
+                                    ReDim Preserve figrad(lp)
                                 End If
                                 figpla(lp) = "palec diabła"
                                 figtra(lp) = Right(Str(l11), 2)
@@ -95,9 +96,9 @@ Partial Module Proced
                             If l7 = l6 And av(l11, l12) = 4 Then
                                 lp = lp + 1
                                 If lp > 1000 Then
-                                    ReDim figpla(lp)
-                                    ReDim figtra(lp)
-                                    ReDim figrad(lp)
+                                    ReDim Preserve figpla(lp)
+                                    ReDim Preserve figtra(lp)
+                                    ReDim Preserve figrad(lp)
                                 End If
                                 figpla(lp) = "palec diabła"
                                 figtra(lp) = Right(Str(l11), 2) + Right(Str(l12), 2)
@@ -125,9 +126,9 @@ Partial Module Proced
                             If l11 = l12 And avrad(l7, l6) = 11 Then
                                 lp = lp + 1
                                 If lp > 1000 Then
-                                    ReDim figpla(lp)
-                                    ReDim figtra(lp)
-                                    ReDim figrad(lp)
+                                    ReDim Preserve figpla(lp)
+                                    ReDim Preserve figtra(lp)
+                                    ReDim Preserve figrad(lp)
                                 End If
                                 figpla(lp) = "trójkąt twórczy"
                                 figtra(lp) = Right(Str(l11), 2)
@@ -137,9 +138,9 @@ Partial Module Proced
                             If l7 = l6 And av(l11, l12) = 11 Then
                                 lp = lp + 1
                                 If lp > 1000 Then
-                                    ReDim figpla(lp)
-                                    ReDim figtra(lp)
-                                    ReDim figrad(lp)
+                                    ReDim Preserve figpla(lp)
+                                    ReDim Preserve figtra(lp)
+                                    ReDim Preserve figrad(lp)
                                 End If
                                 figpla(lp) = "trójkąt twórczy"
                                 figtra(lp) = Right(Str(l11), 2) + Right(Str(l12), 2)
@@ -159,9 +160,9 @@ Partial Module Proced
                             If l11 = l12 And avrad(l7, l6) = 9 Then
                                 lp = lp + 1
                                 If lp > 1000 Then
-                                    ReDim figpla(lp)
-                                    ReDim figtra(lp)
-                                    ReDim figrad(lp)
+                                    ReDim Preserve figpla(lp)
+                                    ReDim Preserve figtra(lp)
+                                    ReDim Preserve figrad(lp)
                                 End If
                                 figpla(lp) = "trójkąt twórczy"
                                 figtra(lp) = Right(Str(l11), 2)
@@ -171,9 +172,9 @@ Partial Module Proced
                             If l7 = l6 And av(l11, l12) = 9 Then
                                 lp = lp + 1
                                 If lp > 1000 Then
-                                    ReDim figpla(lp)
-                                    ReDim figtra(lp)
-                                    ReDim figrad(lp)
+                                    ReDim Preserve figpla(lp)
+                                    ReDim Preserve figtra(lp)
+                                    ReDim Preserve figrad(lp)
                                 End If
                                 figpla(lp) = "trójkąt twórczy"
                                 figtra(lp) = Right(Str(l11), 2) + Right(Str(l12), 2)
@@ -201,9 +202,9 @@ Partial Module Proced
                             If l11 = l12 And avrad(l7, l6) = 9 Then
                                 lp = lp + 1
                                 If lp > 1000 Then
-                                    ReDim figpla(lp)
-                                    ReDim figtra(lp)
-                                    ReDim figrad(lp)
+                                    ReDim Preserve figpla(lp)
+                                    ReDim Preserve figtra(lp)
+                                    ReDim Preserve figrad(lp)
                                 End If
                                 figpla(lp) = "statek"
                                 figtra(lp) = Right(Str(l11), 2)
@@ -213,9 +214,9 @@ Partial Module Proced
                             If l7 = l6 And av(l11, l12) = 9 Then
                                 lp = lp + 1
                                 If lp > 1000 Then
-                                    ReDim figpla(lp)
-                                    ReDim figtra(lp)
-                                    ReDim figrad(lp)
+                                    ReDim Preserve figpla(lp)
+                                    ReDim Preserve figtra(lp)
+                                    ReDim Preserve figrad(lp)
                                 End If
                                 figpla(lp) = "statek"
                                 figtra(lp) = Right(Str(l11), 2) + Right(Str(l12), 2)
@@ -234,9 +235,9 @@ Partial Module Proced
                             If l11 = l12 And avrad(l7, l6) = 11 Then
                                 lp = lp + 1
                                 If lp > 1000 Then
-                                    ReDim figpla(lp)
-                                    ReDim figtra(lp)
-                                    ReDim figrad(lp)
+                                    ReDim Preserve figpla(lp)
+                                    ReDim Preserve figtra(lp)
+                                    ReDim Preserve figrad(lp)
                                 End If
                                 figpla(lp) = "statek"
                                 figtra(lp) = Right(Str(l11), 2)
@@ -246,9 +247,9 @@ Partial Module Proced
                             If l7 = l6 And av(l11, l12) = 11 Then
                                 lp = lp + 1
                                 If lp > 1000 Then
-                                    ReDim figpla(lp)
-                                    ReDim figtra(lp)
-                                    ReDim figrad(lp)
+                                    ReDim Preserve figpla(lp)
+                                    ReDim Preserve figtra(lp)
+                                    ReDim Preserve figrad(lp)
                                 End If
                                 figpla(lp) = "statek"
                                 figtra(lp) = Right(Str(l11), 2) + Right(Str(l12), 2)
@@ -302,7 +303,7 @@ Partial Module Proced
                         For l9 = l8 + 1 To CByte(Len(trasp(14)) / 4)
                             l12 = CByte(Mid(trasp(14), 4 * l9 - 3, 2))
                             l6 = CByte(Mid(trasp(14), 4 * l9 - 1, 2))
-                            For l10 = l8 + 1 To CByte(Len(trasp(3)) / 4)
+                            For l10 = 1 To CByte(Len(trasp(3)) / 4)
                                 l13 = CByte(Mid(trasp(3), 4 * l10 - 3, 2))
                                 l8a = CByte(Mid(trasp(3), 4 * l10 - 1, 2))
                                 'tranzyt na tranzytowych połączeniach
@@ -311,9 +312,9 @@ Partial Module Proced
                                     av(l11, l12) = 17 And av(l11, l13) = 18 And av(l12, l13) = 16 Then
                                     lp = lp + 1
                                     If lp > 1000 Then
-                                        ReDim figpla(lp)
-                                        ReDim figtra(lp)
-                                        ReDim figrad(lp)
+                                        ReDim Preserve figpla(lp)
+                                        ReDim Preserve figtra(lp)
+                                        ReDim Preserve figrad(lp)
                                     End If
                                     figpla(lp) = "pudło"
                                     figtra(lp) = Right(Str(l11), 2) + Right(Str(l12), 2) + Right(Str(l13), 2)
@@ -325,9 +326,9 @@ Partial Module Proced
                                     avrad(l7, l6) = 17 And avrad(l7, l8a) = 18 And avrad(l6, l8a) = 16 Then
                                     lp = lp + 1
                                     If lp > 1000 Then
-                                        ReDim figpla(lp)
-                                        ReDim figtra(lp)
-                                        ReDim figrad(lp)
+                                        ReDim Preserve figpla(lp)
+                                        ReDim Preserve figtra(lp)
+                                        ReDim Preserve figrad(lp)
                                     End If
                                     figpla(lp) = "pudło"
                                     figtra(lp) = Right(Str(l11), 2)
@@ -350,9 +351,9 @@ Partial Module Proced
                                         av(l11, l12) = 3 And av(l11, l13) = 18 And av(l12, l13) = 14 Then
                                         lp = lp + 1
                                         If lp > 1000 Then
-                                            ReDim figpla(lp)
-                                            ReDim figtra(lp)
-                                            ReDim figrad(lp)
+                                            ReDim Preserve figpla(lp)
+                                            ReDim Preserve figtra(lp)
+                                            ReDim Preserve figrad(lp)
                                         End If
                                         figpla(lp) = "pudło"
                                         figtra(lp) = Right(Str(l11), 2) + Right(Str(l12), 2) + Right(Str(l13), 2)
@@ -364,9 +365,9 @@ Partial Module Proced
                                         avrad(l7, l6) = 3 And avrad(l7, l8a) = 18 And avrad(l6, l8a) = 14 Then
                                         lp = lp + 1
                                         If lp > 1000 Then
-                                            ReDim figpla(lp)
-                                            ReDim figtra(lp)
-                                            ReDim figrad(lp)
+                                            ReDim Preserve figpla(lp)
+                                            ReDim Preserve figtra(lp)
+                                            ReDim Preserve figrad(lp)
                                         End If
                                         figpla(lp) = "pudło"
                                         figtra(lp) = Right(Str(l11), 2)
@@ -391,9 +392,9 @@ Partial Module Proced
                                         av(l11, l12) = 16 And av(l11, l13) = 3 And av(l12, l13) = 14 Then
                                         lp = lp + 1
                                         If lp > 1000 Then
-                                            ReDim figpla(lp)
-                                            ReDim figtra(lp)
-                                            ReDim figrad(lp)
+                                            ReDim Preserve figpla(lp)
+                                            ReDim Preserve figtra(lp)
+                                            ReDim Preserve figrad(lp)
                                         End If
                                         figpla(lp) = "pudło"
                                         figtra(lp) = Right(Str(l11), 2) + Right(Str(l12), 2) + Right(Str(l13), 2)
@@ -405,9 +406,9 @@ Partial Module Proced
                                         avrad(l7, l6) = 16 And avrad(l7, l8a) = 3 And avrad(l6, l8a) = 14 Then
                                         lp = lp + 1
                                         If lp > 1000 Then
-                                            ReDim figpla(lp)
-                                            ReDim figtra(lp)
-                                            ReDim figrad(lp)
+                                            ReDim Preserve figpla(lp)
+                                            ReDim Preserve figtra(lp)
+                                            ReDim Preserve figrad(lp)
                                         End If
                                         figpla(lp) = "pudło"
                                         figtra(lp) = Right(Str(l11), 2)
@@ -436,9 +437,9 @@ Partial Module Proced
                                     av(l11, l12) = 14 And av(l11, l13) = 3 And av(l12, l13) = 16 Then
                                     lp = lp + 1
                                     If lp > 1000 Then
-                                        ReDim figpla(lp)
-                                        ReDim figtra(lp)
-                                        ReDim figrad(lp)
+                                        ReDim Preserve figpla(lp)
+                                        ReDim Preserve figtra(lp)
+                                        ReDim Preserve figrad(lp)
                                     End If
                                     figpla(lp) = "pudło"
                                     figtra(lp) = Right(Str(l11), 2) + Right(Str(l12), 2) + Right(Str(l13), 2)
@@ -450,9 +451,9 @@ Partial Module Proced
                                     avrad(l7, l6) = 14 And avrad(l7, l8a) = 3 And avrad(l6, l8a) = 16 Then
                                     lp = lp + 1
                                     If lp > 1000 Then
-                                        ReDim figpla(lp)
-                                        ReDim figtra(lp)
-                                        ReDim figrad(lp)
+                                        ReDim Preserve figpla(lp)
+                                        ReDim Preserve figtra(lp)
+                                        ReDim Preserve figrad(lp)
                                     End If
                                     figpla(lp) = "pudło"
                                     figtra(lp) = Right(Str(l11), 2)
@@ -481,9 +482,9 @@ Partial Module Proced
                                         av(l11, l12) = 3 And av(l11, l13) = 18 And av(l12, l13) = 14 Then
                                         lp = lp + 1
                                         If lp > 1000 Then
-                                            ReDim figpla(lp)
-                                            ReDim figtra(lp)
-                                            ReDim figrad(lp)
+                                            ReDim Preserve figpla(lp)
+                                            ReDim Preserve figtra(lp)
+                                            ReDim Preserve figrad(lp)
                                         End If
                                         figpla(lp) = "pudło"
                                         figtra(lp) = Right(Str(l11), 2) + Right(Str(l12), 2) + Right(Str(l13), 2)
@@ -495,9 +496,9 @@ Partial Module Proced
                                         avrad(l7, l6) = 3 And avrad(l7, l8a) = 18 And avrad(l6, l8a) = 14 Then
                                         lp = lp + 1
                                         If lp > 1000 Then
-                                            ReDim figpla(lp)
-                                            ReDim figtra(lp)
-                                            ReDim figrad(lp)
+                                            ReDim Preserve figpla(lp)
+                                            ReDim Preserve figtra(lp)
+                                            ReDim Preserve figrad(lp)
                                         End If
                                         figpla(lp) = "pudło"
                                         figtra(lp) = Right(Str(l11), 2)
@@ -519,9 +520,9 @@ Partial Module Proced
                                         av(l11, l12) = 14 And av(l11, l13) = 17 And av(l12, l13) = 14 Then
                                         lp = lp + 1
                                         If lp > 1000 Then
-                                            ReDim figpla(lp)
-                                            ReDim figtra(lp)
-                                            ReDim figrad(lp)
+                                            ReDim Preserve figpla(lp)
+                                            ReDim Preserve figtra(lp)
+                                            ReDim Preserve figrad(lp)
                                         End If
                                         figpla(lp) = "pudło"
                                         figtra(lp) = Right(Str(l11), 2) + Right(Str(l12), 2) + Right(Str(l13), 2)
@@ -533,9 +534,9 @@ Partial Module Proced
                                         avrad(l7, l6) = 14 And avrad(l7, l8a) = 17 And avrad(l6, l8a) = 14 Then
                                         lp = lp + 1
                                         If lp > 1000 Then
-                                            ReDim figpla(lp)
-                                            ReDim figtra(lp)
-                                            ReDim figrad(lp)
+                                            ReDim Preserve figpla(lp)
+                                            ReDim Preserve figtra(lp)
+                                            ReDim Preserve figrad(lp)
                                         End If
                                         figpla(lp) = "pudło"
                                         figtra(lp) = Right(Str(l11), 2)
@@ -570,9 +571,9 @@ Partial Module Proced
                                             avrad(l7, l8a) = 18 And av(l11, l12) = 16 Then
                                             lp = lp + 1
                                             If lp > 1000 Then
-                                                ReDim figpla(lp)
-                                                ReDim figtra(lp)
-                                                ReDim figrad(lp)
+                                                ReDim Preserve figpla(lp)
+                                                ReDim Preserve figtra(lp)
+                                                ReDim Preserve figrad(lp)
                                             End If
                                             figpla(lp) = "pudło"
                                             figtra(lp) = Right(Str(l11), 2) + Right(Str(l12), 2)
@@ -584,9 +585,9 @@ Partial Module Proced
                                             av(l11, l13) = 18 And avrad(l7, l6) = 16 Then
                                             lp = lp + 1
                                             If lp > 1000 Then
-                                                ReDim figpla(lp)
-                                                ReDim figtra(lp)
-                                                ReDim figrad(lp)
+                                                ReDim Preserve figpla(lp)
+                                                ReDim Preserve figtra(lp)
+                                                ReDim Preserve figrad(lp)
                                             End If
                                             figpla(lp) = "pudło"
                                             figtra(lp) = Right(Str(l11), 2) + Right(Str(l13), 2)
@@ -610,9 +611,9 @@ Partial Module Proced
                                                 avrad(l7, l8a) = 14 And av(l11, l12) = 18 Then
                                                 lp = lp + 1
                                                 If lp > 1000 Then
-                                                    ReDim figpla(lp)
-                                                    ReDim figtra(lp)
-                                                    ReDim figrad(lp)
+                                                    ReDim Preserve figpla(lp)
+                                                    ReDim Preserve figtra(lp)
+                                                    ReDim Preserve figrad(lp)
                                                 End If
                                                 figpla(lp) = "pudło"
                                                 figtra(lp) = Right(Str(l11), 2) + Right(Str(l12), 2)
@@ -624,9 +625,9 @@ Partial Module Proced
                                                 av(l11, l13) = 14 And avrad(l7, l6) = 18 Then
                                                 lp = lp + 1
                                                 If lp > 1000 Then
-                                                    ReDim figpla(lp)
-                                                    ReDim figtra(lp)
-                                                    ReDim figrad(lp)
+                                                    ReDim Preserve figpla(lp)
+                                                    ReDim Preserve figtra(lp)
+                                                    ReDim Preserve figrad(lp)
                                                 End If
                                                 figpla(lp) = "pudło"
                                                 figtra(lp) = Right(Str(l11), 2) + Right(Str(l13), 2)
@@ -638,9 +639,9 @@ Partial Module Proced
                                                 avrad(l7, l6) = 14 And av(l11, l13) = 18 Then
                                                 lp = lp + 1
                                                 If lp > 1000 Then
-                                                    ReDim figpla(lp)
-                                                    ReDim figtra(lp)
-                                                    ReDim figrad(lp)
+                                                    ReDim Preserve figpla(lp)
+                                                    ReDim Preserve figtra(lp)
+                                                    ReDim Preserve figrad(lp)
                                                 End If
                                                 figpla(lp) = "pudło"
                                                 figtra(lp) = Right(Str(l11), 2) + Right(Str(l13), 2)
@@ -648,13 +649,13 @@ Partial Module Proced
                                             End If
                                             'tranzyt na tranzytowym i radix-owym połączeniach
                                             If (l11 = l13) And (l12 = l4) And (l11 <> l12) And (l13 <> l4) And
-                                                (l7 = l6) And (l6 = l5) And (l7 <> l8a) And (l6 <> l5) And
-                                                av(l11, l13) = 14 And avrad(l7, l8a) = 18 Then
+                                                (l7 = l6) And (l8a = l5) And (l7 <> l8a) And (l6 <> l5) And
+                                                av(l11, l12) = 14 And avrad(l7, l8a) = 18 Then
                                                 lp = lp + 1
                                                 If lp > 1000 Then
-                                                    ReDim figpla(lp)
-                                                    ReDim figtra(lp)
-                                                    ReDim figrad(lp)
+                                                    ReDim Preserve figpla(lp)
+                                                    ReDim Preserve figtra(lp)
+                                                    ReDim Preserve figrad(lp)
                                                 End If
                                                 figpla(lp) = "pudło"
                                                 figtra(lp) = Right(Str(l11), 2) + Right(Str(l12), 2)
@@ -689,9 +690,9 @@ Partial Module Proced
                                         avrad(l7, l8a) = 14 And av(l11, l12) = 14 Then
                                         lp = lp + 1
                                         If lp > 1000 Then
-                                            ReDim figpla(lp)
-                                            ReDim figtra(lp)
-                                            ReDim figrad(lp)
+                                            ReDim Preserve figpla(lp)
+                                            ReDim Preserve figtra(lp)
+                                            ReDim Preserve figrad(lp)
                                         End If
                                         figpla(lp) = "pudło"
                                         figtra(lp) = Right(Str(l11), 2) + Right(Str(l12), 2)
@@ -703,9 +704,9 @@ Partial Module Proced
                                         av(l11, l13) = 14 And avrad(l7, l6) = 14 Then
                                         lp = lp + 1
                                         If lp > 1000 Then
-                                            ReDim figpla(lp)
-                                            ReDim figtra(lp)
-                                            ReDim figrad(lp)
+                                            ReDim Preserve figpla(lp)
+                                            ReDim Preserve figtra(lp)
+                                            ReDim Preserve figrad(lp)
                                         End If
                                         figpla(lp) = "pudło"
                                         figtra(lp) = Right(Str(l11), 2) + Right(Str(l13), 2)
@@ -716,7 +717,7 @@ Partial Module Proced
                         Next l9
                     Next l8
                 End If
-                ' Four legs from trasp(17), trasp(18), trasp(14) and a later trasp(3) record.
+                ' Four legs from trasp(17), trasp(18), trasp(14) and trasp(3).
                 ' This needs all four lists non-empty.
                 If trasp(3) <> "" And trasp(14) <> "" And trasp(17) <> "" And trasp(18) <> "" Then
                     For l8 = 1 To CByte(Len(trasp(17)) / 4)
@@ -728,7 +729,7 @@ Partial Module Proced
                             For l10 = 1 To CByte(Len(trasp(14)) / 4)
                                 l13 = CByte(Mid(trasp(14), 4 * l10 - 3, 2))
                                 l8a = CByte(Mid(trasp(14), 4 * l10 - 1, 2))
-                                For l14 = l8 + 1 To CByte(Len(trasp(3)) / 4)
+                                For l14 = 1 To CByte(Len(trasp(3)) / 4)
                                     l4 = CByte(Mid(trasp(3), 4 * l14 - 3, 2))
                                     l5 = CByte(Mid(trasp(3), 4 * l14 - 1, 2))
                                     'tranzyt na tranzytowych połączeniach
@@ -737,9 +738,9 @@ Partial Module Proced
                                         avrad(l7, l8a) = 14 And av(l11, l12) = 16 Then
                                         lp = lp + 1
                                         If lp > 1000 Then
-                                            ReDim figpla(lp)
-                                            ReDim figtra(lp)
-                                            ReDim figrad(lp)
+                                            ReDim Preserve figpla(lp)
+                                            ReDim Preserve figtra(lp)
+                                            ReDim Preserve figrad(lp)
                                         End If
                                         figpla(lp) = "pudło"
                                         figtra(lp) = Right(Str(l11), 2) + Right(Str(l12), 2)
@@ -751,9 +752,9 @@ Partial Module Proced
                                         av(l11, l13) = 14 And avrad(l7, l6) = 16 Then
                                         lp = lp + 1
                                         If lp > 1000 Then
-                                            ReDim figpla(lp)
-                                            ReDim figtra(lp)
-                                            ReDim figrad(lp)
+                                            ReDim Preserve figpla(lp)
+                                            ReDim Preserve figtra(lp)
+                                            ReDim Preserve figrad(lp)
                                         End If
                                         figpla(lp) = "pudło"
                                         figtra(lp) = Right(Str(l11), 2) + Right(Str(l13), 2)
@@ -765,9 +766,9 @@ Partial Module Proced
                                         avrad(l7, l6) = 14 And av(l11, l13) = 16 Then
                                         lp = lp + 1
                                         If lp > 1000 Then
-                                            ReDim figpla(lp)
-                                            ReDim figtra(lp)
-                                            ReDim figrad(lp)
+                                            ReDim Preserve figpla(lp)
+                                            ReDim Preserve figtra(lp)
+                                            ReDim Preserve figrad(lp)
                                         End If
                                         figpla(lp) = "pudło"
                                         figtra(lp) = Right(Str(l11), 2) + Right(Str(l13), 2)
@@ -775,13 +776,13 @@ Partial Module Proced
                                     End If
                                     'tranzyt na tranzytowym i radix-owym połączeniach
                                     If (l11 = l13) And (l12 = l4) And (l11 <> l12) And (l13 <> l4) And
-                                        (l7 = l6) And (l6 = l8a) And (l7 <> l8a) And (l6 <> l5) And
+                                        (l7 = l6) And (l8a = l5) And (l7 <> l8a) And (l6 <> l5) And
                                         av(l11, l12) = 14 And avrad(l7, l8a) = 16 Then
                                         lp = lp + 1
                                         If lp > 1000 Then
-                                            ReDim figpla(lp)
-                                            ReDim figtra(lp)
-                                            ReDim figrad(lp)
+                                            ReDim Preserve figpla(lp)
+                                            ReDim Preserve figtra(lp)
+                                            ReDim Preserve figrad(lp)
                                         End If
                                         figpla(lp) = "pudło"
                                         figtra(lp) = Right(Str(l11), 2) + Right(Str(l12), 2)
@@ -889,9 +890,9 @@ Partial Module Proced
                                                 av(l11, l12) = 9 And av(l11, l13) = 11 And av(l12, l13) = 11 Then
                                                 lp = lp + 1
                                                 If lp > 1000 Then
-                                                    ReDim figpla(lp)
-                                                    ReDim figtra(lp)
-                                                    ReDim figrad(lp)
+                                                    ReDim Preserve figpla(lp)
+                                                    ReDim Preserve figtra(lp)
+                                                    ReDim Preserve figrad(lp)
                                                 End If
                                                 figpla(lp) = "wieniec"
                                                 figtra(lp) = Right(Str(l11), 2) + Right(Str(l12), 2) + Right(Str(l13), 2)
@@ -907,9 +908,9 @@ Partial Module Proced
                                                 av(l11, l4) = 11 And avrad(l7, l6) = 9 And avrad(l7, l8a) = 11 And avrad(l6, l8a) = 11 Then
                                                 lp = lp + 1
                                                 If lp > 1000 Then
-                                                    ReDim figpla(lp)
-                                                    ReDim figtra(lp)
-                                                    ReDim figrad(lp)
+                                                    ReDim Preserve figpla(lp)
+                                                    ReDim Preserve figtra(lp)
+                                                    ReDim Preserve figrad(lp)
                                                 End If
                                                 figpla(lp) = "wieniec"
                                                 figtra(lp) = Right(Str(l11), 2) + Right(Str(l4), 2)
@@ -941,9 +942,9 @@ Partial Module Proced
                                                 av(l11, l12) = 11 And av(l11, l13) = 11 And av(l12, l13) = 9 Then
                                                 lp = lp + 1
                                                 If lp > 1000 Then
-                                                    ReDim figpla(lp)
-                                                    ReDim figtra(lp)
-                                                    ReDim figrad(lp)
+                                                    ReDim Preserve figpla(lp)
+                                                    ReDim Preserve figtra(lp)
+                                                    ReDim Preserve figrad(lp)
                                                 End If
                                                 figpla(lp) = "wieniec"
                                                 figtra(lp) = Right(Str(l11), 2) + Right(Str(l12), 2) + Right(Str(l13), 2)
@@ -959,9 +960,9 @@ Partial Module Proced
                                                 av(l11, l4) = 11 And avrad(l7, l6) = 11 And avrad(l7, l8a) = 11 And avrad(l6, l8a) = 9 Then
                                                 lp = lp + 1
                                                 If lp > 1000 Then
-                                                    ReDim figpla(lp)
-                                                    ReDim figtra(lp)
-                                                    ReDim figrad(lp)
+                                                    ReDim Preserve figpla(lp)
+                                                    ReDim Preserve figtra(lp)
+                                                    ReDim Preserve figrad(lp)
                                                 End If
                                                 figpla(lp) = "wieniec"
                                                 figtra(lp) = Right(Str(l11), 2) + Right(Str(l4), 2)
@@ -985,9 +986,9 @@ Partial Module Proced
                                         (l11 <> l13) And (l11 <> l4) And (l12 <> l4) Then
                                         lp = lp + 1
                                         If lp > 1000 Then
-                                            ReDim figpla(lp)
-                                            ReDim figtra(lp)
-                                            ReDim figrad(lp)
+                                            ReDim Preserve figpla(lp)
+                                            ReDim Preserve figtra(lp)
+                                            ReDim Preserve figrad(lp)
                                         End If
                                         figpla(lp) = "wieniec"
                                         figtra(lp) = Right(Str(l11), 2) + Right(Str(l12), 2) + Right(Str(l13), 2) + Right(Str(l4), 2)
@@ -999,9 +1000,9 @@ Partial Module Proced
                                         (l7 <> l8a) And (l7 <> l5) And (l6 <> l5) Then
                                         lp = lp + 1
                                         If lp > 1000 Then
-                                            ReDim figpla(lp)
-                                            ReDim figtra(lp)
-                                            ReDim figrad(lp)
+                                            ReDim Preserve figpla(lp)
+                                            ReDim Preserve figtra(lp)
+                                            ReDim Preserve figrad(lp)
                                         End If
                                         figpla(lp) = "wieniec"
                                         figtra(lp) = Right(Str(l11), 2)
@@ -1028,15 +1029,14 @@ Partial Module Proced
                                                 (l4 <> l4a) And (l4a <> l4b) And (l4 <> l4b) Then
                                                 lp = lp + 1
                                                 If lp > 1000 Then
-                                                    ReDim figpla(lp)
-                                                    ReDim figtra(lp)
-                                                    ReDim figrad(lp)
+                                                    ReDim Preserve figpla(lp)
+                                                    ReDim Preserve figtra(lp)
+                                                    ReDim Preserve figrad(lp)
                                                 End If
                                                 figpla(lp) = "wieniec"
                                                 figtra(lp) = Right(Str(l11), 2) + Right(Str(l12), 2) + Right(Str(l13), 2)
                                                 figrad(lp) = Right(Str(l7), 2) + Right(Str(l5), 2)
-                                            End If
-                                            If (l7 = l6) And (l6 = l8a) And (l7 = l8a) And
+                                            ElseIf (l7 = l6) And (l6 = l8a) And (l7 = l8a) And
                                                 (l7 <> l5) And (l6 <> l5a) And (l8a <> l5b) And
                                                 (l5 = l5a) And (l5a = l5b) And (l5 = l5b) And
                                                 (l11 = l4) And (l12 = l4a) And (l13 = l4b) And
@@ -1044,9 +1044,9 @@ Partial Module Proced
                                                 (l4 <> l4a) And (l4a <> l4b) And (l4 <> l4b) Then
                                                 lp = lp + 1
                                                 If lp > 1000 Then
-                                                    ReDim figpla(lp)
-                                                    ReDim figtra(lp)
-                                                    ReDim figrad(lp)
+                                                    ReDim Preserve figpla(lp)
+                                                    ReDim Preserve figtra(lp)
+                                                    ReDim Preserve figrad(lp)
                                                 End If
                                                 figpla(lp) = "wieniec"
                                                 figtra(lp) = Right(Str(l11), 2) + Right(Str(l12), 2) + Right(Str(l13), 2)
@@ -1061,9 +1061,9 @@ Partial Module Proced
                                                 (l5 <> l5a) And (l5a <> l5b) And (l5 <> l5b) Then
                                                 lp = lp + 1
                                                 If lp > 1000 Then
-                                                    ReDim figpla(lp)
-                                                    ReDim figtra(lp)
-                                                    ReDim figrad(lp)
+                                                    ReDim Preserve figpla(lp)
+                                                    ReDim Preserve figtra(lp)
+                                                    ReDim Preserve figrad(lp)
                                                 End If
                                                 figpla(lp) = "wieniec"
                                                 figtra(lp) = Right(Str(l11), 2) + Right(Str(l4), 2)
@@ -1095,9 +1095,9 @@ Partial Module Proced
                         ' lp counts only kept chains.
                         lp = lp + 1
                         If lp > 1000 Then
-                            ReDim figpla(lp)
-                            ReDim figtra(lp)
-                            ReDim figrad(lp)
+                            ReDim Preserve figpla(lp)
+                            ReDim Preserve figtra(lp)
+                            ReDim Preserve figrad(lp)
                         End If
                         l11 = CByte(Mid(trasp(14), 4 * l8 - 3, 2))
                         l7 = CByte(Mid(trasp(14), 4 * l8 - 1, 2))
@@ -1130,16 +1130,17 @@ Partial Module Proced
                         For krok = 3 To 8
                             ' pl covers planet codes 1 to 18 in both s (transit longitudes)
                             ' and sA (natal longitudes).
+                            rodzaj = wyraz
+                            wyraz = ""
                             For pl As Short = 1 To 18
-                                ' wyraz tells which kind of point the chain currently ends on.
+                                ' rodzaj tells which kind of point the chain currently ends on.
                                 ' It picks the table for the next step. av links transit to
                                 ' transit, avrad links natal to natal, and avtra always takes
                                 ' the transit index first and the natal index second.
-                                If wyraz = "tranzyt" Then 'tranzyt na radix-ie
-                                    ' wyraz is cleared on every pl, so after the scan it holds
-                                    ' only what the last matching test set. If it is still
+                                If rodzaj = "tranzyt" Then 'tranzyt na radix-ie
+                                    ' wyraz is cleared once per round, so after the scan it
+                                    ' holds what the last matching test set. If it is still
                                     ' empty at the end of a round, the chain is dropped.
-                                    wyraz = ""
                                     ' A candidate joins the chain only if it lies ahead of the
                                     ' current front by less than a half circle, with the wrap
                                     ' at 360 allowed. For example, zet = 350 and s(pl) = 20:
@@ -1168,7 +1169,6 @@ Partial Module Proced
                                         l = pl
                                     End If
                                 Else                            'tranzyt na tranzytowym l-ciu
-                                    wyraz = ""
                                     ' The front is natal here, so a transit candidate is
                                     ' looked up as avtra(pl, l), with the transit index first.
                                     If avtra(pl, l) = 14 And
@@ -1188,6 +1188,7 @@ Partial Module Proced
                                         l = pl
                                     End If
                                 End If
+                                If wyraz <> "" Then rodzaj = wyraz
                             Next pl
                             ' Releases the reserved slot. Exit For leaves krok below 9, so the
                             ' closing test further down cannot pass for this leg.
@@ -1221,6 +1222,7 @@ Partial Module Proced
                                 figpla(lp) = ""
                             End If
                             If figpla(lp) = "klatka" Then
+                                If lp > UBound(zap) Then ReDim Preserve zap(lp)
                                 zap(lp) = ""
                                 ' Rewrites figrad as its two-character codes in ascending
                                 ' order. Chains found from different starting legs then give
@@ -1258,6 +1260,8 @@ Partial Module Proced
                             Else
                                 lp = lp - 1
                             End If
+                        ElseIf krok = 9 Then
+                            lp = lp - 1
                         End If
                     Next l8
                     ' Within the klatka entries, each later entry whose sorted natal and
@@ -1285,6 +1289,7 @@ Partial Module Proced
                     Next l17
                     lp = l18
                 End If
+            End If
 
                 'twardy prostokąt
                 If horoskop = "tranzyty" Or horoskop = "partner" Or lw = "k" And Right(horoskop, 3) = "Tra" Or
@@ -1310,9 +1315,9 @@ Partial Module Proced
                                             av(l11, l13) = 13 And av(l12, l13) = 15 And av(l11, l12) = 7 Then
                                             lp = lp + 1
                                             If lp > 1000 Then
-                                                ReDim figpla(lp)
-                                                ReDim figtra(lp)
-                                                ReDim figrad(lp)
+                                                ReDim Preserve figpla(lp)
+                                                ReDim Preserve figtra(lp)
+                                                ReDim Preserve figrad(lp)
                                             End If
                                             figpla(lp) = "twardy prostokąt"
                                             figtra(lp) = Right(Str(l11), 2) + Right(Str(l12), 2) + Right(Str(l13), 2)
@@ -1323,9 +1328,9 @@ Partial Module Proced
                                             avrad(l7, l8a) = 13 And avrad(l6, l8a) = 15 And avrad(l7, l6) = 7 Then
                                             lp = lp + 1
                                             If lp > 1000 Then
-                                                ReDim figpla(lp)
-                                                ReDim figtra(lp)
-                                                ReDim figrad(lp)
+                                                ReDim Preserve figpla(lp)
+                                                ReDim Preserve figtra(lp)
+                                                ReDim Preserve figrad(lp)
                                             End If
                                             figpla(lp) = "twardy prostokąt"
                                             figtra(lp) = Right(Str(l11), 2)
@@ -1344,13 +1349,13 @@ Partial Module Proced
                                             av(l11, l12) = 7 And avrad(l7, l8a) = 7 Then
                                             lp = lp + 1
                                             If lp > 1000 Then
-                                                ReDim figpla(lp)
-                                                ReDim figtra(lp)
-                                                ReDim figrad(lp)
+                                                ReDim Preserve figpla(lp)
+                                                ReDim Preserve figtra(lp)
+                                                ReDim Preserve figrad(lp)
                                             End If
                                             figpla(lp) = "twardy prostokąt"
-                                            figtra(lp) = Right(Str(l11), 2)
-                                            figrad(lp) = Right(Str(l7), 2) + Right(Str(l6), 2) + Right(Str(l8a), 2)
+                                            figtra(lp) = Right(Str(l11), 2) + Right(Str(l12), 2)
+                                            figrad(lp) = Right(Str(l7), 2) + Right(Str(l8a), 2)
                                         End If
                                     Next l14
                                 Next l10
@@ -1379,9 +1384,9 @@ Partial Module Proced
                                             av(l11, l12) = 13 And avrad(l7, l8a) = 13 Then
                                             lp = lp + 1
                                             If lp > 1000 Then
-                                                ReDim figpla(lp)
-                                                ReDim figtra(lp)
-                                                ReDim figrad(lp)
+                                                ReDim Preserve figpla(lp)
+                                                ReDim Preserve figtra(lp)
+                                                ReDim Preserve figrad(lp)
                                             End If
                                             figpla(lp) = "twardy prostokąt"
                                             figtra(lp) = Right(Str(l11), 2) + Right(Str(l12), 2)
@@ -1412,9 +1417,9 @@ Partial Module Proced
                                             av(l11, l12) = 15 And avrad(l7, l8a) = 15 Then
                                             lp = lp + 1
                                             If lp > 1000 Then
-                                                ReDim figpla(lp)
-                                                ReDim figtra(lp)
-                                                ReDim figrad(lp)
+                                                ReDim Preserve figpla(lp)
+                                                ReDim Preserve figtra(lp)
+                                                ReDim Preserve figrad(lp)
                                             End If
                                             figpla(lp) = "twardy prostokąt"
                                             figtra(lp) = Right(Str(l11), 2) + Right(Str(l12), 2)
@@ -1426,7 +1431,6 @@ Partial Module Proced
                         Next l8
                     End If
                 End If
-            End If
             ' Gives each figure its type number from its name. A name not listed here, the
             ' blank included, leaves ltra(l22) with whatever it already held.
             For l22 As Short = 1 To lp
@@ -1521,13 +1525,14 @@ Partial Module Proced
             hSize(9)
             hlocate(1, 73 - 80 * (orient And Not drukuj))
             ' Polish plural form chosen from the last digit of the count. 1 gives "figura"; a
-            ' last digit of 2, 3 or 4 gives "figury", as with 22; anything else, 0 and 5
-            ' included, gives "figur".
+            ' last digit of 2, 3 or 4 gives "figury", as with 22, but not 12 to 14; anything
+            ' else, 0 and 5 included, gives "figur".
             If lz = 1 Then
                 hprint(Str(lz) & " figura planetarna", graph)
-            ElseIf lz - 10 * Int(lz / 10) = 2 Or
+            ElseIf (lz - 10 * Int(lz / 10) = 2 Or
                 lz - 10 * Int(lz / 10) = 3 Or
-                lz - 10 * Int(lz / 10) = 4 Then
+                lz - 10 * Int(lz / 10) = 4) And
+                Not (lz - 100 * Int(lz / 100) >= 12 And lz - 100 * Int(lz / 100) <= 14) Then
                 hprint(Str(lz) & " figury planetarne", graph)
             Else
                 hprint(Str(lz) & " figur planetarnych", graph)
