@@ -319,7 +319,10 @@ Ponow:
             gw = g
             fw = f
             skdw = skd
-            If horoskop = "tattwydzienne" Then GoTo 1
+            If horoskop = "tattwydzienne" Then
+                ved = pom
+                GoTo 1
+            End If
 
             sw(2) = 24 * sw(2)
             If Math.Abs(sw(2)) > 48 Then
