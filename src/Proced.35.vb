@@ -157,9 +157,9 @@ Partial Module Proced
             ElseIf pw < 15 Then
                 hlocate(wiersz, kolumna + 0.5)
                 For ki As Short = 1 To 17
-                    ' Above year 2500 the icons of bodies 6, 11, 12 and 16 are left out. The
+                    ' From year 2500 on the icons of bodies 6, 11, 12 and 16 are left out. The
                     ' final labels use the same rule.
-                    If pewu(ki) AndAlso Not (y > 2500 And (ki = 6 Or ki = 11 Or ki = 12 Or ki = 16)) Then
+                    If pewu(ki) AndAlso Not (y >= 2500 And (ki = 6 Or ki = 11 Or ki = 12 Or ki = 16)) Then
                         hlocate(wiersz, kolumna - 0.2)
                         hprint(Mid(pla, ki, 1), graph)
                     End If
@@ -282,7 +282,7 @@ Partial Module Proced
         ' Each comparison is -1 when true, so h3 combines the divisible-by-4, by-100 and
         ' by-400 tests on the year. It sets February's width in the month grids and the
         ' half-year length.
-        h3 = -((ytd / 4 = Int(ytd / 4)) - (ytd / 100 = Int(y / 100)) + (ytd / 400 = Int(Int(ytd / 100) / 4))) + 2
+        h3 = -((ytd / 4 = Int(ytd / 4)) - (ytd / 100 = Int(ytd / 100)) + (ytd / 400 = Int(Int(ytd / 100) / 4))) - 2
         If helio Then
             hlocate(7, 55.5) : hprint("pozycje heliocentryczne", graph)
         ElseIf Left(horoskop, 11) = "okresharmon" Then
@@ -851,8 +851,11 @@ Partial Module Proced
                                 ' body, because ostrz is then set. Bodies preset at the top of
                                 ' the sub are skipped without a warning.
                                 If Not (ostrz(y1) = 0 And (y < -1 Or y >= 2500)) Then Continue For
-                                ow = Int(stn * (420 - t(y1, o - 1)) / 5.5 + 0.5) : ok = Int(stm * (ha1 + ha2 * (o - 1 + q)) / 7 + 0.5)
-                                hlocate(ow, ok) : barwa0(CByte(y1)) : hprint(Mid(pla, y1, 1), graph) : ostrz(y1) = 1
+                                If o > 0 Then
+                                    ow = Int(stn * (420 - t(y1, o - 1)) / 5.5 + 0.5) : ok = Int(stm * (ha1 + ha2 * (o - 1 + q)) / 7 + 0.5)
+                                    hlocate(ow, ok) : barwa0(CByte(y1)) : hprint(Mid(pla, y1, 1), graph)
+                                End If
+                                ostrz(y1) = 1
                                 MsgBox(Trim(Mid(planetyy, (7 * y1 - 6), 7)) & " poza zakresem dat obliczeń", MsgBoxStyle.Exclamation, "Obliczanie pozycji planet")
                                 Continue For
                             End If
@@ -1073,7 +1076,6 @@ Partial Module Proced
                                 t1 = r1 / Math.Abs(tt(y1, o) - 30 * (j1)) : p = q + t1
                                 hline(stm * (ha1 + ha2 * (o - 1)), stn * (420 - 360 / r1 * Math.Abs(tt(y1, o - 1) - 30 * (j1))), stm * (ha1 + ha2 * (o - 1 + q)), 420 * stn, graph)
                                 hline(stm * (ha1 + ha2 * (o - 1 + q)), 420 * stn, stm * (ha1 + ha2 * (o - 1 + q + t1)), 60 * stn, graph)
-                                If wyj1(y1, j1 + 1) = 0 Then wyj1(y1, j1 + 1) = ha1 + ha2 * (o - 1 + q + t1) Else wyj2(y1, j1 + 1) = ha1 + ha2 * (o - 1 + q + t1)
                             End If
                             If wyj1(y1, j1 + 1) = 0 Then wyj1(y1, j1 + 1) = ha1 + ha2 * (o - 1 + p) Else wyj2(y1, j1 + 1) = ha1 + ha2 * (o - 1 + p)
                             zn(y1, j1 + 1) = 0
