@@ -132,7 +132,7 @@ Partial Module Proced
                     u(t1, t2) = 1000
                 ElseIf (t2 > 20 And t2 < 25 Or t1 > 20 And t1 < 25) And Not (aspdom) Then
                     t(t1, t2) = 1000 : u(t1, t2) = 1000
-                ElseIf t2 > 24 Or t1 > 24 And Not wysPla Then
+                ElseIf (t2 > 24 Or t1 > 24) And Not wysPla Then
                     t(t1, t2) = 1000 : u(t1, t2) = 1000
                 ElseIf s1(t1) = 1000 Or s1(t2) = 1000 Then
                     t(t1, t2) = 1000 : u(t1, t2) = 1000
