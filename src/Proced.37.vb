@@ -195,7 +195,7 @@ Partial Module Proced
         Dim y0 As Double
         x0 = Int(Math.Abs(zet))
         y0 = 60.0# * (Math.Abs(zet) - x0)
-        If par = 2 Then
+        If par = 2 Or par = 3 Then
             z0 = Int(10.0# * (60.0# * (y0 - Int(y0)) + 0.5))
             y0 = Int(y0)
             sek = Int(z0 / 10.0#)
