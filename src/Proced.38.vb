@@ -39,7 +39,7 @@ skok4:  Next i
                 ' Converts right ascension and declination to ecliptic latitude using the
                 ' obliquity eps.
                 zet = Sin(gwiazDek(i) * q) * Cos(eps) - Cos(gwiazDek(i) * q) * Sin(eps) * Sin(gwiazRek(i) * q) : zet = Asin(zet) / q : GwiazdyDekl(0, graph) ' szer.ekliptyczna 
-                hlocate(wiersz, 37.75) : hName("Arial") : hprint(Mid(ng, CByte(2 * x1 + 1), 2), graph) : hSize(10) : hlocate(wiersz - 0.25, kolumna - 0.5) : hprint("°", graph) : hlocate(wiersz + 0.25, kolumna - 0.5) : hSize(8) : hprint(Mid(ng, CByte(2 * y1 + 1), 2), graph) : hName("Astrolog1") : hlocate(wiersz - 0.25, kolumna - 0.5) : hprint("@", graph) : hName("Arial") : hlocate(wiersz + 0.25, kolumna - 0.75) : hprint(Chr(83 + 5 * CShort(gwiazDek(i) >= 0)), graph)
+                hlocate(wiersz, 37.75) : hName("Arial") : hprint(Mid(ng, CByte(2 * x1 + 1), 2), graph) : hSize(10) : hlocate(wiersz - 0.25, kolumna - 0.5) : hprint("°", graph) : hlocate(wiersz + 0.25, kolumna - 0.5) : hSize(8) : hprint(Mid(ng, CByte(2 * y1 + 1), 2), graph) : hName("Astrolog1") : hlocate(wiersz - 0.25, kolumna - 0.5) : hprint("@", graph) : hName("Arial") : hlocate(wiersz + 0.25, kolumna - 0.75) : hprint(Chr(83 + 5 * CShort(zet >= 0)), graph)
                 ' Only the conjunction slot gwAP(i, 0) is filled below. The other slots stay
                 ' Nothing.
                 j = 0 : ow = wiersz : For r = 0 To 6 : gwAP(i, r) = Nothing : Next
