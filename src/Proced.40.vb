@@ -96,7 +96,7 @@ Public Sub linieAspektow(ByVal graph As Graphics)
 	dl0 = 90 - Deklar.xx1(1) 'rysowanie planet i antyplanet
 	' The loop bound is 20 by default, 6 for "planetoidy", and 38 when lw is "q" or "g".
 	For j1 As Short = 1 To 20 + 14 * (Left$(Deklar.horoskop, 10) = "planetoidy") - 18 * (Deklar.lw = "q" Or Deklar.lw = "g")
-		If Not (Deklar.lw = "q" Or Deklar.lw = "g" Or Left$(Deklar.horoskop, 10) = "planetoidy") Then
+		If Not (Deklar.lw = "q" Or Deklar.lw = "g") Then
 			If Left$(Deklar.horoskop, 10) = "planetoidy" Then
 				If j1 = 1 And Deklar.wysCer Or j1 = 6 And Deklar.wysEri Then Continue For
 			ElseIf ((j1 = 13 Or j1 = 14 Or j1 > 18) And Deklar.bezdom1 = "t") OrElse
@@ -108,7 +108,7 @@ Public Sub linieAspektow(ByVal graph As Graphics)
 			  ((Deklar.lw = "%" Or ((Deklar.typ > 2) And Deklar.nieradixB = "Projekt")) And (j1 > 14 Or ((Deklar.ir1 = 1) And ((j1 > Deklar.ip1 + (j1 = 12)) And j1 < 13 Or (j1 = 6 And Deklar.ip1 < 12))))) OrElse
 			  ((j1 = 6 Or j1 = 11 Or j1 = 12 Or j1 = 17) And Deklar.s1(j1) = 1000) OrElse
 			  (Deklar.horoskop = "mundoskop" And j1 > 12 And Not j1 = 17) OrElse
-			  (Deklar.horoskop = "antiscia" And (Deklar.j = 6 Or (Deklar.j > 8 And Deklar.j < 13) Or j1 = 16 Or j1 = 17 Or j1 = 19)) OrElse
+			  (Deklar.horoskop = "antiscia" And (j1 = 6 Or (j1 > 8 And j1 < 13) Or j1 = 16 Or j1 = 17 Or j1 = 19)) OrElse
 			  (Not Deklar.pewu(j1) And Deklar.horoskop = "figuryEfem" Or Not Deklar.pewuEfem(j1) And Deklar.horoskop = "horefemer" And Deklar.bw = "optimum") Then
 				Continue For
 			End If
@@ -146,7 +146,7 @@ Public Sub linieAspektow(ByVal graph As Graphics)
 			If Deklar.lupa Then Deklar.tabAsp(j1, j2) = 0
 			If Left$(Deklar.horoskop, 10) = "planetoidy" Then
 				If j2 = 1 And Deklar.wysCer Or j2 = 6 And Deklar.wysEri Then Continue For
-			ElseIf ((j2 = 13 Or j2 = 14 Or j1 > 18) And Deklar.bezdom1 = "t") OrElse
+			ElseIf ((j2 = 13 Or j2 = 14 Or j2 > 18) And Deklar.bezdom1 = "t") OrElse
 			  ((j2 = 6 And Not Deklar.wysCer) Or (j2 = 12 And Not Deklar.wysEri) Or
 			  (j2 = 16 And Not Deklar.wysCzK) Or (j2 = 17 And Not Deklar.wysChi) Or
 			  (j2 = 19 And Not Deklar.wysVtx) Or (j2 = 20 And Not Deklar.wysPkt And Deklar.horoskop <> "horarna")) OrElse
@@ -156,7 +156,7 @@ Public Sub linieAspektow(ByVal graph As Graphics)
 			  (Deklar.typ > 1 And Deklar.nieradixA = "Projekt" And (j2 > 14 Or ((Deklar.ir2 = 1) And ((j2 > Deklar.ip2 + (j2 = 12)) And j2 < 13 Or (j2 = 6 And Deklar.ip2 < 12))))) OrElse
 			  ((j2 = 6 Or j2 = 11 Or j2 = 12 Or j2 = 17) And Deklar.s1(j2) = 1000) OrElse
 			  (Deklar.horoskop = "mundoskop" And j2 > 12 And Not j2 = 17) OrElse
-			  (Deklar.horoskop = "antiscia" And (j2 = 6 Or (j2 > 8 And j2 < 13) Or j1 = 16 Or j1 = 17 Or j1 = 19)) OrElse
+			  (Deklar.horoskop = "antiscia" And (j2 = 6 Or (j2 > 8 And j2 < 13) Or j2 = 16 Or j2 = 17 Or j2 = 19)) OrElse
 			  (Not Deklar.pewu(j2) And Deklar.horoskop = "figuryEfem" Or Not Deklar.pewuEfem(j2) And Deklar.horoskop = "horefemer" And Deklar.bw = "optimum") Then
 				Continue For
 			End If
