@@ -181,7 +181,7 @@ Partial Module Proced
         frmAstrolog.mnuPowrot.Enabled = True
         frmAstrolog.mnuZmianaMiasta.Enabled = True
         frmAstrolog.mnuMidpunktySort.Enabled = True
-        frmAstrolog.mnuMidpunktyKolka.Enabled = True
+        If lw <> "h" Then frmAstrolog.mnuMidpunktyKolka.Enabled = True
         ' And binds before Or: when orient is True, pixX must reach 1280; otherwise pixY must
         ' reach 1000.
         frmAstrolog.mnuZegAsp.Enabled = orient And pixX >= 1280 Or Not orient And pixY >= 1000
