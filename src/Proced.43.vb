@@ -203,7 +203,7 @@ Partial Module Proced
 
             For a = 1 To 17
 
-                If Not (a = 6 And wysCer = False Or a = 12 And wysEri = False Or a = 16 And wysCzK = False Or a = 17 And wysChi = False Or (a = 6 Or a = 11 Or a = 12 Or a = 17) And yyA < 0 Or bezdomA = "t" And (a = 13 Or a = 14)) Then
+                If Not (a = 6 And wysCer = False Or a = 12 And wysEri = False Or a = 16 And wysCzK = False Or a = 17 And wysChi = False Or (a = 6 Or a = 11 Or a = 12 Or a = 17) And (yyA < -1 Or yyA >= 2500) Or bezdomA = "t" And (a = 13 Or a = 14)) Then
 
                     For d = a + 1 To 17
 
