@@ -165,7 +165,7 @@ Partial Module Proced
             w2(14) = 270
             s2(18) = s2(15) + 180
             s2(18) = s2(18) - 360 * Int(s2(18) / 360)
-            s2(18) = s2(18)
+            w2(18) = s2(18)
         End If
         ' Cleared for every chart, so the transit listing shows only aspect codes set after this
         ' point.
@@ -226,7 +226,7 @@ Partial Module Proced
                 ' Exactly 90 takes its own formula. At 90 the Tan(najmn) in the general branch has
                 ' no finite value.
                 If najmn = 90 Then
-                    ZD = 90 - Math.Atan(Math.Sin(Math.Abs(bm / q)) * Math.Tan(pdk / q))
+                    ZD = 90 - Math.Atan(Math.Sin(Math.Abs(bm) * q) * Math.Tan(pdk * q)) / q
                 Else
                     Dim zd0 As Double = Math.Atan(Math.Cos(bm * q) * Math.Tan(najmn * q)) / q
                     Dim h1 As Double = Math.Atan(Math.Tan(Math.Abs(bm) * q) * Math.Cos(najmn * q)) / q
@@ -325,7 +325,9 @@ Partial Module Proced
                     hSize(7)
                     barwa = atrament
                     ' Label width in 7-pixel columns, the same unit as mx / 7 in hlocate.
-                    zet = CInt(graph.MeasureString(Trim(Mid(gw1, 17 * i - 16, 17)), New Font("Arial", 7, FontStyle.Regular)).Width / 7)
+                    Using fntMiara As New Font("Arial", 7, FontStyle.Regular)
+                        zet = CInt(graph.MeasureString(Trim(Mid(gw1, 17 * i - 16, 17)), fntMiara).Width / 7)
+                    End Using
                     If wyraz = "MC" Or (wyraz = "Planeta" And (zet0 >= 330 Or zet0 <= 30)) Then
                         ik = 1
                         lk = 0

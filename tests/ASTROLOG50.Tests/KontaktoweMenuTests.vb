@@ -86,4 +86,17 @@ Public Class KontaktoweMenuTests
         Assert.True(Roznica(s1(1), s2(1)) > 0.1)
         wykres.Hide()
     End Sub
+
+    ' The radix's point 18 in the mundoscope's second ring lies opposite its point 15, in the
+    ' positions (w2) that the chart's aspects read, as for every other radix point.
+    <Fact>
+    Public Sub MundoskopTranzytowyStawiaPunkt18Radixu()
+        Wybierz(Function(f) f.mnuMundoskopTranzytowy)
+        Chwila()
+        Dim wykres = CType(Forma("frm1"), frm1)
+        wykres.Refresh() : Application.DoEvents()
+        Assert.True(Roznica(s2(18), s2(15) + 180) < 0.01, "punkt 18 " & s2(18))
+        Assert.Equal(s2(18), w2(18))
+        wykres.Hide()
+    End Sub
 End Class
