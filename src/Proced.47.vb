@@ -240,7 +240,7 @@ Partial Module Proced
                 ' positions 15 and 16.
                 hprint(Mid(ng, 2 * g + 1, 2), graph)
             End If
-            nu = nu + 1
+            nu = nu + 0.5
         Loop
 
     End Sub
