@@ -9,6 +9,7 @@ Partial Module Proced
         Dim tablPlanetoid(7, 6) As Double, z1 As Double, alfaz As Double
         nr = FreeFile()
         FileOpen(nr, System.Windows.Forms.Application.StartupPath & "\Planetki.dat", OpenMode.Random, OpenAccess.ReadWrite, OpenShare.[Shared], 74)
+        Try
         ' Records are 1-based, with one record per 10-day epoch from JD 1720692.5, rounded to the
         ' nearest. For jd = 2451545.0 the quotient is 73085.25, and adding 0.5 and taking Int
         ' gives 73085. So jd1 = 73086 and jdp = 2451542.5.
@@ -35,7 +36,9 @@ Partial Module Proced
                 tablPlanetoid(ip, 6) = Val(Planetki.ems)
             End If
         Next ip
-        FileClose(nr)
+        Finally
+            FileClose(nr)
+        End Try
         eps = 23.439291111111114
         eps = eps * q
         k = 0.01720209895
@@ -252,7 +255,7 @@ Partial Module Proced
         End If
         ' c = 90 is handled apart because Tan(c*q) is unbounded there.
         If (c = 90.0#) Then
-            ZD = 90.0# - Math.Atan(Math.Sin(Math.Abs(bm / q)) * Math.Tan(ygrekA(par) / q))
+            ZD = 90.0# - Math.Atan(Math.Sin(Math.Abs(bm * q)) * Math.Tan(ygrekA(par) * q)) / q
         Else
             ' mamy trojkat sferyczny prostokatny. 
             'Jedna przyprostokatna ZPdk jest ta czesc do ekliptyki, druga ZPde ostatnia (wyrznaczanie na podst an=sin(a)*tana itd
