@@ -95,7 +95,7 @@ Partial Module Proced
                 karet = ka(i)
                 drukujPozycje(i, 3, graph)
                 ow = wiersz
-                hlocate(ow + 0.2, kolumna) : kredka(1) : hprint(Mid(zzod, da(i), 1), graph) : kredka(16)
+                da(i) = Int(s(i) / 30) + 1 : hlocate(ow + 0.2, kolumna) : kredka(1) : hprint(Mid(zzod, da(i), 1), graph) : kredka(16)
                 hlocate(ow, 17 - 8.5 * (orient = True And drukuj = False))
                 os = kolumna
                 ok = os
@@ -308,7 +308,7 @@ Partial Module Proced
         hName("Astrolog1")
         ' Keeping ow in 7..158 keeps the index ow - 7 at zero or above.
         Do While gfa = 0 And ow > 6 And ow < 159
-            If gf(3 + 3 * (ok <= 5), ow - 6) = 0 And gf(3 + 3 * (ok <= 4), ow - 7) = 0 And gf(3 + 3 * (ok <= 4), ow - 5) = 0 Then
+            If gf(3 + 3 * (ok <= 4), ow - 6) = 0 And gf(3 + 3 * (ok <= 4), ow - 7) = 0 And gf(3 + 3 * (ok <= 4), ow - 5) = 0 Then
                 hlocate(ow, ok - 18.8 * (astromapa <> "Świat" And astromapa <> "Ameryka Południowa" And ok >= 86) + _
                 -(astromapa = "Ameryka Środkowa" Or astromapa = "Azja" Or _
                 astromapa = "Bliski Wschód") * (ok >= 86) + 1.5 * (astromapa = "Australia" And ok >= 86) + 0.15 * (astromapa = "Europa" And ok > 86))
