@@ -378,13 +378,16 @@ Partial Module Proced
         Dim min As Double
         Dim min1(4) As Double
 
+        For k = 1 To lp
+            min1(k) = mv(k)
+        Next k
+
         For stala = 1 To lp
             min = 7000000
 
             For k = 1 To lp
                 If mv(k) < min Then
                     min = mv(k)
-                    min1(k) = mv(k)
                     l = k
                 End If
             Next k
