@@ -94,8 +94,14 @@ Partial Module Proced
 			julDni = 11
 		ElseIf y < 1900 Or y = 1900 And m < 3 Then 
 			julDni = 12
-		Else
+		ElseIf y < 2100 Or y = 2100 And m < 3 Then 
 			julDni = 13
+		ElseIf y < 2200 Or y = 2200 And m < 3 Then 
+			julDni = 14
+		ElseIf y < 2300 Or y = 2300 And m < 3 Then 
+			julDni = 15
+		Else
+			julDni = 16
 		End If
 		
 	End Sub
