@@ -340,7 +340,7 @@ Partial Module Proced
             End If
         ElseIf lw = "z" Then
             If odkryj = "2zegary" Then
-                sciezynka = sciezynka + "Zegar astrologiczny podwójny" + databiezPDF + " " + mt + "_" + mtpo + ".pdf"
+                sciezynka = sciezynka + "Zegar astrologiczny podwójny " + databiezPDF + " " + mt + "_" + mtpo + ".pdf"
             Else
                 sciezynka = sciezynka + "Zegar astrologiczny " + databiezPDF + " " + mt + ".pdf"
             End If
@@ -491,7 +491,7 @@ Partial Module Proced
                 End If
             ElseIf aw = "3" Then            'tercjarne
                 If horoskopbiezacy = True Then
-                    sciezynka = sciezynka + Trim(daneImie) + nazwis + " " + sciezkaData + " " + mt + ".pdf"
+                    sciezynka = sciezynka + Trim(daneImie) + " " + nazwis + " " + sciezkaData + " " + mt + ".pdf"
                 Else
                     sciezynka = sciezynka + "Progresje tercjarne " + Trim(dataplik) + " " + nazwimieA + " " + sciezkaData + " " + mt + ".pdf"
                 End If
@@ -527,7 +527,7 @@ Partial Module Proced
             End If
             '-------------------------- KONIEC ASTROKARTO-LINIE
         ElseIf lw = "x" Then
-            sciezynka = sciezynka + "Spis tematyczny " + spis0 + "pdf"
+            sciezynka = sciezynka + "Spis tematyczny " + spis0 + ".pdf"
         ElseIf horoskop = "wedyjska" Then
             sciezynka = sciezynka + "Horoskop wedyjski "
             ' A division value outside 1 to 3 adds no part.
