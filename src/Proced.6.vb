@@ -95,7 +95,7 @@ Partial Module Proced
             ' Atan returns only -90..90 degrees. Int(x1 / 90) of 1 or 2 means 90 <= x1 < 270, so
             ' adding 180 moves the result into that half. The sum can pass 360 and is wrapped
             ' below.
-            If Int(x1 / 90.0#) = 1.0# Or Int(x1 / 90.0#) = 2.0# Then y1 = y1 + 180.0#
+            If x1 <> 90.0# * Int(x1 / 90.0#) And (Int(x1 / 90.0#) = 1.0# Or Int(x1 / 90.0#) = 2.0#) Then y1 = y1 + 180.0#
             If sc = "m" Then
                 y1 = y1 - lcrad + lmrad
             Else
@@ -423,7 +423,7 @@ Partial Module Proced
                                             ' otherwise (-60 - 130 * True). The edge row is 287 +
                                             ' 260 * True, so 27 or 287.
                                             hline(rx * (n - (-60 - 130 * (vp > 0.0#) - xx) / (vp - xx)), (287 + 260 * (vp > 0.0#)) * ry, rx * n, (167.0# - 2.0# * xx) * ry, graph)
-                                        ElseIf astromapa = "Afryka" And xx >= -38.57 And xx <= 40.02 Then
+                                        ElseIf astromapa = "Afryka" And xx >= -38.57 And xx <= 41.02 Then
                                             hline(n + ((x2 - 36.0#) * (vp > 0.0#) + (618.0# - x2) * (vp < 0.0#)) / Math.Abs(x2 - x5), 618 + 582 * (vp > 0.0#), n, x2, graph)
                                         ElseIf astromapa = "Europa" And xx >= 34.6 And xx <= 72.28 Then
                                             hline(n + ((x2 - 38.0#) * (vp > 50.0#) + (571.0# - x2) * (vp < 50.0#)) / Math.Abs(x2 - x5), 571 + 533 * (vp > 50.0#), n, x2, graph)
@@ -501,7 +501,7 @@ Partial Module Proced
                                 ElseIf astromapa = "Australia" And vp >= -47.0# And vp <= -10.0# Then
                                     hline(n - 1, x5, n + ((36.0# - x2) * (xx > -30.0#) + (x2 - 451.0#) * (xx < -30.0#)) / Math.Abs(x2 - x5), (451 + 415 * (xx > -30.0#)), graph)
                                 ElseIf astromapa = "Bliski Wschód" And vp >= 20.83 And vp <= 49.03 Then
-                                    hline(n - 1, x5, n + ((36.0# - x2) * (xx > 40.0#) + (x2 - 572.0#) * (xx < 30.0#)) / Math.Abs(x2 - x5), (572 + 536 * (vp > 40.0#)), graph)
+                                    hline(n - 1, x5, n + ((36.0# - x2) * (xx > 40.0#) + (x2 - 572.0#) * (xx < 30.0#)) / Math.Abs(x2 - x5), (572 + 536 * (xx > 40.0#)), graph)
                                 End If
                                 If xx < (90.0# - ekl) Or Left(sd, 5) = "Równe" Then Call astro6(planeta, graph)
                             End If
