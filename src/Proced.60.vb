@@ -100,7 +100,7 @@ Partial Module Proced
             ' whole seconds.
             stom = Int(Abs(dksi)) : gstom = Int(10000.0 * (Abs(dksi) - stom) + 0.5)
             If Abs(gstom) = 10000 Then
-                stom = stom + Sign(dksi)
+                stom = stom + 1
                 gstom = 0
             End If
             hprint("", graph)
@@ -126,7 +126,7 @@ Partial Module Proced
             hlocate(wiersz, kolumna + 0.4 * (dee > 0) + 0.2 * (dee < 0))
             stom = Int(Abs(dee)) : gstom = Int(10000.0 * (Abs(dee) - stom) + 0.5)
             If Abs(gstom) = 10000 Then
-                stom = stom + Sign(dee)
+                stom = stom + 1
                 gstom = 0
             End If
             hprint(Right(Str(stom), 1) & Chr(34) & "." & wyraz.Substring(0, 5 - Len(Str(gstom))) & Right(Str(gstom), Len(Str(gstom)) - 1), graph)
@@ -342,6 +342,7 @@ Partial Module Proced
                 znak = Mid(parametr, a, 1)
                 If (znak = " ") Or (znak = "-") Then Exit For
             Next
+            If a = 0 Then a = par + 1
             wyraz = Left(parametr, a - 1)
             If a + 1 <= par Then
                 znak2 = CChar(Mid(parametr, a + 1, 1))
@@ -353,7 +354,7 @@ Partial Module Proced
                     For a = a + 2 To Len(parametr)
                         znak = Mid(parametr, a, 1)
                         If znak = " " Then
-                            If a + 1 < Len(parametr) Then _
+                            If a + 1 <= Len(parametr) Then _
                                 znak2 = CChar(Mid(parametr, a + 1, 1))
                             If (Asc(znak2) > 64) And (Asc(znak2) < 91) Then
                                 wyraz = wyraz & CChar(znak2) & Chr(46)
