@@ -161,6 +161,7 @@ start10:
                 slonce()
             End If
             delta = 3600 * (s(ipoz) - sA(ipoz))
+            If Math.Abs(delta) > 648000 Then delta -= 1296000 * Math.Sign(delta)
             If Math.Sign(delta) = 0 Then GoTo sekundyZnalezione
             If Math.Sign(delta) = jk Or h = 0 Then
                 jk = CShort(Math.Sign(delta))
@@ -254,7 +255,7 @@ start9:
         If sc = "m" Then
             lm = l1m + l2m / 60
             If dg = "W" Then lm = -lm
-            t3 -= 4 * lm ' o 4 minuty dla 1 stopnia
+            t3 += 4 * lm ' o 4 minuty dla 1 stopnia
         End If
         g = CInt(Int(t3 / 60))
         If liczSekundy Then
