@@ -53,13 +53,13 @@ Partial Module Proced
                     Next
                     param -= 1 / 6
                 Loop Until param < 1 / 3 Or l5 = Len(wyraz3) / 2 + 1
-                param -= 1 / 6 : l6 = 13
+                param += 1 / 6 : l6 = 13
             Else
                 Do
                     z3 = 0
                     z4 = 0
                     For l5 = 1 To 12
-                        If Ver(ls, l2) = Ver(ls, l5) And l2 <> l5 And a(l5) = 1 And b(l5) = ls Then
+                        If Ver(ls, l2) = Ver(ls, l5) And l1 <> l5 And a(l5) = 1 And b(l5) = ls Then
                             ' z3 keeps the largest overlap from objects whose ruler lies left of
                             ' l1. z4 keeps the largest from those whose ruler lies right of it.
                             If Hor(ls, wla(l5)) < Hor(ls, l1) And Hor(ls, l5) - (Hor(ls, l1) + param * (1 - lk) / 2 - 1 / 3) > z3 Then
@@ -92,7 +92,7 @@ Partial Module Proced
                             End If
                         End If
                     Next
-                    If (lk > 1 And z3 > 1 / 100) Or z4 > 1 / 100 Then param = param * ((lk - 1) / 2 - z3 - z4) / (lk - 1) / 2
+                    If lk > 1 And (z3 > 1 / 100 Or z4 > 1 / 100) Then param = param * ((lk - 1) / 2 - z3 - z4) / (lk - 1) / 2
                 End If
             End If
             skik = param
