@@ -104,9 +104,10 @@ Partial Module Proced
 					nk = 24 * wd
 					jdp = 0.08333333333333333
 				Else
-					' CShort(True) is -1, so a year divisible by 4 gets 366 and one divisible by
-					' 100 drops back to 365. For example, 2024 gives 366 and 1900 gives 365.
-					nk = 365 - CShort(y Mod 4 = 0) + CShort(y Mod 100 = 0)
+					' CShort(True) is -1, so a year divisible by 4 gets 366 and, after 1582, one
+					' divisible by 100 but not by 400 drops back to 365. For example, 2024 gives
+					' 366, 1900 gives 365 and 2000 gives 366.
+					nk = 365 - CShort(y Mod 4 = 0) + CShort(y Mod 100 = 0 And y Mod 400 <> 0 And y > 1582)
 					jdp = 2
 				End If
 			End If
@@ -524,7 +525,7 @@ Partial Module Proced
 			hline(516, 5.5 * (ow - 2) - 3, 516, 5.5 * ow, graph)
 			hline(636, 5.5 * (ow - 2) - 3, 636, 5.5 * ow, graph)
 			'miejsce na stopke z copy-right
-			If ow > 165 + (50 + 25 * CShort(pixY >= 900 And pixY <= 1000) + 50 * CShort(pixY > 1000)) * CShort(orient) And lb < b Then
+			If ow > 165 + (50 + 25 * CShort(pixY >= 900 And pixY <= 1000) + 50 * CShort(pixY > 1000)) * CShort(orient) And ly < b Then
 				hline(4, 5.5 * ow, 4, 5.5 * ow + 2, graph)
 				hline(36, 5.5 * ow, 36, 5.5 * ow + 2, graph)
 				hline(156, 5.5 * ow, 156, 5.5 * ow + 2, graph)
