@@ -73,6 +73,7 @@ Partial Module Proced
                 ' Opposite sign, wrapping past 12. Example: 10 + 6 - 12 = 4.
                 ds(4, i) = ds(1, i) + 6 + 12 * CShort(ds(1, i) > 6)
                 ds(5, i) = ds(2, i) + 6 + 12 * CShort(ds(2, i) > 6)
+                If ds(2, i) = 0 Then ds(5, i) = 0
                 ds(6, i) = ds(3, i) + 6 + 12 * CShort(ds(3, i) > 6)
             Else
                 ds(4, i) = 0 : ds(5, i) = 0 : ds(6, i) = 0
