@@ -37,8 +37,8 @@ Partial Module Proced
             t = t - (wysCzK And sA(16) < 1000 And sB(16) < 1000) - (wysVtx And sA(19) < 1000 And sB(19) < 1000) - (wysPkt And sA(20) < 1000 And sB(20) < 1000)
             ' Turns the count of shown points into the number hidden out of four.
             t = 4 - t
-            If i > 4 Then
-                t = 4
+            If t < 0 Then
+                t = 0
             End If
             ' Adds one hidden row when yyA or yyB falls outside -1 to 2499.
             t = t - (yyA < -1 Or yyA >= 2500 Or yyB < -1 Or yyB >= 2500)
