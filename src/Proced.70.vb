@@ -186,7 +186,7 @@ Partial Module Proced
                 ' triggers a replay. The previous day's periods are walked again from its start
                 ' (gp, fp) under the old zone r, and d is stepped back one so that labels spilling
                 ' past midnight land on the current day.
-                If Val(tetka) > 0 And sc > r Then
+                If Val(tetka) > 0 And Val(sc) > Val(r) Then
                     ds = d : gz = g : fz = f : gw = gp : fw = fp
                     sc = r : d = d - 1
                     a = 0 : nd = 0
@@ -218,8 +218,8 @@ Partial Module Proced
                             litera = "Z"
                         End If
                         ' Once the replay passes the saved start of the current day (ds, gz, fz),
-                        ' the whole routine returns at this point.
-                        If d = ds And 60 * gw + fw > 60 * gz + fz Then Exit Sub
+                        ' the replay stops at this point.
+                        If d = ds And 60 * gw + fw > 60 * gz + fz Then Exit For
                         If nd = 1 Then
                             g = gw : f = fw : zmiana = "h" : znakczas = "góra" : TabeleStref()
                             ' If TabeleStref moved the time, the remaining old labels from step b
