@@ -119,12 +119,12 @@ Partial Module Proced
 							mx = m0 - fnx(295 * st, esb + s1(i) + 180)
 							ny = n0 + fny(295 * st, esb + s1(i) + 180)
 						End If
+						If kolor = 0 Then
+							okrag(mx, ny, 1, Color.Black, graph)
+						Else
+							okrag(mx, ny, 1, Color.White, graph)
+						End If
 						okrag(mx, ny, 1, barwa, graph)
-					End If
-					If kolor = 0 Then
-						okrag(mx, ny, 1, Color.Black, graph)
-					Else
-						okrag(mx, ny, 1, Color.White, graph)
 					End If
 				End If
 			End If
