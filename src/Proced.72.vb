@@ -313,7 +313,9 @@ etik1:
             lb = 1
             i = 0
             j = 0
-            tranBadajDomy()
+            If bezdom1 <> "t" Then
+                tranBadajDomy()
+            End If
         End If
         lb = 3
         FileClose(FileNum)
@@ -388,9 +390,9 @@ etik1:
                     Input(FileNum2, tab3)
                     Input(FileNum2, tab4)
                     Print(FileNum1, tabn2 & "," & li & "," & [char] & "," & lj & ",")
-                    ' Right(..., Len - 1) drops the leading space that Str puts before a
+                    ' LTrim drops the leading space that Str puts before a
                     ' non-negative year.
-                    Print(FileNum1, Chr(34) & Mid(ng, 2 * d + 1, 2) & "." & Mid(ng, 2 * m + 1, 2) & "." & Right(Str(y), Len(Str(y)) - 1) & Chr(34) & "," & Chr(34) & tab3 & Chr(34) & "," & Chr(34) & tab4 & Chr(34))
+                    Print(FileNum1, Chr(34) & Mid(ng, 2 * d + 1, 2) & "." & Mid(ng, 2 * m + 1, 2) & "." & LTrim(Str(y)) & Chr(34) & "," & Chr(34) & tab3 & Chr(34) & "," & Chr(34) & tab4 & Chr(34))
                     Print(FileNum1, Chr(13) & Chr(10))
                     GoTo imięe
                 End If
