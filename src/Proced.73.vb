@@ -65,7 +65,7 @@ Partial Module Proced
                 End If
             ElseIf nieradixB = "Projekt" Then
                 If ir1 = 0 Then l2 = 3 Else l2 = 16 - ip1
-            ElseIf yy1 < -1 Or yy1 > 2500 Then
+            ElseIf yy1 < -1 Or yy1 >= 2500 Then
                 l2 = 4 - CInt(Not wysCzK)
             Else
                 l2 = 0
@@ -161,11 +161,11 @@ Partial Module Proced
                     hprint(Mid(pla, ploj, 1), graph)
                 ElseIf ploj = 19 Then
                     hName("Astrolog5")
-                    barwa2(j)
+                    barwa2(ploj)
                     hprint("$", graph)
                 ElseIf ploj = 20 Then
                     hName("Astrolog5")
-                    barwa2(j)
+                    barwa2(ploj)
                     hprint("P", graph)
                 End If
             End If
@@ -247,7 +247,7 @@ skip:
                             lj = lj - 1
                             GoTo skip3
                         ElseIf (((ploj = 6 And wysCer = False) Or (ploj = 12 And wysEri = False)) And horoskop = "planetoidyTran") Or (ploj = 16 And wysCzK = False) _
-                                Or (ploj = 17 And wysCzK = False) Or (ploj = 19 And wysVtx = False) _
+                                Or (ploj = 17 And wysChi = False) Or (ploj = 19 And wysVtx = False) _
                                 Or (ploj = 20 And wysPkt = False) Then
                             lj = lj - 1
                             GoTo skip3
@@ -285,7 +285,7 @@ skip:
                         ElseIf (ploj = 13 Or ploj = 14 Or ploj > 18) And bezdom1 = "t" Then
                             lj = lj - 1
                             GoTo skip3
-                        ElseIf (ploj = 6 Or ploj = 11 Or ploj = 12 Or j = 17) And (yy1 < -1 Or yy1 >= 2500) _
+                        ElseIf (ploj = 6 Or ploj = 11 Or ploj = 12 Or ploj = 17) And (yy1 < -1 Or yy1 >= 2500) _
                                 And lw <> "%" And lw <> "k" And (typ <= 2 Or (nieradixB <> "Projekt" And nieradixB <> "Kontakt" And nieradixB <> "Wektor chwili")) Then
                             lj = lj - 1
                             GoTo skip3
