@@ -48,6 +48,7 @@ a1:
                             Or (j = 13 And bezdom1 <> "m" And lw <> "k") _
                             Or (j = 14 And bezdom1 <> "a") _
                             Or (lw = "%" And (j > 12 Or (ir1 = 1 And (j > ip1 + CShort(j = 12) Or (j = 6 And ip1 < 12))))) Then Continue For
+                            If j > 12 And j <> 17 And horoskop = "mundoskop" Then Continue For
                         Else
                             If ((j = 6 Or j = 11 Or j = 12 Or j = 17 Or j > 18) And s2(j) = 1000) _
                             Or (horoskop = "antiscia" And (j = 6 Or (j > 8 And j < 13) Or j = 16 Or j = 17 Or j = 19)) _
