@@ -3,6 +3,10 @@ Partial Module Proced
         ' Picks the map file from tlo and mapkol. A name that matches no branch leaves bitmapa and
         ' the bmt offsets at their earlier values. The Bitmap constructor throws if the file is
         ' missing.
+        ' Only a map loaded here is disposed: bitmapa may meanwhile hold a screen copy that
+        ' bitmapa1 to bitmapa6 of a set (frmLupa) still use.
+        Dim staraMapa As System.Drawing.Image = bitmapa
+        Static wczytana As System.Drawing.Image
         If astromapa = "Świat" Then
             ' On the world map, monochrome or tlo 0 uses Mapa01.jpg for tlo below 2 and
             ' Mapa0<tlo>.jpg otherwise. The colour file drops the zero, so tlo 3 gives Mapa03.jpg
@@ -101,6 +105,10 @@ Partial Module Proced
             bmty = ((60 * skalaY))
             bmtz = 0
         End If
+        If bitmapa IsNot staraMapa Then
+            If wczytana IsNot Nothing Then wczytana.Dispose()
+            wczytana = bitmapa
+        End If
         If drukuj = True Then
             ' Printing ignores skala and draws at 0.9994 of the pixel size. Assigning to Integer
             ' rounds, so a width of 1000 gives 999.
@@ -153,20 +161,20 @@ Partial Module Proced
                 hprint(databiez, graph)
                 strefka(3, graph) 'dla astrokartografii
                 ' Restores the map offset after the header so the translate below moves later
-                ' drawing onto the map. The 7 is not scaled here, unlike in the first calculation.
+                ' drawing onto the map. The 7 is scaled here, as in the first calculation.
                 If astromapa = "Europa" Then
-                    bmtx = 7 - 100 * CInt(orient And drukuj = False) * skalaX
+                    bmtx = 7 * skalaX - 100 * CInt(orient And drukuj = False) * skalaX
                     bmty = 60 + 30 * CInt(orient And drukuj = False) * skalaY
                 ElseIf astromapa = "Ameryka Północna" Then
 
-                    bmtx = (7 - 100 * CInt(orient And drukuj = False) * skalaX)
+                    bmtx = (7 * skalaX - 100 * CInt(orient And drukuj = False) * skalaX)
                     bmty = (60 + 30 * CInt(orient And drukuj = False) * skalaY)
                 ElseIf astromapa = "Azja" Then
 
-                    bmtx = (7 - 100 * CInt(orient And drukuj = False) * skalaX)
+                    bmtx = (7 * skalaX - 100 * CInt(orient And drukuj = False) * skalaX)
                     bmty = (60 + 30 * CInt(orient And drukuj = False) * skalaY)
                 ElseIf astromapa = "Bliski Wschód" Then
-                    bmtx = (7 - 100 * CInt(orient And drukuj = False) * skalaX)
+                    bmtx = (7 * skalaX - 100 * CInt(orient And drukuj = False) * skalaX)
                     bmty = (60 + 30 * CInt(orient And drukuj = False) * skalaY)
                 End If
             End If
