@@ -280,15 +280,15 @@ Partial Module Proced
                                         hlocate(ow, os)
                                         If Val(astrowyraz) = lip1 Then
                                             If lin1 = 4 Or lin1 = 10 Then
-                                                If n < 13 Then hprint("-", graph) Else hprint("4", graph) ' 4 odpowiada oznaczeniom "gwiazdek" potrójnych
+                                                If n <= 13 Then hprint("-", graph) Else hprint("4", graph) ' 4 odpowiada oznaczeniom "gwiazdek" potrójnych
                                             Else
-                                                If n < 13 Then hprint("5", graph) Else hprint(".", graph)
+                                                If n <= 13 Then hprint("5", graph) Else hprint(".", graph)
                                             End If
                                         Else
                                             If lin2 = 4 Or lin2 = 10 Then
-                                                If n < 13 Then hprint("-", graph) Else hprint("4", graph) ' 4 odpowiada oznaczeniom "gwiazdek" potrójnych
+                                                If n <= 13 Then hprint("-", graph) Else hprint("4", graph) ' 4 odpowiada oznaczeniom "gwiazdek" potrójnych
                                             Else
-                                                If n < 13 Then hprint("5", graph) Else hprint(".", graph)
+                                                If n <= 13 Then hprint("5", graph) Else hprint(".", graph)
                                             End If
                                         End If
                                         hlocate(ow, os + 2)
@@ -337,7 +337,7 @@ Partial Module Proced
                                                 op = 1 : If ostDzien = d Then jy = 0
                                             End If
                                             op = 1
-                                        ElseIf br <= lmp Or br >= twn And Not (x5 = x6) Then ' Przypadek gdy jeden punkt jest na północ od mapy, a drugi na południe (punkty leżą nad różnymi granicami)
+                                        ElseIf (br <= lmp Or br >= twn) And Not (x5 = x6) Then ' Przypadek gdy jeden punkt jest na północ od mapy, a drugi na południe (punkty leżą nad różnymi granicami)
                                             If br <= lmp Then
                                                 hline(h + j * (lm - twa) / bz, x5, h + j * (lm + (lr - lm) * (k - x5) / (x6 - x5) - twa) / bz, k, graph)
                                             Else
@@ -387,7 +387,7 @@ Partial Module Proced
                             frmAstrolog.mnuCzas.Text = databiez : frmAstrolog.menuForm.Refresh()
 
                             hName("Arial") : hSize(6.75)
-                            If astrowyraz = "X" Then kredka(12) Else barwa0(n + 13 * (n > 13))
+                            If astrowyraz = "X" Then kredka(12) Else barwa0(n - 2 * (n = 13 Or n = 26) + 13 * (n > 13))
                             If astromapa = "Świat" And lm > twa And lm < twh And bm > lmp And bm < twn Then
                                 hline((2 * lm + 360) * jx, (167 - 2 * bm) * osrokx + 3, (2 * lm + 360) * jx, (167 - 2 * bm) * osrokx - 4, graph)
                                 ' The text column is pixel x divided by 7; two-digit hours shift
