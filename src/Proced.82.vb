@@ -152,7 +152,7 @@ Module Proced
         ElseIf horoskop = "progrMid" Then
             podtytuł = "TABELA MIDPUNKTÓW PROGRESYWNYCH"
         ElseIf horoskop = "dyrekMid" Then
-            podtytuł = "TABELA MIDPUNKTÓW PROGRESYWNYCH"
+            podtytuł = "TABELA MIDPUNKTÓW DYREKCYJNYCH"
         ElseIf horoskop = "doradixu" Then
             If lw = "t" Then
                 podtytuł = "HOROSKOP TRANZYTOWY"
