@@ -71,7 +71,7 @@ Partial Module Proced
                     Else
                         lw = "j" : ew = "n"
                     End If
-                    ctr = 1 : easp = 0 : ew = "t" : helio = False : czas = 0 : jas = 0
+                    ctr = 1 : easp = 0 : helio = False : czas = 0 : jas = 0
                     daneTranzytowe()
                     ytd = y : mtd = 1 : dtd = 1
                     yp = y : mp = 1 : dp = 1
