@@ -200,8 +200,8 @@ Partial Module Proced
 
         ElseIf Left(Trim(Biezacy.nieradix), 9) = "Progresje" Then
 
-            jpro = Val(Biezacy.datajulrad)
-            lcrad = Val(Biezacy.czasgwiazdowyrad)
+            jpro = Val(Biezacy.datajulrad.Replace(",", "."))
+            lcrad = Val(Biezacy.czasgwiazdowyrad.Replace(",", "."))
             osoba1 = Trim(Biezacy.osobaA1)
 
             ' The progression key is taken from the last character of dataplik. Any other
@@ -333,8 +333,8 @@ Partial Module Proced
             ' A current Kontakt, Relacja or Wektor chwili chart starts with an empty B memory box.
             frmDane.txtPamiecB.Text = Nothing
             If nieradix = "Relacja" Then
-                jdA = Val(Biezacy.datajulianska)
-                jdB = Val(Biezacy.datajulrad)
+                jdA = Val(Biezacy.datajulianska.Replace(",", "."))
+                jdB = Val(Biezacy.datajulrad.Replace(",", "."))
             End If
         ElseIf (dataplik = "") And
                   ((Trim(Biezacy.imie) + Trim(Biezacy.nazwisko)) <> "") And
