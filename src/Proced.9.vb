@@ -226,9 +226,6 @@ Partial Module Proced
 
             If bw = "Leonowe" Then
                 If horoskop = "Leondoby" Then
-                    d2 = d
-                    m2 = m
-                    r2 = y
                     ' Times before j1bior only overwrite elc(0), keeping the latest one before the
                     ' range.
                     If jd0 < j1bior Then
@@ -244,6 +241,7 @@ Partial Module Proced
                             If zw = 0 Then
                                 elc(jk) = j1bior
                                 zw = j1bior
+                                jk = jk + 1
                             Else
                                 elc(jk) = jd0
                             End If
