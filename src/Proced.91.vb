@@ -793,7 +793,7 @@ Partial Module Proced
             sc = "0"
             lmin = -8.598052
             lmax = -2.489654
-            bmin = -4.361489
+            bmin = 4.361489
             bmax = 10.734841
             wyrazS = "Skrajne punkty Wybrzeża Kości Słoniowej: "
         ElseIf ptw = "Jamaica" Then
@@ -2024,6 +2024,7 @@ Partial Module Proced
         'lmin przekształcanie wartości liczbowych uzyskanych w stopnie dziesiętne na postać multimedialną tekstową wyrażoną w st., min.,oraz sek.,a następnie
         'poprawianie zaokrągleń przekraczających zaokrąglające się wartości 60 min oraz 60 sek.
         Dim sek As Short
+        Dim lmin0 As Double = lmin, lmax0 As Double = lmax, bmin0 As Double = bmin, bmax0 As Double = bmax
         ' Assigning the Double to a Short rounds to the nearest whole number rather than
         ' truncating, with ties to even. For example, lmin = 14.120592 gives 60 * 0.120592 =
         ' 7.23552, so sek = 7. A fraction of 0.995 or more gives 59.7 or above, which rounds to
@@ -2032,8 +2033,8 @@ Partial Module Proced
         If sek = 60 Then
             sek = 0
             If lmin < 0 Then
-                ' The carry changes lmin itself, not just the text. The bound used in the range
-                ' test further down is therefore shifted by one whole degree away from zero. For
+                ' The carry changes lmin itself, not just the text, but the value saved above is
+                ' put back before the range test further down, so the bound used there is not shifted. For
                 ' example, 13.995 becomes 14.995 and prints as 14°00'. Int below then shows the
                 ' carried degree.
                 lmin = lmin - 1
@@ -2056,8 +2057,8 @@ Partial Module Proced
         End If
         'lmax
         sek = 60 * (Math.Abs(lmax) - Int(Math.Abs(lmax)))
-        ' Same rounding and carry as for lmin. Here lmax is the value that may move by a degree
-        ' before the range test.
+        ' Same rounding and carry as for lmin. Here lmax may move by a degree until it is
+        ' restored before the range test.
         If sek = 60 Then
             sek = 0
             If lmax < 0 Then
@@ -2074,8 +2075,8 @@ Partial Module Proced
         End If
         'bmin
         sek = 60 * (Math.Abs(bmin) - Int(Math.Abs(bmin)))
-        ' Same rounding and carry for bmin. A carried bmin also shifts the southern limit used in
-        ' the test below.
+        ' Same rounding and carry for bmin. A carried bmin is restored before the southern limit
+        ' is used in the test below.
         If sek = 60 Then
             sek = 0
             If bmin < 0 Then
@@ -2115,6 +2116,7 @@ Partial Module Proced
         End If
         'wstawianie wiadomości na piśmie w polu tekstowym o skrajnych wartościach geograficznych tłumaczonych wyżej
         wyrazS = wyrazS & vbCrLf & "północny " & stbmax & "południowy " & stbmin & "zachodni " & stlmin & "wschodni " & stlmax
+        lmin = lmin0 : lmax = lmax0 : bmin = bmin0 : bmax = bmax0
         'Sprawdzenie, czy wprowadzone wartości nie wykraczają poza dopuszczalne normy geograficzne wykonuje :
         If forma = "Miastapol" Then SprawdzSkrajne() : Exit Sub
 
@@ -2159,7 +2161,7 @@ Partial Module Proced
         Else
             ' This is the default test for every other region. All four limits are inclusive, so a
             ' value exactly on a bound passes. It does not treat the ±180° meridian specially. It
-            ' compares against the bounds as they stand after any minute carry above.
+            ' compares against the bounds as the region set them, since any minute carry above is undone.
             If lm < lmin Or lm > lmax Or bm < bmin Or bm > bmax Then Akcept = False
         End If
         ' The message puts wyrazS before the instruction text. wyrazS already ends with the line
