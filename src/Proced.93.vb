@@ -24,9 +24,8 @@ Partial Module Proced
         zmiana = "h"
 
         If jedn = "r" Then
-            ' The year is rebuilt from characters 9-10 of pasa followed by characters 27-28 of
-            ' pasb, not by adding krok, and badd() then re-checks the day against that year.
-            y = CInt(Mid(pasa, 9, 2) & Mid(pasb, 27, 2))
+            ' The year moves by krok, and badd() then re-checks the day against that year.
+            y = y + krok
             badd()
         ElseIf jedn = "m" Then
             For i As Short = 1 To Math.Abs(krok)

@@ -67,6 +67,21 @@ Public Class GraphicFormsTests
         Assert.True(Math.Abs(z(3) - przed) > 30, "Merkury " & przed & " -> " & z(3))
     End Sub
 
+    ' A step of three years from the orbits window moves the date by three years, day and month
+    ' kept.
+    <Fact>
+    Public Sub KrokOTrzyLataPrzesuwaRok()
+        UstawSfere()
+        wyraz = "helio" : lekkie = True
+        Dim wykres As frmSfera = Okno("frmSfera")
+        wykres.Show() : Application.DoEvents()
+        krok = 3 : jedn = "r"
+        Using bmp As New Bitmap(10, 10), gr As Graphics = Graphics.FromImage(bmp)
+            ZrobKrok(gr)
+        End Using
+        Assert.Equal(2028, y) : Assert.Equal(5, m) : Assert.Equal(15, d)
+    End Sub
+
     ' A second Orbity choice while the orbits are shown: the other set is drawn and the chart
     ' toolbar (Krok, Orbity, Powrót) stays.
     <Fact>
