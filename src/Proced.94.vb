@@ -437,6 +437,7 @@ Partial Module Proced
     ''' </summary>
     Public Sub hDraw(ByVal param As Byte)
         grubosc = param
+        If pisak IsNot Nothing Then pisak.Dispose()
         pisak = New System.Drawing.Pen(barwa, grubosc)
     End Sub
 
@@ -500,6 +501,7 @@ Partial Module Proced
             graph.DrawArc(kolor, prostokat, startAngle, sweepAngle)
 
         Next
+        If i = 2 Or i = 6 Or i = 10 Then kolor.Dispose()
     End Sub
 
     Public Sub hDrawTer(ByVal graph As Graphics)
@@ -615,6 +617,7 @@ Partial Module Proced
     ''' </summary>
     Public Sub hgruba(ByVal param As Byte)
         grubosc = param
+        If pisak IsNot Nothing Then pisak.Dispose()
         pisak = New System.Drawing.Pen(barwa, grubosc)
     End Sub
 
