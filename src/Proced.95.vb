@@ -76,6 +76,7 @@ Partial Module Proced
             kolors = Brushes.LightSkyBlue
         End If
         graph.FillPie(kolors, rect, Deklar.xd - 30 * (i - 1) + 30 * j, 30)
+        If Deklar.kolor <> 0 And (i = 2 Or i = 6 Or i = 10) Then kolors.Dispose()
 
         x = (Deklar.m0 + 7) * Deklar.skalaX
         y = (Deklar.n0 + 11 - 462 * (Deklar.odkryj = "2zegary" And Deklar.AktForm = 2)) * Deklar.skalaY
@@ -113,6 +114,7 @@ Partial Module Proced
         b1 = Int(a0 / 256)
         b0 = a0 - b1 * 256
         c1 = Int(b0)
+        If Deklar.pisak IsNot Nothing Then Deklar.pisak.Dispose()
         Deklar.pisak = New System.Drawing.Pen(Color.FromArgb(255, c1, b1, a1), Deklar.grubosc)
         Proced.kredka(param1)
     End Sub
