@@ -287,13 +287,13 @@ Partial Module Proced
             ' When the page is full, the frame and footer are drawn and the code waits for input.
             ' If gFlag is 0, it jumps straight to the end, skipping the closing frame, the
             ' kontharm switch and the transform reset.
-            If (80 + 36 * (orient And Not drukuj) * k + i) > (400 + 4 * (orient And Not drukuj)) Then
+            If ((80 + 36 * (orient And Not drukuj)) * k + i) > (400 + 4 * (orient And Not drukuj)) Then
                 i = 0
-                k = 0
                 kredka(16)
                 For m = 0 To k
                     hline(128 * m, 22, 128 * m, 909, graph)
                 Next
+                k = 0
                 hline(0, 22, 640 + 516 * (orient And Not drukuj), 22, graph) 'najwyższa pozioma
                 hline(0, 909, 640, 909, graph)
 
@@ -417,12 +417,13 @@ lKon:
         ' Pobierz bieżącą ścieżkę aplikacji
         Dim aktualnaSciezka As String = Application.StartupPath
         ' Utwórz ikonę na podstawie pliku
-        Dim icon As New Icon(aktualnaSciezka + "\Astrolog.ico")
+        Using icon As New Icon(aktualnaSciezka + "\Astrolog.ico")
         ' Utwórz prostokąt określający miejsce i rozmiar ikony
         Dim destinationRect As New Rectangle(x0, y0, z0, z0)
 
         ' Rysuj ikonę na obrazie
         graph.DrawIcon(icon, destinationRect)
+        End Using
     End Sub
 
     ''' <summary>
