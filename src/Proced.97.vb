@@ -35,6 +35,7 @@ Partial Module Proced
             n1 = n1 * skalaY
             n2 = n2 * skalaY
         End If
+        If pisak IsNot Nothing Then pisak.Dispose()
         pisak = New Pen(barwa, grubosc)
         pisak.DashStyle = Drawing2D.DashStyle.Dash
         ' CInt rounds to the nearest integer, with halves going to the even value.
@@ -77,6 +78,7 @@ Partial Module Proced
             n1 = n1 * skalaY
             n2 = n2 * skalaY
         End If
+        If pisak IsNot Nothing Then pisak.Dispose()
         pisak = New Pen(barwa, grubosc)
         pisak.DashStyle = Drawing2D.DashStyle.Dot
         graph.DrawLine(pisak, CInt(m1), CInt(n1), CInt(m2), CInt(n2))
@@ -111,6 +113,7 @@ Partial Module Proced
             n2 = n2 * skalaY
         End If
         ' Only this routine scales the pen by skalaF. The record stores the unscaled grubosc.
+        If pisak IsNot Nothing Then pisak.Dispose()
         pisak = New Pen(barwa, grubosc * skalaF)
         graph.DrawLine(pisak, CInt(m1), CInt(n1), CInt(m2), CInt(n2))
         If odkryj <> "ciagly" And druknum1 > 0 And lupa = False And drukuj = False Then
@@ -157,8 +160,9 @@ Partial Module Proced
 
         ' The image is reloaded from the path on every call. A missing or unreadable file throws
         ' here.
-        Dim previewBmp As New Bitmap(sciezka)
-        graph.DrawImage(CType(previewBmp, Image), fnhpos, fnhcsrlin, (previewBmp.Width * skala), CType((previewBmp.Height * skala), Single))
+        Using previewBmp As New Bitmap(sciezka)
+            graph.DrawImage(CType(previewBmp, Image), fnhpos, fnhcsrlin, (previewBmp.Width * skala), CType((previewBmp.Height * skala), Single))
+        End Using
 
         If druknum1 > 0 And drukuj = False And lupa = False And horoskop <> "pomoc" Then
             ' Only the orient branch of the offset is applied here. The recorded scale already
@@ -171,6 +175,7 @@ Partial Module Proced
         Dim i As Short
         Dim ss As String = tekst
         Dim fi As Font = New Font(fontName, fontSize, fontStyl, GraphicsUnit.Point)
+        Dim pedzel As New SolidBrush(barwa)
 
         If Len(tekst) > 0 And Left(fontName, 8) = "Astrolog" Then
             ' For the Astrolog symbol font, only the first character is kept, so the loop draws a
@@ -179,7 +184,7 @@ Partial Module Proced
             For i = 1 To Len(tekst)
                 ss = Mid(tekst, i, 1)
                 If ss = "" Or ss = Chr(13) Or ss = vbCrLf Or ss = vbNewLine Then
-                    graph.DrawString(vbCrLf, New Font(fontName, fontSize, fontStyl), (New SolidBrush(barwa)), New PointF(fnhpos, fnhcsrlin))
+                    graph.DrawString(vbCrLf, fi, pedzel, New PointF(fnhpos, fnhcsrlin))
                     ' Larger fonts get 15 units of line spacing and smaller ones 13, compared at
                     ' unzoomed size and scaled by skalaY. The column resets to 7.
                     If fontSize / skalaF > 8 Then
@@ -189,9 +194,9 @@ Partial Module Proced
                     End If
                     fnhpos = 7 * skalaX
                 Else
-                    graph.DrawString(ss, New Font(fontName, fontSize, fontStyl), (New SolidBrush(barwa)), New PointF(fnhpos, fnhcsrlin))
+                    graph.DrawString(ss, fi, pedzel, New PointF(fnhpos, fnhcsrlin))
 
-                    Dim generujSize As SizeF = graph.MeasureString(tekst, New Font(fontName, fontSize, fontStyl))
+                    Dim generujSize As SizeF = graph.MeasureString(tekst, fi)
                     Dim tekst1 As String
                     ' Comma, quote and space are written as the tokens pr, cu and sp so they don't
                     ' break the comma-separated record.
@@ -222,7 +227,7 @@ Partial Module Proced
         Else
             ' Empty text works as a newline.
             If Len(tekst) = 0 Then
-                graph.DrawString(vbCrLf, New Font(fontName, fontSize, fontStyl), (New SolidBrush(barwa)), New PointF(fnhpos, fnhcsrlin))
+                graph.DrawString(vbCrLf, fi, pedzel, New PointF(fnhpos, fnhcsrlin))
                 If fontSize / skalaF > 8 Then
                     fnhcsrlin = fnhcsrlin + 15 * skalaY
                 Else
@@ -232,7 +237,7 @@ Partial Module Proced
             Else
                 ' The whole string, including any line breaks, is drawn once. The loop below only
                 ' builds records and moves the cursor.
-                graph.DrawString(tekst, New Font(fontName, fontSize, fontStyl), (New SolidBrush(barwa)), New PointF(fnhpos, fnhcsrlin))
+                graph.DrawString(tekst, fi, pedzel, New PointF(fnhpos, fnhcsrlin))
                 Dim tekst2 As String = ""
                 For i = 1 To Len(tekst)
                     ss = Mid(tekst, i, 1)
@@ -243,7 +248,7 @@ Partial Module Proced
                         tekst2 = tekst2 & "~"
                     ElseIf ss = Chr(10) Then
                     ElseIf ss = Chr(13) Or ss = vbCrLf Or ss = vbNewLine Then
-                        If druknum1 > 0 And drukuj = False And Not (lw = "v" And blokujMysze = "klik") Then
+                        If odkryj <> "ciagly" And druknum1 > 0 And drukuj = False And lupa = False And Not (lw = "v" And blokujMysze = "klik") Then
                             If (horoskop = "sfera" And grafik = True) Or horoskop = "pomoc" Then
                             Else
                                 Print(druknum1, "print," & tekst2 & "," & fontName & "," & Str(fontSize) & "," & Str(fontStyl) & "," & Str(barwa.R) & "," & Str(barwa.G) & "," & Str(barwa.B) & "," & Str(fnhpos - bmtx * (lw = "v" And jestastro = True Or orient = True And drukuj = False)) & "," & Str(fnhcsrlin - bmty * (lw = "v" And jestastro = True Or orient = True And drukuj = False)) & vbCrLf)
@@ -270,7 +275,7 @@ Partial Module Proced
                         End If
                     End If
                 End If
-                Dim generujSize1 As SizeF = graph.MeasureString(tekst, New Font(fontName, fontSize, fontStyl))
+                Dim generujSize1 As SizeF = graph.MeasureString(tekst, fi)
                 fnhpos = (fnhpos + generujSize1.Width)
             End If
         End If
@@ -282,6 +287,8 @@ Partial Module Proced
         If AktForm = 2 Then wiersz = wiersz - 84
         ' Form 3 sits 600 pixels to the right, which is about 85.7 columns.
         If AktForm = 3 Then kolumna = kolumna - 600 / 7
+        pedzel.Dispose()
+        fi.Dispose()
     End Sub
     Public Sub hprostokatpelny(ByVal m1 As Double, ByVal n1 As Double, ByVal m2 As Double, ByVal n2 As Double, ByVal graph As Graphics)
 
@@ -311,6 +318,7 @@ Partial Module Proced
             n2 = n2 * skalaY
         End If
         ' When kolor is 0 the fill is white, but the record still carries barwa's colour.
+        If mazak IsNot Nothing Then mazak.Dispose()
         If kolor = 0 Then
             mazak = New SolidBrush(Color.White)
         Else
