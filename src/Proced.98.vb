@@ -22,6 +22,7 @@ Partial Module Proced
             m1 *= skalaX : m2 *= skalaX : n1 *= skalaY : n2 *= skalaY
         End If
 
+        If pisak IsNot Nothing Then pisak.Dispose()
         pisak = New Pen(barwa, grubosc)
         rect1 = New Rectangle(CInt(m1), CInt(n1), CInt(Math.Abs(m2 - m1)), CInt(Math.Abs(n2 - n1)))
         graph.DrawRectangle(pisak, rect1)
@@ -94,7 +95,7 @@ Partial Module Proced
                 hprint(Space(CShort(4 * Len(nieradixB) / 5)) & "&", graph)
             End If
             hprint("", graph)
-            If osobaA1 <> "" Then
+            If osobaB1 <> "" Then
                 hprint(osobaB1 + " - B", graph)
             Else
                 hprint(nieradixB + " - B", graph)
@@ -268,7 +269,7 @@ ike:                    For a2 = 1 To (Len(st1) / 2) - 1
 
             ' In landscape screen mode, wheels after the sixth move to page 2; bmtx/bmty record
             ' the shift for the print log.
-            If a2k = 6 And orient And Not drukuj Then 'przenies sie na strone 2
+            If a2k = 6 And s0 < 1000 And orient And Not drukuj Then 'przenies sie na strone 2
                 graph.TranslateTransform(600 * skalaX, -396 * skalaY)
                 bmtx = CInt(600 * skalaX)
                 bmty = CInt(-396 * skalaY)
