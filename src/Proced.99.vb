@@ -352,7 +352,7 @@ Partial Module Proced
                 ' For 13 and 14 only the dot is drawn when these tests hold, or when the point
                 ' equals the cusp xx2(1) or xx2(10). The glyph and the stacking are skipped.
                 If (ikk = 13 And (horoskop <> "profeksol" And horoskop <> "antiscia" And bezdom2 <> "m" And bezdom2 <> "c" And nieradixA <> "Kontakt" And Not (Left(horoskop, 7) = "kontakt" And Right(horoskop, 3) = "Tra") And nieradixA <> "Wektor chwili" And bezdom2 <> "h" Or s2(ikk) = xx2(1))) _
-                    OrElse (ikk = 14 And horoskop <> "profeksol" And horoskop <> "antiscia" And bezdom2 <> "a" And bezdom2 <> "c" Or s2(ikk) = xx2(10)) Then GoTo metaplac
+                    OrElse (ikk = 14 And horoskop <> "profeksol" And horoskop <> "antiscia" And bezdom2 <> "a" And bezdom2 <> "c" And bezdom2 <> "h" Or s2(ikk) = xx2(10)) Then GoTo metaplac
 
                 m5 = 146 * st
                 n5 = 146 * st
@@ -880,13 +880,13 @@ BA1:
                         mx = m0 - fnx(o0, odl3e + s3(ikk))
                         ny = n0 + fny(o0, odl3e + s3(ikk))
                         barwa2(ikk)
+                        okrag(mx, ny, 1, barwa, graph)
                         If Not aspdom And (ikk = 13 Or ikk = 14) Then
                             mx = m0 - fnx(o0, odl3e + s3(ikk) + 180)
                             ny = n0 + fny(o0, odl3e + s3(ikk) + 180)
                             okrag(mx, ny, 1, barwa, graph)
                         End If
                         barwa = atrament
-                        okrag(mx, ny, 1, atrament, graph)
 
                         If (ikk = 13 And (bezdom3 <> "m" And bezdom3 <> "c" And nieradix3 <> "Kontakt" And nieradix3 <> "Wektor chwili" Or s3(ikk) = xx3(1))) _
                             OrElse (ikk = 14 And bezdom3 <> "a" And bezdom3 <> "c" Or s3(ikk) = xx3(10)) Then GoTo nowapetla
@@ -1117,6 +1117,7 @@ nowapetla:
         ' contents from before.
         If typ = 4 Then
             okrag(m0, n0, o0, atrament, graph)
+            f3.Dispose()
             Exit Sub
         ElseIf ter And (typ = 1 And horoskop <> "mundoskop" And Not ved And odkryj <> "ciagly" And Not gwiazda(0) And Not arab(0) And Not (odkryj = "2zegary" And (Not orient Or drukuj)) _
             Or (horoskop = "antiscia" Or horoskop = "profeksol" Or typ = 2 And horoskop <> "tmundoskop" And lw <> "g" And lw <> "q" _
@@ -1396,5 +1397,6 @@ noAspect:
         ' The pen and line width are reset so later drawing starts from the defaults.
         kredka(16)
         grubosc = 1
+        f3.Dispose()
     End Sub
 End Module
