@@ -231,8 +231,9 @@ ee2:    frmAstrolog.imgLupa.Visible = ((horoskop = "zegar") Or (horoskop = "kont
         If okstref = 1 And (Left(DzienStref1, 2) = "po" Or Left(DzienStref1, 2) = "so" Or Left(DzienStref1, 2) = "no") Or
       okstref = 2 And (Left(DzienStref2, 2) = "po" Or Left(DzienStref2, 2) = "so" Or Left(DzienStref2, 2) = "no") Then verdat() : d = wd
         datajul()
-        ' dz is the weekday of the start day as 0 to 6, taken from jd.
+        ' dz is the weekday of the start day as 1 to 7, with Sunday as 7, taken from jd.
         dz = jd + 1.5 - 7 * Int((jd + 1.5) / 7)
+        If dz = 0 Then dz = 7
         If Left(DzienStref1, 2) = "pp" And okstref = 1 Or Left(DzienStref2, 2) = "pp" And okstref = 2 Then
             ' A true comparison is -1 in VB, so -7 * (condition) adds 7 only when it holds.
             dz = 6 - dz - 7 * (dz > 5)
