@@ -160,7 +160,7 @@ Partial Module Proced
             Next hc
             hName("Astrolog1")
             ow = 12.72 * hc1 + 0.8
-            For hc As Short = 1 To 17
+            For hc As Short = 1 To 18
                 b(hc) = 0
             Next hc
             hSize(9)
