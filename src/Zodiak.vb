@@ -67,7 +67,7 @@ Partial Module Zodiak
         persona(2, 11) = "Silne dążenie ku przyjaźniom i działalności grupowej. Nie lubisz być sam, potrzebujesz towarzystwa dla dobrego samopoczucia." & vbCrLf
         persona(2, 11) = persona(2, 11) & "Łatwo zawierasz znajomości, jakkolwiek nie zawsze są one trwałe." & vbCrLf
         persona(2, 12) = "Nastroje i reakcje emocjonalne są pod bardzo silnym wpływem podświadomości i doświadczeń przeszłości." & vbCrLf
-        persona(2, 12) = persona(2, 12) & "Opinie i reakcje przyjaciół mają wpływ na stan emocjonalny."
+        persona(2, 12) = persona(2, 12) & "Opinie i reakcje przyjaciół mają wpływ na stan emocjonalny." & vbCrLf
         persona(2, 12) = persona(2, 12) & "Bardzo silna wrażliwość emocjonalna w połączeniu z niechęcią do manifestowania uczuć może prowadzić" & vbCrLf
         persona(2, 12) = persona(2, 12) & "do nieśmiałości i łatwego zranienia uczuć."
         'MERKURY  
@@ -79,10 +79,11 @@ Partial Module Zodiak
         persona(3, 1) = persona(3, 1) & "komunikowania. Jesteś często w ruchu, a twoja samokreacja jest poprzez działanie."
         persona(3, 2) = "Zaabsorbowanie umysłu sprawami handlowymi i finansowymi. System wartości oparty jest o to, co może dać" & vbCrLf
         persona(3, 2) = persona(3, 2) & "konkretne, praktyczne rezultaty. Masz oryginalne pomysły jeśli chodzi o zdobywanie pieniędzy, twoje sprawy" & vbCrLf
-        persona(3, 3) = "finansowe są zawsze metodycznie zaplanowane. Nadzwyczajne zdolności intelektualne. Zdolności i zainteresowanie komunikowaniem" & vbCrLf
+        persona(3, 2) = persona(3, 2) & "finansowe są zawsze metodycznie zaplanowane."
+        persona(3, 3) = "Nadzwyczajne zdolności intelektualne. Zdolności i zainteresowanie komunikowaniem "
+        persona(3, 3) = persona(3, 3) & "się we wszelki możliwy sposób." & vbCrLf
         persona(3, 3) = persona(3, 3) & "Charakterystyczne są częste krótkie podróże i częste kontakty z rodzeństwem i sąsiadami." & vbCrLf
         persona(3, 3) = persona(3, 3) & "Jesteś biegły w znajdowaniu praktycznych rozwiązań wszelkiego rodzaju problemów."
-        persona(3, 3) = persona(3, 3) & "się we wszelki możliwy sposób."
         ' Entries under the MERKURY label use row 3. The second index follows the house number
         ' directly, so this slot, persona(3, 4), holds the house-4 text.
         persona(3, 4) = "Duża aktywność umysłowa i wychowawcza w obrębie domu. Dom może służyć jako miejsce pracy zawodowej." & vbCrLf
@@ -107,7 +108,7 @@ Partial Module Zodiak
         persona(3, 9) = persona(3, 9) & "Zainteresowanie zarówno poglądami jak i rzeczywistością." & vbCrLf
         persona(3, 9) = persona(3, 9) & "Uwielbiasz podróżować i jesteś bardzo ciekawy obcych krajów i kultur."
         persona(3, 10) = "Zdobywasz wykształcenie z powodu ambicji zawodowych." & vbCrLf
-        persona(3, 10) = persona(3, 10) & "Masz talent organizacyjny i umiejętność planowania na przyszłość. Twoja droga życiowa jest celowa i wynika"
+        persona(3, 10) = persona(3, 10) & "Masz talent organizacyjny i umiejętność planowania na przyszłość. Twoja droga życiowa jest celowa i wynika" & vbCrLf
         persona(3, 10) = persona(3, 10) & "z przemyślanych planów. Jesteś bystry, masz talent krasomówczy i zręczność w kierowaniu interesami" & vbCrLf
         persona(3, 10) = persona(3, 10) & "i w kontaktach publicznych."
         persona(3, 11) = "Jesteś żywo zainteresowany komunikowaniem się i wymianą idei z przyjaciółmi i w grupach." & vbCrLf
