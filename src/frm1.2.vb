@@ -13,13 +13,13 @@ Partial Public Class frm1
         If lupka Then
             ' A VB Boolean counts as -1 in arithmetic, so each term subtracts its offset only for
             ' the matching map. For example, on "Świat" the 7 * skalaX term adds -7 * skalaX.
-            x1 = MousePosition.X + frmAstrolog.Left - bmtF + 7 * (astromapa = "Świat") * skalaX + 50 * (astromapa = "Australia") * skalaX + 24 * (astromapa = "Afryka") * skalaX + 25 * (astromapa = "Azja") * skalaX + 39 * (astromapa = "Bliski Wschód") * skalaX + 13 * (astromapa = "Ameryka Południowa") * skalaX + 24 * (astromapa = "Ameryka Środkowa") * skalaX + 18 * ((astromapa = "Ameryka Północna") Or (astromapa = "Europa")) * skalaX
+            x1 = MousePosition.X - frmAstrolog.Left - bmtF + 7 * (astromapa = "Świat") * skalaX + 50 * (astromapa = "Australia") * skalaX + 24 * (astromapa = "Afryka") * skalaX + 25 * (astromapa = "Azja") * skalaX + 39 * (astromapa = "Bliski Wschód") * skalaX + 13 * (astromapa = "Ameryka Południowa") * skalaX + 24 * (astromapa = "Ameryka Środkowa") * skalaX + 18 * ((astromapa = "Ameryka Północna") Or (astromapa = "Europa")) * skalaX
             If bmtz = -60 Then
                 ' Only bmtz values of -60, -30 and 0 are handled. Any other value leaves y1 as it
                 ' was.
                 y1 = MousePosition.Y - frmAstrolog.Top - 60 - 47 * skalaY
             ElseIf bmtz = -30 Then
-                y1 = MousePosition.Y - frmAstrolog.Top - 60 - 47 * skalaY - 60 + 30 * skalaY
+                y1 = MousePosition.Y - frmAstrolog.Top - 60 - 47 * skalaY - 30 * skalaY
             ElseIf bmtz = 0 Then
                 y1 = MousePosition.Y - frmAstrolog.Top - 60 - 47 * skalaY - 60 * skalaY
             End If
