@@ -199,7 +199,7 @@ ErrHandler:
         Dim pagesetup As New Printing.PageSettings
 
         If pdf And zapisPDF Then
-            pagesetup.PrinterSettings.PrintFileName = sciezynka
+            PrintDocument1.PrinterSettings.PrintFileName = sciezynka
             PrintDocument1.DefaultPageSettings = pagesetup
             If kopiaAkt > 0 Then
                 ' Column 1 holds the orientation as the text "True" or "False". Any other text
