@@ -26,7 +26,11 @@ Partial Public Class frm1
         End If
         ' The font is rebuilt from the base size on every move, e.g. skalaF 0.5 gives 4.125
         ' points.
-        lblLeon.Font = New Font(lblLeon.Font.Name, 8.25 * skalaF, lblLeon.Font.Style, lblLeon.Font.Unit)
+        ' A font equal to the old one is not taken by the label, so the one it drops is disposed.
+        Dim staryFont As Font = lblLeon.Font
+        Dim nowyFont As New Font(staryFont.Name, 8.25 * skalaF, staryFont.Style, staryFont.Unit)
+        lblLeon.Font = nowyFont
+        If lblLeon.Font Is nowyFont Then staryFont.Dispose() Else nowyFont.Dispose()
 
         ' With no button held on the map, astroMove runs only when byl is 0 or the point differs
         ' from x1astro/y1astro.
@@ -89,7 +93,7 @@ Partial Public Class frm1
             x0 >= -19.85 And x0 <= 52.03) Or (astromapa = "Europa" And y0 >= 34.6 And y0 <= 72.28 And x0 >= -13.53 And x0 <= 58.48) Or (astromapa = "Azja" And y0 >= -11.4 And
             y0 <= 68.45 And x0 >= 47.85 And x0 <= 189.8) Or (astromapa = "Ameryka Północna" And y0 >= 12.41 And y0 <= 70 And x0 >= -170.74 And x0 <= -50.4) Or (astromapa = "Ameryka Południowa" And y0 >= -58.85 And
             y0 <= 14.51 And x0 >= -92.56 And x0 <= -33.3) Or (astromapa = "Ameryka Środkowa" And y0 >= 2.41 And y0 <= 32.06 And x0 >= -122.2 And x0 <= -50.3) Or (astromapa = "Australia" And y0 >= -47 And
-            y0 <= -10 And x0 >= 111.9 And x0 <= 180) Or (astromapa = "Bliski Wschód" And y0 >= 20.83 And y0 <= 49.03 And x0 >= 32.3 And x0 <= 76.8)) And MouseButtons = CType(1, MouseButtons) And AktForm = 1 And
+            y0 <= -10 And x0 >= 111.9 And x0 <= 180) Or (astromapa = "Bliski Wschód" And y0 >= 20.83 And y0 <= 49.03 And x0 >= 32.3 And x0 <= 76.8)) And e.Button = System.Windows.Forms.MouseButtons.Left And AktForm = 1 And
                 (odkryj = "" Or odkryj = "astropas") Then
             ' In "jedno" mode with op 1, a point within z1Astro of z2 keeps the label shown and
             ' leaves the caption untouched.
@@ -123,14 +127,15 @@ Partial Public Class frm1
             Me.Opacity -= 0.04
         ElseIf Not gasnij Then
             Me.Opacity += 0.04
+            ' The timer stops only at an opacity of exactly 1.
+            If Me.Opacity = 1 Then Timer2.Stop()
         Else
             ' Below half opacity the fade reverses.
             If Me.Opacity < 0.5 Then
                 gasnij = False
                 Me.Opacity += 0.04
             Else
-                ' The timer stops only at an opacity of exactly 1.
-                If Me.Opacity = 1 Then Timer2.Stop()
+                Me.Opacity -= 0.04
             End If
         End If
     End Sub
