@@ -286,8 +286,9 @@ Partial Public Class frmAstrolog
         Else
             mnuKopia.Enabled = False
             MsgBox("Można wykonać maksymalnie 255 kopii ekranu", MsgBoxStyle.Exclamation, "Kopia ekranu")
+            Exit Sub
         End If
-        ' kopiaAkt follows kopia on every path, including when the limit has been reached.
+        ' kopiaAkt follows kopia on every path that makes a copy.
         kopiaAkt = kopia
         wyraz1 = Nothing
         If orientPoz = False Then
