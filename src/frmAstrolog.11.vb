@@ -187,7 +187,7 @@ Partial Public Class frmAstrolog
                 Show()
                 Exit Sub
             End If
-            If okresowe = "t" And grafik = False Then
+            If okresowe = "t" Then
                 If opistran = True And ezak = True Then
                     ' The file is closed only when it is open. FileNum is reset to 0 so it is not
                     ' closed again.

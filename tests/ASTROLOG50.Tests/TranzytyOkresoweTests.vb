@@ -40,6 +40,19 @@ Public Class TranzytyOkresoweTests
         Assert.Equal("01.06.2025  00:00", My.Forms.frmAstrolog.mnuCzas.Text)
         wykres.Hide()
     End Sub
+
+    ' Następny under the graph of May 2025: the options form opens again for the next period.
+    <Fact>
+    Public Sub NastepnyOtwieraOpcjeOkresu()
+        Dim okno = Opcje()
+        okno.chkPlaneta0.Checked = True
+        okno.optMiesięczny.PerformClick()
+        okno.Data.Value = New Date(2025, 5, 1)
+        okno.cmdOk.PerformClick()
+        Narysowany()
+        My.Forms.frmAstrolog.mnuNastepny.PerformClick() : Application.DoEvents()
+        Assert.True(CType(Forma("frmPlanety"), frmPlanety).Visible)
+    End Sub
 End Class
 
 Public Class TranzytyAscTests
