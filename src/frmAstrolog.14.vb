@@ -711,6 +711,7 @@ Partial Public Class frmAstrolog
         aw = "11"
         horoskop = "tattwy"
         Me.Hide()
+        frmMenuHide()
         frmMiastaMR.Show()
         wpiszPodtytuł()
         Me.Show()
