@@ -171,8 +171,8 @@ Partial Public Class frmAstrolog
     End Sub
 
     Private Sub mnuTransfer3_Click(sender As Object, e As System.EventArgs) Handles mnuTransfer3.Click
-        Dim ik As Byte
-        Dim k As Byte
+        Dim ik As Integer
+        Dim k As Integer
         Dim plik As Boolean
         Dim altbaza As Boolean = False
         Dim spisytemat As String
@@ -228,7 +228,10 @@ Partial Public Class frmAstrolog
             komentarze = "c:\Astrolog.win\Koment\"
         Else
             FolderBrowserDialog1.Description = "Wskaż folder OSOBY starszej wersji programu Astrolog"
-            FolderBrowserDialog1.ShowDialog()
+            If FolderBrowserDialog1.ShowDialog() <> DialogResult.OK Then
+                otworzBazeNum()
+                Exit Sub
+            End If
             stary_astro = FolderBrowserDialog1.SelectedPath & "\"
             ' Drops the last five characters of the chosen path and appends "Koment\". For
             ' example, "D:\Old\Osoby" becomes "D:\Old\Koment\". The check below makes sure the
@@ -247,6 +250,7 @@ Partial Public Class frmAstrolog
             Cursor = Cursors.Default
             MsgBox("Błędnie wybrany folder OSOBY, wskaż folder powtórnie",
                     vbOKOnly + vbExclamation, "Transfer spisów tematycznych ze starszej wersji programu Astrolog")
+            otworzBazeNum()
             Exit Sub
         End If
         ik = 0
@@ -271,9 +275,8 @@ Partial Public Class frmAstrolog
                 ik += 1
             End If
         Next
-        ' Comment files are copied only when the fixed default folder exists. With a folder picked
-        ' in the dialog, k stays 0.
-        If Directory.Exists("c:\Astrolog.win\Koment") Then
+        ' Comment files are copied only when the Koment folder beside the Osoby folder exists.
+        If Directory.Exists(komentarze) Then
             k = 0
             For Each j In Directory.GetFiles(komentarze)
                 If LCase(Path.GetExtension(j)) = ".dat" Then
@@ -298,6 +301,10 @@ Partial Public Class frmAstrolog
         mnuKonwersja_Click(sender, e)
         mnuSprawdzSpisy_Click(sender, e)
 
+        otworzBazeNum()
+    End Sub
+
+    Private Sub otworzBazeNum()
         BazaNum = FreeFile()
         bazadat = Application.StartupPath & "\osoby\" & spistemat(0) & ".dat"
         FileOpen(BazaNum, bazadat, OpenMode.Random, OpenAccess.ReadWrite, OpenShare.Shared, 270)
