@@ -294,7 +294,7 @@ Partial Public Class frmAstrolog
         If horoskop = "gwiazdy133" Then
             If File.Exists(Application.StartupPath + "\gwiazdy.txt") And Trim(Application.StartupPath + "\gwiazdy.txt") <> Nothing Then
                 FileOpen(nr, Application.StartupPath + "\gwiazdy.txt", OpenMode.Input, OpenAccess.Read, OpenShare.Shared)
-                For j As Short = 1 To 12
+                For j As Short = 1 To 30
                     If EOF(nr) Then Exit For
                     ' Input reads the next comma-separated field, matching the unspaced "n,n,n"
                     ' form the save writes.
