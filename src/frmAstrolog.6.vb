@@ -188,6 +188,11 @@ Partial Public Class frmAstrolog
                 frmFigury.Close()
                 frmOptimum.Close()
                 frmOptimum.Show()
+                odkryj = ""
+                wpiszPodtytuł()
+                Me.Show()
+                ' Leaving here keeps horoskop as "figuryTranzyt" after frmOptimum opens.
+                Exit Sub
             ElseIf horoskop = "figuryEfem" Then
                 frmFigury.Close()
                 frmFiguryTranzytowe.Show()
