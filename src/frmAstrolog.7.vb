@@ -228,14 +228,14 @@ Partial Public Class frmAstrolog
                 Beep()
             ElseIf cykl = 6 Then
 
+                m = mk
+                y = yk
+
                 d = dk + 1
                 If d = 32 And m = 12 Then
                     d = 31
                     Beep()
                 End If
-
-                m = mk
-                y = yk
 
                 badd()
                 dk = d
