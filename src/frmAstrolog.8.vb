@@ -395,7 +395,7 @@ Partial Public Class frmAstrolog
                         MsgBox("Obraz formularza zapisano w pliku " & sciezynka, 64, "Zapis do pliku PDF ")
                     Else
                         .PrintController = New System.Drawing.Printing.StandardPrintController()
-                        .PrinterSettings = frmDruk.PrintDialog1.PrinterSettings
+                        .PrinterSettings = frm1.PrintDialog1.PrinterSettings
                         .Print()
                     End If
                 End With
