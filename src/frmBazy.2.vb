@@ -21,7 +21,7 @@ Partial Public Class frmBazy
 
         ' Each record is 270 bytes, so a 2700-byte list file gives 10 records.
         LastRecordB = FileSystem.FileLen(Application.StartupPath & "\osoby\" & spisB & ".dat") / 270  ' liczba rekordów w bazie
-        If LastRecordB > 100 Then ReDim wyborB(LastRecordB)
+        If LastRecordB > 100 Then ReDim Preserve wyborB(LastRecordB)
         BindingNavigatorLastIndexB.Text = "z {" & LastRecordB.ToString() & "}"
 
         ' An empty list clears every field and leaves before the grid is indexed, because it has
@@ -207,7 +207,7 @@ Partial Public Class frmBazy
     Private Sub dgvSpisA_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvSpisA.CellClick
         CurrentRecordA = dgvSpisA.CurrentRow.Cells("idA").Value
         If CurrentRecordA = CShort(dgvSpisA.Item(0, ijA - 1).Value) Then
-            ijA = CurrentRecordA
+            ijA = CShort(dgvSpisA.CurrentRow.Index + 1)
         Else
             ' Maps the clicked record number back to its row position.
             For i As Short = 1 To LastRecordA
@@ -379,7 +379,7 @@ Partial Public Class frmBazy
     Private Sub dgvSpisB_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvSpisB.CellClick
         CurrentRecordB = dgvSpisB.CurrentRow.Cells("idB").Value
         If CurrentRecordB = CShort(dgvSpisB.Item(0, ijB - 1).Value) Then
-            ijB = CurrentRecordB
+            ijB = CShort(dgvSpisB.CurrentRow.Index + 1)
         Else
             ' Maps the clicked record number back to its row position.
             For i As Short = 1 To LastRecordB

@@ -62,6 +62,24 @@ Public Class BazyTests
         My.Forms.frmAstrolog.Timer1.Stop() : My.Forms.frmAstrolog.Hide()
     End Sub
 
+    ' The collective list in pane A sorted by surname, then a click on its first row, the current
+    ' one: that row's person, Demowska Barbara, is shown, not the one of the row her record number names.
+    <Fact>
+    Public Sub PoSortowaniuKlikBiezacegoWierszaPokazujeJegoOsobe()
+        DataFilesTests.DaneObok()
+        Roboczy.porownaj()
+        My.Forms.frmAstrolog.Show() : My.Forms.frmAstrolog.Timer1.Stop()
+        spistemat(0) = "zbiorczy"
+        Dim f As frmBazy = My.Forms.frmBazy
+        f.Show() : Application.DoEvents()
+        f.dgvSpisA.Sort(f.dgvSpisA.Columns("nazwiskoA"), System.ComponentModel.ListSortDirection.Ascending)
+        f.dgvSpisA.CurrentCell = f.dgvSpisA.Rows(0).Cells(1)
+        GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.dgvSpisA, {New DataGridViewCellEventArgs(1, 0)})
+        Assert.Equal("Demowska", f.txtNazwiskoA.Text)
+        f.Close()
+        My.Forms.frmAstrolog.Timer1.Stop() : My.Forms.frmAstrolog.Hide()
+    End Sub
+
     ' Issue 31 item 1: a person picked in Horoskop > Radix, Spisy tematyczne closed with Zamknij, then
     ' Radix again: the next person picked fills the data form from the reopened list.
     <Fact>
