@@ -470,14 +470,14 @@ Partial Public Class frmBazy
                                     ToolStripSpisB.Items.Add(Trim(Osoby.nazwisko) & (" ") & Trim(Osoby.imie) & (" ") & Osoby.dzienur & (".") &
                                                              Osoby.miesiacur & (".") & Trim(Osoby.rokur) & (" ") & Osoby.godzinaur & (":") &
                                                              Osoby.minutyur & (":") & Osoby.sekundyur & (" ") & Trim(Osoby.miasto) & (" ") &
-                                                             ("[") & Trim(CurrentRecordB.ToString) & ("]"))
+                                                             ("[") & Trim(LastRecordB.ToString) & ("]"))
 
 
                                 ElseIf optSpisB.Checked = True Then
                                     LastRecordA = LastRecordA + 1
                                     FileGet(BazaBNum, objO, x)
                                     Osoby = objO
-                                    ObecnyRecordB = CurrentRecordA
+                                    ObecnyRecordB = CurrentRecordB
                                     FilePut(BazaANum, Osoby, LastRecordA)
 
                                     licznik = licznik + 1
@@ -492,7 +492,7 @@ Partial Public Class frmBazy
                                     ToolStripSpisA.Items.Add(Trim(Osoby.nazwisko) & (" ") & Trim(Osoby.imie) & (" ") & Osoby.dzienur & (".") &
                                                              Osoby.miesiacur & (".") & Trim(Osoby.rokur) & (" ") & Osoby.godzinaur & (":") &
                                                              Osoby.minutyur & (":") & Osoby.sekundyur & (" ") & Trim(Osoby.miasto) & (" ") &
-                                                             ("[") & Trim(CurrentRecordA.ToString) & ("]"))
+                                                             ("[") & Trim(LastRecordA.ToString) & ("]"))
                                 End If
                             End If
                         End If
@@ -870,6 +870,10 @@ Partial Public Class frmBazy
                                 ' With no match, the working file is discarded and the master file
                                 ' stays as it was.
                                 MsgBox("Nie znaleziono usuwanego rekordu w spisie zbiorczym", MsgBoxStyle.Exclamation, "Usuwanie danych horoskopowych ze spisu zbiorczego")
+                                If FileOsoby <> 0 Then
+                                    FileClose(FileOsoby)
+                                    FileOsoby = 0
+                                End If
                                 'kasujemy plik roboczy bez apdejtu na zbiorczy
                                 If System.IO.File.Exists(Application.StartupPath & "\" & "roboczy.dat") Then
                                     FileClose(roboczy_num)
@@ -1077,7 +1081,7 @@ Partial Public Class frmBazy
                             wyraz0 = """" & spisA & """" & " i w spisie zbiorczym"
                         End If
 
-                        MsgBox("Dane horoskopowe " & Trim(Osoby.imie) & " " & Trim(Osoby.nazwisko) & vbCrLf &
+                        MsgBox("Dane horoskopowe " & Trim(txtImieA.Text) & " " & Trim(txtNazwiskoA.Text) & vbCrLf &
                                     "zostały skorygowane w spisie " & wyraz0,
                                     MsgBoxStyle.Information, "Korekta danych horoskopowych")
                     ElseIf korekta = 2 Then
@@ -1218,7 +1222,7 @@ Partial Public Class frmBazy
                             wyraz0 = """" & spisB & """" & " i w spisie zbiorczym"
                         End If
 
-                        MsgBox("Dane horoskopowe " & Trim(Osoby.imie) & " " & Trim(Osoby.nazwisko) & vbCrLf &
+                        MsgBox("Dane horoskopowe " & Trim(txtImieB.Text) & " " & Trim(txtNazwiskoB.Text) & vbCrLf &
                                     "zostały skorygowane w spisie " & wyraz0,
                                     MsgBoxStyle.Information, "Korekta danych horoskopowych")
                     ElseIf korekta = 2 Then
