@@ -241,7 +241,7 @@ Partial Public Class frmBazy
             Next
             If pdf Then
                 ' With zapisPDF the output goes to a fixed file name built from the list name.
-                ' Otherwise only the folder path is given.
+                ' Otherwise the PDF printer itself asks for the file name.
                 If zapisPDF Then
                     sciezynka = Application.StartupPath & "/Obrazy_pdf/Spis tematyczny skrócony " & Deklar.wyraz & ".pdf"
                 Else
@@ -249,12 +249,12 @@ Partial Public Class frmBazy
                 End If
                 With frmDruk.PrintDocument1
                     'drukuję do pliku
-                    .PrinterSettings.PrintToFile = True
-                    .PrinterSettings.PrintFileName = sciezynka
+                    .PrinterSettings.PrintToFile = zapisPDF
+                    If zapisPDF Then .PrinterSettings.PrintFileName = sciezynka
                     ' drukuję do pliku ->
                     .Print()
                 End With
-                MsgBox("Spis tematyczny " & Deklar.wyraz & " zapisano w pliku " & sciezynka, MsgBoxStyle.Information, "Zapis do pliku PDF")
+                If zapisPDF Then MsgBox("Spis tematyczny " & Deklar.wyraz & " zapisano w pliku " & sciezynka, MsgBoxStyle.Information, "Zapis do pliku PDF")
             Else
                 If frmDruk.PrintDialog1.ShowDialog = System.Windows.Forms.DialogResult.OK Then
                     With frm1.PrintDocument1
@@ -273,6 +273,7 @@ Partial Public Class frmBazy
         If korekta > 0 And Val(txtRecordA.Text) > 0 Then
             numOd.Value = txtRecordA.Text
             numDo.Value = txtRecordA.Text
+            numOd.Value = txtRecordA.Text
         End If
 
     End Sub
@@ -409,6 +410,7 @@ Partial Public Class frmBazy
         If korekta > 0 And Val(txtRecordB.Text) > 0 Then
             numOd.Value = txtRecordB.Text
             numDo.Value = txtRecordB.Text
+            numOd.Value = txtRecordB.Text
         End If
 
     End Sub
