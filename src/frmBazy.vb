@@ -270,8 +270,8 @@ Partial Public Class frmBazy
         ' Records are 270 bytes long. CShort rounds the quotient rather than truncating it, for
         ' example 2700 bytes gives 10 records.
         LastRecordA = CShort(FileLen(Application.StartupPath & "\osoby\" & spisA & ".dat") / 270)
-        ' ReDim without Preserve clears every mark whenever a list has more than 100 records.
-        If LastRecordA > 100 Then ReDim wyborA(LastRecordA)
+        ' The mark array grows for lists with more than 100 records and keeps existing marks.
+        If LastRecordA > 100 Then ReDim Preserve wyborA(LastRecordA)
         BindingNavigatorLastIndexA.Text = "z {" + LastRecordA.ToString + "}"
         ' An empty list blanks every field and returns before any file is opened or any grid row
         ' is read.
