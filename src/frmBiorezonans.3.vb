@@ -184,6 +184,16 @@ Partial Public Class frmBiorezonans
                 hexLab(Val(hexagram) - 1).BackColor = Color.FromArgb(0, 128, 0)
                 hexLab(Val(hexagram) - 1).ForeColor = Color.FromArgb(255, 255, 255)
                 linLab(Val(hexagram) - 1).BackColor = Color.FromArgb(0, 128, 0) : BRAMA = (linia + 1).ToString
+                If Val(hexagram) = 10 Then : lin10a.BackColor = Color.FromArgb(0, 128, 0) : End If
+                If Val(hexagram) = 20 Then : lin20a.BackColor = Color.FromArgb(0, 128, 0) : End If
+                If Val(hexagram) = 34 Then
+                    hex34a.BackColor = Color.FromArgb(0, 128, 0) : hex34a.ForeColor = Color.FromArgb(255, 255, 255)
+                    lin34a.BackColor = Color.FromArgb(0, 128, 0)
+                End If
+                If Val(hexagram) = 57 Then
+                    hex57a.BackColor = Color.FromArgb(0, 128, 0) : hex57a.ForeColor = Color.FromArgb(255, 255, 255)
+                    lin57a.BackColor = Color.FromArgb(0, 128, 0)
+                End If
             Else
                 ' Inserts into hexagramy, which holds gate numbers as two-character entries in
                 ' ascending order. t runs to k even though the list has fewer than k entries. Past
@@ -410,7 +420,7 @@ Partial Public Class frmBiorezonans
                                     defin(i) = defin(i) & k.ToString & t.ToString : jest = -1
                                 ElseIf Mid(defin(i), p, 1) = k Then
                                     For o = 1 To Len(defin(i))
-                                        If Mid(defin(i), p, 1) = t Then
+                                        If Mid(defin(i), o, 1) = t Then
                                             jest = -1 : Exit For
                                         End If
                                     Next
@@ -460,7 +470,7 @@ Partial Public Class frmBiorezonans
             txtMotyw.Text = "Rozczarowanie"
             txtKlucz.Text = "Niespodzianka"
             txtAura.Text = "Odporna i próbująca"
-        ElseIf fraCentrum3.BackColor = Color.Tan And ((lbl21.BackColor <> Color.White And
+        ElseIf fraCentrum3.BackColor = Color.Peru And ((lbl21.BackColor <> Color.White And
                 lbl45.BackColor <> Color.White) Or (lbl22.BackColor <> Color.White And
                 lbl12.BackColor <> Color.White) Or (lbl36.BackColor <> Color.White And
                 lbl35.BackColor <> Color.White)) Then
@@ -486,11 +496,11 @@ Partial Public Class frmBiorezonans
         ElseIf centro(7) And centro(8) = False And centro(6) = False Then
             txtAutorytet.Text = "Śledziony"
         ElseIf centro(5) And centro(7) = False And centro(8) = False And centro(6) = False Then
-            If lbl21.BackColor <> Color.FromArgb(192, 192, 255) And
-                        lbl45.BackColor <> Color.FromArgb(192, 192, 255) Then
+            If lbl21.BackColor <> Color.White And
+                        lbl45.BackColor <> Color.White Then
                 txtAutorytet.Text = "Manifestowany przez Ego"
-            ElseIf lbl51.BackColor <> Color.FromArgb(192, 192, 255) And
-                        lbl25.BackColor <> Color.FromArgb(192, 192, 255) Then
+            ElseIf lbl51.BackColor <> Color.White And
+                        lbl25.BackColor <> Color.White Then
                 txtAutorytet.Text = "Projektujący przez Ego"
             Else
                 txtAutorytet.Text = "Ego"

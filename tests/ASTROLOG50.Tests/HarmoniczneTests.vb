@@ -198,4 +198,15 @@ Public Class HumanDesignTests
         Assert.Contains("22", hd.txtBramy.Text)
         hd.Hide()
     End Sub
+
+    ' Issue 49: Demowska's throat centre is defined and joined to the solar plexus (gates 12 and 22)
+    ' with the sacral centre open, so her type is Manifestor.
+    <Fact>
+    Public Sub HumanDesignRozpoznajeManifestora()
+        Start(Function(f) f.mnuBiorezonans)
+        Osoba("Demowska").cmdWykreslHoroskop.PerformClick() : Application.DoEvents()
+        Dim hd = CType(Forma("frmBiorezonans"), frmBiorezonans)
+        Assert.Equal("MANIFESTOR", hd.txtTyp.Text)
+        hd.Hide()
+    End Sub
 End Class
