@@ -165,6 +165,8 @@ Partial Public Class frmBiorytmy
         If d = wd And Data.Value.Day = 1 Then
             If m < 12 Then
                 Data.Value = New Date(y, m + 1, 1)
+            ElseIf y < 9998 Then
+                Data.Value = New Date(y + 1, 1, 1)
             Else
                 ' Exit Sub leaves d, m, y and DzienTygodnia at the old date.
                 Beep()
@@ -173,7 +175,7 @@ Partial Public Class frmBiorytmy
         ElseIf d = 1 And Data.Value.Day > 27 Then
             If m > 1 Then
                 verdat()
-                Data.Value = New Date(y, m - 1, wd)
+                Data.Value = New Date(y, m - 1, Date.DaysInMonth(y, m - 1))
             ElseIf y > 1753 Then
                 Data.Value = New Date(y - 1, 12, 31)
             Else
@@ -229,7 +231,7 @@ Partial Public Class frmBiorytmy
             End If
         ElseIf kal = True And liczSekundy = True And skd = 59 And Czas.Value.Second = 0 Then
             If f < 59 Then
-                f = f + 1
+                Czas.Value = New Date(y, m, d, g, f + 1, 0)
             ElseIf g < 23 Then
                 Czas.Value = New Date(y, m, d, g + 1, 0, 0)
             ElseIf d < wd Then
@@ -256,8 +258,8 @@ Partial Public Class frmBiorytmy
                 Czas.Value = New Date(y, m, d, 23, 59, skd)
             ElseIf m > 1 Then
                 m = m - 1
-                d = wd
                 verdat()
+                d = wd
                 Czas.Value = New Date(y, m, d, 23, 59, skd)
             ElseIf y > 1753 Then
                 y = y - 1
@@ -268,24 +270,25 @@ Partial Public Class frmBiorytmy
                 Beep()
                 Exit Sub
             End If
-        ElseIf kal = True And liczSekundy = True And f = 0 And Czas.Value.Minute = 59 Then
+        ElseIf kal = True And liczSekundy = True And skd = 0 And Czas.Value.Second = 59 Then
+            skd = 59
             If f > 0 Then
-                f = f - 1
+                Czas.Value = New Date(y, m, d, g, f - 1, 59)
             ElseIf g > 0 Then
-                Czas.Value = New Date(y, m, d, g - 1, 59, 0)
+                Czas.Value = New Date(y, m, d, g - 1, 59, 59)
             ElseIf d > 1 Then
                 d = d - 1
-                Czas.Value = New Date(y, m, d, 23, 59, 0)
+                Czas.Value = New Date(y, m, d, 23, 59, 59)
             ElseIf m > 1 Then
                 m = m - 1
-                d = wd
                 verdat()
-                Czas.Value = New Date(y, m, d, 23, 59, 0)
+                d = wd
+                Czas.Value = New Date(y, m, d, 23, 59, 59)
             ElseIf y > 1753 Then
                 y = y - 1
                 m = 12
                 d = 31
-                Czas.Value = New Date(y, m, d, 23, 59, 0)
+                Czas.Value = New Date(y, m, d, 23, 59, 59)
             Else
                 Beep()
                 Exit Sub

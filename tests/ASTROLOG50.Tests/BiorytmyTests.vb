@@ -64,4 +64,15 @@ Public Class BiorytmyTests
         okno.DataAktualna.Value = New Date(2025, 3, 1) : Application.DoEvents()
         Assert.Equal(New Date(1982, 9, 27), okno.Data.Value)
     End Sub
+
+    ' Biocykle > Biorytmy, the birth date 1 March 1982 stepped one day down: the picker wraps to 31
+    ' March and the handler carries it into February, with February's length.
+    <Fact>
+    Public Sub DzienWsteczZPierwszegoMarcaDajeKoniecLutego()
+        Start(Function(f) f.mnuBiorytmy)
+        Dim okno = CType(Forma("frmBiorytmy"), frmBiorytmy)
+        okno.Data.Value = New Date(1982, 3, 2) : okno.Data.Value = New Date(1982, 3, 1)
+        okno.Data.Value = New Date(1982, 3, 31)
+        Assert.Equal(New Date(1982, 2, 28), okno.Data.Value)
+    End Sub
 End Class
