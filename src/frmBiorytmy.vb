@@ -315,7 +315,7 @@ Partial Public Class frmBiorytmy
                 Next
             Next
             kredka(13)
-            If mbior = Now.Month Then
+            If mbior = Now.Month And ybior = Now.Year Then
                 hline(zet, 30, zet, 330, graph)
             End If
             ' ************************************
@@ -529,7 +529,7 @@ Partial Public Class frmBiorytmy
                             ' This runs before verdat for month 3, so wd here still holds the
                             ' value left by month 2.
                             graph.TranslateTransform((600 + 10 * (wd = 28)) * skalaX, -140 * skalaY)
-                            bmtx = CInt((605 + 10 * (wd = 28)) * skalaX * skalaX)
+                            bmtx = CInt((605 + 10 * (wd = 28)) * skalaX)
                             bmty = CInt(-140 * skalaY)
                         ElseIf m = 5 Then
                             graph.TranslateTransform(-610 * skalaX, 0)
@@ -774,10 +774,10 @@ Partial Public Class frmBiorytmy
                         For i As Byte = 1 To wd
                             hlocate(wiersz, 22 + 2 * i + 1)
                             If bior = 2 Then
-                                hprint(wlbior, graph)
                                 wla = wla + 1
                                 wla = wla - cykl * Int(wla / cykl)
                                 znak()
+                                hprint(wlbior, graph)
                             End If
                         Next
                         hlocate(wiersz + 2.363633, 1)
@@ -813,7 +813,9 @@ Partial Public Class frmBiorytmy
         ' The vertical +423 reverses the -140, -143 and -140 steps of the yearly chart. The
         ' 620/426 pair reverses the July shift made for the tables and for bior 4.
         If orient And drukuj = False Then
-            If bior = 2 And Not optTabela.Checked Then
+            If bior = 1 Or bior = 3 Then
+                graph.TranslateTransform(-przes, 0)
+            ElseIf bior = 2 And Not optTabela.Checked Then
                 graph.TranslateTransform(-615 * skalaX, 423 * skalaY)
             Else
                 graph.TranslateTransform(-620 * skalaX, 426 * skalaY)
