@@ -355,8 +355,8 @@ Partial Friend Class frmDane
     End Sub
 
     Private Sub cboMiasta_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cboMiasta.SelectedIndexChanged
-        ' Any run-time error jumps to the label at the end and leaves without a message. Fields
-        ' already set keep their new values, and nom stays 2.
+        ' Any run-time error jumps to the label at the end, which resets nom and shows a message.
+        ' Fields already set keep their new values.
         On Error GoTo Err_cboMiasta_Click
 
 
@@ -484,7 +484,10 @@ Partial Friend Class frmDane
 
         nom = 0
         cmdWykreslHoroskop.Focus()
+        Exit Sub
 Err_cboMiasta_Click:
+        nom = 0
+        MsgBox("Nie można odczytać danych miasta: " & Err.Description, MsgBoxStyle.Exclamation, "Spis miast")
     End Sub
 
 #End Region
