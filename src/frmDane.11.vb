@@ -4,8 +4,8 @@ Partial Friend Class frmDane
     Inherits System.Windows.Forms.Form
 
     Private Sub cboOsoby_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboOsoby.SelectedIndexChanged
-        ' Any runtime error jumps to the label at the end and the handler returns without a
-        ' message. Fields may then be half filled, and nom keeps the value 2.
+        ' Any runtime error jumps to the label at the end, which shows the error, resets nom to
+        ' 0 and returns. Fields may then be half filled.
         On Error GoTo nastepny
 
         Dim i As Byte = 0
@@ -204,7 +204,8 @@ Partial Friend Class frmDane
                     FileOpen(i, kom, OpenMode.Input)
                     ' Input reads one delimited field, so a comma in unquoted text ends the
                     ' comment there.
-                    Input(i, kom1)
+                    kom1 = ""
+                    If Not EOF(i) Then Input(i, kom1)
                     txtKomentarz.Text = kom1
                     komentarz = Trim(kom1)
                     FileClose(i)
@@ -256,7 +257,7 @@ Partial Friend Class frmDane
             tetkamiast = tetka
             txtTablica.Text = Trim(tetka)
 
-            ' nom is 2 only while the fields are being filled. The error jump skips this reset.
+            ' nom is 2 only while the fields are being filled. The error jump resets it at the label.
             nom = 0
 
             cmdWykreslHoroskop.Focus()
@@ -265,6 +266,8 @@ Partial Friend Class frmDane
 
         Exit Sub
 nastepny:
+        nom = 0
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation, "Błąd odczytu danych horoskopowych")
     End Sub
 
     Private Sub cmdCzasZegarowy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCzasZegarowy.Click
