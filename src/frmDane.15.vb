@@ -11,6 +11,8 @@ Partial Friend Class frmDane
     ''' </summary>
     Private Sub cmdZapiszOsobe_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdZapiszOsobe.Click
         Dim czgodz, czgminuty As Integer
+        Dim czrok, czmiesiac, czdzien As Integer
+        Dim wynikKom As MsgBoxResult
         Dim wyraz2 As String
         Dim plikKom As Byte = 0
 
@@ -55,8 +57,8 @@ Partial Friend Class frmDane
             ' Records are 270 bytes, so a 2700-byte file holds 10 records. CShort rounds a partial
             ' record instead of dropping it.
             LastRecord = CShort(FileLen(Application.StartupPath & "\osoby\" & spistemat(0) & ".dat") / 270)
-            ' The record current before the search. A date correction overwrites this record, not
-            ' the one that matched.
+            ' The record current before the search. A date correction replaces it with the record
+            ' that matched.
             ObecnyRecord = CurrentRecord
 
             ' Every FileGet overwrites Osoby. After the loop it holds the last record read, and
@@ -119,6 +121,9 @@ Partial Friend Class frmDane
                 Val(Osoby.minutySzer) = txtSzerMinuty.Value And _
                 Osoby.szerGeog = txtNS.Text Then
                     wyraz2 = "data"
+                    ObecnyRecord = UserDefLoopCounter1
+                    czrok = Val(Osoby.rokur) : czmiesiac = Val(Osoby.miesiacur) : czdzien = Val(Osoby.dzienur)
+                    czgodz = Val(Osoby.godzinaur) : czgminuty = Val(Osoby.minutyur)
                 End If
             Next UserDefLoopCounter1
             If wyraz2 = "data" Then
@@ -131,11 +136,11 @@ Partial Friend Class frmDane
             ' No appends a new record.
             If result = MsgBoxResult.Yes Or wyraz2 = "data" Then
                 If txtKomentarz.Text = "horoskop zrektyfikowany" Then
-                    result = MsgBox("Czy zapisać informację o rektyfikacji horoskopu ?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Rektyfikacja horoskopu")
-                    If result = MsgBoxResult.No Then txtKomentarz.Text = Nothing
+                    wynikKom = MsgBox("Czy zapisać informację o rektyfikacji horoskopu ?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Rektyfikacja horoskopu")
+                    If wynikKom = MsgBoxResult.No Then txtKomentarz.Text = Nothing
                 ElseIf txtKomentarz.Text = "horoskop zrelokowany" Then
-                    result = MsgBox("Czy zapisać informację o relokacji horoskopu ?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Relokacja horoskopu")
-                    If result = MsgBoxResult.No Then txtKomentarz.Text = Nothing
+                    wynikKom = MsgBox("Czy zapisać informację o relokacji horoskopu ?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Relokacja horoskopu")
+                    If wynikKom = MsgBoxResult.No Then txtKomentarz.Text = Nothing
                 End If
                 ' Blank names become spaces. Every later comparison trims them, so they still read
                 ' as empty.
@@ -154,11 +159,10 @@ Partial Friend Class frmDane
                 ' characters long.
                 Osoby.miesiacur = Mid(ng, 2 * m + 1, 2)
                 Osoby.dzienur = Mid(ng, 2 * d + 1, 2)
-                ' Read before the new time overwrites them below. These are the hour and minute of
-                ' the last record read in the loop, and they locate the old entry in zbiorczy.dat.
-                ' A blank field here fails the Integer conversion.
-                czgodz = Osoby.godzinaur        ' używane do sprawdzenia czy we wprowadzonych danych nie ma już jakiegoś radixa;
-                czgminuty = Osoby.minutyur
+                ' With wyraz2 = "data" these are the hour and minute of the matched record, taken in
+                ' the loop, and they locate the old entry in zbiorczy.dat.
+                If wyraz2 <> "data" Then czgodz = Val(Osoby.godzinaur)        ' używane do sprawdzenia czy we wprowadzonych danych nie ma już jakiegoś radixa;
+                If wyraz2 <> "data" Then czgminuty = Val(Osoby.minutyur)
                 Osoby.godzinaur = Mid(ng, 2 * g + 1, 2)
                 Osoby.minutyur = Mid(ng, 2 * f + 1, 2)
                 Osoby.sekundyur = Mid(ng, 2 * skd + 1, 2)
@@ -344,15 +348,15 @@ Partial Friend Class frmDane
                         For i As Short = 1 To ostatniZb
                             FileGet(plikZb, objO, i)
                             rekordZb = objO
-                            ' Matches the old hour and minute from czgodz/czgminuty and compares
+                            ' Matches the old date, hour and minute of the matched record and compares
                             ' sex too. Seconds and time zone play no part.
                             If VB.Trim(rekordZb.nazwisko) = VB.Trim(txtNazwisko.Text) And
                                 VB.Trim(rekordZb.imie) = VB.Trim(txtImie.Text) And
-                                Val(rekordZb.rokur) = Data.Value.Year And
-                                Val(rekordZb.miesiacur) = Data.Value.Month And
-                                Val(rekordZb.dzienur) = Data.Value.Day And
-                                CInt(rekordZb.godzinaur) = czgodz And
-                                CInt(rekordZb.minutyur) = czgminuty And
+                                Val(rekordZb.rokur) = czrok And
+                                Val(rekordZb.miesiacur) = czmiesiac And
+                                Val(rekordZb.dzienur) = czdzien And
+                                Val(rekordZb.godzinaur) = czgodz And
+                                Val(rekordZb.minutyur) = czgminuty And
                                 VB.Trim(rekordZb.miasto) = VB.Trim(txtMiasto.Text) And
                                 VB.Trim(rekordZb.panstwo) = VB.Trim(txtPanstwo.Text) And
                                 Val(rekordZb.stopnieDlug) = txtDlugStopien.Value And
@@ -372,6 +376,7 @@ Partial Friend Class frmDane
                                 Exit For
                             End If
                         Next i
+                        If wyraz2 = "data" Then FileClose(plikZb)
                         ' Reached with wyraz2 still set only when no record in zbiorczy.dat
                         ' matched.
                         If wyraz2 = "data" Then MsgBox("Data danych horoskopowych " & wyraz & " została skorygowana w pliku " & spistemat(0) & ".dat", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Korekta istniejących danych horoskopowych")

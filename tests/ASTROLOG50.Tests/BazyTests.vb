@@ -145,6 +145,31 @@ Public Class BazyTests
         dane.Hide() : glowne.Timer1.Stop() : glowne.Hide()
     End Sub
 
+    ' Issue 49: Nowak Jan saved, Demowska picked, then Nowak Jan typed in again born a year later and
+    ' the date correction confirmed: Nowak's record takes the new date, Demowska's stays as it was.
+    <Fact>
+    Public Sub KorektaDatyZmieniaZnalezionaOsobe()
+        Dim glowne = My.Forms.frmAstrolog, dane = My.Forms.frmDane
+        Dim zbiorczy As String = Application.StartupPath & "/osoby/zbiorczy.dat", przed As Byte() = Radix(zbiorczy)
+        dane.cboSpisy.SelectedItem = "zbiorczy"
+        NowakJanZapisany(dane)
+        Dim poZapisie As Byte() = File.ReadAllBytes(zbiorczy), n As Integer = przed.Length
+        GetType(ComboBox).GetMethod("OnDropDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(dane.cboOsoby, {EventArgs.Empty})
+        dane.cboOsoby.SelectedIndex = dane.cboOsoby.Items.Cast(Of Object).ToList().FindIndex(Function(o) o.ToString().StartsWith("Demowska"))
+        dane.txtImie.Text = "Jan" : dane.txtNazwisko.Text = "Nowak" : dane.txtPlec.Text = "m"
+        dane.Data.Value = New DateTime(1981, 5, 12) : dane.Czas.Value = New DateTime(1981, 5, 12, 10, 30, 0)
+        dane.txtMiasto.Text = "Kraków" : dane.txtPanstwo.Text = "Polska"
+        dane.txtDlugStopien.Value = 19 : dane.txtDlugMinuty.Value = 56 : dane.txtWE.Text = "E"
+        dane.txtSzerStopien.Value = 50 : dane.txtSzerMinuty.Value = 4 : dane.txtNS.Text = "N"
+        dane.txtStrefa.Text = "1" : dane.cmdZapiszOsobe.PerformClick() : Application.DoEvents()
+        Dim po As Byte() = File.ReadAllBytes(zbiorczy)
+        Assert.Equal(poZapisie.Take(n), po.Take(n))
+        Assert.NotEqual(poZapisie.Skip(n), po.Skip(n))
+        odpowiedz.Stop()
+        File.WriteAllBytes(zbiorczy, przed)
+        dane.Hide() : glowne.Timer1.Stop() : glowne.Hide()
+    End Sub
+
     ' The start and Horoskop > Radix, the answering of message boxes on; the list file as it was.
     Private Function Radix(ByVal zbiorczy As String) As Byte()
         DataFilesTests.DaneObok()
