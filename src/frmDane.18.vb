@@ -14,6 +14,10 @@ Partial Friend Class frmDane
     ''' </summary>
     Dim kartaF(94) As Single
     Dim blokSort As Boolean 'zabezp zdarzenia przed niechcianym wywoł przy przeladow okna
+    ' bazowe położenie, rozmiar i czcionka lblKomunikat, zapamiętane przy pierwszym Resize
+    Dim komBaza As Boolean
+    Dim komL As Integer, komT As Integer, komW As Integer, komH As Integer
+    Dim komF As Single
 
     Public WithEvents fraPamiec As System.Windows.Forms.GroupBox
     Public WithEvents cmdZamien31 As System.Windows.Forms.Button
@@ -260,11 +264,19 @@ Partial Friend Class frmDane
 
     Private Sub fraKomunikat_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles fraKomunikat.Resize
         If blokuj = False Then
-            lblKomunikat.Left = lblKomunikat.Left * skalaX
-            lblKomunikat.Top = lblKomunikat.Top * skalaY
-            lblKomunikat.Width = lblKomunikat.Width * skalaX
-            lblKomunikat.Height = lblKomunikat.Height * skalaY
-            lblKomunikat.Font = New System.Drawing.Font(lblKomunikat.Font.Name, lblKomunikat.Font.Size * skalaY, lblKomunikat.Font.Style, lblKomunikat.Font.Unit)
+            If Not komBaza Then
+                komL = lblKomunikat.Left
+                komT = lblKomunikat.Top
+                komW = lblKomunikat.Width
+                komH = lblKomunikat.Height
+                komF = lblKomunikat.Font.Size
+                komBaza = True
+            End If
+            lblKomunikat.Left = komL * skalaX
+            lblKomunikat.Top = komT * skalaY
+            lblKomunikat.Width = komW * skalaX
+            lblKomunikat.Height = komH * skalaY
+            lblKomunikat.Font = New System.Drawing.Font(lblKomunikat.Font.Name, komF * skalaY, lblKomunikat.Font.Style, lblKomunikat.Font.Unit)
         End If
     End Sub
 
