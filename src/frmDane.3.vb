@@ -62,9 +62,8 @@ Partial Friend Class frmDane
             If d < wd Then
                 d = d + 1
             Else
-                ' The hour branch never advances the year. On the last day of December the hour is
-                ' held at 23.
-                If m < 12 Then d = 1 : m = m + 1 Else g = 23
+                ' At the end of year 9998 the hour is held at 23.
+                If m < 12 Then d = 1 : m = m + 1 Else If y < 9998 Then d = 1 : m = 1 : y = y + 1 Else g = 23
             End If
 
             Data.Value = New Date(y, m, d)
