@@ -62,10 +62,10 @@ Partial Friend Class frmDane
                 End If
 
                 ' Skips point 16 and any point whose display switch is off. Points 6, 11, 12 and
-                ' 17 are also skipped when yyA is outside −1..2500. yyA is only assigned further
-                ' down, so here it still holds the previously stored chart's year.
+                ' 17 are also skipped when y is outside −1..2500. y is the year of the chart
+                ' being stored.
                 If Not (i = 16 Or (i = 6 And Not wysCer) Or (i = 12 And Not wysEri) Or (i = 17 And Not wysChi) Or (i = 19 And Not wysVtx) Or (i = 20 And Not wysPkt) Or
-                    ((i = 6 Or i = 11 Or i = 12 Or i = 17) And (yyA < -1 Or yyA > 2500))) Then
+                    ((i = 6 Or i = 11 Or i = 12 Or i = 17) And (y < -1 Or y > 2500))) Then
                     If i < 3 Or (i > 12 And i <> 17) Then
                         If i > 2 Then vaA(i) = 0
                         ygrek(i) = Math.Sin(va(i) * q) * Math.Cos(eps) + Math.Sin(eps) * Math.Cos(va(i) * q) * Math.Sin(s(i) * q)
