@@ -161,7 +161,7 @@ Partial Class frmDane
         If Strings.Left(txtImie.Text, 9) = "Progresje" Then
             osobaC1 = Strings.Left(txtImie.Text, 13) + " " + Trim(txtNazwisko.Text)
         ElseIf Strings.Left(txtImie.Text, 9) = "Solariusz" Or Strings.Left(txtImie.Text, 9) = "Lunariusz" Or Strings.Left(txtImie.Text, 8) = "Persona " Then
-            osobaC1 = Trim(txtImie.Text) + " " + Trim(txtNazwisko.Text) : If osoba2 = Trim(txtNazwisko.Text) Then osobaA2 = databiez : osobaA3 = mt
+            osobaC1 = Trim(txtImie.Text) + " " + Trim(txtNazwisko.Text) : If osoba2 = Trim(txtNazwisko.Text) Then osobaC2 = databiez : osobaC3 = mt
         ElseIf Strings.Left(txtImie.Text, 12) = "Planetariusz" Then
             osobaC1 = Strings.Left(txtImie.Text, 15) + " " + Trim(txtNazwisko.Text)
         ElseIf Strings.Left(txtImie.Text, 8) = "Poczęcie" Then
