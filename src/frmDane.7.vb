@@ -63,7 +63,7 @@ Partial Class frmDane
             End If
 
             komentarz = Trim(txtKomentarz.Text)
-            If komentarz = vbNullString Then MsgBox("Błąd zapisu danych progresywnych, brak przeliczonego czasu progresji, usuń rekord", MsgBoxStyle.Exclamation, "Wprowadzanie danych do pamięci z formularza danych") : Exit Sub
+            If komentarz = vbNullString Then MsgBox("Błąd zapisu danych progresywnych, brak przeliczonego czasu progresji, usuń rekord", MsgBoxStyle.Exclamation, "Wprowadzanie danych do pamięci z formularza danych") : bw = szBwBiezacaAstr : lw = szWpObecnaAstr : Exit Sub
             ' The time starts at character 29 of the note. If character 46 is ":", seconds are
             ' present and 24 characters are taken; otherwise ":00 GMT" is appended.
             If Mid(komentarz, 46, 1) = ":" Then databiez = Mid(komentarz, 29, 24) Else databiez = Mid(komentarz, 29, 17) & ":00 GMT"
@@ -97,7 +97,7 @@ Partial Class frmDane
 
         ' Event-type charts list the name first, while personal charts list the surname first.
         If Trim(txtImie.Text) = "Aspekt planetarny" Or Trim(txtImie.Text) = "Ingres planetarny" Or Strings.Left(txtImie.Text, 4) = "Faza" Or Strings.Left(txtImie.Text, 9) = "Zaćmienie" Or Strings.Left(txtImie.Text, 9) = "Solariusz" _
-        Or Strings.Left(txtImie.Text, 9) = "Lunariusz" Or Strings.Left(txtImie.Text, 12) = "Planetariusz" Or Strings.Left(txtImie.Text, 9) = "Persona" Or Strings.Left(txtImie.Text, 9) = "Progresje" Or Strings.Left(txtImie.Text, 9) = "Poczęcie" Or Strings.Left(txtImie.Text, 7) = "Relacja" Then
+        Or Strings.Left(txtImie.Text, 9) = "Lunariusz" Or Strings.Left(txtImie.Text, 12) = "Planetariusz" Or Strings.Left(txtImie.Text, 7) = "Persona" Or Strings.Left(txtImie.Text, 9) = "Progresje" Or Strings.Left(txtImie.Text, 8) = "Poczęcie" Or Strings.Left(txtImie.Text, 7) = "Relacja" Then
             spis = Trim(txtImie.Text) & "  " & Trim(txtNazwisko.Text) & "  " & databiez & "  " & Trim(txtMiasto.Text)
         ElseIf Trim(txtImie.Text) = "Horoskop efemerydalny" Then
             spis = Trim(txtImie.Text) & "  " & databiez & "  " & Trim(txtMiasto.Text)
