@@ -129,8 +129,8 @@ Partial Friend Class frmDane
         imie = Trim(txtImie.Text)
         nazwis = Trim(txtNazwisko.Text)
 
-        If nieradix <> "Kontakt" Then
-            ' New Date throws on a day or month of 0, so a record like that ends the method here.
+        If nieradix <> "Kontakt" And Not (nieradix = "Projekt" And (Val(Biezacy.dzien) = 0 Or Val(Biezacy.miesiac) = 0)) Then
+            ' New Date throws on a day or month of 0, so an undated Projekt skips this block.
             Data.Value = New Date(Biezacy.rok, Biezacy.miesiac, Biezacy.dzien)
             If liczSekundy = True Then
                 ' Without liczSekundy the shown time drops seconds. spisbiez still lists the
@@ -146,7 +146,7 @@ Partial Friend Class frmDane
         ' Projekt has no place, zone or comment. It takes ir and ip from osobaB1 and osobaB2 and
         ' skips straight to nie.
         If nieradix = "Projekt" Then
-            If Data.Value.Year = 0 Or Data.Value.Month = 0 Then
+            If Val(Biezacy.dzien) = 0 Or Val(Biezacy.miesiac) = 0 Then
                 Data.Text = Nothing
                 DzienTygodnia.Text = Nothing
             End If
