@@ -306,6 +306,7 @@ Partial Friend Class frmDane
 		'±±±±± WPROWADZANIE DANYCH MIEJSCOWOŚCI ±±±±±
 		If nieradixc <> "Projekt" Then 
 			If sc = "?" Then 
+				Akcept = False
 				MsgBox(" Podana godzina jest niezdefiniowana ze względu na zmianę czasu", MsgBoxStyle.Exclamation, "WPROWADZANIE DANYCH Z FORMULARZA DANYCH")
 				Exit Sub
 			ElseIf txtMiasto.Text = vbNullString Then 
