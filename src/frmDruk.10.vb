@@ -77,9 +77,10 @@ Partial Public Class frmDruk
                 graph.DrawString(frmSzukacz.dgvSzukPlanet.Rows(a - 1).Cells(2).Value.ToString, fon9, Brushes.Black, New Rectangle(x2, y0 + ramka * (a - wierszPocz), y3, ramka), strings)
                 If Not orbuj Then
                     graph.DrawString(frmSzukacz.dgvSzukPlanet.Rows(a - 1).Cells(4).Value.ToString, fon9, Brushes.Black, New Rectangle(x3, y0 + ramka * (a - wierszPocz), y4, ramka), strings)
+                    kolor = Brushes.White
                     If Not wydruk_mono Then
                         ' kolor changes only for yellow, red or lime backgrounds; any other colour
-                        ' leaves the brush from the previous row.
+                        ' leaves the white brush.
                         barwa = frmSzukacz.dgvSzukPlanet.Rows(a - 1).Cells(5).Style.BackColor
                         If barwa = Color.Yellow Then
                             kolor = Brushes.Yellow
