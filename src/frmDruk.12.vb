@@ -1,6 +1,8 @@
 Partial Class frmDruk
     Inherits System.Windows.Forms.Form
 
+    Private Shared ReadOnly pedzelZolty As Brush = New SolidBrush(Color.FromArgb(255, 255, 128))
+
     ''' <summary>
     ''' Draws one page of the table. Page state lives in nrStrony and wierszPocz, so each call
     ''' carries on from the row where the previous call stopped. x() needs index 25 and kolorek
@@ -95,7 +97,7 @@ Partial Class frmDruk
                         barwa = My.Forms.frmArabskie.dgvTabela.Rows(wiersz - 1).Cells(k + 12).Style.BackColor
                         ' Grid colours map to print brushes. Any colour not listed prints white.
                         If barwa = Color.FromArgb(255, 255, 128) Then
-                            kolorek(k) = New SolidBrush(Color.FromArgb(255, 255, 128))
+                            kolorek(k) = pedzelZolty
                         ElseIf barwa = Color.FromArgb(128, 255, 128) Then
                             kolorek(k) = Brushes.LightGreen
                         ElseIf barwa = Color.FromArgb(255, 128, 128) Then
