@@ -137,7 +137,9 @@ Partial Public Class frmDruk
                             End If
                             ' Fills go on first so that the text and the borders drawn afterwards
                             ' stay on top.
-                            graph.FillRectangle(New SolidBrush(barwa), New Rectangle(x(c), y0 + ramka * (b - wierszPocz), y4, ramka))
+                            Using pedzelKomorki As New SolidBrush(barwa)
+                                graph.FillRectangle(pedzelKomorki, New Rectangle(x(c), y0 + ramka * (b - wierszPocz), y4, ramka))
+                            End Using
                             ' Color.Empty has the Name "0", so a cell whose style color was never
                             ' set gets no text.
                             If (orby Or horoskop = "domyGraficzne") And barwa.Name <> "0" Then 'wpisek
@@ -278,7 +280,9 @@ Partial Public Class frmDruk
                             If horoskop = "aspektyGraficzne" Then
                                 barwa = frmAspektyG.dgvTabela2.Rows(b - 1).Cells(c + 1).Style.BackColor
                             End If
-                            graph.FillRectangle(New SolidBrush(barwa), New Rectangle(x(c), y0 + ramka * (b - wierszPocz), y4, ramka))
+                            Using pedzelKomorki As New SolidBrush(barwa)
+                                graph.FillRectangle(pedzelKomorki, New Rectangle(x(c), y0 + ramka * (b - wierszPocz), y4, ramka))
+                            End Using
                             ' Unlike the horizontal view, text here is always black, whatever the
                             ' background.
                             If (orby Or horoskop = "domyGraficzne") And barwa.Name <> "0" Then 'wpisek
