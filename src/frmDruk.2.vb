@@ -50,9 +50,9 @@ Partial Public Class frmDruk
                     ' Banding uses the absolute row number, so the colours keep alternating across
                     ' a page break.
                     If i Mod 2 = 0 Then
-                        graph.FillRectangle(New SolidBrush(Color.FromArgb(255, 255, 128)), New Rectangle(x0, y0 + ramka * (i - wierszPocz), y1, ramka))
+                        wypelnij(graph, Color.FromArgb(255, 255, 128), New Rectangle(x0, y0 + ramka * (i - wierszPocz), y1, ramka))
                     Else
-                        graph.FillRectangle(New SolidBrush(Color.FromArgb(192, 192, 255)), New Rectangle(x0, y0 + ramka * (i - wierszPocz), y1, ramka))
+                        wypelnij(graph, Color.FromArgb(192, 192, 255), New Rectangle(x0, y0 + ramka * (i - wierszPocz), y1, ramka))
                     End If
                 End If
                 graph.DrawRectangle(Pens.Black, x0, y0 + ramka * (i - wierszPocz), y1, ramka)
@@ -63,10 +63,10 @@ Partial Public Class frmDruk
                 For j As Int16 = 1 To 12
                     If Not wydruk_mono Then
                         If i Mod 2 = 0 Then
-                            graph.FillRectangle(New SolidBrush(Color.FromArgb(255, 255, 128)),
+                            wypelnij(graph, Color.FromArgb(255, 255, 128),
                                                 New Rectangle(x(j), y0 + ramka * (i - wierszPocz) + 1, y2, ramka))
                         Else
-                            graph.FillRectangle(New SolidBrush(Color.FromArgb(192, 192, 255)),
+                            wypelnij(graph, Color.FromArgb(192, 192, 255),
                                                 New Rectangle(x(j), y0 + ramka * (i - wierszPocz) + 1, y2, ramka))
                         End If
                     End If
@@ -81,9 +81,9 @@ Partial Public Class frmDruk
                 Next
             End If
             wydruk = False
-            ' A page ends at the first row whose top passes 1100. With y0 = 40 and ramka = 20 that
+            ' A page ends at the first row whose top passes 1100, unless it is the last row. With y0 = 40 and ramka = 20 that
             ' is slot 54 (40 + 54*20 = 1120), so a page holds the header and 54 rows.
-            If y0 + ramka * (i - wierszPocz) > 1100 Then
+            If y0 + ramka * (i - wierszPocz) > 1100 AndAlso i < lp Then
                 nrStrony = nrStrony + 1
                 graph.DrawString("Strona " & nrStrony.ToString, fon7, New SolidBrush(Color.Black), New PointF(750, 15))
                 graph.DrawString(copy, fon7, New SolidBrush(Color.Black), New PointF(x0, y0 + ramka * (i - wierszPocz) + ramka + 3))
@@ -159,6 +159,7 @@ Partial Public Class frmDruk
                     graph.FillRectangle(kolor, New Rectangle(x2, y0 + ramka * (i - wierszPocz), y3, ramka))
                     graph.FillRectangle(kolor, New Rectangle(x3, y0 + ramka * (i - wierszPocz), y4, ramka))
                     graph.FillRectangle(kolor, New Rectangle(x4, y0 + ramka * (i - wierszPocz), y5, ramka))
+                    If barwa = Color.FromArgb(255, 255, 128) Then kolor.Dispose()
                 End If
                 graph.DrawString(frmProgresje.dgvTabela.Rows(i - 1).Cells(0).Value.ToString, fon10, Brushes.Black, New Rectangle(x0, y0 + ramka * (i - wierszPocz), y1, ramka), strings5)
                 graph.DrawString(frmProgresje.dgvTabela.Rows(i - 1).Cells(1).Value.ToString, fon10, Brushes.Black, New Rectangle(x1, y0 + ramka * (i - wierszPocz), y2, ramka), strings)
@@ -272,6 +273,12 @@ Partial Public Class frmDruk
 
         graph.DrawString(copy, fon7, New SolidBrush(Color.Black), New PointF(x0, y0 + 293))
         wydruk = False
+    End Sub
+
+    Private Sub wypelnij(graph As Graphics, barwaTla As Color, prostokat As Rectangle)
+        Using pedzel As New SolidBrush(barwaTla)
+            graph.FillRectangle(pedzel, prostokat)
+        End Using
     End Sub
 
 End Class
