@@ -191,7 +191,9 @@ Partial Public Class frmDruk
                     ' never hides the digits or the cell borders.
                     If wydruk_mono = False Then    ' BARWA KOMÓREK
                         barwa = frmAspektyG.dgvTabela2.Rows(wiersz).Cells(i + 1).Style.BackColor
-                        graph.FillRectangle(New SolidBrush(barwa), New Rectangle(x(i), y0 + ramka * (wiersz - wierszPocz), y4, ramka))
+                        Using pedzel As New SolidBrush(barwa)
+                            graph.FillRectangle(pedzel, New Rectangle(x(i), y0 + ramka * (wiersz - wierszPocz), y4, ramka))
+                        End Using
 
                     End If
                     graph.DrawString(frmAspektyG.dgvTabela2.Rows(wiersz).Cells(i + 1).Value.ToString(), fon8, Brushes.Black, New Rectangle(x(i), y0 + ramka * (wiersz - wierszPocz), y4, ramka), strings)
