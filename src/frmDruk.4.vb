@@ -31,7 +31,7 @@ Partial Public Class frmDruk
         graph.DrawString(frmMidpunkty.lblOrb.Text, fon11, New SolidBrush(Color.Black), New PointF(x0 + 645, 15))
         graph.DrawString(frmMidpunkty.lblOsoba.Text, fon10, New SolidBrush(Color.Black), New PointF(x0 + 40, 33))
         If ved = True Then
-            szerokosc = graph.MeasureString(frmMidpunkty.lblAyanamsa.Text, fon8).Width
+            szerokosc = graph.MeasureString(frmMidpunkty.lblAyanamsa.Text, fon9).Width
             graph.DrawString(frmMidpunkty.lblAyanamsa.Text, fon9, Brushes.Black, New PointF(750 - szerokosc, 33))
         End If
         For i = wierszPocz To lp
@@ -206,21 +206,23 @@ Partial Public Class frmDruk
                 graph.FillRectangle(New SolidBrush(Color.White), New Rectangle(x0, y0 + ramka * (i - wierszPocz), y1, ramka))
             End If
             graph.DrawRectangle(Pens.Black, x0, y0 + ramka * (i - wierszPocz), y1, ramka)
-            ' Grid rows are counted from the page start, i - wierszPocz, not from i.
-            graph.DrawString(frmTattwy.dgvTabela.Rows(i - wierszPocz).Cells(0).Value.ToString, fon7, Brushes.Black, New Rectangle(x0, y0 + ramka * (i - wierszPocz), y1, ramka), strings)
+            ' Grid rows are indexed by i; only the vertical position is counted from the page start.
+            graph.DrawString(frmTattwy.dgvTabela.Rows(i).Cells(0).Value.ToString, fon7, Brushes.Black, New Rectangle(x0, y0 + ramka * (i - wierszPocz), y1, ramka), strings)
             For j As Int16 = 1 To 5
                 If wydruk_mono = False Then
-                    barwa = frmTattwy.dgvTabela.Rows(i - wierszPocz).Cells(j).Style.BackColor
+                    barwa = frmTattwy.dgvTabela.Rows(i).Cells(j).Style.BackColor
+                    Using pedzel As New SolidBrush(barwa)
+                        graph.FillRectangle(pedzel, New Rectangle(x(j), y0 + ramka * (i - wierszPocz) + 1, y2, ramka))
+                    End Using
                 End If
-                graph.FillRectangle(New SolidBrush(barwa), New Rectangle(x(j), y0 + ramka * (i - wierszPocz) + 1, y2, ramka))
                 ' Only in colour mode can a white foreground give white text. Mono output always
                 ' uses black text.
-                barwa = frmTattwy.dgvTabela.Rows(i - wierszPocz).Cells(j).Style.ForeColor
+                barwa = frmTattwy.dgvTabela.Rows(i).Cells(j).Style.ForeColor
                 graph.DrawRectangle(Pens.Black, x(j), y0 + ramka * (i - wierszPocz), y2, ramka)
                 If barwa = Color.White And wydruk_mono = False Then
-                    graph.DrawString(frmTattwy.dgvTabela.Rows(i - wierszPocz).Cells(j).Value.ToString, fon8, Brushes.White, New Rectangle(x(j), y0 + ramka * (i - wierszPocz), y2, ramka), strings)
+                    graph.DrawString(frmTattwy.dgvTabela.Rows(i).Cells(j).Value.ToString, fon8, Brushes.White, New Rectangle(x(j), y0 + ramka * (i - wierszPocz), y2, ramka), strings)
                 Else
-                    graph.DrawString(frmTattwy.dgvTabela.Rows(i - wierszPocz).Cells(j).Value.ToString, fon8, Brushes.Black, New Rectangle(x(j), y0 + ramka * (i - wierszPocz), y2, ramka), strings)
+                    graph.DrawString(frmTattwy.dgvTabela.Rows(i).Cells(j).Value.ToString, fon8, Brushes.Black, New Rectangle(x(j), y0 + ramka * (i - wierszPocz), y2, ramka), strings)
                 End If
             Next
             wydruk = False
@@ -229,8 +231,9 @@ Partial Public Class frmDruk
                 nrStrony = nrStrony + 1
                 graph.DrawString("Strona " + nrStrony.ToString, fon7, New SolidBrush(Color.Black), New PointF(750, 15))
                 graph.DrawString(copy, fon7, New SolidBrush(Color.Black), New PointF(x0, y0 + ramka * (i - wierszPocz) + ramka + 3))
+                epri.HasMorePages = True
                 wydruk = True
-                wierszPocz = i
+                wierszPocz = i + 1 ' the header slot also holds a data row, so row i must not come again
                 Exit For
             Else
                 epri.HasMorePages = False

@@ -121,6 +121,26 @@ Public Class EphemerisTablesTests
         Assert.Equal(Color.White, fo.dgvTabela.Rows(0).Cells(1).Style.ForeColor)
     End Sub
 
+    ' Tattwy dzienne printed in black and white (frmDruk.tattwyDzienne to the print preview): the
+    ' cells are not filled, so the page stays mostly white.
+    <Fact>
+    Public Sub TattwyDzienneDrukCzarnoBialy()
+        Warszawa(2025, 6, 21)
+        horoskop = "tattwydzienne" : sc = "2" : wydruk_mono = True
+        Forma(Of frmTattwy)().obliczTattwy()
+        Dim podglad As New Printing.PreviewPrintController
+        Forma(Of frmDruk)().PrintDocument1.PrintController = podglad
+        Forma(Of frmDruk)().PrintDocument1.Print()
+        Dim strona = CType(podglad.GetPreviewPageInfo()(0).Image, Bitmap)
+        Dim ciemne As Integer = 0
+        For px As Integer = 0 To strona.Width - 1 Step 3
+            For py As Integer = 0 To strona.Height - 1 Step 3
+                If strona.GetPixel(px, py).GetBrightness() < 0.5 Then ciemne += 1
+            Next
+        Next
+        Assert.InRange(ciemne, 1, strona.Width * strona.Height \ 9 \ 20)
+    End Sub
+
     <Fact>
     Public Sub GodzinyPlanetarne()
         Warszawa(2025, 1, 1)
