@@ -94,6 +94,7 @@ Partial Public Class frmDruk
                             kolorek(k) = Brushes.White
                         End If
                         graph.FillRectangle(kolorek(k), New Rectangle(x(k), y0 + ramka * (j - wierszPocz), y6, ramka))
+                        If barwa = Color.FromArgb(255, 255, 128) Then kolorek(k).Dispose()
                     Next
                 End If
                 '----------------- wiersze danych z tabeli ---------------------------
