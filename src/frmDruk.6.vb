@@ -27,9 +27,9 @@ Partial Public Class frmDruk
         Next
         ramka = 20
         drukujLogo(x0 + 2, y0 - 5, graph)
-        graph.DrawString(frmGwiazdy.lblAspekt.Text, fon11, New SolidBrush(Color.Black), New PointF(x0 + 40, y0 - 24))
+        graph.DrawString(frmGwiazdy.lblAspekt.Text, fon11, Brushes.Black, New PointF(x0 + 40, y0 - 24))
         graph.DrawString(frmGwiazdy.lblData.Text, fon11, Brushes.Black, New PointF(x0 + 340, y0 - 24))
-        If Deklar.ved = True Then graph.DrawString(frmGwiazdy.lblAyanamsa.Text, fon10, New SolidBrush(Color.Black), New PointF(x0 + 600, y0 - 24))
+        If Deklar.ved = True Then graph.DrawString(frmGwiazdy.lblAyanamsa.Text, fon10, Brushes.Black, New PointF(x0 + 600, y0 - 24))
         graph.DrawString(frmGwiazdy.lblJD.Text, fon11, Brushes.Black, New PointF(x0 + 930, y0 - 24))
         For i As Short = wierszPocz To 135
             ' The first row of every page holds the headers and is 10 taller. Data rows are
@@ -57,8 +57,8 @@ Partial Public Class frmDruk
             ' With y0=40 and ramka=20, the break comes after 36 data rows (40+720 > 750).
             If y0 + ramka * (i - wierszPocz) > 750 Then
                 nrStrony = nrStrony + 1
-                graph.DrawString("Strona " & nrStrony.ToString, fon7, New SolidBrush(Color.Black), New PointF(1100, 20))
-                graph.DrawString(Deklar.copy, fon7, New SolidBrush(Color.Black), New PointF(x0, y0 + ramka * (i - wierszPocz) + ramka + 13))
+                graph.DrawString("Strona " & nrStrony.ToString, fon7, Brushes.Black, New PointF(1100, 20))
+                graph.DrawString(Deklar.copy, fon7, Brushes.Black, New PointF(x0, y0 + ramka * (i - wierszPocz) + ramka + 13))
                 epri.HasMorePages = True
                 wydruk = True
                 ' The next page starts its header at row i, so its data resumes at i+1 and no row
@@ -73,11 +73,11 @@ Partial Public Class frmDruk
         ' Page numbers appear only once the table has needed more than one page.
         If nrStrony > 0 And wydruk = False Then
             nrStrony = nrStrony + 1
-            graph.DrawString("Strona " & nrStrony.ToString, fon7, New SolidBrush(Color.Black), New PointF(1100, 20))
-            graph.DrawString(Deklar.copy, fon7, New SolidBrush(Color.Black), New PointF(x0, y0 + ramka * (Deklar.ij - wierszPocz) + ramka + 13))
+            graph.DrawString("Strona " & nrStrony.ToString, fon7, Brushes.Black, New PointF(1100, 20))
+            graph.DrawString(Deklar.copy, fon7, Brushes.Black, New PointF(x0, y0 + ramka * (Deklar.ij - wierszPocz) + ramka + 13))
             epri.HasMorePages = False
         Else
-            If wydruk = False Then graph.DrawString(Deklar.copy, fon7, New SolidBrush(Color.Black), New PointF(x0, y0 + ramka * (Deklar.ij - wierszPocz) + ramka + 13))
+            If wydruk = False Then graph.DrawString(Deklar.copy, fon7, Brushes.Black, New PointF(x0, y0 + ramka * (Deklar.ij - wierszPocz) + ramka + 13))
         End If
     End Sub
 
