@@ -189,6 +189,9 @@ Partial Public Class frmDruk
                     If horoskop = "Leondomy" Then
                         graph.FillRectangle(kolor, New Rectangle(x5, y0 + ramka * i, y6, ramka))
                     End If
+                    If barwa = Color.FromArgb(255, 255, 128) Then
+                        kolor.Dispose()
+                    End If
                 End If
 
                 graph.DrawString(frmLeonowe.dgvTabela.Rows(i - 1).Cells(0).Value.ToString, fon9, Brushes.Black, New Rectangle(x0, y0 + ramka * i, y1, ramka), strings)
