@@ -110,6 +110,12 @@ Partial Public Class frmDruk
                     graph.FillRectangle(kolorek(4), x3 + 1, y0 + ramka * (i - wierszPocz) - 1, y4, ramka + 2)
                     graph.FillRectangle(kolorek(5), x4 + 1, y0 + ramka * (i - wierszPocz) - 1, y5, ramka + 2)
                 End If
+                ' The row's brushes are released here; the slots get a stock brush back.
+                If Not wydruk_mono Then
+                    For j As Short = 1 To 9
+                        kolorek(j).Dispose() : kolorek(j) = Brushes.White
+                    Next j
+                End If
                 ' Text is drawn after all fills so that nothing paints over it. Every cell must
                 ' hold a value, because Value.ToString fails on Nothing.
                 graph.DrawString(frmLeonowe.dgvNakshatry.Rows(i - 1).Cells(0).Value.ToString, fon8, System.Drawing.Brushes.Black, New System.Drawing.Rectangle(x0, y0 + ramka * (i - wierszPocz), y1, ramka), strings)
