@@ -16,17 +16,17 @@ Partial Public Class frmDruk
         ' 240.
         x1 = x0 + y1 : x2 = x1 + y2 : x3 = x2 + y3 : x4 = x3 + y4 : x5 = x4 + y5 : ramka = 20
         drukujLogo(x0 + 2, y0 - 5, graph)
-        graph.DrawString(frmFigury.lblFigury.Text, fon11, New SolidBrush(Color.Black), New PointF(x0 + 40, y0 - 24))
-        graph.DrawString(frmFigury.lblAspekty.Text, fon71, New SolidBrush(Color.Black), New PointF(x0 + 220 - 20 * CShort(Deklar.horoskop = "figuryEfem"), y0 - 24))
+        graph.DrawString(frmFigury.lblFigury.Text, fon11, Brushes.Black, New PointF(x0 + 40, y0 - 24))
+        graph.DrawString(frmFigury.lblAspekty.Text, fon71, Brushes.Black, New PointF(x0 + 220 - 20 * CShort(Deklar.horoskop = "figuryEfem"), y0 - 24))
         graph.DrawString(frmFigury.lblCzas.Text, fon11, Brushes.Black, New PointF(x0 + 580, y0 - 24))
         graph.DrawString(frmFigury.lblOsoba.Text, fon11, Brushes.Black, New PointF(x0, y0 - 8))
-        graph.DrawString(frmFigury.lblIleFigur.Text, fon11, New SolidBrush(Color.Black), New PointF(x0 + 580, y0 - 8))
+        graph.DrawString(frmFigury.lblIleFigur.Text, fon11, Brushes.Black, New PointF(x0 + 580, y0 - 8))
         If ved Then
             wiersz = frmFigury.lblOsoba.Text
             szerokosc = graph.MeasureString(wiersz, fon11).Width
             ' Placing the ayanamsa 50 units after the measured width of the person text keeps the
             ' two labels from overlapping.
-            graph.DrawString(frmFigury.lblAyanamsa.Text, fon10, New SolidBrush(Color.Black), New PointF(x0 + szerokosc + 50, y0 - 6))
+            graph.DrawString(frmFigury.lblAyanamsa.Text, fon10, Brushes.Black, New PointF(x0 + szerokosc + 50, y0 - 6))
         End If
         y0 += 20
         ' The first slot on each page holds the column headers. Data row i reads grid row i - 1.
@@ -81,8 +81,8 @@ Partial Public Class frmDruk
             ' row is printed twice.
             If y0 + ramka * (i - wierszPocz) > 1100 Then
                 nrStrony += 1
-                graph.DrawString("Strona " + nrStrony.ToString, fon7, New SolidBrush(Color.Black), New PointF(740, 15))
-                graph.DrawString(copy, fon7, New SolidBrush(Color.Black), New PointF(x0, y0 + ramka * (i - wierszPocz) + ramka + 3))
+                graph.DrawString("Strona " + nrStrony.ToString, fon7, Brushes.Black, New PointF(740, 15))
+                graph.DrawString(copy, fon7, Brushes.Black, New PointF(x0, y0 + ramka * (i - wierszPocz) + ramka + 3))
                 epri.HasMorePages = True : wydruk = True : wierszPocz = i : Exit For
             Else : epri.HasMorePages = False : ij = i
             End If
@@ -90,10 +90,10 @@ Partial Public Class frmDruk
         ' Page numbers appear only on jobs that needed more than one page, and this adds the
         ' number of the final page.
         If nrStrony > 0 And wydruk = False Then
-            nrStrony += 1 : graph.DrawString("Strona " + nrStrony.ToString, fon7, New SolidBrush(Color.Black), New PointF(740, 15))
-            graph.DrawString(copy, fon7, New SolidBrush(Color.Black), New PointF(x0, y0 + ramka * (ij - wierszPocz) + ramka + 3))
+            nrStrony += 1 : graph.DrawString("Strona " + nrStrony.ToString, fon7, Brushes.Black, New PointF(740, 15))
+            graph.DrawString(copy, fon7, Brushes.Black, New PointF(x0, y0 + ramka * (ij - wierszPocz) + ramka + 3))
             epri.HasMorePages = False : Exit Sub
-        Else : If wydruk = False Then graph.DrawString(copy, fon7, New SolidBrush(Color.Black), New PointF(x0, y0 + ramka * (ij - wierszPocz) + ramka + 3))
+        Else : If wydruk = False Then graph.DrawString(copy, fon7, Brushes.Black, New PointF(x0, y0 + ramka * (ij - wierszPocz) + ramka + 3))
         End If
     End Sub
 
@@ -104,7 +104,7 @@ Partial Public Class frmDruk
         ' 110, 45, 45 and 560.
         x(0) = x0 : x(1) = x0 + 20 : x(2) = x0 + 130 : x(3) = x0 + 175 : x(4) = x0 + 220 : x(5) = x0 + 780
         drukujLogo(x0 + 2, y0 - 5, graph)  'drukowanie logo
-        graph.DrawString("FIRDARIA", fon12, New SolidBrush(Color.Black), New PointF(x0 + 40, y0 - 30))
+        graph.DrawString("FIRDARIA", fon12, Brushes.Black, New PointF(x0 + 40, y0 - 30))
         graph.DrawString(frmFirdaria.lblOsoba.Text, fon12, Brushes.Black, New PointF(x0 + 200, y0 - 30))
         graph.DrawString(frmFirdaria.lblUrodzenie.Text, fon10, Brushes.Black, New PointF(x0 + 660, y0 - 28))
         ' The table always has 84 data rows, read from grid rows 0 to 83.
@@ -142,19 +142,19 @@ Partial Public Class frmDruk
             ' This page-break test leaves out the +10 row offset.
             If y0 + ramka * (i - wierszPocz) > 1100 Then
                 nrStrony += 1
-                graph.DrawString("Strona " + nrStrony.ToString, fon6, New SolidBrush(Color.Black), New PointF(770, 20))
-                graph.DrawString(copy, fon6, New SolidBrush(Color.Black), New PointF(x0, y0 + 10 + ramka * (i - wierszPocz) + ramka + 3))
+                graph.DrawString("Strona " + nrStrony.ToString, fon6, Brushes.Black, New PointF(770, 20))
+                graph.DrawString(copy, fon6, Brushes.Black, New PointF(x0, y0 + 10 + ramka * (i - wierszPocz) + ramka + 3))
                 epri.HasMorePages = True : wydruk = True : wierszPocz = i : Exit For
             Else : epri.HasMorePages = False : ij = i
             End If
         Next
         If nrStrony > 0 And wydruk = False Then
             nrStrony += 1
-            graph.DrawString("Strona " + nrStrony.ToString, fon6, New SolidBrush(Color.Black), New PointF(770, 20))
+            graph.DrawString("Strona " + nrStrony.ToString, fon6, Brushes.Black, New PointF(770, 20))
             ' +13 is the +10 row offset plus a 3 unit gap below the last row.
-            graph.DrawString(copy, fon6, New SolidBrush(Color.Black), New PointF(x0, y0 + ramka * (ij - wierszPocz) + ramka + 13))
+            graph.DrawString(copy, fon6, Brushes.Black, New PointF(x0, y0 + ramka * (ij - wierszPocz) + ramka + 13))
             epri.HasMorePages = False : Exit Sub
-        Else : If wydruk = False Then graph.DrawString(copy, fon6, New SolidBrush(Color.Black), New PointF(x0, y0 + ramka * (ij - wierszPocz) + ramka + 13))
+        Else : If wydruk = False Then graph.DrawString(copy, fon6, Brushes.Black, New PointF(x0, y0 + ramka * (ij - wierszPocz) + ramka + 13))
         End If
     End Sub
 
