@@ -66,7 +66,7 @@ Partial Public Class frmElekcja
 		
 		'usuń powtarzające się przedziały
 		For i As Short = 1 To CShort(Deklar.k - 1)
-			If i > Deklar.k Then Exit For
+			If i >= Deklar.k Then Exit For
 			' Only neighbouring pairs are compared.
 			If Deklar.ela(i) = Deklar.ela(i + 1) And Deklar.elb(i) = Deklar.elb(i + 1) Then
 				For i1 = CShort(i + 1) To CShort(Deklar.k - 1)
