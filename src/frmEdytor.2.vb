@@ -154,11 +154,11 @@ Partial Public Class frmEdytor
             ' doradixu call with odkryj = "solariusz" always opens the solar return text, whatever
             ' lw and aw hold.
             nazwapliku = Application.StartupPath & "\Opisy\Solariusz Kowalski Jan.txt"
-            ' The solar return, transit and progression branches check optKobieta and disable
-            ' optMezczyzna for every sample person.
-            optKobieta.Checked = True
-            optMezczyzna.Checked = False
-            optMezczyzna.Enabled = False
+            ' The solar return, transit and progression branches check the option of the sample
+            ' person's sex, as the radix branches do, and disable the other.
+            optMezczyzna.Checked = True
+            optKobieta.Checked = False
+            optKobieta.Enabled = False
             edytnum = FreeFile()
             FileOpen(edytnum, nazwapliku, OpenMode.Input)
             linia1 = ""
@@ -186,9 +186,9 @@ Partial Public Class frmEdytor
             FileClose(edytnum)
         ElseIf (horoskop = "solariusz" Or horoskop = "doradixu" And odkryj = "solariusz") And osobaA1 = "Artur Nowak" Then
             nazwapliku = Application.StartupPath & "\Opisy\Solariusz Nowak Artur.txt"
-            optKobieta.Checked = True
-            optMezczyzna.Checked = False
-            optMezczyzna.Enabled = False ' Z odkrywania solariusza
+            optMezczyzna.Checked = True
+            optKobieta.Checked = False
+            optKobieta.Enabled = False ' Z odkrywania solariusza
             edytnum = FreeFile()
             FileOpen(edytnum, nazwapliku, OpenMode.Input)
             linia1 = ""
@@ -251,7 +251,7 @@ Partial Public Class frmEdytor
             ' Strings.Left lets any horoskop starting with "kontakt" into this branch. If none of
             ' the three tests holds, nazwapliku is not assigned and keeps the value it had before
             ' the form loaded.
-            If horoskop = "kontaktKrot" Then nazwapliku = Application.StartupPath & "\Opisy\KontaktowyK Kowalski-Malinowska.txt" Else If horoskop = "kontaktStar" Then nazwapliku = Application.StartupPath & "\Opisy\KontaktowyS Kowalski-Malinowska.txt" Else If aw = "kontaktMlod" Then nazwapliku = Application.StartupPath & "\Opisy\KontaktowyM Kowalski-Malinowska.txt"
+            If horoskop = "kontaktKrot" Then nazwapliku = Application.StartupPath & "\Opisy\KontaktowyK Kowalski-Malinowska.txt" Else If horoskop = "kontaktStar" Then nazwapliku = Application.StartupPath & "\Opisy\KontaktowyS Kowalski-Malinowska.txt" Else If horoskop = "kontaktMlod" Then nazwapliku = Application.StartupPath & "\Opisy\KontaktowyM Kowalski-Malinowska.txt"
 
             optKobieta.Checked = False
             optMezczyzna.Checked = False
@@ -269,7 +269,7 @@ Partial Public Class frmEdytor
 
             ' Same selection as above for the Malinowska-Nowak pair. Each variant has its own
             ' file, marked K, S or M.
-            If horoskop = "kontaktKrot" Then nazwapliku = Application.StartupPath & "\Opisy\KontaktowyK Malinowska-Nowak.txt" Else If horoskop = "kontaktStar" Then nazwapliku = Application.StartupPath & "\Opisy\KontaktowyS Malinowska-Nowak.txt" Else If aw = "kontaktMlod" Then nazwapliku = Application.StartupPath & "\Opisy\KontaktowyM Malinowska-Nowak.txt"
+            If horoskop = "kontaktKrot" Then nazwapliku = Application.StartupPath & "\Opisy\KontaktowyK Malinowska-Nowak.txt" Else If horoskop = "kontaktStar" Then nazwapliku = Application.StartupPath & "\Opisy\KontaktowyS Malinowska-Nowak.txt" Else If horoskop = "kontaktMlod" Then nazwapliku = Application.StartupPath & "\Opisy\KontaktowyM Malinowska-Nowak.txt"
 
             optKobieta.Checked = False
             optMezczyzna.Checked = False
@@ -286,7 +286,7 @@ Partial Public Class frmEdytor
         ElseIf Strings.Left(horoskop, 7) = "kontakt" And (osobaA1 = "Jan Kowalski" And osobaB1 = "Artur Nowak" Or osobaA1 = "Artur Nowak" And osobaB1 = "Jan Kowalski") Then
 
             ' Same selection for the Kowalski-Nowak pair.
-            If horoskop = "kontaktKrot" Then nazwapliku = Application.StartupPath & "\Opisy\KontaktowyK Kowalski-Nowak.txt" Else If horoskop = "kontaktStar" Then nazwapliku = Application.StartupPath & "\Opisy\KontaktowyS Kowalski-Nowak.txt" Else If aw = "kontaktMlod" Then nazwapliku = Application.StartupPath & "\Opisy\KontaktowyM Kowalski-Nowak.txt"
+            If horoskop = "kontaktKrot" Then nazwapliku = Application.StartupPath & "\Opisy\KontaktowyK Kowalski-Nowak.txt" Else If horoskop = "kontaktStar" Then nazwapliku = Application.StartupPath & "\Opisy\KontaktowyS Kowalski-Nowak.txt" Else If horoskop = "kontaktMlod" Then nazwapliku = Application.StartupPath & "\Opisy\KontaktowyM Kowalski-Nowak.txt"
 
             optKobieta.Checked = False
             optMezczyzna.Checked = False
@@ -304,9 +304,9 @@ Partial Public Class frmEdytor
             ' Tranzyty
         ElseIf horoskop = "tranzyty" And osobaA1 = "Jan Kowalski" Then
             nazwapliku = Application.StartupPath & "\Opisy\Tranzyty Kowalski Jan.txt"
-            optKobieta.Checked = True
-            optMezczyzna.Checked = False
-            optMezczyzna.Enabled = False
+            optMezczyzna.Checked = True
+            optKobieta.Checked = False
+            optKobieta.Enabled = False
             edytnum = FreeFile()
             FileOpen(edytnum, nazwapliku, OpenMode.Input)
             linia1 = ""
@@ -333,9 +333,9 @@ Partial Public Class frmEdytor
             '------------------------------------------------------------------------------------
         ElseIf horoskop = "tranzyty" And osobaA1 = "Artur Nowak" Then
             nazwapliku = Application.StartupPath & "\Opisy\Tranzyty Nowak Artur.txt"
-            optKobieta.Checked = True
-            optMezczyzna.Checked = False
-            optMezczyzna.Enabled = False
+            optMezczyzna.Checked = True
+            optKobieta.Checked = False
+            optKobieta.Enabled = False
             edytnum = FreeFile()
             FileOpen(edytnum, nazwapliku, OpenMode.Input)
             linia1 = ""
@@ -352,9 +352,9 @@ Partial Public Class frmEdytor
             ' The Kowalski file name here has no first name, unlike the other periodic transit
             ' texts.
             nazwapliku = Application.StartupPath & "\Opisy\Tranzyty okresowe Kowalski.txt"
-            optKobieta.Checked = True
-            optMezczyzna.Checked = False
-            optMezczyzna.Enabled = False
+            optMezczyzna.Checked = True
+            optKobieta.Checked = False
+            optKobieta.Enabled = False
             edytnum = FreeFile()
             FileOpen(edytnum, nazwapliku, OpenMode.Input)
             linia1 = ""
@@ -380,9 +380,9 @@ Partial Public Class frmEdytor
             FileClose(edytnum)
         ElseIf horoskop = "tranzOkres" And osobaA1 = "Artur Nowak" Then
             nazwapliku = Application.StartupPath & "\Opisy\Tranzyty okresowe Nowak Artur.txt"
-            optKobieta.Checked = True
-            optMezczyzna.Checked = False
-            optMezczyzna.Enabled = False
+            optMezczyzna.Checked = True
+            optKobieta.Checked = False
+            optKobieta.Enabled = False
             edytnum = FreeFile()
             FileOpen(edytnum, nazwapliku, OpenMode.Input)
             linia1 = ""
@@ -397,9 +397,9 @@ Partial Public Class frmEdytor
             ' Reached only when the solar return test above did not match, that is, when odkryj is
             ' not "solariusz".
             nazwapliku = Application.StartupPath & "\Opisy\Progresje sekundarne Kowalski Jan.txt"
-            optKobieta.Checked = True
-            optMezczyzna.Checked = False
-            optMezczyzna.Enabled = False
+            optMezczyzna.Checked = True
+            optKobieta.Checked = False
+            optKobieta.Enabled = False
             edytnum = FreeFile()
             FileOpen(edytnum, nazwapliku, OpenMode.Input)
             linia1 = ""
@@ -423,9 +423,9 @@ Partial Public Class frmEdytor
             FileClose(edytnum)
         ElseIf lw = "o" And aw = "2" And horoskop = "doradixu" And osobaA1 = "Artur Nowak" Then
             nazwapliku = Application.StartupPath & "\Opisy\Progresje sekundarne Nowak Artur.txt"
-            optKobieta.Checked = True
-            optMezczyzna.Checked = False
-            optMezczyzna.Enabled = False
+            optMezczyzna.Checked = True
+            optKobieta.Checked = False
+            optKobieta.Enabled = False
             edytnum = FreeFile()
             FileOpen(edytnum, nazwapliku, OpenMode.Input)
             linia1 = ""
@@ -440,9 +440,9 @@ Partial Public Class frmEdytor
         ElseIf horoskop = "progrOkresSek" And osobaA1 = "Jan Kowalski" Then
             ' progrOkresSek is matched in full, so other progression modes open no text.
             nazwapliku = Application.StartupPath & "\Opisy\Progresje okresowe Kowalski Jan.txt"
-            optKobieta.Checked = True
-            optMezczyzna.Checked = False
-            optMezczyzna.Enabled = False
+            optMezczyzna.Checked = True
+            optKobieta.Checked = False
+            optKobieta.Enabled = False
             edytnum = FreeFile()
             FileOpen(edytnum, nazwapliku, OpenMode.Input)
             linia1 = ""
@@ -466,9 +466,9 @@ Partial Public Class frmEdytor
             FileClose(edytnum)
         ElseIf horoskop = "progrOkresSek" And osobaA1 = "Artur Nowak" Then
             nazwapliku = Application.StartupPath & "\Opisy\Progresje okresowe Nowak Artur.txt"
-            optKobieta.Checked = True
-            optMezczyzna.Checked = False
-            optMezczyzna.Enabled = False
+            optMezczyzna.Checked = True
+            optKobieta.Checked = False
+            optKobieta.Enabled = False
             edytnum = FreeFile()
             FileOpen(edytnum, nazwapliku, OpenMode.Input)
             linia1 = ""

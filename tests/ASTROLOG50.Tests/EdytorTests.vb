@@ -1,4 +1,5 @@
 Imports System.IO
+Imports ASTROLOG_5._0.Deklar
 
 ' The text editor: open a text, find a word, replace it, undo, save.
 Public Class EdytorTests
@@ -43,6 +44,18 @@ Public Class EdytorTests
 
         f.mnuEditEnd.PerformClick()
         Assert.False(f.txtFind.Visible)
+        f.Close()
+    End Sub
+
+    ' The text of a young-relation contact chart of two sample persons opens in the editor.
+    <Fact>
+    Public Sub OpensYoungRelationContactText()
+        DataFilesTests.DaneObok()
+        horoskop = "kontaktMlod" : aw = "" : osobaA1 = "Jan Kowalski" : osobaB1 = "Zofia Malinowska"
+        Dim f As New frmEdytor()
+        f.Show()
+        Application.DoEvents()
+        Assert.Equal("Opis w tej wersji jest pusty." & vbCrLf, f.RichTextBox1.Text)
         f.Close()
     End Sub
 End Class
