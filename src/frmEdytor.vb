@@ -87,6 +87,7 @@ Partial Public Class frmEdytor
                 Case Else
                     printLine = printLine & seg
                     lineIndex += 1
+                    segLen += 1
                     docIndex += 1
             End Select
         Loop
