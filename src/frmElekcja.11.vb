@@ -33,7 +33,7 @@ Partial Public Class frmElekcja
             End If
         Next i
         ' The loop stops before the last entry, so check it here.
-        If (System.Math.Abs(ela(ele) - elb(ele)) < 0.00001) Then ele -= 1
+        If (ele > 0 AndAlso System.Math.Abs(ela(ele) - elb(ele)) < 0.00001) Then ele -= 1
     End Sub
 
     Private Sub eliminujPunktoweCD()
@@ -50,7 +50,7 @@ Partial Public Class frmElekcja
                 i -= 1 : ele -= 1
             End If
         Next i
-        If (System.Math.Abs(elc(ele) - eld(ele)) < 0.00001) Then ele -= 1
+        If (ele > 0 AndAlso System.Math.Abs(elc(ele) - eld(ele)) < 0.00001) Then ele -= 1
     End Sub
 
 End Class
