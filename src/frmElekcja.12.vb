@@ -743,7 +743,7 @@ Partial Public Class frmElekcja
                     ' under optTradycyjne.
                     li = 1 - (optTradycyjne.Checked)
                     If lj = 1 Then
-                        If ssl > 150 And ssl <= 180 Then
+                        If ssl >= 150 And ssl < 180 Then
                             n0 = 1
                             ssol = 180
                         Else
@@ -902,7 +902,7 @@ Partial Public Class frmElekcja
                         End If
                     End If
                 ElseIf elcprim(jk) = 11 Then
-                    li = 1 + (optPojedyncze.Checked = False)
+                    li = 1 - (optPojedyncze.Checked = False)
                     If lj = 1 Then
                         If ssl >= 60 And ssl < 90 Then
                             n0 = 1
