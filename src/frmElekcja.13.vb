@@ -388,9 +388,9 @@ Partial Public Class frmElekcja
 
 
             ElseIf elcprim(jk) = 10 Then
-                If lj = 1 Then
-                    ' Unlike the other rows, optPojedyncze also decides this value. When it is
-                    ' checked, 330 is used even with n0 = 1.
+                If lj = 1 And optPojedyncze.Checked = False Then
+                    ' Row 1 needs optPojedyncze unchecked. When it is checked, lj 1 and 2 go to
+                    ' the rows numbered 3 and 4 below.
                     If n0 = 1 And optPojedyncze.Checked = False Then
                         ssol = 360
                     Else
