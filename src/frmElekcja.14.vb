@@ -126,7 +126,7 @@ Partial Public Class frmElekcja
 		z2 = CInt(z2) : z2 = z2 - (z2 = 0)
 
 		'kopiowanie wyjściowego położenia planet
-		For i As Short = 1 To 10
+		For i As Short = 1 To 12
 			wA(i) = s(i)
 		Next i
 		wA(0) = x(1)
@@ -303,7 +303,7 @@ Partial Public Class frmElekcja
 				If s(i) < 1000 Then
 					' Starting sign 1 to 12, e.g. 75° gives 3.
 					ing(i, 0) = Int(s(i) / 30) + 1
-					If s(i) - 30 * ing(i, 0) < 29 Then ilep(i, 1) = jdpam : jt(i) = 2 + (i < 3)
+					If s(i) - 30 * (ing(i, 0) - 1) < 29 Then ilep(i, 1) = jdpam : jt(i) = 2 + (i < 3)
 				End If
 
 				ebad = 1
@@ -430,16 +430,16 @@ Partial Public Class frmElekcja
 		For i As Short = 3 To 12
 			lk = 0
 			For j = 1 To jw1(i)
-				' Empty slots are removed by shifting later full slots left; lk counts them to
+				If j > jw1(i) - lk Then Exit For
+				' Empty slots are removed by shifting later slots left; lk counts them to
 				' shorten jw1(i).
 				If ilep(i, j) = 0 And ilek(i, j) = 0 Then
 					lk = lk + 1
-					If ilep(i, j + 1) > 0 And ilek(i, j + 1) > 0 Then
-						For k As Short = j To jw1(i) - 1
-							ilep(i, k) = ilep(i, k + 1) : ilek(i, k) = ilek(i, k + 1)
-							ilep(i, k + 1) = 0 : ilek(i, k + 1) = 0
-						Next k
-					End If
+					For k As Short = j To jw1(i) - 1
+						ilep(i, k) = ilep(i, k + 1) : ilek(i, k) = ilek(i, k + 1)
+						ilep(i, k + 1) = 0 : ilek(i, k + 1) = 0
+					Next k
+					j = j - 1
 				End If
 			Next j
 			jw1(i) = jw1(i) - lk
