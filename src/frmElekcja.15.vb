@@ -239,11 +239,12 @@ nast2:
             ' later spans shift down one place.
             If elc(i) > 0 And eld(i) = 0 Then
                 eld(i) = jd3
-            ElseIf elc(i) = 0 Then
+            ElseIf elc(i) = 0 And i <= jk Then
                 For j = i To jk - 1
                     elc(j) = elc(j + 1) : eld(j) = eld(j + 1)
                 Next
                 jk = jk - 1
+                i = i - 1
             End If
         Next
         ele = jk
