@@ -15,9 +15,9 @@ Partial Public Class frmElekcja
         ' Only elekt = 2 steps by days (kw = 1). Every other technique steps by hours.
         If Deklar.elekt = 2 Then Deklar.kw = 1 Else Deklar.kw = 3
 
-1:      Deklar.yp = Deklar.y : Deklar.mp = Deklar.m : Deklar.dp = Deklar.d
+        Deklar.yp = Deklar.y : Deklar.mp = Deklar.m : Deklar.dp = Deklar.d
         Deklar.gp = 0 : Deklar.fp = 0 : Deklar.g = 0 : Deklar.f = 0
-        If Val(Deklar.tetka) > 0.0# Then Deklar.zmiana = "n" : SprawdzStrefe(1) Else If Deklar.sc <> "m" Then Deklar.sc = "0"
+1:      If Val(Deklar.tetka) > 0.0# Then Deklar.zmiana = "n" : SprawdzStrefe(1) Else If Deklar.sc <> "m" Then Deklar.sc = "0"
         Deklar.jał = 0
         ' These are reset only before the hourly pass, so the values found in the daily pass reach
         ' the restart at label 1.
