@@ -114,7 +114,7 @@ Partial Public Class frmElekcja
                         ' planetyy holds names in 7-character fields. Field n starts at character
                         ' 7*n-6, so n = 3 covers characters 15 to 21, and Trim removes the
                         ' padding.
-                        planeta = Trim(Mid(planetyy, 7 * j - 6, 7))
+                        planeta = Trim(Mid(planetyy, 7 * i - 6, 7))
                         fraZnaki.Text = planeta & " władca operacji"
                     End If
                 ElseIf optBliźnięta.Checked Then
@@ -133,7 +133,7 @@ Partial Public Class frmElekcja
                         For i = 1 To 12
                             If ds(1, i) = 6 Then Exit For
                         Next
-                        planeta = Trim(Mid(planetyy, 7 * j - 6, 7))
+                        planeta = Trim(Mid(planetyy, 7 * i - 6, 7))
                         fraZnaki.Text = planeta & " władca operacji"
                     End If
                 ElseIf optWaga.Checked Then
@@ -148,7 +148,7 @@ Partial Public Class frmElekcja
                         For i = 1 To 12
                             If ds(1, i) = 8 Then Exit For
                         Next
-                        planeta = Trim(Mid(planetyy, 7 * j - 6, 7))
+                        planeta = Trim(Mid(planetyy, 7 * i - 6, 7))
                         fraZnaki.Text = planeta & " władca operacji"
                     End If
                 ElseIf optStrzelec.Checked Then
@@ -165,7 +165,7 @@ Partial Public Class frmElekcja
                         For i = 1 To 12
                             If ds(1, i) = 11 Then Exit For
                         Next
-                        planeta = Trim(Mid(planetyy, 7 * j - 6, 7))
+                        planeta = Trim(Mid(planetyy, 7 * i - 6, 7))
                         fraZnaki.Text = planeta & " władca operacji"
                     End If
                 ElseIf optRyby.Checked Then
@@ -178,7 +178,7 @@ Partial Public Class frmElekcja
                         For i = 1 To 12
                             If ds(1, i) = 12 Then Exit For
                         Next
-                        planeta = Trim(Mid(planetyy, 7 * j - 6, 7))
+                        planeta = Trim(Mid(planetyy, 7 * i - 6, 7))
                         fraZnaki.Text = planeta & " władca operacji"
                     End If
                 End If
