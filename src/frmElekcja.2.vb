@@ -169,7 +169,7 @@ Partial Public Class frmElekcja
                                 lj = 2 : n0 = 0 : ssl = x(11)
                             End If
                         ElseIf nr = 1 Then
-                            If csol = 3 Or csol = 4 Or csol = 5 Or (csol = 6 And optTradycyjne.Checked = True) Then g = g + 12 : GoTo odlabelowanie
+                            If csol = 3 Or csol = 4 Or ((csol = 5 Or csol = 6) And optTradycyjne.Checked = True) Then g = g + 12 : GoTo odlabelowanie
                             If csol = 5 Then
                                 lj = 1 : n0 = 1 : ssl = x(5)
                             ElseIf csol = 6 Or csol = 7 Then
@@ -270,7 +270,7 @@ Partial Public Class frmElekcja
                         End If
                         If n0 = 0 Then
                             xsol = ssol - ssl
-                            xsol = xsol - 360 * (xsol / 360)
+                            xsol = xsol - 360 * Int(xsol / 360)
                             g = g + Int(xsol / 15) : GoTo odlabelowanie
                         ElseIf n0 = 1 Then
                             lk = lk + 1 : elep(lk) = j1
@@ -618,7 +618,7 @@ Partial Public Class frmElekcja
                             lj = 3 : n0 = 1 : ssl = ssl - 180
                         ElseIf xsol >= 180 And xsol < 240 - orb Then
                             lj = 4 : n0 = 0 : ssl = ssl - 240 + orb
-                        ElseIf xsol >= 238 And xsol < 240 Then
+                        ElseIf xsol >= 240 - orb And xsol < 240 Then
                             lj = 4 : n0 = 1 : ssl = ssl - 240
                         ElseIf xsol >= 240 And xsol < 300 - orb Then
                             lj = 5 : n0 = 0 : ssl = ssl - 300 + orb
@@ -679,7 +679,7 @@ Partial Public Class frmElekcja
                             lj = 3 : n0 = 1 : ssl = ssl - 240
                         ElseIf xsol >= 240 And xsol < 300 - orb Then
                             lj = 4 : n0 = 0 : ssl = ssl - 300 + orb
-                        ElseIf xsol >= 298 And xsol < 300 Then
+                        ElseIf xsol >= 300 - orb And xsol < 300 Then
                             lj = 4 : n0 = 1 : ssl = ssl - 300
                         ElseIf xsol >= 300 And xsol < 360 - orb Then
                             lj = 5 : n0 = 0 : ssl = ssl - 360 + orb
