@@ -125,9 +125,11 @@ Partial Public Class frmElekcja
         ' Sign glyphs are drawn halfway between the two sign rings.
         u = (s + t) / 2
 
-        e.Graphics.DrawEllipse(New Pen(barwa), i - s, n - s, 2 * s, 2 * s)
-        e.Graphics.DrawEllipse(New Pen(barwa), i - t, n - t, 2 * t, 2 * t)
-        e.Graphics.DrawEllipse(New Pen(barwa), i - v, n - v, 2 * v, 2 * v)
+        Using pioro As New Pen(barwa)
+            e.Graphics.DrawEllipse(pioro, i - s, n - s, 2 * s, 2 * s)
+            e.Graphics.DrawEllipse(pioro, i - t, n - t, 2 * t, 2 * t)
+            e.Graphics.DrawEllipse(pioro, i - v, n - v, 2 * v, 2 * v)
+        End Using
 
         asc = x(1)
         ' Int floors toward minus infinity, so h wraps into 0..11. For example, asc = 15° gives
@@ -142,7 +144,9 @@ Partial Public Class frmElekcja
             p = n + fny(s, b + st)
             k = i + fnx(t, b + st)
             q = n + fny(t, b + st)
-            e.Graphics.DrawLine(New Pen(barwa, 1), j, p, k, q)
+            Using pioro As New Pen(barwa, 1)
+                e.Graphics.DrawLine(pioro, j, p, k, q)
+            End Using
         Next
 
         ' When sd is "Bez domów", cusp lines are left out.
@@ -166,7 +170,9 @@ Partial Public Class frmElekcja
                     grubosc = 1
                     kredka(16)
                 End If
-                e.Graphics.DrawLine(New Pen(barwa, grubosc), m, o, l, r)
+                Using pioro As New Pen(barwa, grubosc)
+                    e.Graphics.DrawLine(pioro, m, o, l, r)
+                End Using
             Next
         End If
 
@@ -179,7 +185,9 @@ Partial Public Class frmElekcja
             ' sign glyph sits mid-sector, at 15° past the boundary offset st.
             g = h + b - (12 * Int((h + b) / 13))
             kredka(9 * kolor)
-            e.Graphics.DrawString(Mid(zzod, g, 1), New Font(fontName, fontSize, fontStyl), New SolidBrush(barwa), New PointF(l - (7 * sy), c - (7 * sy)))
+            Using czcionka As New Font(fontName, fontSize, fontStyl), pedzel As New SolidBrush(barwa)
+                e.Graphics.DrawString(Mid(zzod, g, 1), czcionka, pedzel, New PointF(l - (7 * sy), c - (7 * sy)))
+            End Using
         Next
 
         ' Cusps and bodies both use longitude - asc + 90, so bodies sit on the same rotation as
@@ -204,7 +212,9 @@ Partial Public Class frmElekcja
             barwa2(b)
             ' True converts to -1, so the outline is 2 wide in magnified mode and 1 otherwise.
             grubosc = 1 - lupka
-            e.Graphics.DrawEllipse(New Pen(barwa, grubosc), l, c, 3, 3)
+            Using pioro As New Pen(barwa, grubosc)
+                e.Graphics.DrawEllipse(pioro, l, c, 3, 3)
+            End Using
 60:         For d = 1 To b - 1
                 If se(d) = 1000 Or (d = 13 And Strings.Right(sd, 2) <> "MC") Or (d = 14 And Strings.Right(sd, 2) <> "sc") Or se(d) = 0 Then GoTo nxtd
                 ' Booleans count as -1 here, so f is 9 + 2·nr for levels 0 to 4 (9, 11, 13, 15,
@@ -233,14 +243,18 @@ nxtd:       Next
             barwa2(b)
             fontName = "Astrolog1"
             fontSize = 11 * skalaF
-            e.Graphics.DrawString(Mid(pla, b, 1), New Font(fontName, fontSize, fontStyl), New SolidBrush(barwa), New PointF(l, c))
+            Using czcionka As New Font(fontName, fontSize, fontStyl), pedzel As New SolidBrush(barwa)
+                e.Graphics.DrawString(Mid(pla, b, 1), czcionka, pedzel, New PointF(l, c))
+            End Using
             If ((b > 2 And b < 13) Or b = 17) AndAlso (ka(b) > 0 And ka(b) < 3) Then
                 kredka(12 * kolor)
                 fontName = "Arial"
                 fontSize = 6 * skalaF
                 ' Chr(81 + ka) gives "R" for ka = 1 and "S" for ka = 2. Other values are filtered
                 ' out above.
-                e.Graphics.DrawString(Chr(81 + ka(b)), New Font(fontName, fontSize, fontStyl), New SolidBrush(barwa), New PointF(l + (12 * sy), c + (7 * sy)))
+                Using czcionka As New Font(fontName, fontSize, fontStyl), pedzel As New SolidBrush(barwa)
+                    e.Graphics.DrawString(Chr(81 + ka(b)), czcionka, pedzel, New PointF(l + (12 * sy), c + (7 * sy)))
+                End Using
             End If
 nxtb:   Next
 
