@@ -287,11 +287,11 @@ Partial Public Class frmElekcja
 			End If
 		ElseIf deklar.x(1) >= 270 And deklar.x(1) < 300 Then 
 			jest = 0
-			If (deklar.s(8) >= 270 And deklar.s(8) < 300) Or (Not optTradycyjne.Checked And deklar.s(8) >= 300 And deklar.s(8) < 330) Then
+			If (deklar.s(8) >= 270 And deklar.s(8) < 300) Or (optTradycyjne.Checked And deklar.s(8) >= 300 And deklar.s(8) < 330) Then
 				jest = 2
 			ElseIf deklar.s(8) >= 180 And deklar.s(8) < 210 Then
 				jest = 1
-			ElseIf (deklar.s(8) >= 90 And deklar.s(8) < 120) Or (Not optTradycyjne.Checked And deklar.s(8) >= 120 And deklar.s(8) < 150) Then
+			ElseIf (deklar.s(8) >= 90 And deklar.s(8) < 120) Or (optTradycyjne.Checked And deklar.s(8) >= 120 And deklar.s(8) < 150) Then
 				jest = -2
 			ElseIf deklar.s(8) < 30 Then
 				jest = -1
@@ -354,7 +354,7 @@ Partial Public Class frmElekcja
 			End If
 			If (Not optPojedyncze.Checked) And ((deklar.s(3) >= 60 And deklar.s(3) < 90) Or (deklar.s(3) >= 150 And deklar.s(3) < 180)) Then
 				jest = jest - 2
-			ElseIf optPojedyncze.Checked And deklar.s(6) >= 60 And deklar.s(6) < 90 Then
+			ElseIf optPojedyncze.Checked And deklar.s(6) >= 150 And deklar.s(6) < 180 Then
 				jest = jest - 2
 			ElseIf (Not optPojedyncze.Checked And deklar.s(3) >= 300 And deklar.s(3) < 330) Then
 				jest = jest - 1
