@@ -62,6 +62,7 @@ Partial Public Class frmElekcja
         ' negative differences. Example: Sun 350, Moon 10 gives -340 - (-1)*360 = 20, which counts
         ' as waxing.
         Dim kk1 As Double = spam(2) - spam(1) - Int((spam(2) - spam(1)) / 360) * 360
+        Dim kkFaza As Double = kk1
 
         If kk1 > 0 And kk1 < 180 Then
             elle(1) = "Księżyc w fazie przybywania."
@@ -110,9 +111,9 @@ Partial Public Class frmElekcja
         ' 2 is blank, so every name must stay padded to exactly 8 characters.
         elle(2) = elle(2) & "koniunkcja z " & Trim(Mid(wp1, 8 * ljał - 7, 8))
 
-        If (kk1 > 0 And kk1 <= 12) Or (kk1 > 180 And kk1 <= 180 + 12) Then
+        If (kkFaza > 0 And kkFaza <= 12) Or (kkFaza > 180 And kkFaza <= 180 + 12) Then
             elle(2) = elle(2) & " w odległości"
-            If kk1 > 180 Then elle(2) = elle(2) & Str(CInt(kk1 - 180)) & "°" Else elle(2) = elle(2) & Str(CInt(kk1)) & "°"
+            If kkFaza > 180 Then elle(2) = elle(2) & Str(CInt(kkFaza - 180)) & "°" Else elle(2) = elle(2) & Str(CInt(kkFaza)) & "°"
         End If
         elle(2) = elle(2) & "."
 
