@@ -264,7 +264,7 @@ l4:
     Private Sub elektor1(ByVal graph As System.Drawing.Graphics)
 
         ' Checked again at the end; if the step exits early, the box is left as set here.
-        chk1.CheckState = CheckState.Checked
+        chk1.CheckState = CheckState.Indeterminate
         elekrok = 1
         lek = 0
 
