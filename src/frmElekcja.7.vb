@@ -322,13 +322,13 @@ Partial Public Class frmElekcja
         ' The label must name the same bodies that the loop above searched for each syt and h2.
         If syt = 1 Then
             wyraz3 = "Wenus"
-        ElseIf syt = 2 Or (syt = 4 And h2 = 0) Then
+        ElseIf syt = 2 Then
             wyraz3 = "Merkurego"
         ElseIf syt = 3 Or syt = 5 Then
             wyraz3 = "Merkurego lub Wenus"
         ElseIf (syt = 4 Or syt = 7) And h2 = 4 Then
             wyraz3 = "Merkurego lub Marsa"
-        ElseIf syt = 7 And h2 = 0 Then
+        ElseIf (syt = 4 Or syt = 7) And h2 = 0 Then
             wyraz3 = "Merkurego, Wenus lub Marsa"
         ElseIf syt = 6 Then : wyraz3 = "Merkurego, Wenus lub władcy MC" : End If
         ' Not binds looser than =, so this reads Not (syt = 6). With syt 6 the branch below is
@@ -345,6 +345,9 @@ Partial Public Class frmElekcja
                 Me.txtKolko.Refresh()
             End If
             ele = ik
+            For k As Short = 1 To 12
+                pewu(k) = True
+            Next k
         Else
             If syt = 6 Then
                 ' The ranges already found are copied into elceprim first, so the angle-based
