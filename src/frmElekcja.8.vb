@@ -439,7 +439,7 @@ Partial Public Class frmElekcja
 
         przedział()
 
-        If syt < 3 Or syt = 6 Then
+        If syt < 3 Or syt = 4 Or syt >= 6 Then
             wyraz3 = " Saturn nie przebywa w domach kątowych."
         ElseIf syt = 3 Then
             wyraz3 = " Mars, Saturn, Uran, Neptun i Pluton nie przebywają w dom.kąt."
