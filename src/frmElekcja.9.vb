@@ -638,11 +638,8 @@ Partial Public Class frmElekcja
                     txtKolko.Text = txtKolko.Text & _
                      " Władca Asc słabszy od władcy Dsc."
                     txtKolko.Refresh()
-                    txtAnaliza.Text = txtAnaliza.Text & _
-                " Brak wynikowego przedziału czasu, w którym wł.Asc jest silniejszy od wł.Dsc." _
-                & vbCrLf
-                    txtAnaliza.Refresh()
                 End If
+                wyraz = "władca Asc jest silniejszy od władcy Dsc."
 
             ElseIf syt = 6 Then
                 If odkryj = "Elekcja" Then
