@@ -91,11 +91,14 @@ Partial Public Class frmElekcja
             If t(s1, p1) > 180.0# Then t(s1, p1) = 360.0# - t(s1, p1)
             t(s1, p1) = Math.Abs(t(s1, p1) - 30 * k)
             ' A window opens when the orb drops below the previous sample and closes when it stops
-            ' dropping. The arrays hold indices 1..3, so a fourth window raises
-            ' IndexOutOfRangeException.
+            ' dropping. The arrays are enlarged when a window past their last index opens.
             If t(s1, p1) < u(s1, p1) And jest = 0 Then
                 jest = 1
                 y = y + 1
+                If y > UBound(rozpoczP) Then
+                    ReDim Preserve rozpoczP(y)
+                    ReDim Preserve przerwP(y)
+                End If
                 rozpoczP(y) = tyka2
             ElseIf t(s1, p1) >= u(s1, p1) And jest = 1 Then
                 jest = 0
@@ -134,8 +137,8 @@ Partial Public Class frmElekcja
                             t(s1, p1) = t(s1, p1) - 360.0# * Int(t(s1, p1) / 360.0#)
                             If t(s1, p1) > 180.0# Then t(s1, p1) = 360.0# - t(s1, p1)
                             t(s1, p1) = Math.Abs(t(s1, p1) - 30 * k)
-                            If t(s1, p1) < u(s1, p1) And a > rozpoczP(y) Then
-                                rozpoczP(y) = a
+                            If t(s1, p1) < u(s1, p1) And a > rozpoczP(w2) Then
+                                rozpoczP(w2) = a
                                 Exit For
                             End If
                             u(s1, p1) = t(s1, p1)
@@ -152,8 +155,8 @@ Partial Public Class frmElekcja
                             t(s1, p1) = t(s1, p1) - 360.0# * Int(t(s1, p1) / 360.0#)
                             If t(s1, p1) > 180.0# Then t(s1, p1) = 360.0# - t(s1, p1)
                             t(s1, p1) = Math.Abs(t(s1, p1) - 30 * k)
-                            If t(s1, p1) > u(s1, p1) And a < przerwP(y) Then
-                                przerwP(y) = a
+                            If t(s1, p1) > u(s1, p1) And a < przerwP(w2) Then
+                                przerwP(w2) = a
                                 Exit For
                             End If
                             u(s1, p1) = t(s1, p1)
@@ -179,8 +182,8 @@ Partial Public Class frmElekcja
                             t(s1, p1) = t(s1, p1) - 360.0# * Int(t(s1, p1) / 360.0#)
                             If t(s1, p1) > 180.0# Then t(s1, p1) = 360.0# - t(s1, p1)
                             t(s1, p1) = Math.Abs(t(s1, p1) - 30 * k)
-                            If t(s1, p1) < u(s1, p1) And a > rozpoczP(y) Then
-                                rozpoczP(y) = a
+                            If t(s1, p1) < u(s1, p1) And a > rozpoczP(w2) Then
+                                rozpoczP(w2) = a
                                 Exit For
                             End If
                             u(s1, p1) = t(s1, p1)
@@ -197,8 +200,8 @@ Partial Public Class frmElekcja
                             t(s1, p1) = t(s1, p1) - 360.0# * Int(t(s1, p1) / 360.0#)
                             If t(s1, p1) > 180.0# Then t(s1, p1) = 360.0# - t(s1, p1)
                             t(s1, p1) = Math.Abs(t(s1, p1) - 30 * k)
-                            If t(s1, p1) > u(s1, p1) And a < przerwP(y) Then
-                                przerwP(y) = a
+                            If t(s1, p1) > u(s1, p1) And a < przerwP(w2) Then
+                                przerwP(w2) = a
                                 Exit For
                             End If
                             u(s1, p1) = t(s1, p1)
@@ -350,7 +353,7 @@ Partial Public Class frmElekcja
                         ele1 = 3
                     End If
                 End If
-            ElseIf syt = 12 Then
+            ElseIf syt = 6 Then
                 If ipoz = 1 And x(10) >= 120.0# And x(10) < 150.0# Then
                     ele1 = 1
                 ElseIf ipoz = 2 And x(10) >= 90.0# And x(10) < 120.0# Then
