@@ -125,7 +125,7 @@ Partial Public Class frmHarmontra
                             y = yk
                             dk = dp - 1
                         Else
-                            yp = 10000
+                            yk = 10000
                             mk = 12
                             dk = 31
                         End If
@@ -314,7 +314,7 @@ Partial Public Class frmHarmontra
                 Data.Value = New DateTime(y, m, d)
                 DzienTygodnia.Value = Data.Value
             ElseIf Not grafik And optDzień.Checked Then
-                d = 1
+                d = DataP.Value.Day
                 dk = DataK.Value.Day
                 m = DataP.Value.Month
                 mk = DataK.Value.Month
@@ -375,7 +375,7 @@ Partial Public Class frmHarmontra
                             End If
                         End If
                     End If
-                    DataP.Value = New DateTime(yp, mp, 1)
+                    DataP.Value = New DateTime(yp, mp, dp)
                     DzienTygodniaP.Value = DataP.Value
                     DataK.Value = New DateTime(yk, mk, dk)
                     DzienTygodniaK.Value = DataK.Value
