@@ -299,13 +299,13 @@ Partial Public Class frmHarmontra
     End Sub
 
     ''' <summary>
-    ''' This list stops at slot 16, so chkPlaneta17 keeps its state. Only slots 6-11 end up checked.
+    ''' This list clears every slot 0-17. Only slots 6-11 end up checked.
     ''' </summary>
     Private Sub cmdCiezkie_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCiezkie.Click
         Dim ch_nazw() As CheckBox, i%
-        ch_nazw = New CheckBox() {chkPlaneta0, chkPlaneta1, chkPlaneta2, chkPlaneta3, chkPlaneta4, chkPlaneta5, chkPlaneta6, chkPlaneta7, chkPlaneta8, chkPlaneta9, chkPlaneta10, chkPlaneta11, chkPlaneta12, chkPlaneta13, chkPlaneta14, chkPlaneta15, chkPlaneta16}
+        ch_nazw = New CheckBox() {chkPlaneta0, chkPlaneta1, chkPlaneta2, chkPlaneta3, chkPlaneta4, chkPlaneta5, chkPlaneta6, chkPlaneta7, chkPlaneta8, chkPlaneta9, chkPlaneta10, chkPlaneta11, chkPlaneta12, chkPlaneta13, chkPlaneta14, chkPlaneta15, chkPlaneta16, chkPlaneta17}
 
-        For i = 0 To 16
+        For i = 0 To 17
             ch_nazw(i).Checked = False
         Next
         For i = 6 To 11
