@@ -190,6 +190,7 @@ Partial Public Class frmHarmontra
                 Else
                     txtMiesiacP.Text = "grudzień"
                     Beep()
+                    blokdat = False
                     Exit Sub
                 End If
             ElseIf (mp = 1) And (txtMiesiacP.Text = "grudzień") Then
@@ -198,6 +199,7 @@ Partial Public Class frmHarmontra
                 Else
                     txtMiesiacP.Text = "styczeń"
                     Beep()
+                    blokdat = False
                     Exit Sub
                 End If
             End If
@@ -239,9 +241,9 @@ Partial Public Class frmHarmontra
         If (grafik And (optDzienny.Checked Or optMiesięczny.Checked)) Or (Not grafik And optMiesiąc.Checked And optKalendarzowy.Checked) Then
             txtMiesiacK.Text = txtMiesiacP.Text
             txtRokK.Value = txtRokP.Value
-        ElseIf (Not grafik And optMiesiąc.Checked And Not optKalendarzowy.Checked And (mk > mp) And (yk = yp)) Or (yk > yp) Then
+        ElseIf (Not grafik And optMiesiąc.Checked And Not optKalendarzowy.Checked And (mp > mk) And (yk = yp)) Or (yp > yk) Then
             txtMiesiacK.Text = txtMiesiacP.Text
-            txtRokP.Value = txtRokK.Value
+            txtRokK.Value = txtRokP.Value
         End If
         miesiacPold = txtMiesiacP.Text
         miesiacKold = txtMiesiacK.Text
@@ -284,6 +286,7 @@ Partial Public Class frmHarmontra
                 Else
                     txtMiesiacK.Text = "grudzień"
                     Beep()
+                    blokdat = False
                     Exit Sub
                 End If
             ElseIf (mk = 1) And (txtMiesiacK.Text = "grudzień") Then
@@ -292,6 +295,7 @@ Partial Public Class frmHarmontra
                 Else
                     txtMiesiacK.Text = "styczeń"
                     Beep()
+                    blokdat = False
                     Exit Sub
                 End If
             End If
