@@ -95,7 +95,7 @@ Partial Public Class frmHarmontra
                         ' Deklar.y are then reset to the start month and year.
                         If Deklar.mk = 2 Then
                             Deklar.m = Deklar.mk
-                            Deklar.y = DataP.Value.Year + 10
+                            Deklar.y = DataP.Value.Year + 1 + CShort(DataP.Value.Month = 1)
                             verdat()
                             Deklar.dk = Deklar.wd
                             Deklar.m = DataP.Value.Month
@@ -137,7 +137,7 @@ Partial Public Class frmHarmontra
                     ElseIf DataP.Value.Month = 1 And DataP.Value.Year < 10000 Then
                         DataP.Value = New DateTime(Deklar.yp + 1, 1, 1)
                         Deklar.yp = DataP.Value.Year
-                        DataK.Value = New DateTime(Deklar.yp + 9, 12, 31)
+                        DataK.Value = New DateTime(Deklar.yp, 12, 31)
                     Else
                         DataP.Value = New DateTime(Deklar.yp, Deklar.mp, 1)
                     End If
@@ -352,12 +352,13 @@ Partial Public Class frmHarmontra
                         Deklar.m = DataK.Value.Month
                         Deklar.y = DataK.Value.Year
                         verdat()
+                        Deklar.dk = Deklar.wd
                     End If
                     ' 1762 - 9 = 1753, so the derived start never falls below 1753, the
                     ' DateTimePicker minimum. Otherwise the end edit is reverted.
                     If DataK.Value.Year > 1761 Then
                         DataP.Value = New DateTime(DataK.Value.Year - 9, Deklar.mp, 1)
-                        DataK.Value = New DateTime(DataK.Value.Year, DataK.Value.Month, Deklar.wd)
+                        DataK.Value = New DateTime(DataK.Value.Year, DataK.Value.Month, Deklar.dk)
                     Else
                         DataK.Value = New DateTime(Deklar.yk, Deklar.mk, Deklar.dk)
                     End If

@@ -44,6 +44,26 @@ Public Class HarmontraTests
         My.Forms.frmAstrolog.Timer1.Stop() : My.Forms.frmAstrolog.Hide()
     End Sub
 
+    ' Roczny period (free length, daily) from 1.03.2019 ends on 29.02.2020; moving the start year
+    ' to 2018 ends it on 28.02.2019 (the end day came from February 2028 and threw).
+    <Fact>
+    Public Sub RocznyOkresDoLutego()
+        My.Forms.frmAstrolog.Show() : My.Forms.frmAstrolog.Timer1.Stop()
+        If Not sprawdz Then DataFilesTests.DaneObok() : Roboczy.porownaj() : sprawdz = True
+        horoskop = "okresharmontra" : lw = "t" : skalaX = 1 : skalaY = 1 : skalaF = 1
+        MiesiaceTestowe()
+        Dim f As frmHarmontra = My.Forms.frmHarmontra
+        f.Show() : Application.DoEvents()
+        f.optDzień.Checked = True : f.optOkreslony.Checked = True
+        f.DataP.Value = New Date(2019, 3, 1)
+        f.optDowolny.Checked = True
+        Assert.Equal(New Date(2020, 2, 29), f.DataK.Value.Date)
+        f.DataP.Value = New Date(2018, 3, 1)
+        Assert.Equal(New Date(2019, 2, 28), f.DataK.Value.Date)
+        f.Close()
+        My.Forms.frmAstrolog.Timer1.Stop() : My.Forms.frmAstrolog.Hide()
+    End Sub
+
     ' The month-name tables the start-up fills (11-character slots and their lengths).
     Friend Shared Sub MiesiaceTestowe()
         miesiac = "" : miesiaclen = ""
