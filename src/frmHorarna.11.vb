@@ -175,7 +175,7 @@ msg:
         cboDomy.Text = sysd
         If mpol = "p" Then optPolskie.Checked = True Else optZagraniczne.Checked = True
         zegczas()
-        Data.Value = New Date(2025, Now.Month, Now.Day)
+        Data.Value = New Date(2025, Now.Month, Math.Min(Now.Day, Date.DaysInMonth(2025, Now.Month)))
         Czas.Value = Now
         txtMiasto.Text = mt : txtPanstwo.Text = ptw
         ' Values below 100 are taken from the two-character entry at position 2*n+1 of ng.
@@ -221,9 +221,10 @@ msg:
         ' The record number is read from the brackets at the end of the item text. Example:
         ' "Kraków [123]" gives " [123", which is trimmed to "[123" and then to 123.
         num = Mid(Strings.Right(cboMiasta.Text, 6), 1, 5)
-        Do While Strings.Left(num, 1) <> "["
+        Do While num <> "" And Strings.Left(num, 1) <> "["
             num = Strings.Right(num, Len(num) - 1)
         Loop
+        If num = "" Then nom = 0 : Exit Sub
         CurrentRecord = Strings.Right(num, Len(num) - 1)
         txtPanstwo.Text = "Polska"
 
