@@ -199,7 +199,7 @@ Partial Public Class frmHorarna
                    And CDbl(Horarne.sekundy) = Czas.Value.Second _
                    And Microsoft.VisualBasic.Trim(Horarne.miejscowosc) = Microsoft.VisualBasic.Trim(txtMiasto.Text) _
                    And Microsoft.VisualBasic.Trim(Horarne.panstwo) = Microsoft.VisualBasic.Trim(txtPanstwo.Text) _
-                   And Microsoft.VisualBasic.Trim(Horarne.pytanie) = Microsoft.VisualBasic.Trim(txtPytanie.Text) Then
+                   And Microsoft.VisualBasic.Trim(Horarne.pytanie) = Microsoft.VisualBasic.Trim(Microsoft.VisualBasic.Left(txtPytanie.Text, 100)) Then
                     MsgBox("Dane horarne " + Microsoft.VisualBasic.Trim(Horarne.rok) + "." + Horarne.miesiac + "." + Horarne.dzien + " " + _
                         Horarne.godzina + ":" + Horarne.minuty + " znajdują się już w spisie horoskopów horarnych", 48, "Zapis nowych danych horarnych")
                     Exit Sub
@@ -269,8 +269,8 @@ Partial Public Class frmHorarna
                 ElseIf Deklar.sysd = "Całoznakowe" Then
                     Horarne.sysdom = "Z"
                 End If
-                ' Only the first 100 characters of the question are stored, although the duplicate
-                ' check compares the full text.
+                ' Only the first 100 characters of the question are stored, and the duplicate
+                ' check compares the same first 100 characters.
                 Horarne.pytanie = Microsoft.VisualBasic.Left(txtPytanie.Text, 100)
                 ' A new record always goes right after the last one, at position count + 1,
                 ' matching the "[N]" suffix added to the list.
