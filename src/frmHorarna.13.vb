@@ -316,9 +316,10 @@ Partial Public Class frmHorarna
 
     Private Sub Data_ValueChanged(ByVal sender As Object, ByVal e As EventArgs) Handles Data.ValueChanged
         If nom = 0 Then nom = 1
-        ' Any year other than 2025 is forced back to 2025 with a beep. Day and month are kept.
+        ' Any year other than 2025 is forced back to 2025 with a beep. Day and month are kept;
+        ' 29 February, missing in 2025, becomes the 28th.
         If Data.Value.Year <> 2025 Then
-            Data.Value = New Date(2025, Data.Value.Month, Data.Value.Day)
+            Data.Value = New Date(2025, Data.Value.Month, Math.Min(Data.Value.Day, Date.DaysInMonth(2025, Data.Value.Month)))
             Beep()
         End If
         ' With these settings the second picker shows the last day of a seven-day span. Example: a

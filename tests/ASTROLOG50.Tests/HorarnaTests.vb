@@ -103,4 +103,14 @@ Public Class HorarnaTests
         hor.cboMiasta.Text = hor.cboMiasta.Items.Cast(Of Object).First(Function(o) o.ToString.StartsWith("Gdańsk")).ToString : Czekaj()
         Assert.Equal({"Gdańsk", "18"}, {hor.txtMiasto.Text, hor.txtDlugStopien.Text})
     End Sub
+
+    ' 29.02.2024 picked in the date picker: the form keeps its year 2025, so the day becomes the
+    ' 28th (New Date(2025, 2, 29) threw before).
+    <Fact>
+    Public Sub DzienPrzestepnyWKalendarzu()
+        My.Forms.frmAstrolog.mnuHorarny.PerformClick() : Czekaj()
+        Dim hor As frmHorarna = My.Forms.frmHorarna
+        hor.Data.Value = New Date(2024, 2, 29) : Czekaj()
+        Assert.Equal(New Date(2025, 2, 28), hor.Data.Value.Date)
+    End Sub
 End Class
