@@ -39,7 +39,7 @@ Partial Public Class frmWładztwo
             txtDS111.Text = ""
         Else
             ' Before placing, only row 2 is compared with sign 12.
-            If ds(2, j + 1) = 12 Then
+            If ds(1, j + 1) = 12 Or ds(2, j + 1) = 12 Then
                 MsgBox("Wpisywana planeta jest już władcą tego znaku", MsgBoxStyle.Exclamation, "Definiowanie władztwa planetarnego")
                 txtDS111.Text = ""
             ElseIf ds(1, j + 1) > 0 And ds(2, j + 1) > 0 Then
@@ -95,7 +95,7 @@ Partial Public Class frmWładztwo
             txtDS23.Text = ""
         Else
             ' Before placing, only row 1 is compared with this sign.
-            If ds(1, j + 1) = 4 Then
+            If ds(1, j + 1) = 4 Or ds(2, j + 1) = 4 Then
                 MsgBox("Wpisywana planeta jest już władcą tego znaku", MsgBoxStyle.Exclamation, "Definiowanie władztwa planetarnego")
                 txtDS23.Text = ""
             ElseIf ds(1, j + 1) > 0 And ds(2, j + 1) > 0 Then
@@ -143,7 +143,7 @@ Partial Public Class frmWładztwo
             End If
             txtDS24.Text = ""
         Else
-            If ds(1, j + 1) = 5 Then
+            If ds(1, j + 1) = 5 Or ds(2, j + 1) = 5 Then
                 MsgBox("Wpisywana planeta jest już władcą tego znaku", MsgBoxStyle.Exclamation, "Definiowanie władztwa planetarnego")
                 txtDS24.Text = ""
             ElseIf ds(1, j + 1) > 0 And ds(2, j + 1) > 0 Then
@@ -189,7 +189,7 @@ Partial Public Class frmWładztwo
             End If
             txtDS25.Text = ""
         Else
-            If ds(1, j + 1) = 6 Then
+            If ds(1, j + 1) = 6 Or ds(2, j + 1) = 6 Then
                 MsgBox("Wpisywana planeta jest już władcą tego znaku", MsgBoxStyle.Exclamation, "Definiowanie władztwa planetarnego")
                 txtDS25.Text = ""
             ElseIf ds(1, j + 1) > 0 And ds(2, j + 1) > 0 Then
@@ -235,7 +235,7 @@ Partial Public Class frmWładztwo
             End If
             txtDS26.Text = ""
         Else
-            If ds(1, j + 1) = 7 Then
+            If ds(1, j + 1) = 7 Or ds(2, j + 1) = 7 Then
                 MsgBox("Wpisywana planeta jest już władcą tego znaku", MsgBoxStyle.Exclamation, "Definiowanie władztwa planetarnego")
                 txtDS26.Text = ""
             ElseIf ds(1, j + 1) > 0 And ds(2, j + 1) > 0 Then
@@ -281,7 +281,7 @@ Partial Public Class frmWładztwo
             End If
             txtDS27.Text = ""
         Else
-            If ds(1, j + 1) = 8 Then
+            If ds(1, j + 1) = 8 Or ds(2, j + 1) = 8 Then
                 MsgBox("Wpisywana planeta jest już władcą tego znaku", MsgBoxStyle.Exclamation, "Definiowanie władztwa planetarnego")
                 txtDS27.Text = ""
             ElseIf ds(1, j + 1) > 0 And ds(2, j + 1) > 0 Then
@@ -327,7 +327,7 @@ Partial Public Class frmWładztwo
             End If
             txtDS28.Text = ""
         Else
-            If ds(1, j + 1) = 9 Then
+            If ds(1, j + 1) = 9 Or ds(2, j + 1) = 9 Then
                 MsgBox("Wpisywana planeta jest już władcą tego znaku", MsgBoxStyle.Exclamation, "Definiowanie władztwa planetarnego")
                 txtDS28.Text = ""
             ElseIf ds(1, j + 1) > 0 And ds(2, j + 1) > 0 Then
@@ -373,7 +373,7 @@ Partial Public Class frmWładztwo
             End If
             txtDS29.Text = ""
         Else
-            If ds(1, j + 1) = 10 Then
+            If ds(1, j + 1) = 10 Or ds(2, j + 1) = 10 Then
                 MsgBox("Wpisywana planeta jest już władcą tego znaku", MsgBoxStyle.Exclamation, "Definiowanie władztwa planetarnego")
                 txtDS29.Text = ""
             ElseIf ds(1, j + 1) > 0 And ds(2, j + 1) > 0 Then
@@ -419,7 +419,7 @@ Partial Public Class frmWładztwo
             End If
             txtDS210.Text = ""
         Else
-            If ds(1, j + 1) = 11 Then
+            If ds(1, j + 1) = 11 Or ds(2, j + 1) = 11 Then
                 MsgBox("Wpisywana planeta jest już władcą tego znaku", MsgBoxStyle.Exclamation, "Definiowanie władztwa planetarnego")
                 txtDS210.Text = ""
             ElseIf ds(1, j + 1) > 0 And ds(2, j + 1) > 0 Then
@@ -466,7 +466,7 @@ Partial Public Class frmWładztwo
             End If
             txtDS211.Text = ""
         Else
-            If ds(1, j + 1) = 12 Then
+            If ds(1, j + 1) = 12 Or ds(2, j + 1) = 12 Then
                 MsgBox("Wpisywana planeta jest już władcą tego znaku", MsgBoxStyle.Exclamation, "Definiowanie władztwa planetarnego")
                 txtDS211.Text = ""
             ElseIf ds(1, j + 1) > 0 And ds(2, j + 1) > 0 Then

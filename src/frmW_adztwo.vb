@@ -34,7 +34,7 @@ Partial Public Class frmWładztwo
         End If
         ' Refuses a planet that already has this sign. The box stays empty and ds is left
         ' unchanged.
-        If ds(1, j + 1) = 1 Then
+        If ds(1, j + 1) = 1 Or ds(2, j + 1) = 1 Then
             MsgBox("Wpisywana planeta jest już władcą tego znaku", MsgBoxStyle.Exclamation, "Definiowanie władztwa planetarnego")
             txtDS20.Text = "" : Exit Sub
         ElseIf ds(1, j + 1) > 0 And ds(2, j + 1) > 0 Then
@@ -78,7 +78,7 @@ Partial Public Class frmWładztwo
             ' Clearing path: the empty box makes label 1 skip the assignment.
             GoTo 1
         End If
-        If ds(1, j + 1) = 2 Then
+        If ds(1, j + 1) = 2 Or ds(2, j + 1) = 2 Then
             MsgBox("Wpisywana planeta jest już władcą tego znaku", MsgBoxStyle.Exclamation, "Definiowanie władztwa planetarnego")
             txtDS21.Text = "" : Exit Sub
         ElseIf ds(1, j + 1) > 0 And ds(2, j + 1) > 0 Then
@@ -118,7 +118,7 @@ Partial Public Class frmWładztwo
             ' Clearing path: the empty box makes label 1 skip the assignment.
             GoTo 1
         End If
-        If ds(1, j + 1) = 3 Then
+        If ds(1, j + 1) = 3 Or ds(2, j + 1) = 3 Then
             MsgBox("Wpisywana planeta jest już władcą tego znaku", MsgBoxStyle.Exclamation, "Definiowanie władztwa planetarnego")
             txtDS22.Text = "" : Exit Sub
         ElseIf ds(1, j + 1) > 0 And ds(2, j + 1) > 0 Then
@@ -161,7 +161,7 @@ Partial Public Class frmWładztwo
             ' Clearing path: the empty box makes label 1 skip the assignment.
             GoTo 1
         End If
-        If ds(2, j + 1) = 4 Then
+        If ds(1, j + 1) = 4 Or ds(2, j + 1) = 4 Then
             MsgBox("Wpisywana planeta jest już władcą tego znaku", MsgBoxStyle.Exclamation, "Definiowanie władztwa planetarnego")
             txtDS13.Text = "" : Exit Sub
         ElseIf ds(1, j + 1) > 0 And ds(2, j + 1) > 0 Then
@@ -201,7 +201,7 @@ Partial Public Class frmWładztwo
             txtDS14.Text = ""
             GoTo 1
         End If
-        If ds(2, j + 1) = 5 Then
+        If ds(1, j + 1) = 5 Or ds(2, j + 1) = 5 Then
             MsgBox("Wpisywana planeta jest już władcą tego znaku", MsgBoxStyle.Exclamation, "Definiowanie władztwa planetarnego")
             txtDS14.Text = "" : Exit Sub
         ElseIf ds(1, j + 1) > 0 And ds(2, j + 1) > 0 Then
@@ -239,7 +239,7 @@ Partial Public Class frmWładztwo
             txtDS15.Text = ""
             GoTo 1
         End If
-        If ds(2, j + 1) = 6 Then
+        If ds(1, j + 1) = 6 Or ds(2, j + 1) = 6 Then
             MsgBox("Wpisywana planeta jest już władcą tego znaku", MsgBoxStyle.Exclamation, "Definiowanie władztwa planetarnego")
             txtDS15.Text = "" : Exit Sub
         ElseIf ds(1, j + 1) > 0 And ds(2, j + 1) > 0 Then
@@ -277,7 +277,7 @@ Partial Public Class frmWładztwo
             txtDS16.Text = ""
             GoTo 1
         End If
-        If ds(2, j + 1) = 7 Then
+        If ds(1, j + 1) = 7 Or ds(2, j + 1) = 7 Then
             MsgBox("Wpisywana planeta jest już władcą tego znaku", MsgBoxStyle.Exclamation, "Definiowanie władztwa planetarnego")
             txtDS16.Text = "" : Exit Sub
         ElseIf ds(1, j + 1) > 0 And ds(2, j + 1) > 0 Then
@@ -315,7 +315,7 @@ Partial Public Class frmWładztwo
             txtDS17.Text = ""
             GoTo 1
         End If
-        If ds(2, j + 1) = 8 Then
+        If ds(1, j + 1) = 8 Or ds(2, j + 1) = 8 Then
             MsgBox("Wpisywana planeta jest już władcą tego znaku", MsgBoxStyle.Exclamation, "Definiowanie władztwa planetarnego")
             txtDS17.Text = "" : Exit Sub
         ElseIf ds(1, j + 1) > 0 And ds(2, j + 1) > 0 Then
@@ -353,7 +353,7 @@ Partial Public Class frmWładztwo
             txtDS18.Text = ""
             GoTo 1
         End If
-        If ds(2, j + 1) = 9 Then
+        If ds(1, j + 1) = 9 Or ds(2, j + 1) = 9 Then
             MsgBox("Wpisywana planeta jest już władcą tego znaku", MsgBoxStyle.Exclamation, "Definiowanie władztwa planetarnego")
             txtDS18.Text = "" : Exit Sub
         ElseIf ds(1, j + 1) > 0 And ds(2, j + 1) > 0 Then
@@ -391,7 +391,7 @@ Partial Public Class frmWładztwo
             txtDS19.Text = ""
             GoTo 1
         End If
-        If ds(2, j + 1) = 10 Then
+        If ds(1, j + 1) = 10 Or ds(2, j + 1) = 10 Then
             MsgBox("Wpisywana planeta jest już władcą tego znaku", MsgBoxStyle.Exclamation, "Definiowanie władztwa planetarnego")
             txtDS19.Text = "" : Exit Sub
         ElseIf ds(1, j + 1) > 0 And ds(2, j + 1) > 0 Then
@@ -430,7 +430,7 @@ Partial Public Class frmWładztwo
             txtDS110.Text = ""
             GoTo 1
         End If
-        If ds(2, j + 1) = 11 Then
+        If ds(1, j + 1) = 11 Or ds(2, j + 1) = 11 Then
             MsgBox("Wpisywana planeta jest już władcą tego znaku", MsgBoxStyle.Exclamation, "Definiowanie władztwa planetarnego")
             txtDS110.Text = "" : Exit Sub
         ElseIf ds(1, j + 1) > 0 And ds(2, j + 1) > 0 Then
