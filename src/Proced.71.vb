@@ -146,19 +146,19 @@ Partial Module Proced
 		End If
 
 		If ile = 1 Then
-			' Str gives a non-negative year a leading space, which Right strips.
-			Print(FileNum2, """" & Mid(ng, 2 * dk + 1, 2) & "." & Mid(ng, 2 * mk + 1, 2) & "." & VB.Right(Str(yk), Len(Str(yk)) - 1) & """")
+			' Str gives a non-negative year a leading space, which LTrim strips.
+			Print(FileNum2, """" & Mid(ng, 2 * dk + 1, 2) & "." & Mid(ng, 2 * mk + 1, 2) & "." & LTrim(Str(yk)) & """")
 			Print(FileNum2, "," & vbCrLf)
 			Exit Sub
 		ElseIf ile = 2 Then
 			If znak(2) = "0" Then
-				Print(FileNum2, """" & Mid(ng, 2 * dk + 1, 2) & "." & Mid(ng, 2 * mk + 1, 2) & "." & VB.Right(Str(yk), Len(Str(yk)) - 1) & """")
+				Print(FileNum2, """" & Mid(ng, 2 * dk + 1, 2) & "." & Mid(ng, 2 * mk + 1, 2) & "." & LTrim(Str(yk)) & """")
 				Print(FileNum2, ",")
-				Print(FileNum2, """" & Mid(ng, 2 * a(2) + 1, 2) & "." & Mid(ng, 2 * b(2) + 1, 2) & "." & VB.Right(Str(c(2)), Len(Str(c(2))) - 1) & """")
+				Print(FileNum2, """" & Mid(ng, 2 * a(2) + 1, 2) & "." & Mid(ng, 2 * b(2) + 1, 2) & "." & LTrim(Str(c(2))) & """")
 				Print(FileNum2, vbCrLf)
 				Exit Sub
 			Else
-				Print(FileNum2, """" & Mid(ng, 2 * a(2) + 1, 2) & "." & Mid(ng, 2 * b(2) + 1, 2) & "." & VB.Right(Str(c(2)), Len(Str(c(2))) - 1) & """")
+				Print(FileNum2, """" & Mid(ng, 2 * a(2) + 1, 2) & "." & Mid(ng, 2 * b(2) + 1, 2) & "." & LTrim(Str(c(2))) & """")
 				Print(FileNum2, ",""""" & vbCrLf)
 				Exit Sub
 			End If
@@ -170,11 +170,11 @@ Partial Module Proced
 			' become 1 and 2, and l becomes 3.
 			For i = 2 To ile
 				If znak(i) <> "0" Then
-					Print(FileNum2, """" & Mid(ng, 2 * a(i) + 1, 2) & "." & Mid(ng, 2 * b(i) + 1, 2) & "." & VB.Right(Str(c(i)), Len(Str(c(i))) - 1) & """")
+					Print(FileNum2, """" & Mid(ng, 2 * a(i) + 1, 2) & "." & Mid(ng, 2 * b(i) + 1, 2) & "." & LTrim(Str(c(i))) & """")
 					Print(FileNum2, ",")
 					Print(FileNum2, """"c)
 					For k = 2 To i - 1
-						Print(FileNum2, Mid(ng, 2 * a(k) + 1, 2) & "." & Mid(ng, 2 * b(k) + 1, 2) & "." & VB.Right(Str(c(k)), Len(Str(c(k))) - 1) & " ")
+						Print(FileNum2, Mid(ng, 2 * a(k) + 1, 2) & "." & Mid(ng, 2 * b(k) + 1, 2) & "." & LTrim(Str(c(k))) & " ")
 					Next k
 					Print(FileNum2, """"c)
 					If i < ile Then
@@ -197,11 +197,11 @@ Partial Module Proced
 					End If
 				End If
 			Next i
-			Print(FileNum2, """" & Mid(ng, 2 * dk + 1, 2) & "." & Mid(ng, 2 * mk + 1, 2) & "." & VB.Right(Str(yk), Len(Str(yk)) - 1) & """")
+			Print(FileNum2, """" & Mid(ng, 2 * dk + 1, 2) & "." & Mid(ng, 2 * mk + 1, 2) & "." & LTrim(Str(yk)) & """")
 			Print(FileNum2, ",")
 			Print(FileNum2, """"c)
 			For k = 2 To ile
-				Print(FileNum2, Mid(ng, 2 * a(k) + 1, 2) & "." & Mid(ng, 2 * b(k) + 1, 2) & "." & VB.Right(Str(c(k)), Len(Str(c(k))) - 1) & " ")
+				Print(FileNum2, Mid(ng, 2 * a(k) + 1, 2) & "." & Mid(ng, 2 * b(k) + 1, 2) & "." & LTrim(Str(c(k))) & " ")
 			Next k
 			Print(FileNum2, """"c)
 			Print(FileNum2, vbCrLf)
@@ -261,9 +261,9 @@ Partial Module Proced
 			End If
 			ly = ly + 1
 			If lp = i Then
-				Print(FileNum2, """" & Mid(ng, 2 * des + 1, 2) & "." & Mid(ng, 2 * mes + 1, 2) & "." & VB.Right(Str(ys), Len(Str(ys)) - 1) & """,""""")
+				Print(FileNum2, """" & Mid(ng, 2 * des + 1, 2) & "." & Mid(ng, 2 * mes + 1, 2) & "." & LTrim(Str(ys)) & """,""""")
 			Else
-				Print(FileNum2, """" & Mid(ng, 2 * dk + 1, 2) & "." & Mid(ng, 2 * mk + 1, 2) & "." & VB.Right(Str(yk), Len(Str(yk)) - 1) & """,""""")
+				Print(FileNum2, """" & Mid(ng, 2 * dk + 1, 2) & "." & Mid(ng, 2 * mk + 1, 2) & "." & LTrim(Str(yk)) & """,""""")
 			End If
 			Print(FileNum2, vbCrLf)
 		End If
