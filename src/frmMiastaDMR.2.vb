@@ -228,13 +228,13 @@ Partial Public Class frmMiastaDMR
         If Deklar.grafik Then
             Deklar.g = 0 : Deklar.f = 0 : Deklar.skd = 0
             ' The pickers use the year 2025 here, while Deklar.y keeps the year read above.
-            Data.Value = New Date(2025, Deklar.m, Deklar.d) : Czas.Value = New Date(2025, Deklar.m, Deklar.d, 0, 0, 0)
+            Data.Value = New Date(2025, Deklar.m, Math.Min(Deklar.d, Date.DaysInMonth(2025, Deklar.m))) : Czas.Value = New Date(2025, Deklar.m, Math.Min(Deklar.d, Date.DaysInMonth(2025, Deklar.m)), 0, 0, 0)
             DzienTygodnia.Width = 167 * Deklar.skalaX : DzienTygodnia.CustomFormat = "    dddd" : DzienTygodnia.Value = Data.Value
         ElseIf Deklar.horoskop = "pusty" And Deklar.dni > 0 Then
             ' Czas hasn't been set to Now in this branch, so the hour and minute are whatever it
             ' already holds.
             Deklar.g = Czas.Value.Hour : Deklar.f = Czas.Value.Minute : Deklar.skd = 0
-            Czas.Value = New Date(2025, Deklar.m, Deklar.d, Deklar.g, Deklar.f, Deklar.skd)
+            Czas.Value = New Date(2025, Deklar.m, Math.Min(Deklar.d, Date.DaysInMonth(2025, Deklar.m)), Deklar.g, Deklar.f, Deklar.skd)
             If Deklar.dni = 7 Then DzienTygodnia.Width = 148 * Deklar.skalaX : DzienTygodnia.CustomFormat = " dd.MM.yyyy" : DzienTygodnia.Value = Data.Value.AddDays(6) Else _
             DzienTygodnia.CustomFormat = "    dddd" : DzienTygodnia.Value = Data.Value
         Else

@@ -162,7 +162,7 @@ Partial Public Class frmMiastaDMR
             ' Every date is pinned to 2025. When the year differed, this assignment raises
             ' ValueChanged again. That nested pass already sees 2025, so it does not recurse, but
             ' it updates d and m before this pass compares against them.
-            Data.Value = New Date(2025, Data.Value.Month, Data.Value.Day)
+            Data.Value = New Date(2025, Data.Value.Month, Math.Min(Data.Value.Day, Date.DaysInMonth(2025, Data.Value.Month)))
             If horoskop = "pusty" And dni = 7 Then
                 ' In the weekly chart the weekday picker runs 6 days ahead of Data.
                 ' DzienTygodnia_ValueChanged subtracts the same 6, so the pair stays consistent
