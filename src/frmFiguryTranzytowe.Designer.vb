@@ -247,7 +247,7 @@ Partial Class frmFiguryTranzytowe
         Me.chkFigura4.Location = New System.Drawing.Point(16, 128)
         Me.chkFigura4.Name = "chkFigura4"
         Me.chkFigura4.Size = New System.Drawing.Size(260, 22)
-        Me.chkFigura4.Text = "krzyż"
+        Me.chkFigura4.Text = "półkrzyż"
         Me.chkFigura4.Checked = True
         '
         'chkFigura5
@@ -255,7 +255,7 @@ Partial Class frmFiguryTranzytowe
         Me.chkFigura5.Location = New System.Drawing.Point(16, 154)
         Me.chkFigura5.Name = "chkFigura5"
         Me.chkFigura5.Size = New System.Drawing.Size(260, 22)
-        Me.chkFigura5.Text = "półkrzyż"
+        Me.chkFigura5.Text = "krzyż"
         Me.chkFigura5.Checked = True
         '
         'chkFigura6
