@@ -176,7 +176,7 @@ Partial Public Class frmBiorytmy
                 End If
             Next c
         Next d
-        If (bior = 1) And (mbior = Now.Month) Then
+        If (bior = 1) And (mbior = Now.Month) And (ybior = Now.Year) Then
             Call kredka(13)
             ' Today's marker spans 48 to 304, which covers 180 ± 120 plus a margin.
             Call hLine(zet, 48, zet, 304, graph)
