@@ -207,7 +207,7 @@ Partial Public Class frmHarmontra
             orb1 = 0 : orb2 = 50
         ElseIf har = 5 And orb > 40 / 60 Then
             orb1 = 0 : orb2 = 40
-        ElseIf har = 6 And orb > 20 / 60 Then
+        ElseIf har = 6 And orb > 30 / 60 Then
             orb1 = 0 : orb2 = 30
         ElseIf har > 6 And har < 11 And orb > 20 / 60 Then
             orb1 = 0 : orb2 = 20
