@@ -92,7 +92,7 @@ Public Class AspektyTablesTests
     End Function
 
     ' The dark pixels (every third) of the first page of frmDruk's printout in the print preview.
-    Private Shared Function ciemneWPodgladzie() As Integer
+    Friend Shared Function ciemneWPodgladzie() As Integer
         Dim podglad As New Printing.PreviewPrintController
         Dim druk = CType(Formy("frmDruk"), frmDruk)
         druk.PrintDocument1.PrintController = podglad

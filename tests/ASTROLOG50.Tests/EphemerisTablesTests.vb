@@ -128,17 +128,8 @@ Public Class EphemerisTablesTests
         Warszawa(2025, 6, 21)
         horoskop = "tattwydzienne" : sc = "2" : wydruk_mono = True
         Forma(Of frmTattwy)().obliczTattwy()
-        Dim podglad As New Printing.PreviewPrintController
-        Forma(Of frmDruk)().PrintDocument1.PrintController = podglad
-        Forma(Of frmDruk)().PrintDocument1.Print()
-        Dim strona = CType(podglad.GetPreviewPageInfo()(0).Image, Bitmap)
-        Dim ciemne As Integer = 0
-        For px As Integer = 0 To strona.Width - 1 Step 3
-            For py As Integer = 0 To strona.Height - 1 Step 3
-                If strona.GetPixel(px, py).GetBrightness() < 0.5 Then ciemne += 1
-            Next
-        Next
-        Assert.InRange(ciemne, 1, strona.Width * strona.Height \ 9 \ 20)
+        ' at most a twentieth of the sampled pixels of the page are dark
+        Assert.InRange(AspektyTablesTests.ciemneWPodgladzie(), 1, 5370)
     End Sub
 
     <Fact>

@@ -38,20 +38,10 @@ Public Class TranzytyOkresoweTests
         Assert.True(Roznica(t(1, 0), 40.8) < 0.3, "Słońce 1 maja " & t(1, 0))
         Assert.True(Roznica(s(1), 70.7) < 0.3, "Słońce 1 czerwca " & s(1))
         Assert.Equal("01.06.2025  00:00", My.Forms.frmAstrolog.mnuCzas.Text)
-        wykres.Hide()
-    End Sub
-
-    ' Następny under the graph of May 2025: the options form opens again for the next period.
-    <Fact>
-    Public Sub NastepnyOtwieraOpcjeOkresu()
-        Dim okno = Opcje()
-        okno.chkPlaneta0.Checked = True
-        okno.optMiesięczny.PerformClick()
-        okno.Data.Value = New Date(2025, 5, 1)
-        okno.cmdOk.PerformClick()
-        Narysowany()
+        ' Następny under the graph: the options form opens again for the next period.
         My.Forms.frmAstrolog.mnuNastepny.PerformClick() : Application.DoEvents()
         Assert.True(CType(Forma("frmPlanety"), frmPlanety).Visible)
+        wykres.Hide()
     End Sub
 End Class
 
