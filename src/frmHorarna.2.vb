@@ -30,7 +30,7 @@ Partial Public Class frmHorarna
 
 
                     For h = 1 To 12
-                        x = s1(h) - 30 * Int(s(h) / 30)
+                        x = s1(h) - 30 * Int(s1(h) / 30)
                         ' An av value of 1 among any of the three pairs rules h out unless
                         ' chkPółsekstyl is ticked.
                         If ((av(i, h) = 1) Or (av(k, h) = 1) Or (av(i, k) = 1)) And My.Forms.frmHorPlan.chkPółsekstyl.Checked = False Then GoTo Skok1705
@@ -151,6 +151,7 @@ Skok1734:
                 For j = 0 To h1
                     If s1(j) <> 1000 Then
                         zet = Math.Abs(s1(h1) - s_ant(j))
+                        If zet > 180 Then zet = 360 - zet
                         If zet <= 4 Then
                             zap(h1, j) = 1
                         ElseIf Math.Abs(zet - 180) <= 4 Then
