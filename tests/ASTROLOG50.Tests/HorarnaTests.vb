@@ -92,6 +92,28 @@ Public Class HorarnaTests
         Assert.Equal({0, 5, -4, -3, 4, 13, 13, 11, 2, 18, 4, -2}, oceny.Take(12))
     End Sub
 
+    ' 5.11.2025 12:00 in Wrocław with the Egyptian terms: the Sun at 13° Scorpio is in Mercury's
+    ' term (11° to 19°), Venus's ends at 11° (it was taken up to 15°).
+    <Fact>
+    Public Sub SkorpionWTermachEgipskich()
+        Dim bylo As Boolean = terEgip
+        terEgip = True
+        Try
+            My.Forms.frmAstrolog.mnuHorarny.PerformClick() : Czekaj()
+            Dim hor As frmHorarna = My.Forms.frmHorarna
+            hor.txtPytanie.Text = "Czy dostanę tę pracę?"
+            hor.Data.Value = New Date(2025, 11, 5) : hor.Czas.Value = New Date(2025, 11, 5, 12, 0, 0)
+            hor.cboMiasta.DroppedDown = True : Czekaj() : hor.cboMiasta.DroppedDown = False
+            hor.cboMiasta.Text = hor.cboMiasta.Items.Cast(Of Object).First(Function(o) o.ToString.StartsWith("Wrocław")).ToString : Czekaj()
+            hor.cmdWykreslHoroskop.PerformClick() : Czekaj()
+            Assert.InRange(s(1), 221.0, 225.0)
+            Dim ho = CType(GetType(frmHorarna).GetField("ho", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(hor), Integer())
+            Assert.Equal(3, ho(1))
+        Finally
+            terEgip = bylo
+        End Try
+    End Sub
+
     ' A town typed into the list (no "[n]" at its end) and Enter: no entry is picked and the form
     ' goes on (an ArgumentException before); a pick from the list then fills the place.
     <Fact>
