@@ -372,7 +372,7 @@ l1:
         ' stores its own index in n3, even if that body is unchecked, and later blocks leave n3
         ' unchanged. On resume, the checkbox test skips an unchecked body.
         If n2 < 6 - CShort(Not wysCer And Not wysEri And Not orient) Then
-            If n2 = 3 And orient And Not drukuj Then
+            If n2 = 3 And orient And Not drukuj And bmtx <> 622 Then
 
                 graph.TranslateTransform(637 * skalaX, (-379 - 33 * CShort(Not wysCer) - 33 * CShort(Not wysEri)) * skalaY)
                 bmtx = 622
@@ -391,7 +391,7 @@ l1:
         End If
 l2:
         If n2 < 6 - CShort(Not wysCer And Not wysEri And Not orient) Then
-            If n2 = 3 And orient And Not drukuj Then
+            If n2 = 3 And orient And Not drukuj And bmtx <> 622 Then
 
                 graph.TranslateTransform(637 * skalaX, (-379 - 33 * CShort(Not wysCer) - 33 * CShort(Not wysEri)) * skalaY)
                 bmtx = 622
@@ -410,7 +410,7 @@ l2:
         End If
 l3c:
         If n2 < 6 - CShort(Not wysCer And Not wysEri And Not orient) Then
-            If n2 = 3 And orient And Not drukuj Then
+            If n2 = 3 And orient And Not drukuj And bmtx <> 622 Then
                 graph.TranslateTransform(637 * skalaX, (-379 - 33 * CShort(Not wysCer) - 33 * CShort(Not wysEri)) * skalaY)
                 bmtx = 622
                 bmty = -379 - 33 * CShort(Not wysCer) - 33 * CShort(Not wysEri)
@@ -428,7 +428,7 @@ l3c:
 
 l4c:
         If n2 < 6 - CShort(Not wysCer And Not wysEri And Not orient) Then
-            If n2 = 3 And orient And Not drukuj Then
+            If n2 = 3 And orient And Not drukuj And bmtx <> 622 Then
                 graph.TranslateTransform(637 * skalaX, (-379 - 33 * CShort(Not wysCer) - 33 * CShort(Not wysEri)) * skalaY)
                 bmtx = 622
                 bmty = -379 - 33 * CShort(Not wysCer) - 33 * CShort(Not wysEri)
@@ -447,7 +447,7 @@ l4c:
 
 l5c:
         If n2 < 6 - CShort(Not wysCer And Not wysEri And Not orient) Then
-            If n2 = 3 And orient And Not drukuj Then
+            If n2 = 3 And orient And Not drukuj And bmtx <> 622 Then
                 graph.TranslateTransform(637 * skalaX, (-379 - 33 * CShort(Not wysCer) - 33 * CShort(Not wysEri)) * skalaY)
                 bmtx = 622
                 bmty = -379 - 33 * CShort(Not wysCer) - 33 * CShort(Not wysEri)
@@ -466,7 +466,7 @@ l5c:
 l6c:
 
         If n2 < 6 - CShort(Not wysCer And Not wysEri And Not orient) Then
-            If n2 = 3 And orient And Not drukuj Then
+            If n2 = 3 And orient And Not drukuj And bmtx <> 622 Then
                 graph.TranslateTransform(637 * skalaX, (-379 - 33 * CShort(Not wysCer) - 33 * CShort(Not wysEri)) * skalaY)
                 bmtx = 622
                 bmty = -379 - 33 * CShort(Not wysCer) - 33 * CShort(Not wysEri)
@@ -549,7 +549,7 @@ l6c:
             ' After three rows on screen with orient, the legend is printed under the first column
             ' and ow keeps its row before moving to the second column. Once the page limit is
             ' reached, the loop stops.
-            If n2 = 3 And orient And Not drukuj Then
+            If n2 = 3 And orient And Not drukuj And bmtx <> 622 Then
 
                 hlocate(wiersz, 2)
                 ow = wiersz
@@ -602,7 +602,7 @@ l6c:
         If orient And Not drukuj Then
             If n4 = 2 Then
                 os = ow
-            Else
+            ElseIf parametr = "hortabelka" Then
                 ow = os
             End If
         End If
