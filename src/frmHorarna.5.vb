@@ -387,7 +387,7 @@ Partial Public Class frmHorarna
             hName("Arial")
             hprint(" potwierdza odpowiedź ", graph)
             kredka(10)
-            hlocate(wiersz - 0.2, kolumna - 0.5)
+            hlocate(wiersz, kolumna - 0.5)
             hprint(" TAK", graph)
             kredka(16)
             hlocate(wiersz, kolumna - 0.5)
