@@ -127,7 +127,7 @@ Partial Public Class frmHorarna
                 txtSzerStopien.ReadOnly = False
                 txtSzerStopien.Text = ""
                 txtSzerStopien.Focus()
-            ElseIf Deklar.y > Deklar.ypocz Then
+            ElseIf Deklar.y >= Deklar.ypocz Then
                 Call TabeleStref()
                 Deklar.strefazap = Deklar.sc
                 If chkGMT.Checked Or Deklar.sc = Nothing Then
