@@ -217,6 +217,7 @@ Partial Public Class frmHorarna
             y = CInt(Mid(copy, 18, 4))
             g = Czas.Value.Hour
             f = Czas.Value.Minute
+            skd = 59
             If f > 0 Then
                 f = f - 1
             Else
@@ -249,7 +250,6 @@ Partial Public Class frmHorarna
             Dim s As Integer = y
             Dim t As Integer = g
             Dim u As Integer = f
-            skd = 59
             Data.Value = New Date(s, r, q)
             Czas.Value = New Date(s, r, q, t, u, skd)
         End If
@@ -410,8 +410,6 @@ Partial Public Class frmHorarna
                             txtCzasStrefowy.BringToFront()
                         End If
                     Else
-                        sc = "m"
-                        tetetka = "m"
                         fraKomunikat.Visible = False
                     End If
                     zmiana = "0"

@@ -135,4 +135,24 @@ Public Class HorarnaTests
         hor.Data.Value = New Date(2024, 2, 29) : Czekaj()
         Assert.Equal(New Date(2025, 2, 28), hor.Data.Value.Date)
     End Sub
+
+    ' With seconds counted, a second stepped back from 1.01.2025 00:00:00 (the picker shows
+    ' 00:00:59) beeps and stays at 00:00:00 (it went to 00:00:59 before).
+    <Fact>
+    Public Sub CofniecieSekundyONowyRok()
+        My.Forms.frmAstrolog.mnuHorarny.PerformClick() : Czekaj()
+        Dim hor As frmHorarna = My.Forms.frmHorarna
+        Dim bylo As Boolean = liczSekundy
+        liczSekundy = True
+        ' The pickers take a change of one unit as a step: the values in between are no step.
+        Try
+            hor.Data.Value = New Date(2025, 6, 15) : hor.Data.Value = New Date(2025, 1, 1)
+            hor.Czas.Value = New Date(2025, 1, 1, 12, 30, 30) : hor.Czas.Value = New Date(2025, 1, 1, 0, 0, 0) : Czekaj()
+            hor.Czas.Value = New Date(2025, 1, 1, 0, 0, 59) : Czekaj()
+            Assert.Equal(New Date(2025, 1, 1, 0, 0, 0), hor.Data.Value.Date + hor.Czas.Value.TimeOfDay)
+        Finally
+            liczSekundy = bylo
+            hor.Data.Value = New Date(2025, 6, 15) : hor.Czas.Value = New Date(2025, 6, 15, 12, 30, 30) : Czekaj()
+        End Try
+    End Sub
 End Class
