@@ -124,7 +124,7 @@ Partial Public Class frmHorarna
                 konplan("konplahor")
                 If jd < jdpam Or jd > jd3 Then
                     jd = jd3 : lszu = lszu + 1 + 12 * (lszu = 12)
-                ElseIf ((kszu = 6 Or kszu = 11 Or kszu = 12) And (jd < 1720692.5 And jd >= 2634167.5)) _
+                ElseIf ((kszu = 6 Or kszu = 11 Or kszu = 12) And (jd < 1720692.5 Or jd >= 2634167.5)) _
                         Or s(kszu) = 1000 Then
                     jd = 6000000 : lszu = 0
                 Else
@@ -233,7 +233,7 @@ nst1:
                 ElseIf horczas2(k, i) > 0 And horczas2(j, k) > 0 And horczas2(k, i) < horczas2(j, k) And horczas2(k, i) < horczas(j) And horczas2(k, i) < horczas(i) _
                     Then
                     jd = horczas2(k, i) : zet0 = horłuk2(k, i)
-                ElseIf horczas2(k, i) > 0 And horczas2(j, k) < horczas(j) And horczas2(j, k) < horczas(i) Then
+                ElseIf horczas2(j, k) > 0 And horczas2(j, k) < horczas(j) And horczas2(j, k) < horczas(i) Then
                     jd = horczas2(j, k) : zet0 = horłuk2(k, j)
                 ElseIf (horczas2(k, i) > 0 And horczas2(k, i) < horczas(j) And horczas2(k, i) < horczas(i)) Then
                     jd = horczas2(k, i) : zet0 = horłuk2(k, i)
