@@ -248,7 +248,7 @@ n31:        ekon = 1 : ebad = 1
             tabkal(4, lp) = lszu : tabkal(0, lp) = kszu
             ggg = 0
             For hh = 1 To 17
-                If (Not wysCer And hh = 6) Or (Not wysEri And hh = 12) Or (hh = 13) Or (hh = 14) Or (hh = 16 And wysCzK) Or (hh = 17 And wysChi) Or ((y < -1 Or y >= 2500) And (hh = 6 Or hh = 11 Or hh = 12 Or hh = 17)) Then GoTo n16
+                If (Not wysCer And hh = 6) Or (Not wysEri And hh = 12) Or (hh = 13) Or (hh = 14) Or (hh = 16 And Not wysCzK) Or (hh = 17 And Not wysChi) Or ((y < -1 Or y >= 2500) And (hh = 6 Or hh = 11 Or hh = 12 Or hh = 17)) Then GoTo n16
                 If TABKDRUK(d, hh) <> vbNullString Then GoTo n16
                 If horoskop = "kalendarzTranzyt" Then TABKDRUK(d, hh) = Mid(pla4, kszu, 1) + "w" + lszu.ToString Else TABKDRUK(d, hh) = Mid(pla4, kszu, 1) + "w" + Mid(zzod4, lszu, 1)
                 fff = TABKDRUK(d, 0) : TABKDRUK(d, 0) = fff + 1
