@@ -52,8 +52,8 @@ Partial Public Class frmKalendarz
                 K(i).Top = kartaT(i) * skalaY
                 K(i).Width = kartaW(i) * skalaX
                 K(i).Height = kartaH(i) * skalaY
-                ' Font size follows skalaY only, e.g. 12 at skalaY 1.5 becomes 18.
-                K(i).Font = New Font(K(i).Font.Name, kartaF(i) * skalaY, K(i).Font.Style, K(i).Font.Unit)
+                ' Font size follows skalaF, the smaller scale, e.g. 12 at skalaF 1.5 becomes 18.
+                K(i).Font = New Font(K(i).Font.Name, kartaF(i) * skalaF, K(i).Font.Style, K(i).Font.Unit)
             Next
         End If
         '---------------------------------------Zapis tła Skaly 1 lub > 1 jeżeli niebo nie było zapisane z innej formy-----------------------------------
@@ -89,7 +89,9 @@ Partial Public Class frmKalendarz
             kopiaAkt = Me.Text.Substring(0, 3)
             kopiaOrient = True
             sciezynka = Application.StartupPath & "\Kopie ekranowe\" & kopiaHor(kopiaAkt)
-            frmAstrolog.GetDecoratedFormImage().Save(sciezynka, Drawing.Imaging.ImageFormat.Png)
+            Using obraz As Image = frmAstrolog.GetDecoratedFormImage()
+                obraz.Save(sciezynka, Drawing.Imaging.ImageFormat.Png)
+            End Using
             MsgBox("Obraz kopii zapisano w pliku " & sciezynka, MsgBoxStyle.Information, "Zapis bitmapy w formacie Png")
             kopiaDruk(kopiaAkt) = True
         End If
