@@ -269,7 +269,7 @@ Partial Public Class frmKalendarz
         y49 = False
         y = yp
         u23 = (y - 2000.05) * 13.4223
-        u23 = (-Int(u23)) - 0.5
+        u23 = Int(u23) - 0.5
         For i = 1 To 31
             tabWezD(i) = 0
         Next i
