@@ -145,6 +145,7 @@ Partial Public Class frmLupa
             Dim kwadr As New Rectangle(CInt(m1), CInt(n1), CInt(Abs(m2 - m1)), CInt(Abs(n2 - n1)))
 
             graph.FillRectangle(mazak, kwadr)
+            mazak.Dispose()
 
         End If
 
