@@ -29,7 +29,9 @@ Partial Public Class frmLupa
                     r = o4 - 6 * wp
                     barwa = atrament
                     ' CShort(True) is -1, so the width is 2 when r equals 1 and grubosc otherwise.
-                    graph.DrawEllipse(New Pen(barwa, CSng(grubosc - (2 - grubosc) * CShort(r = 1))), CInt(m0 + 7 - r), CInt(n0 + 11 - r), CInt(2 * r), CInt(2 * r))
+                    Using penOkrag As New Pen(barwa, CSng(grubosc - (2 - grubosc) * CShort(r = 1)))
+                        graph.DrawEllipse(penOkrag, CInt(m0 + 7 - r), CInt(n0 + 11 - r), CInt(2 * r), CInt(2 * r))
+                    End Using
                 End If
                 ' barwa2 has to set barwa before the okrag calls, because the aspect colour below
                 ' overwrites it.
@@ -57,6 +59,7 @@ Partial Public Class frmLupa
                     pen2.DashStyle = Drawing2D.DashStyle.Dot
                     graph.DrawLine(pen2, CInt(mi + 7), CInt(ni + 11), CInt(mj + 7), CInt(nj + 11))
                 End If
+                If pen2 IsNot Nothing Then pen2.Dispose() : pen2 = Nothing
             End If
         Next
     End Sub
