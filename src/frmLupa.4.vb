@@ -87,7 +87,7 @@ Partial Public Class frmLupa
                 barwa = atrament
 				
 				'''ASC/MC
-				If Not (((i = 13) And ((bezdom1 <> "m" And bezdom1 <> "c" And nrkol = 0) Or (bezdom2 <> "m" And bezdom2 <> "c" And nrkol = 1) Or (bezdom1 <> "m" And bezdom1 <> "c" And nrkol = 2)) And Microsoft.VisualBasic.Left(horoskop, 6) <> "profek" And horoskop <> "antiscia" And lw <> "k") Or ((i = 14) And ((bezdom1 <> "a" And bezdom1 <> "c" And nrkol = 0) Or (bezdom2 <> "a" And bezdom2 <> "c" And nrkol = 1) Or (bezdom3 <> "a" And bezdom3 <> "c" And nrkol = 2)) And Microsoft.VisualBasic.Left(horoskop, 6) <> "profek" And horoskop <> "antiscia")) Then 
+				If Not (((i = 13) And ((bezdom1 <> "m" And bezdom1 <> "c" And nrkol = 0) Or (bezdom2 <> "m" And bezdom2 <> "c" And nrkol = 1) Or (bezdom3 <> "m" And bezdom3 <> "c" And nrkol = 2)) And Microsoft.VisualBasic.Left(horoskop, 6) <> "profek" And horoskop <> "antiscia" And lw <> "k") Or ((i = 14) And ((bezdom1 <> "a" And bezdom1 <> "c" And nrkol = 0) Or (bezdom2 <> "a" And bezdom2 <> "c" And nrkol = 1) Or (bezdom3 <> "a" And bezdom3 <> "c" And nrkol = 2)) And Microsoft.VisualBasic.Left(horoskop, 6) <> "profek" And horoskop <> "antiscia")) Then 
 					If typ = 1 Then 
 						mx = m0 - fnx(m5, stb + s1(i))
 						ny = n0 + fny(n5, stb + s1(i))
