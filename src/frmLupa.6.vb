@@ -217,7 +217,7 @@ Partial Public Class frmLupa
                 ' tests only apply in those modes.
                 If (Abs(y1 - x11) < 3 And Abs(y2 - y11) < 3 And y1 <> 0 And y2 <> 0) Or (typ > 1 And Abs(x2 - x11) < 3 And Abs(y22 - y11) < 3 And x2 <> 0 And y22 <> 0) Or (typ = 4 And Abs(x3 - x11) < 3 And Abs(y23 - y11) < 3 And x3 <> 0 And y23 <> 0) Then
 
-                    If Strings.Left(horoskop, 10) <> "planetoidy" Or (Strings.Left(horoskop, 10) = "planetoidy" And wyraz3 = "Leon" And Abs(x2 - x11) < 3 And Abs(y22 - y11) < 3 And x2 <> 0 And y22 <> 0) Then
+                    If (Strings.Left(horoskop, 10) <> "planetoidy" And Not (k > 12 And Not (k = 16 Or k = 17) And (Strings.Left(horoskop, 6) = "profek" Or horoskop = "antiscia"))) Or (Strings.Left(horoskop, 10) = "planetoidy" And wyraz3 = "Leon" And Abs(x2 - x11) < 3 And Abs(y22 - y11) < 3 And x2 <> 0 And y22 <> 0) Then
                         If k = 0 Then
                             wyraz = "Punkt Szczęścia "
                         ElseIf k < 19 Then
@@ -303,8 +303,9 @@ Partial Public Class frmLupa
                         If b(0) = 60 Then
                             b(0) = 0
                             a(0) = a(0) + 1
-                            If a(0) = 360 Then
+                            If a(0) = 30 Then
                                 a(0) = 0
+                                da(0) = da(0) Mod 12 + 1
                             End If
                         End If
                         wyraz = Trim(Mid(gw1, 17 * k - 16, 17)) & " (" & Mid(ng, 2 * a(0) + 1, 2) & "° " & Mid(ng, 2 * b(0) + 1, 2) & "' " & Trim(Mid(slowa1, 10 * da(0) - 9, 10)) & ")"
@@ -416,8 +417,9 @@ Partial Public Class frmLupa
                     If b(0) = 60 Then
                         b(0) = 0
                         a(0) = a(0) + 1
-                        If a(0) = 360 Then
+                        If a(0) = 30 Then
                             a(0) = 0
+                            da(0) = da(0) Mod 12 + 1
                         End If
                     End If
                     wyraz = k.ToString & " " & UCase(Trim(arapkt(k))) & " (" & Mid(ng, 2 * a(0) + 1, 2) & "°" & Mid(ng, 2 * b(0) + 1, 2) & "' " & Trim(Mid(slowa1, 10 * da(0) - 9, 10)) & ")"
@@ -455,7 +457,7 @@ Partial Public Class frmLupa
                                 ElseIf ik2 = 20 Then
                                     wyraz2 = wyraz2 & "IC"
                                 End If
-                                zet0 = System.Math.Abs(arabZod(k) - s1(ik2))
+                                zet0 = System.Math.Abs(arabZod(k) - s1(If(ik2 > 18, ik2 + 2, ik2)))
                                 If zet0 > 180 Then zet0 = 360 - zet0
                                 zet0 = System.Math.Abs(zet0 - 30 * asp)
                                 If zet0 > 180 Then zet0 = 360 - zet0
@@ -516,7 +518,7 @@ Partial Public Class frmLupa
                 lblTermy.Height = 60
                 ' CShort(True) = -1, so this is 210 px for Egyptian terms and 220 for Ptolemaic.
                 lblTermy.Width = 220 + 10 * CShort(terEgip)
-                If lblTermy.Top > hOld - lblTermy.Height Then lblTermy.Top = hOld - 60 + 27
+                If lblTermy.Top > hOld - lblTermy.Height Then lblTermy.Top = hOld - 60 - 27
             ElseIf wyraz3 = "Leon" Then
                 lblTermy.Width = 270
                 ' This allows about 35 characters per 20 px line, plus three lines.
