@@ -66,6 +66,7 @@ Partial Public Class frmLupa
                 .PrinterSettings.PrintToFile = True
                 .PrinterSettings.PrintFileName = sciezynka
                 .Print()
+                .PrinterSettings.PrintToFile = False
                 MsgBox("Obraz powiększonego horoskopu zapisano w pliku " & sciezynka, MsgBoxStyle.Information, "Zapis powiększonego horoskopu do pliku PDF")
             Else
                 ' StandardPrintController prints without the progress dialog.
@@ -154,6 +155,7 @@ Partial Public Class frmLupa
                     .PrinterSettings.PrintToFile = True
                     .PrinterSettings.PrintFileName = sciezynka
                     .Print()
+                    .PrinterSettings.PrintToFile = False
                     MsgBox("Obraz horoskopu zapisano w pliku " & sciezynka, MsgBoxStyle.Information, "Zapis do pliku PDF ")
                 Else
                     .Print()
@@ -382,8 +384,8 @@ Partial Public Class frmLupa
             If zapisPDF Then sciezkaPDF()
             drukuj = True
             With PrintDocument1
+                .PrinterSettings = CType(PrintDialog1.PrinterSettings.Clone(), PrinterSettings)
                 .PrinterSettings.PrinterName = drukarka
-                .PrinterSettings = PrintDialog1.PrinterSettings
                 ' pdf is always True inside this branch, so only zapisPDF decides between writing
                 ' to file and normal printing.
                 If pdf And zapisPDF Then
@@ -443,6 +445,7 @@ Partial Public Class frmLupa
                 image.Save(frm1.SaveFileDialog1.FileName, Imaging.ImageFormat.Bmp)
             End If
         End If
+        image.Dispose()
         drukuj = False
         drukujPoziom = False
         pdf = False

@@ -65,4 +65,27 @@ Public Class LupaTabelaTests
         Assert.All(lupa.dgvTabela.Rows.Cast(Of DataGridViewRow)(), Sub(r) Assert.Equal(1, Len(CStr(r.Cells(2).Value))))
         lupa.Close()
     End Sub
+
+    ' Issue 51: the magnifier's printer button with "Zapis do pliku PDF" ticked writes the chart to
+    ' its PDF file; the next print, with the box unticked, goes to the printer, not to that file.
+    <Fact>
+    Public Sub DrukPoZapisieDoPdfIdzieNaDrukarke()
+        Dim glowne = Start(Function(f) f.mnuRadix)
+        WybierzOsobe("Testowa")
+        CType(Forma("frmDane"), frmDane).cmdWykreslHoroskop.PerformClick() : Application.DoEvents()
+        Narysowany()
+        glowne.imgLupa.PerformClick() : Application.DoEvents()
+        Dim lupa = CType(Forma("frmLupa"), frmLupa)
+        zapisPDF = True
+        Using New Issue5Komunikaty
+            lupa.imgDruk.PerformClick()
+        End Using
+        zapisPDF = False
+        Dim plik = sciezynka
+        Assert.True(IO.File.Exists(plik), plik)
+        IO.File.Delete(plik)
+        lupa.imgDruk.PerformClick()
+        Assert.False(IO.File.Exists(plik), plik)
+        lupa.Close()
+    End Sub
 End Class
