@@ -101,13 +101,15 @@ Cykl:
     End Sub
     Private Sub lupPrint(ByVal tekst As String, ByVal graph As Graphics)
         ' An empty text acts as a line break, moving back to column 1 and one row down.
+        Using fnt As New Font(fontName, fontSize, fontStyl), pedzel As New SolidBrush(barwa)
         If Len(tekst) = 0 Then
-            graph.DrawString(vbCrLf, New Font(fontName, fontSize, fontStyl), New SolidBrush(barwa), New PointF(fnhpos, fnhcsrlin))
+            graph.DrawString(vbCrLf, fnt, pedzel, New PointF(fnhpos, fnhcsrlin))
             fnhpos = 7 * wp : fnhcsrlin = fnhcsrlin + 5.5 * wp
         Else
-            graph.DrawString(tekst, New Font(fontName, fontSize, fontStyl), New SolidBrush(barwa), New PointF(fnhpos, fnhcsrlin))
-            Dim sizeF As SizeF = graph.MeasureString(tekst, New Font(fontName, fontSize, fontStyl))
+            graph.DrawString(tekst, fnt, pedzel, New PointF(fnhpos, fnhcsrlin))
+            Dim sizeF As SizeF = graph.MeasureString(tekst, fnt)
             fnhpos = fnhpos + sizeF.Width : End If
+        End Using
         wiersz = (fnhcsrlin - 27) / 5.5 / wp
         kolumna = fnhpos / 7 / wp
     End Sub
@@ -144,7 +146,7 @@ Cykl:
             Case "0" : lupPrint("GMT", graph)
             Case "1" : lupPrint("CŚE", graph)
             Case "2" : lupPrint("CWE", graph)
-            Case Else : lupPrint("SC " & sc, graph)
+            Case Else : lupPrint("SC " & scpro, graph)
         End Select
     End Sub
     Private Sub lupStrefka(ByVal graph As Graphics)
