@@ -418,7 +418,7 @@ Partial Public Class frmMiastaDMR
     End Sub
 
     Private Sub txtSzerMinuty_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles txtSzerMinuty.MouseDown
-        If txtSzerMinuty.ReadOnly = True And txtSzerMinuty.Text = vbNullString Then
+        If txtSzerMinuty.ReadOnly = True And txtSzerMinuty.Text <> vbNullString Then
             txtSzerMinuty.Value = b2m
         End If
     End Sub
