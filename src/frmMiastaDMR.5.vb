@@ -220,7 +220,9 @@ Partial Public Class frmMiastaDMR
                 End If
             Else 'gdy wszystkie pola są wypełnione
                 lm = txtDlugStopien.Value + (txtDlugMinuty.Value / 60)
+                If txtWE.Text = "W" Then lm = -lm
                 bm = txtSzerStopien.Value + (txtSzerMinuty.Value / 60)
+                If txtNS.Text = "S" Then bm = -bm
                 If okinfo = 2 Then
 
                     'okrewslenie nazwy Tablicy
