@@ -349,6 +349,7 @@ Partial Public Class frmMiastaDMR
             mm = m
             yyyy = 2025
             Data.Value = New DateTime(yyyy, mm, dd)
+            Czas.Value = New DateTime(yyyy, mm, dd, g, f, skd)
 
         ElseIf dataznak = "f" And f = 0 Then
             dataznak = ""
@@ -572,6 +573,7 @@ Partial Public Class frmMiastaDMR
                                     ' This rounds longitude/15 half up to the nearest meridian.
                                     ' For example, 22°30' gives 1.5 + 0.5 = 2, so zone "2".
                                     sc = Int((txtDlugStopien.Value + txtDlugMinuty.Value / 60) / 15 + 0.5).ToString
+                                    If txtWE.Text = "W" Then sc = (-CInt(sc)).ToString
                                     tetetka = "t"
 
                                     fraKomunikat.Visible = True

@@ -179,6 +179,22 @@ Public Class EfemerydalnyTests
         Assert.True(Roznica(xx1(1), xx1(10)) > 30, "Ascendent " & xx1(1) & ", MC " & xx1(10))
         wykres.Hide()
     End Sub
+
+    ' The hour's arrow down from 00:30 on 1 January 2025 (the box shows 23:30): the demo year ends
+    ' there, so the time is held at 00:30 of that day.
+    <Fact>
+    Public Sub GodzinaWsteczPierwszegoStycznia()
+        Start(Function(f) f.mnuEfemerydalny)
+        Dim dmr = CType(Forma("frmMiastaDMR"), frmMiastaDMR)
+        ' The date goes through a day that is no step of the arrows from the opening day (today's),
+        ' nor to 1 January (as UstawCzas does for the time).
+        Dim dzien As DateTime = dmr.Data.Value
+        dmr.Data.Value = New DateTime(2025, If(Math.Abs(dzien.Month - 6) = 1, 9, 6), If(Math.Abs(dzien.Day - 15) = 1, 10, 15))
+        dmr.Data.Value = New DateTime(2025, 1, 1) : UstawCzas(dmr.Czas, New DateTime(2025, 1, 1, 0, 30, 0))
+        dmr.Czas.Value = New DateTime(2025, 1, 1, 23, 30, 0)
+        Assert.Equal(New DateTime(2025, 1, 1), dmr.Data.Value.Date)
+        Assert.Equal(0, dmr.Czas.Value.Hour)
+    End Sub
 End Class
 
 Public Class PrzestrzenLokalnaTests
