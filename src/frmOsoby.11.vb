@@ -391,6 +391,7 @@ Partial Public Class frmOsoby
             SelNum = 0
             MsgBox("Nie znaleziono osoby spełniającej wybrane warunki wyszukiwania", 48, "Wyszukiwanie danych ")
             frmAstrolog.Width = 1210
+            Cursor = Cursors.Default
             Exit Sub
         End If
         dgvOsoby.Rows.Clear()
@@ -527,9 +528,9 @@ Partial Public Class frmOsoby
                                 ' This j is local to the block, so the house number j set from the
                                 ' house buttons is hidden here, not changed.
                                 Dim j As Integer = 1
-                                While j <= 6
-                                    ' j steps through multiples of 30°. j=1 gives 0 to orb, and j
-                                    ' from 2 to 6 gives 30(j-1)±orb. x0 and y0 are overwritten
+                                While j <= 7
+                                    ' j steps through multiples of 30°. j=1 gives 0 to orb, j from
+                                    ' 2 to 6 gives 30(j-1)±orb, and j=7 gives 180-orb to 180. x0 and y0 are overwritten
                                     ' here, so they are rebuilt for every planet and record.
                                     x0 = 30 * (j - 1) + z1 * CShort(j > 1)
                                     y0 = 30 * (j - 1) - z1 * CShort(j < 7)
@@ -587,7 +588,7 @@ Partial Public Class frmOsoby
                         kryt -= CShort(x2 >= x0 And x2 < y0)
                     ElseIf k = 0 Then
                         Dim j As Byte = 1
-                        While j <= 6
+                        While j <= 7
                             x0 = 30 * (j - 1) + z1 * CShort(j > 1)
                             y0 = 30 * (j - 1) - z1 * CShort(j < 7)
                             kryt -= CShort(x2 >= x0 And x2 < y0)
@@ -702,6 +703,8 @@ Partial Public Class frmOsoby
         End If
         If LastRecord > 0 Then
             ij = CShort(dgvOsoby.CurrentRow.Cells("id").Value)
+            FileGet(SelNum, objSel, ij)
+            Selekt = CType(objSel, OsobyInfo)
             ToolStripOsoby.Text = Trim(Selekt.nazwisko) & "   " & Trim(Selekt.imie) & "   " & Selekt.dzienur & "." & Selekt.miesiacur & "." & Trim(Selekt.rokur) & "  " & Selekt.godzinaur & ":" & Selekt.minutyur & ":" & Selekt.sekundyur & "   " & Trim(Selekt.miasto) & "  [" & Trim(ij.ToString) & "]"
             BindingNavigatorCurrentIndex.Text = ij.ToString
             dgvOsoby.Rows(ij - 1).Selected = True

@@ -78,6 +78,64 @@ Public Class SpisyPlikiTests
         dane.Hide()
     End Sub
 
+    ' Issue 51: the collective list as shipped (Anna, Barbara, Adam), changed by zmiana, in
+    ' Spisy > Dane horoskopowe (chosen anew from another list, out of any search an earlier test
+    ' left) for the length of test; the list as it was before, in its grid and out of any search,
+    ' after it.
+    Private Shared Sub ZeZbiorczym(ByVal zmiana As Action(Of Byte()), ByVal test As Action(Of frmOsoby))
+        Start(Function(f) f.mnuOsoby)
+        Dim o = CType(Forma("frmOsoby"), frmOsoby)
+        Dim zbiorczy As String = Plik("osoby/zbiorczy.dat"), przed As Byte() = File.ReadAllBytes(zbiorczy)
+        Dim dane As Byte() = File.ReadAllBytes(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "osoby/zbiorczy.dat"))
+        zmiana(dane) : File.WriteAllBytes(zbiorczy, dane)
+        If SelNum > 0 Then FileClose(SelNum) : SelNum = 0
+        Try
+            If o.cboSpisy.Text = "zbiorczy" Then Wybierz(o.cboSpisy, "Demo")
+            Wybierz(o.cboSpisy, "zbiorczy")
+            test(o)
+        Finally
+            If SelNum > 0 Then FileClose(SelNum) : SelNum = 0
+            o.optPrzeglądaj.Checked = True
+            File.WriteAllBytes(zbiorczy, przed)
+            Wybierz(o.cboSpisy, "zbiorczy") : o.Hide()
+        End Try
+    End Sub
+
+    ' Issue 51: a search for women finds Anna and Barbara; the status line names the current
+    ' row's person, Anna, with her number.
+    <Fact>
+    Public Sub WyszukaniKobietyPasekPierwszejOsoby()
+        ZeZbiorczym(Sub(dane)
+                    End Sub,
+                    Sub(o)
+                        o.optWyszukaj.Checked = True : o.opt11.Checked = True
+                        o.txtPlec1.Text = "k"
+                        o.cmdSzukaj.PerformClick() : Czekaj()
+                        Assert.Equal(2, o.dgvOsoby.Rows.Count)
+                        Assert.StartsWith("Testowa   Anna", o.ToolStripOsoby.Text)
+                        Assert.EndsWith("[1]", o.ToolStripOsoby.Text)
+                    End Sub)
+    End Sub
+
+    ' Issue 51: Sun at 100° with the Moon at 282° (Anna, an opposition), 145° (Barbara, no
+    ' aspect) and 103° (Adam, a conjunction); a search for the Sun in any aspect to the Moon with
+    ' an orb of 5° finds Anna and Adam.
+    <Fact>
+    Public Sub DowolnyAspektZnajdujeOpozycje()
+        ZeZbiorczym(Sub(dane)
+                        For Each r As Integer In {0, 1, 2}
+                            Text.Encoding.ASCII.GetBytes("100.00" & {"282.00", "145.00", "103.00"}(r)).CopyTo(dane, 270 * r + 130)
+                        Next
+                    End Sub,
+                    Sub(o)
+                        o.optWyszukaj.Checked = True : o.opt7.Checked = True
+                        o.optPlaneta1.Checked = True : o.optPlaneta2a.Checked = True : o.optDowolny.Checked = True
+                        o.txtOrb.Value = 5
+                        o.cmdSzukaj.PerformClick() : Czekaj()
+                        Assert.Equal({"Anna", "Adam"}, o.dgvOsoby.Rows.Cast(Of DataGridViewRow).Select(Function(w) CStr(w.Cells(1).Value)))
+                    End Sub)
+    End Sub
+
     ' Item 2: Obraz of Anna's radix lands in Obrazy/ under the chart's name, and the name the print
     ' handlers give the PDF of the same chart lies in Obrazy_pdf/.
     <Fact>
