@@ -208,9 +208,9 @@ Partial Public Class frmOsoby
     End Sub
 
     Private Sub BindingNavigatorCurrentIndex_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles BindingNavigatorCurrentIndex.LostFocus
-        ' Only values from 1 to LastRecord - 1 are accepted here. Anything else beeps, restores
+        ' Only values from 1 to LastRecord are accepted here. Anything else beeps, restores
         ' the current record number and keeps focus in the box.
-        If Val(BindingNavigatorCurrentIndex.Text) > 0 And Val(BindingNavigatorCurrentIndex.Text) < LastRecord Then
+        If Val(BindingNavigatorCurrentIndex.Text) > 0 And Val(BindingNavigatorCurrentIndex.Text) <= LastRecord Then
 
             ' The typed value is a record number, not a row, so it is mapped to a row the same way
             ' as in the list handler.
@@ -403,7 +403,7 @@ Partial Public Class frmOsoby
         If blokuj = False Then
             For i As Int16 = 0 To 12
                 ' Index offsets per frame: conditions 15, planets 161, houses 174, aspects 186,
-                ' signs 199, second planet 201.
+                ' signs 199, second planet 211.
                 obiekty(i).Left = kartaL(i + 161) * skalaX
                 obiekty(i).Top = kartaT(i + 161) * skalaY
                 obiekty(i).Width = kartaW(i + 161) * skalaX
@@ -459,12 +459,12 @@ Partial Public Class frmOsoby
         Dim obiekty() As Control
         obiekty = {optPlaneta1a, optPlaneta2a, optPlaneta3a, optPlaneta4a, optPlaneta5a, optPlaneta6a, optPlaneta7a, optPlaneta8a, optPlaneta9a, optPlaneta10a, optPlaneta11a, optPlaneta12a, optAsc, optMC}
         If blokuj = False Then
-            For i As Int16 = 0 To 11
-                obiekty(i).Left = kartaL(i + 201) * skalaX
-                obiekty(i).Top = kartaT(i + 201) * skalaY
-                obiekty(i).Width = kartaW(i + 201) * skalaX
-                obiekty(i).Height = kartaH(i + 201) * skalaY
-                obiekty(i).Font = New Font(obiekty(i).Font.Name, kartaF(i + 201) * skalaY, obiekty(i).Font.Style, obiekty(i).Font.Unit)
+            For i As Int16 = 0 To 13
+                obiekty(i).Left = kartaL(i + 211) * skalaX
+                obiekty(i).Top = kartaT(i + 211) * skalaY
+                obiekty(i).Width = kartaW(i + 211) * skalaX
+                obiekty(i).Height = kartaH(i + 211) * skalaY
+                obiekty(i).Font = New Font(obiekty(i).Font.Name, kartaF(i + 211) * skalaY, obiekty(i).Font.Style, obiekty(i).Font.Unit)
             Next
         End If
     End Sub

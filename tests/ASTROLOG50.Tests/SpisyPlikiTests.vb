@@ -155,6 +155,19 @@ Public Class SpisyPlikiTests
         pdf = False
     End Sub
 
+    ' Issue 51: the number of the last record (3, Próbny Adam) typed into the navigator's record
+    ' box is taken when the box is left.
+    <Fact>
+    Public Sub NumerOstatniegoRekorduWpisany()
+        ZeZbiorczym(Sub(dane)
+                    End Sub,
+                    Sub(o)
+                        o.BindingNavigatorCurrentIndex.Text = "3"
+                        GetType(ToolStripControlHost).GetMethod("OnLostFocus", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(o.BindingNavigatorCurrentIndex, {EventArgs.Empty})
+                        Assert.Equal("Adam", o.txtImie.Text)
+                    End Sub)
+    End Sub
+
     ' Item 3: Horoskop > Horarny, a question asked in Wrocław in 2025 is saved (Zapisz Dane) into
     ' osoby\Horarne.txt and deleted again (Usuń Dane).
     <Fact>
