@@ -201,11 +201,11 @@ Partial Public Class frmOsoby
                     Deklar.wyraz = Deklar.wyraz & "0" & Strings.Right(Str(y0), 1)
                 Else : Deklar.wyraz = Deklar.wyraz & Strings.Right(Str(y0), 2)
                 End If
-                ' Sun and Moon (entries 1 and 2) are stored as the bare 6-character position.
-                ' Every later entry gets the old string's last character appended again. For
-                ' planets 3 to 12 that is the character SprawdzRetro reads back as the retrograde
-                ' marker.
-                If j2 < 3 Then
+                ' Sun and Moon (entries 1 and 2) and the house cusps (entries 13 to 18) are stored
+                ' as the bare 6-character position. Planets 3 to 12 get the old string's last
+                ' character appended again; that is the character SprawdzRetro reads back as the
+                ' retrograde marker.
+                If j2 < 3 Or j2 > 12 Then
                     Deklar.plan(j2) = Deklar.wyraz
                 Else : Deklar.plan(j2) = Deklar.wyraz & Strings.Right(Deklar.plan(j2), 1)
                 End If
@@ -294,7 +294,7 @@ Partial Public Class frmOsoby
                     Deklar.wyraz = Deklar.wyraz & "0" & Strings.Right(Str(y0), 1)
                 Else : Deklar.wyraz = Deklar.wyraz & Strings.Right(Str(y0), 2)
                 End If
-                If j2 < 3 Then
+                If j2 < 3 Or j2 > 12 Then
                     Deklar.plan(j2) = Deklar.wyraz
                 Else : Deklar.plan(j2) = Deklar.wyraz & Strings.Right(Deklar.plan(j2), 1)
                 End If
