@@ -135,7 +135,7 @@ Partial Public Class frmOsoby
                 Else
                     txtKomentarz.Text = ""
                 End If
-                FileClose(FileNum)
+                If FileNum > 0 Then FileClose(FileNum)
                 ' Resetting to 0 makes the next call take a number from FreeFile instead of
                 ' closing one.
                 FileNum = 0

@@ -261,6 +261,20 @@ Public Class SpisyPlikiTests
         o.Hide()
     End Sub
 
+    ' Issue 51: Barbara's record marks a comment whose file is missing; choosing her, then Adam,
+    ' still reads Adam's record from the open list.
+    <Fact>
+    Public Sub KomentarzBezPlikuNieZamykaSpisu()
+        ZeZbiorczym(Sub(dane) dane(270 + 268) = AscW("t"c),
+                    Sub(o)
+                        For Each w As Integer In {1, 2}
+                            o.dgvOsoby.CurrentCell = o.dgvOsoby.Rows(w).Cells(1)
+                            GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(o.dgvOsoby, {New DataGridViewCellEventArgs(1, w)})
+                        Next
+                        Assert.Equal("Adam", o.txtImie.Text)
+                    End Sub)
+    End Sub
+
     ' Item 7: after Zmień the rebuilt grid keeps its country column, the planets in their own.
     <Fact>
     Public Sub PoZmianieSiatkaMaKolumnePanstwa()
