@@ -9,27 +9,30 @@ Partial Public Class frmOsoby
         LastRecord = CShort(FileLen(Application.StartupPath & "\selekt.dat") / 270)
         BindingNavigatorLastIndex.Text = "z {" & LastRecord.ToString & "}"
         ' ij is 1-based while grid rows are 0-based, hence ij - 1.
+        If LastRecord > 0 Then
         dgvOsoby.Rows(ij - 1).Selected = True
         dgvOsoby.CurrentCell = dgvOsoby(0, ij - 1)
         ' The file record number comes from the row's first cell, not from ij, so it can differ
         ' from the row position. txtRecord shows ij, while the navigator shows this number.
         CurrentRecord = dgvOsoby(0, ij - 1).Value()
         BindingNavigatorCurrentIndex.Text = CurrentRecord.ToString
+        End If
 
         ' Reads record CurrentRecord of the already opened SelNum file into objSel.
         FileGet(SelNum, objSel, CurrentRecord)
 
         Selekt = objSel
 
-        ' A field whose first character is Chr(0) was never written. It is replaced with spaces of
-        ' the field width (25, 25, 24) so that Trim gives blank text instead of null characters.
-        If Asc(Selekt.nazwisko) = 0 Then
+        ' A field whose first character is Chr(0) was never written, and one read past the end of an
+        ' empty selection is empty. Either is replaced with spaces of the field width (25, 25, 24)
+        ' so that Trim gives blank text instead of null characters.
+        If Asc(Selekt.nazwisko & Chr(0)) = 0 Then
             Selekt.nazwisko = Space(25)
         End If
-        If Asc(Selekt.imie) = 0 Then
+        If Asc(Selekt.imie & Chr(0)) = 0 Then
             Selekt.imie = Space(25)
         End If
-        If Asc(Selekt.panstwo) = 0 Then
+        If Asc(Selekt.panstwo & Chr(0)) = 0 Then
             Selekt.panstwo = Space(24)
         End If
 
@@ -59,7 +62,7 @@ Partial Public Class frmOsoby
         txtPanstwo.Text = Trim(Selekt.panstwo)
         ' ng is indexed in two-character steps: the entry for minute m starts at position 2m + 1.
         ' For example, 5 minutes reads characters 11 and 12.
-        txtWspolrzedne.Text = Trim(Selekt.stopnieDlug) & "° " & Mid(ng, 2 * CByte(Selekt.minutyDlug) + 1, 2) & "' " & Trim(Selekt.dlugGeog) & "   " & Trim(Selekt.stopnieSzer) & "° " & Mid(ng, 2 * CByte(Selekt.minutySzer) + 1, 2) & "' " & Trim(Selekt.szerGeog)
+        txtWspolrzedne.Text = Trim(Selekt.stopnieDlug) & "° " & Mid(ng, 2 * CByte(Val(Selekt.minutyDlug)) + 1, 2) & "' " & Trim(Selekt.dlugGeog) & "   " & Trim(Selekt.stopnieSzer) & "° " & Mid(ng, 2 * CByte(Val(Selekt.minutySzer)) + 1, 2) & "' " & Trim(Selekt.szerGeog)
         txtStrefa.Text = Trim(sc)
 
         If Selekt.uni = "1" Then
@@ -416,7 +419,7 @@ Partial Public Class frmOsoby
         txtEkliptykaMinuty1.BackColor = wybraneDane
         txtEkliptykaMinuty2.BackColor = wybraneDane
         txtEkliptykaZnak1.BackColor = wybraneDane
-        txtEkliptykaZnak1.BackColor = wybraneDane
+        txtEkliptykaZnak2.BackColor = wybraneDane
 
         txtImie1.BackColor = wybraneDane
         txtNazwisko1.BackColor = wybraneDane

@@ -287,6 +287,21 @@ Public Class SpisyPlikiTests
         o.Hide()
     End Sub
 
+    ' Issue 51: a search by first name that finds no one, then the navigator's first record.
+    <Fact>
+    Public Sub PustyWynikWyszukiwaniaIPierwszyRekord()
+        ZeZbiorczym(Sub(dane)
+                    End Sub,
+                    Sub(o)
+                        o.optWyszukaj.Checked = True : o.opt9.Checked = True
+                        o.txtImie1.Text = "Zenon"
+                        o.cmdSzukaj.PerformClick() : Czekaj()
+                        Assert.Equal(0, o.dgvOsoby.Rows.Count)
+                        o.BindingNavigatorMoveFirstIndex.PerformClick()
+                        Assert.Equal("", o.txtRecord.Text)
+                    End Sub)
+    End Sub
+
     ' Item 8: Spis miejscowości polskich, Sprawdź spis and then Popraw write the town shown
     ' (Elbląg, record 5), not the last one the check counted.
     <Fact>
