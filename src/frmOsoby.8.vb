@@ -90,6 +90,8 @@ Partial Public Class frmOsoby
         panKolko.ForeColor = atrament
         ' With an empty list nothing is drawn; the message is skipped when wyraz is "osoby".
         If LastRecord = 0 Then
+            skalaX = asck
+            skalaY = mck
             If wyraz <> "osoby" Then
                 MsgBox("Spis danych horoskopowych jest pusty", MsgBoxStyle.Information, "Spis danych horoskopowych " & spis0)
                 Exit Sub
@@ -256,18 +258,17 @@ Partial Public Class frmOsoby
                 x(3) = Val(Selekt.merkury)
                 x(4) = Val(Selekt.wenus)
                 x(5) = Val(Selekt.mars)
-                ' In this branch each field goes through Val alone, so a blank field reads as 0
-                ' rather than 1000.
-                x(6) = Val(Selekt.ceres)
+                ' As above, a blank field in these slots becomes the 1000 marker.
+                x(6) = Val(Selekt.ceres) - 1000 * (Selekt.ceres = "       ")
                 x(7) = Val(Selekt.jowisz)
                 x(8) = Val(Selekt.saturn)
                 x(9) = Val(Selekt.uran)
                 x(10) = Val(Selekt.neptun)
-                x(11) = Val(Selekt.pluton)
-                x(12) = Val(Selekt.eris)
-                x(15) = Val(Selekt.wezel)
-                x(16) = Val(Selekt.lilith)
-                x(17) = Val(Selekt.chiron)
+                x(11) = Val(Selekt.pluton) - 1000 * (Selekt.pluton = "       ")
+                x(12) = Val(Selekt.eris) - 1000 * (Selekt.eris = "       ")
+                x(15) = Val(Selekt.wezel) - 1000 * (Selekt.wezel = "      ")
+                x(16) = Val(Selekt.lilith) - 1000 * (Selekt.lilith = "      ")
+                x(17) = Val(Selekt.chiron) - 1000 * (Selekt.chiron = "       ")
             End If
             If x(15) < 1000 Then
                 ' The opposite node is the node plus 180, wrapped into 0 to 360, so 350 gives 170.
@@ -317,7 +318,9 @@ fuck:
                 barwa2(j)
                 fontName = "Astrolog1"
                 fontSize = 11 * mck
-                e.Graphics.DrawString(Mid(pla, j, 1), New System.Drawing.Font(fontName, fontSize, fontStyl), New SolidBrush(barwa), New PointF(xx, yy))
+                Using fnt As New System.Drawing.Font(fontName, fontSize, fontStyl), pedzel As New SolidBrush(barwa)
+                    e.Graphics.DrawString(Mid(pla, j, 1), fnt, pedzel, New PointF(xx, yy))
+                End Using
                 ' Only slots 3 to 12 get a suffix. It is the last character of the field, drawn
                 ' small beside the glyph when it is not a space.
                 If j > 2 And j < 13 Then
@@ -468,13 +471,16 @@ klops:
             e.Graphics.DrawEllipse(New Pen(barwa), xx0 - R, y0 - R, 2 * R, 2 * R)
             e.Graphics.DrawEllipse(New Pen(barwa), xx0 - GS, y0 - GS, 2 * GS, 2 * GS)
             e.Graphics.DrawEllipse(New Pen(barwa), xx0 - Dsc, y0 - Dsc, 2 * Dsc, 2 * Dsc)
-            ' The repair warning is shown here and byk is cleared below, so it appears once per
+            ' byk is cleared before the repair warning is shown, so it appears once per
             ' flag set.
-            If byk Then
+            Dim byk1 As Boolean = byk
+            byk = False
+            If byk1 Then
                 MsgBox("Spis " & spis0 & " wymaga sprawdzenia i korekty" & vbCrLf & "Uruchom opcję menu Sprawdzenie i korekta spisów", Microsoft.VisualBasic.MsgBoxStyle.Exclamation, "Błąd pliku spisu tematycznego")
             End If
             If konwert > 0 Then
-                If byk Then
+                konwert = 0
+                If byk1 Then
                     MsgBox("Spis tematyczny " & spis0 & " wymaga ponadto konwersji " & vbCrLf & "Uruchom konwersję z menu Spisy - Konwersja spisów tematycznych", MsgBoxStyle.Exclamation, "Spis tematyczny " & spis0)
                 Else
                     MsgBox("Spis tematyczny " & spis0 & " wymaga konwersji " & vbCrLf & "Uruchom konwersję z menu Spisy - Konwersja spisów tematycznych", MsgBoxStyle.Exclamation, "Spis tematyczny " & spis0)
