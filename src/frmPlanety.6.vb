@@ -318,6 +318,8 @@ Partial Public Class frmPlanety
             d = ddA
             mk = m
             dk = d
+            mp = m
+            dp = d
             yp = yyA + yp
             y = yp
             yk = yyA + yk
