@@ -527,11 +527,13 @@ Partial Public Class frmPlanety
         opt100letni.ForeColor = wybraneTlo_tekst
         If fraCykl.Enabled = True Then
             fraCykl.ForeColor = Color.Gold
-            ' Only the daily, monthly and yearly cycles are re-highlighted. A checked 12-, 25- or
-            ' 100-year option keeps the default colour set above.
+            ' The checked cycle option, whichever of the six it is, is re-highlighted.
             If optDzienny.Checked = True Then optDzienny.ForeColor = Color.Gold : Exit Sub
             If optMiesięczny.Checked = True Then optMiesięczny.ForeColor = Color.Gold : Exit Sub
             If optRoczny.Checked = True Then optRoczny.ForeColor = Color.Gold : Exit Sub
+            If opt12letni.Checked = True Then opt12letni.ForeColor = Color.Gold : Exit Sub
+            If opt25letni.Checked = True Then opt25letni.ForeColor = Color.Gold : Exit Sub
+            If opt100letni.Checked = True Then opt100letni.ForeColor = Color.Gold : Exit Sub
         End If
     End Sub
 
