@@ -77,7 +77,7 @@ Partial Public Class frmPlanety
         If chkPolowa.Checked Then chkPolowa.ForeColor = Color.Gold Else chkPolowa.ForeColor = wybraneTlo_tekst
         ' Half periods are allowed only with monthly or yearly output. Resetting Checked raises
         ' this handler again, and that call restores the normal colour.
-        If optMiesięczny.Checked = False And optRoczny.Checked = False Then
+        If chkPolowa.Checked And optMiesięczny.Checked = False And optRoczny.Checked = False Then
             Beep()
             chkPolowa.Checked = False
             Exit Sub
