@@ -60,6 +60,8 @@ Partial Public Class frmProgresje
                     asc1 = rekA(par2) + azymut
                 End If
                 Arc = ret - asc1
+            Else
+                Arc = 0
             End If
 
         ElseIf sd = "Koch" Or sd = "Placidus" Then
@@ -149,6 +151,8 @@ Partial Public Class frmProgresje
 
                 End If
 
+            Else
+                Arc = 0
             End If
 
         ElseIf sd = "Topocentryczne" Then
@@ -216,7 +220,11 @@ Partial Public Class frmProgresje
                     End If
 
                     Arc = ret - asc1
+                Else
+                    Arc = 0
                 End If
+            Else
+                Arc = 0
             End If
         End If
 
