@@ -503,10 +503,10 @@ Partial Public Class frmProgresje
                                 rek2 = Deklar.rek(n) + g
                                 Deklar.zet = Math.Atan(Math.Tan(Zet0p * Deklar.q) * Math.Cos(Deklar.erad * Deklar.q)) / Deklar.q
                                 Deklar.zet = Deklar.zet - 360 * Int(Deklar.zet / 360)
-                                If Deklar.zet <= 90 Or Deklar.zet > 270 Then
+                                If Zet0p <= 90 Or Zet0p > 270 Then
                                     Deklar.Arc = rek1 - Zet0g
                                 Else
-                                    Deklar.Arc = rek2 + Zet0g
+                                    Deklar.Arc = rek2 - Zet0g
                                 End If
 
                             ElseIf Deklar.sd = "Placidus" Then
@@ -617,7 +617,7 @@ Partial Public Class frmProgresje
                                 ElseIf Deklar.zet0 <= 180 And Deklar.zet > 180 Then
                                     Deklar.zet0 = Deklar.sA(ns) - Deklar.sA(14) - 180
                                     Deklar.zet0 = Deklar.zet0 - 360 * Int(Deklar.zet0 / 360)
-                                    Deklar.zet = Deklar.s(13) - Deklar.s(14)
+                                    Deklar.zet = Deklar.sA(13) - Deklar.sA(14)
                                     Deklar.zet = Deklar.zet - 360 * Int(Deklar.zet / 360)
                                     Xp = 90 + 90 * Deklar.zet0 / Deklar.zet
                                 ElseIf Deklar.zet0 > 180 And Deklar.zet > 180 Then
@@ -652,7 +652,7 @@ Partial Public Class frmProgresje
                                     Deklar.zet0 = Deklar.zet0 - 360 * Int(Deklar.zet0 / 360)
                                     Deklar.zet0 = Deklar.sA(13) + 180 + (Zet0p - 180) * Deklar.zet0 / 90
                                 ElseIf Zet0p > 270 And Zet0p <= 360 Then
-                                    Deklar.zet0 = Deklar.s(13) - Deklar.s(14)
+                                    Deklar.zet0 = Deklar.sA(13) - Deklar.sA(14)
                                     Deklar.zet0 = Deklar.zet0 - 360 * Int(Deklar.zet0 / 360)
                                     Deklar.zet0 = Deklar.sA(14) + (Zet0p - 270) * Deklar.zet0 / 90
                                 End If
@@ -685,13 +685,13 @@ Partial Public Class frmProgresje
                                 ' to rekA(13) + 180, on to rekA(14), and back. Each quadrant is
                                 ' scaled to 90.
                                 If Deklar.rekA(ns) - Deklar.rekA(13) - 360 * Int((Deklar.rekA(ns) - Deklar.rekA(13)) / 360) < Deklar.rekA(14) + 180 - Deklar.rekA(13) - 360 * Int((Deklar.rekA(14) + 180 - Deklar.rekA(13)) / 360) Then
-                                    Zet = 90 * (Deklar.rekA(ns) - Deklar.rekA(13)) / deklin
-                                ElseIf Deklar.rekA(ns) - Deklar.rekA(14) + 180 - Deklar.rekA(13) - 360 * Int((Deklar.rekA(ns) - Deklar.rekA(14) + 180 - Deklar.rekA(13)) / 360) < Deklar.rekA(ns) - Deklar.rekA(13) + 180 - 360 * Int((Deklar.rekA(ns) - Deklar.rekA(13) + 180) / 360) Then
-                                    Zet = 90 + 90 * (Deklar.rekA(ns) - Deklar.rekA(14) - 180) / rŜerA
-                                ElseIf Deklar.rekA(ns) - Deklar.rekA(14) + 180 - Deklar.rekA(13) - 360 * Int((Deklar.rekA(ns) - Deklar.rekA(14) + 180 - Deklar.rekA(13)) / 360) < Deklar.rekA(ns) - Deklar.rekA(14) - 360 * Int((Deklar.rekA(ns) - Deklar.rekA(14)) / 360) Then
-                                    Zet = 180 + 90 * (Deklar.rekA(ns) - Deklar.rekA(13) - 180) / deklin
+                                    Zet = 90 * (Deklar.rekA(ns) - Deklar.rekA(13) - 360 * Int((Deklar.rekA(ns) - Deklar.rekA(13)) / 360)) / deklin
+                                ElseIf Deklar.rekA(ns) - Deklar.rekA(14) + 180 - 360 * Int((Deklar.rekA(ns) - Deklar.rekA(14) + 180) / 360) < Deklar.rekA(ns) - Deklar.rekA(13) + 180 - 360 * Int((Deklar.rekA(ns) - Deklar.rekA(13) + 180) / 360) Then
+                                    Zet = 90 + 90 * (Deklar.rekA(ns) - Deklar.rekA(14) + 180 - 360 * Int((Deklar.rekA(ns) - Deklar.rekA(14) + 180) / 360)) / rŜerA
+                                ElseIf Deklar.rekA(ns) - Deklar.rekA(13) + 180 - 360 * Int((Deklar.rekA(ns) - Deklar.rekA(13) + 180) / 360) < Deklar.rekA(ns) - Deklar.rekA(14) - 360 * Int((Deklar.rekA(ns) - Deklar.rekA(14)) / 360) Then
+                                    Zet = 180 + 90 * (Deklar.rekA(ns) - Deklar.rekA(13) + 180 - 360 * Int((Deklar.rekA(ns) - Deklar.rekA(13) + 180) / 360)) / deklin
                                 ElseIf Deklar.rekA(ns) - Deklar.rekA(14) - 360 * Int((Deklar.rekA(ns) - Deklar.rekA(14)) / 360) < Deklar.rekA(ns) - Deklar.rekA(13) - 360 * Int((Deklar.rekA(ns) - Deklar.rekA(13)) / 360) Then
-                                    Zet = 270 + 90 * (Deklar.rekA(ns) - Deklar.rekA(14)) / rŜerA
+                                    Zet = 270 + 90 * (Deklar.rekA(ns) - Deklar.rekA(14) - 360 * Int((Deklar.rekA(ns) - Deklar.rekA(14)) / 360)) / rŜerA
                                 End If
                                 ' The aspect is added on the quadrant scale and mapped back.
                                 ' Example: Zet0 = 45 gives rekA(13) + deklin / 2.

@@ -613,6 +613,49 @@ Public Class ProgresjePrymarneTests
         Assert.Equal(tabela("Testowa"), odtworzone)
         BezBledow()
     End Sub
+
+    ' Prymarne > Progresje Mundane of Demowska Barbara in the house system picked in the data form,
+    ' one promissor and the opposition only: the arc of the row with the given symbols (promissor,
+    ' aspect, significator), in either of the arc column's forms.
+    Private Shared Function LukOpozycji(ByVal system As String, ByVal planeta As Func(Of frmProgresje, CheckBox), ByVal symbole As String) As Double
+        Start(Function(f) f.mnuProgPryRzeczywiste)
+        Dim fo = CType(Forma("frmDane"), frmDane)
+        Wybierz(fo.cboOsoby, "Demowska") : Wybierz(fo.cboDomy, system)
+        fo.cmdWykreslHoroskop.PerformClick() : Application.DoEvents()
+        Dim progresje = CType(Forma("frmProgresje"), frmProgresje)
+        planeta(progresje).Checked = True : progresje.optOpozycja.Checked = True
+        progresje.chkKierunekPlus.Checked = True : progresje.chkKierunekMinus.Checked = True
+        progresje.cmdOk.PerformClick() : Application.DoEvents()
+        Dim wiersz = progresje.dgvTabela.Rows.Cast(Of DataGridViewRow).FirstOrDefault(Function(w) CStr(w.Cells(2).Value) = symbole)
+        Assert.True(wiersz IsNot Nothing, system & ": brak " & symbole)
+        Dim tekst As String = CStr(wiersz.Cells(3).Value).Replace(" ", "")
+        progresje.Close() : Application.DoEvents()
+        Dim czesci = tekst.Substring(1).Split("°"c, "'"c, Chr(34))
+        Dim luk As Double = If(czesci.Length > 1, CDbl(czesci(0)) + CDbl(czesci(1)) / 60 + CDbl(czesci(2)) / 3600, CDbl(czesci(0)))
+        Return If(tekst.StartsWith("-"), -luk, luk)
+    End Function
+
+    ' Issue 51: Koch, the Moon opposite the Ascendant is the Moon directed to the Descendant, west of
+    ' the meridian: the arc from its oblique descension to the Descendant's (RAMC + 270), -29°07' as
+    ' in Placidus. The oblique ascension was taken for every aspect point (-88°50').
+    <Fact>
+    Public Sub KochOpozycjaAscendentuToDescendent()
+        Dim luk As Double = LukOpozycji("Koch", Function(p) p.chkPlaneta1, "BuM")
+        Dim od As Double = rekA(2) + Math.Asin(Math.Tan(ygrekA(2) * q) * Math.Tan(bm * q)) / q
+        Assert.True(Roznica(od - lcrad - 270, luk) < 0.01, "łuk " & luk)
+        BezBledow()
+    End Sub
+
+    ' Issue 51: Alcabitius, the Sun opposite the Moon (in the quadrant from the IC to the Descendant):
+    ' opposite quadrants are equally wide, so the Moon's opposition point lies opposite it in right
+    ' ascension, and the arc is RA Sun - RA Moon - 180 = 34°43'. The quadrant was picked wrongly, and
+    ' then the Moon's distance from the IC was taken unfolded (-39°41').
+    <Fact>
+    Public Sub AlcabitiusOpozycjaKsiezyca()
+        Dim luk As Double = LukOpozycji("Alcabitius", Function(p) p.chkPlaneta0, "AuB")
+        Assert.True(Roznica(rekA(1) - rekA(2) - 180, luk) < 0.01, "łuk " & luk)
+        BezBledow()
+    End Sub
 End Class
 
 Public Class KrokTranzytowTests
