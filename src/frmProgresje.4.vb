@@ -1,6 +1,8 @@
 Partial Public Class frmProgresje
     Inherits System.Windows.Forms.Form
 
+    Private formDrukBaza As String
+
     Private Sub sprawdzPlanety()
         Dim planeta(19) As CheckBox
         Dim asp(9) As RadioButton
@@ -76,9 +78,9 @@ Partial Public Class frmProgresje
         If pw = 1 Then
             lblPlanety.Text = Mid$(pla4, pew, 1)
         ElseIf pw < 17 + CShort(Not wysVtx) + CShort(Not wysPkt) Then
-            ' Only slots 1 to 18 are listed, so entries 19 and 20 never appear in the label even
-            ' when they are selected.
-            For d As Short = 1 To 18
+            ' Slots 1 to 20 are listed, so entries 19 and 20 appear in the label when they are
+            ' selected.
+            For d As Short = 1 To 20
                 ' Slots 6, 11, 12 and 17 are left out of the label when the end year is below -1
                 ' or from 2500 on.
                 If pewu(d) = True And Not ((yk < -1 Or yk >= 2500) And (d = 6 Or d = 11 Or d = 12 Or d = 17)) Then lblPlanety.Text = lblPlanety.Text & Mid$(pla4, d, 1) & " "
@@ -175,8 +177,9 @@ Partial Public Class frmProgresje
                     ' reads v to compute s(1).
                     v = jd - 2451545
                     slonce()
-                    Do While Math.Abs(fort - s(1)) > 0.00001
+                    Do While Math.Abs(fort - s(1) - 360 * Math.Round((fort - s(1)) / 360)) > 0.00001
                         rsol = s(1) - fort
+                        rsol = rsol - 360 * Math.Round(rsol / 360)
                         jd = jd - rsol
                         v = jd - 2451545
                         slonce()
@@ -286,7 +289,7 @@ Partial Public Class frmProgresje
                         ElseIf k = 19 Then
                             ' Asin is only defined for arguments within ±1. Beyond that, this
                             ' aspect of the promissor is abandoned.
-                            If Math.Abs(Math.Tan(x1 * q) * Math.Tan(bm * q)) <= 1 Then
+                            If Math.Abs(Math.Tan(x1 * q) / Math.Tan(bm * q)) <= 1 Then
                                 suz = Math.Asin(Math.Tan(x1 * q) / Math.Tan(bm * q)) / q
                             Else
                                 ' planetyy holds 7-character names, and entry pl starts at 7*pl-6.
@@ -437,6 +440,7 @@ dalej:
             formDruk = "Progresje prymarne Field Plane "
         End If
         formDruk = formDruk & " " & nazwimieA
+        formDrukBaza = formDruk
         wczytajProgresjeLocal()
     End Sub
 
@@ -642,7 +646,7 @@ dalej:
                 fieldPlane()
             End If
         End If
-        formDruk = formDruk & " " & CStr(yp) & " - " & CStr(yk) & " " & sd
+        formDruk = formDrukBaza & " " & CStr(yp) & " - " & CStr(yk) & " " & sd
     End Sub
 
     Private Sub chkPlaneta19_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkPlaneta19.CheckedChanged
