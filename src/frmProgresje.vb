@@ -77,6 +77,7 @@ Partial Public Class frmProgresje
                         sA(i) = saA(i)
                     Else
                         s(i) = sA(i)
+                        rek(i) = rekA(i)
                         va(i) = vaA(i)
                         ygrek(i) = ygrekA(i)
                     End If
@@ -124,7 +125,7 @@ Partial Public Class frmProgresje
                         ElseIf k = 19 Then
                             ' Asin needs its argument within -1 to 1. Beyond that the pair is
                             ' abandoned with Arc = 0.
-                            If Math.Abs(Math.Tan(x1 * q) * Math.Tan(bm * q)) <= 1 Then
+                            If Math.Abs(Math.Tan(x1 * q) / Math.Tan(bm * q)) <= 1 Then
                                 bz1 = Math.Asin(Math.Tan(x1 * q) / Math.Tan(bm * q)) / q
                             Else
                                 ' Exit For ends the whole signifier loop, so every remaining
@@ -253,10 +254,10 @@ nx:
             ElseIf sd = "Regiomontanus" Then
                 obliczZD(1)
                 c = Math.Asin(Math.Sin(bm * q) * Math.Sin(ZD * q)) / q
-                decz = Math.Asin(Math.Tan(ygrek(1) * q) * Math.Tan(c)) / q
+                decz = Math.Asin(Math.Tan(ygrek(1) * q) * Math.Tan(c * q)) / q
                 obliczZD(2)
                 c = Math.Asin(Math.Sin(bm * q) * Math.Sin(ZD * q)) / q
-                decl = Math.Asin(Math.Tan(ygrek(2) * q) * Math.Tan(c)) / q
+                decl = Math.Asin(Math.Tan(ygrek(2) * q) * Math.Tan(c * q)) / q
                 If z1 <= 90 Or z1 > 270 Then
                     ra = rek(2) - decl
                     dz = rek(1) - decz
@@ -331,6 +332,8 @@ nx:
                 Arc = Arc - 360 * Int(Arc / 360)
             End If
         Else
+            kąt = sA(1) - xA(1)
+            kąt = kąt - 360 * Int(kąt / 360)
             If kąt < 180 And dn = 45 Then
                 Arc = sA(1) - sA(2)
             Else
@@ -449,9 +452,9 @@ nx:
             rek(20) = rek(20) - 360 * Int(rek(20) / 360)
             'end of declination circle and hour angle
             r = 0
-            ' Fixed-point iteration. It ends only when two successive values differ by at most
-            ' 0.0001, with no limit on the number of passes.
-            Do Until Math.Abs(rek(20) - r) <= 0.0001
+            ' Fixed-point iteration. It ends when two successive values differ by at most
+            ' 0.0001, or when the value is not a number.
+            Do Until Math.Abs(rek(20) - r) <= 0.0001 Or Double.IsNaN(rek(20))
                 r = rek(20)
                 rek(20) = x1 + x2 * Math.Acos(y2 * Math.Sin(rek(20) * q) * Math.Tan(erad * q) * Math.Tan(bm * q)) / q
             Loop
