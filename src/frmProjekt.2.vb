@@ -195,7 +195,7 @@ Partial Friend Class frmProjekt
             x0 = x0 + 1
             If x0 = 30 Then
                 x0 = 0
-                k1 = k1 + 1
+                k1 = k1 + 30
                 If k1 = 360 Then
                     k1 = 0
                 End If
