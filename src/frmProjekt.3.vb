@@ -52,9 +52,8 @@ Partial Friend Class frmProjekt
 		Else
 			osoba3 = ""
 		End If
-		' Only the first unticked body in the order 9, 10, 11, 6, 12 gets the 1000 marker and sets
-		' ir/ip. Any other unticked body keeps whatever Deklar.s held before, because its block
-		' below only writes when ticked.
+		' Only the first unticked body in the order 9, 10, 11, 6, 12 sets ir/ip. Every unticked
+		' body gets the 1000 marker, because its block below only writes when ticked.
 		If Not lblPlaneta9.Checked Then
 			ir = 1
 			ip = 8
@@ -79,6 +78,11 @@ Partial Friend Class frmProjekt
 			ir = 0
 			ip = 0
 		End If
+		If Not lblPlaneta9.Checked Then Deklar.s(9) = 1000
+		If Not lblPlaneta10.Checked Then Deklar.s(10) = 1000
+		If Not lblPlaneta11.Checked Then Deklar.s(11) = 1000
+		If Not lblPlaneta6.Checked Then Deklar.s(6) = 1000
+		If Not lblPlaneta12.Checked Then Deklar.s(12) = 1000
 		
 		'SŁOŃCE----------------------------------------------------------
 		'ANALIZA DANYCH

@@ -147,6 +147,27 @@ Public Class UstawieniaProjektTests
         End Try
     End Sub
 
+    ' Projektowany with Uran unticked (which unticks Neptun, Pluton, Ceres and Eris), the other
+    ' bodies typed in: all five are left out of the projected chart (1000), none keeps an old place.
+    <Fact>
+    Public Sub ProjektBezUranaPomijaDalszeCiala()
+        Try
+            Dim glowne As frmAstrolog = Issue5Formy.Forma("frmAstrolog")
+            glowne.Show() : glowne.mnuProjektowany.PerformClick() : Application.DoEvents()
+            Dim p As frmProjekt = Issue5Formy.Forma("frmProjekt")
+            p.lblPlaneta9.Checked = False
+            s(1) = 184 : s(2) = 100 : s(3) = 190 : s(4) = 200 : s(5) = 250 : s(7) = 220 : s(8) = 205 : s(9) = 240 : s(10) = 265 : s(11) = 205
+            Projektowany("Testowa Anna")
+            Assert.Equal("Projekt", nieradix)
+            For Each n In {9, 10, 11, 6, 12}
+                Assert.Equal(1000.0, s(n))
+            Next
+        Finally
+            wyraz1 = "close"
+            Issue5Formy.Forma("frmAstrolog").Close()
+        End Try
+    End Sub
+
     ' Projektowany: the radix positions just drawn (s) typed in whole degrees of their signs for the
     ' person, Ceres and Eris left out, then OK.
     Private Shared Sub Projektowany(ByVal osoba As String)
