@@ -264,12 +264,12 @@ Partial Public Class frmSzukanie
         If Me.optPlatra11.Checked And Not Me.optPlarad11.Enabled Then
             Me.optPlarad14.Checked = True
         End If
-        For optP = 14 To 16
+        For optP = 14 To 15
             If optPlatra(optP).Checked And Not optPlarad(optP).Enabled Then
                 optPlarad(optP + 1).Checked = True
             End If
         Next
-        ' For 16 the loop above has already picked 17; this line then replaces that with 0.
+        ' Index 16 is not handled by the loop above; this line moves the second choice to 0.
         If Me.optPlatra16.Checked And Not Me.optPlarad16.Enabled Then
             Me.optPlarad0.Checked = True
         End If

@@ -122,6 +122,19 @@ Public Class SearchFormsTests
         lista.Hide() : figury.Close() : dialog.Close()
     End Sub
 
+    ' Transits to a projected chart without its optional bodies (ir1 = 1), which closes the second
+    ' list's 16: Chiron as the first planet moves the second choice to 0 and the form stays up.
+    <Fact>
+    Public Sub SzukanieChironDoProjektuBezCialDodatkowych()
+        lw = "t" : aw = "4" : nieradixA = "Projekt" : ir1 = 1 : ip1 = 8 : wysChi = True
+        Dim dialog As frmSzukanie = Forma(Of frmSzukanie)()
+        dialog.Show()
+        dialog.optPlatra16.Checked = True
+        Assert.False(dialog.optPlarad16.Enabled)
+        Assert.True(dialog.optPlarad0.Checked)
+        dialog.Close() : ir1 = 0 : ip1 = 0 : nieradixA = ""
+    End Sub
+
     ' The radix of Testowa Anna as person A (the program's czasgw and pozycjeTab).
     Private Shared Sub radixTestowej()
         yyA = 1982 : mmA = 9 : ddA = 27 : ggA = 12 : ffA = 12 : skdA = 0 : scA = "2"
