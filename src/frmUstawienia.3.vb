@@ -219,7 +219,7 @@ Partial Class frmUstawienia
             ' sortmode divided by 2 picks the transit sort: 0 chronological, 1 planetary, 2
             ' planetary-chronological. For example, 3 means planetary for both radix and transit.
             If sortmode = 0 Or sortmode = 1 Then
-                cboInterpretTra.Text = "Sortowanie chromologiczne"
+                cboInterpretTra.Text = "Sortowanie chronologiczne"
             ElseIf sortmode = 2 Or sortmode = 3 Then
                 cboInterpretTra.Text = "Sortowanie planetarne"
             ElseIf sortmode = 4 Or sortmode = 5 Then
