@@ -153,12 +153,14 @@ Partial Class frmUstawienia
             Else : domyNum = FreeFile()
             End If
             sysd = "Placidus"
+            optPlacidus.Checked = True
             ' The defaults branch always overwrites both house files: Placidus for the chart and
             ' equal-from-Asc for the wheel.
             FileOpen(domyNum, Application.StartupPath & "\domy.txt", OpenMode.Output, OpenAccess.Write, OpenShare.Shared)
             Print(domyNum, sysd)
             FileClose(domyNum)
             sysk = "Równe od Asc"
+            optOdAscKolo.Checked = True
             FileOpen(domyNum, Application.StartupPath & "\podbiegunowe.txt", OpenMode.Output, OpenAccess.Write, OpenShare.Shared)
             Print(domyNum, sysk)
             FileClose(domyNum)
@@ -310,7 +312,7 @@ Partial Class frmUstawienia
             chkAnimacja.Checked = iDruk(28) = 1
             If iDruk(29) = 0 Then : optKluczPtolemeusz.Checked = True : kluczPrym = "Ptolemeusz"
             ElseIf iDruk(29) = 1 Then : optKluczPrymNaibod.Checked = True : kluczPrym = "Naibod"
-            ElseIf iDruk(29) = 2 Then : optKluczSolar.Checked = True : kluczPrym = "Solar"
+            ElseIf iDruk(29) = 2 Then : optKluczPlacidus.Checked = True : kluczPrym = "Solar"
             End If
             chkPDF.Checked = (iDruk(30) = 1)
             chkSekundy.Checked = iDruk(31) = 1
