@@ -475,7 +475,9 @@ Partial Public Class frmWładztwo
                         kontrolki(i).Left = kartaL(i) * skalaX : kontrolki(i).Top = kartaT(i) * skalaY : kontrolki(i).Width = kartaW(i) * skalaX : kontrolki(i).Height = kartaH(i) * skalaY
                         ' Font size follows the vertical factor only, not skalaF. On a wide, low
                         ' window the text grows with the height and not with the width.
+                        Dim staryFont As Font = kontrolki(i).Font
                         kontrolki(i).Font = New Font(kontrolki(i).Font.Name, kartaF(i) * skalaY, kontrolki(i).Font.Style, kontrolki(i).Font.Unit)
+                        If staryFont IsNot kontrolki(i).Parent.Font Then staryFont.Dispose()
                     Next
                 End If
 
@@ -505,7 +507,9 @@ Partial Public Class frmWładztwo
             For i As Int16 = 0 To 11
                 kontrolki(i).Left = kartaL(i + 73) * skalaX : kontrolki(i).Top = kartaT(i + 73) * skalaY : kontrolki(i).Width = kartaW(i + 73) * skalaX
                 kontrolki(i).Height = kartaH(i + 73) * skalaY
+                Dim staryFont As Font = kontrolki(i).Font
                 kontrolki(i).Font = New Font(kontrolki(i).Font.Name, kartaF(i + 73) * skalaY, kontrolki(i).Font.Style, kontrolki(i).Font.Unit)
+                If staryFont IsNot kontrolki(i).Parent.Font Then staryFont.Dispose()
             Next
         End If
     End Sub
