@@ -218,7 +218,7 @@ Partial Module Proced
             ElseIf zestaw = 2 Then
                 frmAspektyW.Close()
                 frmAspektyG.Close()
-            ElseIf zestaw > 2 Then
+            ElseIf zestaw > 2 And zestaw <> 6 Then
                 frmLupa.Close()
             ElseIf zestaw = 6 Then
                 frm1.Close()

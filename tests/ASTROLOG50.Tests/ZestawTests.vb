@@ -137,6 +137,18 @@ Public Class ZestawTests
         Assert.Equal("kontaktKrotTra", horoskop)
     End Sub
 
+    ' A mixed set (Zestaw 6): a period chart of set A in frm1, then the radix of set C in frmLupa.
+    ' At the sheet both drawing windows are closed.
+    <Fact>
+    Public Sub Zestaw6_MieszanyZamykaOknaRysunkow()
+        ustawZestaw(6, "A", 0, 0)
+        wyrazZest(1) = "C  "
+        Dim arkusz = uruchom()
+        Assert.Empty(bledyPetli)
+        Assert.True(arkusz.Visible)
+        Assert.DoesNotContain(Application.OpenForms.Cast(Of Form)(), Function(o) TypeOf o Is frm1 OrElse TypeOf o Is frmLupa)
+    End Sub
+
     ' Set B: the transits' table of the year and their aspect grid (frmAspektyG), then the tables of
     ' the secondary progressions and of the primary directions (frmAspektyW): each panel is the
     ' picture of its own table, so the grid's full red cells stand in panel 2 alone.
