@@ -297,9 +297,9 @@ Partial Module Proced
             ' The degree fields hold only the size of the angle; "S" in the tenth character makes
             ' it negative.
             If Mid(gw5, 10 * i, 1) = "S" Then pdk0 = -pdk0
-            ' gw6 and gw7 hold 8-character fields scaled by tau. The factor 15 applies to right
-            ' ascension only, as in pde0.
-            korRekt = 15 * tau * Val(Mid(gw6, 8 * i - 7, 8)) / 36000
+            ' gw6 and gw7 hold 8-character fields scaled by tau: proper motions in milliarcseconds
+            ' a year, already of arc, so neither takes the factor 15 of pde0.
+            korRekt = tau * Val(Mid(gw6, 8 * i - 7, 8)) / 36000
             pde0 = pde0 + korRekt
             korDekl = tau * Val(Mid(gw7, 8 * i - 7, 8)) / 36000
             pdk0 = pdk0 + korDekl

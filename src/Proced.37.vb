@@ -374,7 +374,7 @@ Partial Module Proced
             pde0 = 15.0# * Val(Mid$(gw4, 10 * k - 9, 2)) + Val(Mid$(gw4, 10 * k - 7, 2)) / 4.0# + Val(Mid$(gw4, 10 * k - 5, 6)) / 240.0#
             pdk0 = Val(Mid$(gw5, 10 * k - 9, 2)) + Val(Mid$(gw5, 10 * k - 7, 2)) / 60.0# + Val(Mid$(gw5, 10 * k - 5, 5)) / 3600.0#
             If Mid$(gw5, 10 * k, 1) = "S" Then pdk0 = -pdk0
-            Dim ryp As Double = 15.0# * tau * Val(Mid$(gw6, 8 * k - 7, 8)) / 36000.0#
+            Dim ryp As Double = tau * Val(Mid$(gw6, 8 * k - 7, 8)) / 36000.0#
             pde0 = pde0 + ryp
             Dim ryk As Double = tau * Val(Mid$(gw7, 8 * k - 7, 8)) / 36000.0#
             pdk0 = pdk0 + ryk

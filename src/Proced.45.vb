@@ -201,7 +201,7 @@ Partial Module Proced
                     pdk0 = -pdk0
                 End If
                 'precesja
-                dpde0 = 15 * tau * Val(Mid(gw6, 8 * i - 7, 8)) / 36000
+                dpde0 = tau * Val(Mid(gw6, 8 * i - 7, 8)) / 36000
                 pde0 = pde0 + dpde0
                 dpdk0 = tau * Val(Mid(gw7, 8 * i - 7, 8)) / 36000
                 pdk0 = pdk0 + dpdk0

@@ -55,7 +55,7 @@ Partial Public Class frmGwiazdy
             If Mid(gw5, 10 * i, 1) = "S" Then pdk0 = -pdk0
             Dim rekt0 As Double = pde0, dekl0 As Double = pdk0
             l2000 = Math.Atan2(Math.Sin(rekt0 * q) * Math.Cos(e2000) + Math.Tan(dekl0 * q) * Math.Sin(e2000), Math.Cos(rekt0 * q)) / q
-            pde0 = pde0 + 15 * tau * Val(Mid(gw6, 8 * i - 7, 8)) / 36000
+            pde0 = pde0 + tau * Val(Mid(gw6, 8 * i - 7, 8)) / 36000
             pdk0 = pdk0 + tau * Val(Mid(gw7, 8 * i - 7, 8)) / 36000
             aberracja()
             precel(i)

@@ -53,7 +53,7 @@ Partial Public Class frmGwiazdy133
             pde0 = 15 * Val(Mid(gw4, 10 * i - 9, 2)) + Val(Mid(gw4, 10 * i - 7, 2)) / 4 + Val(Mid(gw4, 10 * i - 5, 6)) / 240
             pdk0 = Val(Mid(gw5, 10 * i - 9, 2)) + Val(Mid(gw5, 10 * i - 7, 2)) / 60 + Val(Mid(gw5, 10 * i - 5, 5)) / 3600
             If Mid(gw5, 10 * i, 1) = "S" Then pdk0 = -pdk0
-            pde0 = pde0 + 15 * tau * Val(Mid(gw6, 8 * i - 7, 8)) / 36000
+            pde0 = pde0 + tau * Val(Mid(gw6, 8 * i - 7, 8)) / 36000
             pdk0 = pdk0 + tau * Val(Mid(gw7, 8 * i - 7, 8)) / 36000
             aberracja()
             precel(i)
