@@ -673,7 +673,7 @@ Partial Class frmInfo
         Me.lblPanstwo.BackColor = System.Drawing.Color.Transparent
         Me.lblPanstwo.Cursor = System.Windows.Forms.Cursors.Default
         Me.lblPanstwo.Font = New System.Drawing.Font("Arial", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
-        Me.lblPanstwo.ForeColor = System.Drawing.Color.Transparent
+        Me.lblPanstwo.ForeColor = System.Drawing.Color.White
         Me.lblPanstwo.Location = New System.Drawing.Point(30, 46)
         Me.lblPanstwo.Name = "lblPanstwo"
         Me.lblPanstwo.RightToLeft = System.Windows.Forms.RightToLeft.No
