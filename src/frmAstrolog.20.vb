@@ -383,6 +383,7 @@ Partial Public Class frmAstrolog
                         .PrinterSettings.PrintToFile = True 'drukuj do pliku
                         .PrinterSettings.PrintFileName = sciezynka
                         .Print()
+                        .PrinterSettings.PrintToFile = False
                         MsgBox("Wykreślony obraz zapisano w pliku " & sciezynka, MsgBoxStyle.Information, "Zapis do pliku PDF")
                     Else
                         'czarno-biały wydruk
@@ -416,6 +417,7 @@ Partial Public Class frmAstrolog
                         .PrinterSettings.PrintToFile = True 'drukuj do pliku  
                         .PrinterSettings.PrintFileName = sciezynka
                         .Print()
+                        .PrinterSettings.PrintToFile = False
                         MsgBox("Obraz formularza zapisano w pliku " & sciezynka, MsgBoxStyle.Information, "Zapis do pliku PDF")
                     Else
                         'czarno-biały wydruk

@@ -374,6 +374,7 @@ Partial Public Class frmAstrolog
                         .PrinterSettings.PrintToFile = True
                         .PrinterSettings.PrintFileName = sciezynka
                         .Print()
+                        .PrinterSettings.PrintToFile = False
                         MsgBox("Obraz horoskopu zapisano w pliku " & sciezynka, 64, "Zapis do pliku PDF ")
                     Else
                         .PrinterSettings = frm1.PrintDialog1.PrinterSettings
@@ -392,6 +393,7 @@ Partial Public Class frmAstrolog
                         .PrinterSettings.PrintToFile = True
                         .PrinterSettings.PrintFileName = sciezynka
                         .Print()
+                        .PrinterSettings.PrintToFile = False
                         MsgBox("Obraz formularza zapisano w pliku " & sciezynka, 64, "Zapis do pliku PDF ")
                     Else
                         .PrintController = New System.Drawing.Printing.StandardPrintController()

@@ -40,6 +40,7 @@ Partial Public Class frmAstrolog
                     .PrinterSettings.PrintToFile = True
                     .PrinterSettings.PrintFileName = sciezynka
                     .Print()
+                    .PrinterSettings.PrintToFile = False
                     MsgBox("Obraz horoskopu zapisano w pliku " & sciezynka, MsgBoxStyle.Information, "Drukarka domyślna " & Dodruku & " - zapis do pliku PDF ")
                 Else
                     .PrintController = New System.Drawing.Printing.StandardPrintController()
@@ -61,6 +62,7 @@ Partial Public Class frmAstrolog
                     .PrinterSettings.PrintToFile = True
                     .PrinterSettings.PrintFileName = sciezynka
                     .Print()
+                    .PrinterSettings.PrintToFile = False
                     MsgBox("Obraz formularza zapisano w pliku " & sciezynka, MsgBoxStyle.Information, "Drukarka domyślna " & Dodruku & " - zapis do pliku PDF ")
                 Else
                     .PrintController = New System.Drawing.Printing.StandardPrintController()
@@ -181,6 +183,7 @@ Partial Public Class frmAstrolog
                     .PrinterSettings.PrintToFile = True
                     .PrinterSettings.PrintFileName = sciezynka
                     .Print()
+                    .PrinterSettings.PrintToFile = False
                     MsgBox("Wykreślony obraz zapisano w pliku " & sciezynka, MsgBoxStyle.Information, "Zapis do pliku PDF")
                 End With
             Else

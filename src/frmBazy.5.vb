@@ -253,6 +253,7 @@ Partial Public Class frmBazy
                     If zapisPDF Then .PrinterSettings.PrintFileName = sciezynka
                     ' drukuję do pliku ->
                     .Print()
+                    .PrinterSettings.PrintToFile = False
                 End With
                 If zapisPDF Then MsgBox("Spis tematyczny " & Deklar.wyraz & " zapisano w pliku " & sciezynka, MsgBoxStyle.Information, "Zapis do pliku PDF")
             Else
