@@ -388,7 +388,8 @@ Partial Public Class frmAstrolog
                     Else
                         'czarno-biały wydruk
                         .PrintController = New System.Drawing.Printing.StandardPrintController()
-                        .PrinterSettings = frm1.PrintDialog1.PrinterSettings
+                        .PrinterSettings = CType(frm1.PrintDialog1.PrinterSettings.Clone(), System.Drawing.Printing.PrinterSettings)
+                        .PrinterSettings.PrinterName = nazwaakt
                         .Print()
                     End If
                 End With
@@ -422,7 +423,8 @@ Partial Public Class frmAstrolog
                     Else
                         'czarno-biały wydruk
                         .PrintController = New System.Drawing.Printing.StandardPrintController()
-                        .PrinterSettings = frmDruk.PrintDialog1.PrinterSettings
+                        .PrinterSettings = CType(frmDruk.PrintDialog1.PrinterSettings.Clone(), System.Drawing.Printing.PrinterSettings)
+                        .PrinterSettings.PrinterName = nazwaakt
                         .Print()
                     End If
                 End With
