@@ -518,7 +518,9 @@ Partial Public Class frmBiorezonans
             kopiaAkt = Text.Substring(0, 3)
             kopiaOrient = True
             sciezynka = Windows.Forms.Application.StartupPath + "\Kopie ekranowe\" + kopiaHor(kopiaAkt)
-            frmAstrolog.GetDecoratedFormImage.Save(sciezynka, Imaging.ImageFormat.Png)
+            Using obraz As Image = frmAstrolog.GetDecoratedFormImage
+                obraz.Save(sciezynka, Imaging.ImageFormat.Png)
+            End Using
             ' 64 is MsgBoxStyle.Information.
             MsgBox("Obraz kopii zapisano w pliku " + sciezynka, 64, "Zapis bitmapy w formacie Png")
             kopiaDruk(kopiaAkt) = True

@@ -210,7 +210,9 @@ Partial Public Class frmProgresje
             sciezynka = Application.StartupPath & "\Kopie ekranowe\" & kopiaHor(kopiaAkt)
             ' Saves frmAstrolog's decorated image. kopiaHor(kopiaAkt) supplies the file name under
             ' the startup folder.
-            frmAstrolog.GetDecoratedFormImage().Save(sciezynka, System.Drawing.Imaging.ImageFormat.Png)
+            Using obraz As Image = frmAstrolog.GetDecoratedFormImage()
+                obraz.Save(sciezynka, System.Drawing.Imaging.ImageFormat.Png)
+            End Using
 
             MsgBox("Obraz kopii zapisano w pliku " & sciezynka, MsgBoxStyle.Information, "Zapis bitmapy w formacie Png")
             kopiaDruk(kopiaAkt) = True
