@@ -109,6 +109,7 @@ Partial Public Class frmAstrolog
                 End If
             End With
         End If
+        Obraz.Dispose()
     End Sub
 
     ''' <summary>
