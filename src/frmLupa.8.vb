@@ -28,9 +28,11 @@ Partial Public Class frmLupa
             o2 = 206 * st0 * wp : o3 = 164 * st0 * wp
         End If
         obliczAmax()
+        Dim pioro As New Pen(atrament, 1)
         For Each r As Single In New Single() {o1, o2, o3, o4}
-            graph.DrawEllipse(New Pen(atrament, 1), CSng(m0 + 7 - r), CSng(n0 + 11 - r), 2 * r, 2 * r)
+            graph.DrawEllipse(pioro, CSng(m0 + 7 - r), CSng(n0 + 11 - r), 2 * r, 2 * r)
         Next
+        pioro.Dispose()
         If typ > 1 Then xasc = xx2(1) Else xasc = xx1(1)
         xd = xasc - 30 * Int(xasc / 30)
         kredka(16) : grubosc = 1
