@@ -149,7 +149,7 @@ Partial Public Class frmMiastaDMR
             DzienTygodnia.CustomFormat = "    dddd"
             DzienTygodnia.Value = Data.Value
         End If
-        lblCzas.Text = "czas rzeczywisty"
+        If Deklar.uniw = 0 Then lblCzas.Text = "czas efemerydalny" Else lblCzas.Text = "czas rzeczywisty"
     End Sub
 
     Private Sub frmMiastaDMR_ChangeUICues(ByVal sender As Object, ByVal e As UICuesEventArgs) Handles Me.ChangeUICues

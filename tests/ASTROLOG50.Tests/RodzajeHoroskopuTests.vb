@@ -195,6 +195,16 @@ Public Class EfemerydalnyTests
         Assert.Equal(New DateTime(2025, 1, 1), dmr.Data.Value.Date)
         Assert.Equal(0, dmr.Czas.Value.Hour)
     End Sub
+
+    ' With ephemeris time set (uniw 0, the fifth value of ustaw.txt), the form names it.
+    <Fact>
+    Public Sub CzasEfemerydalnyWFormularzu()
+        Start(Function(f)
+                  Deklar.uniw = 0
+                  Return f.mnuEfemerydalny
+              End Function)
+        Assert.Equal("czas efemerydalny", CType(Forma("frmMiastaDMR"), frmMiastaDMR).lblCzas.Text)
+    End Sub
 End Class
 
 Public Class PrzestrzenLokalnaTests
