@@ -707,9 +707,9 @@ Partial Public Class frmPlanety
         End If
     End Sub
     Private Sub chkPolowa_Click(sender As System.Object, e As System.EventArgs) Handles chkPolowa.Click
-        ' Half-period output is accepted only for monthly or yearly spans. Otherwise the box is
-        ' unchecked and cww keeps its previous value.
-        If optMiesięczny.Checked = False And optRoczny.Checked = False Then
+        ' Half-period output is accepted only for monthly or yearly spans. Otherwise a check is
+        ' undone; unchecking is always taken.
+        If chkPolowa.Checked And optMiesięczny.Checked = False And optRoczny.Checked = False Then
             Beep()
             chkPolowa.Checked = False
             Return
