@@ -418,7 +418,7 @@ Public Class SzukanieIngresuTests
         Warszawa(New DateTime(2025, 12, 15, 12, 0, 0))
         Narysowany()
         zapisPDF = True
-        Using New Issue5Komunikaty
+        Using New ZamykaczKomunikatow
             glowne.mnuObraz.PerformClick()
         End Using
         IO.File.Delete(sciezynka)

@@ -7,7 +7,7 @@ Public Class JedenPrzebiegTests
     ' closed-window paint error is dropped as the program drops it (ApplicationEvents.vb).
     Private ReadOnly bledy As New List(Of Exception)
     ' Message boxes, answered and counted.
-    Private ReadOnly komunikaty As New Issue5Komunikaty
+    Private ReadOnly komunikaty As New ZamykaczKomunikatow
 
     Public Sub New()
         AddHandler Application.ThreadException, Sub(s, e) If Not TypeOf e.Exception Is ObjectDisposedException Then bledy.Add(e.Exception)

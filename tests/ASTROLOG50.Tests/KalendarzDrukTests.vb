@@ -5,7 +5,7 @@ Imports System.Drawing.Printing
 Public Class KalendarzDrukTests
 
     Public Sub New()
-        Issue5Formy.Start()
+        FormyProgramu.Start()
         horoskop = "kalendarzBio" : zodtyp = "zmienny" : ved = False : y = 2025 : m = 3 : d = 1
         mt = "Warszawa" : lm = 21.0167 : bm = 52.2333 : sc = "0" : tetka = "0" : tetetka = "n" : unic = 1 : uniw = 1
     End Sub
@@ -65,8 +65,8 @@ Public Class KalendarzDrukTests
     ' the print preview.
     <Fact>
     Public Sub WydrukiTabelWPodgladzie()
-        CType(Issue5Formy.Forma("frmKalendarz"), frmKalendarz).ObliczKalendarz()
-        Dim druk = CType(Issue5Formy.Forma("frmDruk"), frmDruk)
+        CType(FormyProgramu.Forma("frmKalendarz"), frmKalendarz).ObliczKalendarz()
+        Dim druk = CType(FormyProgramu.Forma("frmDruk"), frmDruk)
         horoskop = "kalendarzBio"
         Assert.True(ciemne(strona(druk.PrintDocument1)) > 500)
         horoskop = "planetyTab" : y = 2025 : m = 3 : sc = "0"
@@ -76,7 +76,7 @@ Public Class KalendarzDrukTests
 End Class
 
 ' Closes the message boxes a job ends with, keeping their titles (a modal box would stop the test).
-Friend Class Issue5Komunikaty
+Friend Class ZamykaczKomunikatow
     Implements IDisposable
     Public ReadOnly Tytuly As New List(Of String)
     Private WithEvents zegar As New Timer With {.Interval = 100}
@@ -94,10 +94,10 @@ Friend Class Issue5Komunikaty
 End Class
 
 ' The program's default form instances (My.Forms), as its own code reaches them.
-Friend NotInheritable Class Issue5Formy
+Friend NotInheritable Class FormyProgramu
     Private Shared zaladowane As Boolean
     ' For the whole run: the main window, once shown, asks before it closes at the end.
-    Friend Shared Komunikaty As Issue5Komunikaty
+    Friend Shared Komunikaty As ZamykaczKomunikatow
 
     ' The data files beside the test host and the program's start-up loading, once (sprawdz, as
     ' after the first fade-in of the main window).
@@ -105,7 +105,7 @@ Friend NotInheritable Class Issue5Formy
         If zaladowane Then Exit Sub
         DataFilesTests.DaneObok()
         If Not Deklar.sprawdz Then Roboczy.porownaj() : Deklar.sprawdz = True
-        Komunikaty = New Issue5Komunikaty
+        Komunikaty = New ZamykaczKomunikatow
         zaladowane = True
     End Sub
 

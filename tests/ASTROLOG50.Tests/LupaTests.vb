@@ -15,7 +15,7 @@ Public Class LupaTests
     ' header, and the same drawing as a landscape page in the print preview.
     <Fact>
     Public Sub LupaRysujeHoroskopIDrukujeDoPodgladu()
-        Issue5Formy.Start()
+        FormyProgramu.Start()
         ' The radix of Próbny Adam as the chart path leaves it for the magnifier: positions s1, cusps
         ' xx1 (Placidus) and the aspect table.
         lw = "r" : typ = 1 : horoskop = "radix" : bw = "*" : unic = 1 : sd = "Placidus" : bezdom1 = "n" : aw = ""
@@ -28,7 +28,7 @@ Public Class LupaTests
             For j As Integer = 1 To 20 : tabAsp(i, j) = av(i, j) : Next
         Next
         linasp = 1 : tlo = 1 : kolor = 1 : atrament = Color.Black : wf = 9 : skalaX = 1 : skalaY = 1 : skalaF = 1
-        Dim lupa As frmLupa = Issue5Formy.Forma("frmLupa")
+        Dim lupa As frmLupa = FormyProgramu.Forma("frmLupa")
         lupa.Show() : Application.DoEvents()
         Assert.True(Deklar.lupa)
         Using obraz As New Bitmap(lupa.ClientSize.Width, lupa.ClientSize.Height)
@@ -77,7 +77,7 @@ Public Class LupaTabelaTests
         glowne.imgLupa.PerformClick() : Application.DoEvents()
         Dim lupa = CType(Forma("frmLupa"), frmLupa)
         zapisPDF = True
-        Using New Issue5Komunikaty
+        Using New ZamykaczKomunikatow
             lupa.imgDruk.PerformClick()
         End Using
         zapisPDF = False

@@ -5,7 +5,7 @@ Public Class UstawieniaProjektTests
         ' As the program's UnhandledException handler does: under Mono the closed settings form's
         ' window still gets messages, which reach the disposed form.
         AddHandler Application.ThreadException, Sub(s, e) If Not TypeOf e.Exception Is ObjectDisposedException Then Throw e.Exception
-        Issue5Formy.Start()
+        FormyProgramu.Start()
     End Sub
 
     ' A click as the user gives it. The settings are an MDI child of the main window, which these
@@ -22,8 +22,8 @@ Public Class UstawieniaProjektTests
         Dim plikDomy As String = IO.Path.Combine(Application.StartupPath, "domy.txt")
         IO.File.WriteAllText(plikDomy, "Placidus" & vbCrLf)
         ' The settings form is shown in the main window, as the menu shows it.
-        Issue5Formy.Forma("frmAstrolog").Show()
-        Dim u As frmUstawienia = Issue5Formy.Forma("frmUstawienia")
+        FormyProgramu.Forma("frmAstrolog").Show()
+        Dim u As frmUstawienia = FormyProgramu.Forma("frmUstawienia")
         u.Show() : Application.DoEvents()
         Assert.True(u.optPlacidus.Checked)
         klik(u.optKoch)
@@ -33,7 +33,7 @@ Public Class UstawieniaProjektTests
         sd = "" : y = 2025 : m = 3 : d = 1 : g = 12 : f = 0 : sc = "1" : lm = 17 : bm = 51.1 : lw = "r" : typ = 1 : unic = 1
         czasgw() : domy("")
         Assert.Equal("Koch", sd)
-        u = Issue5Formy.Forma("frmUstawienia")
+        u = FormyProgramu.Forma("frmUstawienia")
         u.Show() : Application.DoEvents()
         klik(u.optCampanus)
         klik(u.cmdAnuluj)
@@ -50,11 +50,11 @@ Public Class UstawieniaProjektTests
         Dim dawny() As Byte = If(IO.File.Exists(plik), IO.File.ReadAllBytes(plik), New Byte() {})
         IO.File.WriteAllBytes(plik, New Byte() {})
         Try
-            Issue5Formy.Komunikaty.Tytuly.Clear()
-            Dim glowne As frmAstrolog = Issue5Formy.Forma("frmAstrolog")
+            FormyProgramu.Komunikaty.Tytuly.Clear()
+            Dim glowne As frmAstrolog = FormyProgramu.Forma("frmAstrolog")
             glowne.Show() : Application.DoEvents()
             glowne.mnuProjektowany.PerformClick() : Application.DoEvents()
-            Dim p As frmProjekt = Issue5Formy.Forma("frmProjekt")
+            Dim p As frmProjekt = FormyProgramu.Forma("frmProjekt")
             Assert.True(p.Visible)
             p.txtImieNazwisko.Text = "Testowa Anna" : p.txtMiejscowosc.Text = "Wrocław"
             p.txtDzien.Text = "27" : p.txtMiesiac.Text = "09" : p.txtRok.Value = 1982
@@ -76,7 +76,7 @@ Public Class UstawieniaProjektTests
             p.lblPlaneta6.Checked = False : p.lblPlaneta12.Checked = False
             p.cmdZapisz.PerformClick() : Application.DoEvents()
             Assert.Equal(182, CInt(FileLen(plik)))
-            Assert.Contains("ZAPIS DANYCH DO BAZY PROJEKTOWANEJ", Issue5Formy.Komunikaty.Tytuly)
+            Assert.Contains("ZAPIS DANYCH DO BAZY PROJEKTOWANEJ", FormyProgramu.Komunikaty.Tytuly)
             p.cmdNowy.PerformClick()
             Assert.Equal("", p.lst128z.Text)
             Dim nr As Integer = p.cboProjekt.Items.Cast(Of Object)().ToList().FindIndex(Function(o) CStr(o).Contains("Testowa Anna"))
@@ -89,7 +89,7 @@ Public Class UstawieniaProjektTests
             ' The main window closes as the program closes it itself (wyraz1 "close"), without the
             ' question it asks the user.
             wyraz1 = "close"
-            Issue5Formy.Forma("frmAstrolog").Close()
+            FormyProgramu.Forma("frmAstrolog").Close()
         End Try
     End Sub
 
@@ -98,13 +98,13 @@ Public Class UstawieniaProjektTests
     <Fact>
     Public Sub ProjektPoRadixieBezRetrogradacji()
         Try
-            Dim glowne As frmAstrolog = Issue5Formy.Forma("frmAstrolog")
+            Dim glowne As frmAstrolog = FormyProgramu.Forma("frmAstrolog")
             glowne.Show() : glowne.mnuRadix.PerformClick() : Application.DoEvents()
-            Dim dane As frmDane = Issue5Formy.Forma("frmDane")
+            Dim dane As frmDane = FormyProgramu.Forma("frmDane")
             GetType(ComboBox).GetMethod("OnDropDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(dane.cboOsoby, {EventArgs.Empty})
             dane.cboOsoby.SelectedIndex = dane.cboOsoby.FindString("Demowska")
             dane.cmdWykreslHoroskop.PerformClick() : Application.DoEvents()
-            Issue5Formy.Forma("frm1").Refresh()
+            FormyProgramu.Forma("frm1").Refresh()
             Assert.Contains(CByte(1), ka)
             glowne.mnuMenu.PerformClick() : glowne.mnuProjektowany.PerformClick() : Application.DoEvents()
             Projektowany("Demowska Barbara")
@@ -114,7 +114,7 @@ Public Class UstawieniaProjektTests
             ' The main window closes as the program closes it itself (wyraz1 "close"), without the
             ' question it asks the user.
             wyraz1 = "close"
-            Issue5Formy.Forma("frmAstrolog").Close()
+            FormyProgramu.Forma("frmAstrolog").Close()
         End Try
     End Sub
 
@@ -125,9 +125,9 @@ Public Class UstawieniaProjektTests
     Public Sub RadixPoProjektowanymWybieraOsobe()
         Try
             Dim rozwin = GetType(ComboBox).GetMethod("OnDropDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-            Dim glowne As frmAstrolog = Issue5Formy.Forma("frmAstrolog")
+            Dim glowne As frmAstrolog = FormyProgramu.Forma("frmAstrolog")
             glowne.Show() : glowne.mnuRadix.PerformClick() : Application.DoEvents()
-            Dim dane As frmDane = Issue5Formy.Forma("frmDane")
+            Dim dane As frmDane = FormyProgramu.Forma("frmDane")
             rozwin.Invoke(dane.cboOsoby, {EventArgs.Empty})
             dane.cboOsoby.SelectedIndex = dane.cboOsoby.FindString("Próbny")
             dane.cmdWykreslHoroskop.PerformClick() : Application.DoEvents()
@@ -135,7 +135,7 @@ Public Class UstawieniaProjektTests
             Projektowany("Próbny Adam")
             Assert.Equal("Projekt", nieradix)
             glowne.mnuMenu.PerformClick() : glowne.mnuRadix.PerformClick() : Application.DoEvents()
-            dane = Issue5Formy.Forma("frmDane")
+            dane = FormyProgramu.Forma("frmDane")
             rozwin.Invoke(dane.cboOsoby, {EventArgs.Empty})
             Assert.Equal(3, dane.cboOsoby.Items.Count)
             dane.cboOsoby.SelectedIndex = dane.cboOsoby.FindString("Demowska")
@@ -143,7 +143,7 @@ Public Class UstawieniaProjektTests
             Assert.Equal("Barbara", Trim(dane.txtImie.Text))
         Finally
             wyraz1 = "close"
-            Issue5Formy.Forma("frmAstrolog").Close()
+            FormyProgramu.Forma("frmAstrolog").Close()
         End Try
     End Sub
 
@@ -152,9 +152,9 @@ Public Class UstawieniaProjektTests
     <Fact>
     Public Sub ProjektBezUranaPomijaDalszeCiala()
         Try
-            Dim glowne As frmAstrolog = Issue5Formy.Forma("frmAstrolog")
+            Dim glowne As frmAstrolog = FormyProgramu.Forma("frmAstrolog")
             glowne.Show() : glowne.mnuProjektowany.PerformClick() : Application.DoEvents()
-            Dim p As frmProjekt = Issue5Formy.Forma("frmProjekt")
+            Dim p As frmProjekt = FormyProgramu.Forma("frmProjekt")
             p.lblPlaneta9.Checked = False
             s(1) = 184 : s(2) = 100 : s(3) = 190 : s(4) = 200 : s(5) = 250 : s(7) = 220 : s(8) = 205 : s(9) = 240 : s(10) = 265 : s(11) = 205
             Projektowany("Testowa Anna")
@@ -164,14 +164,14 @@ Public Class UstawieniaProjektTests
             Next
         Finally
             wyraz1 = "close"
-            Issue5Formy.Forma("frmAstrolog").Close()
+            FormyProgramu.Forma("frmAstrolog").Close()
         End Try
     End Sub
 
     ' Projektowany: the radix positions just drawn (s) typed in whole degrees of their signs for the
     ' person, Ceres and Eris left out, then OK.
     Private Shared Sub Projektowany(ByVal osoba As String)
-        Dim p As frmProjekt = Issue5Formy.Forma("frmProjekt")
+        Dim p As frmProjekt = FormyProgramu.Forma("frmProjekt")
         p.txtImieNazwisko.Text = osoba
         For Each pole In {({1, 128}), ({2, 129}), ({3, 130}), ({4, 131}), ({5, 132}), ({7, 133}), ({8, 134}), ({9, 135}), ({10, 136}), ({11, 137})}
             CType(p.fraPlanety.Controls("lst" & pole(1) & "s"), DomainUpDown).Text = CInt(Int(s(pole(0)) Mod 30)).ToString("00")
