@@ -2,7 +2,7 @@ Imports System.Globalization
 Imports System.Threading
 Imports ASTROLOG_5._0.Deklar
 
-' Issue 11: the table of Arabic parts (Punkty arabskie, horoskop "arabskieTab") for the sample
+' The table of Arabic parts (Punkty arabskie, horoskop "arabskieTab") for the sample
 ' person Testowa Anna (27.09.1982 12:12 Wrocław), and the day/night rule of obliczArabskie.
 Public Class ArabskieTests
     Public Sub New()

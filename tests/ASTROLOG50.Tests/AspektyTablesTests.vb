@@ -1,4 +1,4 @@
-' Issue 8: the period aspect tables, the midpoints, the firdaria and the chart sets, driven with the
+' The period aspect tables, the midpoints, the firdaria and the chart sets, driven with the
 ' sample person Testowa Anna (27.09.1982 12:12 Wrocław) and the year 2025.
 Public Class AspektyTablesTests
     Implements IDisposable

@@ -80,7 +80,7 @@ Public Class BazyTests
         My.Forms.frmAstrolog.Timer1.Stop() : My.Forms.frmAstrolog.Hide()
     End Sub
 
-    ' Issue 31 item 1: a person picked in Horoskop > Radix, Spisy tematyczne closed with Zamknij, then
+    ' A person picked in Horoskop > Radix, Spisy tematyczne closed with Zamknij, then
     ' Radix again: the next person picked fills the data form from the reopened list.
     <Fact>
     Public Sub PoZamknieciuSpisowOsobaWypelniaDane()
@@ -105,7 +105,7 @@ Public Class BazyTests
         dane.Hide() : glowne.Timer1.Stop() : glowne.Hide()
     End Sub
 
-    ' Issue 34 item 1: the collective list chosen in the data form, Zmień of Adam confirmed in Spisy >
+    ' The collective list chosen in the data form, Zmień of Adam confirmed in Spisy >
     ' Dane horoskopowe, Menu, Radix: a new person typed in is saved without the list dropped down.
     <Fact>
     Public Sub PoZmianieWSpisieNowaOsobaZapisana()
@@ -122,7 +122,7 @@ Public Class BazyTests
         dane.Hide() : glowne.Timer1.Stop() : glowne.Hide()
     End Sub
 
-    ' Issue 37 item 1: Adam of the collective list read into the data form's drop-down, Usuń of Adam
+    ' Adam of the collective list read into the data form's drop-down, Usuń of Adam
     ' confirmed in Spisy > Dane horoskopowe, Menu, Radix: the drop-down is read again without him, and
     ' a new person typed in is saved.
     <Fact>
@@ -145,7 +145,7 @@ Public Class BazyTests
         dane.Hide() : glowne.Timer1.Stop() : glowne.Hide()
     End Sub
 
-    ' Issue 49: Nowak Jan saved, Demowska picked, then Nowak Jan typed in again born a year later and
+    ' Nowak Jan saved, Demowska picked, then Nowak Jan typed in again born a year later and
     ' the date correction confirmed: Nowak's record takes the new date, Demowska's stays as it was.
     <Fact>
     Public Sub KorektaDatyZmieniaZnalezionaOsobe()

@@ -40,7 +40,7 @@ Public Class BiorytmyTests
         f.Close()
     End Sub
 
-    ' Issue 40 item 4: Biocykle > Biorytmy of Testowa Anna for March 2025 right after a Radix of
+    ' Biocykle > Biorytmy of Testowa Anna for March 2025 right after a Radix of
     ' Demowska Barbara: the window title names Anna, whose curves are drawn, not the radix person.
     <Fact>
     Public Sub TytulNazywaOsobeBiorytmow()

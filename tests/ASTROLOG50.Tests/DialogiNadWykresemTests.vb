@@ -1,4 +1,4 @@
-' Issue 37 item 3: the chart toolbar's dialogs, opened again over the chart in the same run, lie in
+' The chart toolbar's dialogs, opened again over the chart in the same run, lie in
 ' front of it.
 
 ' Horoskop > Horarny (Gdańsk, 15.12.2025 12:00), Wybór aspektów, OK (the aspect table), Horoskop,

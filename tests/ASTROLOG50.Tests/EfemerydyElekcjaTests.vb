@@ -1,7 +1,7 @@
-﻿' The ephemeris charts of issue 23 (dynamic ephemerides, the planetary crystal, Poprzedni and
-' Następny, the elective analysis, the magnifier), issue 25 (the chosen optimum's chart),
-' issue 26 (a chosen eclipse as a chart, the ephemeris calendar, Horoskop after a derivation) and
-' issue 40 (the head, the file name, the town list and the restored record of Szukanie ingresu),
+﻿' The ephemeris charts (dynamic ephemerides, the planetary crystal, Poprzedni and Następny, the
+' elective analysis, the magnifier, the chosen optimum's chart, a chosen eclipse as a chart, the
+' ephemeris calendar, Horoskop after a derivation, and the head, the file name, the town list and
+' the restored record of Szukanie ingresu),
 ' each from the program's start through its menus and forms. A class for each job, so that each
 ' starts from the program's start.
 Public MustInherit Class EfemerydyBaza
@@ -259,7 +259,7 @@ Public Class ZacmienieHoroskopTests
         Assert.True(Roznica(s1(1), 328.83) < 0.2 And Roznica(s1(2), 328.83) < 0.2, "Słońce " & s1(1) & ", Księżyc " & s1(2))
     End Sub
 
-    ' Issue 43: the row the table shows chosen, with no click, is the row Horoskop charts: the first
+    ' The row the table shows chosen, with no click, is the row Horoskop charts: the first
     ' row on the run's first table, a clicked row after Tabela, the first row again in the table
     ' Tabela shows anew after that row's chart.
     <Fact>
@@ -278,7 +278,7 @@ Public Class ZacmienieHoroskopTests
         Next
     End Sub
 
-    ' Issue 46: the first eclipse's chart, Do radixu: the data form without the chart over it; Testowa
+    ' The first eclipse's chart, Do radixu: the data form without the chart over it; Testowa
     ' Anna, Wykreśl: no moment is asked, the eclipse of 29.03.2025 round her radix; Następny the one of
     ' 21.09.2025 round the same radix.
     <Fact>

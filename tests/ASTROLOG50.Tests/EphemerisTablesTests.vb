@@ -1,6 +1,6 @@
 Imports ASTROLOG_5._0.Deklar
 
-' The ephemeris result tables (issue 10), filled as the input dialog leaves the globals: the
+' The ephemeris result tables, filled as the input dialog leaves the globals: the
 ' year 2025 in Warszawa.
 Public Class EphemerisTablesTests
     ' The program's default instance of a form (My.Forms), which its own code calls.

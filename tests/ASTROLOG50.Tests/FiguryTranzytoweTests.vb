@@ -1,4 +1,4 @@
-' Issue 23 item 6: Tranzyty > Szukanie figur tranzytowych, after a radix: the data
+' Tranzyty > Szukanie figur tranzytowych, after a radix: the data
 ' form (Testowa Anna from the Demo list), frmFiguryTranzytowe (bodies, figures, period), then the
 ' list of frmFigury, which the end of the main window's fade fills (obliczFigury, szukanieFigur).
 Public Class FiguryTranzytoweTests
@@ -44,7 +44,7 @@ Public Class FiguryTranzytoweTests
     End Sub
 End Class
 
-' Issue 25 item 8: Horoskop > Porównawczy, Demowska Barbara (A) and Testowa Anna (B) through the
+' Horoskop > Porównawczy, Demowska Barbara (A) and Testowa Anna (B) through the
 ' memory panel, then the chart's Figury page and its "Zmień Orby Rad." item.
 Public Class FiguryPorownawczeTests
     Inherits TranzytKontaktBaza

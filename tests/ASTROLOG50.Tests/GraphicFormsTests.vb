@@ -1,4 +1,4 @@
-' Issue 12: the orbits window (frmSfera), the step dialog (frmRamka) and the horary aspect choice
+' The orbits window (frmSfera), the step dialog (frmRamka) and the horary aspect choice
 ' (frmHorPlan), driven through the chart toolbar as the program joins them, in the year 2025.
 Public Class GraphicFormsTests
     Implements IDisposable

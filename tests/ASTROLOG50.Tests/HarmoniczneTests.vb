@@ -199,7 +199,7 @@ Public Class HumanDesignTests
         hd.Hide()
     End Sub
 
-    ' Issue 49: Demowska's throat centre is defined and joined to the solar plexus (gates 12 and 22)
+    ' Demowska's throat centre is defined and joined to the solar plexus (gates 12 and 22)
     ' with the sacral centre open, so her type is Manifestor.
     <Fact>
     Public Sub HumanDesignRozpoznajeManifestora()

@@ -1,4 +1,4 @@
-' Issue 9: the place and date input dialogs, opened as the menus and forms open them, given a
+' The place and date input dialogs, opened as the menus and forms open them, given a
 ' Polish town of Miasta.dat and a date in 2025, and confirmed with OK.
 Public Class InputDialogTests
     Public Sub New()
@@ -94,7 +94,8 @@ Public Class InputDialogTests
         Assert.Equal(2025, y) : Assert.Equal(5, m) : Assert.Equal(1, d)
     End Sub
 
-    ' As mnuTabelaryczne sets it; its own wczytajMenu(0) still stops at frmDane (not this issue's).
+    ' As mnuTabelaryczne sets it; its own wczytajMenu(0) still stops at frmDane,
+    ' so the globals are set here and frmMR is shown directly.
     <Fact>
     Public Sub MiesiacIRok_OtwierajaTabeleEfemeryd()
         glowne()
@@ -240,7 +241,7 @@ Public Class InputDialogTests
         Assert.True(pokazany("frm1"))
     End Sub
 
-    ' Issue 46, item 3: Up on the month part at 12.2025 and Down at 01.2025, as Mono's DateTimePicker
+    ' Up on the month part at 12.2025 and Down at 01.2025, as Mono's DateTimePicker
     ' takes the keys, threw past the demo year's MaxDate; OK reads the month the box shows, in 2025.
     <Theory>
     <InlineData("mnuRetroPlanet", "frmMR")>

@@ -1,4 +1,4 @@
-' Issue 19: one run of the program, many jobs one after another, each window shown as the user
+' One run of the program, many jobs one after another, each window shown as the user
 ' reaches it (under Mono a form shown again stayed hidden behind a black window).
 Public Class JedenPrzebiegTests
     Inherits SzukanieAspektuBaza
@@ -215,7 +215,7 @@ Public Class JedenPrzebiegTests
         Assert.Empty(bledy)
     End Sub
 
-    ' Issue 40: Radix of Testowa Anna restored from the current list, Menu, Zaćmienia Słońca from
+    ' Radix of Testowa Anna restored from the current list, Menu, Zaćmienia Słońca from
     ' January 2025 in Białystok and the chart of the first: its toolbar offers Do radixu and Tabela,
     ' which leads back to the eclipses, as in a run with no restore (the data form's pick in the
     ' current list held for the eclipse: Powrót led to the data form).

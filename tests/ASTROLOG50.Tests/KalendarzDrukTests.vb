@@ -1,6 +1,6 @@
 Imports System.Drawing.Printing
 
-' Issue 5: the monthly calendar (frmKalendarz) and the table printouts of frmDruk, for March 2025 in
+' The monthly calendar (frmKalendarz) and the table printouts of frmDruk, for March 2025 in
 ' Warszawa (universal time): total lunar eclipse 14.03, partial solar eclipse 29.03.
 Public Class KalendarzDrukTests
 

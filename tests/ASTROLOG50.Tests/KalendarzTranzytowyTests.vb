@@ -1,4 +1,4 @@
-﻿' Issue 23 item 7: Tranzyty > Kalendarz tranzytowy, clicked from a fresh start: the data form,
+﻿' Tranzyty > Kalendarz tranzytowy, clicked from a fresh start: the data form,
 ' then the place and month (frmMiastaMR), then the calendar of that month of 2025.
 Public Class KalendarzTranzytowyTests
     Inherits TranzytKontaktBaza

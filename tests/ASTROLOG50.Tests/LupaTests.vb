@@ -1,4 +1,4 @@
-' Issue 5: the magnifier (frmLupa) of a chart drawn for Próbny Adam (03.12.1985 03:41 Kraków).
+' The magnifier (frmLupa) of a chart drawn for Próbny Adam (03.12.1985 03:41 Kraków).
 Public Class LupaTests
 
     Private Shared Function jasneInne(ByVal obraz As Bitmap, ByVal tlo As Color) As Integer
@@ -46,7 +46,7 @@ Public Class LupaTests
     End Sub
 End Class
 
-' Issue 30 item 4: the magnifier of Anna's radix (Testowa Anna 27.09.1982 12:12 Wrocław), as the
+' The magnifier of Anna's radix (Testowa Anna 27.09.1982 12:12 Wrocław), as the
 ' chart's toolbar opens it, with its aspect table (Tabelka): every row names its aspect, the
 ' semi-squares (13) and sesquiquadrates (15) of the aspect lines too.
 Public Class LupaTabelaTests
@@ -66,7 +66,7 @@ Public Class LupaTabelaTests
         lupa.Close()
     End Sub
 
-    ' Issue 51: the magnifier's printer button with "Zapis do pliku PDF" ticked writes the chart to
+    ' The magnifier's printer button with "Zapis do pliku PDF" ticked writes the chart to
     ' its PDF file; the next print, with the box unticked, goes to the printer, not to that file.
     <Fact>
     Public Sub DrukPoZapisieDoPdfIdzieNaDrukarke()

@@ -35,7 +35,7 @@ Public Class PorownawczyTests
         wyraz1 = "close" : glowne.Close()
     End Sub
 
-    ' Issue 34 item 3: Anna (A) and Barbara (B) as the first chart of the run, then Zegar, Menu
+    ' Anna (A) and Barbara (B) as the first chart of the run, then Zegar, Menu
     ' and the comparison again: the list of A starts under the head (its zone line) at the same
     ' row both times (drukujPlanety starts it from ow; the chart's record in druk0.prn), and the
     ' grid of aspects labels all its rows.

@@ -113,7 +113,7 @@ Public Class ProgresjeTests
         wykres.Hide()
     End Sub
 
-    ' Issue 34: the same chart for 15.12.2025 12:00 in Białystok, a day's step back, Krok ciągły and
+    ' The same chart for 15.12.2025 12:00 in Białystok, a day's step back, Krok ciągły and
     ' Zatrzymaj: the date keeps its zone (CET), and the steps on to 03.12.2025 give the Moon of a
     ' chart drawn afresh for that date (in universal time its progressed moment was a minute later).
     <Fact>
@@ -155,7 +155,7 @@ Public Class ProgresjeTests
         wykres.Hide()
     End Sub
 
-    ' Issue 40: Horoskop progresywny of Testowa Anna for 15.12.2025 12:00 in Białystok, Menu, Odtwórz
+    ' Horoskop progresywny of Testowa Anna for 15.12.2025 12:00 in Białystok, Menu, Odtwórz
     ' horoskop ze spisu bieżącego and its entry: the progressed chart comes back, its planets and
     ' cusps at its moment in universal time (the entry was a radix of that moment in zone 1,
     ' computed anew, and matched neither ring).
@@ -177,7 +177,7 @@ Public Class ProgresjeTests
         BezBledow()
     End Sub
 
-    ' Issue 40: the same chart for Wrocław restored, then Menu and Horoskop progresywny for the
+    ' The same chart for Wrocław restored, then Menu and Horoskop progresywny for the
     ' record the data form holds, for the same date: the progressed ring is Anna's again, with the
     ' cusps of the first chart (her radix's sidereal time, kept in the record, lost its fraction).
     <Fact>
@@ -201,7 +201,7 @@ Public Class ProgresjeTests
         BezBledow()
     End Sub
 
-    ' Issue 40: the same chart for Wrocław drawn in the tropical zodiac, Ustawienia > the sidereal
+    ' The same chart for Wrocław drawn in the tropical zodiac, Ustawienia > the sidereal
     ' one (Lahiri), the chart again, then the first restored: it comes back sidereal, as the second
     ' (its record's zodiac was never read, so it came back tropical).
     <Fact>
@@ -321,7 +321,7 @@ Public Class ProgresjeTests
         BezBledow()
     End Sub
 
-    ' Issue 46: Horoskop progresywny of Testowa Anna for 15.06.2025 12:00 in Wrocław, Do radixu, Krok (a
+    ' Horoskop progresywny of Testowa Anna for 15.06.2025 12:00 in Wrocław, Do radixu, Krok (a
     ' month on), Horoskop: the progressed chart of 15.07 again, radix inside (the paint turned the chart
     ' into the base kind, Krok drew that with no Horoskop offered; Horoskop drew the progressed ring alone).
     <Fact>
@@ -434,7 +434,7 @@ Public Class DyrekcjeTests
         BezBledow()
     End Sub
 
-    ' Issue 46: Midpunkty dyrekcji prymarnych do radixu, Testowa Anna for 15.06.2025 in Wrocław: the
+    ' Midpunkty dyrekcji prymarnych do radixu, Testowa Anna for 15.06.2025 in Wrocław: the
     ' table, to the radix already, offers Krok and no Do radixu (it left the table as it was, Krok then
     ' stepped no table, Nowy opened the data form of Horoskop dyrekcyjny under the table).
     <Fact>
@@ -500,7 +500,7 @@ Public Class PlanetariuszeTests
         BezBledow()
     End Sub
 
-    ' Issue 46: Do radixu of Anna's Solariusz: the return of 26.09.2025 22:46 round her radix, its
+    ' Do radixu of Anna's Solariusz: the return of 26.09.2025 22:46 round her radix, its
     ' moment in the head; Następny the next return recomputed, Poprzedni back, Horoskop the return.
     <Fact>
     Public Sub SolariuszDoRadixu()
@@ -523,7 +523,7 @@ Public Class PlanetariuszeTests
         BezBledow()
     End Sub
 
-    ' Issue 46: Do radixu of Anna's Planetariusz of Merkury: Następny gives the next return round
+    ' Do radixu of Anna's Planetariusz of Merkury: Następny gives the next return round
     ' the radix, Poprzedni the one before it again, Mercury at its radix place.
     <Fact>
     Public Sub PlanetariuszDoRadixuPoprzedni()
@@ -583,7 +583,7 @@ Public Class ProgresjePrymarneTests
         BezBledow()
     End Sub
 
-    ' Issue 40: Radix of Testowa Anna, Nowy, Radix of Próbny Adam, Menu, Horoskop > Odtwórz horoskop
+    ' Radix of Testowa Anna, Nowy, Radix of Próbny Adam, Menu, Horoskop > Odtwórz horoskop
     ' ze spisu bieżącego, Anna's Radix entry, then Menu, Prymarne > zodiakalne for the record the data
     ' form holds: the Sun's and the Moon's table is the one of Anna picked from the list (it took the
     ' sidereal time, the moment and the declinations of Adam's chart, computed last).
@@ -635,7 +635,7 @@ Public Class ProgresjePrymarneTests
         Return If(tekst.StartsWith("-"), -luk, luk)
     End Function
 
-    ' Issue 51: Koch, the Moon opposite the Ascendant is the Moon directed to the Descendant, west of
+    ' Koch, the Moon opposite the Ascendant is the Moon directed to the Descendant, west of
     ' the meridian: the arc from its oblique descension to the Descendant's (RAMC + 270), -29°07' as
     ' in Placidus. The oblique ascension was taken for every aspect point (-88°50').
     <Fact>
@@ -646,7 +646,7 @@ Public Class ProgresjePrymarneTests
         BezBledow()
     End Sub
 
-    ' Issue 51: Alcabitius, the Sun opposite the Moon (in the quadrant from the IC to the Descendant):
+    ' Alcabitius, the Sun opposite the Moon (in the quadrant from the IC to the Descendant):
     ' opposite quadrants are equally wide, so the Moon's opposition point lies opposite it in right
     ' ascension, and the arc is RA Sun - RA Moon - 180 = 34°43'. The quadrant was picked wrongly, and
     ' then the Moon's distance from the IC was taken unfolded (-39°41').

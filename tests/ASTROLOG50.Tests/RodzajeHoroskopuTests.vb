@@ -102,7 +102,7 @@ Public Class PoczeciowyTests
         Assert.Equal({"Kraków", "19"}, {info.txtMiasto.Text, info.txtDlugStopien.Text})
     End Sub
 
-    ' Issue 46: the same conception, Do radixu: the list of the radix positions starts under the head
+    ' The same conception, Do radixu: the list of the radix positions starts under the head
     ' (its zone line; the chart's record in druk0.prn), not over its date; Horoskop leads back.
     <Fact>
     Public Sub DoRadixuListaPodGlowka()
@@ -138,7 +138,7 @@ Public Class OsobowosciPlanetarnejTests
         wykres.Hide()
     End Sub
 
-    ' Issue 46: the same persona, Do radixu (round her radix, with no Następny), Horoskop: the persona
+    ' The same persona, Do radixu (round her radix, with no Następny), Horoskop: the persona
     ' again, not a Planetariusz; Figury and Horoskop keep its moment (19.01.1983), not her birth's, as
     ' after Do radixu, Nowy and Wykreśl.
     <Fact>

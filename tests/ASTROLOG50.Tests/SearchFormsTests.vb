@@ -2,7 +2,7 @@ Imports System.Globalization
 Imports System.Threading
 Imports ASTROLOG_5._0.Deklar
 
-' Issue 11: the search and selection forms, driven through their dialogs as a user leaves them,
+' The search and selection forms, driven through their dialogs as a user leaves them,
 ' with the year 2025 and the sample person Testowa Anna (27.09.1982 12:12 Wrocław).
 Public Class SearchFormsTests
     Public Sub New()

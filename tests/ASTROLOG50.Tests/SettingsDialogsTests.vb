@@ -121,7 +121,7 @@ Public Class SettingsDialogsTests
         Assert.True(Directory.Exists(backup & "/Osoby"))
         Assert.True(File.Exists(backup & "/miasta.dat"))
         Assert.Equal(FileLen(Application.StartupPath & "/Miasta.dat"), FileLen(backup & "/miasta.dat"))
-        ' Wyjście (Close) is left out: under Mono the closed child still gets mouse messages (the lead's)
+        ' Wyjście (Close) is left out: under Mono the closed child still gets mouse messages.
         f.Hide()
         Directory.Delete(backup, True)
     End Sub
@@ -152,7 +152,7 @@ Public Class SettingsDialogsTests
         f.txtSzerMinuty.Value = min
         f.cmdPopraw.PerformClick()
         Assert.Equal(kopia, File.ReadAllBytes(plik))
-        ' Wyjście (Close) is left out: under Mono the closed child still gets mouse messages (the lead's)
+        ' Wyjście (Close) is left out: under Mono the closed child still gets mouse messages.
         f.Hide()
     End Sub
 

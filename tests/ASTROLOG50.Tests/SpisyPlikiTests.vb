@@ -1,7 +1,7 @@
 Imports System.IO
 Imports System.Threading
 
-' Lists, towns, files and the settings dialogs on a fresh copy (issue 24; issue 25 item 1): each
+' Lists, towns, files and the settings dialogs on a fresh copy: each
 ' job clicked from the program's start through its own handlers. The data files are the copies
 ' beside the test host (DataFilesTests.DaneObok); what a test adds there it takes away again.
 Public Class SpisyPlikiTests
@@ -52,7 +52,7 @@ Public Class SpisyPlikiTests
         GetType(Control).GetMethod(nazwa, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
     End Sub
 
-    ' Item 1 and issue 25 item 1: on a fresh copy the collective list stands among the lists of the
+    ' On a fresh copy the collective list stands among the lists of the
     ' data form; a person typed in is saved into it (Zapisz Dane) and deleted again (Usuń Dane).
     <Fact>
     Public Sub ZbiorczyPrzyjmujeIUsuwaOsobe()
@@ -78,7 +78,7 @@ Public Class SpisyPlikiTests
         dane.Hide()
     End Sub
 
-    ' Issue 51: the collective list as shipped (Anna, Barbara, Adam), changed by zmiana, in
+    ' The collective list as shipped (Anna, Barbara, Adam), changed by zmiana, in
     ' Spisy > Dane horoskopowe (chosen anew from another list, out of any search an earlier test
     ' left) for the length of test; the list as it was before, in its grid and out of any search,
     ' after it.
@@ -101,7 +101,7 @@ Public Class SpisyPlikiTests
         End Try
     End Sub
 
-    ' Issue 51: a search for women finds Anna and Barbara; the status line names the current
+    ' A search for women finds Anna and Barbara; the status line names the current
     ' row's person, Anna, with her number.
     <Fact>
     Public Sub WyszukaniKobietyPasekPierwszejOsoby()
@@ -117,7 +117,7 @@ Public Class SpisyPlikiTests
                     End Sub)
     End Sub
 
-    ' Issue 51: Sun at 100° with the Moon at 282° (Anna, an opposition), 145° (Barbara, no
+    ' Sun at 100° with the Moon at 282° (Anna, an opposition), 145° (Barbara, no
     ' aspect) and 103° (Adam, a conjunction); a search for the Sun in any aspect to the Moon with
     ' an orb of 5° finds Anna and Adam.
     <Fact>
@@ -136,7 +136,7 @@ Public Class SpisyPlikiTests
                     End Sub)
     End Sub
 
-    ' Item 2: Obraz of Anna's radix lands in Obrazy/ under the chart's name, and the name the print
+    ' Obraz of Anna's radix lands in Obrazy/ under the chart's name, and the name the print
     ' handlers give the PDF of the same chart lies in Obrazy_pdf/.
     <Fact>
     Public Sub ObrazIPdfLezaWSwoichFolderach()
@@ -155,7 +155,7 @@ Public Class SpisyPlikiTests
         pdf = False
     End Sub
 
-    ' Issue 51: the number of the last record (3, Próbny Adam) typed into the navigator's record
+    ' The number of the last record (3, Próbny Adam) typed into the navigator's record
     ' box is taken when the box is left.
     <Fact>
     Public Sub NumerOstatniegoRekorduWpisany()
@@ -168,7 +168,7 @@ Public Class SpisyPlikiTests
                     End Sub)
     End Sub
 
-    ' Item 3: Horoskop > Horarny, a question asked in Wrocław in 2025 is saved (Zapisz Dane) into
+    ' Horoskop > Horarny, a question asked in Wrocław in 2025 is saved (Zapisz Dane) into
     ' osoby\Horarne.txt and deleted again (Usuń Dane).
     <Fact>
     Public Sub HorarnyZapisujeIUsuwaPytanie()
@@ -187,7 +187,7 @@ Public Class SpisyPlikiTests
         hor.Hide()
     End Sub
 
-    ' Item 4: a town typed by hand after Nowe Miasto: leaving its name offers the new town (the
+    ' A town typed by hand after Nowe Miasto: leaving its name offers the new town (the
     ' coordinate boxes are empty); answered Nie, the coordinates typed and the latitude left find
     ' the zone table of the nearest listed town (Warszawa: table 3, zone 1). Zapisz Miasto adds it,
     ' Usuń Miasto deletes it again and leaves Miasta.dat as it was.
@@ -215,7 +215,7 @@ Public Class SpisyPlikiTests
         dane.Hide()
     End Sub
 
-    ' Item 5: "nieznany" gives noon with no houses; "komputera" the computer's date and time in the
+    ' "nieznany" gives noon with no houses; "komputera" the computer's date and time in the
     ' clock town of zegar.txt (Warszawa).
     <Fact>
     Public Sub NieznanyIKomputeraWypelniajaFormularz()
@@ -249,7 +249,7 @@ Public Class SpisyPlikiTests
         Return o
     End Function
 
-    ' Item 6: the comment is written in koment\ under the person's name; only its file name is
+    ' The comment is written in koment\ under the person's name; only its file name is
     ' cleaned of * / ?.
     <Fact>
     Public Sub KomentarzZmianyWFolderzeKoment()
@@ -261,7 +261,7 @@ Public Class SpisyPlikiTests
         o.Hide()
     End Sub
 
-    ' Issue 51: Barbara's record marks a comment whose file is missing; choosing her, then Adam,
+    ' Barbara's record marks a comment whose file is missing; choosing her, then Adam,
     ' still reads Adam's record from the open list.
     <Fact>
     Public Sub KomentarzBezPlikuNieZamykaSpisu()
@@ -275,7 +275,7 @@ Public Class SpisyPlikiTests
                     End Sub)
     End Sub
 
-    ' Item 7: after Zmień the rebuilt grid keeps its country column, the planets in their own.
+    ' After Zmień the rebuilt grid keeps its country column, the planets in their own.
     <Fact>
     Public Sub PoZmianieSiatkaMaKolumnePanstwa()
         Dim o = ZmienAdamaZKomentarzem()
@@ -287,7 +287,7 @@ Public Class SpisyPlikiTests
         o.Hide()
     End Sub
 
-    ' Issue 51: a search by first name that finds no one, then the navigator's first record.
+    ' A search by first name that finds no one, then the navigator's first record.
     <Fact>
     Public Sub PustyWynikWyszukiwaniaIPierwszyRekord()
         ZeZbiorczym(Sub(dane)
@@ -302,7 +302,7 @@ Public Class SpisyPlikiTests
                     End Sub)
     End Sub
 
-    ' Item 8: Spis miejscowości polskich, Sprawdź spis and then Popraw write the town shown
+    ' Spis miejscowości polskich, Sprawdź spis and then Popraw write the town shown
     ' (Elbląg, record 5), not the last one the check counted.
     <Fact>
     Public Sub PoprawPoSprawdzeniuPiszeWybranaMiejscowosc()
@@ -323,7 +323,7 @@ Public Class SpisyPlikiTests
         spis.Hide()
     End Sub
 
-    ' Item 9: on a fresh copy, what Archiwizacja put in Backup\ is read back by Wczytanie z folderu
+    ' On a fresh copy, what Archiwizacja put in Backup\ is read back by Wczytanie z folderu
     ' Backup (the settings file ustaw.txt among them), the files of the moment kept in Kopia\.
     <Fact>
     Public Sub WczytanieZBackupOdtwarzaZarchiwizowane()
@@ -339,7 +339,7 @@ Public Class SpisyPlikiTests
         Directory.Delete(Plik("Backup"), True) : Directory.Delete(Plik("Kopia"), True)
     End Sub
 
-    ' Item 10: Ustawienia > Zakres aspektów, an orb typed into a cell and Enter keeps the grid: the
+    ' Ustawienia > Zakres aspektów, an orb typed into a cell and Enter keeps the grid: the
     ' orb and its mirrored pair take the value; OK writes the set.
     <Fact>
     Public Sub ZakresEnterPrzyjmujeOrb()
@@ -360,7 +360,7 @@ Public Class SpisyPlikiTests
         File.WriteAllBytes(zbior, przed)
     End Sub
 
-    ' Item 10: Ustawienia > władztwo Definiowane opens the rulership table; Anuluj gives back the
+    ' Ustawienia > władztwo Definiowane opens the rulership table; Anuluj gives back the
     ' settings form and the rulership chosen before.
     <Fact>
     Public Sub WladztwoDefiniowaneOtwieraIAnulujWraca()
@@ -377,7 +377,7 @@ Public Class SpisyPlikiTests
         Assert.Equal(przed, iDruk(9))
     End Sub
 
-    ' Item 10: in the custom rulership table the Sun, holding sign 1 in its row-1 slot (set through
+    ' In the custom rulership table the Sun, holding sign 1 in its row-1 slot (set through
     ' the second column), is refused by the empty first-column box of sign 1.
     <Fact>
     Public Sub WladztwoWlasneNieDajeZnakuDwukrotnie()
@@ -396,7 +396,7 @@ Public Class SpisyPlikiTests
         w.cmdAnuluj.PerformClick() : Czekaj()
     End Sub
 
-    ' Item 11: the printed person list (Spisy > Dane horoskopowe, Druk) shows the names in its
+    ' The printed person list (Spisy > Dane horoskopowe, Druk) shows the names in its
     ' cells: the column of the surnames holds ink in each of the three rows.
     <Fact>
     Public Sub DrukSpisuPokazujeNazwiska()
@@ -419,7 +419,7 @@ Public Class SpisyPlikiTests
         Next
     End Sub
 
-    ' Issue 31 item 2: the comment added by Zmień shows when Adam is chosen again in the grid; Usuń
+    ' The comment added by Zmień shows when Adam is chosen again in the grid; Usuń
     ' of Adam then deletes his comment file.
     <Fact>
     Public Sub KomentarzZmianyWidacPoPonownymWyborze()
@@ -436,7 +436,7 @@ Public Class SpisyPlikiTests
         o.Hide()
     End Sub
 
-    ' Issue 31 item 3: Usuń of Barbara from the collective list, then the list printed: the two
+    ' Usuń of Barbara from the collective list, then the list printed: the two
     ' persons left, with no row read past the grid.
     <Fact>
     Public Sub DrukPoUsunieciuOsoby()

@@ -1,4 +1,4 @@
-' Issue 23 item 1: the start-up symbol strings of the font Astrolog4 (pla4, zzod4, kk4) and the
+' The start-up symbol strings of the font Astrolog4 (pla4, zzod4, kk4) and the
 ' month names (miesiac), read by the tables of the transit and ephemeris jobs.
 Public Class SymboleTests
     Inherits TranzytKontaktBaza

@@ -1,4 +1,4 @@
-' Issue 23 items 4 and 5: Tranzyty > Szukanie aspektu do planety radix and Tabela aspektów do
+' Tranzyty > Szukanie aspektu do planety radix and Tabela aspektów do
 ' planety radix, clicked from a fresh start: the data form, then frmSzukanie (planet, aspect),
 ' then the place and start of the search or the table of the chosen years.
 Public MustInherit Class SzukanieAspektuBaza

@@ -166,7 +166,7 @@ Public Class ZegarMiejsceTests
     End Sub
 End Class
 
-' Issue 30 item 2: Krok ciągły on a transit chart steps on, date after date, until Zatrzymaj (it
+' Krok ciągły on a transit chart steps on, date after date, until Zatrzymaj (it
 ' stepped once and then stood still).
 Public Class KrokCiaglyTranzytowTests
     Inherits ProgresjeBaza

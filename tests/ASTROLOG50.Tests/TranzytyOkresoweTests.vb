@@ -1,4 +1,4 @@
-' Issue 23 item 3: Tranzyty > Tranzyty okresowe in the graphic presentation, clicked from a fresh
+' Tranzyty > Tranzyty okresowe in the graphic presentation, clicked from a fresh
 ' start: the data form (Demowska Barbara from the Demo list), then frmPlanety's options, then the
 ' graph drawn in frm1.
 Public MustInherit Class TranzytyOkresoweBaza

@@ -1,4 +1,4 @@
-' Issue 5: the user settings (frmUstawienia) and the projected chart (frmProjekt).
+' The user settings (frmUstawienia) and the projected chart (frmProjekt).
 Public Class UstawieniaProjektTests
 
     Public Sub New()
@@ -93,7 +93,7 @@ Public Class UstawieniaProjektTests
         End Try
     End Sub
 
-    ' Issue 34: Projektowany after the radix of Demowska Barbara, who has retrograde planets: the
+    ' Projektowany after the radix of Demowska Barbara, who has retrograde planets: the
     ' projected chart, her radix positions typed in, marks none "R" (the radix's ka stayed).
     <Fact>
     Public Sub ProjektPoRadixieBezRetrogradacji()
@@ -118,7 +118,7 @@ Public Class UstawieniaProjektTests
         End Try
     End Sub
 
-    ' Issue 37: Radix of a person picked from the list, Projektowany (positions typed, chart drawn),
+    ' Radix of a person picked from the list, Projektowany (positions typed, chart drawn),
     ' Menu, Radix again: the list, read again, holds the three persons once, and a pick of Demowska
     ' Barbara fills the form with her data (frmProjekt's Load had zeroed the shared osobyWczyt).
     <Fact>

@@ -1,4 +1,4 @@
-' Issue 30 item 5: Zegar (the clock of zegar.txt, Warszawa) after another job: its head names the
+' Zegar (the clock of zegar.txt, Warszawa) after another job: its head names the
 ' clock, not the chart or the person the job before left (podglowka prints nieradix, then osoba1).
 Public Class ZegarTests
     Inherits TranzytKontaktBaza

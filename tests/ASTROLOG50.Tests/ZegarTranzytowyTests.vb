@@ -1,4 +1,4 @@
-' Issue 23 item 2: Tranzyty > Zegar tranzytowy, clicked from a fresh start: radix A in the inner
+' Tranzyty > Zegar tranzytowy, clicked from a fresh start: radix A in the inner
 ' ring under the moment of the clock, and the clock moving on with the minute (frm1.Timer1).
 Public Class ZegarTranzytowyTests
     Inherits TranzytKontaktBaza
@@ -41,7 +41,7 @@ Public Class ZegarTranzytowyTests
     End Sub
 End Class
 
-' Issue 30 item 1: a chart drawn after a clock chart stays on its date (the clock's frm1.Timer1 went on
+' A chart drawn after a clock chart stays on its date (the clock's frm1.Timer1 went on
 ' stepping it).
 Public Class PoZegarzeTests
     Inherits ProgresjeBaza
