@@ -83,13 +83,13 @@ Partial Module Proced
         End If
         ciala.RemoveAll(Function(a) a > 0 And (s(a) >= 1000 Or ((a = 6 Or a = 11 Or a = 12) And (y < 0 Or y >= 2500))))
         Dim cx As Double = 360, cy As Double = 360, rmax As Double = 330
-        Dim czcionka As New Font("Arial", CSng(10 * skalaY))
+        Dim czcionka As New Font("Arial", 10 * skalaY)
         Dim tekst As Brush = New SolidBrush(If(tlo > 0, Color.White, Color.Black))
         barwa2(1)
         okragSfer(cx, cy, 8, barwa, graph)
         graph.DrawString(If(hel, "Słońce", "Ziemia"), czcionka, tekst, CSng((cx + 17) * skalaX), CSng((cy + 3) * skalaY))
-        graph.DrawString(If(hel, "UPROSZCZONE ORBITY HELIOCENTRYCZNE", "UPROSZCZONE ORBITY GEOCENTRYCZNE"), czcionka, tekst, CSng(720 * skalaX), CSng(20 * skalaY))
-        graph.DrawString(databiez & "   " & mt, czcionka, tekst, CSng(720 * skalaX), CSng(45 * skalaY))
+        graph.DrawString(If(hel, "UPROSZCZONE ORBITY HELIOCENTRYCZNE", "UPROSZCZONE ORBITY GEOCENTRYCZNE"), czcionka, tekst, 720 * skalaX, 20 * skalaY)
+        graph.DrawString(databiez & "   " & mt, czcionka, tekst, 720 * skalaX, 45 * skalaY)
         Dim wiersz As Integer = 0
         For k As Integer = 0 To ciala.Count - 1
             Dim a As Integer = ciala(k)
@@ -109,9 +109,9 @@ Partial Module Proced
             graph.FillEllipse(New SolidBrush(barwa), CSng((px + 7) * skalaX - 5), CSng((py + 11) * skalaY - 5), 10, 10)
             Dim nazwa As String = If(a = 0, "Ziemia", nazwy(a - 1))
             graph.DrawString(nazwa, czcionka, New SolidBrush(barwa), CSng((px + 14) * skalaX), CSng((py + 2) * skalaY))
-            graph.DrawString(nazwa, czcionka, tekst, CSng(720 * skalaX), CSng((90 + 24 * wiersz) * skalaY))
-            graph.DrawString(frmEfemerydy.pozycja(dl), czcionka, tekst, CSng(800 * skalaX), CSng((90 + 24 * wiersz) * skalaY))
-            graph.DrawString(odl.ToString("0.000000"), czcionka, tekst, CSng(900 * skalaX), CSng((90 + 24 * wiersz) * skalaY))
+            graph.DrawString(nazwa, czcionka, tekst, 720 * skalaX, (90 + 24 * wiersz) * skalaY)
+            graph.DrawString(frmEfemerydy.pozycja(dl), czcionka, tekst, 800 * skalaX, (90 + 24 * wiersz) * skalaY)
+            graph.DrawString(odl.ToString("0.000000"), czcionka, tekst, 900 * skalaX, (90 + 24 * wiersz) * skalaY)
             wiersz = wiersz + 1
         Next
         kredka(16)
