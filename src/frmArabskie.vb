@@ -137,8 +137,7 @@ Partial Public Class frmArabskie
     End Function
 
     Private Sub zaznacz(ByVal wiersz As Integer, ByVal wybrany As Boolean)
-        Dim nr As Short = CShort(dgvTabela.Rows(wiersz).Cells(0).Value)
-        arab(nr) = wybrany
+        arab(CShort(dgvTabela.Rows(wiersz).Cells(0).Value)) = wybrany
         dgvTabela.Rows(wiersz).Cells(0).Style.BackColor = If(wybrany, Color.Red, Color.Empty)
         dgvTabela.Rows(wiersz).Cells(1).Style.BackColor = If(wybrany, Color.Red, Color.Empty)
     End Sub

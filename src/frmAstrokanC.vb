@@ -82,8 +82,7 @@ Partial Public Class frmAstrokanC
                     godziny = droga / (15 * 1.00273790935 - ruch / 24)
                 Next
                 If godziny < 0 Then Continue For
-                Dim czas As DateTime = chwila.AddHours(godziny)
-                lstCzasy.Items.Add(Trim(Mid(planetyy, 7 * a - 6, 7)) & " " & kat & "   " & Format(czas, "dd.MM.yyyy HH:mm"))
+                lstCzasy.Items.Add(Trim(Mid(planetyy, 7 * a - 6, 7)) & " " & kat & "   " & Format(chwila.AddHours(godziny), "dd.MM.yyyy HH:mm"))
             Next
         Next
     End Sub

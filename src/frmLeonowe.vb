@@ -359,7 +359,6 @@ Partial Public Class frmLeonowe
     ''' <summary>Zone date and time of the UT Julian day t, e.g. 03.01 14:25.</summary>
     Private Function czas(ByVal t As Double) As String
         Dim strefa As Double = If(sc = "m", lm / 15, Val(sc))
-        Dim dt As Date = New Date(2000, 1, 1, 12, 0, 0).AddDays(t - 2451545 + strefa / 24)
-        Return dt.AddSeconds(30).ToString("dd.MM HH:mm")
+        Return New Date(2000, 1, 1, 12, 0, 0).AddDays(t - 2451545 + strefa / 24).AddSeconds(30).ToString("dd.MM HH:mm")
     End Function
 End Class
