@@ -1,7 +1,8 @@
 ' Stand-in for the Windows Script Host COM object "WScript.Network" (CreateObject("WScript.Network")
-' in frmAstrolog.4.vb and PROCED.58.vb). Mono's CreateObject finds this class by its ProgId, so the
-' calls stay as they are. Only the member the code calls is here: SetDefaultPrinter makes the named
-' CUPS queue the user's default printer (lpoptions -d), which PrinterSettings then reads.
+' in frmAstrolog.TrybPracy.vb and Proced.Sabians.vb). Mono's CreateObject finds this class by its
+' ProgId, so the calls stay as they are. Only the member the code calls is here: SetDefaultPrinter
+' makes the named CUPS queue the user's default printer (lpoptions -d), which PrinterSettings then
+' reads.
 Namespace WScript
     <System.Runtime.InteropServices.ProgId("WScript.Network")>
     Public Class Network
