@@ -47,7 +47,7 @@ Partial Class frmEdytor
         Me.mnuKolorTła = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuKolorTekstu = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripMenuItem5 = New System.Windows.Forms.ToolStripSeparator()
-        Me.mnuDomyuśłne = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuDomyślne = New System.Windows.Forms.ToolStripMenuItem()
         Me.MenuStrip1 = New System.Windows.Forms.MenuStrip()
         Me.mnuFile = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuFileNew = New System.Windows.Forms.ToolStripMenuItem()
@@ -416,7 +416,7 @@ Partial Class frmEdytor
         '
         'mnuWidok
         '
-        Me.mnuWidok.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuFont, Me.ToolStripMenuItem4, Me.mnuKolorTła, Me.mnuKolorTekstu, Me.ToolStripMenuItem5, Me.mnuDomyuśłne})
+        Me.mnuWidok.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuFont, Me.ToolStripMenuItem4, Me.mnuKolorTła, Me.mnuKolorTekstu, Me.ToolStripMenuItem5, Me.mnuDomyślne})
         Me.mnuWidok.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
         Me.mnuWidok.Name = "mnuWidok"
         Me.mnuWidok.Size = New System.Drawing.Size(53, 20)
@@ -453,12 +453,12 @@ Partial Class frmEdytor
         Me.ToolStripMenuItem5.Name = "ToolStripMenuItem5"
         Me.ToolStripMenuItem5.Size = New System.Drawing.Size(194, 6)
         '
-        'mnuDomyuśłne
+        'mnuDomyślne
         '
-        Me.mnuDomyuśłne.Image = CType(resources.GetObject("mnuDomyuśłne.Image"), System.Drawing.Image)
-        Me.mnuDomyuśłne.Name = "mnuDomyuśłne"
-        Me.mnuDomyuśłne.Size = New System.Drawing.Size(197, 22)
-        Me.mnuDomyuśłne.Text = "Powrót do domyślnych"
+        Me.mnuDomyślne.Image = CType(resources.GetObject("mnuDomyślne.Image"), System.Drawing.Image)
+        Me.mnuDomyślne.Name = "mnuDomyślne"
+        Me.mnuDomyślne.Size = New System.Drawing.Size(197, 22)
+        Me.mnuDomyślne.Text = "Powrót do domyślnych"
         '
         'MenuStrip1
         '

@@ -292,7 +292,7 @@ Partial Public Class frmEdytor
     ''' <summary>
     ''' Back to the colours frmEdytor_Load sets and to the designer's font.
     ''' </summary>
-    Private Sub mnuDomyuśłne_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuDomyuśłne.Click
+    Private Sub mnuDomyuśłne_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuDomyślne.Click
         RichTextBox1.BackColor = kolorekTla
         RichTextBox1.ForeColor = atrament
         RichTextBox1.Font = New Font("Arial", 9.75!, FontStyle.Regular, GraphicsUnit.Point, CType(238, Byte))

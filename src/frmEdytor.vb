@@ -17,7 +17,7 @@ Partial Public Class frmEdytor
     Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents mnuEditRedo As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuFont As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents mnuDomyuśłne As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuDomyślne As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuKolorTła As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuKolorTekstu As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents FontDialog1 As System.Windows.Forms.FontDialog

@@ -17,7 +17,7 @@ Partial Public Class frmHorarna
     Dim nom As Byte
 
     Private Sub OkreslStan()
-        oJCIEC = "horarna"
+        ojciec = "horarna"
         miastaWczyt = 0
         townWczyt = 0
         townsWczyt = 0
