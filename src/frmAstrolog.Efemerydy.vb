@@ -125,7 +125,7 @@ Partial Public Class frmAstrolog
         Me.Show()
     End Sub
 
-    Private Sub mnuZegar_Click(sender As System.Object, e As System.EventArgs) Handles mnuZegary.Click
+    Private Sub mnuZegary_Click(sender As System.Object, e As System.EventArgs) Handles mnuZegary.Click
         horoskop = "zegar"
         ctr = 0
         lw = "z"
@@ -153,10 +153,10 @@ Partial Public Class frmAstrolog
     ''' top-level item has the same pair of handlers. MouseMove fires repeatedly, so the colour is
     ''' set again on every move.
     ''' </summary>
-    Private Sub mnuJonas_MouseLeave(sender As Object, e As System.EventArgs) Handles mnuZestaw.MouseLeave
+    Private Sub mnuZestaw_MouseLeave(sender As Object, e As System.EventArgs) Handles mnuZestaw.MouseLeave
         mnuZestaw.ForeColor = Color.Gold
     End Sub
-    Private Sub mnuJonas_MouseMove(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles mnuZestaw.MouseMove
+    Private Sub mnuZestaw_MouseMove(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles mnuZestaw.MouseMove
         mnuZestaw.ForeColor = Color.Black
     End Sub
     Private Sub mnuAstrokar_MouseLeave(sender As Object, e As System.EventArgs) Handles mnuAstrokar.MouseLeave
@@ -197,7 +197,7 @@ Partial Public Class frmAstrolog
     Private Sub mnuExit_MouseMove(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles mnuExit.MouseMove
         mnuExit.ForeColor = Color.Black
     End Sub
-    Private Sub mnuZegar_MouseLeave(sender As Object, e As System.EventArgs) Handles mnuZegary.MouseLeave
+    Private Sub mnuZegary_MouseLeave(sender As Object, e As System.EventArgs) Handles mnuZegary.MouseLeave
         mnuZegary.ForeColor = Color.Gold
     End Sub
 
@@ -296,7 +296,7 @@ Partial Public Class frmAstrolog
     Private Sub mnuKonfiguracja_MouseMove(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles mnuKonfiguracja.MouseMove
         mnuKonfiguracja.ForeColor = Color.Black
     End Sub
-    Private Sub mnuZegar_MouseMove(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles mnuZegary.MouseMove
+    Private Sub mnuZegary_MouseMove(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles mnuZegary.MouseMove
         mnuZegary.ForeColor = Color.Black
     End Sub
 

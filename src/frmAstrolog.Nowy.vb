@@ -360,10 +360,10 @@ Partial Public Class frmAstrolog
         mnuElekcja.ForeColor = Color.Black
     End Sub
 
-    Private Sub mnuBiorytmy_MouseLeave(sender As Object, e As EventArgs) Handles mnuBiocykle.MouseLeave
+    Private Sub mnuBiocykle_MouseLeave(sender As Object, e As EventArgs) Handles mnuBiocykle.MouseLeave
         mnuBiocykle.ForeColor = Color.Gold
     End Sub
-    Private Sub mnuBiorytmy_MouseMove(sender As Object, e As MouseEventArgs) Handles mnuBiocykle.MouseMove
+    Private Sub mnuBiocykle_MouseMove(sender As Object, e As MouseEventArgs) Handles mnuBiocykle.MouseMove
         mnuBiocykle.ForeColor = Color.Black
     End Sub
 

@@ -21,7 +21,7 @@ Partial Public Class frmAstrolog
     ''' The shared fields are assigned before Show because the first Show of a form raises its Load
     ''' event immediately.
     ''' </summary>
-    Private Sub TaniecPlanetToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles mnuTaniec.Click
+    Private Sub mnuTaniec_Click(sender As System.Object, e As System.EventArgs) Handles mnuTaniec.Click
         ctr = 0
         blokspis = True
         lw = "f"
@@ -455,7 +455,7 @@ Partial Public Class frmAstrolog
     End Sub
 
 #Region "PILLARS" 'Tab7Progresje
-    Private Sub TranzytyDoHoroskopuPorównawczegoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles mnuTranzytypor.Click
+    Private Sub mnuTranzytypor_Click(sender As Object, e As EventArgs) Handles mnuTranzytypor.Click
         blokspis = True
         lw = "3"
         horoskop = "tranzytypor"

@@ -344,7 +344,7 @@ Partial Public Class frmAstrolog
         Show()
     End Sub
 
-    Private Sub KalendarzTranzytowyToolStripMenuItem_Click(sender As Object, e As System.EventArgs) Handles mnuKalendarzTranzyt.Click
+    Private Sub mnuKalendarzTranzyt_Click(sender As Object, e As System.EventArgs) Handles mnuKalendarzTranzyt.Click
         ctr = 0
         blokspis = True
         aw = "16"

@@ -429,7 +429,7 @@ Zawalce:
         frmWedyjska.Show()
         Me.Show()
     End Sub
-    Private Sub DlaTrzechOsóbToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles mnuDlaTrzechOsób.Click
+    Private Sub mnuDlaTrzechOsób_Click(sender As System.Object, e As System.EventArgs) Handles mnuDlaTrzechOsób.Click
         horoskop = "kontaktTrzy"
         ctr = 7
         blokspis = True

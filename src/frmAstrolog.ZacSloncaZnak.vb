@@ -30,7 +30,7 @@ Partial Class frmAstrolog
         End If
 
     End Sub
-    Private Sub BaranaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles mnuBarana.Click
+    Private Sub mnuBarana_Click(sender As Object, e As EventArgs) Handles mnuBarana.Click
 
         ' bw holds the sign's position, running from "1" in this handler to "12" in mnuRyb_Click;
         ' the other eclipse settings are identical across all twelve handlers.
@@ -525,7 +525,7 @@ Partial Class frmAstrolog
 
     End Sub
 
-    Private Sub mnuKopieEkranowe_Click(sender As Object, e As EventArgs) Handles mnuListaKopii.Click
+    Private Sub mnuListaKopii_Click(sender As Object, e As EventArgs) Handles mnuListaKopii.Click
 
         frmTabelaKopii.Show()
         frmTabelaKopii.BringToFront()
