@@ -394,7 +394,7 @@ Partial Public Class frmOsoby
 
     End Sub
 
-    Private Sub op2_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles opt2.CheckedChanged
+    Private Sub opt2_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles opt2.CheckedChanged
         zerujFramki()
         fraPlaneta.Enabled = True
         fraDom.Enabled = True

@@ -209,7 +209,7 @@ Partial Public Class frmOsoby
     ''' renaming optAsc means changing the clause here, or the Asc choice stops refreshing the
     ''' settings.
     ''' </summary>
-    Private Sub optPlanetaDa_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles optAsc.CheckedChanged
+    Private Sub optAsc_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles optAsc.CheckedChanged
         ustaw()
     End Sub
 

@@ -110,7 +110,7 @@ Partial Public Class frmOsoby
         e.KeyChar = Chr(a)
         If a = 0 Then e.Handled = True
     End Sub
-    Private Sub NumericUpDown1_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtEkliptykaMinuty1.KeyPress
+    Private Sub txtEkliptykaMinuty1_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtEkliptykaMinuty1.KeyPress
         Dim a As Integer
         a = Asc(e.KeyChar)
         If a = 13 = False And a = 8 = False And (a < 48 Or a > 57) Then

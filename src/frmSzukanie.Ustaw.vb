@@ -581,82 +581,82 @@ Partial Public Class frmSzukanie
     ''' therefore written on both, and ustaw reruns each time. Each handler sets kszu to its button
     ''' index plus one.
     ''' </summary>
-    Private Sub optPlaneta0_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles optPlatra0.CheckedChanged
+    Private Sub optPlatra0_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles optPlatra0.CheckedChanged
         kszu = 1
         ustaw()
     End Sub
 
-    Private Sub optPlaneta1_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles optPlatra1.CheckedChanged
+    Private Sub optPlatra1_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles optPlatra1.CheckedChanged
         kszu = 2
         ustaw()
     End Sub
 
-    Private Sub optPlaneta2_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles optPlatra2.CheckedChanged
+    Private Sub optPlatra2_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles optPlatra2.CheckedChanged
         kszu = 3
         ustaw()
     End Sub
 
-    Private Sub optPlaneta3_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles optPlatra3.CheckedChanged
+    Private Sub optPlatra3_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles optPlatra3.CheckedChanged
         kszu = 4
         ustaw()
     End Sub
 
-    Private Sub optPlaneta4_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles optPlatra4.CheckedChanged
+    Private Sub optPlatra4_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles optPlatra4.CheckedChanged
         kszu = 5
         ustaw()
     End Sub
 
-    Private Sub optPlaneta5_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles optPlatra5.CheckedChanged
+    Private Sub optPlatra5_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles optPlatra5.CheckedChanged
         kszu = 6
         ustaw()
     End Sub
 
-    Private Sub optPlaneta6_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles optPlatra6.CheckedChanged
+    Private Sub optPlatra6_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles optPlatra6.CheckedChanged
         kszu = 7
         ustaw()
     End Sub
 
-    Private Sub optPlaneta7_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles optPlatra7.CheckedChanged
+    Private Sub optPlatra7_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles optPlatra7.CheckedChanged
         kszu = 8
         ustaw()
     End Sub
 
-    Private Sub optPlaneta8_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles optPlatra8.CheckedChanged
+    Private Sub optPlatra8_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles optPlatra8.CheckedChanged
         kszu = 9
         ustaw()
     End Sub
 
-    Private Sub optPlaneta9_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles optPlatra9.CheckedChanged
+    Private Sub optPlatra9_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles optPlatra9.CheckedChanged
         kszu = 10
         ustaw()
     End Sub
 
-    Private Sub optPlaneta10_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles optPlatra10.CheckedChanged
+    Private Sub optPlatra10_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles optPlatra10.CheckedChanged
         kszu = 11
         ustaw()
     End Sub
 
-    Private Sub optPlaneta11_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles optPlatra11.CheckedChanged
+    Private Sub optPlatra11_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles optPlatra11.CheckedChanged
         kszu = 12
         ustaw()
     End Sub
 
-    Private Sub optPlaneta15_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles optPlatra15.CheckedChanged
+    Private Sub optPlatra15_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles optPlatra15.CheckedChanged
         kszu = 16
         ustaw()
     End Sub
 
-    Private Sub optPlaneta16_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles optPlatra16.CheckedChanged
+    Private Sub optPlatra16_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles optPlatra16.CheckedChanged
         kszu = 17
         ustaw()
     End Sub
 
-    Private Sub optPlaneta14_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles optPlatra14.CheckedChanged
+    Private Sub optPlatra14_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles optPlatra14.CheckedChanged
         kszu = 15
         ustaw()
     End Sub
 
-    Private Sub optPlaneta17_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles optPlatra17.CheckedChanged
+    Private Sub optPlatra17_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles optPlatra17.CheckedChanged
         kszu = 18
         ustaw()
     End Sub
@@ -664,7 +664,7 @@ Partial Public Class frmSzukanie
     ''' <summary>
     ''' Only optPlarad0 has a handler here, so lszu is set only to 1 by this form.
     ''' </summary>
-    Private Sub RadioButton16_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles optPlarad0.CheckedChanged
+    Private Sub optPlarad0_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles optPlarad0.CheckedChanged
         lszu = 1
         ustaw()
     End Sub
