@@ -76,7 +76,7 @@ Partial Public Class frmBiorytmy
 
     End Sub
 
-    Private Sub cmdWykreslHoroskop_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdWykreslBiorytmy.Click
+    Private Sub cmdWykreslBiorytmy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdWykreslBiorytmy.Click
         If txtStrefa.Text = "" Then
             MsgBox("Uzupełnij dane osoby, dla której chcesz wykreślić biorytmy", MsgBoxStyle.Exclamation, "Wprowadzanie danych biorytmicznych")
             txtStrefa.Focus()

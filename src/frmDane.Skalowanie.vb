@@ -69,7 +69,7 @@ Partial Friend Class frmDane
 
     End Sub
 
-    Private Sub cboPaństwa_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cboPanstwo.SelectedIndexChanged
+    Private Sub cboPanstwo_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cboPanstwo.SelectedIndexChanged
         ' For USA and Canada entries the country keeps the text up to two characters before the
         ' last "-", e.g. "USA - Texas" gives "USA". With no "-" present, txtPanstwo keeps its
         ' previous text.

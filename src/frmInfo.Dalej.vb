@@ -433,7 +433,7 @@ Partial Public Class frmInfo
 
 	End Sub
 
-	Private Sub cmdAnuluj_Click(sender As Object, e As EventArgs) Handles cmdNowy.Click
+	Private Sub cmdNowy_Click(sender As Object, e As EventArgs) Handles cmdNowy.Click
 		gFlag = 0
 		odkryj = ""
 		Me.Close()

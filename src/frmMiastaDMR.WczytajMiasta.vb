@@ -250,7 +250,7 @@ Partial Public Class frmMiastaDMR
         wczytajMiastaLocal()
     End Sub
 
-    Private Sub cmdMiasto_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdNoweMiasto.Click
+    Private Sub cmdNoweMiasto_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdNoweMiasto.Click
         nom = 0
         Deklar.nowemiasto = True    'nie znajduje na liście miasta
         schowajMiasto()
