@@ -1,7 +1,7 @@
 Partial Class frmLupa
     Inherits System.Windows.Forms.Form
 
-    Friend WithEvents mnuLInieTak As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuLinieTak As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuLinieBrak As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents imgPDF As System.Windows.Forms.ToolStripButton
     Friend WithEvents mnuObraz As System.Windows.Forms.ToolStripMenuItem
@@ -19,7 +19,7 @@ Partial Class frmLupa
         Me.components = New System.ComponentModel.Container()
         Me.menuForm = New System.Windows.Forms.MenuStrip()
         Me.mnuLinie = New System.Windows.Forms.ToolStripMenuItem()
-        Me.mnuLInieTak = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuLinieTak = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuLinieNie = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuLinieBrak = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuAspekty = New System.Windows.Forms.ToolStripMenuItem()
@@ -59,16 +59,16 @@ Partial Class frmLupa
         '
         'mnuLinie
         '
-        Me.mnuLinie.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuLInieTak, Me.mnuLinieNie, Me.mnuLinieBrak})
+        Me.mnuLinie.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuLinieTak, Me.mnuLinieNie, Me.mnuLinieBrak})
         Me.mnuLinie.Name = "mnuLinie"
         Me.mnuLinie.Size = New System.Drawing.Size(110, 20)
         Me.mnuLinie.Text = "Linie aspektów"
         '
-        'mnuLInieTak
+        'mnuLinieTak
         '
-        Me.mnuLInieTak.Name = "mnuLInieTak"
-        Me.mnuLInieTak.Size = New System.Drawing.Size(180, 22)
-        Me.mnuLInieTak.Text = "Wszystkie"
+        Me.mnuLinieTak.Name = "mnuLinieTak"
+        Me.mnuLinieTak.Size = New System.Drawing.Size(180, 22)
+        Me.mnuLinieTak.Text = "Wszystkie"
         '
         'mnuLinieNie
         '

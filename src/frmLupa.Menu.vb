@@ -258,14 +258,14 @@ Partial Public Class frmLupa
         tabelkaAsp = False
     End Sub
 
-    Private Sub mnuLInieTak_Click(sender As Object, e As EventArgs) Handles mnuLInieTak.Click
+    Private Sub mnuLinieTak_Click(sender As Object, e As EventArgs) Handles mnuLinieTak.Click
         linasp = 1
         odkryjlinie = ""
         Me.Refresh()
     End Sub
 
-    Private Sub mnuLinieNIe_Click(sender As Object, e As EventArgs) Handles mnuLinieNie.Click
-        ' Lines stay on. Only odkryjlinie distinguishes this option from mnuLInieTak.
+    Private Sub mnuLinieNie_Click(sender As Object, e As EventArgs) Handles mnuLinieNie.Click
+        ' Lines stay on. Only odkryjlinie distinguishes this option from mnuLinieTak.
         linasp = 1
         odkryjlinie = "linie"
         Refresh()
