@@ -277,7 +277,7 @@ Partial Public Class frmAstrolog
     Private Sub mnuPomoc_MouseLeave(sender As Object, e As System.EventArgs) Handles mnuPomoc.MouseLeave
         mnuPomoc.ForeColor = Color.Gold
     End Sub
-    Private Sub mnuPomoc_MouseMove1(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles mnuPomoc.MouseMove
+    Private Sub mnuPomoc_MouseMove(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles mnuPomoc.MouseMove
         mnuPomoc.ForeColor = Color.Black
     End Sub
     Private Sub mnuUstawNasze_Click(sender As System.Object, e As System.EventArgs) Handles mnuUstawNasze.Click

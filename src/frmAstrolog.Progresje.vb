@@ -126,7 +126,7 @@ Partial Public Class frmAstrolog
         kluczSekTer = "ArcRA"
     End Sub
 
-    Private Sub kluczRAMC361_Click(sender As System.Object, e As System.EventArgs) Handles mnuKluczRAMC361Sek.Click
+    Private Sub mnuKluczRAMC361Sek_Click(sender As System.Object, e As System.EventArgs) Handles mnuKluczRAMC361Sek.Click
         mnuKluczMCNaibodSek.Checked = False
         mnuKluczMCSolarSek.Checked = False
         mnuKluczMCTimeSek.Checked = False

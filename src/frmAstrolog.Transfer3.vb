@@ -399,7 +399,7 @@ Partial Public Class frmAstrolog
         Show()
     End Sub
 
-    Private Sub mnuOdczytPixeli_Click_(sender As Object, e As System.EventArgs) Handles mnuOdczytPixeli.Click
+    Private Sub mnuOdczytPixeli_Click(sender As Object, e As System.EventArgs) Handles mnuOdczytPixeli.Click
         odczytajSkale()
         Dim pixYSug As Integer
         Dim a1, a2 As String
@@ -440,7 +440,7 @@ Partial Public Class frmAstrolog
         Show()
     End Sub
 
-    Private Sub mnuZodiakStały_Click_1(sender As Object, e As System.EventArgs) Handles mnuZodiakStały.Click
+    Private Sub mnuZodiakStały_Click(sender As Object, e As System.EventArgs) Handles mnuZodiakStały.Click
         mnuZodiakZmienny.Checked = False
         mnuZodiakKonstelacyjny.Checked = False
         mnuZodiakStały.Checked = True

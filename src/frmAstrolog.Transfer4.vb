@@ -195,7 +195,7 @@ Zawalce:
         wpiszPodtytuł()
         Me.Show()
     End Sub
-    Private Sub mnukluczPrym_MouseEnter(sender As Object, e As System.EventArgs) Handles mnuKluczPrym.MouseEnter
+    Private Sub mnuKluczPrym_MouseEnter(sender As Object, e As System.EventArgs) Handles mnuKluczPrym.MouseEnter
         mnuKluczPtolemeusz.Checked = kluczPrym = "Ptolemeusz"
         mnuKluczNaibod.Checked = kluczPrym = "Naibod"
         mnuKluczSolar.Checked = kluczPrym = "Solar"
@@ -410,7 +410,7 @@ Zawalce:
         Timer3.Stop()
         If horoskop = "menu" AndAlso animek Then Timer2.Start()
     End Sub
-    Private Sub mnuPrzestrzen_Click_(sender As System.Object, e As System.EventArgs) Handles mnuPrzestrzen.Click
+    Private Sub mnuPrzestrzen_Click(sender As System.Object, e As System.EventArgs) Handles mnuPrzestrzen.Click
         horoskop = "przestrzen"
         ' lw "e": glowka hands the chart to glowka2, which draws the local space (przestrz).
         lw = "e"
@@ -439,7 +439,7 @@ Zawalce:
         wpiszPodtytuł()
         Me.Show()
     End Sub
-    Private Sub mnuGwiazd38_Click_(sender As System.Object, e As System.EventArgs) Handles mnuGwiazd38.Click
+    Private Sub mnuGwiazd38_Click(sender As System.Object, e As System.EventArgs) Handles mnuGwiazd38.Click
         horoskop = "gwiazdy38"
         lw = "g"
         ctr = 1
@@ -450,7 +450,7 @@ Zawalce:
         wpiszPodtytuł()
         Me.Show()
     End Sub
-    Private Sub mnuArabskieTab_Click_(sender As System.Object, e As System.EventArgs) Handles mnuArabskieTab.Click
+    Private Sub mnuArabskieTab_Click(sender As System.Object, e As System.EventArgs) Handles mnuArabskieTab.Click
         horoskop = "arabskieTab"
         ctr = 1
         blokspis = True
@@ -460,7 +460,7 @@ Zawalce:
         wpiszPodtytuł()
         Me.Show()
     End Sub
-    Private Sub mnuArabskieTra_Click_(sender As System.Object, e As System.EventArgs) Handles mnuArabskieTra.Click
+    Private Sub mnuArabskieTra_Click(sender As System.Object, e As System.EventArgs) Handles mnuArabskieTra.Click
         horoskop = "arabskieOkres"
         lw = "q"
         ctr = 1

@@ -376,7 +376,7 @@ Partial Class frmAstrolog
 
     End Sub
 
-    Private Sub mnuMidDyr_Click_1(sender As Object, e As EventArgs) Handles mnuMidDyr.Click
+    Private Sub mnuMidDyr_Click(sender As Object, e As EventArgs) Handles mnuMidDyr.Click
 
         horoskop = "dyrekMid"
         blokspis = True

@@ -410,7 +410,7 @@ Partial Friend Class frmDane
             cmdWprowadzDane.Text = "Wprowadź dane A"
         End If
     End Sub
-    Private Sub optPamiecB_CheckedChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optPamiecB.CheckedChanged
+    Private Sub optPamiecB_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optPamiecB.CheckedChanged
         If optPamiecB.Checked = True Then
             cmdWprowadzDane.Text = "Wprowadź dane B"
         End If

@@ -53,7 +53,7 @@ Partial Public Class frmHorarna
         Call wczytajMenu(1)
     End Sub
 	
-	Private Sub Horarna_Activated(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Activated
+	Private Sub frmHorarna_Activated(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Activated
         Top = 0
         Left = 0
         forma = "Horarna"
@@ -139,7 +139,7 @@ Partial Public Class frmHorarna
         If (e.Changed = UICues.ChangeFocus) And Me.Visible = True Then blokTab = True
     End Sub
 	
-	Private Sub Horarna_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
+	Private Sub frmHorarna_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 		MdiParent = frmAstrolog
 		forma = "Horarna"
 		skalaFormy = lupka

@@ -259,7 +259,7 @@ Partial Public Class frmPlanety
         SprawdzDaty()
     End Sub
 
-    Private Sub fraOkres_EnabledChanged1(sender As System.Object, e As System.EventArgs) Handles fraOkres.EnabledChanged
+    Private Sub fraOkres_EnabledChanged(sender As System.Object, e As System.EventArgs) Handles fraOkres.EnabledChanged
         If fraOkres.Enabled Then fraOkres.ForeColor = Color.Gold Else fraOkres.ForeColor = wybraneTlo_tekst
         If chkPolowa.Checked Then chkPolowa.ForeColor = Color.Gold Else chkPolowa.ForeColor = wybraneTlo_tekst
     End Sub

@@ -41,7 +41,7 @@ Partial Public Class frmUstawienia
         ElseIf iDruk(9) = 2 Then
             optPojedyncze.Checked = True
         ElseIf iDruk(9) = 3 Then
-            ' Checking this option raises optDefiniowane_CheckedChanged_, which can show
+            ' Checking this option raises optDefiniowane_CheckedChanged, which can show
             ' frmWładztwo and overwrite iDruk(0) and iDruk(9). Closing frmWładztwo right after
             ' keeps that editor from staying open on cancel.
             optDefiniowane.Checked = True
@@ -136,7 +136,7 @@ Partial Public Class frmUstawienia
         End If
     End Sub
 
-    Private Sub optJałowyNie_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles optJalowyNie.CheckedChanged
+    Private Sub optJalowyNie_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles optJalowyNie.CheckedChanged
         If optJalowyNie.Checked Then
             ' cboJalowy is usable only while optJalowyTak is checked.
             cboJalowy.Enabled = optJalowyTak.Checked
@@ -161,7 +161,7 @@ Partial Public Class frmUstawienia
         End If
     End Sub
 
-    Private Sub optDefiniowane_CheckedChanged_(sender As System.Object, e As System.EventArgs) Handles optDefiniowane.CheckedChanged
+    Private Sub optDefiniowane_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles optDefiniowane.CheckedChanged
         If optDefiniowane.Checked Then
             ' iDruk(0) keeps the previous rulership before iDruk(9) switches to 3, the
             ' user-defined table.
@@ -179,13 +179,13 @@ Partial Public Class frmUstawienia
         End If
     End Sub
 
-    Private Sub optPojedyncze_CheckedChanged_(sender As System.Object, e As System.EventArgs) Handles optPojedyncze.CheckedChanged
+    Private Sub optPojedyncze_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles optPojedyncze.CheckedChanged
     End Sub
 
-    Private Sub optPodwojne_CheckedChanged_(sender As System.Object, e As System.EventArgs) Handles optPodwojne.CheckedChanged
+    Private Sub optPodwojne_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles optPodwojne.CheckedChanged
     End Sub
 
-    Private Sub optTradycyjne_CheckedChanged_(sender As System.Object, e As System.EventArgs) Handles optTradycyjne.CheckedChanged
+    Private Sub optTradycyjne_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles optTradycyjne.CheckedChanged
     End Sub
 
     Private Sub cmdObiekty_Click(sender As System.Object, e As System.EventArgs) Handles cmdObiekty.Click
