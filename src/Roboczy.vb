@@ -42,11 +42,11 @@ Module Roboczy
         kk = "CDEFGHI"
         ' The same in the font Astrolog4: points 1 to 18 (A the Sun, B the Moon, as the Arabic parts'
         ' "dA" and "dB" read them), signs 1 to 12, aspects 1 to 15 in the codes of the aspect lines
-        ' (Proced.40: 13 the semi-square, 15 the sesquiquadrate, which the magnifier's table reads).
+        ' (Proced.LinieAspektow: 13 the semi-square, 15 the sesquiquadrate, which the magnifier's table reads).
         ' The signs leave out d, h and w, the aspects w, which stand as letters beside these in the same font.
         pla4 = "ABCDEFGHIJKLMNOPQR"
         ' The six planetoids (Ceres, Pallas, Juno, Vesta, Chiron, Eris) in their lists, as the
-        ' wheel draws them (Proced.99).
+        ' wheel draws them (Proced.Kolko).
         planetoidy = "&RST1,"
         zzod4 = "abcefgijklmn"
         kk4 = "opqrstuvxyz{|}~"

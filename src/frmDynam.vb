@@ -2,8 +2,8 @@ Partial Public Class frmDynam
     Inherits System.Windows.Forms.Form
 
     ' Wybór planet (mnuWyborPlanet) of the transit, progression and direction charts: the bodies
-    ' of the moving chart, WybranaPlaneta(tpd, n), that the drawing and the lists take (Proced.17,
-    ' 19, 29). OK draws the chart again.
+    ' of the moving chart, WybranaPlaneta(tpd, n), that the drawing and the lists take (Proced.Dorysuj,
+    ' Proced.DrukujPlanety, Proced.FiguryTranzytoweDuze). OK draws the chart again.
 
     Public Sub New()
         InitializeComponent()

@@ -1,5 +1,5 @@
 ' Stand-in for the shipped ephemeris data Planetki.dat: it writes the file from published orbital
-' elements of 8 bodies, propagated as two-body orbits. The program (Proced.48 obliczPlanetoidy)
+' elements of 8 bodies, propagated as two-body orbits. The program (Proced.obliczPlanetoidy)
 ' reads it as 8 blocks of 91349 records of 74 characters (PlanetkiInfo: a 12, e 11, i 12, node 13,
 ' perihelion 13, mean anomaly 13, as text), one record per 10 days from JD 1720692.5, each shifted
 ' as odkodujPlanetoidy decodes it. Block 0 Earth, then Ceres, Pallas, Juno, Vesta, Chiron, Eris,
