@@ -340,28 +340,27 @@ Partial Public Class frmKalendarz
                             y6 = CInt(bsy + (dtwysokosc * (pk + 1)) - (2 * skalaY))
                             ' A tabSadD day is green across the whole column. For a tabDek row
                             ' whose day is d, rows 1 and 3 fill from the left edge up to their
-                            ' time, and rows 2 and 4 fill from their time to the right edge. These
-                            ' widths are also multiplied by skalaX. At scale 1, 06:30 is 390
-                            ' minutes, giving CInt(37.375) = 37.
+                            ' time, and rows 2 and 4 fill from their time to the right edge. At
+                            ' scale 1, 06:30 is 390 minutes, giving CInt(37.375) = 37.
                             If tabSadD(d) = True Or tabDek(1, 1) = d Or tabDek(2, 1) = d Or tabDek(3, 1) = d Or tabDek(4, 1) = d Then
                                 mazak = New SolidBrush(Color.Green)
                                 If tabSadD(d) = True Then
                                     r = New Rectangle(kolxb(imp), y6, kolszer, 10 * skalaY)
                                 ElseIf tabDek(1, 1) = d Then
                                     jc = (60 * tabDek(1, 2)) + tabDek(1, 3)
-                                    jc = CInt(kolszer * jc / 1440 * skalaX)
+                                    jc = CInt(kolszer * jc / 1440)
                                     r = New Rectangle(kolxb(imp), y6, jc, 10 * skalaY)
                                 ElseIf tabDek(2, 1) = d Then
                                     jc = (60 * tabDek(2, 2)) + tabDek(2, 3)
-                                    jc = CInt(kolszer * jc / 1440 * skalaX)
+                                    jc = CInt(kolszer * jc / 1440)
                                     r = New Rectangle(kolxb(imp) + jc, y6, kolszer - jc, 10 * skalaY)
                                 ElseIf tabDek(3, 1) = d Then
                                     jc = (60 * tabDek(3, 2)) + tabDek(3, 3)
-                                    jc = CInt(kolszer * jc / 1440 * skalaX)
+                                    jc = CInt(kolszer * jc / 1440)
                                     r = New Rectangle(kolxb(imp), y6, jc, 10 * skalaY)
                                 ElseIf tabDek(4, 1) = d Then
                                     jc = (60 * tabDek(4, 2)) + tabDek(4, 3)
-                                    jc = CInt(kolszer * jc / 1440 * skalaX)
+                                    jc = CInt(kolszer * jc / 1440)
                                     r = New Rectangle(kolxb(imp) + jc, y6, kolszer - jc, 10 * skalaY)
                                 End If
                                 e.Graphics.FillRectangle(mazak, r)
@@ -375,7 +374,7 @@ Partial Public Class frmKalendarz
                             ' and right of it the new one. The previous colour is taken from the
                             ' cycle 4, 1, 2, 3, 4, not from any table.
                             If tabZna(d, 1) > 0 Then
-                                jc = CInt(kolszer * ((60 * tabZna(d, 2)) + tabZna(d, 3)) / 1440 * skalaX)
+                                jc = CInt(kolszer * ((60 * tabZna(d, 2)) + tabZna(d, 3)) / 1440)
                                 If tabZna(d, 1) = 1 Then
                                     b = Brushes.OrangeRed
                                     cKol = Brushes.DeepSkyBlue

@@ -59,6 +59,16 @@ Public Class KalendarzDrukTests
             f.panKalendarz.DrawToBitmap(obraz, New Rectangle(0, 0, obraz.Width, obraz.Height))
             Assert.Equal(Color.Navy.ToArgb(), obraz.GetPixel(6, 6).ToArgb())
         End Using
+        ' Zoomed 1.5 times (columns 207 px): on the 7th (Friday) planting starts at 15:56 and the
+        ' leaf follows the flower at 16:29, so 175 px into the column both bands show the later
+        ' part.
+        Dim sx = skalaX, sy = skalaY
+        lupka = True : f.Text = "lupa" : f.Size = New Size(1485, 960) : f.panKalendarz.Size = New Size(1460, 900)
+        Using obraz As New Bitmap(1460, 900)
+            f.panKalendarz.DrawToBitmap(obraz, New Rectangle(0, 0, obraz.Width, obraz.Height))
+            lupka = False : skalaX = sx : skalaY = sy
+            Assert.Equal({Color.Green.ToArgb(), Color.DeepSkyBlue.ToArgb()}, {obraz.GetPixel(831 + 175, 280).ToArgb(), obraz.GetPixel(831 + 175, 297).ToArgb()})
+        End Using
     End Sub
 
     ' The printouts of a table: the calendar and the ephemeris of the month each make a page in
