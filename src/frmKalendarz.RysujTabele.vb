@@ -138,9 +138,11 @@ Partial Public Class frmKalendarz
                     End If
                     ' Times become minutes since midnight, scaled to the 138 px bar. For 06:00
                     ' that is 360 minutes, and 138 × 360 / 1440 = 34.5, which an Integer stores as
-                    ' 34 by round-half-to-even.
+                    ' 34 by round-half-to-even. A day with no set counts the set as 0, so the
+                    ' bar runs from the rise to the end of the day.
                     st = 60 * tabWZK(s, 1) + tabWZK(s, 2)
                     mn = 60 * tabWZK(s, 3) + tabWZK(s, 4)
+                    If tabWZK(s, 3) >= 100 Then mn = 0
                     st = 138 * st / 1440
                     mn = 138 * mn / 1440
                     x0 = 138 * (dt + s - 2 - 7 * Int((dt + s - 2) / 7)) + 5

@@ -69,6 +69,15 @@ Public Class KalendarzDrukTests
             lupka = False : skalaX = sx : skalaY = sy
             Assert.Equal({Color.Green.ToArgb(), Color.DeepSkyBlue.ToArgb()}, {obraz.GetPixel(831 + 175, 280).ToArgb(), obraz.GetPixel(831 + 175, 297).ToArgb()})
         End Using
+        ' The table drawn on a page: the Moon does not set on the 5th, so its bar ends in its own
+        ' cell and leaves the 6th blank up to the 6th's rise.
+        Using obraz As New Bitmap(1000, 600)
+            Using g1 = Graphics.FromImage(obraz)
+                g1.Clear(Color.White) : d = 1
+                GetType(frmKalendarz).GetMethod("rysujTabele", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {g1})
+            End Using
+            Assert.Equal(Color.White.ToArgb(), obraz.GetPixel(440, 176).ToArgb())
+        End Using
     End Sub
 
     ' The printouts of a table: the calendar and the ephemeris of the month each make a page in
