@@ -180,12 +180,12 @@ Partial Public Class frmKalendarz
                         If tabPerD(s) < 2 Then
                             y0 = 90 * Int((dt + s - 2) / 7) + 13 * ik
                             x0 = 138 * (dt + s - 2 - 7 * Int((dt + s - 2) / 7)) + 54 + 27 * ik * (tabWez(1, 1) = s Or tabWez(2, 1) = s Or tabWez(3, 1) = s Or tabWez(4, 1) = s)
-                            graph.DrawString("b", New System.Drawing.Font("Astrolog1", 8, FontStyle.Regular), System.Drawing.Brushes.Red, x0, y0 + 31)
+                            graph.DrawString("c", New System.Drawing.Font("Astrolog1", 8, FontStyle.Regular), System.Drawing.Brushes.Red, x0, y0 + 31)
                             graph.DrawString(Mid(ng, 2 * tabDek(2, 2) + 1, 2) & ":" & Mid(ng, 2 * tabDek(2, 3) + 1, 2), New System.Drawing.Font("Arial", 8, FontStyle.Regular), System.Drawing.Brushes.Red, x0 + 12, y0 + 31)
                         Else
                             y0 = 90 * Int((dt + s - 2) / 7) + 39
                             x0 = 138 * (dt + s - 2 - 7 * Int((dt + s - 2) / 7)) + 54 + 27 * (tabWez(1, 1) = s Or tabWez(2, 1) = s Or tabWez(3, 1) = s Or tabWez(4, 1) = s)
-                            graph.DrawString("b", New System.Drawing.Font("Astrolog1", 8, FontStyle.Regular), System.Drawing.Brushes.Red, x0, y0 + 31)
+                            graph.DrawString("c", New System.Drawing.Font("Astrolog1", 8, FontStyle.Regular), System.Drawing.Brushes.Red, x0, y0 + 31)
                             graph.DrawString(Mid(ng, 2 * tabDek(2, 2) + 1, 2) & ":" & Mid(ng, 2 * tabDek(2, 3) + 1, 2), New System.Drawing.Font("Arial", 8, FontStyle.Regular), System.Drawing.Brushes.Red, x0 + 12, y0 + 31)
                         End If
                         ik = ik + 1

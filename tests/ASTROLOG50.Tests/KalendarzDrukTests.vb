@@ -70,13 +70,20 @@ Public Class KalendarzDrukTests
             Assert.Equal({Color.Green.ToArgb(), Color.DeepSkyBlue.ToArgb()}, {obraz.GetPixel(831 + 175, 280).ToArgb(), obraz.GetPixel(831 + 175, 297).ToArgb()})
         End Using
         ' The table drawn on a page: the Moon does not set on the 5th, so its bar ends in its own
-        ' cell and leaves the 6th blank up to the 6th's rise.
-        Using obraz As New Bitmap(1000, 600)
-            Using g1 = Graphics.FromImage(obraz)
-                g1.Clear(Color.White) : d = 1
+        ' cell and leaves the 6th blank up to the 6th's rise. The 7th, which starts planting, gets
+        ' the legend's maximum-declination glyph.
+        Using obraz As New Bitmap(1000, 600), wzor As New Bitmap(1000, 600)
+            Using g1 = Graphics.FromImage(obraz), g2 = Graphics.FromImage(wzor)
+                g1.Clear(Color.White) : g2.Clear(Color.White) : d = 1
                 GetType(frmKalendarz).GetMethod("rysujTabele", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {g1})
+                g2.DrawString("c", New Font("Astrolog1", 8), Brushes.Red, 606, 121)
             End Using
             Assert.Equal(Color.White.ToArgb(), obraz.GetPixel(440, 176).ToArgb())
+            For px As Integer = 606 To 617
+                For py As Integer = 121 To 134
+                    Assert.Equal(wzor.GetPixel(px, py), obraz.GetPixel(px, py))
+                Next
+            Next
         End Using
     End Sub
 
