@@ -54,9 +54,9 @@ Partial Friend Class frmProjekt
                 Deklar.BazaNum = FreeFile()
             End If
             Deklar.bazadat = Application.StartupPath & "\osoby\" & Deklar.spistemat(0) & ".dat"
-            ' The record length of 269 bytes must match the size of Deklar.objO. FileGet reads
+            ' The record length of 270 bytes must match the size of Deklar.objO. FileGet reads
             ' fixed records of this length, so any other size misaligns every field.
-            FileOpen(Deklar.BazaNum, Application.StartupPath & "\osoby\" & Deklar.spistemat(0) & ".dat", OpenMode.Random, OpenAccess.ReadWrite, OpenShare.Shared, 269)
+            FileOpen(Deklar.BazaNum, Application.StartupPath & "\osoby\" & Deklar.spistemat(0) & ".dat", OpenMode.Random, OpenAccess.ReadWrite, OpenShare.Shared, 270)
             Deklar.osobyWczyt = 0 '= zerowanie używane do komunikatu o ponownym wczytaniu daty w tablicy
             Deklar.matka = "projekt" 'wejście na obsługę automatycznego powrotu do ledów przegladania
             cboOsoby.Items.Clear()

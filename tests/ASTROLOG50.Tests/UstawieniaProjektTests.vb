@@ -93,6 +93,28 @@ Public Class UstawieniaProjektTests
         End Try
     End Sub
 
+    ' Demowska Barbara, in the Znajomi list, picked in Projektowany: her record fills the fields.
+    <Fact>
+    Public Sub ProjektZOsobyZInnegoSpisu()
+        Dim znajomi As String = IO.Path.Combine(Application.StartupPath, "osoby", "Znajomi.dat")
+        Dim spisy As String = IO.File.ReadAllText("Spisy.txt")
+        IO.File.Copy(IO.Path.Combine(Application.StartupPath, "osoby", "Demo.dat"), znajomi, True)
+        Try
+            Dim glowne As frmAstrolog = FormyProgramu.Forma("frmAstrolog")
+            glowne.Show() : glowne.mnuProjektowany.PerformClick() : Application.DoEvents()
+            Dim p As frmProjekt = FormyProgramu.Forma("frmProjekt")
+            p.cboSpisy.SelectedIndex = p.cboSpisy.FindStringExact("Znajomi")
+            GetType(ComboBox).GetMethod("OnDropDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(p.cboOsoby, {EventArgs.Empty})
+            p.cboOsoby.SelectedIndex = p.cboOsoby.FindString("Demowska") : Application.DoEvents()
+            Assert.Equal("Barbara Demowska", p.txtImieNazwisko.Text)
+        Finally
+            IO.File.WriteAllBytes(znajomi, New Byte() {})
+            IO.File.WriteAllText("Spisy.txt", spisy)
+            wyraz1 = "close"
+            FormyProgramu.Forma("frmAstrolog").Close()
+        End Try
+    End Sub
+
     ' Projektowany after the radix of Demowska Barbara, who has retrograde planets: the
     ' projected chart, her radix positions typed in, marks none "R" (the radix's ka stayed).
     <Fact>
