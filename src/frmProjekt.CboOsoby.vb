@@ -248,7 +248,7 @@ fskocz:
             End If
         Else
             lst136z.Text = (Mid(Deklar.zzod, Deklar.k, 1))
-            da(9) = CShort((30 * (Deklar.k - 1)))
+            da(10) = CShort((30 * (Deklar.k - 1)))
             lblPlaneta10.Checked = True
         End If
 

@@ -93,13 +93,25 @@ Public Class UstawieniaProjektTests
         End Try
     End Sub
 
-    ' Demowska Barbara, in the Znajomi list, picked in Projektowany: her record fills the fields.
+    ' Demowska Barbara with her Uran, Neptun and Pluton stored, in the Znajomi list, picked in
+    ' Projektowany: her record fills the fields, and saved, each body keeps the sign in its box.
     <Fact>
     Public Sub ProjektZOsobyZInnegoSpisu()
         Dim znajomi As String = IO.Path.Combine(Application.StartupPath, "osoby", "Znajomi.dat")
+        Dim plik As String = IO.Path.Combine(Application.StartupPath, "osoby", "Projekt.txt")
+        Dim dawny() As Byte = If(IO.File.Exists(plik), IO.File.ReadAllBytes(plik), New Byte() {})
         Dim spisy As String = IO.File.ReadAllText("Spisy.txt")
         IO.File.Copy(IO.Path.Combine(Application.StartupPath, "osoby", "Demo.dat"), znajomi, True)
         Try
+            y = 1987 : m = 3 : d = 12 : g = 7 : f = 23 : skd = 34 : sc = "1" : lm = 21 + 1 / 60 : bm = 52 + 14 / 60
+            lw = "r" : typ = 1 : bw = "*" : unic = 1 : ved = False
+            czasgw() : pozycje("")
+            Dim n As Integer = FreeFile()
+            FileOpen(n, znajomi, OpenMode.Random, OpenAccess.ReadWrite, OpenShare.Shared, 270)
+            FileGet(n, objO, 2) : Osoby = objO
+            x0 = s(9) : wyliczpozy(9) : x0 = s(10) : wyliczpozy(10) : x0 = s(11) : wyliczpozy(11)
+            Osoby.uran = plan(9) : Osoby.neptun = plan(10) : Osoby.pluton = plan(11)
+            FilePut(n, Osoby, 2) : FileClose(n)
             Dim glowne As frmAstrolog = FormyProgramu.Forma("frmAstrolog")
             glowne.Show() : glowne.mnuProjektowany.PerformClick() : Application.DoEvents()
             Dim p As frmProjekt = FormyProgramu.Forma("frmProjekt")
@@ -107,8 +119,13 @@ Public Class UstawieniaProjektTests
             GetType(ComboBox).GetMethod("OnDropDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(p.cboOsoby, {EventArgs.Empty})
             p.cboOsoby.SelectedIndex = p.cboOsoby.FindString("Demowska") : Application.DoEvents()
             Assert.Equal("Barbara Demowska", p.txtImieNazwisko.Text)
+            Dim znaki As String = p.lst135z.Text
+            p.cmdZapisz.PerformClick() : Application.DoEvents()
+            For j As Integer = 1 To Len(znaki)
+                Assert.Equal(InStr(zzod, Mid(znaki, j, 1)), CInt(Int(s(8 + j) / 30)) + 1)
+            Next
         Finally
-            IO.File.WriteAllBytes(znajomi, New Byte() {})
+            IO.File.WriteAllBytes(plik, dawny) : IO.File.WriteAllBytes(znajomi, New Byte() {})
             IO.File.WriteAllText("Spisy.txt", spisy)
             wyraz1 = "close"
             FormyProgramu.Forma("frmAstrolog").Close()
