@@ -266,7 +266,7 @@ fskocz:
             End If
         Else
             lst137z.Text = (Mid(Deklar.zzod, Deklar.k, 1))
-            da(10) = CShort((30 * (Deklar.k - 1)))
+            da(11) = CShort((30 * (Deklar.k - 1)))
             lblPlaneta11.Checked = True
         End If
 

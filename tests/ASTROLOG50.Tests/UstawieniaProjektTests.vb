@@ -119,7 +119,7 @@ Public Class UstawieniaProjektTests
             GetType(ComboBox).GetMethod("OnDropDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(p.cboOsoby, {EventArgs.Empty})
             p.cboOsoby.SelectedIndex = p.cboOsoby.FindString("Demowska") : Application.DoEvents()
             Assert.Equal("Barbara Demowska", p.txtImieNazwisko.Text)
-            Dim znaki As String = p.lst135z.Text
+            Dim znaki As String = p.lst135z.Text & p.lst136z.Text & p.lst137z.Text
             p.cmdZapisz.PerformClick() : Application.DoEvents()
             For j As Integer = 1 To Len(znaki)
                 Assert.Equal(InStr(zzod, Mid(znaki, j, 1)), CInt(Int(s(8 + j) / 30)) + 1)
