@@ -289,10 +289,11 @@ Zawalce:
             FileCopy(Application.StartupPath & "\wedyjska.txt", kopia & "\wedyjska.txt")
             FileCopy(Application.StartupPath & "\władztwo.txt", kopia & "\władztwo.txt")
             FileCopy(Application.StartupPath & "\zegar.txt", kopia & "\zegar.txt")
-            ' miasta.dat is closed before it is copied. If it was not open, a free file number is
-            ' reserved for the reopen after the restore.
+            ' miasta.dat is closed before it is copied and opened again after, on a free file
+            ' number if it was not open.
             If miastaNum > 0 Then FileClose(miastaNum) Else miastaNum = FreeFile()
             FileCopy(Application.StartupPath & "\Miasta.dat", kopia & "\miasta.dat")
+            FileOpen(miastaNum, Application.StartupPath & "\Miasta.dat", OpenMode.Random, OpenAccess.ReadWrite, OpenShare.Shared, 35)
             MsgBox("Przekopiowano pliki programu AStrolog do folderu Kopia",
                       CType(MsgBoxStyle.Information, MsgBoxStyle), "Kopiowanie plków do folderu Kopia programu Astrolog")
             Me.Cursor = Cursors.Default

@@ -325,6 +325,7 @@ Public Class SpisyPlikiTests
 
     ' On a fresh copy, what Archiwizacja put in Backup\ is read back by Wczytanie z folderu
     ' Backup (the settings file ustaw.txt among them), the files of the moment kept in Kopia\.
+    ' With no Backup\, the towns file copied to Kopia\ is open again on a number of its own.
     <Fact>
     Public Sub WczytanieZBackupOdtwarzaZarchiwizowane()
         Dim glowne = Start(Function(f) f.mnuBackup) : Czekaj()
@@ -337,6 +338,10 @@ Public Class SpisyPlikiTests
         Assert.True(File.Exists(Plik("Kopia/ustaw.txt")))
         Assert.Equal("Demo", Trim(File.ReadAllLines(Plik("Kopia/spisy.txt"))(0)))
         Directory.Delete(Plik("Backup"), True) : Directory.Delete(Plik("Kopia"), True)
+        glowne.mnuTransfer4.PerformClick() : Czekaj()
+        Assert.NotEqual(BazaNum, miastaNum)
+        LastRecord = LastMiasta : TransformujMiasta() : Assert.Equal("Elbląg", Trim(miasto(5)))
+        Directory.Delete(Plik("Kopia"), True)
     End Sub
 
     ' Ustawienia > Zakres aspektów, an orb typed into a cell and Enter keeps the grid: the
