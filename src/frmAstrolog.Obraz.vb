@@ -44,9 +44,11 @@ Partial Public Class frmAstrolog
                     MsgBox("Obraz horoskopu zapisano w pliku " & sciezynka, MsgBoxStyle.Information, "Drukarka domyślna " & Dodruku & " - zapis do pliku PDF ")
                 Else
                     .PrintController = New System.Drawing.Printing.StandardPrintController()
-                    ' This replaces the whole PrinterSettings object with the dialog's, so the
-                    ' printer name and Landscape set above do not carry into this print.
+                    ' This takes the dialog's PrinterSettings object, so the printer name and
+                    ' Landscape are set on it again.
                     .PrinterSettings = frm1.PrintDialog1.PrinterSettings
+                    .PrinterSettings.PrinterName = Dodruku
+                    .PrinterSettings.DefaultPageSettings.Landscape = lupka Or (okresowe = "t") And grafik
                     .Print()
                 End If
             End With
@@ -67,6 +69,8 @@ Partial Public Class frmAstrolog
                 Else
                     .PrintController = New System.Drawing.Printing.StandardPrintController()
                     .PrinterSettings = frmDruk.PrintDialog1.PrinterSettings
+                    .PrinterSettings.PrinterName = Dodruku
+                    .PrinterSettings.DefaultPageSettings.Landscape = False
                     .Print()
                 End If
             End With
@@ -194,6 +198,8 @@ Partial Public Class frmAstrolog
                         .PrinterSettings.DefaultPageSettings.Landscape = (okresowe = "t") And grafik
                         .PrintController = New System.Drawing.Printing.StandardPrintController()
                         .PrinterSettings = frm1.PrintDialog1.PrinterSettings
+                        .PrinterSettings.PrinterName = DoDruku
+                        .PrinterSettings.DefaultPageSettings.Landscape = (okresowe = "t") And grafik
                         .PrinterSettings.PrintFileName = Application.StartupPath & "\Obrazy_pdf\Obraz"
                         .Print()
                     End With

@@ -153,6 +153,15 @@ Public Class SpisyPlikiTests
         pdf = True : sciezkaPDF()
         Assert.Equal(Plik("Obrazy_pdf/Radix Testowa Anna 27-09-1982 12-12 Wrocław.pdf"), sciezynka)
         pdf = False
+        ' Obraz PDF printed to the PDF queue; then Drukarka under the magnifier prints landscape.
+        zapisPDF = False
+        glowne.imgPDF.PerformClick() : Czekaj()
+        Dim poziomo As Boolean
+        AddHandler CType(Forma("frm1"), frm1).PrintDocument1.PrintPage, Sub(s, e) poziomo = CType(s, Printing.PrintDocument).PrinterSettings.DefaultPageSettings.Landscape
+        lupka = True
+        glowne.imgDruk.PerformClick() : Czekaj()
+        lupka = False
+        Assert.True(poziomo)
     End Sub
 
     ' The number of the last record (3, Próbny Adam) typed into the navigator's record
