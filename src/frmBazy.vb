@@ -320,7 +320,7 @@ Partial Public Class frmBazy
         ' A comment file is looked for only when the record's koment flag is "t". Its name is
         ' built from the person's fields, so changing any of them breaks the link.
         If Osoby.koment = "t" Then
-            kom = Application.StartupPath & "\koment\" & Trim(Osoby.nazwisko) & " " & Trim(Osoby.imie) & " " & Osoby.dzienur & "-" & Osoby.miesiacur & "-" & Trim(Osoby.rokur) & " " & Osoby.godzinaur & "-" & Osoby.minutyur & ":" & Osoby.sekundyur & " " & Trim(Osoby.miasto)
+            kom = Application.StartupPath & "\koment\" & Trim(Osoby.nazwisko) & " " & Trim(Osoby.imie) & " " & Osoby.dzienur & "-" & Osoby.miesiacur & "-" & Trim(Osoby.rokur) & " " & Osoby.godzinaur & "-" & Osoby.minutyur & "-" & Osoby.sekundyur & " " & Trim(Osoby.miasto)
             If File.Exists(kom) = True Then
                 ' A number that is already open is closed and reused; otherwise a new one is
                 ' taken.

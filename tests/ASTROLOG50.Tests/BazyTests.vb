@@ -107,6 +107,7 @@ Public Class BazyTests
 
     ' The collective list chosen in the data form, Zmień of Adam confirmed in Spisy >
     ' Dane horoskopowe, Menu, Radix: a new person typed in is saved without the list dropped down.
+    ' Spisy tematyczne then shows the comment saved with him.
     <Fact>
     Public Sub PoZmianieWSpisieNowaOsobaZapisana()
         Dim glowne = My.Forms.frmAstrolog, dane = My.Forms.frmDane
@@ -115,8 +116,16 @@ Public Class BazyTests
         Dim o = SpisyAdam()
         o.cmdZmien.PerformClick() : o.cmdOK.PerformClick() : Application.DoEvents()
         glowne.mnuMenu.PerformClick() : glowne.mnuRadix.PerformClick() : Application.DoEvents()
+        dane.txtKomentarz.Text = "Kolega"
         NowakJanZapisany(dane)
         Assert.Equal(przed.Length + 270, CInt(FileLen(zbiorczy)))
+        glowne.mnuBazy.PerformClick() : Application.DoEvents()
+        Dim f As frmBazy = My.Forms.frmBazy, ostatni As Integer = f.dgvSpisA.Rows.Count - 1
+        f.dgvSpisA.CurrentCell = f.dgvSpisA.Rows(ostatni).Cells(1)
+        GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.dgvSpisA, {New DataGridViewCellEventArgs(1, ostatni)})
+        Assert.Equal("Nowak", f.txtNazwiskoA.Text) : Assert.Equal("Kolega", f.txtKomentarzA.Text)
+        f.Close()
+        For Each k As String In Directory.GetFiles(Application.StartupPath & "/koment") : File.Delete(k) : Next
         odpowiedz.Stop()
         File.WriteAllBytes(zbiorczy, przed)
         dane.Hide() : glowne.Timer1.Stop() : glowne.Hide()
