@@ -65,6 +65,72 @@ Partial Public Class frm1
             Else
                 z1 = 0.08844086
             End If
+        ElseIf astromapa = "Afryka" Then
+            ' The other maps invert the row formulas of astrokwadrat, the drawn row lying 38
+            ' pixels below y1 as on Europa, and the drawn meridians; z1 is the slope at y1.
+            x0 = (x1 / skalaX - 138) / 6.9
+            z0 = 1 / 6.9
+            If y1 < 228 * skalaY Then
+                y0 = 40.75219952 - 0.000025711 * y1 / skalaY * y1 / skalaY - 0.129016004 * y1 / skalaY
+                z1 = 0.129016004 + 0.000051422 * y1 / skalaY
+            ElseIf y1 < 366 * skalaY Then
+                y0 = (297 - y1 / skalaY) / 6.9
+                z1 = 1 / 6.9
+            Else
+                y0 = 49.77840108 + 0.00005145 * y1 / skalaY * y1 / skalaY - 0.182159625 * y1 / skalaY
+                z1 = 0.182159625 - 0.0001029 * y1 / skalaY
+            End If
+        ElseIf astromapa = "Azja" Then
+            x0 = (x1 / skalaX + 243) / 5.1
+            z0 = 1 / 5.1
+            If y1 < 188 * skalaY Then
+                y0 = 68.29498611 - 0.000174542 * y1 / skalaY * y1 / skalaY - 0.064499832 * y1 / skalaY
+                z1 = 0.064499832 + 0.000349084 * y1 / skalaY
+            ElseIf y1 < 318 * skalaY Then
+                y0 = 72.37834237 - 0.000109473 * y1 / skalaY * y1 / skalaY - 0.098452812 * y1 / skalaY
+                z1 = 0.098452812 + 0.000218946 * y1 / skalaY
+            ElseIf y1 < 432 * skalaY Then
+                y0 = 78.369238 - 0.000054014 * y1 / skalaY * y1 / skalaY - 0.134928077 * y1 / skalaY
+                z1 = 0.134928077 + 0.000108028 * y1 / skalaY
+            Else
+                y0 = (482 - y1 / skalaY) / 5
+                z1 = 0.2
+            End If
+        ElseIf astromapa = "Ameryka Północna" Then
+            x0 = (x1 / skalaX - 1050) / 6.15
+            z0 = 1 / 6.15
+            If y1 < 338 * skalaY Then
+                y0 = 69.89237389 - 0.000101764 * y1 / skalaY * y1 / skalaY - 0.054042744 * y1 / skalaY
+                z1 = 0.054042744 + 0.000203528 * y1 / skalaY
+            Else
+                y0 = 69.05070775 - 0.000119055 * y1 / skalaY * y1 / skalaY - 0.045708263 * y1 / skalaY
+                z1 = 0.045708263 + 0.00023811 * y1 / skalaY
+            End If
+        ElseIf astromapa = "Ameryka Południowa" Then
+            x0 = (x1 / skalaX - 649) / 7
+            z0 = 1 / 7
+            y0 = 14.18897838 + 0.000060684 * y1 / skalaY * y1 / skalaY - 0.161444974 * y1 / skalaY
+            z1 = 0.161444974 - 0.000121368 * y1 / skalaY
+        ElseIf astromapa = "Ameryka Środkowa" Then
+            x0 = (x1 / skalaX - 1227) / 10.04
+            z0 = 1 / 10.04
+            y0 = 31.90233439 - 0.000033633 * y1 / skalaY * y1 / skalaY - 0.085729609 * y1 / skalaY
+            z1 = 0.085729609 + 0.000067266 * y1 / skalaY
+        ElseIf astromapa = "Australia" Then
+            x0 = (x1 / skalaX + 1099) / 9.866666667
+            z0 = 1 / 9.866666667
+            If y1 < 206 * skalaY Then
+                y0 = -10.1959707 + 0.000008891 * y1 / skalaY * y1 / skalaY - 0.097967566 * y1 / skalaY
+                z1 = 0.097967566 - 0.000017782 * y1 / skalaY
+            Else
+                y0 = -7.977886416 + 0.00005995 * y1 / skalaY * y1 / skalaY - 0.119253164 * y1 / skalaY
+                z1 = 0.119253164 - 0.0001199 * y1 / skalaY
+            End If
+        ElseIf astromapa = "Bliski Wschód" Then
+            x0 = (x1 / skalaX + 508) / 15.7
+            z0 = 1 / 15.7
+            y0 = 48.9466154 - 0.000016147 * y1 / skalaY * y1 / skalaY - 0.044019755 * y1 / skalaY
+            z1 = 0.044019755 + 0.000032294 * y1 / skalaY
         End If
         z0 = z0 / skalaX
         z1 = z1 / skalaY

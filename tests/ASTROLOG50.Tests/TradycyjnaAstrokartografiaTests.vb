@@ -214,6 +214,12 @@ Public Class AstrokartografiaTests
                  End Sub)
         ' The release gives the strip back to the towns near the pointer.
         Assert.True(pas.lblMiasta1.Visible And Not pas.lblDomy.Visible)
+        ' On Afryka (as Wybór mapy > Afryka sets it) the pointer 353 and 82 pixels into the map
+        ' (x1, y1) stands over Cairo.
+        astromapa = "Afryka" : wloz = True : mapa.Refresh() : Czekaj()
+        Cursor.Position = New Point(My.Forms.frmAstrolog.Left + 10 + bmtF + 24 + 353, My.Forms.frmAstrolog.Top + 167 + 82)
+        GetType(Form).GetMethod("WndProc", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(mapa, {Message.Create(mapa.Handle, &H200, IntPtr.Zero, IntPtr.Zero)})
+        Assert.True(Math.Abs(x0 - 31.23) < 0.1 And Math.Abs(y0 - 30.04) < 0.1, x0 & " " & y0)
         Assert.Empty(bledy)
     End Sub
 
