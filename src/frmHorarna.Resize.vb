@@ -11,6 +11,10 @@ Partial Public Class frmHorarna
     Dim skalaFormy As Boolean
     Dim kartaL(265), kartaW(265), kartaT(265), kartaH(265) As Integer  'tablice współrzędnych wszystkich obrazów ekranowych aplikacji
     Dim kartaF(265) As Single  'rozmiary czcionek
+    ' bazowe położenie, rozmiar i czcionka lblKomunikat, zapamiętane przy pierwszym Resize
+    Dim komBaza As Boolean
+    Dim komL As Integer, komT As Integer, komW As Integer, komH As Integer
+    Dim komF As Single
 
     Private Sub fraDaneMiast_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles fraDaneMiast.Resize
         Dim kontrolki As Control()
@@ -130,11 +134,16 @@ Partial Public Class frmHorarna
 
     Private Sub fraKomunikat_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles fraKomunikat.Resize
         If blokuj = False Then
-            lblKomunikat.Left *= skalaX
-            lblKomunikat.Top *= skalaY
-            lblKomunikat.Width *= skalaX
-            lblKomunikat.Height *= skalaY
-            lblKomunikat.Font = New System.Drawing.Font(lblKomunikat.Font.Name, lblKomunikat.Top * skalaY, lblKomunikat.Font.Style, lblKomunikat.Font.Unit)
+            If Not komBaza Then
+                komL = lblKomunikat.Left : komT = lblKomunikat.Top
+                komW = lblKomunikat.Width : komH = lblKomunikat.Height : komF = lblKomunikat.Font.Size
+                komBaza = True
+            End If
+            lblKomunikat.Left = komL * skalaX
+            lblKomunikat.Top = komT * skalaY
+            lblKomunikat.Width = komW * skalaX
+            lblKomunikat.Height = komH * skalaY
+            lblKomunikat.Font = New System.Drawing.Font(lblKomunikat.Font.Name, komF * skalaY, lblKomunikat.Font.Style, lblKomunikat.Font.Unit)
         End If
     End Sub
 End Class

@@ -136,6 +136,22 @@ Public Class HorarnaTests
         Assert.Equal(New Date(2025, 2, 28), hor.Data.Value.Date)
     End Sub
 
+    ' The message frame resized twice at the scale 1.5: the label takes its designer top 14 and
+    ' font 12 times the scale each time (they were scaled again, the font from the label's top).
+    <Fact>
+    Public Sub KomunikatSkalowanyOdBazy()
+        My.Forms.frmAstrolog.mnuHorarny.PerformClick() : Czekaj()
+        Dim hor As frmHorarna = My.Forms.frmHorarna
+        Dim bylo As Single() = {skalaX, skalaY}
+        skalaX = 1.5 : skalaY = 1.5
+        Try
+            hor.fraKomunikat.Width += 10 : hor.fraKomunikat.Width += 10
+            Assert.Equal({21.0F, 18.0F}, {hor.lblKomunikat.Top, hor.lblKomunikat.Font.Size})
+        Finally
+            skalaX = bylo(0) : skalaY = bylo(1) : hor.fraKomunikat.Width -= 20
+        End Try
+    End Sub
+
     ' With seconds counted, a second stepped back from 1.01.2025 00:00:00 (the picker shows
     ' 00:00:59) beeps and stays at 00:00:00 (it went to 00:00:59 before).
     <Fact>
