@@ -404,9 +404,18 @@ Partial Public Class frmBiorezonans
             (lbl52.BackColor <> Color.White And lbl9.BackColor <> Color.White) Then
             centrum(8, 9) = True
         End If
+        ' Centres joined through another centre count as joined too, so every centre of one
+        ' connected set is paired with the lowest one.
+        For o = 1 To 9
+            For k = 1 To 8
+                For t = k + 1 To 9
+                    If (centrum(k, o) Or centrum(o, k)) And (centrum(o, t) Or centrum(t, o)) Then centrum(k, t) = True
+                Next
+            Next
+        Next
         ' Joined pairs are grouped into defin(1..4) as strings of centre digits. A pair joins the
-        ' first group that is empty or already holds k. centrum and defin are not cleared in this
-        ' method.
+        ' first group that is empty or already holds k, which is the group of k's connected set.
+        ' centrum and defin are not cleared in this method.
         For k = 1 To 8
             For t = k + 1 To 9
                 If centrum(k, t) Then
