@@ -91,15 +91,24 @@ Partial Public Class frmMiastaDMR
         cmdOK.Focus()
 Err_cboMiasta_Click:
     End Sub
+    ' bazowe położenie, rozmiar i czcionka lblKomunikat, zapamiętane przy pierwszym Resize
+    Dim komBaza As Boolean
+    Dim komL As Integer, komT As Integer, komW As Integer, komH As Integer
+    Dim komF As Single
+
     Private Sub fraKomunikat_Resize(sender As Object, e As EventArgs) Handles fraKomunikat.Resize
-        ' Every Resize while blokuj is False multiplies the label and font by the scale again, so
-        ' repeated resizes compound.
+        ' Every Resize while blokuj is False scales the label and font from their first layout.
         If blokuj = False Then
-            lblKomunikat.Left = lblKomunikat.Left * skalaX
-            lblKomunikat.Top = lblKomunikat.Top * skalaY
-            lblKomunikat.Width = lblKomunikat.Width * skalaX
-            lblKomunikat.Height = lblKomunikat.Height * skalaY
-            lblKomunikat.Font = New Font(lblKomunikat.Font.Name, lblKomunikat.Font.Size * skalaY, lblKomunikat.Font.Style, lblKomunikat.Font.Unit)
+            If Not komBaza Then
+                komL = lblKomunikat.Left : komT = lblKomunikat.Top
+                komW = lblKomunikat.Width : komH = lblKomunikat.Height : komF = lblKomunikat.Font.Size
+                komBaza = True
+            End If
+            lblKomunikat.Left = komL * skalaX
+            lblKomunikat.Top = komT * skalaY
+            lblKomunikat.Width = komW * skalaX
+            lblKomunikat.Height = komH * skalaY
+            lblKomunikat.Font = New Font(lblKomunikat.Font.Name, komF * skalaY, lblKomunikat.Font.Style, lblKomunikat.Font.Unit)
         End If
     End Sub
 End Class

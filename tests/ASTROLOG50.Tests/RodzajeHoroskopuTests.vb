@@ -205,6 +205,22 @@ Public Class EfemerydalnyTests
               End Function)
         Assert.Equal("czas efemerydalny", CType(Forma("frmMiastaDMR"), frmMiastaDMR).lblCzas.Text)
     End Sub
+
+    ' The message frame resized twice at the scale 1.5: the label takes its designer top 15 and
+    ' font 12 times the scale each time (they were scaled again at each resize).
+    <Fact>
+    Public Sub KomunikatSkalowanyOdBazy()
+        Start(Function(f) f.mnuEfemerydalny)
+        Dim dmr = CType(Forma("frmMiastaDMR"), frmMiastaDMR)
+        Dim bylo As Single() = {skalaX, skalaY}
+        skalaX = 1.5 : skalaY = 1.5
+        Try
+            dmr.fraKomunikat.Width += 10 : dmr.fraKomunikat.Width += 10
+            Assert.Equal({22.0F, 18.0F}, {dmr.lblKomunikat.Top, dmr.lblKomunikat.Font.Size})
+        Finally
+            skalaX = bylo(0) : skalaY = bylo(1) : dmr.fraKomunikat.Width -= 20
+        End Try
+    End Sub
 End Class
 
 Public Class PrzestrzenLokalnaTests
