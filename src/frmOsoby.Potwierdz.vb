@@ -18,6 +18,15 @@ Partial Public Class frmOsoby
                     kom = Application.StartupPath & "\koment\" & (Trim(Osoby.nazwisko)) & " " & (Trim(Osoby.imie)) & " " & Osoby.dzienur & "-" & Osoby.miesiacur & "-" & Trim(Osoby.rokur) & " " & Osoby.godzinaur & "-" & Osoby.minutyur & "-" & Osoby.sekundyur & " " & Trim(Osoby.miasto)
                     Me.Cursor = Windows.Forms.Cursors.WaitCursor
                     bw = "*"
+                    ' City and country are required. The method leaves with edit mode still on and
+                    ' focus on the first empty field, so the user can complete it and confirm
+                    ' again.
+                    If txtMiejscowosc.Text = Nothing Or txtPanstwo.Text = Nothing Then
+                        MsgBox("Uzupełnij dane miejscowości", +vbExclamation, "Korekta danych horoskopowych")
+                        Me.Cursor = Windows.Forms.Cursors.Default
+                        If txtMiejscowosc.Text = Nothing Then txtMiejscowosc.Focus() Else txtPanstwo.Focus()
+                        Exit Sub
+                    End If
                     ' An empty field is stored as spaces rather than as an empty string.
                     If txtImie.Text = Nothing Then
                         txtImie.Text = Space(25)
@@ -31,15 +40,6 @@ Partial Public Class frmOsoby
                         txtPlec.Text = " "
                     End If
                     Osoby.plec = txtPlec.Text
-                    ' City and country are required. The method leaves with edit mode still on and
-                    ' focus on the first empty field, so the user can complete it and confirm
-                    ' again.
-                    If txtMiejscowosc.Text = Nothing Or txtPanstwo.Text = Nothing Then
-                        MsgBox("Uzupełnij dane miejscowości", +vbExclamation, "Korekta danych horoskopowych")
-                        Me.Cursor = Windows.Forms.Cursors.Default
-                        If txtMiejscowosc.Text = Nothing Then txtMiejscowosc.Focus() Else txtPanstwo.Focus()
-                        Exit Sub
-                    End If
                     If txtMiejscowosc.Text = Nothing Then
                         txtMiejscowosc.Text = Space(24)
                     End If

@@ -179,6 +179,26 @@ Public Class BazyTests
         dane.Hide() : glowne.Timer1.Stop() : glowne.Hide()
     End Sub
 
+    ' Adam of the collective list given a comment, then Zmień: first name Ewa and the city left
+    ' empty, OK refused, the city typed back, OK: Adam's comment file gives way to Ewa's.
+    <Fact>
+    Public Sub KorektaPoUzupelnieniuMiastaZamieniaKomentarz()
+        Dim glowne = My.Forms.frmAstrolog, dane = My.Forms.frmDane
+        Dim zbiorczy As String = Application.StartupPath & "/osoby/zbiorczy.dat", przed As Byte() = Radix(zbiorczy)
+        Dim koment As String = Application.StartupPath & "/koment/"
+        dane.cboSpisy.SelectedItem = "zbiorczy" : dane.cmdWyjscie.PerformClick() : Application.DoEvents()
+        Dim o = SpisyAdam()
+        o.cmdZmien.PerformClick() : o.txtKomentarz.Text = "uwagi" : o.cmdOK.PerformClick()
+        o.cmdZmien.PerformClick() : o.txtImie.Text = "Ewa" : o.txtMiejscowosc.Text = "" : o.cmdOK.PerformClick()
+        o.txtMiejscowosc.Text = "Kraków" : o.cmdOK.PerformClick() : Application.DoEvents()
+        Dim pliki = Directory.GetFiles(koment, "Próbny *").Select(Function(p) Path.GetFileName(p)).ToList()
+        pliki.ForEach(Sub(p) File.Delete(koment & p))
+        odpowiedz.Stop()
+        File.WriteAllBytes(zbiorczy, przed)
+        Assert.Equal({"Próbny Ewa 03-12-1985 03-41-00 Kraków"}, pliki)
+        o.Close() : glowne.Timer1.Stop() : glowne.Hide()
+    End Sub
+
     ' The start and Horoskop > Radix, the answering of message boxes on; the list file as it was.
     Private Function Radix(ByVal zbiorczy As String) As Byte()
         DataFilesTests.DaneObok()
