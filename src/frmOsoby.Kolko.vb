@@ -88,11 +88,13 @@ Partial Public Class frmOsoby
         skalaY = 1
         panKolko.BackColor = kolorekTla
         panKolko.ForeColor = atrament
-        ' With an empty list nothing is drawn; the message is skipped when wyraz is "osoby".
+        ' With an empty list nothing is drawn. wyraz is set to "osoby" before the message, so
+        ' the repaints it causes skip it until another list is picked.
         If LastRecord = 0 Then
             skalaX = asck
             skalaY = mck
             If wyraz <> "osoby" Then
+                wyraz = "osoby"
                 MsgBox("Spis danych horoskopowych jest pusty", MsgBoxStyle.Information, "Spis danych horoskopowych " & spis0)
                 Exit Sub
             End If

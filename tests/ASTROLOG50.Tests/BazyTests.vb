@@ -199,6 +199,33 @@ Public Class BazyTests
         o.Close() : glowne.Timer1.Stop() : glowne.Hide()
     End Sub
 
+    ' Znajomi, empty, chosen in the data form, then Spisy > Dane horoskopowe: the message that
+    ' the list is empty comes once, not again on each repaint of the wheel that closing it causes.
+    <Fact>
+    Public Sub PustySpisZglaszanyRaz()
+        Dim glowne = My.Forms.frmAstrolog, pytania As Integer, t As New Timer With {.Interval = 100}
+        Radix(Application.StartupPath & "/osoby/zbiorczy.dat")
+        My.Forms.frmDane.cboSpisy.SelectedItem = "Znajomi" : My.Forms.frmDane.cmdWyjscie.PerformClick()
+        Application.DoEvents() : odpowiedz.Stop()
+        ' the messages are answered and counted; from the second on the wheel is hidden, which
+        ' ends the loop a user could not leave
+        AddHandler t.Tick, Sub()
+                               For Each okno In Application.OpenForms.Cast(Of Form).Where(Function(f) f.GetType().Name.Contains("MessageBox")).ToList()
+                                   pytania += 1
+                                   If pytania > 1 Then My.Forms.frmOsoby.panKolko.Hide()
+                                   okno.Controls.OfType(Of Button).First().PerformClick()
+                               Next
+                           End Sub
+        t.Start() : glowne.mnuOsoby.PerformClick()
+        Dim zegar = Stopwatch.StartNew()
+        While zegar.ElapsedMilliseconds < 2000
+            Application.DoEvents() : Threading.Thread.Sleep(20)
+        End While
+        t.Stop()
+        Assert.Equal(1, pytania)
+        My.Forms.frmOsoby.Close() : glowne.Timer1.Stop() : glowne.Hide()
+    End Sub
+
     ' The start and Horoskop > Radix, the answering of message boxes on; the list file as it was.
     Private Function Radix(ByVal zbiorczy As String) As Byte()
         DataFilesTests.DaneObok()
