@@ -281,15 +281,15 @@ Partial Public Class frmOsoby
                                     End If
                                     lptDta += 1
                                 Loop
+                                ' The combined list is closed before it is deleted, and the working
+                                ' copy is closed before it is renamed.
+                                FileClose(jj)
+                                jj = 0
+                                Kill(Application.StartupPath & "\osoby\zbiorczy.dat")
+                                FileClose(FileNumPom)
+                                FileNumPom = 0
+                                Rename(Application.StartupPath & "\roboczy.dat", Application.StartupPath & "\osoby\zbiorczy.dat")
                             End If
-                            ' The combined list is closed before it is deleted, and the working
-                            ' copy is closed before it is renamed.
-                            FileClose(jj)
-                            jj = 0
-                            Kill(Application.StartupPath & "\osoby\zbiorczy.dat")
-                            FileClose(FileNumPom)
-                            FileNumPom = 0
-                            Rename(Application.StartupPath & "\roboczy.dat", Application.StartupPath & "\osoby\zbiorczy.dat")
                         End If
                     End If
 

@@ -226,6 +226,25 @@ Public Class BazyTests
         My.Forms.frmOsoby.Close() : glowne.Timer1.Stop() : glowne.Hide()
     End Sub
 
+    ' Znajomi holding Testowa Anna, the collective list empty, Usuń of Anna confirmed in Spisy >
+    ' Dane horoskopowe and from the collective list too: Anna leaves Znajomi, the collective list stays.
+    <Fact>
+    Public Sub UsuniecieZPustegoZbiorczegoUsuwaZeSpisu()
+        Dim glowne = My.Forms.frmAstrolog, dane = My.Forms.frmDane
+        Dim zbiorczy As String = Application.StartupPath & "/osoby/zbiorczy.dat", przed As Byte() = Radix(zbiorczy)
+        Dim znajomi As String = Application.StartupPath & "/osoby/Znajomi.dat"
+        File.WriteAllBytes(znajomi, przed.Take(270).ToArray()) : File.WriteAllBytes(zbiorczy, {})
+        dane.cboSpisy.SelectedItem = "Znajomi" : dane.cmdWyjscie.PerformClick() : Application.DoEvents()
+        glowne.mnuOsoby.PerformClick() : Application.DoEvents()
+        Dim o = My.Forms.frmOsoby
+        o.cmdUsun.PerformClick() : o.cmdOK.PerformClick() : Application.DoEvents()
+        Assert.Equal(0L, FileLen(znajomi))
+        Assert.True(File.Exists(zbiorczy))
+        odpowiedz.Stop()
+        File.WriteAllBytes(zbiorczy, przed)
+        o.Close() : glowne.Timer1.Stop() : glowne.Hide()
+    End Sub
+
     ' The start and Horoskop > Radix, the answering of message boxes on; the list file as it was.
     Private Function Radix(ByVal zbiorczy As String) As Byte()
         DataFilesTests.DaneObok()
