@@ -233,9 +233,9 @@ Partial Public Class frmDruk
                                 Else
                                     'jeżeli kalendarz bio
                                     graph.DrawString(wyraz1, fon40, Brushes.Blue, _
-                                                    New Rectangle(x(h) + 78, y0 + 24 + 16 * (ik - 7 + 2 * (ramka = 112)) + ramka * i, y1, ramka), strings2)
+                                                    New Rectangle(x(h) + 78, y0 + 24 + 16 * (ik - 7 - 2 * (ramka = 112)) + ramka * i, y1, ramka), strings2)
                                     graph.DrawString(wyraz2, fon10, Brushes.Blue, _
-                                                    New Rectangle(x(h) + 118, y0 + 24 + 16 * (ik - 7 + 2 * (ramka = 112)) + ramka * i, y1, ramka), strings2)
+                                                    New Rectangle(x(h) + 118, y0 + 24 + 16 * (ik - 7 - 2 * (ramka = 112)) + ramka * i, y1, ramka), strings2)
 
                                 End If
                             Else
