@@ -379,7 +379,8 @@ Partial Public Class frmAstrolog
                     'drukarka domyślna wyłączena na sam koniec od określania czarno-białości drukowania
                     If pdf = True And zapisPDF = True Then
                         ' With zapisPDF set, output goes to the file in sciezynka; otherwise the
-                        ' PrintDialog settings replace the printer name assigned just above.
+                        ' PrintDialog settings are taken, with the printer name and orientation set
+                        ' again.
                         .PrinterSettings.PrintToFile = True 'drukuj do pliku
                         .PrinterSettings.PrintFileName = sciezynka
                         .Print()
@@ -390,6 +391,7 @@ Partial Public Class frmAstrolog
                         .PrintController = New System.Drawing.Printing.StandardPrintController()
                         .PrinterSettings = CType(frm1.PrintDialog1.PrinterSettings.Clone(), System.Drawing.Printing.PrinterSettings)
                         .PrinterSettings.PrinterName = nazwaakt
+                        .PrinterSettings.DefaultPageSettings.Landscape = (okresowe = "t" And grafik = True)
                         .Print()
                     End If
                 End With

@@ -59,8 +59,8 @@ Partial Public Class frmLupa
         drukuj = True
 
         With PrintDocument1
-            .PrinterSettings.PrinterName = drukarka
             .PrinterSettings = PrintDialog1.PrinterSettings
+            .PrinterSettings.PrinterName = drukarka
             .PrinterSettings.DefaultPageSettings.Landscape = True
             If pdf And zapisPDF Then
                 .PrinterSettings.PrintToFile = True
