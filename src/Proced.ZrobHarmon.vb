@@ -357,10 +357,8 @@ Partial Module Proced
                         s(i1) = s(i1) * har
                         s(i1) = s(i1) - 360 * Int(s(i1) / 360)
                     Next i1
-                    ' The second chart's cusps 1 and 10 come from points 11 and 12, not 13 and 14
-                    ' as in chart A.
-                    x(1) = s(11)
-                    x(10) = s(12)
+                    x(1) = s(13)
+                    x(10) = s(14)
                     nieradixA = "Harmoniczna"
                     typ = 2
                 End If

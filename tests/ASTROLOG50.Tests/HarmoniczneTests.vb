@@ -78,7 +78,8 @@ Public Class TranzytowyHarmonicznyTests
     End Sub
 
     ' The same by "< 1" (each longitude times 2): the head names the harmonic transits, not the
-    ' Radix the person's pick left (the transit Sun of 263.7° lies at 167.4°).
+    ' Radix the person's pick left (the transit Sun of 263.7° lies at 167.4°); the transit cusps 1
+    ' and 10 are its Asc and MC.
     <Fact>
     Public Sub TranzytyHarmoniczneRazyNazywajaWykres()
         Dim glowne = Start(Function(f) f.mnuHarmon)
@@ -95,6 +96,7 @@ Public Class TranzytowyHarmonicznyTests
         Dim wykres = Narysowany()
         Assert.Equal("Tranzyty harmoniczne", nieradix)
         Assert.True(Roznica(s(1), 167.4) < 1, "Słońce tranzytowe " & s(1))
+        Assert.True(Roznica(x(1), s(13)) + Roznica(x(10), s(14)) < 0.0001, "Asc " & x(1) & ", MC " & x(10))
         wykres.Hide()
     End Sub
 End Class
