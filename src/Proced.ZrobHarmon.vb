@@ -330,7 +330,7 @@ Partial Module Proced
                     For j1 = 1 To 12
                         xA(j1) = x(j1)
                     Next j1
-                    bezdomA = bezdomh
+                    bezdomA = bezdom
                     bezdom = "h"
                     If horoskop = "harmontra" Then
                         czasgw()

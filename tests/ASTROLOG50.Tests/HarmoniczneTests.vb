@@ -79,9 +79,11 @@ Public Class TranzytowyHarmonicznyTests
 
     ' The same by "< 1" (each longitude times 2): the head names the harmonic transits, not the
     ' Radix the person's pick left (the transit Sun of 263.7° lies at 167.4°); the transit cusps 1
-    ' and 10 are its Asc and MC.
-    <Fact>
-    Public Sub TranzytyHarmoniczneRazyNazywajaWykres()
+    ' and 10 are its Asc and MC, and a radix without houses stays without them.
+    <Theory>
+    <InlineData(False)>
+    <InlineData(True)>
+    Public Sub TranzytyHarmoniczneRazyNazywajaWykres(ByVal bezDomow As Boolean)
         Dim glowne = Start(Function(f) f.mnuHarmon)
         glowne.mnuTranHarm.PerformClick() : Application.DoEvents()
         Dim dane = Osoba("Próbny")
@@ -92,11 +94,13 @@ Public Class TranzytowyHarmonicznyTests
         dmr.txtMiasto.Text = "Warszawa" : dmr.txtDlugStopien.Value = 21 : dmr.txtDlugMinuty.Value = 1
         dmr.txtSzerStopien.Value = 52 : dmr.txtSzerMinuty.Value = 13 : dmr.txtStrefa.Text = "1"
         dmr.Data.Value = New DateTime(2025, 12, 15) : UstawCzas(dmr.Czas, New DateTime(2025, 12, 15, 12, 0, 0))
+        If bezDomow Then bezdomA = "t"
         dmr.cmdOK.PerformClick()
         Dim wykres = Narysowany()
         Assert.Equal("Tranzyty harmoniczne", nieradix)
         Assert.True(Roznica(s(1), 167.4) < 1, "Słońce tranzytowe " & s(1))
         Assert.True(Roznica(x(1), s(13)) + Roznica(x(10), s(14)) < 0.0001, "Asc " & x(1) & ", MC " & x(10))
+        Assert.Equal(bezDomow, bezdomA = "t")
         wykres.Hide()
     End Sub
 End Class
