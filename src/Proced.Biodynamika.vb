@@ -12,7 +12,7 @@ Partial Module Proced
         Dim kom As String, k As Byte
         Dim sigmy(12), sigm As Double
         Dim pkunk(28), ukunk(28) As Double
-        Dim sigm0 As Double, utk As Double, pop As Double, prc As String
+        Dim sigm0 As Double, utk As Double, pop As Double, prc As String, scm As String
         Dim mies As Integer, dzien As Integer
 
         tabele = 1
@@ -41,8 +41,9 @@ Partial Module Proced
             utk = popczas
         End If
 
-        ' prc is the zone in force at the start and is the reference for shifting change hours.
-        prc = sc
+        ' prc is the zone in force at the start and is the reference for shifting change hours;
+        ' scm carries the zone last looked up into the months without a change of clocks.
+        prc = sc : scm = sc
 
         datajul()
         gdwa()
@@ -338,10 +339,11 @@ Partial Module Proced
                     If Val(tetka) > 0 Then
                         If m = mtab1 Or m = mtab2 Then
                             zmiana = "h"
+                            d = dzien
                             SprawdzStrefe(1)
-                            prc = sc
+                            scm = sc
                         Else
-                            sc = prc
+                            sc = scm
                         End If
                     ElseIf tetetka = "m" Then
                         sc = "m"
