@@ -8,9 +8,11 @@ Partial Public Class frmOsoby
 
     Private Sub cboSpisy_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cboSpisy.SelectedIndexChanged
         wyraz = cboSpisy.Text
-        ' Nothing is reloaded unless a different list is picked. Picking the same list again skips
-        ' the file reopen but still rebuilds the grid below from the handle already open.
-        If wyraz <> spis0 Then
+        ' Nothing is reloaded unless a different list is picked or a search is on (a search reads
+        ' the copy). Picking the same list again in browsing skips the reload but still rebuilds
+        ' the grid below from the list file, opened first when a search reload (cmdOdtworz_Click)
+        ' has closed it.
+        If wyraz <> spis0 Or optWyszukaj.Checked Then
             spis0 = wyraz
             ' While a search copy is open, the reload is handed to cmdOdtworz_Click. SelNum is
             ' zeroed first, so that routine does not try to close the copy a second time. Exit Sub
@@ -35,6 +37,9 @@ Partial Public Class frmOsoby
 
 
             End If
+        ElseIf BazaNum = 0 Then
+            BazaNum = FreeFile()
+            FileOpen(BazaNum, System.Windows.Forms.Application.StartupPath & "\osoby\" & spis0 & ".dat", OpenMode.Random, OpenAccess.ReadWrite, OpenShare.Shared, Len(Osoby))
         End If
         formDruk = "Spis tematyczny " & UCase(spis0)
 
@@ -103,8 +108,8 @@ Partial Public Class frmOsoby
         End If
         wiersznum = LastRecord
         wypełnij = True
-        ' This is also reached when the same list is re-picked with a search copy open, so that
-        ' copy is closed here.
+        ' This is also reached when the same list is re-picked in browsing with a search copy
+        ' open, so that copy is closed here.
         If SelNum > 0 Then
             FileClose(SelNum)
             SelNum = 0

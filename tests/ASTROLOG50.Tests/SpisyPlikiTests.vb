@@ -117,6 +117,28 @@ Public Class SpisyPlikiTests
                     End Sub)
     End Sub
 
+    ' After Odtwórz the same list picked again in the drop-down (as Windows reports a re-pick):
+    ' in search mode a search for women then finds Anna and Barbara; in browsing, after a second
+    ' Odtwórz, the grid shows the whole list.
+    <Fact>
+    Public Sub TenSamSpisPoOdtworzeniuWyszukiwania()
+        Dim ponownie = Sub(o As frmOsoby) GetType(ComboBox).GetMethod("OnSelectedIndexChanged", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(o.cboSpisy, {EventArgs.Empty})
+        ZeZbiorczym(Sub(dane)
+                    End Sub,
+                    Sub(o)
+                        o.optWyszukaj.Checked = True
+                        o.cmdOdtworz.PerformClick() : Czekaj()
+                        ponownie(o)
+                        o.opt11.Checked = True : o.txtPlec1.Text = "k"
+                        o.cmdSzukaj.PerformClick() : Czekaj()
+                        Assert.Equal({"Anna", "Barbara"}, o.dgvOsoby.Rows.Cast(Of DataGridViewRow).Select(Function(w) CStr(w.Cells(1).Value)))
+                        o.cmdOdtworz.PerformClick() : Czekaj()
+                        o.optPrzeglądaj.Checked = True : Czekaj()
+                        ponownie(o)
+                        Assert.Equal({"Anna", "Barbara", "Adam"}, o.dgvOsoby.Rows.Cast(Of DataGridViewRow).Select(Function(w) CStr(w.Cells(1).Value)))
+                    End Sub)
+    End Sub
+
     ' Sun at 100° with the Moon at 282° (Anna, an opposition), 145° (Barbara, no
     ' aspect) and 103° (Adam, a conjunction); a search for the Sun in any aspect to the Moon with
     ' an orb of 5° finds Anna and Adam.
