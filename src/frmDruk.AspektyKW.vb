@@ -115,9 +115,9 @@ Partial Public Class frmDruk
                     graph.DrawString(frmAspektyW.colData.HeaderText, fon8, Brushes.Black, New Rectangle(x0, y0 + ramka * (i8 - wierszPocz), y1, ramka), strings)
                     For i13 As Short = 1 To 8
                         If Deklar.lw = "q" Or Deklar.horoskop = "planetoidyOkres" Then
-                            graph.DrawString(frmAspektyW.colAspekt1.HeaderText, fon8, Brushes.Black, New Rectangle(x(i13), y0 + ramka * (i8 - wierszPocz), y2, ramka), strings)
+                            graph.DrawString(frmAspektyW.dgvTabela.Columns(i13 + 1).HeaderText, fon8, Brushes.Black, New Rectangle(x(i13), y0 + ramka * (i8 - wierszPocz), y2, ramka), strings)
                         Else
-                            graph.DrawString(frmAspektyW.colAspekt1.HeaderText, fon48, Brushes.Black, New Rectangle(x(i13), y0 + ramka * (i8 - wierszPocz), y2, ramka), strings)
+                            graph.DrawString(frmAspektyW.dgvTabela.Columns(i13 + 1).HeaderText, fon48, Brushes.Black, New Rectangle(x(i13), y0 + ramka * (i8 - wierszPocz), y2, ramka), strings)
                         End If
                     Next
                 Else
